@@ -1,0 +1,4 @@
+Partial Class FrmCompraNC
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class FrmCompraND
+    Inherits System.Windows.Forms.Form
+
+End Class

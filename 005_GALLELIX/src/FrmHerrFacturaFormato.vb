@@ -1,0 +1,29 @@
+Public Class FrmHerrFacturaFormato
+
+    Private Sub FrmHerrFacturaFormato_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+
+        ' Codes 38 and 40 are the Up and Down arrows. KeyPreview lets the form see them first, and
+        ' each press moves the number box by one pixel.
+        If e.KeyCode = 38 Then
+            txtnumero.Top = txtnumero.Top - 1
+        End If
+        If e.KeyCode = 40 Then
+            txtnumero.Top = txtnumero.Top + 1
+        End If
+
+    End Sub
+
+
+    Private Sub FrmHerrFacturaFormato_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim x As Long
+        ' Grid lines are 10 units apart, at 10 to 160.
+        For i As Long = 1 To 16
+            x = i * 10 'pulgadas
+            papel.CreateGraphics().DrawLine(Pens.Black, 0, x, 1000, x)
+            papel.CreateGraphics().DrawLine(Pens.Black, x, 0, x, 1500)
+        Next
+
+    End Sub
+
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class FrmHerrParam
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmHerrReporteVisualiza
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class mdimenu
+    Inherits System.Windows.Forms.Form
+
+End Class
