@@ -1,0 +1,45 @@
+Imports System.IO.Compression
+
+Public Class Form1Tests
+    Private Shared Function EscribirGz(carpeta As String, contenido As String) As String
+        Directory.CreateDirectory(carpeta)
+        Dim ruta = Path.Combine(carpeta, "informe.txt.gz")
+        Using f = File.Create(ruta), gz As New GZipStream(f, CompressionMode.Compress)
+            Dim bytes = Text.Encoding.UTF8.GetBytes(contenido)
+            gz.Write(bytes, 0, bytes.Length)
+        End Using
+        Return ruta
+    End Function
+
+    <Fact>
+    Public Sub ConLaRutaEnLaLineaDeComandosDescomprimeYTermina()
+        Dim carpeta = Path.Combine(Path.GetTempPath(), "espacio-" & Guid.NewGuid().ToString("N"))
+        Dim gz = EscribirGz(carpeta, "linea uno")
+        Dim exe = GetType(espacio.Form1).Assembly.Location
+        Dim p = Process.Start(New ProcessStartInfo("mono", """" & exe & """ """ & gz & """") With {.UseShellExecute = False})
+        Assert.True(p.WaitForExit(60000), "el programa no termino")
+        Assert.Equal("linea uno", File.ReadAllText(Path.Combine(carpeta, "informe.txt")))
+    End Sub
+
+    <Fact>
+    Public Sub BuscarDescomprimeElArchivoElegido()
+        Dim carpeta = Path.Combine(Path.GetTempPath(), "espacio-" & Guid.NewGuid().ToString("N"))
+        Dim gz = EscribirGz(carpeta, "linea dos")
+        Dim frm As New espacio.Form1
+        frm.Show()
+        Dim dialogos As New Dialogos(Sub(f)
+                                         Dim botones = f.Controls.OfType(Of Button)()
+                                         If f.Text = "Open" Then
+                                             f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = gz
+                                             botones.First(Function(b) b.Text = "Open").PerformClick()
+                                         Else
+                                             f.Close()
+                                         End If
+                                     End Sub)
+        frm.Button3.PerformClick()
+        dialogos.Detener()
+        frm.Close()
+        Assert.Equal("linea dos", File.ReadAllText(Path.Combine(carpeta, "informe.txt")))
+        Assert.Contains(dialogos.Textos, Function(t) t.Contains("Archivo descomprimido..."))
+    End Sub
+End Class

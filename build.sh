@@ -1,0 +1,35 @@
+#!/usr/bin/env bash
+# Builds every part and runs every test project under Mono (see README).
+#   bash build.sh           build all, then run all tests
+#   bash build.sh --no-test build only
+set -u
+cd "$(dirname "$0")"
+falla=0
+proyectos="004_espacio/src/espacio.vbproj"
+for p in $proyectos; do
+  echo "== build $p"
+  dotnet build "$p" -nologo -v q -clp:ErrorsOnly || falla=1
+done
+[ "${1:-}" = "--no-test" ] && exit $falla
+
+pruebas="004_espacio/tests/espacio.Tests.vbproj"
+[ -z "${DISPLAY:-}" ] && { Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 & export DISPLAY=:99; sleep 2; }
+[ -f stubs/db/start.sh ] && { bash stubs/db/start.sh || falla=1; }
+consola=~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
+pasaron=0; fallaron=0
+for p in $pruebas; do
+  echo "== test $p"
+  dotnet build "$p" -nologo -v q -clp:ErrorsOnly || { falla=1; fallaron=$((fallaron+1)); continue; }
+  dll=$(ls "$(dirname "$p")"/bin/Debug/net48/$(basename "$p" .vbproj).dll)
+  entorno=""; [ -f "$(dirname "$p")/mono.env" ] && entorno=$(grep -v '^#' "$(dirname "$p")/mono.env" | xargs)
+  salida=$( cd "$(dirname "$dll")" && env $entorno timeout 1200 mono "$consola" "$(basename "$dll")" -parallel none -noshadow 2>&1 )
+  rc=$?
+  echo "$salida"
+  [ $rc -ne 0 ] && falla=1
+  total=$(echo "$salida" | grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*' | tail -1)
+  t=$(echo "$total" | sed 's/Total: \([0-9]*\).*/\1/'); f=$(echo "$total" | sed 's/.*Failed: \([0-9]*\)/\1/')
+  [ -z "$total" ] && { falla=1; fallaron=$((fallaron+1)); continue; }
+  pasaron=$((pasaron+t-f)); fallaron=$((fallaron+f))
+done
+echo "$pasaron passed, $fallaron failed"
+exit $falla
