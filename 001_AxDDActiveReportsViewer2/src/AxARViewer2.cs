@@ -45,7 +45,7 @@ namespace AxDDActiveReportsViewer2 {
                 if ((this.ocx == null)) {
                     throw new global::System.Windows.Forms.AxHost.InvalidActiveXStateException("ReportSource", global::System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertyGet);
                 }
-                return this.ocx.ReportSource;
+                return this.ocx.get_ReportSource();
             }
             set {
                 if ((this.ocx == null)) {

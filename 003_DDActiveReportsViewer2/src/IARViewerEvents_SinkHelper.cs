@@ -183,6 +183,15 @@ namespace DDActiveReportsViewer2
       }
     }
     
+    /// <summary>
+    /// The event interface's form of _ErrorOld: cancelDisplay is out only, so it starts false.
+    /// </summary>
+    void IARViewerEvents._ErrorOld(short number, string description, int scode, string source, string helpFile, int helpContext, out bool cancelDisplay)
+    {
+      cancelDisplay = false;
+      _ErrorOld(number, description, scode, source, helpFile, helpContext, ref cancelDisplay);
+    }
+    
     public void PrintAborted()
     {
       if ((m_PrintAbortedDelegate != null))

@@ -56,7 +56,7 @@ namespace DDActiveReportsViewer2
     }
 
     [ComImport, Guid("00C7C2A1-8B82-11D1-8B57-00A0C98CD92B"), DefaultMember("ReportSource"), TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
-    public interface IARViewer
+    public partial interface IARViewer
     {
         /// <summary>
         /// DefaultMember("ReportSource") makes this the default property. Late-bound callers that
@@ -105,7 +105,7 @@ namespace DDActiveReportsViewer2
     /// terminator.
     /// </summary>
     [ComImport, Guid("8569D715-FF88-44BA-8D1D-AD3E59543DDE"), TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FControl), ClassInterface(ClassInterfaceType.None), ComSourceInterfaces("DDActiveReportsViewer2.IARViewerEvents\0\0"), DefaultMember("ReportSource")]
-    public class ARViewer2Class : IARViewer, ARViewer2, IARViewerEvents_Event
+    public partial class ARViewer2Class : IARViewer, ARViewer2, IARViewerEvents_Event
     {
         /// <summary>
         /// The class repeats every member of IARViewer with identical DISPIDs. Hex and decimal

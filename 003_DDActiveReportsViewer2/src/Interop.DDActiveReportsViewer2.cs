@@ -1038,9 +1038,37 @@ namespace DDActiveReportsViewer2
             m_ConnectionPointContainer = (System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)objToWrap;
         }
 
+        ~IARViewerEvents_EventProvider()
+        {
+            this.Release();
+        }
+
+        /// <summary>
+        /// Unadvises every sink still listed and releases the connection point, as the last remove
+        /// does. It runs from the finalizer too, which must not throw, so failures are dropped.
+        /// </summary>
+        private void Release()
+        {
+            try
+            {
+                lock (this)
+                {
+                    if (m_ConnectionPoint == null) return;
+                    foreach (IARViewerEvents_SinkHelper item in m_aEventSinkHelpers)
+                        m_ConnectionPoint.Unadvise(item.m_dwCookie);
+                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                    m_ConnectionPoint = null;
+                    m_aEventSinkHelpers = null;
+                }
+            }
+            catch (System.Exception)
+            {
+            }
+        }
+
         public void Dispose()
         {
-            this.Finalize();
+            this.Release();
             System.GC.SuppressFinalize(this);
         }
     }

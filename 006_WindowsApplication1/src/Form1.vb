@@ -90,7 +90,7 @@ Public Class Form1
                     src3 = directorio
                 End If
                 If cont > 4 And lineD <> "" Then
-                    DescargaArchivo(lineD, "c:\" & Label2.Text & "\actualizaciones\" & src3 & "\" & lineD, "<FTP_USER>", "<FTP_PASSWORD>", "ftp://ftp.updates.example/updates/")
+                    DescargaArchivo(lineD, "c:\" & Label2.Text & "\actualizaciones\" & src3 & "\" & lineD, My.Settings.UsuarioFTP, My.Settings.ClaveFTP, My.Settings.DireccionFTP)
                     Label4.Text = lineD
                 End If
 

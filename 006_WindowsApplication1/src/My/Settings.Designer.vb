@@ -43,6 +43,33 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("ftp://ftp.updates.example/updates/")> _
+        Public ReadOnly Property DireccionFTP() As String
+            Get
+                Return CType(Me("DireccionFTP"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("<FTP_USER>")> _
+        Public ReadOnly Property UsuarioFTP() As String
+            Get
+                Return CType(Me("UsuarioFTP"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("<FTP_PASSWORD>")> _
+        Public ReadOnly Property ClaveFTP() As String
+            Get
+                Return CType(Me("ClaveFTP"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 
