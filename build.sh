@@ -7,14 +7,14 @@ cd "$(dirname "$0")"
 falla=0
 proyectos="003_DDActiveReportsViewer2/src/DDActiveReportsViewer2.csproj 001_AxDDActiveReportsViewer2/src/AxDDActiveReportsViewer2.csproj
  001_AxDDActiveReportsViewer2/example/ViewerExample.csproj stubs/ADODB/ADODB.vbproj stubs/AxMSFlexGridLib/AxMSFlexGridLib.vbproj
- 004_espacio/src/espacio.vbproj 006_WindowsApplication1/src/WindowsApplication1.vbproj"
+ 002_FichaRespaldo/src/FichaRespaldo.vbproj 004_espacio/src/espacio.vbproj 006_WindowsApplication1/src/WindowsApplication1.vbproj"
 for p in $proyectos; do
   echo "== build $p"
   dotnet build "$p" -nologo -v q -clp:ErrorsOnly || falla=1
 done
 [ "${1:-}" = "--no-test" ] && exit $falla
 
-pruebas="004_espacio/tests/espacio.Tests.vbproj 006_WindowsApplication1/tests/WindowsApplication1.Tests.vbproj"
+pruebas="002_FichaRespaldo/tests/FichaRespaldo.Tests.vbproj 004_espacio/tests/espacio.Tests.vbproj 006_WindowsApplication1/tests/WindowsApplication1.Tests.vbproj"
 [ -z "${DISPLAY:-}" ] && { Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 & export DISPLAY=:99; sleep 2; }
 [ -f stubs/db/start.sh ] && { bash stubs/db/start.sh || falla=1; }
 consola=~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe

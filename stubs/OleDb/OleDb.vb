@@ -428,7 +428,7 @@ Namespace Global.System.Data.OleDb
         Private Shared Function Tool(name As String, database As String) As Diagnostics.Process
             Dim info As New Diagnostics.ProcessStartInfo(name)
             info.Arguments = "--protocol=TCP --host=" & Setting("DB_HOST", "127.0.0.1") & " --port=" & Setting("DB_PORT", "3307") & " --user=" & Setting("DB_USER", "root") &
-                If(name = "mariadb-dump", " --routines --single-transaction ", " ") & database
+                If(name = "mariadb-dump", " --routines --single-transaction ", " ") & """" & database & """"
             info.EnvironmentVariables("MYSQL_PWD") = Setting("DB_PASSWORD", "")
             info.UseShellExecute = False
             info.RedirectStandardInput = name <> "mariadb-dump"
