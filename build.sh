@@ -7,7 +7,7 @@ cd "$(dirname "$0")"
 falla=0
 proyectos="003_DDActiveReportsViewer2/src/DDActiveReportsViewer2.csproj 001_AxDDActiveReportsViewer2/src/AxDDActiveReportsViewer2.csproj
  001_AxDDActiveReportsViewer2/example/ViewerExample.csproj stubs/ADODB/ADODB.vbproj stubs/AxMSFlexGridLib/AxMSFlexGridLib.vbproj
- 002_FichaRespaldo/src/FichaRespaldo.vbproj 004_espacio/src/espacio.vbproj 006_WindowsApplication1/src/WindowsApplication1.vbproj"
+ 002_FichaRespaldo/src/FichaRespaldo.vbproj 004_espacio/src/espacio.vbproj 006_WindowsApplication1/src/WindowsApplication1.vbproj 005_GALLELIX/src/GALLELIX.vbproj"
 for p in $proyectos; do
   echo "== build $p"
   dotnet build "$p" -nologo -v q -clp:ErrorsOnly || falla=1

@@ -352,15 +352,15 @@ Partial Public Class FrmCompraNC
         TabControl.Visible = True
     End Sub
 
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         TabControl.Visible = False
     End Sub
 
-    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         TabControl.Visible = False
     End Sub
 
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         TabControl.Visible = False
     End Sub
 
@@ -368,19 +368,19 @@ Partial Public Class FrmCompraNC
         TabControl.Visible = False
     End Sub
 
-    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
 
     End Sub
-    Private Sub g1_DblClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub g1_DblClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles g1.DblClick
         txtnumero.Text = g1.TextMatrix(g1.Row, 0)
         ' CLng throws if column 0 of the selected row is empty or not numeric.
         Call PresentarND(CLng(txtnumero.Text))
     End Sub
-    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
 
     End Sub
 
-    Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
 
     End Sub
 

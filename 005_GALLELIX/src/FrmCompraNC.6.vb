@@ -19,16 +19,16 @@ Partial Public Class FrmCompraNC
     Private Sub txtcodigo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtcodigo.TextChanged
 
     End Sub
-    Private Sub g2_DblClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub g2_DblClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles g2.DblClick
         ' Column 0 of the row holds the note number to open.
         txtnumero.Text = g2.TextMatrix(g2.Row, 0)
         PresentarND(txtnumero.Text)
     End Sub
-    Private Sub g3_DblClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub g3_DblClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles g3.DblClick
 
     End Sub
 
-    Private Sub g3_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub g3_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles g3.Enter
 
     End Sub
 

@@ -253,7 +253,7 @@ Partial Public Class FrmCompraNuevo1
         Totales()
     End Sub
 
-    Private Sub txtnumero_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtnumero_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtnumero.KeyDown
         If e.KeyCode = Keys.F1 Then
             Dim nombrecabecera As String = "ingresocab"
             Select Case cmbtipodoc.Text
@@ -277,7 +277,7 @@ Partial Public Class FrmCompraNuevo1
         End If
     End Sub
 
-    Private Sub txtnumero_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtnumero_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtnumero.TextChanged
 
     End Sub
 End Class

@@ -6,7 +6,7 @@ Imports System.Drawing.Image
 Partial Public Class FrmCompraNuevo1
     Inherits System.Windows.Forms.Form
 
-    Private Sub txtcodret_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtcodret_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtcodret.KeyDown
         If e.KeyCode = Keys.Enter Then SendKeys.Send("{TAB}")
         Dim cp As String = ""
         If e.KeyCode = Keys.F1 Then
@@ -43,7 +43,7 @@ Partial Public Class FrmCompraNuevo1
         End If
     End Sub
 
-    Private Sub txtcodsust_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtcodsust_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtcodsust.KeyDown
         If e.KeyCode = Keys.F1 Then
             PresentarLista("select codigo,concepto from TablaCodigosSustento order by codigo", "CODIGO   |  CONCEPTO                                                                                                                 ", NombreBD, contraseñabd)
             If CodigoSeleccionado <> "" Then
@@ -60,17 +60,17 @@ Partial Public Class FrmCompraNuevo1
             End If
         End If
     End Sub
-    Private Sub txtcontado_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtcontado_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtcontado.KeyDown
         If e.KeyCode = Keys.Enter Then SendKeys.Send("{TAB}")
     End Sub
 
-    Private Sub txtcontado_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtcontado_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtcontado.KeyPress
         If InStr(1, "0123456789.-" & Chr(8), e.KeyChar) = 0 Then
             e.KeyChar = Chr(0)
         End If
     End Sub
 
-    Private Sub g_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent)
+    Private Sub g_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles g.KeyPressEvent
         ' Backspace, Enter, Escape, "|" and the apostrophe are never added to a cell. Column 0
         ' never takes typed text.
         If e.keyAscii <> 8 And e.keyAscii <> 13 And e.keyAscii <> 27 And e.keyAscii <> 124 And e.keyAscii <> 39 Then
@@ -260,78 +260,78 @@ Partial Public Class FrmCompraNuevo1
     Public Sub ImprimirAsientoContableCompraVenta(ByVal compr, ByVal num, ByVal valor)
 
     End Sub
-    Private Sub txtporcrenta_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtporcrenta_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtporcrenta.KeyDown
         If e.KeyCode = Keys.Enter Then SendKeys.Send("{TAB}")
     End Sub
 
-    Private Sub txtporcrenta_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtporcrenta_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtporcrenta.TextChanged
         Totales()
     End Sub
-    Private Sub txtporciva_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtporciva_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtporciva.KeyDown
         If e.KeyCode = Keys.Enter Then SendKeys.Send("{TAB}")
     End Sub
-    Private Sub txtporciva_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtporciva_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtporciva.TextChanged
         Totales()
         NumeroRetencion()
     End Sub
 
-    Private Sub txtdescuentoporc_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtdescuentoporc_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtdescuentoporc.TextChanged
         Totales()
     End Sub
 
-    Private Sub txtivaporc_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtivaporc_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtivaporc.TextChanged
         Totales()
     End Sub
 
-   Private Sub txtnum1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+   Private Sub txtnum1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtnum1.DoubleClick
         Dim bc As Long
         bc = Val(txtnum1.Text)
         ' The value is padded to three digits: "007" becomes "008". Format does not truncate, so
         ' 999 becomes "1000".
         txtnum1.Text = Format(bc + 1, "000")
     End Sub
-    Private Sub txtnum1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtnum1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtnum1.KeyDown
         If e.KeyCode = Keys.Enter Then SendKeys.Send("{TAB}")
     End Sub
-    Private Sub txtnum2_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtnum2_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtnum2.DoubleClick
         Dim bc As Long
         bc = Val(txtnum2.Text)
         txtnum2.Text = Format(bc + 1, "000")
     End Sub
-    Private Sub txtnum2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtnum2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtnum2.KeyDown
         If e.KeyCode = Keys.Enter Then SendKeys.Send("{TAB}")
     End Sub
-    Private Sub txtnum3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
-        If e.KeyCode = Keys.Enter Then SendKeys.Send("{TAB}")
-    End Sub
-
-
-
-    Private Sub txtconcepto_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtnum3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtnum3.KeyDown
         If e.KeyCode = Keys.Enter Then SendKeys.Send("{TAB}")
     End Sub
 
-    Private Sub txtconcepto_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-    End Sub
 
-    Private Sub txtnombre_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtconcepto_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtconcepto.KeyDown
         If e.KeyCode = Keys.Enter Then SendKeys.Send("{TAB}")
     End Sub
 
-    Private Sub txtdir_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtconcepto_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtconcepto.TextChanged
+
+    End Sub
+
+    Private Sub txtnombre_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtnombre.KeyDown
         If e.KeyCode = Keys.Enter Then SendKeys.Send("{TAB}")
     End Sub
 
-    Private Sub txttelf_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtdir_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtdir.KeyDown
         If e.KeyCode = Keys.Enter Then SendKeys.Send("{TAB}")
     End Sub
 
-    Private Sub txttelf_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txttelf_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txttelf.KeyDown
+        If e.KeyCode = Keys.Enter Then SendKeys.Send("{TAB}")
+    End Sub
+
+    Private Sub txttelf_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txttelf.TextChanged
 
     End Sub
 
-    Private Sub txtautoriza_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtautoriza_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtautoriza.DoubleClick
 
         ' The parts are joined in this order: two-digit day, two-digit month, four-digit year,
         ' "01", the RUC, "2", the three number fields, then a fixed suffix. The length varies with
@@ -339,39 +339,39 @@ Partial Public Class FrmCompraNuevo1
         Dim datoaut As String = Format(dtfecha.Value.Day, "00") & Format(Month(dtfecha.Value), "00") & Year(dtfecha.Value) & "01" & txtruc.Text & "2" & txtnum1.Text & txtnum2.Text & txtnum3.Text & "ABCDEFGHIJ"
         txtautoriza.Text = datoaut
     End Sub
-    Private Sub txtautoriza_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtautoriza_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtautoriza.KeyDown
         If e.KeyCode = Keys.Enter Then SendKeys.Send("{TAB}")
     End Sub
 
 
-    Private Sub cmbplazo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cmbplazo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbplazo.KeyDown
         If e.KeyCode = Keys.Enter Then SendKeys.Send("{TAB}")
     End Sub
-    Private Sub txtcredito_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtcredito_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtcredito.KeyDown
         If e.KeyCode = Keys.Enter Then SendKeys.Send("{TAB}")
     End Sub
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         tabcontrol.Visible = True
     End Sub
 
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         tabcontrol.Visible = False
     End Sub
 
-    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         tabcontrol.Visible = False
     End Sub
 
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         tabcontrol.Visible = False
     End Sub
 
-    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
         tabcontrol.Visible = False
 
     End Sub
 
-    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
 
         Presentarcompras("")
 
@@ -386,7 +386,7 @@ Partial Public Class FrmCompraNuevo1
 
 
 
-    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
         Call presentarcompraproveedor()
 
     End Sub

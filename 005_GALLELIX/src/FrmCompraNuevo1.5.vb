@@ -4,7 +4,7 @@ Imports ADODB
 Partial Public Class FrmCompraNuevo1
     Inherits System.Windows.Forms.Form
 
-    Private Sub Button25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button25.Click
         Dim CODIGO As String
         Dim Numeroconta As Long
 
@@ -33,7 +33,7 @@ Partial Public Class FrmCompraNuevo1
         ' close.
         Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /REPDIARIOUNO " & Numeroconta, 1) 'la contabilidad  numeroconta
     End Sub
-    Private Sub Button22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button22.Click
         Dim CODIGO As String
         Dim Numeroconta As Long
 
@@ -55,7 +55,7 @@ Partial Public Class FrmCompraNuevo1
         SaveSetting(NOMBREINFACO, "EMPRESA", "DIRECTACTUAL", DIRECTORIOACTUAL)
         Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /REPDIARIOUNO " & Numeroconta, 1) 'la contabilidad  numeroconta
     End Sub
-    Private Sub Button24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button24.Click
         Dim CODIGO As String
         Dim Numeroconta As Long
 
@@ -77,7 +77,7 @@ Partial Public Class FrmCompraNuevo1
         SaveSetting(NOMBREINFACO, "EMPRESA", "DIRECTACTUAL", DIRECTORIOACTUAL)
         Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /REPDIARIOUNO " & Numeroconta, 1) 'la contabilidad  numeroconta
     End Sub
-    Private Sub Button23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button23.Click
         Dim CODIGO As String
         Dim Numeroconta As Long
 
@@ -188,7 +188,7 @@ Partial Public Class FrmCompraNuevo1
             DataGridView1.Columns(1).HeaderCell.Style.BackColor = Color.GreenYellow
         End With
     End Sub
-    Private Sub cmbplazo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbplazo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbplazo.SelectedIndexChanged
         ' A term of 0, or text that Val cannot read as a number, means cash. Any other number
         ' means credit.
         If Val(cmbplazo.Text) = 0 Then
@@ -247,7 +247,7 @@ Partial Public Class FrmCompraNuevo1
         End If
     End Sub
 
-    Private Sub Button26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button26.Click
         ReimprimirRetencion(Val(DataGridView1.SelectedCells.Item(0).Value.ToString))
     End Sub
     ''' <summary>
@@ -325,49 +325,49 @@ Partial Public Class FrmCompraNuevo1
             '*********
         End If
     End Sub
-    Private Sub Button27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button27.Click
         ReimprimirRetencion(Val(DataGridView2.SelectedCells.Item(0).Value.ToString))
     End Sub
-    Private Sub Button28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button28.Click
         ReimprimirRetencion(Val(DataGridView3.SelectedCells.Item(0).Value.ToString))
     End Sub
-    Private Sub Button29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button29.Click
         ReimprimirRetencion(Val(DataGridView4.SelectedCells.Item(0).Value.ToString))
     End Sub
     Private Sub g2_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
     End Sub
-    Private Sub DataGridView1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
 
     End Sub
-    Private Sub DataGridView1_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView1_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
         ' Double-clicking a row loads that purchase into the form.
         txtnumero.Text = DataGridView1.SelectedCells.Item(0).Value.ToString
         PresentarCompra(txtnumero.Text)
     End Sub
-    Private Sub DataGridView2_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView2_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellContentClick
 
     End Sub
-    Private Sub DataGridView2_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView2_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellDoubleClick
         txtnumero.Text = DataGridView2.SelectedCells.Item(0).Value.ToString
         PresentarCompra(txtnumero.Text)
     End Sub
-    Private Sub DataGridView3_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView3_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView3.CellContentClick
 
     End Sub
-    Private Sub DataGridView3_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView3_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView3.CellDoubleClick
         txtnumero.Text = DataGridView3.SelectedCells.Item(0).Value.ToString
         PresentarCompra(txtnumero.Text)
     End Sub
-    Private Sub DataGridView4_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView4_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView4.CellContentClick
 
     End Sub
-    Private Sub DataGridView4_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView4_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView4.CellDoubleClick
         txtnumero.Text = DataGridView4.SelectedCells.Item(0).Value.ToString
         PresentarCompra(txtnumero.Text)
     End Sub
 #Region "RETENCION"
-    Private Sub chkret2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkret2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkret2.CheckedChanged
         ' The retention fields are shown only while this box is checked.
         If chkret2.Checked = True Then
             GroupBox1.Visible = True
@@ -375,7 +375,7 @@ Partial Public Class FrmCompraNuevo1
             GroupBox1.Visible = False
         End If
     End Sub
-    Private Sub txtcodret2_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtcodret2_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtcodret2.KeyDown
         Dim CONSULTA As ADODB.Connection
         Dim RSI As ADODB.Recordset
 
@@ -407,9 +407,9 @@ Partial Public Class FrmCompraNuevo1
             End If
         End If
     End Sub
-    Private Sub txtcodret2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtcodret2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtcodret2.TextChanged
     End Sub
-    Private Sub baseimp2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub baseimp2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles baseimp2.TextChanged
         txtcodret2.Text = ""
         ' Blanking the rate fires porcretrenta2_TextChanged, which resets the income-tax retention
         ' amount to 0.00 before Totales runs here.
@@ -421,19 +421,19 @@ Partial Public Class FrmCompraNuevo1
         valoriva2.Text = Format(Val(baseimp2.Text) * Val(txtivaporc.Text) / 100, "0.00")
         Totales()
     End Sub
-    Private Sub porcretrenta2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub porcretrenta2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles porcretrenta2.TextChanged
         ' The income-tax retention is taken from the taxable base. For example, 1% of 250.00 gives
         ' 2.50.
         valorretrta2.Text = Format(Val(porcretrenta2.Text) / 100 * Val(baseimp2.Text), "0.00")
         Totales()
     End Sub
-    Private Sub porcretiva2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub porcretiva2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles porcretiva2.TextChanged
         ' The VAT retention is taken from the VAT amount, not from the base. For example, 30% of
         ' 12.00 gives 3.60.
         valorretiva2.Text = Format(Val(porcretiva2.Text) / 100 * Val(valoriva2.Text), "0.00")
         Totales()
     End Sub
-    Private Sub txtdesde_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtdesde_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtdesde.TextChanged
         ' Every edit of the start copies it into the end, so the end has to be set after the
         ' start.
         txthasta.Text = txtdesde.Text

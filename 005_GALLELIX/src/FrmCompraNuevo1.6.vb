@@ -3,7 +3,7 @@ Imports ADODB
 Partial Public Class FrmCompraNuevo1
     Inherits System.Windows.Forms.Form
 
-    Private Sub Button31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button31.Click
         Dim Tabla1 As String = "ingresocab"
         Dim Tabla2 As String = "ingresodet"
         Dim T1 As String = "COMPRA"
@@ -88,14 +88,14 @@ Partial Public Class FrmCompraNuevo1
         End With
     End Sub
 
-    Private Sub cmbtipocompra_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbtipocompra_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbtipocompra.SelectedIndexChanged
 
     End Sub
 
-    Private Sub txtcodsust_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtcodsust_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtcodsust.TextChanged
 
     End Sub
-    Private Sub txttipoflujo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txttipoflujo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txttipoflujo.KeyDown
         If e.KeyCode = Keys.F1 Then
             ' This lookup reads the NombreBDCON database and lists only flows whose tipoie is 'E'.
             PresentarLista("select cuenta,descripcion from tipoflujo where tipoie='E' order by cuenta", "CODIGO       |  CONCEPTO                                                                                   ", NombreBDCON, CONTRASEÑABDCON)
@@ -106,11 +106,11 @@ Partial Public Class FrmCompraNuevo1
 
     End Sub
 
-    Private Sub txttipoflujo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txttipoflujo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txttipoflujo.TextChanged
 
     End Sub
 
-    Private Sub txttipopagosri_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txttipopagosri_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txttipopagosri.KeyDown
         If e.KeyCode = Keys.F1 Then
 
             PresentarLista("select codigo,descripcion from tipospagosSRI order by codigo", "CODIGO   |  CONCEPTO                                                 ", NombreBD, contraseñabd)
@@ -121,7 +121,7 @@ Partial Public Class FrmCompraNuevo1
 
     End Sub
 
-    Private Sub txttipopagosri_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txttipopagosri_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txttipopagosri.TextChanged
 
     End Sub
 
@@ -178,7 +178,7 @@ Partial Public Class FrmCompraNuevo1
         regx2.Close()
 
     End Sub
-    Private Sub Button30_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button30_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button30.Click
         Dim valor As Double
         Dim subtotal As Double = Val(InputBox("Ingrese la Cantidad de Descuento", "Calculo del descuento"))
 
@@ -216,7 +216,7 @@ Partial Public Class FrmCompraNuevo1
         Return RET
     End Function
 
-    Private Sub TXTNUMRECIBOTARJETA_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TXTNUMRECIBOTARJETA_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TXTNUMRECIBOTARJETA.KeyDown
         If e.KeyCode = Keys.F1 Then
             ' Access needs MID where the other database uses SUBSTRING. Both list the first 15
             ' characters of references that start with CBTAR.
@@ -312,10 +312,10 @@ Partial Public Class FrmCompraNuevo1
 
     End Sub
 
-    Private Sub TXTNUMRECIBOTARJETA_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TXTNUMRECIBOTARJETA_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TXTNUMRECIBOTARJETA.Leave
 
     End Sub
-    Private Sub TXTNUMRECIBOTARJETA_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TXTNUMRECIBOTARJETA_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TXTNUMRECIBOTARJETA.TextChanged
 
     End Sub
     Function PresentarAnticipoProveedorPORNUMERO() As Double
@@ -383,7 +383,7 @@ Partial Public Class FrmCompraNuevo1
 
     End Function
     'facturacion electronica
-    Private Sub Button32_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button32_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button32.Click
         ' Any failure while reading the file ends the routine with no message.
         On Error GoTo err
         filexml.ShowDialog()
@@ -443,19 +443,19 @@ err:
         severidad.Close()
     End Function
 
-    Private Sub txthasta_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txthasta_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txthasta.TextChanged
 
     End Sub
-    Private Sub txtnumfactbusq_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtnumfactbusq_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtnumfactbusq.TextChanged
 
     End Sub
 
-    Private Sub TXTICE_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TXTICE_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TXTICE.TextChanged
         ' Totals are recalculated on every change to the ICE amount.
         Totales()
     End Sub
 
-    Private Sub txtnum1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtnum1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtnum1.KeyPress
         ' Only digits and Backspace are accepted from the keyboard.
         If Char.IsNumber(e.KeyChar) = False Then
             If e.KeyChar <> Microsoft.VisualBasic.ChrW(Keys.Back) Then
@@ -464,11 +464,11 @@ err:
         End If
     End Sub
 
-    Private Sub txtnum1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtnum1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtnum1.TextChanged
 
     End Sub
 
-    Private Sub txtnum2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtnum2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtnum2.KeyPress
         If Char.IsNumber(e.KeyChar) = False Then
             If e.KeyChar <> Microsoft.VisualBasic.ChrW(Keys.Back) Then
                 e.Handled = True
@@ -476,11 +476,11 @@ err:
         End If
     End Sub
 
-    Private Sub txtnum2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtnum2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtnum2.TextChanged
 
     End Sub
 
-    Private Sub Button33_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button33_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button33.Click
         FrmHerrPuntoEmision.Show()
     End Sub
 

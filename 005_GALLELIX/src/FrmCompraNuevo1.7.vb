@@ -6,7 +6,7 @@ Partial Public Class FrmCompraNuevo1
     ''' Fills the shared account grid with this supplier's unpaid purchase documents from five
     ''' account tables, computes each balance, drops settled rows and opens the grid dialog.
     ''' </summary>
-    Private Sub btncartera_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btncartera_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btncartera.Click
         ' ABONO rows add nothing to the debit sum but their PAGA still counts. Access needs iif
         ' and other engines need CASE, and both give the same column.
         If TipoBase = "ACCESS" Then

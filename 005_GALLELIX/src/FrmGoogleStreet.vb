@@ -16,7 +16,7 @@ Public Class FrmGoogleStreet
         Dim giro As String = If(GiroHorizontal = -1, "", "&heading=" & GiroHorizontal)
         Dim pitch As String = "&pitch=" & GiroVertical
         Dim fov As String = "&fov=" & zoom
-        Dim URL = "http://maps.googleapis.com/maps/api/streetview?" & tamañoURL & direccion & giro & pitch & fov & "&sensor=false&key=YOUR_API_KEY"
+        Dim URL = My.Settings.DireccionStreetView & tamañoURL & direccion & giro & pitch & fov & "&sensor=false&key=YOUR_API_KEY"
         ' Set before the download, so txtURL shows the request even when no image comes back.
         URLimagen = URL
         img = ImagenDesdeURL(URL)

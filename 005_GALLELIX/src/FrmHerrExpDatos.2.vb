@@ -8,7 +8,7 @@ Partial Public Class FrmHerrExpDatos
     ''' Writes every CLIENTES row to a new Excel workbook, shows it to the user and saves it under
     ''' the NOMBREINFACO folder on drive C.
     ''' </summary>
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         'Exportar tabla de CLIENTES
         Dim Numero As Double
         Dim contador As Long

@@ -9,7 +9,7 @@ Partial Public Class FrmHerrExpDatos
     ''' document's COMPRA lines less the ABONO payments sharing its INGRESO. Each ledger with no
     ''' documents adds its own zero row, so a supplier with none anywhere gets three.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim saldo As Double
 
         Dim NumRec As Long

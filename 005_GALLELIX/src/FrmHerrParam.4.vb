@@ -222,7 +222,7 @@ hayerror:
     Private Sub txtnombreif_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
     End Sub
 
-    Private Sub TextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox2.TextChanged
 
     End Sub
 

@@ -89,4 +89,10 @@ Public Class FrmHerrReporteCrear
       MyPrintDocument.Print()
     End If
   End Sub
+
+  ' Each page is drawn by the DataGridViewPrinter that SetupThePrinting prepared; it answers
+  ' whether more pages remain.
+  Private Sub MyPrintDocument_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles MyPrintDocument.PrintPage
+    e.HasMorePages = MyDataGridViewPrinter.DrawDataGridView(e.Graphics)
+  End Sub
 End Class

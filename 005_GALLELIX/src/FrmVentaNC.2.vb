@@ -14,7 +14,7 @@ Partial Public Class FrmVentaNC
     ''' user may run it, and only after the password dialog leaves CLAVECOMPROBACION other than
     ''' "NO".
     ''' </summary>
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         If TIPOUSUARIO <> "ADMINISTRADOR" Then
             MsgBox("Accion a realizar no esta permitido por el usuario " & usuario, vbInformation + vbOKOnly, "Nivel de Seguridad")
             Exit Sub

@@ -5,7 +5,7 @@ Imports CrystalDecisions.CrystalReports.Engine
 Partial Public Class FrmVentaNC
     Inherits System.Windows.Forms.Form
 
-    Private Sub TextBox19_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox19_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtbanco.KeyDown
         If e.KeyCode = Keys.F1 Then
             ' F1 opens the bank lookup. An empty selection leaves txtbanco as it was.
             PresentarLista("select codigo,BANCO from BANCOS order by BANCO", "CODIGO   |  BANCO                            ", NombreBD, contraseñabd)
@@ -13,19 +13,19 @@ Partial Public Class FrmVentaNC
         End If
     End Sub
 
-    Private Sub txtcontado_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtcontado_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtcontado.KeyDown
         ' Enter moves focus to the next control, the same as Tab. The other KeyDown handlers below
         ' do the same.
         If e.KeyCode = Keys.Enter Then SendKeys.Send("{TAB}")
     End Sub
 
-    Private Sub txtcontado_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtcontado_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtcontado.KeyPress
         ' Only digits, '.', '-' and Backspace get through. Any other key is blanked, but nothing
         ' stops a second '.' or '-'.
         If InStr(1, "0123456789.-" & Chr(8), e.KeyChar) = 0 Then e.KeyChar = ""
     End Sub
 
-    Private Sub g_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent)
+    Private Sub g_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles g.KeyPressEvent
         Dim puntito As Long
         Dim cadena As String
         ' The grid does not edit its own cells, so this handler builds the cell text. Backspace,
@@ -189,11 +189,11 @@ Partial Public Class FrmVentaNC
 
     End Sub
 
-    Private Sub txtdescuentoporc_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtdescuentoporc_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtdescuentoporc.TextChanged
         Totales()
     End Sub
 
-    Private Sub txtivaporc_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtivaporc_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtivaporc.TextChanged
         Totales()
     End Sub
     Private Sub txtnum1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
@@ -205,49 +205,49 @@ Partial Public Class FrmVentaNC
     Private Sub txtnum3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         If e.KeyCode = Keys.Enter Then SendKeys.Send("{TAB}")
     End Sub
-    Private Sub txtconcepto_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtconcepto_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtconcepto.KeyDown
         If e.KeyCode = Keys.Enter Then SendKeys.Send("{TAB}")
     End Sub
-    Private Sub txtconcepto_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtconcepto_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtconcepto.TextChanged
 
     End Sub
-    Private Sub txtnombre_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtnombre_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtnombre.KeyDown
         If e.KeyCode = Keys.Enter Then SendKeys.Send("{TAB}")
     End Sub
-    Private Sub txtdir_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtdir_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtdir.KeyDown
         If e.KeyCode = Keys.Enter Then SendKeys.Send("{TAB}")
     End Sub
-    Private Sub txttelf_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txttelf_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txttelf.KeyDown
         If e.KeyCode = Keys.Enter Then SendKeys.Send("{TAB}")
     End Sub
-    Private Sub cmbplazo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cmbplazo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbplazo.KeyDown
         If e.KeyCode = Keys.Enter Then SendKeys.Send("{TAB}")
     End Sub
-    Private Sub txtcredito_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtcredito_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtcredito.KeyDown
         If e.KeyCode = Keys.Enter Then SendKeys.Send("{TAB}")
     End Sub
 
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         TabControl.Visible = True
     End Sub
 
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         TabControl.Visible = False
     End Sub
 
-    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         TabControl.Visible = False
     End Sub
 
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         TabControl.Visible = False
     End Sub
 
-    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
         TabControl.Visible = False
     End Sub
 
-    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
         ' The document type selects the table. Any value not listed falls back to the invoice
         ' table.
         Dim cabfac As String = "notacreditocab"
@@ -309,20 +309,20 @@ Partial Public Class FrmVentaNC
         End With
     End Sub
 
-    Private Sub g1_DblClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub g1_DblClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles g1.DblClick
         ' Column 0 holds the reference that PresentarNC loads.
         txtnumero.Text = g1.TextMatrix(g1.Row, 0)
         PresentarNC(txtnumero.Text)
     End Sub
 
-    Private Sub g1_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub g1_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles g1.Enter
     End Sub
 
     ''' <summary>
     ''' Same listing as Button10_Click, but for the customer RUC in txtproveedor and with no date
     ''' limit. The RUC is passed as a parameter.
     ''' </summary>
-    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
         Dim cabfac As String = "notacreditocab"
         Dim detfac As String = "notacreditodet"
         Select Case (cmbtipodoc.Text)

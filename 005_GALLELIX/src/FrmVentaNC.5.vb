@@ -2,7 +2,7 @@ Imports ADODB
 Partial Public Class FrmVentaNC
     Inherits System.Windows.Forms.Form
 
-    Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
 
         Dim sql1 As String
         Dim sql2 As String
@@ -58,7 +58,7 @@ Partial Public Class FrmVentaNC
 
     End Sub
 
-    Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
         Dim sql1 As String
         Dim sql2 As String
         sql1 = "notacreditocab" : sql2 = "notacreditodet"
@@ -107,7 +107,7 @@ Partial Public Class FrmVentaNC
 
     End Sub
 
-    Private Sub txtproveedor_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtproveedor_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtproveedor.KeyDown
         If e.KeyCode = Keys.F1 Then
             FrmListaGrillaCli.ShowDialog()
             If CodigoSeleccionado <> "" Then
@@ -121,7 +121,7 @@ Partial Public Class FrmVentaNC
         End If
     End Sub
 
-    Private Sub txtcodigo_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtcodigo_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtcodigo.KeyDown
         If e.KeyCode = Keys.F1 Then
             ' The product list only offers products of the current warehouse, CODIGOBODEGA.
             PresentarLista("select CODIGO,DESCRIPCION from PRODUCTOS WHERE CBODEGA='" & CODIGOBODEGA & "' order by DESCRIPCION", "CODIGO                         |  DESCRIPCION                                                    ", NombreBD, contraseñabd)
@@ -135,31 +135,31 @@ Partial Public Class FrmVentaNC
         End If
     End Sub
 
-    Private Sub txtcodigo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtcodigo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtcodigo.TextChanged
 
     End Sub
 
-    Private Sub g2_DblClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub g2_DblClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles g2.DblClick
         ' Column 0 holds the note number of the clicked row.
         txtnumero.Text = g2.TextMatrix(g2.Row, 0)
         PresentarNC(txtnumero.Text)
     End Sub
 
-    Private Sub g3_DblClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub g3_DblClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles g3.DblClick
         txtnumero.Text = g3.TextMatrix(g3.Row, 0)
         PresentarNC(txtnumero.Text)
     End Sub
 
-    Private Sub g3_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub g3_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles g3.Enter
 
     End Sub
 
-    Private Sub g4_DblClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub g4_DblClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles g4.DblClick
         txtnumero.Text = g4.TextMatrix(g4.Row, 0)
         PresentarNC(txtnumero.Text)
     End Sub
 
-    Private Sub cmbtipodoc_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbtipodoc_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbtipodoc.SelectedIndexChanged
         ' Changing the document type changes the tables and the numbering series, so the screen is
         ' reset for a new note.
         NuevaNC()
@@ -194,7 +194,7 @@ Partial Public Class FrmVentaNC
 
     End Sub
 
-    Private Sub g4_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub g4_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles g4.Enter
 
     End Sub
     ''' <summary>

@@ -212,7 +212,7 @@ Partial Public Class FrmVentaNC
     ''' F1 opens the picker over the chosen document table, and Return loads the typed number. Any
     ''' document type other than the three listed falls back to the invoice tables.
     ''' </summary>
-    Private Sub txtnumfactura_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtnumfactura_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtnumfactura.KeyDown
 
         Dim tablaPAGO, tabladetPAGO As String
         If e.KeyCode = Keys.F1 Then
@@ -300,18 +300,18 @@ Partial Public Class FrmVentaNC
 
     End Sub
 
-    Private Sub txtnumfactura_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtnumfactura_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtnumfactura.TextChanged
 
     End Sub
 
-    Private Sub Label1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label1.Click
 
     End Sub
 
     ''' <summary>
     ''' Column 0 of the selected row in the history grid holds the note number to print.
     ''' </summary>
-    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
 
         If MsgBox("IMPRIMIR Nota Credito DE " & cmbtipodoc.Text, MsgBoxStyle.Information + vbYesNo, "Ingreso") = MsgBoxResult.Yes Then
             ImprimirNotaCreditos(g1.get_TextMatrix(g1.Row, 0), cmbtipodoc.Text)
@@ -319,7 +319,7 @@ Partial Public Class FrmVentaNC
 
     End Sub
 
-    Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
 
         If MsgBox("IMPRIMIR Nota Credito DE " & cmbtipodoc.Text, MsgBoxStyle.Information + vbYesNo, "Ingreso") = MsgBoxResult.Yes Then
             ImprimirNotaCreditos(g2.get_TextMatrix(g2.Row, 0), cmbtipodoc.Text)
@@ -327,14 +327,14 @@ Partial Public Class FrmVentaNC
 
     End Sub
 
-    Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button19.Click
 
         If MsgBox("IMPRIMIR Nota Credito DE " & cmbtipodoc.Text, MsgBoxStyle.Information + vbYesNo, "Ingreso") = MsgBoxResult.Yes Then
             ImprimirNotaCreditos(g3.get_TextMatrix(g3.Row, 0), cmbtipodoc.Text)
         End If
 
     End Sub
-    Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button21.Click
 
         If MsgBox("IMPRIMIR Nota Credito DE " & cmbtipodoc.Text, MsgBoxStyle.Information + vbYesNo, "Ingreso") = MsgBoxResult.Yes Then
             ImprimirNotaCreditos(g4.get_TextMatrix(g4.Row, 0), cmbtipodoc.Text)
@@ -342,15 +342,15 @@ Partial Public Class FrmVentaNC
 
     End Sub
 
-    Private Sub g2_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub g2_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles g2.Enter
 
     End Sub
 
-    Private Sub txttelf_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txttelf_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txttelf.TextChanged
 
     End Sub
 
-    Private Sub Label8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label8.Click
 
     End Sub
     ''' <summary>
@@ -386,7 +386,7 @@ Partial Public Class FrmVentaNC
     ''' <summary>
     ''' Only row 1 of the grid is changed, in columns 8 and 9.
     ''' </summary>
-    Private Sub check1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub check1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles check1.CheckedChanged
         If check1.CheckState = CheckState.Checked Then
             g.set_TextMatrix(1, 8, "UNID")
             g.set_TextMatrix(1, 9, "1")
@@ -396,14 +396,14 @@ Partial Public Class FrmVentaNC
         End If
     End Sub
 
-    Private Sub txtproveedor_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtproveedor_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtproveedor.TextChanged
 
     End Sub
 
     ''' <summary>
     ''' Each document type has its own voucher prefix for finding the linked accounting entry.
     ''' </summary>
-    Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click
         Dim COMPROBANTE As String
         COMPROBANTE = "NC-"
         Select Case cmbtipodoc.Text
@@ -426,7 +426,7 @@ Partial Public Class FrmVentaNC
         Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /REPDIARIOUNO " & VALOR, vbNormalFocus)
     End Sub
 
-    Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
         Dim COMPROBANTE As String
         COMPROBANTE = "NC-"
         Select Case cmbtipodoc.Text
@@ -445,7 +445,7 @@ Partial Public Class FrmVentaNC
         Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /REPDIARIOUNO " & VALOR, vbNormalFocus)
     End Sub
 
-    Private Sub Button18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button18.Click
         Dim COMPROBANTE As String
         COMPROBANTE = "NC-"
         Select Case cmbtipodoc.Text

@@ -9,7 +9,7 @@ Partial Public Class FrmVentaNC
 
 #End Region
 
-    Private Sub Button20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button20.Click
         Dim T As String = "NC-"
         Dim num As Long
         ' Any other document type keeps the "NC-" prefix.
@@ -30,7 +30,7 @@ Partial Public Class FrmVentaNC
     Private Sub Button22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub txttransporte_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txttransporte_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txttransporte.TextChanged
         Totales()
     End Sub
 

@@ -18,7 +18,7 @@ Partial Public Class FrmVentaND
         ' empty character and dropped.
         If InStr(1, "0123456789.-" & Chr(8), e.KeyChar) = 0 Then e.KeyChar = ""
     End Sub
-    Private Sub g_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent)
+    Private Sub g_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles g.KeyPressEvent
         ' Backspace, Enter, Escape, "|" and the apostrophe are never appended to the cell, and
         ' column 0 never receives typed text.
         If e.keyAscii <> 8 And e.keyAscii <> 13 And e.keyAscii <> 27 And e.keyAscii <> 124 And e.keyAscii <> 39 Then
@@ -201,19 +201,19 @@ Partial Public Class FrmVentaND
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         TabControl.Visible = True
     End Sub
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         TabControl.Visible = False
     End Sub
-    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         TabControl.Visible = False
     End Sub
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         TabControl.Visible = False
     End Sub
-    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
         TabControl.Visible = False
     End Sub
-    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
         Dim cabeceraCompra As String = "notacreditondcab"
         Dim DetalleCompra As String = "notacreditonddet"
         Dim objrs As Recordset
@@ -261,14 +261,14 @@ Partial Public Class FrmVentaND
             objcnnv.Close()
         End With
     End Sub
-    Private Sub g1_DblClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub g1_DblClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles g1.DblClick
         ' Column 0 holds refegreso, which is the key PresentarND receives.
         txtnumero.Text = g1.TextMatrix(g1.Row, 0)
         PresentarND(txtnumero.Text)
     End Sub
-    Private Sub g1_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub g1_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles g1.Enter
     End Sub
-    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
         Dim cabeceraCompra As String = "notacreditondcab"
         Dim DetalleCompra As String = "notacreditonddet"
         Dim objrs As Recordset

@@ -2,7 +2,7 @@ Imports ADODB
 Partial Public Class FrmVentaND
     Inherits System.Windows.Forms.Form
 
-    Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
         Dim cabecera As String = "notacreditondcab"
         Dim detalle As String = "notacreditonddet"
         Select Case cmbtipodoc.Text
@@ -56,7 +56,7 @@ Partial Public Class FrmVentaND
         End With
     End Sub
 
-    Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
         Dim cabecera As String = "notacreditondcab"
         Dim detalle As String = "notacreditonddet"
         Select Case cmbtipodoc.Text
@@ -103,7 +103,7 @@ Partial Public Class FrmVentaND
         End With
     End Sub
 
-    Private Sub txtproveedor_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtproveedor_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtproveedor.KeyDown
         If e.KeyCode = Keys.F1 Then
             FrmListaGrillaCli.ShowDialog()
             ' The lookup reports its choice through shared variables. An empty code means nothing
@@ -118,7 +118,7 @@ Partial Public Class FrmVentaND
         End If
     End Sub
 
-    Private Sub txtcodigo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtcodigo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtcodigo.KeyDown
         If e.KeyCode = Keys.F1 Then
             ' Doubling single quotes keeps the warehouse code from closing the SQL string literal.
             PresentarLista("select CODIGO,DESCRIPCION from PRODUCTOS WHERE CBODEGA='" & Replace(CODIGOBODEGA, "'", "''") & "' order by DESCRIPCION", "CODIGO                         |  DESCRIPCION                                                    ", NombreBD, contraseñabd)
@@ -133,27 +133,27 @@ Partial Public Class FrmVentaND
         End If
     End Sub
 
-    Private Sub txtcodigo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtcodigo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtcodigo.TextChanged
 
     End Sub
 
-    Private Sub g2_DblClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub g2_DblClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles g2.DblClick
         ' The row under the cursor supplies the note number from column 0, which then loads that
         ' note.
         txtnumero.Text = g2.TextMatrix(g2.Row, 0)
         PresentarND(txtnumero.Text)
     End Sub
 
-    Private Sub g3_DblClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub g3_DblClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles g3.DblClick
         txtnumero.Text = g3.TextMatrix(g3.Row, 0)
         PresentarND(txtnumero.Text)
     End Sub
 
-    Private Sub g3_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub g3_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles g3.Enter
 
     End Sub
 
-    Private Sub g4_DblClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub g4_DblClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles g4.DblClick
         txtnumero.Text = g4.TextMatrix(g4.Row, 0)
         PresentarND(txtnumero.Text)
     End Sub
@@ -190,7 +190,7 @@ Partial Public Class FrmVentaND
         If cmbtipodoc.Text = "FACTURA" Then txtnumero.Text = GetSetting(NOMBREINFACO, "DATOSBASICOS", "FPUNTOVENTAND", "001-001-") & EncerarPuntoemision(numeroegreso, 7)
     End Sub
 
-    Private Sub g4_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub g4_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles g4.Enter
 
     End Sub
 

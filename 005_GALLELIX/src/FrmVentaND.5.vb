@@ -215,28 +215,28 @@ Partial Public Class FrmVentaND
 
     End Sub
 
-    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
         ' 6 is the value MsgBox returns for Yes.
         If MsgBox("IMPRIMIR Nota Credito DE " & cmbtipodoc.Text, MsgBoxStyle.Information Or MsgBoxStyle.YesNo, "Ingreso") = 6 Then
         End If
     End Sub
 
-    Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
         If MsgBox("IMPRIMIR Nota Credito DE " & cmbtipodoc.Text, MsgBoxStyle.Information Or MsgBoxStyle.YesNo, "Ingreso") = 6 Then
         End If
     End Sub
 
-    Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button19.Click
         If MsgBox("IMPRIMIR Nota Credito DE " & cmbtipodoc.Text, MsgBoxStyle.Information Or MsgBoxStyle.YesNo, "Ingreso") = 6 Then
         End If
     End Sub
 
-    Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button21.Click
         If MsgBox("IMPRIMIR Nota Credito DE " & cmbtipodoc.Text, MsgBoxStyle.Information Or MsgBoxStyle.YesNo, "Ingreso") = 6 Then
         End If
     End Sub
 
-    Private Sub g2_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub g2_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles g2.Enter
 
     End Sub
 
@@ -282,7 +282,7 @@ Partial Public Class FrmVentaND
         End If
     End Sub
 
-    Private Sub txtproveedor_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtproveedor_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtproveedor.TextChanged
 
 
     End Sub
@@ -292,7 +292,7 @@ Partial Public Class FrmVentaND
     ''' It then refreshes the current month's accounting, stores the working directory in the
     ''' registry, and opens the external daily-entry report for that entry number.
     ''' </summary>
-    Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click
         Dim asiento As Long
         Dim factura As String = "NDCLI-"
 
@@ -314,7 +314,7 @@ Partial Public Class FrmVentaND
     ''' <summary>
     ''' Same as the g1 handler, for the note selected in g2.
     ''' </summary>
-    Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
         Dim asiento As Long
         Dim factura As String = "NDCLI-"
 
@@ -336,7 +336,7 @@ Partial Public Class FrmVentaND
     ''' <summary>
     ''' Same as the g1 handler, for the note selected in g3.
     ''' </summary>
-    Private Sub Button18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button18.Click
         Dim asiento As Long
         Dim factura As String = "NDCLI-"
 
@@ -358,7 +358,7 @@ Partial Public Class FrmVentaND
     ''' <summary>
     ''' Same as the g1 handler, for the note selected in g4.
     ''' </summary>
-    Private Sub Button20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button20.Click
         Dim asiento As Long
         Dim factura As String = "NDCLI-"
 

@@ -147,7 +147,7 @@ Partial Public Class FrmVentaNuevo
     End Function
 
 
-    Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+    Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         Dim printFont As System.Drawing.Font = New System.Drawing.Font("Arial", 10)
 
         Dim topMargin As Double = e.MarginBounds.Top
@@ -202,7 +202,7 @@ Partial Public Class FrmVentaNuevo
         End If
     End Sub
 
-    Private Sub txttipopagosri_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txttipopagosri_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txttipopagosri.KeyDown
         If e.KeyCode = Keys.F1 Then
             PresentarLista("select codigo,descripcion from tipospagosSRI order by codigo", "CODIGO   |  CONCEPTO                                                 ", NombreBD, contraseñabd)
             ' The field is replaced only when a code was actually chosen from the list.
@@ -212,7 +212,7 @@ Partial Public Class FrmVentaNuevo
         End If
     End Sub
 
-    Private Sub txttipopagosri_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txttipopagosri_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txttipopagosri.TextChanged
 
     End Sub
 
@@ -222,7 +222,7 @@ Partial Public Class FrmVentaNuevo
     ''' over all data rows, so an existing split of amounts is never overwritten. Val reads
     ''' non-numeric text as 0.
     ''' </summary>
-    Private Sub grillatipopagosri_DblClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grillatipopagosri_DblClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grillatipopagosri.DblClick
         Dim acum As Double
         Dim i As Long
         For i = 1 To Me.grillatipopagosri.Rows - 1
@@ -231,10 +231,10 @@ Partial Public Class FrmVentaNuevo
         If acum = 0 Then Me.grillatipopagosri.set_TextMatrix(Me.grillatipopagosri.Row, 2, Val(Me.txttotal.Text))
     End Sub
 
-    Private Sub grillatipopagosri_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub grillatipopagosri_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles grillatipopagosri.Enter
     End Sub
 
-    Private Sub grillatipopagosri_KeyDownEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyDownEvent)
+    Private Sub grillatipopagosri_KeyDownEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyDownEvent) Handles grillatipopagosri.KeyDownEvent
 
         Dim Lon As Object
         Dim NuevoTexto As Object
@@ -256,7 +256,7 @@ Partial Public Class FrmVentaNuevo
         End If
     End Sub
 
-    Private Sub grillatipopagosri_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent)
+    Private Sub grillatipopagosri_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles grillatipopagosri.KeyPressEvent
 
         ' Back, Enter and Escape have the same codes as their ASCII characters, so they are
         ' excluded along with the pipe and apostrophe characters; every other typed character is
@@ -267,7 +267,7 @@ Partial Public Class FrmVentaNuevo
 
     End Sub
 
-    Private Sub Label65_Click(sender As Object, e As EventArgs)
+    Private Sub Label65_Click(sender As Object, e As EventArgs) Handles Label65.Click
 
     End Sub
 End Class

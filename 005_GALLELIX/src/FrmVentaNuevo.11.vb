@@ -8,7 +8,7 @@ Partial Public Class FrmVentaNuevo
     Inherits System.Windows.Forms.Form
 
     'Este procedimiento es utilizado para mostrar en los datetimepicker desde cuándo hasta cuándo es el mes de facturas a emitir (del primer día al último de cada mes)
-    Private Sub cmbmes_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbmes_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbmes.SelectedIndexChanged
         Dim mes_numero As Long, fdesde As Date, fhasta As Date, mes_numero_siguiente As Long, ano_grabar As Long
         Select Case cmbmes.Text
             Case "ENERO"
@@ -53,7 +53,7 @@ Partial Public Class FrmVentaNuevo
         dthasta.Value = fhasta
     End Sub
 
-    Private Sub Button15_Click_1(sender As Object, e As EventArgs)
+    Private Sub Button15_Click_1(sender As Object, e As EventArgs) Handles Button15.Click
         'ESTABLECER CODIGO DE BARRAS AUTOMATICAMENTE
         For i = 1 To g.Rows - 1
             ' PresentarProd and Totales work on the current row, so each row is selected in turn.
@@ -80,12 +80,12 @@ Partial Public Class FrmVentaNuevo
         Next
     End Sub
 
-    Private Sub btn_SEI_Click(sender As Object, e As EventArgs)
+    Private Sub btn_SEI_Click(sender As Object, e As EventArgs) Handles btn_SEI.Click
         MsgBox("Recuerde que el sistema SEI no es parte de GALLELIX, aquí se incluye una versión DEMO únicamente para pruebas, si desea una versión  completa de SEI comuníquese a sei@tienda.example", MsgBoxStyle.Information, "Modulo adicional no incluido...")
         FrmVentaTouch.Show()
     End Sub
 
-    Private Sub btn_SEI_seleccion_Click(sender As Object, e As EventArgs)
+    Private Sub btn_SEI_seleccion_Click(sender As Object, e As EventArgs) Handles btn_SEI_seleccion.Click
         On Error Resume Next
         Dim tst As New ADODB.Connection
         ' A client-side cursor is needed so RecordCount gives the real row count for the loop
@@ -294,7 +294,7 @@ Partial Public Class FrmVentaNuevo
         GENERARCLAVEACCESOGUIAREMISION = lac
     End Function
 
-    Private Sub ToolTip_Popup(sender As Object, e As System.Windows.Forms.PopupEventArgs)
+    Private Sub ToolTip_Popup(sender As Object, e As System.Windows.Forms.PopupEventArgs) Handles ToolTip.Popup
 
     End Sub
 

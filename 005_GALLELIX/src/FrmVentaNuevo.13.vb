@@ -1,7 +1,7 @@
 Partial Public Class FrmVentaNuevo
     Inherits System.Windows.Forms.Form
 
-    Private Sub PD_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+    Private Sub PD_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PD.PrintPage
         Dim conelimina As New ADODB.Connection
         conelimina.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         ' One connection serves all three queries and is closed after the last total is drawn.
@@ -227,7 +227,7 @@ Partial Public Class FrmVentaNuevo
         e.HasMorePages = False
     End Sub
 
-    Private Sub txtpropinaporcentaje_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtpropinaporcentaje_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtpropinaporcentaje.TextChanged
         Totales()
     End Sub
 

@@ -1,7 +1,7 @@
 Partial Public Class FrmVentaNuevo
     Inherits System.Windows.Forms.Form
 
-    Private Sub btncartera_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btncartera_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btncartera.Click
         ' Access SQL has no CASE, so IIF is used there. In both forms ABONO rows add 0 to the
         ' debit, so only PAGA counts on a payment row.
         If TipoBase = "ACCESS" Then

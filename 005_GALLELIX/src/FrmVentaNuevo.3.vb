@@ -3,7 +3,7 @@ Imports ADODB
 Partial Public Class FrmVentaNuevo
     Inherits System.Windows.Forms.Form
 
-    Private Sub txtnumero_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtnumero_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtnumero.KeyDown
         If e.KeyCode = Keys.F1 Then
             Dim tabla, tipo As String
 
@@ -78,7 +78,7 @@ Partial Public Class FrmVentaNuevo
         Return cmd
     End Function
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Dim id As Long
         ' The screenshot is taken before the permission and password checks, so refused attempts
         ' also leave an image.

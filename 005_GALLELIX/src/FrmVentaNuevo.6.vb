@@ -2,7 +2,7 @@ Imports ADODB
 Partial Public Class FrmVentaNuevo
     Inherits System.Windows.Forms.Form
 
-    Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
 
         ' The range is saved before querying, so it is kept even if the query fails.
         SaveSetting(NOMBREINFACO, "ULTIMONUMEROCONSULTADODESDE", "VENTAS", txtdesde.Text)
@@ -168,10 +168,10 @@ Partial Public Class FrmVentaNuevo
         End With
     End Sub
 
-    Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
         presentarvtaproducto()
     End Sub
-    Private Sub txtproveedor_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtproveedor_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtproveedor.KeyDown
         If e.KeyCode = Keys.F1 Then
             FrmListaGrillaCli.ShowDialog()
             If Not CodigoSeleccionado = "" Then
@@ -203,7 +203,7 @@ Partial Public Class FrmVentaNuevo
             presentarvtacliente()
         End If
     End Sub
-    Private Sub txtcodigo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtcodigo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtcodigo.KeyDown
         ' F1 only loads the product, and Enter also refreshes its sales list.
         If e.KeyCode = Keys.F1 Then
             FrmListaGrillaProd.ShowDialog()
@@ -227,7 +227,7 @@ Partial Public Class FrmVentaNuevo
 
     End Sub
 
-    Private Sub txtcodigo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtcodigo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtcodigo.TextChanged
 
     End Sub
 
@@ -235,7 +235,7 @@ Partial Public Class FrmVentaNuevo
     ''' NuevaVenta runs first. A delivery note keeps the "para facturar" tick as it is, and any
     ''' other type clears it.
     ''' </summary>
-    Private Sub cmbtipodoc_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbtipodoc_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbtipodoc.SelectedIndexChanged
         NuevaVenta()
         If cmbtipodoc.Text = "NENTREGA" Then
 
@@ -391,7 +391,7 @@ Partial Public Class FrmVentaNuevo
         cn.Close()
     End Sub
 
-    Private Sub textodescripcion_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub textodescripcion_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles textodescripcion.KeyDown
         If e.KeyCode = Keys.Enter Then
             textodescripcion.Visible = False
             ' Enter writes the text to the description column of the current grid row, and Escape
@@ -405,19 +405,19 @@ Partial Public Class FrmVentaNuevo
         End If
     End Sub
 
-    Private Sub textodescripcion_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub textodescripcion_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles textodescripcion.TextChanged
 
     End Sub
 
-    Private Sub txttransporte_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txttransporte_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txttransporte.TextChanged
         Totales()
     End Sub
 
-    Private Sub Label35_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label35_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label35.Click
 
     End Sub
 
-    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
         ' Delivery notes print through their own report and never reach the delivery-guide prompt
         ' below.
         If cmbtipodoc.Text = "NENTREGA" Then
@@ -485,7 +485,7 @@ Partial Public Class FrmVentaNuevo
         cn.Close()
     End Function
 
-    Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
 
 
         If MsgBox("IMPRIMIR " & cmbtipodoc.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Ingreso") = MsgBoxResult.Yes Then

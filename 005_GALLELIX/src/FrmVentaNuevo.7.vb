@@ -2,7 +2,7 @@ Imports VB = Microsoft.VisualBasic
 Partial Public Class FrmVentaNuevo
     Inherits System.Windows.Forms.Form
 
-    Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button19.Click
         Dim aux As Boolean
         ' Assumes the first selected cell of DataGridView3 holds the document reference. With no
         ' selection, the indexer throws.
@@ -22,7 +22,7 @@ Partial Public Class FrmVentaNuevo
 
     End Sub
 
-    Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button21.Click
         Dim aux As Boolean
         aux = MsgBox("IMPRIMIR " + Me.cmbtipodoc.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Ingreso") = MsgBoxResult.Yes
         ' Same flow as the DataGridView3 print button, reading the selection from DataGridView4.
@@ -43,15 +43,15 @@ Partial Public Class FrmVentaNuevo
     ''' <summary>
     ''' Totals are recalculated on every keystroke in either percentage field.
     ''' </summary>
-    Private Sub txtporcrenta_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtporcrenta_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtporcrenta.TextChanged
         Totales()
     End Sub
 
-    Private Sub txtporciva_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtporciva_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtporciva.TextChanged
         Totales()
     End Sub
 
-    Private Sub txtnombretarjeta_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtnombretarjeta_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtnombretarjeta.KeyDown
         If e.KeyCode = Keys.F1 Then
             PresentarLista("select NOMBRE,NOMBRE as nombre1 from TARJETAS order by NOMBRE", "NOMBRE                |  NOMBRE                     ", NombreBD, contraseñabd)
             ' Unlike the seller list, this assigns the selection even when nothing was chosen.
@@ -68,25 +68,25 @@ Partial Public Class FrmVentaNuevo
         End If
     End Sub
 
-    Private Sub txtnombretarjeta_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtnombretarjeta_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtnombretarjeta.TextChanged
 
     End Sub
 
-    Private Sub dtfecha_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub dtfecha_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dtfecha.KeyDown
         If e.KeyCode = Keys.Enter Then
             SendKeys.Send("{TAB}")
         End If
     End Sub
 
-    Private Sub dtfecha_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtfecha_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtfecha.ValueChanged
 
     End Sub
 
-    Private Sub lbleliminado_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lbleliminado_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbleliminado.Click
 
     End Sub
 
-    Private Sub txtvendedor_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtvendedor_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtvendedor.KeyDown
         If e.KeyCode = Keys.Enter Then
             SendKeys.Send("{TAB}")
         End If
@@ -104,11 +104,11 @@ Partial Public Class FrmVentaNuevo
 
     End Sub
 
-    Private Sub txtvendedor_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtvendedor_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtvendedor.TextChanged
 
     End Sub
 
-    Private Sub txtnombre_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtnombre_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtnombre.TextChanged
 
     End Sub
 
@@ -306,7 +306,7 @@ Partial Public Class FrmVentaNuevo
     ''' <summary>
     ''' The entry prefix follows the document type, and any type not listed keeps "CV-".
     ''' </summary>
-    Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
         Dim var As String
         Dim asiento As Long
         var = "CV-"
@@ -329,7 +329,7 @@ Partial Public Class FrmVentaNuevo
         Shell("c:\" + NOMBREINFACO + "\PrParametros.exe /REPDIARIOUNO " & asiento, AppWinStyle.NormalFocus)
     End Sub
 
-    Private Sub Button18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button18.Click
         Dim var As String
         Dim asiento As Long
         var = "CV-"
@@ -349,7 +349,7 @@ Partial Public Class FrmVentaNuevo
         Shell("c:\" + NOMBREINFACO + "\PrParametros.exe /REPDIARIOUNO " & asiento, AppWinStyle.NormalFocus)
     End Sub
 
-    Private Sub Button20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button20.Click
         Dim var As String
         Dim asiento As Long
         var = "CV-"
@@ -369,7 +369,7 @@ Partial Public Class FrmVentaNuevo
         Shell("c:\" + NOMBREINFACO + "\PrParametros.exe /REPDIARIOUNO " & asiento, AppWinStyle.NormalFocus)
     End Sub
 
-    Private Sub Button22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button22.Click
         Dim var As String
         Dim asiento As Long
         var = "CV-"
@@ -389,7 +389,7 @@ Partial Public Class FrmVentaNuevo
         Shell("c:\" + NOMBREINFACO + "\PrParametros.exe /REPDIARIOUNO " & asiento, AppWinStyle.NormalFocus)
     End Sub
 
-    Private Sub DataGridView1_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView1_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
         ' Double-clicking loads the document whose reference is in the first selected cell.
         txtnumero.Text = Me.DataGridView1.SelectedCells.Item(0).Value.ToString
         PresentarVenta(txtnumero.Text)
@@ -481,39 +481,39 @@ Partial Public Class FrmVentaNuevo
         DataGridView1.Columns(1).HeaderCell.Style.BackColor = Color.GreenYellow
     End Sub
 
-    Private Sub DataGridView1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
 
     End Sub
 
-    Private Sub DataGridView2_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView2_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellContentClick
 
     End Sub
 
-    Private Sub DataGridView2_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView2_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellDoubleClick
         txtnumero.Text = Me.DataGridView2.SelectedCells.Item(0).Value.ToString
         PresentarVenta(txtnumero.Text)
 
     End Sub
 
-    Private Sub DataGridView3_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView3_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView3.CellContentClick
 
     End Sub
 
-    Private Sub DataGridView3_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView3_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView3.CellDoubleClick
         txtnumero.Text = Me.DataGridView3.SelectedCells.Item(0).Value.ToString
         PresentarVenta(txtnumero.Text)
     End Sub
 
-    Private Sub DataGridView4_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView4_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView4.CellContentClick
 
     End Sub
 
-    Private Sub DataGridView4_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView4_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView4.CellDoubleClick
         txtnumero.Text = Me.DataGridView4.SelectedCells.Item(0).Value.ToString
         PresentarVenta(txtnumero.Text)
     End Sub
 
-    Private Sub Button23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button23.Click
         Dim numeroproforma As String
         numeroproforma = InputBox("Ingrese el numero de proforma", "Cargar datos de Proforma")
         ' A cancelled or empty input box returns "", which loads nothing.

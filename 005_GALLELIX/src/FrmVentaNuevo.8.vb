@@ -102,18 +102,18 @@ Partial Public Class FrmVentaNuevo
 
     End Sub
 
-    Private Sub txtcontado_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtcontado_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtcontado.TextChanged
         Totales()
     End Sub
 
-    Private Sub cmbplazo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cmbplazo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbplazo.KeyPress
     End Sub
 
 
-    Private Sub cmbplazo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbplazo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbplazo.LostFocus
     End Sub
 
-    Private Sub cmbplazo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbplazo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbplazo.SelectedIndexChanged
         ' Val gives 0 for a blank or non-numeric term, so that case counts as CONTADO.
         If Val(cmbplazo.Text) <> 0 Then
             cmbtipopago.Text = "CREDITO"
@@ -222,7 +222,7 @@ Partial Public Class FrmVentaNuevo
         End Try
     End Sub
 
-    Private Sub Button24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button24.Click
         Dim desc As Double
         desc = Val(InputBox("Ingrese la Cantidad de Descuento", "Calculo del descuento"))
         ' Turns an amount into a percentage of the subtotal. For example, 5 on a subtotal of 200
@@ -231,16 +231,16 @@ Partial Public Class FrmVentaNuevo
         txtdescuentoporc.Text = desc * 100 / Val(txtsubtotal.Text)
     End Sub
 
-    Private Sub Button25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button25.Click
         chkvisibleguia.Checked = False
         groupguiaremision.Visible = False
     End Sub
 
-    Private Sub chkconguia_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkconguia_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkconguia.CheckedChanged
 
     End Sub
 
-    Private Sub chkconguia_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkconguia_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkconguia.Click
         If chkconguia.Checked = True Then
             ' Setting Checked from code does not raise chkvisibleguia's Click, so the group's
             ' visibility is set here as well.
@@ -253,11 +253,11 @@ Partial Public Class FrmVentaNuevo
         End If
     End Sub
 
-    Private Sub chkvisibleguia_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkvisibleguia_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkvisibleguia.CheckedChanged
 
     End Sub
 
-    Private Sub chkvisibleguia_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkvisibleguia_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkvisibleguia.Click
         If chkvisibleguia.Checked = True Then
             groupguiaremision.Visible = True
         Else
@@ -265,72 +265,72 @@ Partial Public Class FrmVentaNuevo
         End If
     End Sub
 
-    Private Sub txtnumguia_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtnumguia_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtnumguia.KeyDown
         ' Enter moves focus to the next field, as Tab would.
         If e.KeyCode = Keys.Enter Then System.Windows.Forms.SendKeys.Send("{TAB}")
     End Sub
 
-    Private Sub txtnumguia_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtnumguia_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtnumguia.TextChanged
 
     End Sub
 
-    Private Sub dtfechaemiteguia_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub dtfechaemiteguia_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dtfechaemiteguia.KeyDown
         If e.KeyCode = Keys.Enter Then System.Windows.Forms.SendKeys.Send("{TAB}")
     End Sub
 
-    Private Sub dtfechaemiteguia_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtfechaemiteguia_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtfechaemiteguia.ValueChanged
 
     End Sub
 
-    Private Sub dtfechainicio_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub dtfechainicio_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dtfechainicio.KeyDown
         If e.KeyCode = Keys.Enter Then System.Windows.Forms.SendKeys.Send("{TAB}")
     End Sub
 
-    Private Sub dtfechainicio_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtfechainicio_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtfechainicio.ValueChanged
 
     End Sub
 
-    Private Sub dtfechafin_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub dtfechafin_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dtfechafin.KeyDown
         If e.KeyCode = Keys.Enter Then System.Windows.Forms.SendKeys.Send("{TAB}")
     End Sub
 
-    Private Sub dtfechafin_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtfechafin_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtfechafin.ValueChanged
 
     End Sub
 
-    Private Sub txtmotivo_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtmotivo_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtmotivo.KeyDown
         If e.KeyCode = Keys.Enter Then System.Windows.Forms.SendKeys.Send("{TAB}")
     End Sub
 
-    Private Sub txtmotivo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtmotivo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtmotivo.TextChanged
 
     End Sub
 
-    Private Sub txtpuntopartida_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtpuntopartida_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtpuntopartida.KeyDown
         If e.KeyCode = Keys.Enter Then System.Windows.Forms.SendKeys.Send("{TAB}")
     End Sub
 
-    Private Sub txtpuntopartida_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtpuntopartida_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtpuntopartida.TextChanged
 
     End Sub
 
-    Private Sub txtpuntollegada_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtpuntollegada_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtpuntollegada.KeyDown
         If e.KeyCode = Keys.Enter Then System.Windows.Forms.SendKeys.Send("{TAB}")
     End Sub
 
-    Private Sub txtpuntollegada_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtpuntollegada_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtpuntollegada.TextChanged
 
     End Sub
 
-    Private Sub txttransnombre_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txttransnombre_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txttransnombre.KeyDown
         If e.KeyCode = Keys.Enter Then System.Windows.Forms.SendKeys.Send("{TAB}")
     End Sub
 
-    Private Sub txttransnombre_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txttransnombre_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txttransnombre.TextChanged
 
     End Sub
 
-    Private Sub txttransruc_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txttransruc_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txttransruc.KeyDown
         If e.KeyCode = Keys.Enter Then System.Windows.Forms.SendKeys.Send("{TAB}")
 
         If e.KeyCode = Keys.F1 Then
@@ -352,28 +352,28 @@ Partial Public Class FrmVentaNuevo
         End If
     End Sub
 
-    Private Sub txttransruc_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txttransruc_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txttransruc.TextChanged
 
     End Sub
 
-    Private Sub txtplacas_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtplacas_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtplacas.KeyDown
         If e.KeyCode = Keys.Enter Then System.Windows.Forms.SendKeys.Send("{TAB}")
     End Sub
 
-    Private Sub txtplacas_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtplacas_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtplacas.TextChanged
 
     End Sub
 
-    Private Sub txtproveedor_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtproveedor_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtproveedor.TextChanged
 
     End Sub
 
-    Private Sub txtdesde_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtdesde_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtdesde.TextChanged
         ' The end value mirrors the start value on every change.
         txthasta.Text = txtdesde.Text
     End Sub
 
-    Private Sub chkseleccNE_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkseleccNE_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkseleccNE.CheckedChanged
         If chkseleccNE.Checked = True Then
             GroupBox1.Visible = True
         Else
@@ -381,7 +381,7 @@ Partial Public Class FrmVentaNuevo
         End If
     End Sub
 
-    Private Sub chkparafacturar_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkparafacturar_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkparafacturar.CheckedChanged
         ' Invoicing mode forces CONTADO and locks payment type and term. Unchecking unlocks them
         ' but does not restore the earlier values.
         If chkparafacturar.Checked = True Then
@@ -398,7 +398,7 @@ Partial Public Class FrmVentaNuevo
     ''' Green in column 0 marks a delivery note as selected. Each click toggles that mark and then
     ''' reloads the invoice lines from all marked notes.
     ''' </summary>
-    Private Sub gne_ClickEvent(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub gne_ClickEvent(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gne.ClickEvent
         If gne.CellBackColor = Color.Green Then
             gne.Col = 0
             gne.CellBackColor = Color.White
@@ -412,7 +412,7 @@ Partial Public Class FrmVentaNuevo
         cargarNEPendientesSeñaladas()
     End Sub
 
-    Private Sub gne_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub gne_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles gne.Enter
 
     End Sub
 
@@ -499,15 +499,15 @@ Partial Public Class FrmVentaNuevo
         VCONEXION.Close()
     End Sub
 
-    Private Sub Button26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button26.Click
         FrmVentasAnula.Show()
     End Sub
 
-    Private Sub GroupBox1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub GroupBox1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupBox1.Enter
 
     End Sub
 
-    Private Sub txttipoflujo_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txttipoflujo_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txttipoflujo.KeyDown
         If e.KeyCode = Keys.F1 Then
             PresentarLista("select cuenta,descripcion from tipoflujo where tipoie='I' order by cuenta", "CODIGO       |  CONCEPTO                                                                                   ", NombreBDCON, CONTRASEÑABDCON)
             If CodigoSeleccionado <> "" Then
@@ -517,15 +517,15 @@ Partial Public Class FrmVentaNuevo
 
     End Sub
 
-    Private Sub txttipoflujo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txttipoflujo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txttipoflujo.TextChanged
 
     End Sub
 
-    Private Sub groupguiaremision_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub groupguiaremision_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles groupguiaremision.Enter
 
     End Sub
 
-    Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
 
     End Sub
 
@@ -535,7 +535,7 @@ Partial Public Class FrmVentaNuevo
     Private Sub Button28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub Button29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button29.Click
         g.Rows = 1
         Dim i As Long
         ' Fills 50 rows with warehouse "1", code "1001" and quantities 1 to 50. Each row is made

@@ -137,7 +137,7 @@ Partial Public Class FrmVentaNuevo
         cn.Close()
     End Sub
 
-    Private Sub Button33_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button33_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button33.Click
         On Error Resume Next
         ' Only sales whose status reads ELIMINADO are reloaded.
         If DataGridView1.SelectedCells(3).Value.ToString = "ELIMINADO" Then
@@ -243,7 +243,7 @@ Partial Public Class FrmVentaNuevo
 
     End Sub
 
-    Private Sub Label68_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label68_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label68.Click
         Dim cn1 As New ADODB.Connection
         cn1.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         cn1.Open(NombreCONEXION & NombreBD & contraseñabd)
@@ -262,7 +262,7 @@ Partial Public Class FrmVentaNuevo
         cn1.Close()
     End Sub
 
-    Private Sub Button34_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button34_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button34.Click
         ' Column 10 holds the item's discount as a percentage. A fixed-amount discount is refused
         ' if a percentage is already set.
         If Val(g.TextMatrix(g.Row, 10)) <> 0 Then
@@ -308,7 +308,7 @@ Partial Public Class FrmVentaNuevo
         g.Focus()
     End Sub
 
-    Private Sub Button35_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button35_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button35.Click
         Dim iy As Integer
         Dim poc As Double
         poc = Val(InputBox("Ingrese el procentaje de descuento:"))
@@ -320,7 +320,7 @@ Partial Public Class FrmVentaNuevo
         Button30.Enabled = False
     End Sub
 
-    Private Sub Button36_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button36_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button36.Click
         Dim fila, columna As Long
         Dim datos As String
         ' Two rows means a single item below the header, and that case is refused.
@@ -344,7 +344,7 @@ Partial Public Class FrmVentaNuevo
 
     End Sub
 
-    Private Sub Button37_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button37_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button37.Click
         Dim ii, iu, iiu, m, mb As Object
         Dim iuu As Long
         g.Rows = 1
@@ -395,7 +395,7 @@ Partial Public Class FrmVentaNuevo
         Next
     End Sub
 
-    Private Sub Button38_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button38_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button38.Click
 
         DataGridView1.Rows.Add(New Object() {"five", "six", "seven", "eight"})
         DataGridView1.Rows.Insert(0, New Object() {"one", "two", "three", "four"})

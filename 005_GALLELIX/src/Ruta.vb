@@ -94,7 +94,7 @@ Public Class Ruta
         idioma = "&language=" & idioma
 
         ' Creamos la URL
-        Dim URL As String = "https://maps.googleapis.com/maps/api/directions/xml?" & DireccionOrg & DireccionDest & direccion_Hitos & opciones_HTML & Rest & idioma & region & "&sensor=false&key=YOUR_API_KEY"
+        Dim URL As String = My.Settings.DireccionRuta & DireccionOrg & DireccionDest & direccion_Hitos & opciones_HTML & Rest & idioma & region & "&sensor=false&key=YOUR_API_KEY"
         ' This keeps the full request URL, including the key parameter.
         PeticionHTTP = URL
         Ruta_ = New ArrayList()

@@ -334,8 +334,8 @@ Partial Public Class mdimenu
     End Sub
 
     Private Sub LibroMayorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LibroMayorToolStripMenuItem.Click
-        FrmContaLibroMayor.MdiParent = Me
-        FrmContaLibroMayor.Show()
+        FrmContaLibroMayorTotal.MdiParent = Me
+        FrmContaLibroMayorTotal.Show()
     End Sub
 
     Private Sub CierreDePeriodoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CierreDePeriodoToolStripMenuItem.Click

@@ -34,7 +34,7 @@ Partial Public Class mdimenu
 
 
     Private Sub RegistrarSistemaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNURegistrarSistema.Click
-        FrmRegistroSistema.ShowDialog()
+        FrmHerrRegistrar.ShowDialog()
     End Sub
 
     Private Sub EmisionDeChequesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EmisionDeChequesToolStripMenuItem.Click
@@ -162,6 +162,8 @@ Partial Public Class mdimenu
 
     End Sub
 
+    ' Crystal Reports runtime: not available here (no menu item calls this handler).
+#If CRYSTALREPORTS Then
     Private Sub CrystToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim cryrepdoc As New ReportDocument
         Dim logoninfo As New TableLogOnInfo
@@ -195,6 +197,7 @@ Partial Public Class mdimenu
 
         FrmReporte.Show()
     End Sub
+#End If
 
 
     Private Sub ToolStripMenuItem20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem20.Click
@@ -208,8 +211,8 @@ Partial Public Class mdimenu
     End Sub
 
     Private Sub ToolStripMenuItem22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem22.Click
-        FrmCBBancosConcilia.MdiParent = Me
-        FrmCBBancosConcilia.Show()
+        FrmCBResumenConciliacion.MdiParent = Me
+        FrmCBResumenConciliacion.Show()
     End Sub
 
     Private Sub ToolStripMenuItem23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem23.Click
@@ -239,8 +242,8 @@ Partial Public Class mdimenu
     End Sub
 
     Private Sub CierreDeCajaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CierreDeCajaToolStripMenuItem.Click
-        FrmCierreCajaNuevo.MdiParent = Me
-        FrmCierreCajaNuevo.Show()
+        FrmCajaCierre.MdiParent = Me
+        FrmCajaCierre.Show()
     End Sub
 
     Private Sub ReporteDiaToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReporteDiaToolStripMenuItem1.Click
@@ -359,9 +362,9 @@ Partial Public Class mdimenu
 
         Dim puerto As String, usuario As String, Clave As String
         Dim tema As String = "GALLELIX"
-        puerto = "ftp://ftp.updates.example/" & tema.ToLower
-        usuario = "<FTP_USER>"
-        Clave = "<FTP_PASSWORD>"
+        puerto = My.Settings.DireccionFTP & tema.ToLower
+        usuario = My.Settings.UsuarioFTP
+        Clave = My.Settings.ClaveFTP
 
         DescargaArchivo(archivo, "c:\" & NOMBREINFACO & "\actualizaciones\" & archivo, usuario, Clave, puerto)
 

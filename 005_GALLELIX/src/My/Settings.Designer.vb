@@ -79,6 +79,51 @@ Namespace My
                 Return CType(Me("SISTEMA_baseConnectionString"),String)
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("ftp://ftp.updates.example/")>  _
+        Public ReadOnly Property DireccionFTP() As String
+            Get
+                Return CType(Me("DireccionFTP"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("<FTP_USER>")>  _
+        Public ReadOnly Property UsuarioFTP() As String
+            Get
+                Return CType(Me("UsuarioFTP"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("<FTP_PASSWORD>")>  _
+        Public ReadOnly Property ClaveFTP() As String
+            Get
+                Return CType(Me("ClaveFTP"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://maps.googleapis.com/maps/api/directions/xml?")>  _
+        Public ReadOnly Property DireccionRuta() As String
+            Get
+                Return CType(Me("DireccionRuta"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://maps.googleapis.com/maps/api/streetview?")>  _
+        Public ReadOnly Property DireccionStreetView() As String
+            Get
+                Return CType(Me("DireccionStreetView"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 

@@ -289,6 +289,13 @@ Namespace My.Resources
             End Get
         End Property
 
+        Friend ReadOnly Property nomenclatura() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("nomenclatura", resourceCulture)
+                Return CType(obj, System.Drawing.Bitmap)
+            End Get
+        End Property
+
         Friend ReadOnly Property redondeado5() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("redondeado5", resourceCulture)

@@ -1,0 +1,3 @@
+Public Class FrmAnalizarCaracteres
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmAuditoria
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmAyudaPasIni
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmBancoTarjCred
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmBloqueo
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmBodEstablece
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmBodNuevo
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmBodTraspaso
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmCBBancoNuevo
+
+End Class

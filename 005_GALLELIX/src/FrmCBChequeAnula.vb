@@ -1,0 +1,3 @@
+Public Class FrmCBChequeAnula
+
+End Class

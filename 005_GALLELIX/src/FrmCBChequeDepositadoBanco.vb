@@ -1,0 +1,3 @@
+Public Class FrmCBChequeDepositadoBanco
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmCBChequeacreditado
+
+End Class

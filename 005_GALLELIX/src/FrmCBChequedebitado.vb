@@ -1,0 +1,3 @@
+Public Class FrmCBChequedebitado
+
+End Class

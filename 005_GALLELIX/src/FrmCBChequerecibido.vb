@@ -1,0 +1,3 @@
+Public Class FrmCBChequerecibido
+
+End Class

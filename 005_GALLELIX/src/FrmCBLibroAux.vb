@@ -1,0 +1,3 @@
+Public Class FrmCBLibroAux
+
+End Class

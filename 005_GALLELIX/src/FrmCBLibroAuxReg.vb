@@ -1,0 +1,3 @@
+Public Class FrmCBLibroAuxReg
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmCajaCierreEliminar
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmCantones
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmCliAnticipos
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmCliCRM
+
+End Class

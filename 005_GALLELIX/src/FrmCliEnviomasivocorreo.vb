@@ -1,0 +1,3 @@
+Public Class FrmCliEnviomasivocorreo
+
+End Class

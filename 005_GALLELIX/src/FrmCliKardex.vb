@@ -1,0 +1,3 @@
+Public Class FrmCliKardex
+
+End Class

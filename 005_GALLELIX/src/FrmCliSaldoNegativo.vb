@@ -1,0 +1,3 @@
+Public Class FrmCliSaldoNegativo
+
+End Class

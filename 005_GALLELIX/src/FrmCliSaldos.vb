@@ -1,0 +1,3 @@
+Public Class FrmCliSaldos
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmClixCobrar
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmClixCobrarEli
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmClixCobrarTarj
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmCompraRep
+
+End Class

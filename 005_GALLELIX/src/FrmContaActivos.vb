@@ -1,0 +1,3 @@
+Public Class FrmContaActivos
+
+End Class

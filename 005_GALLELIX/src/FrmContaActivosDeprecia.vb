@@ -1,0 +1,3 @@
+Public Class FrmContaActivosDeprecia
+
+End Class

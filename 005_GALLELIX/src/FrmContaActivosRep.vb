@@ -1,0 +1,3 @@
+Public Class FrmContaActivosRep
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmContaAsiento
+
+End Class

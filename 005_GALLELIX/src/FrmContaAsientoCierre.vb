@@ -1,0 +1,3 @@
+Public Class FrmContaAsientoCierre
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmContaCierrePeriodo
+
+End Class

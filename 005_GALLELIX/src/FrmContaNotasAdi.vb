@@ -1,0 +1,3 @@
+Public Class FrmContaNotasAdi
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmContaNotasAdiRep
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmContaRepBalances
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmContaRepPyG
+
+End Class

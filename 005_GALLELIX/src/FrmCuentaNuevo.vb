@@ -1,0 +1,3 @@
+Public Class FrmCuentaNuevo
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmCuentaSaldos
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmDescargarArchivo
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmGoogleRuta
+
+End Class

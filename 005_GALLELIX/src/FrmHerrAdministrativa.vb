@@ -1,0 +1,3 @@
+Public Class FrmHerrAdministrativa
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmHerrAnalisisGlobal
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmHerrBloq
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmHerrBloquearMes
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmHerrConfCompraCuentas
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmHerrConfCompraRet
+
+End Class

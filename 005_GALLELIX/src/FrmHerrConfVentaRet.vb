@@ -1,0 +1,3 @@
+Public Class FrmHerrConfVentaRet
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmHerrEmpCrear
+
+End Class

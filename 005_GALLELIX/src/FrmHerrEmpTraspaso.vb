@@ -1,0 +1,3 @@
+Public Class FrmHerrEmpTraspaso
+
+End Class

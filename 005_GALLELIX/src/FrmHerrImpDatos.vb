@@ -1,0 +1,3 @@
+Public Class FrmHerrImpDatos
+
+End Class

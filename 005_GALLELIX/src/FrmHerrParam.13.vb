@@ -1,0 +1,125 @@
+Imports ADODB
+Partial Public Class FrmHerrParam
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Cuentas contables y porcentajes de compras que no existen en el plan de cuentas.
+    ''' </summary>
+    Private Function CuentasInexistentes(ByVal cajas() As TextBox) As String
+        Dim faltan As String = ""
+        For Each caja As TextBox In cajas
+            If Trim(caja.Text) <> "" Then
+                If VerificarCuentaContable(Trim(caja.Text)) = 0 Then faltan = faltan & Trim(caja.Text) & " "
+            End If
+        Next
+        Return faltan
+    End Function
+
+    ''' <summary>
+    ''' "Actualizar" of the Compras tab: stores the purchase accounts and percentages the Load
+    ''' reads, after checking that every account exists.
+    ''' </summary>
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Dim faltan As String = CuentasInexistentes(New TextBox() {txtice, txtctacontado, txtctacredito, txtctadescuento, txtctavaliva, txtctaretrta, txtctaretiva, txtctaiva, txtctaiva0, txtctadevcompra, txtctacompranv, txtctacomprane, txtctacompralc, txttransporte, Txtctagastos})
+        If faltan <> "" Then
+            MsgBox("No existen las cuentas: " & faltan, MsgBoxStyle.Critical, "Error")
+            Exit Sub
+        End If
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "CCUENTAICE", Trim(txtice.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "CCAJACUENTA", Trim(txtctacontado.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "CPROVLOCCUENTA", Trim(txtctacredito.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "CIVA", Trim(txtiva.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "CDSCTOCUENTA", Trim(txtctadescuento.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "CIVACUENTA", Trim(txtctavaliva.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "CRETCUENTA", Trim(txtctaretrta.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "CCNECUENTA", Trim(txtctaretiva.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "CCOMPRASCUENTA", Trim(txtctaiva.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "CIVA0CUENTA", Trim(txtctaiva0.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "CRETRENTA", Trim(txtretrta.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "CRETIVA", Trim(txtretiva.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "CDEVCOMPRACUENTA", Trim(txtctadevcompra.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "CNOTAVENTACUENTA", Trim(txtctacompranv.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "CNOTAENTREGACUENTA", Trim(txtctacomprane.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "CLCOMPRACUENTA", Trim(txtctacompralc.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "CTRANSCUENTA", Trim(txttransporte.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "CGASTOS", Trim(Txtctagastos.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "CAUTORIZACIONRET" & DIRECTORIOACTUAL, Trim(txtautorizaretencion.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "CNUMEROSERIERET" & DIRECTORIOACTUAL, Trim(txtnumeroserieret.Text))
+        RegistrarAuditoria("COMPRAS", "ACTUALIZACION DE PARAMETROS", "HERRAMIENTAS", usuario)
+        MsgBox("Datos de Compras Actualizados", MsgBoxStyle.Information, "Informacion")
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' "Actualizar" of the Ventas tab: stores the sales accounts and percentages the Load reads.
+    ''' </summary>
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        Dim faltan As String = CuentasInexistentes(New TextBox() {txtanticipo, txtctaventas12, txtctacontadov, txtctacreditov, txtctadescuentov, txtctavaloriva, txtctaretrtav, txtctaretivav, txtctaventas0, txtctaventasnv, txtctaventasne, txtctadevventa, txttransportevtas})
+        If faltan <> "" Then
+            MsgBox("No existen las cuentas: " & faltan, MsgBoxStyle.Critical, "Error")
+            Exit Sub
+        End If
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "FANTICIPOCLICUENTA", Trim(txtanticipo.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "FVENTASCUENTA", Trim(txtctaventas12.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "FCAJACUENTA", Trim(txtctacontadov.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "FCLILOCCUENTA", Trim(txtctacreditov.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "FIVA", Trim(txtivav.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "FDSCTOCUENTA", Trim(txtctadescuentov.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "FIVACUENTA", Trim(txtctavaloriva.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "FRETCUENTA", Trim(txtctaretrtav.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "FRET", Trim(txtretrtav.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "FCECUENTA", Trim(txtctaretivav.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "FCEPORC", Trim(txtretivav.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "FIVA0CUENTA", Trim(txtctaventas0.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "FNOTAVENTACUENTA", Trim(txtctaventasnv.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "FNOTAENTREGACUENTA", Trim(txtctaventasne.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "FDEVOLUCIONCUENTA", Trim(txtctadevventa.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "FTRANSCUENTA", Trim(txttransportevtas.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "FPUNTOVENTA", Trim(txtpuntoventafac.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "FPUNTOVENTANV", Trim(txtpuntoventanv.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "FPUNTOVENTANE", Trim(txtpuntoventane.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "FNOTACREDITOAUTORIZA" & DIRECTORIOACTUAL, Trim(txtncautoriza.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "PARAMETROS", "CLIENTEDEFAULT", Trim(txtclidefault.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "VENTAS", "AVISARANTESDIAS", Val(txtndias.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "VENTAS", "AVISARANTESNFACTURAS", Val(txtnfacturas.Text))
+        RegistrarAuditoria("VENTAS", "ACTUALIZACION DE PARAMETROS", "HERRAMIENTAS", usuario)
+        MsgBox("Datos de Ventas Actualizados", MsgBoxStyle.Information, "Informacion")
+    End Sub
+
+    ''' <summary>
+    ''' "Actualizar" of the Empresa tab: the company row of EMPRESAS (same connection as the
+    ''' example-data button) and the registry copies the program reads.
+    ''' </summary>
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        If Trim(txtnombreempresa.Text) = "" Then MsgBox("Ingrese el nombre de la empresa", MsgBoxStyle.Critical) : Exit Sub
+        If Trim(txtrucempresa.Text) <> "" And ValidaCIRuc(Trim(txtrucempresa.Text)) = 0 Then
+            If MsgBox("El RUC de la empresa no es valido, desea continuar", MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
+        End If
+        Dim CnContab As New ADODB.Connection
+        CnContab.CursorLocation = CursorLocationEnum.adUseClient
+        If TipoBase = "ACCESS" Then
+            CnContab.Open(NombreCONEXION & UNIDADoRED & "\" & NOMBREINFACO & "\BDEMPRESAS.MDB;" & CONTRASEÑABDEMPRESA)
+        Else
+            CnContab.Open("Provider=MSDataShape;DSN=" & NOMBREODBC & ";uid=" & ODBCUID & ";pwd=" & ODBCCLAVE)
+        End If
+        ComandoConParametros(CnContab, "UPDATE EMPRESAS SET RUC=?,ESTADO=?,PROVINCIA=?,CIUDAD=?,DIRECCION=?,TELEFONO=?,FAX=?,EMAIL=?,nombrecomercial=?,NOMBRE=? WHERE NOMBRE=?", _
+            Trim(txtrucempresa.Text), Trim(txtpais.Text), Trim(txtprovincia.Text), Trim(txtciudad.Text), Trim(txtdireccion.Text), Trim(txttelefono.Text), Trim(txtfax.Text), Trim(txtemail.Text), Trim(txtnombrecomercial.Text), Trim(txtnombreempresa.Text), EMPRESAACTUAL).Execute()
+        CnContab.Close()
+        SaveSetting(NOMBREINFACO, "DATOSBASICOS", "EMPRESA", Trim(txtnombreempresa.Text))
+        SaveSetting(NOMBREINFACO, "DATOSBASICOS", "RUC", Trim(txtrucempresa.Text))
+        SaveSetting(NOMBREINFACO, "DATOSBASICOS", "ESTADO", Trim(txtpais.Text))
+        SaveSetting(NOMBREINFACO, "DATOSBASICOS", "PROVINCIA", Trim(txtprovincia.Text))
+        SaveSetting(NOMBREINFACO, "DATOSBASICOS", "CIUDAD", Trim(txtciudad.Text))
+        SaveSetting(NOMBREINFACO, "DATOSBASICOS", "DIRECCION", Trim(txtdireccion.Text))
+        SaveSetting(NOMBREINFACO, "DATOSBASICOS", "TELEFONO", Trim(txttelefono.Text))
+        SaveSetting(NOMBREINFACO, "DATOSBASICOS", "FAX", Trim(txtfax.Text))
+        SaveSetting(NOMBREINFACO, "DATOSBASICOS", "EMAIL", Trim(txtemail.Text))
+        SaveSetting(NOMBREINFACO, "DATOSBASICOS", "NOMBRECOMERCIAL", Trim(txtnombrecomercial.Text))
+        EMPRESAACTUAL = Trim(txtnombreempresa.Text)
+        RegistrarAuditoria(EMPRESAACTUAL, "ACTUALIZACION DE DATOS DE EMPRESA", "HERRAMIENTAS", usuario)
+        MsgBox("Datos de la Empresa Actualizados", MsgBoxStyle.Information, "Informacion")
+    End Sub
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmHerrPuntoEmision
+
+End Class

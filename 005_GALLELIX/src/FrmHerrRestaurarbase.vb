@@ -1,0 +1,3 @@
+Public Class FrmHerrRestaurarbase
+
+End Class

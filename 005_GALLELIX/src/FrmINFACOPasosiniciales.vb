@@ -1,0 +1,3 @@
+Public Class FrmINFACOPasosiniciales
+
+End Class

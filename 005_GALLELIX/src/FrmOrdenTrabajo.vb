@@ -1,0 +1,3 @@
+Public Class FrmOrdenTrabajo
+
+End Class

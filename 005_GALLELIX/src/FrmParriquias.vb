@@ -1,0 +1,3 @@
+Public Class FrmParriquias
+
+End Class

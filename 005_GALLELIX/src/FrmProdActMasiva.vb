@@ -1,0 +1,3 @@
+Public Class FrmProdActMasiva
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmProdAjusteInv
+
+End Class

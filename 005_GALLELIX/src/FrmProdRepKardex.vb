@@ -1,0 +1,3 @@
+Public Class FrmProdRepKardex
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmProduccCalculoCostos
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmProduccFinaliza
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmProduccFormulacion
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmProduccReportes
+
+End Class

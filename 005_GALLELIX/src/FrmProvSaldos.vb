@@ -1,0 +1,3 @@
+Public Class FrmProvSaldos
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmProvxPagar
+
+End Class

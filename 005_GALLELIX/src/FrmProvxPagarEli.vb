@@ -1,0 +1,3 @@
+Public Class FrmProvxPagarEli
+
+End Class

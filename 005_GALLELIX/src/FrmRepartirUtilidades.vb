@@ -1,0 +1,3 @@
+Public Class FrmRepartirUtilidades
+
+End Class

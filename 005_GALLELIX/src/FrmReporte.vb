@@ -1,0 +1,3 @@
+Public Class FrmReporte
+
+End Class

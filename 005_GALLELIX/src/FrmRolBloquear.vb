@@ -1,0 +1,3 @@
+Public Class FrmRolBloquear
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmRolCateg
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmRolDescuentos
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmRolEmpMarca
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmRolGenerar
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmRolIngreso
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmRolVacaciones
+
+End Class

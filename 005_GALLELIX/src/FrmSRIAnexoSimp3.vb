@@ -1,0 +1,3 @@
+Public Class FrmSRIAnexoSimp3
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmSRICodCompra
+
+End Class

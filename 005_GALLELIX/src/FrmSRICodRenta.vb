@@ -1,0 +1,3 @@
+Public Class FrmSRICodRenta
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmSRICodSustento
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmSRIImpuestoRIMPEtablaCalculo
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmSRIImpuestoRentatablaCalculo
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmSRITipoPago
+
+End Class

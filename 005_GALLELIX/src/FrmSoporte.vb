@@ -1,0 +1,3 @@
+Public Class FrmSoporte
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmTransportistas
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmUsuarioDarPermisoAdministrador
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmVendNuevo
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmVentaBloquear
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmVentaModificaSRI
+
+End Class

@@ -1,0 +1,205 @@
+Imports ADODB
+Partial Public Class FrmVentaNC
+    Inherits System.Windows.Forms.Form
+
+    Private Sub FrmVentaNC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        If tipoversion <> "COMPLETA" Then
+            Button15.Visible = False
+            Button16.Visible = False
+            Button18.Visible = False
+            Button20.Visible = False
+        End If
+        cmbtipodoc.Text = "FACTURA"
+        Call NuevaNC()
+    End Sub
+
+    Private Sub FrmVentaNC_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.F12 Then
+            Call Boton_click()
+        End If
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Call Boton_click()
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Me.Close()
+    End Sub
+
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        Call NuevaNC()
+    End Sub
+
+    ''' <summary>
+    ''' Deja la pantalla lista para una nota de credito nueva del tipo de documento elegido.
+    ''' </summary>
+    Public Sub NuevaNC()
+        Call Limpiar_Textos(Me)
+        Select Case cmbtipodoc.Text
+            Case "FACTURA", "NVENTA", "NENTREGA"
+            Case Else
+                MsgBox("No ha elegido el documento correcto", MsgBoxStyle.Critical, "Informacion")
+                Exit Sub
+        End Select
+        dtfecha.Value = Date.Now
+        dtdesde.Value = Date.Now
+        dthasta.Value = Date.Now
+        txtnumfactura.Enabled = True
+        g.Rows = 2
+        g.FormatString = "BOD|CODIGO                             |DESCRIPCION                                                               |CANT.  |PRECIO     | SUBTOT.|DISP. |IVA |ETI.UNID|CONVERS"
+        For i As Long = 0 To g.Cols - 1
+            g.TextMatrix(1, i) = ""
+        Next
+        g.TextMatrix(1, 0) = CODIGOBODEGA
+        Call NumeroNC()
+        Button1.Text = "Guardar"
+        Button1.Enabled = True
+        Button3.Enabled = False
+        TabControl.Visible = False
+        cmbtipodoc.Enabled = True
+        txtivaporc.Text = GetSetting(NOMBREINFACO, "DATOSBASICOS", "FIVA", "12")
+        txtdescuentoporc.Text = 0
+        txttransporte.Text = 0
+        cmbplazo.Text = 0
+        cmbtipopago.Text = "CONTADO"
+        lbleliminado.Visible = False
+        txtporcrenta.Text = 0
+        txtporciva.Text = 0
+        If cmbtipodoc.Text <> "FACTURA" Then txtivaporc.Text = 0
+        g1.Rows = 1
+        g2.Rows = 1
+        g3.Rows = 1
+        g4.Rows = 1
+        ToolTip.SetToolTip(txtnumfactura, "F1 Busqueda del documento a afectar")
+        ToolTip.SetToolTip(txtbanco, "F1 Busqueda de Bancos")
+        ToolTip.SetToolTip(Button5, "Opcion para buscar un documento y poder eliminar")
+        ToolTip.SetToolTip(g1, "Doble click para presentar en pantalla el documento")
+        ToolTip.SetToolTip(g2, "Doble click para presentar en pantalla el documento")
+        ToolTip.SetToolTip(g3, "Doble click para presentar en pantalla el documento")
+        ToolTip.SetToolTip(g4, "Doble click para presentar en pantalla el documento")
+        ToolTip.SetToolTip(cmbtipodoc, "Tiene que escoger el tipo de documento antes de registrarlo")
+        ToolTip.SetToolTip(Button1, "F12 para guardar el registro")
+        g.Enabled = False
+        TextBox1.Text = "Registro y eliminacion de notas de credito en ventas. Para registrar una nota de credito seleccione el documento con F1"
+        Call Totales()
+    End Sub
+
+    ''' <summary>
+    ''' Presenta la nota de credito numero del tipo de documento elegido (cabecera y detalle).
+    ''' </summary>
+    Public Sub PresentarNC(ByVal numero As String)
+        Dim cabecera As String = "notacreditocab"
+        Dim detalle As String = "notacreditodet"
+        Select Case cmbtipodoc.Text
+            Case "NVENTA"
+                cabecera = "notacreditonvcab"
+                detalle = "notacreditonvdet"
+            Case "NENTREGA"
+                cabecera = "notacreditonecab"
+                detalle = "notacreditonedet"
+        End Select
+        Dim cn As New ADODB.Connection
+        cn.CursorLocation = CursorLocationEnum.adUseClient
+        cn.Open(NombreCONEXION & NombreBD & contraseñabd)
+        Dim rs As New ADODB.Recordset
+        AbrirSQL(rs, cn, "select cab.*,cli.nombre,cli.telefono,cli.direccion from " & cabecera & " cab,clientes cli where cab.cliente=cli.ruc and cab.refegreso=?", numero)
+        If rs.EOF = False Then
+            Button1.Enabled = False
+            cmbtipodoc.Enabled = False
+            txtnumfactura.Enabled = False
+            If rs.Fields("estado").Value = "ELIMINADO" Then
+                Button3.Enabled = False
+                lbleliminado.Visible = True
+                lbleliminado.Text = rs.Fields("estado").Value
+            Else
+                Button3.Enabled = True
+                lbleliminado.Visible = False
+            End If
+            txtnumero.Text = rs.Fields("refegreso").Value & ""
+            dtfecha.Value = rs.Fields("fecha").Value
+            txtnumfactura.Text = rs.Fields("nfactura").Value & ""
+            txtconcepto.Text = Trim(rs.Fields("descripcion").Value & "")
+            txtruc.Text = rs.Fields("cliente").Value & ""
+            txtnombre.Text = rs.Fields("nombre").Value & ""
+            txtdir.Text = rs.Fields("direccion").Value & ""
+            txttelf.Text = rs.Fields("telefono").Value & ""
+            cmbtipopago.Text = rs.Fields("pago").Value & ""
+            cmbplazo.Text = rs.Fields("plazo").Value & ""
+            txtdescuentoporc.Text = Val(rs.Fields("descuento").Value & "")
+            txtivaporc.Text = Val(rs.Fields("iva").Value & "")
+            txttransporte.Text = Val(rs.Fields("transporte").Value & "")
+            txtporcrenta.Text = Val(rs.Fields("retencionimpuesto").Value & "")
+            txtporciva.Text = Val(rs.Fields("retencioniva").Value & "")
+            g.Rows = 1
+            Dim rs2 As New ADODB.Recordset
+            AbrirSQL(rs2, cn, "select * from " & detalle & " where refegreso=?", numero)
+            While rs2.EOF = False
+                g.Rows = g.Rows + 1
+                g.TextMatrix(g.Rows - 1, 0) = rs2.Fields("bodegas").Value & ""
+                g.TextMatrix(g.Rows - 1, 1) = rs2.Fields("codigo").Value & ""
+                g.TextMatrix(g.Rows - 1, 2) = rs2.Fields("descripcionp").Value & ""
+                g.TextMatrix(g.Rows - 1, 3) = rs2.Fields("cantidad").Value
+                g.TextMatrix(g.Rows - 1, 4) = rs2.Fields("precio").Value
+                g.TextMatrix(g.Rows - 1, 5) = Math.Round(rs2.Fields("cantidad").Value * rs2.Fields("precio").Value, 3)
+                g.TextMatrix(g.Rows - 1, 6) = rs2.Fields("cantidad").Value
+                g.TextMatrix(g.Rows - 1, 7) = rs2.Fields("conosiniva").Value & ""
+                g.TextMatrix(g.Rows - 1, 8) = rs2.Fields("eti").Value & ""
+                g.TextMatrix(g.Rows - 1, 9) = rs2.Fields("unid").Value
+                rs2.MoveNext()
+            End While
+            rs2.Close()
+            Call Totales()
+            txtcontado.Text = Val(rs.Fields("contado").Value & "")
+            txtcredito.Text = Val(rs.Fields("credito").Value & "")
+            txtcheque.Text = Val(rs.Fields("cheque").Value & "")
+            txtnumcheque.Text = rs.Fields("numcheque").Value & ""
+            txtbanco.Text = rs.Fields("banco").Value & ""
+            If TIPOUSUARIO <> "ADMINISTRADOR" Then
+                Button3.Enabled = False
+            End If
+            TabControl.Visible = False
+        End If
+        rs.Close()
+        cn.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Presenta nombre, direccion y telefono del cliente de txtruc.
+    ''' </summary>
+    Public Sub PresentarCli()
+        If Trim(txtruc.Text) = "" Then Exit Sub
+        Dim cn As New ADODB.Connection
+        cn.CursorLocation = CursorLocationEnum.adUseClient
+        cn.Open(NombreCONEXION & NombreBD & contraseñabd)
+        Dim rs As New ADODB.Recordset
+        AbrirSQL(rs, cn, "select ruc,nombre,direccion,telefono from clientes where ruc=?", Trim(txtruc.Text))
+        If rs.EOF = False Then
+            txtnombre.Text = rs.Fields("nombre").Value & ""
+            txtdir.Text = rs.Fields("direccion").Value & ""
+            txttelf.Text = rs.Fields("telefono").Value & ""
+        End If
+        rs.Close()
+        cn.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Presenta el producto digitado en txtcodigo (pestaña de busqueda por producto).
+    ''' </summary>
+    Public Sub PresentarProd()
+        If Trim(txtcodigo.Text) = "" Then Exit Sub
+        Dim cn As New ADODB.Connection
+        cn.CursorLocation = CursorLocationEnum.adUseClient
+        cn.Open(NombreCONEXION & NombreBD & contraseñabd)
+        Dim rs As New ADODB.Recordset
+        AbrirSQL(rs, cn, "select codigo,descripcion from productos where codigo=? and cbodega=?", Trim(txtcodigo.Text), CODIGOBODEGA)
+        If rs.EOF = False Then
+            txtcodigo.Text = rs.Fields("codigo").Value & ""
+            txtdescripcionprod.Text = rs.Fields("descripcion").Value & ""
+        Else
+            txtdescripcionprod.Text = ""
+        End If
+        rs.Close()
+        cn.Close()
+    End Sub
+End Class

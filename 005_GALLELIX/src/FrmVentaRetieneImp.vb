@@ -1,0 +1,3 @@
+Public Class FrmVentaRetieneImp
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmVentaRetieneImpdoble
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmVentasAnula
+
+End Class

@@ -1,0 +1,3 @@
+Public Class Frm_Verifica_SRI
+
+End Class

@@ -1,0 +1,3 @@
+Public Class Frm_activar_desactivar_productos
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frm_conta_ver_comprobante
+
+End Class

@@ -1,0 +1,90 @@
+Imports System.Reflection
+
+' Answers the modal dialogs a job opens (MsgBox, InputBox, forms shown with ShowDialog).
+' A timer on the UI thread watches the open forms; each new modal one is recorded in Textos
+' (a MsgBox's message included) and handed to the next answer given, in order; when the
+' answers run out it is closed with DialogResult.OK. Usage:
+'   Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes), Dialogos.Escribir("5"))
+'       frm.Button1.PerformClick()
+'   End Using
+'   Assert.Contains(d.Textos, Function(t) t.Contains("Clave incorrecta"))
+Public Class Dialogos
+    Implements IDisposable
+
+    Private ReadOnly reloj As New Timer With {.Interval = 150}
+    Private ReadOnly respuestas As New Queue(Of Action(Of Form))
+    Private ReadOnly vistos As New HashSet(Of Form)
+    Public ReadOnly Textos As New List(Of String)
+
+    Public Sub New(ParamArray acciones() As Action(Of Form))
+        For Each a In acciones
+            respuestas.Enqueue(a)
+        Next
+        For Each f As Form In Application.OpenForms
+            vistos.Add(f)
+        Next
+        AddHandler reloj.Tick, AddressOf Mirar
+        reloj.Start()
+    End Sub
+
+    Private Sub Mirar(sender As Object, e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If f.Modal AndAlso f.Visible AndAlso vistos.Add(f) Then
+                Textos.Add(TextoDe(f))
+                Dim accion = If(respuestas.Count > 0, respuestas.Dequeue(), Boton(DialogResult.OK))
+                accion(f)
+            End If
+        Next
+    End Sub
+
+    ' Closes the dialog with this result (MsgBox: OK, Yes, No, Cancel...).
+    Public Shared Function Boton(resultado As DialogResult) As Action(Of Form)
+        Return Sub(f) f.DialogResult = resultado
+    End Function
+
+    ' InputBox (or a form with one text box): types the text, then accepts.
+    Public Shared Function Escribir(texto As String) As Action(Of Form)
+        Return Sub(f)
+                   Dim caja = Controles(f).OfType(Of TextBox)().FirstOrDefault()
+                   If caja IsNot Nothing Then caja.Text = texto
+                   f.DialogResult = DialogResult.OK
+               End Sub
+    End Function
+
+    ' Any other answer: the action receives the open dialog (fill it, click its buttons...).
+    Public Shared Function Con(accion As Action(Of Form)) As Action(Of Form)
+        Return accion
+    End Function
+
+    ' Every text of a form: caption, controls, and the message a MsgBox paints itself.
+    Public Shared Function TextoDe(f As Form) As String
+        Dim partes As New List(Of String) From {f.Text}
+        If f.GetType().Name = "MessageBoxForm" Then
+            For Each campo In f.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic)
+                If campo.FieldType Is GetType(String) Then partes.Add(CStr(campo.GetValue(f)))
+            Next
+        End If
+        partes.AddRange(Controles(f).Select(Function(c) c.Text))
+        Return String.Join(" ", partes)
+    End Function
+
+    Public Shared Function Controles(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(h) {h}.Concat(Controles(h)))
+    End Function
+
+    ' Lets the UI run until the condition holds or the time is up (for forms shown with Show).
+    Public Shared Function Esperar(condicion As Func(Of Boolean), Optional milisegundos As Integer = 10000) As Boolean
+        Dim fin = DateTime.Now.AddMilliseconds(milisegundos)
+        Do Until condicion()
+            If DateTime.Now > fin Then Return False
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Return True
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        reloj.Stop()
+        reloj.Dispose()
+    End Sub
+End Class

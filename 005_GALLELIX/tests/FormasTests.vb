@@ -1,0 +1,253 @@
+Imports MySqlConnector
+Imports GALLELIX
+
+' Jobs that pass through the forms GALLELIX opens but its first commit lacked (password check,
+' open documents, bank documents and cheques, opening cash, output choice, product, journal edit),
+' on main DB GALLELIX and company DB GALLELIX001 (005_GALLELIX/db/crear.sh) of the private MariaDB.
+Public Class FormasTests
+    Private Const Ruc As String = "0102030405"
+    Private Shared ReadOnly Puerto As String = If(Environment.GetEnvironmentVariable("DB_PORT"), "3307")
+
+    Shared Sub New()
+        Dim raiz = Path.GetFullPath(Path.Combine(AppContext.BaseDirectory, "..", "..", "..", "..", ".."))
+        While Not File.Exists(Path.Combine(raiz, "stubs", "db", "start.sh")) AndAlso Path.GetDirectoryName(raiz) IsNot Nothing
+            raiz = Path.GetDirectoryName(raiz)
+        End While
+        For Each guion In {"stubs/db/start.sh", "005_GALLELIX/db/crear.sh"}
+            Using p = Process.Start(New ProcessStartInfo("bash", Path.Combine(raiz, guion)) With {.UseShellExecute = False, .WorkingDirectory = raiz})
+                p.WaitForExit()
+            End Using
+        Next
+    End Sub
+
+    Private Shared Function Sql(base As String, texto As String, ParamArray valores() As Object) As Object
+        Using cn As New MySqlConnection($"Server=127.0.0.1;Port={Puerto};User ID=root;Database={base}")
+            cn.Open()
+            Using cmd As New MySqlCommand(texto, cn)
+                For i = 0 To valores.Length - 1
+                    cmd.Parameters.AddWithValue("@p" & i, valores(i))
+                Next
+                Return cmd.ExecuteScalar()
+            End Using
+        End Using
+    End Function
+
+    Private Shared Function Empresa(texto As String, ParamArray valores() As Object) As Object
+        Return Sql("GALLELIX001", texto, valores)
+    End Function
+
+    ' What the login leaves set for company 001 on the SQL branch.
+    Private Shared Sub Sesion()
+        Mdlprincipal.Main()
+        NombreCONEXION = "Provider=MSDataShape;DSN=GALLELIX001;uid=;pwd="
+        NombreCONEXIONUSUARIO = "Provider=MSDataShape;DSN=GALLELIX;uid=;pwd="
+        NombreBD = "" : NombreBDCON = ""
+        DIRECTORIOACTUAL = "001" : EMPRESAACTUAL = "PRUEBAS" : CODIGOBODEGA = "1"
+        usuario = "CAJERO" : TIPOUSUARIO = "ADMINISTRADOR"
+        Sql("GALLELIX", "delete from usuarios where usuario='CAJERO'")
+        Sql("GALLELIX", "insert into usuarios(usuario,clave,tipo) values('CAJERO',@p0,'ADMINISTRADOR')", EncriptarClave("Secreto1"))
+    End Sub
+
+    Private Shared Function Clave(texto As String) As Action(Of Form)
+        Return Sub(f)
+                   Dim c = DirectCast(f, FrmUsuarioClave)
+                   c.txtclave.Text = texto
+                   c.Button1.PerformClick()
+               End Sub
+    End Function
+
+    <Fact>
+    Public Sub ClaveDelUsuarioSeAceptaYOtraSeRechaza()
+        Sesion()
+        Using d As New Dialogos(Clave("SECRETO1"))
+            GALLELIX.My.MyProject.Forms.FrmUsuarioClave.ShowDialog()
+        End Using
+        Assert.Equal("SI", CLAVECOMPROBACION)
+        Using d As New Dialogos(Clave("otra"))
+            GALLELIX.My.MyProject.Forms.FrmUsuarioClave.ShowDialog()
+            Assert.Contains(d.Textos, Function(t) t.Contains("Clave incorrecta"))
+        End Using
+        Assert.Equal("NO", CLAVECOMPROBACION)
+    End Sub
+
+    <Fact>
+    Public Sub CancelarOCerrarLaClaveDejaNO()
+        Sesion()
+        CLAVECOMPROBACION = "SI"
+        Using d As New Dialogos(Dialogos.Con(Sub(f) DirectCast(f, FrmUsuarioClave).Button2.PerformClick()))
+            GALLELIX.My.MyProject.Forms.FrmUsuarioClave.ShowDialog()
+        End Using
+        Assert.Equal("NO", CLAVECOMPROBACION)
+        CLAVECOMPROBACION = "SI"
+        Using d As New Dialogos(Dialogos.Con(Sub(f) f.Close()))
+            GALLELIX.My.MyProject.Forms.FrmUsuarioClave.ShowDialog()
+        End Using
+        Assert.Equal("NO", CLAVECOMPROBACION)
+    End Sub
+
+    <Fact>
+    Public Sub CarteraDeLaVentaListaSoloLosDocumentosAbiertosDelCliente()
+        Sesion()
+        Empresa("delete from clientecuenta where cliente=@p0", Ruc)
+        Empresa("insert into clientecuenta(cliente,fecha,factura,descripcion,debe,paga) values(@p0,CURDATE(),'F-1','FACTURA',100,0)", Ruc)
+        Empresa("insert into clientecuenta(cliente,fecha,factura,descripcion,debe,paga) values(@p0,CURDATE(),'F-1','ABONO',40,40)", Ruc)
+        Empresa("insert into clientecuenta(cliente,fecha,factura,descripcion,debe,paga) values(@p0,CURDATE(),'F-2','FACTURA',50,50)", Ruc)
+        Dim f As New FrmVentaNuevo()
+        Using d As New Dialogos()
+            f.Show()
+            f.txtruc.Text = Ruc
+            f.btncartera.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("DATOS DEL CLIENTE [CUENTAS]"))
+        End Using
+        Dim g = GALLELIX.My.MyProject.Forms.FrmPantallaCuentaCli.grilla
+        Assert.Equal(2, g.Rows)
+        Assert.Equal("F-1", g.TextMatrix(1, 1))
+        Assert.Equal(60.0, Val(g.TextMatrix(1, 3)))
+        Assert.Equal("FACTURA", g.TextMatrix(1, 5))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ModificarDocumentoBancarioLoPasaALaPantallaDeIngresoYSeGuardaDeNuevo()
+        Sesion()
+        Empresa("delete from bancos1 where banco='BANCO PRUEBA'")
+        Empresa("insert into bancos1(banco,numerocuenta,tipocuenta) values('BANCO PRUEBA','111','CORRIENTE')")
+        Empresa("delete from documentos where banco='BANCO PRUEBA'")
+        Empresa("insert into documentos(BANCO,numerocuenta,TIPOCUENTA,CONCEPTO,documentonumero,VALOR,fecha,hora,REFERENCIA,debitocredito) values('BANCO PRUEBA','111','CORRIENTE','Credito por intereses','77',12.5,CURDATE(),'10:00:00','REF','CREDITO')")
+        Dim m As New FrmCBDocumentosMant()
+        m.Show()
+        For i = 1 To m.grilla2.Rows - 1
+            If m.grilla2.TextMatrix(i, 0) = "BANCO PRUEBA" Then m.grilla2.Row = i
+        Next
+        m.grilla2_click()
+        m.grilla1.Row = 1
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            m.Button3.PerformClick()
+        End Using
+        Dim c = GALLELIX.My.MyProject.Forms.FrmCBDocumento
+        Assert.Equal(0L, CLng(Empresa("select count(*) from documentos where banco='BANCO PRUEBA'")))
+        Assert.Equal("111", c.txtnumerocuenta.Text)
+        Assert.True(c.option1.Checked)
+        c.txtvalor.Text = "15"
+        Using d As New Dialogos()
+            c.Button1.PerformClick()
+        End Using
+        Assert.Equal(15.0, CDbl(Empresa("select valor from documentos where banco='BANCO PRUEBA' and documentonumero='77' and debitocredito='CREDITO'")))
+        c.Close()
+        m.Close()
+    End Sub
+
+    <Fact>
+    Public Sub EmisionDeChequeProponeElSiguienteNumeroYLoRegistra()
+        Sesion()
+        Empresa("delete from bancos1 where banco='BANCO CHEQUES'")
+        Empresa("insert into bancos1(banco,numerocuenta,tipocuenta) values('BANCO CHEQUES','222','CORRIENTE')")
+        Empresa("delete from cheques where banco='BANCO CHEQUES'")
+        Empresa("insert into cheques(banco,numerocuenta,chequenumero,valor,anulado,emitido,acreditado,debitado) values('BANCO CHEQUES','222',41,5,'NO','SI','NO','NO')")
+        Dim f = GALLELIX.My.MyProject.Forms.FrmCBChequeEmision
+        f.CargarBancos()
+        For i = 1 To f.grilla2.Rows - 1
+            If f.grilla2.TextMatrix(i, 0) = "BANCO CHEQUES" Then f.grilla2.Row = i
+        Next
+        f.clickbanco()
+        Assert.Equal("42", f.txtnumcheque.Text)
+        f.grilla1.TextMatrix(1, 0) = "PAGO"
+        f.grilla1.TextMatrix(1, 2) = "PROVEEDOR UNO"
+        f.grilla1.TextMatrix(1, 3) = "120.5"
+        f.Show()
+        Using d As New Dialogos()
+            f.Button1.PerformClick()
+        End Using
+        Assert.Equal(120.5, CDbl(Empresa("select valor from cheques where banco='BANCO CHEQUES' and chequenumero=42 and nombre='PROVEEDOR UNO' and emitido='SI'")))
+        Assert.Equal("43", f.txtnumcheque.Text)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub IngresoDeCajaDelDiaSePideUnaSolaVez()
+        Sesion()
+        SaveSetting("GALLELIX", "DATOSBASICOS", "INGRESARVALORDIACAJA", "1")
+        Empresa("delete from caja where tipo='INGDIA' and usuario='CAJERO'")
+        Using d As New Dialogos(Dialogos.Con(Sub(f)
+                                                  DirectCast(f, FrmCajaIngreso).txtvalor.Text = "25"
+                                                  DirectCast(f, FrmCajaIngreso).Button1.PerformClick()
+                                              End Sub))
+            GALLELIX.My.MyProject.Forms.mdimenu.registraringresoDiacaja()
+        End Using
+        Assert.Equal(25.0, CDbl(Empresa("select ingreso from caja where tipo='INGDIA' and usuario='CAJERO' and estado='REGISTRO'")))
+        Using d As New Dialogos()
+            GALLELIX.My.MyProject.Forms.mdimenu.registraringresoDiacaja()
+            Assert.Empty(d.Textos)
+        End Using
+        SaveSetting("GALLELIX", "DATOSBASICOS", "INGRESARVALORDIACAJA", "0")
+    End Sub
+
+    <Fact>
+    Public Sub ImprimirDevuelveLaSalidaElegidaY4AlCancelar()
+        Using d As New Dialogos(Dialogos.Con(Sub(f)
+                                                  DirectCast(f, FrmImprimir).option2.Checked = True
+                                                  DirectCast(f, FrmImprimir).Button1.PerformClick()
+                                              End Sub), Dialogos.Boton(DialogResult.Cancel))
+            GALLELIX.My.MyProject.Forms.FrmImprimir.ShowDialog()
+            Assert.Equal(2, IndicaImpresion)
+            GALLELIX.My.MyProject.Forms.FrmImprimir.ShowDialog()
+            Assert.Equal(4, IndicaImpresion)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ProductoNuevoSeGuardaYSeAbreModalTrasAbrirseEnElMenu()
+        Sesion()
+        Empresa("delete from productos where codigo='PN-1'")
+        Dim menu As New Form With {.IsMdiContainer = True}
+        menu.Show()
+        Dim p = GALLELIX.My.MyProject.Forms.FrmProdNuevo
+        p.MdiParent = menu
+        p.Show()
+        p.txtcodigo.Text = "PN-1"
+        p.txtdescripcion.Text = "PRODUCTO NUEVO"
+        p.txtprecio.Text = "3.5"
+        Using d As New Dialogos()
+            p.Button1.PerformClick()
+        End Using
+        Assert.Equal(3.5, CDbl(Empresa("select precio from productos where codigo='PN-1' and cbodega='1' and conosiniva='*'")))
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Cancel))
+            GALLELIX.My.MyProject.Forms.FrmProdNuevo.txtcodigo.Focus()
+            GALLELIX.My.MyProject.Forms.FrmProdNuevo.ShowDialog()
+        End Using
+        menu.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ModificarDiarioReescribeSusLineas()
+        Sesion()
+        Empresa("delete from transacciones where diario=9001")
+        Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado) values('1.1','CAJA',9001,1,'A','R','ING',1,10,CURDATE(),'REGISTRO')")
+        Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado) values('4.1','VENTAS',9001,2,'A','R','ING',1,-10,CURDATE(),'REGISTRO')")
+        Dim f = GALLELIX.My.MyProject.Forms.FrmContaAsientoModifica
+        f.numerodiario = 9001
+        f.Show()
+        Assert.Equal(2, f.g.Rows.Count)
+        f.g.Rows(0).Cells(3).Value = "12"
+        f.g.Rows(1).Cells(3).Value = "-12"
+        Using d As New Dialogos()
+            f.Button1.PerformClick()
+        End Using
+        Assert.Equal(12.0, CDbl(Empresa("select valor from transacciones where diario=9001 and cuenta='1.1' and referencia='R'")))
+        Assert.Equal(2L, CLng(Empresa("select count(*) from transacciones where diario=9001")))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PantallaDeVueltoRestaElTotalDeLoRecibido()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmVentaPantallaVuelto
+        f.lbltotal.Text = "20"
+        Using d As New Dialogos(Dialogos.Con(Sub(v)
+                                                  DirectCast(v, FrmVentaPantallaVuelto).txtrecibido.Text = "50"
+                                                  v.DialogResult = DialogResult.OK
+                                              End Sub))
+            f.ShowDialog()
+        End Using
+        Assert.Equal(Format(30, "0.00"), f.lblvuelto.Text)
+    End Sub
+End Class

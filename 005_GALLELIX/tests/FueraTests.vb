@@ -1,0 +1,174 @@
+Imports System.Xml.Linq
+Imports MySqlConnector
+Imports GALLELIX
+
+' GALLELIX's outside pieces through its own code: an Excel export (stubs/Excel), the delivery-note
+' PDF (iTextSharp) and its viewer, PrParametros started from a report menu and a report form
+' (stubs/programas, installed in the working directory by instalar.sh), and the management
+' report mailed on exit to a local SMTP server (python3-aiosmtpd). Company DB GALLELIX001 on the
+' private MariaDB (stubs/db/start.sh, 005_GALLELIX/db/crear.sh). Paths like C:\GALLELIX\X run
+' without MONO_IOMAP: they name a file of that literal name in the working directory.
+Public Class FueraTests
+    Private Const Ruc As String = "1790000001001"
+    Private Shared ReadOnly Puerto As String = If(Environment.GetEnvironmentVariable("DB_PORT"), "3307")
+    Private Shared ReadOnly Raiz As String = Path.GetFullPath(AppContext.BaseDirectory)
+
+    Shared Sub New()
+        While Not File.Exists(Path.Combine(Raiz, "stubs", "db", "start.sh"))
+            Raiz = Path.GetDirectoryName(Raiz)
+        End While
+        For Each guion In {"stubs/db/start.sh", "005_GALLELIX/db/crear.sh", "stubs/programas/instalar.sh"}
+            Ejecutar("bash", Path.Combine(Raiz, guion) & " " & Environment.CurrentDirectory)
+        Next
+    End Sub
+
+    Private Shared Sub Ejecutar(programa As String, argumentos As String)
+        Using p = Process.Start(New ProcessStartInfo(programa, argumentos) With {.UseShellExecute = False})
+            p.WaitForExit()
+        End Using
+    End Sub
+
+    Private Shared Sub Sql(ParamArray sentencias() As String)
+        Using cn As New MySqlConnection($"Server=127.0.0.1;Port={Puerto};User ID=root;Database=GALLELIX001")
+            cn.Open()
+            For Each s In sentencias
+                Using cmd As New MySqlCommand(s, cn)
+                    cmd.ExecuteNonQuery()
+                End Using
+            Next
+        End Using
+    End Sub
+
+    Private Shared Sub Sesion()
+        Mdlprincipal.Main()
+        NombreCONEXION = "Provider=MSDataShape;DSN=GALLELIX001;uid=;pwd="
+        NombreCONEXIONUSUARIO = "Provider=MSDataShape;DSN=GALLELIX;uid=;pwd="
+        NombreBD = "" : NombreBDCON = "" : NombreBDKAR = ""
+        DIRECTORIOACTUAL = "001" : EMPRESAACTUAL = "PRUEBAS" : usuario = "ADMIN"
+        Sql("delete from clientes where ruc='" & Ruc & "'",
+            "insert into clientes(ruc,nombre) values('" & Ruc & "','CLIENTE FUERA')")
+    End Sub
+
+    ' The block programas.exe logged for a call whose first line starts with inicio.
+    Private Shared Function Llamada(inicio As String) As String
+        Dim bloque As String = Nothing
+        Dialogos.Esperar(Function()
+                             If Not File.Exists("programas.log") Then Return False
+                             bloque = File.ReadAllText("programas.log").Split({vbLf & vbLf}, StringSplitOptions.None).LastOrDefault(Function(b) b.TrimStart().StartsWith(inicio))
+                             Return bloque IsNot Nothing
+                         End Function, 20000)
+        Assert.NotNull(bloque)
+        Return bloque
+    End Function
+
+    <Fact>
+    Public Sub Exportar_clientes_a_Excel_escribe_sus_filas_con_las_columnas_de_texto()
+        Sesion()
+        File.Delete("C:\GALLELIX\LISTADOCLIENTESEXPORTA.XLS")
+        Dim f As New FrmHerrExpDatos()
+        f.Show()
+        f.Button6.PerformClick()
+        f.Close()
+        Dim ss As XNamespace = "urn:schemas-microsoft-com:office:spreadsheet"
+        Dim fila = XDocument.Load("C:\GALLELIX\LISTADOCLIENTESEXPORTA.XLS").Descendants(ss + "Row").
+            Single(Function(r) r.Elements(ss + "Cell").Any(Function(c) c.Value = Ruc))
+        Dim celda = Function(i As Integer) fila.Elements(ss + "Cell").Single(Function(c) CInt(c.Attribute(ss + "Index")) = i).Element(ss + "Data")
+        Assert.Equal("CLIENTE FUERA", celda(2).Value)
+        ' columns A and I are formatted as text ("@"): the RUC and "00" stay text; J is a number
+        Assert.Equal({"String", "String", "00", "Number"}, {celda(1).Attribute(ss + "Type").Value, celda(9).Attribute(ss + "Type").Value, celda(9).Value, celda(10).Attribute(ss + "Type").Value})
+    End Sub
+
+    <Fact>
+    Public Sub Nota_de_entrega_en_PDF_lleva_las_lineas_y_se_abre_en_el_visor()
+        Sesion()
+        Sql("delete from notaentregacab where refegreso='0000042'", "delete from notaentregadet where refegreso='0000042'",
+            "insert into notaentregacab(refegreso,fecha,cliente,descripcion,apagar) values('0000042',CURDATE(),'" & Ruc & "','ENTREGA',27)",
+            "insert into notaentregadet(refegreso,codigo,descripcionp,cantidad,precio) values('0000042','P7','PRODUCTO SIETE',3,4.5)",
+            "insert into notaentregadet(refegreso,codigo,descripcionp,cantidad,precio) values('0000042','P8','PRODUCTO OCHO',1,13.5)")
+        SaveSetting("GALLELIX", "DATOSBASICOS", "ACROBATREADER", Path.GetFullPath("bin/lector-pdf.exe"))
+        File.Delete("C:\GALLELIX\comprobantes\42.pdf")
+        Dim f As New frm_reporte_nentrega()
+        f.lbl_nota_entrega.Text = "42"
+        f.Show()
+        f.btn_imprimir.PerformClick()
+        Dim texto As String
+        Using p = Process.Start(New ProcessStartInfo("pdftotext", "-layout ""C:\GALLELIX\comprobantes\42.pdf"" -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            texto = p.StandardOutput.ReadToEnd()
+        End Using
+        Assert.Contains("NOTA DE ENTREGA #: 42", texto)
+        Assert.Contains("CLIENTE FUERA", texto)
+        Assert.Matches("3\s+P7\s+PRODUCTO SIETE\s+4\.50\s+13\.50", texto)
+        Assert.Matches("1\s+P8\s+PRODUCTO OCHO\s+13\.50\s+13\.50", texto)
+        Assert.Matches("Total:\s+27\.00", texto)
+        Llamada("lector-pdf.exe|C:\GALLELIX\comprobantes\42.pdf")
+    End Sub
+
+    <Fact>
+    Public Sub Menu_de_reporte_de_bodegas_arranca_PrParametros_con_el_directorio_de_la_empresa()
+        Sesion()
+        DIRECTORIOACTUAL = "007"
+        Dim m As New mdimenu()
+        m.ReportesToolStripMenuItem3.PerformClick()
+        Assert.Contains("gallelix/empresa/DIRECTACTUAL=007", Llamada("PrParametros.exe|/BOD"))
+    End Sub
+
+    <Fact>
+    Public Sub Reporte_de_caja_pasa_la_fecha_y_el_usuario_elegido_a_PrParametros()
+        Sesion()
+        Dim f As New FrmCajaRep()
+        f.Show()
+        f.dtfecha.Value = #1/15/2024#
+        f.cmbusuarios.Text = "CAJERO2"
+        f.Button1.PerformClick()
+        f.Close()
+        Dim bloque = Llamada("PrParametros.exe|/REPCAJA " & CStr(#1/15/2024#))
+        Assert.Contains("gallelix/usuarios/SELECCIONADO=CAJERO2", bloque)
+    End Sub
+
+    ' Exiting ends the process (End), so the exit runs in a child test process while this one
+    ' holds the mail server.
+    <Fact>
+    Public Sub Salir_con_el_informe_gerencial_activo_envia_el_correo()
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        Dim puertoSmtp = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        l.Stop()
+        Dim servidor = Process.Start(New ProcessStartInfo("/usr/bin/python3", "-u -m aiosmtpd -n -l 127.0.0.1:" & puertoSmtp) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim recibido = servidor.StandardOutput.ReadToEndAsync()
+        Threading.Thread.Sleep(1500)
+        Dim consola = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), ".nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe")
+        Dim hijo As New ProcessStartInfo("mono", $"""{consola}"" ""{GetType(FueraTests).Assembly.Location}"" -method GALLELIX.Tests.FueraTests.Salida -parallel none -noshadow") With {.UseShellExecute = False}
+        hijo.EnvironmentVariables("FUERA_SMTP") = puertoSmtp.ToString()
+        Using p = Process.Start(hijo)
+            p.WaitForExit(120000)
+        End Using
+        Threading.Thread.Sleep(1000)
+        servidor.Kill()
+        Dim correo = recibido.Result
+        Assert.Contains("Subject: INFORME GERENCIAL PRUEBAS", correo)
+        Assert.Contains("To: gerencia@empresa.example", correo)
+    End Sub
+
+    <EnProcesoHijo>
+    Public Sub Salida()
+        Sesion()
+        SaveSetting("GALLELIX", "DATOSBASICOS", "HOST", "127.0.0.1")
+        SaveSetting("GALLELIX", "DATOSBASICOS", "PUERTO", Environment.GetEnvironmentVariable("FUERA_SMTP"))
+        SaveSetting("GALLELIX", "DATOSBASICOS", "EMAIL", "gerencia@empresa.example")
+        SaveSetting("GALLELIX", "DATOSBASICOS", "CLAVE", "clave")
+        SaveSetting("GALLELIX", "DATOSBASICOS", "INFORME GERENCIAL ENVIAR", "1")
+        SaveSetting("GALLELIX", "CONTROLAR FECHAS", Now.Date, "")
+        Dim m As New mdimenu()
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            m.ToolStripLabel3.PerformClick()
+        End Using
+    End Sub
+End Class
+
+' A test that runs only in the child process Salir_con_el_informe_gerencial_activo_envia_el_correo starts.
+Public Class EnProcesoHijoAttribute
+    Inherits FactAttribute
+    Public Sub New()
+        If Environment.GetEnvironmentVariable("FUERA_SMTP") Is Nothing Then Skip = "corre en el proceso hijo de Salir_con_el_informe_gerencial_activo_envia_el_correo"
+    End Sub
+End Class

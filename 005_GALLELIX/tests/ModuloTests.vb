@@ -1,0 +1,174 @@
+Imports System.Reflection
+
+' Rules of Mdlprincipal's general procedures that the jobs rest on. The database tests use the
+' company database GALLELIX001 made by db/crear.sh on the private MariaDB (stubs/db/start.sh).
+Public Class ModuloTests
+    ' Mdlprincipal is a Friend module of GALLELIX: reached through reflection.
+    Private Shared ReadOnly Modulo As Type = GetType(FrmListaGrilla).Assembly.GetType("GALLELIX.Mdlprincipal")
+
+    Private Shared Function M(nombre As String, ParamArray argumentos() As Object) As Object
+        Return Modulo.GetMethod(nombre, BindingFlags.Public Or BindingFlags.Static Or BindingFlags.IgnoreCase).Invoke(Nothing, argumentos)
+    End Function
+
+    Private Shared Property G(nombre As String) As Object
+        Get
+            Return Modulo.GetField(nombre, BindingFlags.Public Or BindingFlags.Static Or BindingFlags.IgnoreCase).GetValue(Nothing)
+        End Get
+        Set(valor As Object)
+            Modulo.GetField(nombre, BindingFlags.Public Or BindingFlags.Static Or BindingFlags.IgnoreCase).SetValue(Nothing, valor)
+        End Set
+    End Property
+
+    Private Shared Function Ctl(f As Control, nombre As String) As Control
+        Return Dialogos.Controles(f).First(Function(c) c.Name = nombre)
+    End Function
+
+    Private Shared Sub Ejecutar(programa As String, argumentos As String)
+        Using p = Process.Start(New ProcessStartInfo(programa, argumentos) With {.UseShellExecute = False})
+            p.WaitForExit()
+        End Using
+    End Sub
+
+    ' Starts the database, creates the company schema when missing and opens the company as the
+    ' login does on the SQL branch.
+    Private Shared Function Empresa() As ADODB.Connection
+        Dim raiz = New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        Do Until File.Exists(Path.Combine(raiz.FullName, "stubs", "db", "start.sh"))
+            raiz = raiz.Parent
+        Loop
+        Ejecutar("bash", Path.Combine(raiz.FullName, "stubs", "db", "start.sh"))
+        Ejecutar("bash", Path.Combine(raiz.FullName, "005_GALLELIX", "db", "crear.sh"))
+        G("TipoBase") = "SQL"
+        G("NombreCONEXION") = "Provider=MSDataShape;DSN=GALLELIX001;uid=;pwd="
+        For Each vacio In {"NombreBD", "contraseñabd", "NombreBDCON", "CONTRASEÑABDCON", "NombreBDKAR", "CONTRASEÑABDKAR"}
+            G(vacio) = ""
+        Next
+        G("DIRECTORIOACTUAL") = "001" : G("usuario") = "PRUEBA" : G("EMPRESAACTUAL") = "PRUEBA"
+        Dim cn As New ADODB.Connection
+        cn.Open(G("NombreCONEXION"))
+        Return cn
+    End Function
+
+    <Fact>
+    Public Sub ValidaCIRuc_acepta_cedula_y_ruc_validos_y_rechaza_digito_verificador_errado()
+        ' natural (modulo 10), sociedad privada (3er digito 9) y entidad publica (6), modulo 11
+        For Each valido In {"1710034065", "1710034065001", "1790000001001", "1600000150001"}
+            Assert.Equal(1, CInt(M("ValidaCIRuc", valido)))
+            Assert.True(CBool(M("VerificaCedula2", Mid(valido, 1, 10))))
+        Next
+        For Each errado In {"1710034066", "1790000002001", "1600000160001", "1710034065000", "2510034065", "171003406"}
+            Assert.Equal(0, CInt(M("ValidaCIRuc", errado)))
+        Next
+        Assert.False(CBool(M("VerificaCedula2", "1710034066")))
+    End Sub
+
+    <Fact>
+    Public Sub EncerarPuntoemision_rellena_con_ceros()
+        Assert.Equal("001-001-0000025", "001-001-" & CStr(M("EncerarPuntoemision", 25L, 7)))
+        Assert.Equal("000000125", CStr(M("EncerarPuntoemision", "125", 9)))
+        Assert.Equal("007", CStr(M("EncerarCodigoProd", 7, 3)))
+    End Sub
+
+    <Fact>
+    Public Sub Transformar_escribe_el_valor_en_letras()
+        Assert.Equal("MIL DOSCIENTOS TREINTA Y CUATRO CON 56/100 DOLARES", CStr(M("Transformar", 1234.56)))
+        Assert.Equal("VEINTIUN MIL QUINIENTOS CON 05/100 DOLARES", CStr(M("Transformar", 21500.05)))
+        Assert.Equal("CIEN CON 00/100 DOLARES", CStr(M("Transformar", 100.0)))
+    End Sub
+
+    ' F1 in FrmContaRepSaldos' account box lists the accounts; typing filters, Enter takes the pick.
+    <Fact>
+    Public Sub PresentarLista_devuelve_la_cuenta_elegida()
+        Dim cn = Empresa()
+            cn.Execute("delete from cuentas where cuenta like '9.8%'")
+            cn.Execute("insert into cuentas(cuenta,nombrecuenta,tipo,tipocuenta,nivel,saldoinicial) values('9.8.01','CAJA CHICA PRUEBA','M','ACTIVO',3,5)")
+            cn.Execute("insert into cuentas(cuenta,nombrecuenta,tipo,tipocuenta,nivel,saldoinicial) values('9.8.02','BANCO PRUEBA','M','ACTIVO',3,0)")
+        cn.Close()
+        Dim frm As New FrmContaRepSaldos
+        frm.Show()
+        Dim elegir = Dialogos.Con(Sub(f)
+                                      Dim lista = DirectCast(f, FrmListaGrilla)
+                                      Ctl(lista, "text1").Text = "banco prueba"
+                                      GetType(FrmListaGrilla).GetMethod("text1_KeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(lista, {Ctl(lista, "text1"), New KeyEventArgs(Keys.Enter)})
+                                  End Sub)
+        Using d As New Dialogos(elegir)
+            GetType(FrmContaRepSaldos).GetMethod("txtcuenta_KeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, {Ctl(frm, "txtcuenta"), New KeyEventArgs(Keys.F1)})
+        End Using
+        Assert.Equal("9.8.02", Ctl(frm, "txtcuenta").Text)
+        Assert.Equal("BANCO PRUEBA", Ctl(frm, "txtnombrecuenta").Text)
+        Assert.Equal("", CStr(G("CodigoSeleccionado")))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PresentarLista_con_escape_no_devuelve_nada()
+        Dim cn = Empresa()
+        cn.Close()
+        Using d As New Dialogos(Dialogos.Con(Sub(f) f.GetType().GetMethod("text1_KeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {Ctl(f, "text1"), New KeyEventArgs(Keys.Escape)})))
+            M("PresentarLista", "select 'X1','UNO' from cuentas", "CODIGO |  DESCRIPCION ", "", "")
+        End Using
+        Assert.Equal("", CStr(G("CodigoSeleccionado")))
+    End Sub
+
+    ' A sale's journal (CV- + number) is found, and a balanced one reads 0 in VerAsientoCuadre.
+    <Fact>
+    Public Sub VerAsientoCompraVenta_encuentra_el_diario_y_VerAsientoCuadre_su_descuadre()
+        Dim cn = Empresa()
+            cn.Execute("delete from transacciones where diario in (99001,99002)")
+            Dim insertar = "insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values("
+            cn.Execute(insertar & "'1.1.01','CAJA',99001,1,'VENTA','CV-001-001-0099001','EGR',1,112,'2024-01-15','REGISTRO',1,1,'PRUEBA')")
+            cn.Execute(insertar & "'4.1.01','VENTAS',99001,1,'VENTA','CV-001-001-0099001','EGR',1,-112,'2024-01-15','REGISTRO',1,1,'PRUEBA')")
+            cn.Execute(insertar & "'1.1.01','CAJA',99002,1,'COMPRA','CC-99002','ING',1,-50.25,'2024-01-15','REGISTRO',1,1,'PRUEBA')")
+        cn.Close()
+        Assert.Equal(99001L, CLng(M("VerAsientoCompraVenta", "CV-", "001-001-0099001")))
+        Assert.Equal(0L, CLng(M("VerAsientoCompraVenta", "CVNV-", "001-001-0099001")))
+        Assert.Equal(0.0, CDbl(M("VerAsientoCuadre", 99001L)))
+        Assert.Equal(-50.25, CDbl(M("VerAsientoCuadre", M("VerAsientoCompraVenta", "CC-", "99002"))))
+    End Sub
+
+    ' The month of each movement account is its journal sum, rolled up into the summary accounts.
+    <Fact>
+    Public Sub ActualizarLaContabilidad_suma_el_mes_y_lo_pasa_al_nivel_superior()
+        Dim cn = Empresa()
+            cn.Execute("delete from cuentas where cuenta like '8.7%'")
+            cn.Execute("delete from transacciones where cuenta like '8.7%'")
+            cn.Execute("insert into cuentas(cuenta,nombrecuenta,tipo,tipocuenta,nivel,saldoinicial,enero,febrero,marzo,abril,mayo,junio,julio,agosto,septiembre,octubre,noviembre,diciembre) values('8.7','GRUPO','R','ACTIVO',2,0,0,0,0,0,0,0,0,0,0,0,0,0)")
+            cn.Execute("insert into cuentas(cuenta,nombrecuenta,tipo,tipocuenta,nivel,saldoinicial,enero,febrero,marzo,abril,mayo,junio,julio,agosto,septiembre,octubre,noviembre,diciembre) values('8.7.01','UNO','M','ACTIVO',3,10,0,0,0,0,0,0,0,0,0,0,0,0)")
+            cn.Execute("insert into cuentas(cuenta,nombrecuenta,tipo,tipocuenta,nivel,saldoinicial,enero,febrero,marzo,abril,mayo,junio,julio,agosto,septiembre,octubre,noviembre,diciembre) values('8.7.02','DOS','M','ACTIVO',3,0,0,0,0,0,0,0,0,0,0,0,0,0)")
+            Dim insertar = "insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values("
+            cn.Execute(insertar & "'8.7.01','UNO',99101,1,'X','PRUEBA-1','ING',3,40,'2023-03-10','REGISTRO',1,1,'PRUEBA')")
+            cn.Execute(insertar & "'8.7.01','UNO',99102,1,'X','PRUEBA-2','ING',3,-15.5,'2023-03-20','REGISTRO',1,1,'PRUEBA')")
+            cn.Execute(insertar & "'8.7.02','DOS',99103,1,'X','PRUEBA-3','ING',3,7,'2023-03-21','REGISTRO',1,1,'PRUEBA')")
+            cn.Execute(insertar & "'8.7.02','DOS',99104,1,'X','PRUEBA-4','ING',3,1000,'2022-03-21','REGISTRO',1,1,'PRUEBA')")
+        cn.Close()
+        M("ActualizarLaContabilidad", 2023, 3)
+        cn = Empresa()
+            Dim rs As New ADODB.Recordset
+            rs.Open("select cuenta,marzo,saldosfinal from cuentas where cuenta like '8.7%' order by cuenta", cn)
+            Assert.Equal(31.5, CDbl(rs.Fields("marzo").Value))
+            rs.MoveNext()
+            Assert.Equal(24.5, CDbl(rs.Fields("marzo").Value))
+            Assert.Equal(34.5, CDbl(rs.Fields("saldosfinal").Value))
+            rs.MoveNext()
+            Assert.Equal(7.0, CDbl(rs.Fields("marzo").Value))
+            rs.Close()
+        cn.Close()
+    End Sub
+
+    ' A modified cash entry replaces the earlier one: only the latest counts in the day's total.
+    <Fact>
+    Public Sub RegistrarCaja_el_movimiento_modificado_reemplaza_al_anterior()
+        Dim cn = Empresa()
+            cn.Execute("delete from caja where referencia='CAJA-PRUEBA'")
+        cn.Close()
+        M("RegistrarCaja", "001", #2/1/2024#, Str(10), "CAJA-PRUEBA", "VENTA", 30.0, 0.0, "REGISTRO", 30.0, 0.0)
+        M("RegistrarCaja", "001", #2/1/2024#, Str(11), "CAJA-PRUEBA", "VENTA", 45.0, 0.0, "MODIFICADO", 40.0, 5.0)
+        cn = Empresa()
+            Dim rs As New ADODB.Recordset
+            rs.Open("select sum(ingreso) as t, count(*) as n from caja where referencia='CAJA-PRUEBA' and estado<>'ELIMINADO'", cn)
+            Assert.Equal(45.0, CDbl(rs.Fields("t").Value))
+            Assert.Equal(1, CInt(rs.Fields("n").Value))
+            rs.Close()
+        cn.Close()
+    End Sub
+End Class
