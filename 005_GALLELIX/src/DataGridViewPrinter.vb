@@ -51,9 +51,9 @@ Public Class DataGridViewPrinter
             y += alto
         End If
         If conPaginas Then
-            Dim texto = "Página " & pagina
-            g.DrawString(texto, grilla.Font, Brushes.Black, izquierda + ancho - g.MeasureString(texto, grilla.Font).Width, y)
-            y += grilla.Font.GetHeight(g) + 4
+            Dim alto = grilla.Font.GetHeight(g)
+            g.DrawString("Página " & pagina, grilla.Font, Brushes.Black, New RectangleF(izquierda, y, ancho, alto * 2), New StringFormat With {.Alignment = StringAlignment.Far})
+            y += alto + 4
         End If
 
         ' column headers

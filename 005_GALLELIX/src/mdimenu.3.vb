@@ -162,8 +162,6 @@ Partial Public Class mdimenu
 
     End Sub
 
-    ' Crystal Reports runtime: not available here (no menu item calls this handler).
-#If CRYSTALREPORTS Then
     Private Sub CrystToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim cryrepdoc As New ReportDocument
         Dim logoninfo As New TableLogOnInfo
@@ -197,7 +195,6 @@ Partial Public Class mdimenu
 
         FrmReporte.Show()
     End Sub
-#End If
 
 
     Private Sub ToolStripMenuItem20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem20.Click

@@ -23,8 +23,7 @@ Public Class LoginTests
         If preparado Then Return
         Dim r = Repo()
         Bash("bash '" & r & "/stubs/db/start.sh' && mariadb --protocol=tcp -h 127.0.0.1 -P ${DB_PORT:-3307} -u ${DB_USER:-root} -e 'drop database if exists " & Dsn & "; drop database if exists " & Dsn & "001' && bash '" & r & "/005_GALLELIX/db/crear.sh'")
-        Dim herramienta = Path.Combine(Environment.CurrentDirectory, "c:\GALLELIX\PrParametros.exe")
-        If Not File.Exists(herramienta) Then Bash("ln -s '" & r & "/005_GALLELIX/db/prparametros.sh' '" & herramienta & "'")
+        Bash("bash '" & r & "/stubs/programas/instalar.sh' '" & Environment.CurrentDirectory & "' >/dev/null")
         SaveSetting("GALLELIX", "DATOSBASICOS", "NOMBREODBC", Dsn)
         SaveSetting("GALLELIX", "USUARIO", "ACTUAL", "")
         preparado = True

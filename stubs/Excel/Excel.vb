@@ -56,18 +56,18 @@ Public Class ExcelWorkbook
         Using w = XmlWriter.Create(Filename, New XmlWriterSettings With {.Indent = True})
             w.WriteStartDocument()
             w.WriteProcessingInstruction("mso-application", "progid=""Excel.Sheet""")
-            w.WriteStartElement("Workbook", ss)
+            w.WriteStartElement("", "Workbook", ss)
             w.WriteAttributeString("xmlns", "ss", Nothing, ss)
-            w.WriteStartElement("Styles", ss)
+            w.WriteStartElement("", "Styles", ss)
             For i = 0 To estilos.Count - 1
                 Dim partes = estilos(i).Split("|"c)
-                w.WriteStartElement("Style", ss)
-                w.WriteAttributeString("ID", ss, "s" & i)
+                w.WriteStartElement("", "Style", ss)
+                w.WriteAttributeString("ss", "ID", ss, "s" & i)
                 If partes(0) <> "" Then
-                    w.WriteStartElement("Font", ss) : w.WriteAttributeString("Size", ss, partes(0)) : w.WriteEndElement()
+                    w.WriteStartElement("", "Font", ss) : w.WriteAttributeString("ss", "Size", ss, partes(0)) : w.WriteEndElement()
                 End If
                 If partes(1) <> "" Then
-                    w.WriteStartElement("NumberFormat", ss) : w.WriteAttributeString("Format", ss, partes(1)) : w.WriteEndElement()
+                    w.WriteStartElement("", "NumberFormat", ss) : w.WriteAttributeString("ss", "Format", ss, partes(1)) : w.WriteEndElement()
                 End If
                 w.WriteEndElement()
             Next
@@ -133,27 +133,27 @@ Public Class ExcelWorksheet
 
     Friend Sub Escribir(ByVal w As XmlWriter, ByVal estilos As List(Of String))
         Const ss = "urn:schemas-microsoft-com:office:spreadsheet"
-        w.WriteStartElement("Worksheet", ss)
-        w.WriteAttributeString("Name", ss, Nombre)
-        w.WriteStartElement("Table", ss)
+        w.WriteStartElement("", "Worksheet", ss)
+        w.WriteAttributeString("ss", "Name", ss, Nombre)
+        w.WriteStartElement("", "Table", ss)
         For Each a In Anchos
-            w.WriteStartElement("Column", ss)
-            w.WriteAttributeString("Index", ss, a.Key.ToString())
-            w.WriteAttributeString("Width", ss, (a.Value * 5.25 + 5).ToString(CultureInfo.InvariantCulture))
+            w.WriteStartElement("", "Column", ss)
+            w.WriteAttributeString("ss", "Index", ss, a.Key.ToString())
+            w.WriteAttributeString("ss", "Width", ss, (a.Value * 5.25 + 5).ToString(CultureInfo.InvariantCulture))
             w.WriteEndElement()
         Next
         For Each fila In Celdas
-            w.WriteStartElement("Row", ss)
-            w.WriteAttributeString("Index", ss, fila.Key.ToString())
+            w.WriteStartElement("", "Row", ss)
+            w.WriteAttributeString("ss", "Index", ss, fila.Key.ToString())
             For Each celda In fila.Value
                 Dim tipo As String = Nothing, texto As String = Nothing
                 Dim estilo = Dato(fila.Key, celda.Key, tipo, texto)
                 If tipo Is Nothing Then Continue For
-                w.WriteStartElement("Cell", ss)
-                w.WriteAttributeString("Index", ss, celda.Key.ToString())
-                If estilo <> "|" Then w.WriteAttributeString("StyleID", ss, "s" & estilos.IndexOf(estilo))
-                w.WriteStartElement("Data", ss)
-                w.WriteAttributeString("Type", ss, tipo)
+                w.WriteStartElement("", "Cell", ss)
+                w.WriteAttributeString("ss", "Index", ss, celda.Key.ToString())
+                If estilo <> "|" Then w.WriteAttributeString("ss", "StyleID", ss, "s" & estilos.IndexOf(estilo))
+                w.WriteStartElement("", "Data", ss)
+                w.WriteAttributeString("ss", "Type", ss, tipo)
                 w.WriteString(texto)
                 w.WriteEndElement()
                 w.WriteEndElement()

@@ -19,8 +19,8 @@ fi
 # Mono's Shell checks that the name as written (backslashes and all) exists, then runs it with
 # the backslashes read as folders: a c:\... name is installed both ways.
 poner() {
-  mkdir -p "$(dirname "$DIR/$1")"; cp "$EXE" "$DIR/$1"; chmod +x "$DIR/$1"
-  case "$1" in [cC]:/*) cp "$EXE" "$DIR/${1//\//\\}"; chmod +x "$DIR/${1//\//\\}" ;; esac
+  mkdir -p "$(dirname "$DIR/$1")"; cp --remove-destination "$EXE" "$DIR/$1"; chmod +x "$DIR/$1"
+  case "$1" in [cC]:/*) cp --remove-destination "$EXE" "$DIR/${1//\//\\}"; chmod +x "$DIR/${1//\//\\}" ;; esac
 }
 for n in c:/GALLELIX/PrParametros.exe c:/GALLELIX/respaldos/respaldar.exe c:/GALLELIX/MMdescarga.exe \
          c:/GALLELIX/generadorreportes.exe C:/MMfirma-E/FE/Facturacion-E.exe C:/ZalvoTix-E/FE/Facturacion-E.exe \

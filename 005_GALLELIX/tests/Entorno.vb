@@ -1,0 +1,65 @@
+Imports System.Runtime.CompilerServices
+Imports MySqlConnector
+Imports GALLELIX
+
+' What GALLELIX's tests share, made once per run: the MariaDB stand-in (stubs/db/start.sh) with
+' main DB GALLELIX and company DB GALLELIX001 (db/crear.sh), the outside programs' stand-in in the
+' working folder (stubs/programas/instalar.sh), and a login through MdlEmpresaSelecc as the
+' program does it, which leaves the menu open.
+Public Module Entorno
+    Public ReadOnly Puerto As String = If(Environment.GetEnvironmentVariable("DB_PORT"), "3307")
+    Private preparado As Boolean
+
+    Public Function Raiz(<CallerFilePath> Optional f As String = "") As String
+        Return Path.GetFullPath(Path.Combine(Path.GetDirectoryName(f), "..", ".."))
+    End Function
+
+    Public Sub Bash(orden As String)
+        Using p = Process.Start(New ProcessStartInfo("bash", "-c """ & orden.Replace("""", "\""") & """") With {.UseShellExecute = False, .WorkingDirectory = Raiz()})
+            p.WaitForExit()
+            Assert.Equal(0, p.ExitCode)
+        End Using
+    End Sub
+
+    Public Sub Preparar()
+        If preparado Then Return
+        Bash("bash stubs/db/start.sh && bash 005_GALLELIX/db/crear.sh && bash stubs/programas/instalar.sh '" & Environment.CurrentDirectory & "' >/dev/null")
+        Environment.SetEnvironmentVariable("PATH", Path.Combine(Environment.CurrentDirectory, "bin") & ":" & Environment.GetEnvironmentVariable("PATH"))
+        preparado = True
+    End Sub
+
+    Public Function Sql(base As String, texto As String, ParamArray valores() As Object) As Object
+        Preparar()
+        Using cn As New MySqlConnection($"Server=127.0.0.1;Port={Puerto};User ID=root;Database={base}")
+            cn.Open()
+            Using cmd As New MySqlCommand(texto, cn)
+                For i = 0 To valores.Length - 1
+                    cmd.Parameters.AddWithValue("@p" & i, valores(i))
+                Next
+                Return cmd.ExecuteScalar()
+            End Using
+        End Using
+    End Function
+
+    Public Function Empresa(texto As String, ParamArray valores() As Object) As Object
+        Return Sql("GALLELIX001", texto, valores)
+    End Function
+
+    ' Logs in once as a new user would: the program itself creates company 001 ("NUEVA EMPRESA")
+    ' and user USUARIO (all permissions, no password) on empty tables. Returns the menu it opens.
+    Public Function Menu() As mdimenu
+        If GALLELIX.My.MyProject.Forms.mdimenu.Visible Then Return GALLELIX.My.MyProject.Forms.mdimenu
+        Preparar()
+        SaveSetting("GALLELIX", "DATOSBASICOS", "NOMBREODBC", "GALLELIX")
+        Using d As New Dialogos()
+            Dim login As New MdlEmpresaSelecc
+            login.Show()
+            login.lstempresas.SelectedItem = CStr(Sql("GALLELIX", "select nombre from empresas where directorio='001'"))
+            login.cmbusuarios.Text = "USUARIO"
+            login.txtclave.Text = ""
+            login.Button1.PerformClick()
+        End Using
+        Assert.True(GALLELIX.My.MyProject.Forms.mdimenu.Visible, "el ingreso no abrio el menu")
+        Return GALLELIX.My.MyProject.Forms.mdimenu
+    End Function
+End Module
