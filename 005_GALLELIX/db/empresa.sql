@@ -332,6 +332,7 @@ CREATE TABLE `clientenotacuenta` (
   `banco` VARCHAR(100),
   `cheque` DOUBLE DEFAULT 0,
   `cliente` VARCHAR(100),
+  `comprobante` VARCHAR(100),
   `contado` DOUBLE DEFAULT 0,
   `credito` DOUBLE DEFAULT 0,
   `debe` DOUBLE DEFAULT 0,
@@ -389,7 +390,7 @@ CREATE TABLE `comprobantecajac` (
   `concepto` VARCHAR(500),
   `contado` DOUBLE DEFAULT 0,
   `diario` DOUBLE DEFAULT 0,
-  `documento` VARCHAR(100),
+  `documento` DOUBLE,
   `estadocompr` VARCHAR(100),
   `fecha` DATETIME,
   `fechacheque` DATETIME,
@@ -402,7 +403,7 @@ CREATE TABLE `comprobantecajad` (
   `codigo` VARCHAR(100),
   `debe` DOUBLE DEFAULT 0,
   `descripcion` VARCHAR(500),
-  `documento` VARCHAR(100),
+  `documento` DOUBLE,
   `haber` DOUBLE DEFAULT 0,
   `tipoflujo` VARCHAR(100),
   `valor` DOUBLE DEFAULT 0
@@ -414,7 +415,7 @@ CREATE TABLE `comprobantediarioc` (
   `concepto` VARCHAR(500),
   `contado` DOUBLE DEFAULT 0,
   `diario` DOUBLE DEFAULT 0,
-  `documento` VARCHAR(100),
+  `documento` DOUBLE,
   `estadocompr` VARCHAR(100),
   `fecha` DATETIME,
   `fechacheque` DATETIME,
@@ -427,7 +428,7 @@ CREATE TABLE `comprobantediariod` (
   `codigo` VARCHAR(100),
   `debe` DOUBLE DEFAULT 0,
   `descripcion` VARCHAR(500),
-  `documento` VARCHAR(100),
+  `documento` DOUBLE,
   `haber` DOUBLE DEFAULT 0,
   `tipoflujo` VARCHAR(100),
   `valor` DOUBLE DEFAULT 0
@@ -439,7 +440,7 @@ CREATE TABLE `comprobanteegrc` (
   `concepto` VARCHAR(500),
   `contado` DOUBLE DEFAULT 0,
   `diario` DOUBLE DEFAULT 0,
-  `documento` VARCHAR(100),
+  `documento` DOUBLE,
   `estadocompr` VARCHAR(100),
   `fecha` DATETIME,
   `fechacheque` DATETIME,
@@ -452,7 +453,7 @@ CREATE TABLE `comprobanteegrd` (
   `codigo` VARCHAR(100),
   `debe` DOUBLE DEFAULT 0,
   `descripcion` VARCHAR(500),
-  `documento` VARCHAR(100),
+  `documento` DOUBLE,
   `haber` DOUBLE DEFAULT 0,
   `tipoflujo` VARCHAR(100),
   `valor` DOUBLE DEFAULT 0
@@ -464,7 +465,7 @@ CREATE TABLE `comprobanteingc` (
   `concepto` VARCHAR(500),
   `contado` DOUBLE DEFAULT 0,
   `diario` DOUBLE DEFAULT 0,
-  `documento` VARCHAR(100),
+  `documento` DOUBLE,
   `estadocompr` VARCHAR(100),
   `fecha` DATETIME,
   `fechacheque` DATETIME,
@@ -477,7 +478,7 @@ CREATE TABLE `comprobanteingd` (
   `codigo` VARCHAR(100),
   `debe` DOUBLE DEFAULT 0,
   `descripcion` VARCHAR(500),
-  `documento` VARCHAR(100),
+  `documento` DOUBLE,
   `haber` DOUBLE DEFAULT 0,
   `tipoflujo` VARCHAR(100),
   `valor` DOUBLE DEFAULT 0
@@ -509,6 +510,11 @@ CREATE TABLE `conciliacionresumen` (
   `orden` DOUBLE DEFAULT 0,
   `valor` DOUBLE DEFAULT 0
 );
+-- The reconciliation screen addresses grid rows 1 to 8 by position (FrmCBResumenConciliacion).
+INSERT INTO conciliacionresumen (descripcion, orden, valor) VALUES ('SALDO SEGUN ESTADO DE CUENTA', 1, 0),
+  ('(-) DEBITOS NO REGISTRADOS', 2, 0), ('(+) CREDITOS NO REGISTRADOS', 3, 0), ('SALDO AJUSTADO', 4, 0),
+  ('SALDO SEGUN LIBROS', 5, 0), ('(-) CHEQUES NO EMITIDOS', 6, 0), ('(+) CHEQUES GIRADOS NO COBRADOS', 7, 0),
+  ('SALDO CONCILIADO', 8, 0);
 CREATE TABLE `conciliacionresumenhistorico` (
   `descripcion` VARCHAR(500),
   `fecha` DATETIME,
@@ -1844,7 +1850,7 @@ CREATE TABLE `personal` (
 CREATE TABLE `personalregistroes` (
   `empleado` VARCHAR(100),
   `fecha` DATETIME,
-  `hora` DOUBLE DEFAULT 0,
+  `hora` VARCHAR(20),
   `tipoes` VARCHAR(100)
 );
 CREATE TABLE `plantilla` (
@@ -2209,7 +2215,7 @@ CREATE TABLE `proveedores` (
   `email` VARCHAR(100),
   `estado` VARCHAR(100),
   `fax` VARCHAR(100),
-  `fechacaduca` DATETIME,
+  `fechacaduca` VARCHAR(100),
   `fechacreacion` DATETIME,
   `impiva` VARCHAR(100),
   `imprenta` VARCHAR(100),

@@ -116,8 +116,8 @@ Public Class FrmCBResumenConciliacion
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        ' This compares cell text, not numbers, so both cells must hold identical strings.
-        If grilla1.get_TextMatrix(4, 1) <> grilla1.get_TextMatrix(8, 1) Then
+        ' Compared as numbers, as Recalcular does (row 8 is written as "0.00" text, row 4 is not).
+        If Val(grilla1.get_TextMatrix(4, 1)) <> Val(grilla1.get_TextMatrix(8, 1)) Then
             MsgBox("No concuerdan el valor del auxiliar de libro y el saldo actual de la cuenta por favor revise e intente nuevamente...", MsgBoxStyle.Critical, "Conciliando...")
             Exit Sub
         End If

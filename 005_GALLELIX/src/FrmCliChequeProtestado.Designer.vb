@@ -664,6 +664,8 @@ Partial Class FrmCliChequeProtestado
         Me.GRILLA.Location = New System.Drawing.Point(12, 255)
         Me.GRILLA.Name = "GRILLA"
         Me.GRILLA.OcxState = CType(resources.GetObject("GRILLA.OcxState"),System.Windows.Forms.AxHost.State)
+        Me.GRILLA.Rows = 4
+        Me.GRILLA.Cols = 4
         Me.GRILLA.Size = New System.Drawing.Size(528, 108)
         Me.GRILLA.TabIndex = 233
         '

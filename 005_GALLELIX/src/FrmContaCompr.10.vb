@@ -8,13 +8,13 @@ Partial Public Class FrmContaCompr
     Private Function TablasComprobante(ByVal tipo As String, ByRef cabecera As String, ByRef detalle As String, ByRef prefijo As String, ByRef tercero As String) As Boolean
         Select Case tipo
             Case "COMPROBANTE DE INGRESO"
-                cabecera = "comprobanteingc" : detalle = "comprobanteingd" : prefijo = "CI-" : tercero = "cliente"
+                cabecera = "comprobanteingc" : detalle = "comprobanteingd" : prefijo = "CMP.IN." : tercero = "cliente"
             Case "COMPROBANTE DE EGRESO"
-                cabecera = "comprobanteegrc" : detalle = "comprobanteegrd" : prefijo = "CE-" : tercero = "proveedor"
+                cabecera = "comprobanteegrc" : detalle = "comprobanteegrd" : prefijo = "CMP.EG." : tercero = "proveedor"
             Case "COMPROBANTE DE EGRESO DE CAJA"
-                cabecera = "comprobantecajac" : detalle = "comprobantecajad" : prefijo = "CC-" : tercero = "proveedor"
+                cabecera = "comprobantecajac" : detalle = "comprobantecajad" : prefijo = "CMP.CA." : tercero = "proveedor"
             Case "COMPROBANTE DE DIARIO"
-                cabecera = "comprobantediarioc" : detalle = "comprobantediariod" : prefijo = "DI-" : tercero = "cliente"
+                cabecera = "comprobantediarioc" : detalle = "comprobantediariod" : prefijo = "CMP.DI." : tercero = "cliente"
             Case Else
                 Return False
         End Select
@@ -36,6 +36,7 @@ Partial Public Class FrmContaCompr
         txtcheque.Text = ""
         txtnumcheque.Text = ""
         txtvalor.Text = ""
+        GrillaCliProv.Clear()
         cmbtipocomp.Enabled = True
         lbleliminado.Visible = False
         Button1.Text = "Guardar"
@@ -66,6 +67,14 @@ Partial Public Class FrmContaCompr
             Exit Sub
         End If
         If VerSiExisteCodigo() = 1 Then Exit Sub
+        ' The documents it pays: none dated after the voucher, confirmed, and the entry must
+        ' touch the customer's or supplier's account.
+        If verificarfechafacturaparaabono() = 1 Then Exit Sub
+        If AdvertenciaDeudaCliente() = 0 Then Exit Sub
+        If Val(txtvalorfactura.Text) <> 0 And cmbtipocomp.Text <> "COMPROBANTE DE DIARIO" And verificarcuentacontableclienteproveedor() = 0 Then
+            MsgBox("El asiento no tiene la cuenta contable del cliente/proveedor", MsgBoxStyle.Critical, "Informacion")
+            Exit Sub
+        End If
 
         Dim nuevo As Boolean = (Button1.Text = "Guardar")
         If Not nuevo Then
@@ -117,6 +126,7 @@ Partial Public Class FrmContaCompr
                         Trim(g.TextMatrix(i, 0)), g.TextMatrix(i, 1), numdiario, orden, Mid(txtconcepto.Text & "   " & txtnombre.Text, 1, 100), referencia, "CON", Month(dtfecha.Value), debe - haber, DateValue(dtfecha.Value), "REGISTRO", Now.Hour, Now.Minute, usuario).Execute()
                 End If
             Next
+            If nuevo Then RegistrarAbonos(cnb, numero)
             cn.CommitTrans()
             cnb.CommitTrans()
             cn.Close()
@@ -224,6 +234,7 @@ Partial Public Class FrmContaCompr
         ComandoConParametros(cn, "update " & cabecera & " set estadocompr='ELIMINADO' where documento=?", numero).Execute()
         ComandoConParametros(cn, "delete from transacciones where diario=?", numdiario).Execute()
         cn.Close()
+        BorrarAbonos(numero)
         RegistrarAuditoria(CStr(numero), "ELIMINACION DE " & cmbtipocomp.Text, "CONTABILIDAD", usuario)
         MsgBox("Registro Eliminado", MsgBoxStyle.Information, "Informacion")
         NuevoCompr()

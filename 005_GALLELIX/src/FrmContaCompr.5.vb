@@ -503,7 +503,7 @@ Partial Public Class FrmContaCompr
                 End If
                 ' The form opens modally. The grid holds only documents whose balance is not zero,
                 ' or nothing at all.
-                FrmPantallaCuentaCli.ShowDialog()
+                ElegirAbonos()
 
             End If
         End If

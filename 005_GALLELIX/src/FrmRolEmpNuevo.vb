@@ -350,7 +350,7 @@ Error1:
             txtprovincia.Text = rs1.Fields("provincia").Value
             txtciudad.Text = rs1.Fields("ciudad").Value
             txtcedula.Text = rs1.Fields("Cedula").Value
-            cmbcedula.Text = rs1.Fields("tipocedopas").Value
+            cmbcedula.Text = IIf(Val(rs1.Fields("tipocedopas").Value) = 2, "CEDULA", "PASAPORTE")
             cmbsexo.Text = rs1.Fields("Sexo").Value
             dtfechanacimiento.Value = rs1.Fields("FechaNacimiento").Value
             cmbcategoria.Text = rs1.Fields("Categoria").Value

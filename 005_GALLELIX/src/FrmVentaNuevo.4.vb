@@ -652,7 +652,7 @@ Partial Public Class FrmVentaNuevo
             ' One kardex number is shared by all lines of this document.
             rskar.Open("select max(numero) as num from kardex;", cnkardex, CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
             If rskar.EOF = False Then
-                numerokardex = rskar.Fields("num").Value + 1
+                numerokardex = Val(rskar.Fields("num").Value & "") + 1
             End If
             rskar.Close()
 

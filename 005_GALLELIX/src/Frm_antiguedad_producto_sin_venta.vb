@@ -29,7 +29,7 @@ Public Class Frm_antiguedad_producto_sin_venta
         If TipoBase = "ACCESS" Then
             cn.Open(NombreCONEXION & UNIDADoRED & "\" & NOMBREINFACO & "\" & "USUARIOS.MDB;" & CONTRASEÑABDUSUARIO)
         Else
-            cn.Open(NombreCONEXIONUSUARIO)
+            cn.Open(NombreCONEXION)
         End If
 
         ' Doubling single quotes keeps a code containing an apostrophe inside the SQL literal.
@@ -55,7 +55,7 @@ Public Class Frm_antiguedad_producto_sin_venta
         RS.Close()
 
         'recorremos los productos para buscar la ultima fecha en que se egresaron
-        fechaminima = DateValue("31/12/2100")
+        fechaminima = #12/31/2100#
 
         For f = 0 To Dgv_listado.Rows.Count - 1
 
@@ -76,7 +76,7 @@ Public Class Frm_antiguedad_producto_sin_venta
                 Dgv_listado.Rows(f).Cells(5).Style.BackColor = Color.Gray
                 Dgv_listado.Rows(f).Cells(6).Style.BackColor = Color.Gray
                 Dgv_listado.Rows(f).Cells(8).Style.BackColor = Color.Gray
-                fechaminima = DateValue("31/12/2100")
+                fechaminima = #12/31/2100#
             Else
                 Dgv_listado.Item(8, f).Value = RS.Fields("fecha").Value
                 ' DateDiff by month counts calendar month boundaries crossed, not elapsed 30-day

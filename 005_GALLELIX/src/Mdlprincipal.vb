@@ -69,7 +69,8 @@ Module Mdlprincipal
         tipodeambiente = Val(GetSetting(NOMBREINFACO, "DATOSBASICOS", "AMBIENTE", "1"))
         tipoversion = "COMPLETA"
         versionestudiantil = 0
-        maxregistros = 0
+        ' versión completa (no estudiantil): sin tope de clientes/proveedores
+        maxregistros = Long.MaxValue
         mensajeversionestudiantil = ""
         nombredeempresa = NOMBREINFACO
         VARIABLEPDFMMFIRMAE = NOMBREODBC

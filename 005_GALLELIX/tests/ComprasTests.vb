@@ -1,53 +1,277 @@
-Imports MySqlConnector
+Imports System.Reflection
 Imports GALLELIX
 
-' Purchases, customers, settings and vouchers through their forms, against company DB
-' GALLELIX001 (005_GALLELIX/db/crear.sh) on the private MariaDB (stubs/db/start.sh).
+' Purchases and suppliers (jobs.md sections 4 and 6) from the program's start: Entorno.Menu()
+' logs in, the menu item opens the form, dialogs are answered with Dialogos. Rows of their own:
+' supplier 1790011674001, product CP1, withholding code C312, sustento code C01; also the
+' customer/settings/voucher tests that came with this file.
 Public Class ComprasTests
     Private Const Ruc As String = "1710034065"
     Private Const RucProveedor As String = "1790011674001"
-    Private Shared ReadOnly Puerto As String = If(Environment.GetEnvironmentVariable("DB_PORT"), "3307")
 
-    Shared Sub New()
-        Dim raiz = Path.GetFullPath(Path.Combine(AppContext.BaseDirectory, "..", "..", "..", "..", ".."))
-        While Not File.Exists(Path.Combine(raiz, "stubs", "db", "start.sh")) AndAlso Path.GetDirectoryName(raiz) IsNot Nothing
-            raiz = Path.GetDirectoryName(raiz)
-        End While
-        For Each guion In {"stubs/db/start.sh", "005_GALLELIX/db/crear.sh"}
-            Using p = Process.Start(New ProcessStartInfo("bash", Path.Combine(raiz, guion)) With {.UseShellExecute = False, .WorkingDirectory = raiz})
-                p.WaitForExit()
-            End Using
-        Next
+    Private Shared Sub Tecla(c As Control, k As Keys)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {New KeyEventArgs(k)})
     End Sub
 
-    Private Shared Function Sql(texto As String, ParamArray valores() As Object) As Object
-        Using cn As New MySqlConnection($"Server=127.0.0.1;Port={Puerto};User ID=root;Database=GALLELIX001")
-            cn.Open()
-            Using cmd As New MySqlCommand(texto, cn)
-                For i = 0 To valores.Length - 1
-                    cmd.Parameters.AddWithValue("@p" & i, valores(i))
-                Next
-                Return cmd.ExecuteScalar()
-            End Using
-        End Using
+    ' Answers a FrmListaGrilla picker (PresentarLista) with the row whose code is codigo.
+    Private Shared Function Elegir(codigo As String) As Action(Of Form)
+        Return Sub(f)
+                   Dim l = DirectCast(f, FrmListaGrilla)
+                   For r = 1 To l.g1.Rows - 1
+                       If l.g1.get_TextMatrix(r, 0) = codigo Then l.g1.Row = r
+                   Next
+                   Tecla(l, Keys.Enter)
+               End Sub
     End Function
 
-    ' What the company selection leaves set for company 001 on the SQL branch, plus two accounts.
-    Private Shared Sub Sesion()
-        Mdlprincipal.Main()
-        NombreCONEXION = "Provider=MSDataShape;DSN=GALLELIX001;uid=;pwd="
-        NombreBD = "" : NombreBDCON = "" : NombreBDKAR = ""
-        DIRECTORIOACTUAL = "001" : EMPRESAACTUAL = "PRUEBAS"
-        usuario = "ADMIN" : TIPOUSUARIO = "ADMINISTRADOR" : tipoversion = "COMPLETA"
-        CODIGOBODEGA = "1" : FACELETRONICA = 0
-        Sql("delete from cuentas where cuenta in ('1.01.01','2.01.01')")
-        Sql("insert into cuentas(cuenta,nombrecuenta,tipo) values('1.01.01','CAJA','M'),('2.01.01','PROVEEDORES','M')")
+    ' Answers every message box: Yes where its text holds si, No where it holds no, else OK.
+    Private Shared Function Responder(si As String, Optional no As String = "@") As Action(Of Form)()
+        Return Enumerable.Repeat(Dialogos.Con(Sub(f)
+                                                  Dim t = Dialogos.TextoDe(f)
+                                                  f.DialogResult = If(t.Contains(si), DialogResult.Yes, If(t.Contains(no), DialogResult.No, DialogResult.OK))
+                                              End Sub), 20).ToArray()
+    End Function
+
+    ' Clicks a button as the user does: first shows the tab pages that hold it.
+    Private Shared Sub Pulsar(b As Button)
+        Dim c As Control = b
+        Do While c IsNot Nothing
+            If TypeOf c Is TabPage Then DirectCast(c.Parent, TabControl).SelectedTab = DirectCast(c, TabPage)
+            c = c.Parent
+        Loop
+        b.PerformClick()
+    End Sub
+
+    ' The outside programs' stand-in writes its line to programas.log once it has started.
+    ' Marca() is its length before the job runs.
+    Private Shared ReadOnly Bitacora As String = Path.Combine(Environment.CurrentDirectory, "programas.log")
+    Private Shared Function Marca() As Integer
+        Return If(File.Exists(Bitacora), File.ReadAllText(Bitacora).Length, 0)
+    End Function
+    Private Shared Function EnRegistro(desde As Integer, texto As String) As Boolean
+        Return Dialogos.Esperar(Function() File.Exists(Bitacora) AndAlso File.ReadAllText(Bitacora).Substring(desde).Contains(texto))
+    End Function
+
+    ' Logs in and leaves the rows the purchase jobs read: accounts, settings, supplier, product,
+    ' SRI codes and the withholding emission point.
+    Private Shared Function Datos() As mdimenu
+        Dim m = Entorno.Menu()
+        For Each c In {"1.01.01|CAJA", "2.01.01|PROVEEDORES", "2.01.02|RETENCION RENTA", "1.01.05|IVA COMPRAS", "1.01.06|ANTICIPOS PROVEEDORES"}
+            Entorno.Empresa("delete from cuentas where cuenta=@p0", c.Split("|"c)(0))
+            Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo) values(@p0,@p1,'M')", c.Split("|"c)(0), c.Split("|"c)(1))
+        Next
+        For Each s In {"CCOMPRASCUENTA|1.01.01", "CIVA0CUENTA|1.01.01", "CPROVLOCCUENTA|2.01.01", "CIVACUENTA|1.01.05", "CCAJACUENTA|1.01.01", "CAUTORIZACIONRET001|1234567890", "CNUMEROSERIERET001|001-001-", "FIVA|12", "FANTICIPOPROVCUENTA|1.01.06", "FCAJACUENTA|1.01.01", "CDEVCOMPRACUENTA|1.01.01"}
+            SaveSetting(NOMBREINFACO, "DATOSBASICOS", s.Split("|"c)(0), s.Split("|"c)(1))
+        Next
+        Entorno.Empresa("delete from proveedores where ruc=@p0", RucProveedor)
+        Entorno.Empresa("insert into proveedores(ruc,nombre,direccion,telefono,numeroautorizacion,codigoretencion,imprenta,impiva,tipoid,proveedorcuenta) values(@p0,'PROVEEDOR COMPRAS','QUITO','022000000','1234567890','','0','0','RUC','2.01.01')", RucProveedor)
+        If CLng(Entorno.Empresa("select count(*) from bodegas where codigo='1'")) = 0 Then Entorno.Empresa("insert into bodegas(codigo,descripcion) values('1','MATRIZ')")
+        Entorno.Empresa("delete from productos where codigo='CP1'")
+        Entorno.Empresa("insert into productos(codigo,cbodega,descripcion,costo,precio,stock,minimo,conosiniva,eti1,unid1,estado_desactivado) values('CP1','1','PRODUCTO COMPRAS',5,10,100,0,'*','UNID',1,'no')")
+        Entorno.Empresa("delete from tablaretencionesrenta where codigo='C312'")
+        Entorno.Empresa("insert into tablaretencionesrenta(codigo,concepto,porcentaje) values('C312','COMPRAS PRUEBA',1)")
+        Entorno.Empresa("delete from tablacodigossustento where codigo='C01'")
+        Entorno.Empresa("insert into tablacodigossustento(codigo,concepto) values('C01','SUSTENTO PRUEBA')")
+        If CLng(Entorno.Empresa("select count(*) from compracuentaretrenta where porcentaje=1")) = 0 Then Entorno.Empresa("insert into compracuentaretrenta(cuenta,porcentaje) values('2.01.02',1)")
+        If CLng(Entorno.Empresa("select count(*) from puntoemision where tipo='RET' and punto_de_venta='001-001-'")) = 0 Then
+            Entorno.Empresa("insert into puntoemision(tipo,punto_de_venta,numeracion,autorizacion,fechacaduca,numerohasta) values('RET','001-001-',0,'1234567890',CURDATE(),0)")
+        End If
+        Return m
+    End Function
+
+    ' Opens the purchase screen from Compras → Factura and loads the supplier with Enter.
+    Private Shared Function AbrirCompra() As FrmCompraNuevo1
+        Datos().FacturaToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmCompraNuevo1
+        f.txtruc.Text = RucProveedor
+        Tecla(f.txtruc, Keys.Enter)
+        Assert.Equal("PROVEEDOR COMPRAS", f.txtnombre.Text)
+        Return f
+    End Function
+
+    ' J92 + J94: a FACTURA bought on credit; sustento and income-tax codes picked with F1 (the
+    ' code brings its 1% and the number is the emission point's counter plus one); saved with
+    ' header (state REGISTRO), payable, withholding voucher, journal entry; the withholding is printed.
+    <Fact>
+    Public Sub CompraConRetencionSeGuardaYSeImprimeLaRetencion()
+        Dim f = AbrirCompra()
+        Entorno.Empresa("delete from ingresocab where proveedor=@p0", RucProveedor)
+        Dim numero = f.txtnumero.Text
+        Dim siguiente = CLng(Entorno.Empresa("select max(numeracion) from puntoemision where tipo='RET' and punto_de_venta='001-001-'")) + 1
+        Using d As New Dialogos(Elegir("C01"))
+            Tecla(f.txtcodsust, Keys.F1)
+        End Using
+        Using d As New Dialogos(Elegir("C312"))
+            Tecla(f.txtcodret, Keys.F1)
+        End Using
+        Assert.Equal("C01", f.txtcodsust.Text)
+        Assert.Equal(1.0, Val(f.txtporcrenta.Text))
+        Assert.Equal(siguiente, CLng(Val(f.txtnumret.Text)))
+        f.txtnum1.Text = "001" : f.txtnum2.Text = "001" : f.txtnum3.Text = "000777"
+        For c = 0 To 9
+            f.g.set_TextMatrix(1, c, {"1", "CP1", "PRODUCTO COMPRAS", "2", "5", "10", "100", "*", "UNID", "1"}(c))
+        Next
+        f.Totales()
+        Assert.Equal(11.2, Val(f.txttotal.Text))
+        f.cmbtipopago.Text = "CREDITO"
+        Assert.Equal(0.1, Val(f.txtvalorretrenta.Text))
+        f.txtcredito.Text = "11.1"
+        Dim desde = Marca()
+        Using d As New Dialogos(Responder("Imprimir Retencion", "Imprimir Compra"))
+            f.Button1.PerformClick()
+            Console.WriteLine("J92: " & String.Join(" || ", d.Textos))
+        End Using
+        Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from ingresocab where refingreso=@p0 and proveedor=@p1 and facturaproveedor='001-001-000777'", Val(numero), RucProveedor)))
+        Assert.Equal(0.1, CDbl(Entorno.Empresa("select sum(valor) from comprobanteretd where numerofactura='001-001-000777' and impuesto='RENTA'")), 2)
+        Assert.Equal(11.1, CDbl(Entorno.Empresa("select saldo from proveedorcuenta where ingreso=@p0", Val(numero))), 2)
+        Assert.Equal(0.0, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0", "CC-" & Val(numero))), 2)
+        Assert.Equal(siguiente, CLng(Entorno.Empresa("select numeracion from puntoemision where tipo='RET' and punto_de_venta='001-001-'")))
+        Assert.True(EnRegistro(desde, "PrParametros.exe|/IMPRRET " & RucProveedor))
+        Assert.NotEqual(numero, f.txtnumero.Text)
+        f.Close()
+    End Sub
+
+    ' J107 + J106: Compras → Notas de crédito; F1 in the purchase number lists the processed
+    ' purchase 99701 and loads its supplier and returnable lines; one unit goes back on credit:
+    ' note header and lines, supplier payable row, journal entry CND-.
+    <Fact>
+    Public Sub NotaDeCreditoDeCompraSeGuardaSobreLaCompraProcesada()
+        Dim m = Datos()
+        Entorno.Empresa("delete from ingresocab where refingreso=99701")
+        Entorno.Empresa("delete from ingresodet where refingreso=99701")
+        Entorno.Empresa("delete from notadebitocab where nfactura='99701'")
+        Entorno.Empresa("insert into ingresocab(refingreso,fecha,facturaproveedor,proveedor,estado,bodegac,retencionimpuesto,retencioniva,ice,transporte,iva,ttotal,contado,credito,descuento) values(99701,CURDATE(),'001-001-000701',@p0,'PROCESADO','1',0,0,0,0,12,22.4,0,22.4,0)", RucProveedor)
+        Entorno.Empresa("insert into ingresodet(refingreso,codigo,costo,cantidad,bodegas,eti,unid) values(99701,'CP1',10,2,'1','UNID',1)")
+        m.NotasDeCreditoAFacturasToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmCompraNC
+        Using d As New Dialogos(Elegir("99701"))
+            Tecla(f.txtnumfactura, Keys.F1)
+        End Using
+        Assert.Equal(RucProveedor, f.txtruc.Text)
+        Assert.Equal("PROVEEDOR COMPRAS", f.txtnombre.Text)
+        Assert.Equal("22.40", f.lbltotal.Text)
+        For c = 0 To 10
+            f.g.set_TextMatrix(1, c, {"1", "CP1", "PRODUCTO COMPRAS", "1", "10", "", "2", "*", "UNID", "1", "1.01.01"}(c))
+        Next
+        f.Totales()
+        Assert.Equal(11.2, Val(f.txttotal.Text))
+        f.txtcontado.Text = "0" : f.txtcredito.Text = "11.2"
+        Dim numero = f.txtnumero.Text
+        Using d As New Dialogos(Responder("@", "Imprimir"))
+            f.Button1.PerformClick()
+            Console.WriteLine("J106: " & String.Join(" || ", d.Textos))
+        End Using
+        Assert.Equal(11.2, CDbl(Entorno.Empresa("select ttotal from notadebitocab where nfactura='99701'")), 2)
+        Assert.Equal(1.0, CDbl(Entorno.Empresa("select sum(cantidad) from notadebitodet d join notadebitocab c on c.refingreso=d.refingreso where c.nfactura='99701'")))
+        Assert.Equal(0.0, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0", "CND-" & Val(numero))), 2)
+        f.Close()
+    End Sub
+
+    ' J142 + J143: Proveedores → Mantenimiento; a new supplier is saved, found again by RUC +
+    ' Enter (update mode) and its name changed.
+    <Fact>
+    Public Sub ProveedorSeGuardaYSeActualiza()
+        Const Nuevo As String = "1790016919001"
+        Dim m = Datos()
+        Entorno.Empresa("delete from proveedores where ruc=@p0", Nuevo)
+        m.MantenimientoToolStripMenuItem2.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmProvNuevo
+        Assert.Equal("Guardar", f.Button1.Text)
+        f.txtci1.Text = Nuevo
+        f.CMBTIPOID.Text = "RUC"
+        f.txtnombre1.Text = "PROVEEDOR NUEVO"
+        f.txtdireccion1.Text = "GUAYAQUIL"
+        f.txtcuentacontable1.Text = "2.01.01"
+        Using d As New Dialogos(Responder("@"))
+            f.Button1.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("Registro guardado"))
+        End Using
+        Assert.Equal("PROVEEDOR NUEVO", CStr(Entorno.Empresa("select nombre from proveedores where ruc=@p0", Nuevo)))
+        Assert.Equal("", f.txtci1.Text)
+        f.txtci1.Text = Nuevo
+        Tecla(f.txtci1, Keys.Enter)
+        Assert.Equal("Actualizar", f.Button1.Text)
+        Assert.Equal("GUAYAQUIL", f.txtdireccion1.Text.Trim())
+        f.txtnombre1.Text = "PROVEEDOR CAMBIADO"
+        Using d As New Dialogos(Responder("@"))
+            f.Button1.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("Registro Actualizado"))
+        End Using
+        Assert.Equal("PROVEEDOR CAMBIADO", CStr(Entorno.Empresa("select nombre from proveedores where ruc=@p0", Nuevo)))
+        f.Close()
+    End Sub
+
+    ' J151 + J152: Proveedores → Anticipos; supplier picked with F1, a standalone advance of 50
+    ' paid in cash: advance row, journal entry ANTPROV- (advance account against cash), printed.
+    <Fact>
+    Public Sub AnticipoDeProveedorSeRegistraYSeImprime()
+        Dim m = Datos()
+        Entorno.Empresa("delete from proveedoranticipos where proveedor=@p0", RucProveedor)
+        m.ToolStripMenuItem29.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmProvAnticipos
+        Using d As New Dialogos(Elegir(RucProveedor))
+            Tecla(f.txtruc, Keys.F1)
+        End Using
+        Assert.Equal("PROVEEDOR COMPRAS", f.txtnombre.Text)
+        f.TXTvaloranticipo.Text = "50"
+        Dim numero = CLng(Val(f.txtnumero.Text))
+        Dim desde = Marca()
+        Using d As New Dialogos(Responder("IMPRIMIR Anticipo"))
+            f.Button1.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("Registro Guardado"))
+        End Using
+        Assert.Equal(50.0, CDbl(Entorno.Empresa("select valor from proveedoranticipos where numero=@p0 and proveedor=@p1", numero, RucProveedor)))
+        Assert.Equal(50.0, CDbl(Entorno.Empresa("select valor from transacciones where referencia=@p0 and cuenta='1.01.06'", "ANTPROV-" & numero)))
+        Assert.Equal(0.0, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0", "ANTPROV-" & numero)))
+        Assert.True(EnRegistro(desde, "PrParametros.exe|/IMPRANTPROV " & numero))
+        Assert.Equal(numero + 1, CLng(Val(f.txtnumero.Text)))
+        f.Close()
+    End Sub
+
+    Private Shared Function Kardex() As frmProvKardex
+        Datos().ListadoDeCuentasPorPagarToolStripMenuItem.PerformClick()
+        Dim f = Application.OpenForms.OfType(Of frmProvKardex)().First()
+        Using d As New Dialogos(Elegir(RucProveedor))
+            Tecla(f.txtruc, Keys.F1)
+        End Using
+        Assert.Equal(RucProveedor, f.txtruc.Text)
+        Return f
+    End Function
+
+    ' J159: Reportes → Listado de cuentas por pagar, one supplier, only overdue: the report
+    ' program gets /REPCXPAG with the RUC after the date and the overdue flag are stored.
+    <Fact>
+    Public Sub CuentasPorPagarDeUnProveedorVanAlProgramaDeReportes()
+        Dim f = Kardex()
+        f.chk_solo_vencidas.Checked = True
+        Dim desde = Marca()
+        f.Button2.PerformClick()
+        Assert.True(EnRegistro(desde, "PrParametros.exe|/REPCXPAG " & RucProveedor))
+        Assert.Contains("porpagar/SOLO_VENCIDAS=True", File.ReadAllText(Bitacora).Substring(desde), StringComparison.OrdinalIgnoreCase)
+        f.Close()
+    End Sub
+
+    ' J161: the supplier kardex first recomputes the running balance of the supplier's payables
+    ' (debe - paga, in date order), then calls /REPPRVKAR with the period and document type.
+    <Fact>
+    Public Sub KardexDeProveedorRecalculaElSaldoAntesDelReporte()
+        Entorno.Menu()
+        Entorno.Empresa("delete from proveedorcuenta where proveedor=@p0", RucProveedor)
+        Entorno.Empresa("insert into proveedorcuenta(proveedor,fecha,ingreso,descripcion,debe,paga,saldo) values(@p0,'2024-01-05',99801,'COMPRA',100,0,0),(@p0,'2024-01-09',99801,'ABONO',0,30,0)", RucProveedor)
+        Dim f = Kardex()
+        f.cmbtipodoc.Text = "FACTURA"
+        Dim desde = Marca()
+        f.Button1.PerformClick()
+        Assert.Equal(70.0, CDbl(Entorno.Empresa("select saldo from proveedorcuenta where proveedor=@p0 and descripcion='ABONO'", RucProveedor)))
+        Assert.True(EnRegistro(desde, "/REPPRVKAR"))
+        Assert.Contains(" FAC " & RucProveedor, File.ReadAllText(Bitacora).Substring(desde))
+        f.Close()
     End Sub
 
     <Fact>
     Public Sub ClienteSeGuardaDesdeElFormulario()
-        Sesion()
-        Sql("delete from clientes where ruc=@p0", Ruc)
+        Datos()
+        Entorno.Empresa("delete from clientes where ruc=@p0", Ruc)
         Dim f As New FrmCliNuevo()
         f.Show()
         f.txtci.Text = Ruc
@@ -57,57 +281,40 @@ Public Class ComprasTests
             f.Button1.PerformClick()
             Assert.Contains(d.Textos, Function(t) t.Contains("Registro guardado"))
         End Using
-        Assert.Equal("CLIENTE COMPRAS", CStr(Sql("select nombre from clientes where ruc=@p0", Ruc)))
+        Assert.Equal("CLIENTE COMPRAS", CStr(Entorno.Empresa("select nombre from clientes where ruc=@p0", Ruc)))
         Assert.Equal("", f.txtci.Text)
         f.Close()
     End Sub
 
     <Fact>
     Public Sub CuentaInexistenteNoGuardaLasCuentasDeCompras()
-        Sesion()
-        SaveSetting(NOMBREINFACO, "DATOSBASICOS", "CCOMPRASCUENTA", "1.01.01")
-        Dim f As New FrmHerrParam()
-        f.Show()
+        Dim m = Datos()
+        Using d As New Dialogos()
+            m.ParametrosDelSistemaToolStripMenuItem.PerformClick()
+        End Using
+        Dim f = GALLELIX.My.MyProject.Forms.FrmHerrParam
         f.txtctaiva.Text = "9.99.99"
         Using d As New Dialogos()
-            f.Button1.PerformClick()
+            Pulsar(f.Button1)
             Assert.Contains(d.Textos, Function(t) t.Contains("9.99.99"))
         End Using
         Assert.Equal("1.01.01", GetSetting(NOMBREINFACO, "DATOSBASICOS", "CCOMPRASCUENTA", ""))
+        For Each caja In Dialogos.Controles(f).OfType(Of TextBox)().Where(Function(t) t.Name.StartsWith("txtcta") OrElse t.Name = "txtice" OrElse t.Name = "txttransporte" OrElse t.Name = "Txtctagastos")
+            caja.Text = "1.01.01"
+        Next
         f.txtctaiva.Text = "2.01.01"
         Using d As New Dialogos()
-            f.Button1.PerformClick()
+            Pulsar(f.Button1)
         End Using
         Assert.Equal("2.01.01", GetSetting(NOMBREINFACO, "DATOSBASICOS", "CCOMPRASCUENTA", ""))
         f.Close()
     End Sub
 
     <Fact>
-    Public Sub ComprobanteDeIngresoSeGuardaConSuAsiento()
-        Sesion()
-        Dim f As New FrmContaCompr()
-        f.Show()
-        Dim numero = CLng(Val(f.lblnumero.Text))
-        f.txtconcepto.Text = "COBRO PRUEBA"
-        f.g.Rows = 3
-        For c = 0 To 3
-            f.g.set_TextMatrix(1, c, {"1.01.01", "CAJA", "25", ""}(c))
-            f.g.set_TextMatrix(2, c, {"2.01.01", "PROVEEDORES", "", "25"}(c))
-        Next
-        Using d As New Dialogos()
-            f.Button1.PerformClick()
-        End Using
-        Assert.Equal("COBRO PRUEBA", CStr(Sql("select concepto from comprobanteingc where documento=@p0", numero)))
-        Assert.Equal(0.0, CDbl(Sql("select sum(valor) from transacciones where referencia=@p0", "CI-" & numero)))
-        Assert.Equal(2L, CLng(Sql("select count(*) from transacciones where referencia=@p0", "CI-" & numero)))
-        f.Close()
-    End Sub
-
-    <Fact>
     Public Sub AsientoDescuadradoNoGuardaElComprobante()
-        Sesion()
-        Dim f As New FrmContaCompr()
-        f.Show()
+        Datos().ToolStripMenuItem1.PerformClick()
+        Dim f = Application.OpenForms.OfType(Of FrmContaCompr)().First()
+        f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
         Dim numero = CLng(Val(f.lblnumero.Text))
         f.txtconcepto.Text = "DESCUADRADO"
         f.g.set_TextMatrix(1, 0, "1.01.01")
@@ -116,38 +323,7 @@ Public Class ComprasTests
             f.Button1.PerformClick()
             Assert.Contains(d.Textos, Function(t) t.Contains("descuadrado"))
         End Using
-        Assert.Equal(0L, CLng(Sql("select count(*) from comprobanteingc where documento=@p0", numero)))
-        f.Close()
-    End Sub
-
-    <Fact>
-    Public Sub CompraSeGuardaDesdeElFormulario()
-        Sesion()
-        SaveSetting(NOMBREINFACO, "DATOSBASICOS", "CCOMPRASCUENTA", "1.01.01")
-        SaveSetting(NOMBREINFACO, "DATOSBASICOS", "CPROVLOCCUENTA", "2.01.01")
-        Sql("delete from proveedores where ruc=@p0", RucProveedor)
-        Sql("insert into proveedores(ruc,nombre,direccion,telefono,numeroautorizacion,codigoretencion,imprenta,impiva,fechacaduca) values(@p0,'PROVEEDOR PRUEBA','QUITO','022000000','1234567890','',0,0,'12/2030')", RucProveedor)
-        Sql("delete from productos where codigo='P1'")
-        Sql("insert into productos(codigo,cbodega,descripcion,costo,precio,stock,conosiniva,eti1,unid1) values('P1','1','PRODUCTO UNO',5,10,100,'*','UNID',1)")
-        Dim f As New FrmCompraNuevo1()
-        f.Show()
-        Assert.Equal("FACTURA", f.cmbtipodoc.Text)
-        Dim numero = f.txtnumero.Text
-        f.txtruc.Text = RucProveedor
-        f.PresentarProv()
-        Assert.Equal("PROVEEDOR PRUEBA", f.txtnombre.Text)
-        f.txtnum1.Text = "001" : f.txtnum2.Text = "001" : f.txtnum3.Text = "123"
-        f.cmbtipopago.Text = "CREDITO"
-        For c = 0 To 9
-            f.g.set_TextMatrix(1, c, {"1", "P1", "PRODUCTO UNO", "2", "5", "10", "100", "*", "UNID", "1"}(c))
-        Next
-        f.Totales()
-        f.txtcredito.Text = f.txttotal.Text
-        Using d As New Dialogos()
-            f.Button1.PerformClick()
-        End Using
-        Assert.Equal(1L, CLng(Sql("select count(*) from ingresocab where refingreso=@p0 and proveedor=@p1", Val(numero), RucProveedor)))
-        Assert.NotEqual(numero, f.txtnumero.Text)
+        Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from comprobanteingc where documento=@p0", numero)))
         f.Close()
     End Sub
 End Class

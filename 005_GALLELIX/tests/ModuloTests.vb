@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ' Rules of Mdlprincipal's general procedures that the jobs rest on. The database tests use the
-' company database GALLELIX001 made by db/crear.sh on the private MariaDB (stubs/db/start.sh).
+' company database of the shared login (Entorno.Menu: GALLELIX001 on the MariaDB stand-in).
 Public Class ModuloTests
     ' Mdlprincipal is a Friend module of GALLELIX: reached through reflection.
     Private Shared ReadOnly Modulo As Type = GetType(FrmListaGrilla).Assembly.GetType("GALLELIX.Mdlprincipal")
@@ -23,29 +23,11 @@ Public Class ModuloTests
         Return Dialogos.Controles(f).First(Function(c) c.Name = nombre)
     End Function
 
-    Private Shared Sub Ejecutar(programa As String, argumentos As String)
-        Using p = Process.Start(New ProcessStartInfo(programa, argumentos) With {.UseShellExecute = False})
-            p.WaitForExit()
-        End Using
-    End Sub
-
-    ' Starts the database, creates the company schema when missing and opens the company as the
-    ' login does on the SQL branch.
+    ' The company database as the program opens it after the login (Entorno.Menu).
     Private Shared Function Empresa() As ADODB.Connection
-        Dim raiz = New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
-        Do Until File.Exists(Path.Combine(raiz.FullName, "stubs", "db", "start.sh"))
-            raiz = raiz.Parent
-        Loop
-        Ejecutar("bash", Path.Combine(raiz.FullName, "stubs", "db", "start.sh"))
-        Ejecutar("bash", Path.Combine(raiz.FullName, "005_GALLELIX", "db", "crear.sh"))
-        G("TipoBase") = "SQL"
-        G("NombreCONEXION") = "Provider=MSDataShape;DSN=GALLELIX001;uid=;pwd="
-        For Each vacio In {"NombreBD", "contraseñabd", "NombreBDCON", "CONTRASEÑABDCON", "NombreBDKAR", "CONTRASEÑABDKAR"}
-            G(vacio) = ""
-        Next
-        G("DIRECTORIOACTUAL") = "001" : G("usuario") = "PRUEBA" : G("EMPRESAACTUAL") = "PRUEBA"
+        Entorno.Menu()
         Dim cn As New ADODB.Connection
-        cn.Open(G("NombreCONEXION"))
+        cn.Open(G("NombreCONEXION") & G("NombreBD") & G("contraseñabd"))
         Return cn
     End Function
 

@@ -1,161 +1,170 @@
-Imports MySqlConnector
+Imports System.Reflection
 Imports GALLELIX
 
-' Sales documents through their forms: a sale (FrmVentaNuevo), a sales credit note (FrmVentaNC)
-' and a sales debit note (FrmVentaND), each saved with its Guardar button against company DB
-' GALLELIX001 (005_GALLELIX/db/crear.sh) on the private MariaDB (stubs/db/start.sh).
+' Sales jobs (jobs.md section 3) from the program's start: Entorno.Menu() logs in, the menu item
+' opens the form, keys go to the controls as the user types them (grid F1 → FrmListaGrillaProd),
+' dialogs are answered with Dialogos. Rows of their own: product VT1, customer 1715551238,
+' documents numbered 001-001-09xxxxx; the points of emission are set up as the configuration does.
 Public Class VentasTests
-    Private Const Ruc As String = "1710034065"
-    Private Shared ReadOnly Puerto As String = If(Environment.GetEnvironmentVariable("DB_PORT"), "3307")
+    Private Const Ruc As String = "1715551238"
+    Private Const Prod As String = "VT1"
 
-    Shared Sub New()
-        Dim raiz = Path.GetFullPath(Path.Combine(AppContext.BaseDirectory, "..", "..", "..", "..", ".."))
-        While Not File.Exists(Path.Combine(raiz, "stubs", "db", "start.sh")) AndAlso Path.GetDirectoryName(raiz) IsNot Nothing
-            raiz = Path.GetDirectoryName(raiz)
-        End While
-        For Each guion In {"stubs/db/start.sh", "005_GALLELIX/db/crear.sh"}
-            Using p = Process.Start(New ProcessStartInfo("bash", Path.Combine(raiz, guion)) With {.UseShellExecute = False, .WorkingDirectory = raiz})
-                p.WaitForExit()
-            End Using
+    Private Shared Sub Tecla(c As Control, k As Keys)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {New KeyEventArgs(k)})
+    End Sub
+
+    Private Shared Sub Teclear(c As Control, texto As String)
+        For Each ch In texto
+            GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {New KeyPressEventArgs(ch)})
         Next
     End Sub
 
-    Private Shared Function Sql(texto As String, ParamArray valores() As Object) As Object
-        Using cn As New MySqlConnection($"Server=127.0.0.1;Port={Puerto};User ID=root;Database=GALLELIX001")
-            cn.Open()
-            Using cmd As New MySqlCommand(texto, cn)
-                For i = 0 To valores.Length - 1
-                    cmd.Parameters.AddWithValue("@p" & i, valores(i))
-                Next
-                Return cmd.ExecuteScalar()
-            End Using
-        End Using
+    ' Answer for a picker list (FrmListaGrillaProd/Cli/NC): types the text, Enter accepts.
+    Private Shared Function Elegir(texto As String) As Action(Of Form)
+        Return Sub(d)
+                   Dim caja = Dialogos.Controles(d).OfType(Of TextBox)().First()
+                   caja.Text = texto
+                   Tecla(caja, Keys.Enter)
+               End Sub
     End Function
 
-    ' What the company selection leaves set for company 001 on the SQL branch.
-    Private Shared Sub Sesion()
-        Mdlprincipal.Main()
-        NombreCONEXION = "Provider=MSDataShape;DSN=GALLELIX001;uid=;pwd="
-        NombreBD = "" : NombreBDCON = "" : NombreBDKAR = ""
-        DIRECTORIOACTUAL = "001" : EMPRESAACTUAL = "PRUEBAS"
-        usuario = "ADMIN" : TIPOUSUARIO = "ADMINISTRADOR"
-        CODIGOBODEGA = "1" : FACELETRONICA = 0 : asientocosto = 0
+    Private Shared Sub Datos()
+        Dim m = Entorno.Menu()
+        For Each t In {"FAC", "NV", "NE", "PR", "NC", "NCNV", "NCNE", "NDCLI", "GUIAR"}
+            If CLng(Entorno.Empresa("select count(*) from puntoemision where tipo=@p0", t)) = 0 Then
+                Entorno.Empresa("insert into puntoemision(tipo,punto_de_venta,numeracion,autorizacion,fechacaduca,numerohasta) values(@p0,@p1,0,'1234567890',CURDATE(),0)", t, If(t.StartsWith("NC") AndAlso t <> "NC", "1", "001-001-"))
+            End If
+        Next
+        If CLng(Entorno.Empresa("select count(*) from bodegas where codigo='1'")) = 0 Then Entorno.Empresa("insert into bodegas(codigo,descripcion) values('1','MATRIZ')")
+        Entorno.Empresa("delete from productos where codigo=@p0", Prod)
+        Entorno.Empresa("insert into productos(codigo,cbodega,descripcion,costo,precio,preciom,precio3,stock,minimo,conosiniva,eti1,unid1,estado_desactivado) values(@p0,'1','PRODUCTO VENTAS',5,11.2,10,9,100,0,'*','UNID',1,'no')", Prod)
+        Entorno.Empresa("delete from clientes where ruc=@p0", Ruc)
+        Entorno.Empresa("insert into clientes(ruc,nombre,direccion,telefono,plazocliente,descuentoporc,imprenta,impiva,cupomaximocredito) values(@p0,'CLIENTE VENTAS','QUITO','022000000',0,0,0,0,0)", Ruc)
+        If CLng(Entorno.Empresa("select count(*) from tipospagosSRI where codigo='01'")) = 0 Then Entorno.Empresa("insert into tipospagosSRI(codigo,descripcion) values('01','SIN UTILIZACION DEL SISTEMA FINANCIERO')")
         SaveSetting("GALLELIX", "DATOSBASICOS", "FIVA", "12")
-        SaveSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO", "BIEN")
-        Sql("delete from bodegas where codigo='1'")
-        Sql("insert into bodegas(codigo,descripcion) values('1','MATRIZ')")
-        Sql("delete from productos where codigo='P1'")
-        Sql("insert into productos(codigo,cbodega,descripcion,costo,precio,preciom,precio3,stock,minimo,conosiniva,eti1,unid1) values('P1','1','PRODUCTO UNO',5,11.2,10,9,100,0,'*','UNID',1)")
-        Sql("delete from clientes where ruc=@p0", Ruc)
-        Sql("insert into clientes(ruc,nombre,direccion,telefono,plazocliente,descuentoporc,imprenta,impiva,cupomaximocredito) values(@p0,'CLIENTE PRUEBA','QUITO','022000000',0,0,0,0,0)", Ruc)
-        Sql("delete from tipospagosSRI")
-        Sql("insert into tipospagosSRI(codigo,descripcion) values('01','SIN UTILIZACION DEL SISTEMA FINANCIERO')")
-        Sql("update puntoemision set autorizacion='1234567890'")
     End Sub
 
-    Private Shared Sub Factura(numero As String, total As Double)
-        Sql("delete from egresocab where refegreso=@p0", numero)
-        Sql("delete from egresodet where refegreso=@p0", numero)
-        Sql("delete from clientecuenta where factura=@p0", numero)
-        Sql("insert into egresocab(refegreso,fecha,cliente,descripcion,estado,descuento,transporte,iva,contado,credito,cheque,ttotal,bodegac,retencionimpuesto,retencioniva) values(@p0,CURDATE(),@p1,'VENTA','REGISTRO',0,0,12,0,@p2,0,@p2,'1',0,0)", numero, Ruc, total)
-        Sql("insert into egresodet(refegreso,codigo,cantidad,costo,precio,bodegas,conosiniva,eti,unid,descripcionp) values(@p0,'P1',5,5,10,'1','*','UNID',1,'PRODUCTO UNO')", numero)
-        Sql("insert into clientecuenta(cliente,fecha,factura,tipopago,descripcion,documento,debe,paga,saldo,valornc) values(@p0,CURDATE(),@p1,'CREDITO','FACTURA',@p1,@p2,0,@p2,0)", Ruc, numero, total)
-    End Sub
+    Private Shared Function Stock() As Double
+        Return CDbl(Entorno.Empresa("select stock from productos where codigo=@p0 and cbodega='1'", Prod))
+    End Function
 
-    <Fact>
-    Public Sub NuevaVentaSeGuardaDesdeElFormulario()
-        Sesion()
-        Dim f As New FrmVentaNuevo()
-        f.Show()
-        Assert.Equal("FACTURA", f.cmbtipodoc.Text)
-        Dim numero = f.txtnumero.Text
-        Assert.StartsWith("001-001-", numero)
-        f.txtruc.Text = Ruc
-        f.PresentarCli()
-        Assert.Equal("CLIENTE PRUEBA", f.txtnombre.Text)
-        f.g.Row = 1
-        f.g.set_TextMatrix(1, 1, "P1")
-        f.PresentarProd()
-        Assert.Equal("10", f.g.get_TextMatrix(1, 4))
-        f.g.set_TextMatrix(1, 3, "2")
-        f.Totales()
-        Assert.Equal(22.4, Val(f.txttotal.Text))
-        f.grillatipopagosri.set_TextMatrix(1, 2, f.txttotal.Text)
-        Using d As New Dialogos()
-            f.Button1.PerformClick()
+    ' The user's own password (USUARIO has none) in FrmUsuarioClave, then Aceptar.
+    Private Shared ReadOnly Clave As Action(Of Form) = Sub(d) Dialogos.Controles(d).OfType(Of Button)().First(Function(b) b.Name = "Button1").PerformClick()
+
+    ' Ventas → Factura: customer by RUC + Enter, product by F1 in the grid, quantity typed,
+    ' SRI payment value, Guardar. Returns the number it was saved under.
+    Private Shared Function Vender(v As FrmVentaNuevo, cantidad As String) As String
+        Dim numero = v.txtnumero.Text
+        v.txtruc.Text = Ruc
+        Tecla(v.txtruc, Keys.Enter)
+        v.g.Row = 1 : v.g.Col = 1
+        Using d As New Dialogos(Elegir("PRODUCTO VENTAS"))
+            Tecla(v.g, Keys.F1)
         End Using
-        Assert.Equal(1L, CLng(Sql("select count(*) from egresocab where refegreso=@p0 and cliente=@p1", numero, Ruc)))
-        Assert.Equal(98.0, CDbl(Sql("select stock from productos where codigo='P1' and cbodega='1'")))
-        Assert.NotEqual(numero, f.txtnumero.Text)
-        f.Close()
+        Teclear(v.g, cantidad)
+        v.grillatipopagosri.set_TextMatrix(1, 2, v.txttotal.Text)
+        Using d As New Dialogos()
+            v.Button1.PerformClick()
+        End Using
+        Return numero
+    End Function
+
+    Private Shared Function AbrirVenta() As FrmVentaNuevo
+        Datos()
+        Entorno.Menu().OptionsToolStripMenuItem.PerformClick()
+        Return GALLELIX.My.MyProject.Forms.FrmVentaNuevo
+    End Function
+
+    ' J29 + J39: the line is priced from the product (PVP without VAT), totals follow the typed
+    ' quantity, the sale is written and stock goes down.
+    <Fact>
+    Public Sub FacturaNuevaConLineaElegidaConF1SeGuarda()
+        Dim v = AbrirVenta()
+        Assert.StartsWith("001-001-", v.txtnumero.Text)
+        v.txtruc.Text = Ruc
+        Tecla(v.txtruc, Keys.Enter)
+        Assert.Equal("CLIENTE VENTAS", v.txtnombre.Text)
+        v.g.Row = 1 : v.g.Col = 1
+        Using d As New Dialogos(Elegir("PRODUCTO VENTAS"))
+            Tecla(v.g, Keys.F1)
+        End Using
+        Assert.Equal("10", v.g.get_TextMatrix(1, 4))
+        Assert.Equal(3, v.g.Col)
+        Teclear(v.g, "2")
+        Assert.Equal(22.4, Val(v.txttotal.Text))
+        v.Button4.PerformClick()
+        Dim numero = Vender(v, "2")
+        Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from egresocab where refegreso=@p0 and cliente=@p1 and ttotal=22.4", numero, Ruc)))
+        Assert.Equal(98.0, Stock())
+        Assert.NotEqual(numero, v.txtnumero.Text)
     End Sub
 
+    ' J39 rule: a quantity above the stock shown is cut back to it, with a message.
     <Fact>
-    Public Sub NotaDeCreditoDeVentaDevuelveStockYBajaLaDeuda()
-        Sesion()
-        Factura("001-001-0000901", 56)
-        Dim f As New FrmVentaNC()
-        f.Show()
-        Dim numero = f.txtnumero.Text
-        f.txtnumfactura.Text = "001-001-0000901"
-        f.txtruc.Text = Ruc
-        f.PresentarCli()
-        f.cmbtipopago.Text = "CREDITO"
-        f.g.Enabled = True
-        For c = 0 To 9
-            f.g.set_TextMatrix(1, c, {"1", "P1", "PRODUCTO UNO", "1", "10", "", "5", "*", "UNID", "1"}(c))
-        Next
-        f.Totales()
-        Using d As New Dialogos()
-            f.Button1.PerformClick()
+    Public Sub CantidadMayorAlStockSeRecortaAlDisponible()
+        Dim v = AbrirVenta()
+        v.Button4.PerformClick()
+        v.g.Row = 1 : v.g.Col = 1
+        Using d As New Dialogos(Elegir("PRODUCTO VENTAS"))
+            Tecla(v.g, Keys.F1)
         End Using
-        Assert.Equal(1L, CLng(Sql("select count(*) from notacreditocab where refegreso=@p0 and nfactura='001-001-0000901'", numero)))
-        Assert.Equal(101.0, CDbl(Sql("select stock from productos where codigo='P1' and cbodega='1'")))
-        Assert.Equal(44.8, Math.Round(CDbl(Sql("select debe from clientecuenta where factura='001-001-0000901' and descripcion='FACTURA'")), 2))
-        f.Close()
+        Using d As New Dialogos()
+            Teclear(v.g, "500")
+            Assert.Contains(d.Textos, Function(t) t.Contains("Stock no disponible"))
+        End Using
+        Assert.Equal("100", v.g.get_TextMatrix(1, 3))
     End Sub
 
+    ' J32 + J30 + J31: search the day's invoices, double-click one to load it, void it with the
+    ' password: stock comes back and the invoice is marked ELIMINADO.
     <Fact>
-    Public Sub NotaDeCreditoAConsumidorFinalSeRechaza()
-        Sesion()
-        Dim f As New FrmVentaNC()
-        f.Show()
-        Dim numero = f.txtnumero.Text
-        f.txtruc.Text = "9999999999999"
-        Using d As New Dialogos()
-            f.Button1.PerformClick()
-            Assert.Contains(d.Textos, Function(t) t.Contains("consumidor final"))
+    Public Sub FacturaBuscadaPorFechaSeAbreYSeAnula()
+        Dim v = AbrirVenta()
+        v.Button4.PerformClick()
+        Dim numero = Vender(v, "3")
+        Assert.Equal(97.0, Stock())
+        v.Button5.PerformClick()
+        v.Button10.PerformClick()
+        Dim fila = v.DataGridView1.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = numero)
+        v.DataGridView1.CurrentCell = fila.Cells(0)
+        Using d As New Dialogos(Clave, Dialogos.Boton(DialogResult.Yes))
+            GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(v.DataGridView1, {New DataGridViewCellEventArgs(0, fila.Index)})
         End Using
-        Assert.Equal(0L, CLng(Sql("select count(*) from notacreditocab where refegreso=@p0", numero)))
-        f.Close()
+        Assert.Equal(numero, v.txtnumero.Text)
+        Assert.Equal("Actualizar", v.Button1.Text)
+        Assert.True(v.Button3.Enabled)
+        Using d As New Dialogos(Clave, Dialogos.Boton(DialogResult.Yes))
+            v.Button3.PerformClick()
+        End Using
+        Assert.Equal("ELIMINADO", CStr(Entorno.Empresa("select estado from egresocab where refegreso=@p0", numero)))
+        Assert.Equal(100.0, Stock())
     End Sub
 
+    ' J52 + J53 + J91: Ventas → Notas de credito; F1 on the invoice number lists the sales
+    ' (FrmListaGrillaNC), the chosen one loads its lines, Guardar writes the credit note and
+    ' returns the stock.
     <Fact>
-    Public Sub NotaDeDebitoDeVentaSubeLaDeudaDeLaFactura()
-        Sesion()
-        Factura("001-001-0000902", 56)
-        Dim f As New FrmVentaND()
-        f.Show()
-        Dim numero = f.txtnumero.Text
-        Assert.StartsWith("001-001-", numero)
-        f.txtnumfactura.Text = "001-001-0000902"
-        f.txtruc.Text = Ruc
-        f.PresentarCli()
-        Assert.Equal("QUITO", f.txtdir.Text)
-        f.cmbtipopago.Text = "CREDITO"
-        f.g.Enabled = True
-        For c = 0 To 9
-            f.g.set_TextMatrix(1, c, {"1", "P1", "PRODUCTO UNO", "1", "10", "", "100", "*", "UNID", "1"}(c))
-        Next
-        f.Totales()
-        Using d As New Dialogos()
-            f.Button1.PerformClick()
+    Public Sub NotaDeCreditoConFacturaElegidaConF1SeGuarda()
+        Dim v = AbrirVenta()
+        v.Button4.PerformClick()
+        Dim factura = Vender(v, "4")
+        Assert.Equal(96.0, Stock())
+        Entorno.Menu().NotasDeCreditoAFacturaToolStripMenuItem.PerformClick()
+        Dim nc = GALLELIX.My.MyProject.Forms.FrmVentaNC
+        nc.Button4.PerformClick()
+        Dim numero = nc.txtnumero.Text
+        Using d As New Dialogos(Elegir(factura))
+            Tecla(nc.txtnumfactura, Keys.F1)
+            Console.WriteLine("NC: " & String.Join(" || ", d.Textos))
         End Using
-        Assert.Equal(1L, CLng(Sql("select count(*) from notacreditondcab where refegreso=@p0 and nfactura='001-001-0000902'", numero)))
-        Assert.Equal(67.2, Math.Round(CDbl(Sql("select debe from clientecuenta where factura='001-001-0000902' and descripcion='FACTURA'")), 2))
-        f.PresentarND(numero)
-        Assert.False(f.Button1.Enabled)
-        Assert.Equal("001-001-0000902", f.txtnumfactura.Text)
-        f.Close()
+        Assert.Equal(factura, nc.txtnumfactura.Text)
+        Assert.Equal(Prod, nc.g.get_TextMatrix(1, 1))
+        Console.WriteLine("G: " & nc.g.get_TextMatrix(1, 3) & " total " & nc.txttotal.Text)
+        Using d As New Dialogos()
+            nc.Button1.PerformClick()
+            Console.WriteLine("NC2: " & String.Join(" || ", d.Textos))
+        End Using
+        Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from notacreditocab where refegreso=@p0 and nfactura=@p1", numero, factura)))
+        Assert.Equal(100.0, Stock())
     End Sub
 End Class

@@ -1,0 +1,789 @@
+Imports System.Reflection
+Imports GALLELIX
+
+' Customers (FrmCliNuevo, bounced cheques, customer debit notes, the customer picker), banks
+' (bank documents, bank reports, reconciliation) and cash (closing, cash reports), each opened
+' from the menu the program shows after login (Entorno.Menu) against company DB GALLELIX001.
+Public Class ClientesBancosTests
+    Private Const Ruc As String = "1707070700"
+    Private Const Ruc2 As String = "1707070718"
+
+    ' Raises a control's KeyDown as a key press would.
+    Private Shared Sub Tecla(c As Control, k As Keys)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {New KeyEventArgs(k)})
+    End Sub
+
+    ' Runs a form's private handler (events that can't be fired from here).
+    Private Shared Sub Manejar(f As Object, nombre As String, ParamArray args() As Object)
+        f.GetType().GetMethod(nombre, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.IgnoreCase).Invoke(f, args)
+    End Sub
+
+    Private Shared Function Largo() As Long
+        Return If(File.Exists("programas.log"), File.ReadAllText("programas.log").Length, 0)
+    End Function
+
+    ' The outside program's call logged since the length antes (stand-in stubs/programas).
+    Private Shared Function Llamada(antes As Long, inicio As String) As String
+        Dim bloque As String = Nothing
+        Dialogos.Esperar(Function()
+                             If Not File.Exists("programas.log") Then Return False
+                             Dim texto = File.ReadAllText("programas.log")
+                             bloque = texto.Substring(CInt(Math.Min(antes, texto.Length))).Split({vbLf & vbLf}, StringSplitOptions.None).FirstOrDefault(Function(b) b.TrimStart().StartsWith(inicio))
+                             Return bloque IsNot Nothing
+                         End Function, 20000)
+        Assert.True(bloque IsNot Nothing, "no se llamo " & inicio)
+        Return bloque
+    End Function
+
+    Private Shared Sub Clientes()
+        Entorno.Empresa("delete from clientes where ruc in (@p0,@p1,'1707070726')", Ruc, Ruc2)
+        Entorno.Empresa("delete from egresocab where refegreso='ZZ-1'")
+        Entorno.Empresa("insert into clientes(ruc,nombre,direccion,telefono,notas,fax,tipocliente,clientecuenta,estado,provincia,ciudad,email,tipoid,cupomaximocredito,descuentoporc,imprenta,impiva,parterel,plazocliente,codcanton,codprovincia,codparroquia,sexo,estadocivil) values(@p0,'ZZCLI UNO','QUITO','022','','','','1.01.03','','','','a@b.ec','CEDULA',0,0,0,0,'NO',0,'','','','','')", Ruc)
+        Entorno.Empresa("insert into clientes(ruc,nombre,direccion,telefono,notas,fax,tipocliente,clientecuenta,estado,provincia,ciudad,email,tipoid,cupomaximocredito,descuentoporc,imprenta,impiva,parterel,plazocliente,codcanton,codprovincia,codparroquia,sexo,estadocivil) values(@p0,'ZZCLI DOS','QUITO','022','','','','1.01.03','','','','a@b.ec','CEDULA',0,0,0,0,'NO',0,'','','','','')", Ruc2)
+        Entorno.Empresa("insert into egresocab(refegreso,fecha,cliente,estado) values('ZZ-1',CURDATE(),@p0,'REGISTRO')", Ruc2)
+        Entorno.Empresa("delete from cuentas where cuenta='1.01.03'")
+        Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo) values('1.01.03','CLIENTES','M')")
+    End Sub
+
+    ' J121, J122, J123
+    <Fact>
+    Public Sub Cliente_se_lista_se_busca_por_ruc_y_se_limpia()
+        Dim m = Entorno.Menu()
+        TIPOUSUARIO = "ADMINISTRADOR"
+        Clientes()
+        m.ManteinimientoToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmCliNuevo
+        Try
+            Dim tabla = DirectCast(f.DataGridView1.DataSource, DataTable)
+            Assert.Contains(tabla.Rows.Cast(Of DataRow)(), Function(r) CStr(r("ruc")) = Ruc)
+            f.txtci.Text = Ruc
+            Tecla(f.txtci, Keys.Enter)
+            Assert.Equal("ZZCLI UNO", f.txtnombre.Text)
+            Assert.Equal("Actualizar", f.Button1.Text)
+            Assert.True(f.Button3.Enabled)
+            f.Button4.PerformClick()
+            Assert.Equal("", f.txtci.Text)
+            Assert.Equal("Guardar", f.Button1.Text)
+            ' A customer with a sale can't be deleted.
+            f.txtci.Text = Ruc2
+            Tecla(f.txtci, Keys.Enter)
+            Assert.Equal("ZZCLI DOS", f.txtnombre.Text)
+            Assert.False(f.Button3.Enabled)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+    ' J124: F12 saves a new customer, and an update after the customer is shown.
+    <Fact>
+    Public Sub Cliente_nuevo_y_actualizado_se_guardan_con_F12()
+        Dim m = Entorno.Menu()
+        TIPOUSUARIO = "ADMINISTRADOR"
+        Clientes()
+        m.ManteinimientoToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmCliNuevo
+        Try
+            f.txtci.Text = "1707070726"
+            f.txtnombre.Text = "ZZCLI TRES"
+            f.txtcuentacontable.Text = "1.01.03"
+            Using d As New Dialogos()
+                Tecla(f, Keys.F12)
+                Assert.Contains(d.Textos, Function(t) t.Contains("Registro guardado"))
+            End Using
+            Assert.Equal("ZZCLI TRES", Entorno.Empresa("select nombre from clientes where ruc='1707070726'"))
+            Assert.Equal("CEDULA", Entorno.Empresa("select tipoid from clientes where ruc='1707070726'"))
+            f.txtci.Text = Ruc
+            Tecla(f.txtci, Keys.Enter)
+            f.txtdireccion.Text = "CUENCA"
+            Using d As New Dialogos()
+                Tecla(f, Keys.F12)
+                Assert.Contains(d.Textos, Function(t) t.Contains("Registro Actualizado"))
+            End Using
+            Assert.Equal("CUENCA", Entorno.Empresa("select direccion from clientes where ruc=@p0", Ruc))
+            ' An account that isn't in the chart stops the save.
+            f.txtci.Text = Ruc
+            Tecla(f.txtci, Keys.Enter)
+            f.txtcuentacontable.Text = "9.9.9"
+            Using d As New Dialogos()
+                Tecla(f, Keys.F12)
+                Assert.Contains(d.Textos, Function(t) t.Contains("no existe"))
+            End Using
+            Assert.Equal("1.01.03", Entorno.Empresa("select clientecuenta from clientes where ruc=@p0", Ruc))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ' J124, J121 (rules): a wrong cedula is refused when the user does not go on, an existing
+    ' RUC is not saved twice, and a customer with no sales can be deleted.
+    <Fact>
+    Public Sub Cliente_con_cedula_errada_o_repetido_no_se_guarda_y_sin_ventas_se_elimina()
+        Dim m = Entorno.Menu()
+        TIPOUSUARIO = "ADMINISTRADOR"
+        Clientes()
+        m.ManteinimientoToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmCliNuevo
+        Try
+            f.txtci.Text = "1707070701"
+            f.txtnombre.Text = "ZZCLI MAL"
+            f.txtcuentacontable.Text = "1.01.03"
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.No))
+                f.Button1.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("RUC/CI mal ingresado"))
+            End Using
+            Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from clientes where ruc='1707070701'")))
+            f.txtci.Text = Ruc
+            Using d As New Dialogos()
+                f.Button1.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("Cliente ya existe"))
+            End Using
+            Assert.Equal("ZZCLI UNO", Entorno.Empresa("select nombre from clientes where ruc=@p0", Ruc))
+            Tecla(f.txtci, Keys.Enter)
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+                f.Button3.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("Registro Eliminado"))
+            End Using
+            Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from clientes where ruc=@p0", Ruc)))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ' J125: the new RUC/CI replaces the old one in the customer and in its sales.
+    <Fact>
+    Public Sub Cambiar_ruc_lo_cambia_tambien_en_sus_ventas()
+        Dim m = Entorno.Menu()
+        TIPOUSUARIO = "ADMINISTRADOR"
+        Clientes()
+        Entorno.Empresa("delete from comprobanteventac where cliente in (@p0,'1707070726')", Ruc2)
+        Entorno.Empresa("insert into comprobanteventac(cliente) values(@p0)", Ruc2)
+        m.ManteinimientoToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmCliNuevo
+        Try
+            f.txtci.Text = Ruc2
+            Tecla(f.txtci, Keys.Enter)
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes), Dialogos.Escribir("1707070726"))
+                f.Button6.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("RUC/CI actualizado"))
+            End Using
+            Assert.Equal("ZZCLI DOS", Entorno.Empresa("select nombre from clientes where ruc='1707070726'"))
+            Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from clientes where ruc=@p0", Ruc2)))
+            Assert.Equal("1707070726", Entorno.Empresa("select cliente from egresocab where refegreso='ZZ-1'"))
+            Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from comprobanteventac where cliente='1707070726'")))
+            Assert.Equal("1707070726", f.txtci.Text)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ' J126: the ID type follows the length, a RUC of a customer kept by cedula is warned of,
+    ' symbols can't be typed, the e-mail domain is appended and the e-mail lower-cased.
+    <Fact>
+    Public Sub Ayudas_de_ingreso_del_cliente()
+        Dim m = Entorno.Menu()
+        Clientes()
+        m.ManteinimientoToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmCliNuevo
+        Try
+            f.txtci.Text = Ruc & "001"
+            Assert.Equal("RUC", f.CMBTIPOID.Text)
+            Using d As New Dialogos()
+                GetType(Control).GetMethod("OnLostFocus", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.txtci, {EventArgs.Empty})
+                Assert.Contains(d.Textos, Function(t) t.Contains("registrado con Cedula"))
+            End Using
+            f.txtci.Text = "AB12"
+            Assert.Equal("PASAPORTE", f.CMBTIPOID.Text)
+            Dim tecla As New KeyPressEventArgs("-"c)
+            GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.txtci, {tecla})
+            Assert.True(tecla.Handled)
+            tecla = New KeyPressEventArgs("*"c)
+            GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.txtnombre, {tecla})
+            Assert.True(tecla.Handled)
+            f.txtemail.Text = "Ventas"
+            f.CMBCORREOS.SelectedItem = "@gmail.com"
+            GetType(Control).GetMethod("OnLostFocus", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.txtemail, {EventArgs.Empty})
+            Assert.Equal("ventas@gmail.com", f.txtemail.Text)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ' J127, J128: F1 picks the province code from the list; the demo button fills a customer.
+    <Fact>
+    Public Sub Provincia_se_elige_con_F1_y_datos_de_ejemplo()
+        Dim m = Entorno.Menu()
+        Entorno.Empresa("delete from provincias where codigo='ZZ'")
+        Entorno.Empresa("insert into provincias(codigo,nombre) values('ZZ','ZZPROVINCIA')")
+        m.ManteinimientoToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmCliNuevo
+        Try
+            Using d As New Dialogos(Dialogos.Con(Sub(l)
+                                                     Dim g = DirectCast(l, FrmListaGrilla)
+                                                     For i = 1 To g.g1.Rows - 1
+                                                         If g.g1.TextMatrix(i, 0) = "ZZ" Then g.g1.Row = i
+                                                     Next
+                                                     Tecla(g, Keys.Enter)
+                                                 End Sub))
+                Tecla(f.TXTCODPROVINCIA, Keys.F1)
+            End Using
+            Assert.Equal("ZZ", f.TXTCODPROVINCIA.Text)
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+                f.Button7.PerformClick()
+            End Using
+            Assert.Equal("PEREZ JUAN", f.txtnombre.Text)
+            Assert.Equal("CEDULA", f.CMBTIPOID.Text)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+    Private Shared Sub Bancos()
+        Entorno.Empresa("delete from bancos where codigo='ZZB'")
+        Entorno.Empresa("insert into bancos(codigo,banco,cuenta) values('ZZB','ZZBANCO','1.01.02')")
+        Entorno.Empresa("delete from bancos1 where banco in ('ZZB','ZZBANCO')")
+        Entorno.Empresa("insert into bancos1(banco,numerocuenta,tipocuenta) values('ZZB','999','CORRIENTE')")
+        Entorno.Empresa("delete from cuentas where cuenta='1.01.02'")
+        Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo) values('1.01.02','BANCO ZZ','M')")
+    End Sub
+
+    ' Picks the row whose first column is codigo in the F1 list (FrmListaGrilla) and accepts it.
+    Private Shared Function Elegir(codigo As String) As Action(Of Form)
+        Return Sub(l)
+                   Dim g = DirectCast(l, FrmListaGrilla)
+                   For i = 1 To g.g1.Rows - 1
+                       If g.g1.TextMatrix(i, 0) = codigo Then g.g1.Row = i
+                   Next
+                   Tecla(g, Keys.Enter)
+               End Sub
+    End Function
+
+    ' J129, J130, J131, J133, J132, J134: a bounced cheque is registered with its receivable,
+    ' bank debit and balanced journal entry, listed, opened, its entry shown, then voided.
+    <Fact>
+    Public Sub Cheque_protestado_se_registra_lista_y_anula()
+        Dim m = Entorno.Menu()
+        TIPOUSUARIO = "ADMINISTRADOR"
+        Clientes()
+        Bancos()
+        Entorno.Empresa("delete from transacciones where referencia like 'PR%'")
+        Entorno.Empresa("delete from documentos where tipodoc='PROT'")
+        Entorno.Empresa("delete from clientecuentane where factura like 'PR%'")
+        Entorno.Empresa("delete from chequesprotestados")
+        m.ChuequesProtestadosToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmCliChequeProtestado
+        Try
+            Assert.Equal("PR0000001", f.txtnumero.Text)
+            f.txtruc.Text = Ruc
+            Tecla(f.txtruc, Keys.Enter)
+            Assert.Equal("ZZCLI UNO", f.txtnombre.Text)
+            Using d As New Dialogos(Elegir("ZZB"))
+                Tecla(f.TXTBANCODESTINO, Keys.F1)
+            End Using
+            Assert.Equal("ZZB", f.TXTBANCODESTINO.Text)
+            f.txtvalor.Text = "100"
+            f.txtvalorprotesto.Text = "5"
+            Assert.Equal("1.01.03", f.GRILLA.TextMatrix(1, 0))
+            Assert.Equal("1.01.02", f.GRILLA.TextMatrix(2, 0))
+            f.txtdocumento.Text = "CH-55"
+            f.txtconcepto.Text = "FONDOS"
+            f.txtbanco.Text = "PICHINCHA"
+            Dim diario = CLng(Entorno.Empresa("select numero from numeracion where documento='DIARIO'")) + 1
+            Using d As New Dialogos()
+                f.Button1.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("Registro Guardado"))
+            End Using
+            Assert.Equal(100.0, CDbl(Entorno.Empresa("select valor from chequesprotestados where numero='PR0000001' and cliente=@p0", Ruc)))
+            Assert.Equal(105.0, CDbl(Entorno.Empresa("select saldo from clientecuentane where factura='PR0000001' and cliente=@p0", Ruc)))
+            Assert.Equal("999", Entorno.Empresa("select numerocuenta from documentos where tipodoc='PROT' and numdoc='PR0000001' and valor=105 and debitocredito='DEBITO'"))
+            Assert.Equal(0.0, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia='PR0000001' and diario=@p0", diario)))
+            Assert.Equal(2L, CLng(Entorno.Empresa("select count(*) from transacciones where referencia='PR0000001'")))
+            Assert.Equal("PR0000002", f.txtnumero.Text)
+
+            f.Button5.PerformClick()
+            f.Button10.PerformClick()
+            Assert.Equal("PR0000001", CStr(f.DataGridView1.Rows(0).Cells(0).Value))
+            f.DataGridView1.CurrentCell = f.DataGridView1.Rows(0).Cells(0)
+            Manejar(f, "DataGridView1_CellDoubleClick", f.DataGridView1, New DataGridViewCellEventArgs(0, 0))
+            Assert.Equal("CH-55", f.txtdocumento.Text)
+            Assert.True(f.Button3.Enabled)
+            Dim antes = Largo()
+            f.Button16.PerformClick()
+            Assert.Contains("/REPDIARIOUNO " & diario, Llamada(antes, "PrParametros"))
+            f.TabControl.SelectedTab = f.TabPage2
+            f.txtdesde.Text = "PR0000001" : f.txthasta.Text = "PR0000009"
+            f.Button12.PerformClick()
+            Assert.Equal(1, DirectCast(f.DataGridView2.DataSource, DataTable).Rows.Count)
+
+            Using d As New Dialogos(Dialogos.Con(Sub(c)
+                                                     DirectCast(c, FrmUsuarioClave).txtclave.Text = ""
+                                                     DirectCast(c, FrmUsuarioClave).Button1.PerformClick()
+                                                 End Sub), Dialogos.Boton(DialogResult.Yes))
+                f.Button3.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("eliminado"))
+            End Using
+            Assert.Equal("ELIMINADO", Entorno.Empresa("select estado from chequesprotestados where numero='PR0000001'"))
+            Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from transacciones where referencia='PR0000001'")))
+            Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from documentos where numdoc='PR0000001'")))
+            Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from clientecuentane where factura='PR0000001'")))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ' J133: a bounced cheque with a payment says so when it is opened.
+    <Fact>
+    Public Sub Cheque_protestado_abonado_avisa_al_abrirse()
+        Dim m = Entorno.Menu()
+        TIPOUSUARIO = "ADMINISTRADOR"
+        Clientes()
+        Entorno.Empresa("delete from chequesprotestados where numero='PR9000001'")
+        Entorno.Empresa("delete from clientecuentane where factura='PR9000001'")
+        Entorno.Empresa("insert into chequesprotestados(numero,concepto,fecha,fechacheque,cliente,documento,valor,banco,estado,valorprotesto,bancodestino) values('PR9000001','X',CURDATE(),CURDATE(),@p0,'D1',10,'B','REGISTRO',0,'ZZB')", Ruc)
+        Entorno.Empresa("insert into clientecuentane(cliente,factura,descripcion,paga) values(@p0,'PR9000001','ABONO',10)", Ruc)
+        m.ChuequesProtestadosToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmCliChequeProtestado
+        Try
+            Using d As New Dialogos()
+                f.PresentarCHEQUEPROTESTADO("PR9000001")
+                Assert.Contains(d.Textos, Function(t) t.Contains("Abonado"))
+            End Using
+            Assert.Equal("X", f.txtconcepto.Text)
+            Assert.False(f.Button1.Enabled)
+        Finally
+            f.Close()
+            Entorno.Empresa("delete from chequesprotestados where numero='PR9000001'")
+        End Try
+    End Sub
+    ' J136, J137, J135, J139, J140, J138 (FrmNDCliente has no caller in the program: opened as
+    ' itself): a customer debit note takes the next number, the customer and account from F1,
+    ' is saved with its receivable and balanced entry and printed, found by date, customer and
+    ' number, reprinted, updated and voided.
+    <Fact>
+    Public Sub Nota_de_debito_de_cliente_se_guarda_busca_actualiza_y_anula()
+        Entorno.Menu()
+        TIPOUSUARIO = "ADMINISTRADOR"
+        Clientes()
+        Bancos()
+        Entorno.Empresa("delete from notadebitocliente where ruc=@p0", Ruc)
+        Entorno.Empresa("delete from clientecuentanotadebito where cliente=@p0", Ruc)
+        Dim f As New FrmNDCliente()
+        f.Show()
+        Try
+            Dim n = CLng(Entorno.Empresa("select numero from numeracion where documento='NDCLIENTE'")) + 1
+            Assert.Equal(CStr(n), f.txtnumero.Text)
+            Entorno.Empresa("delete from transacciones where referencia=@p0", "ND-CLI-" & n)
+            Using d As New Dialogos(Elegir(Ruc))
+                Tecla(f.txtruc, Keys.F1)
+            End Using
+            Assert.Equal("ZZCLI UNO", f.txtnombre.Text)
+            Assert.Equal("QUITO", f.txtdir.Text)
+            Using d As New Dialogos(Elegir("1.01.02"))
+                Tecla(f.txtcuenta, Keys.F1)
+            End Using
+            Assert.Equal("1.01.02", f.txtcuenta.Text)
+            f.txtconcepto.Text = "INTERESES"
+            f.txtvalor.Text = "40"
+            Dim antes = Largo()
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.OK), Dialogos.Boton(DialogResult.Yes))
+                f.Button1.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("Registro Guardado"))
+            End Using
+            Assert.Contains("/IMPNDCLI " & n, Llamada(antes, "PrParametros"))
+            Assert.Equal(40.0, CDbl(Entorno.Empresa("select valor from notadebitocliente where numero=@p0 and ruc=@p1", n, Ruc)))
+            Assert.Equal(40.0, CDbl(Entorno.Empresa("select saldo from clientecuentanotadebito where factura=@p0 and cliente=@p1", CStr(n), Ruc)))
+            Assert.Equal(CDbl(n), CDbl(Entorno.Empresa("select numero from numeracion where documento='NDCLIENTE'")))
+            Assert.Equal(2L, CLng(Entorno.Empresa("select count(*) from transacciones where referencia=@p0", "ND-CLI-" & n)))
+            Assert.Equal(0.0, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0", "ND-CLI-" & n)))
+            Assert.Equal(CStr(n + 1), f.txtnumero.Text)
+
+            f.Button5.PerformClick()
+            f.TabControl.SelectedTab = f.TabPage2
+            Using d As New Dialogos(Elegir(Ruc))
+                Tecla(f.txtproveedor, Keys.F1)
+            End Using
+            f.Button11.PerformClick()
+            Assert.Equal(1, DirectCast(f.DataGridView2.DataSource, DataTable).Rows.Count)
+            f.TabControl.SelectedTab = f.TabPage3
+            f.txtdesde.Text = CStr(n) : f.txthasta.Text = CStr(n)
+            f.Button12.PerformClick()
+            Assert.Equal(1, DirectCast(f.DataGridView3.DataSource, DataTable).Rows.Count)
+            f.TabControl.SelectedTab = f.TabPage1
+            f.Button10.PerformClick()
+            Dim fila = f.DataGridView1.Rows.Cast(Of DataGridViewRow)().First(Function(r) CLng(r.Cells(0).Value) = n)
+            f.DataGridView1.CurrentCell = fila.Cells(0)
+            antes = Largo()
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+                f.Button16.PerformClick()
+            End Using
+            Assert.Contains("/IMPNDCLI " & n, Llamada(antes, "PrParametros"))
+            Manejar(f, "DataGridView1_CellDoubleClick", f.DataGridView1, New DataGridViewCellEventArgs(0, fila.Index))
+            Assert.Equal("Actualizar", f.Button1.Text)
+            Assert.Equal("INTERESES", f.txtconcepto.Text)
+            f.txtvalor.Text = "55"
+            Using d As New Dialogos()
+                f.Button1.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("Registro Actualizado"))
+            End Using
+            Assert.Equal(55.0, CDbl(Entorno.Empresa("select valor from notadebitocliente where numero=@p0", n)))
+            Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from clientecuentanotadebito where factura=@p0", CStr(n))))
+            Assert.Equal(55.0, CDbl(Entorno.Empresa("select max(valor) from transacciones where referencia=@p0", "ND-CLI-" & n)))
+
+            f.DataGridView1.CurrentCell = fila.Cells(0)
+            Manejar(f, "DataGridView1_CellDoubleClick", f.DataGridView1, New DataGridViewCellEventArgs(0, fila.Index))
+            Using d As New Dialogos(Dialogos.Con(Sub(c)
+                                                     DirectCast(c, FrmUsuarioClave).txtclave.Text = ""
+                                                     DirectCast(c, FrmUsuarioClave).Button1.PerformClick()
+                                                 End Sub), Dialogos.Boton(DialogResult.Yes))
+                f.Button3.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("eliminado"))
+            End Using
+            Assert.Equal("ELIMINADO", Entorno.Empresa("select estado from notadebitocliente where numero=@p0", n))
+            Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from clientecuentanotadebito where factura=@p0", CStr(n))))
+            Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from transacciones where referencia=@p0", "ND-CLI-" & n)))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+    ' J141: the customer picker finds by name pieces in order ("zzcli dos" as %zzcli%dos%) and
+    ' hands the RUC back to the customer form; Esc returns nothing.
+    <Fact>
+    Public Sub Lista_de_clientes_busca_por_partes_del_nombre()
+        Dim m = Entorno.Menu()
+        Clientes()
+        m.ManteinimientoToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmCliNuevo
+        Try
+            Dim filas As Integer = -1
+            Using d As New Dialogos(Dialogos.Con(Sub(l)
+                                                     Dim g = DirectCast(l, FrmListaGrillaCli)
+                                                     g.text1.Text = "zzcli dos"
+                                                     filas = DirectCast(g.DataGridView1.DataSource, DataTable).Rows.Count
+                                                     Tecla(g.text1, Keys.Enter)
+                                                 End Sub))
+                Tecla(f.txtci, Keys.F1)
+            End Using
+            Assert.Equal(1, filas)
+            Assert.Equal(Ruc2, f.txtci.Text)
+            Assert.Equal("ZZCLI DOS", f.txtnombre.Text)
+            f.Button4.PerformClick()
+            Using d As New Dialogos(Dialogos.Con(Sub(l) Tecla(l, Keys.Escape)))
+                Tecla(f.txtci, Keys.F1)
+            End Using
+            Assert.Equal("", f.txtci.Text)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+    ' J235, J236: the bank's documents are listed newest first; a document is deleted only when
+    ' the question is answered yes.
+    <Fact>
+    Public Sub Documentos_del_banco_se_listan_y_eliminan()
+        Dim m = Entorno.Menu()
+        Bancos()
+        Entorno.Empresa("delete from documentos where banco='ZZB'")
+        Entorno.Empresa("insert into documentos(banco,numerocuenta,tipocuenta,concepto,documentonumero,valor,fecha,hora,referencia,debitocredito,docnum) values('ZZB','999','CORRIENTE','VIEJO','1',10,'2020-01-05',9,'R1','DEBITO','990001'),('ZZB','999','CORRIENTE','NUEVO','2',20,'2020-02-05',9,'R2','CREDITO','990002')")
+        m.MantenimientoDocumentosDebitocreditoToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmCBDocumentosMant
+        Try
+            For i = 1 To f.grilla2.Rows - 1
+                If f.grilla2.TextMatrix(i, 0) = "ZZB" Then f.grilla2.Row = i
+            Next
+            f.Button1.PerformClick()
+            Assert.Equal(3, f.grilla1.Rows)
+            Assert.Equal("NUEVO", f.grilla1.TextMatrix(1, 5))
+            Assert.Equal("VIEJO", f.grilla1.TextMatrix(2, 5))
+            f.grilla1.Row = 2
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.No))
+                f.Button2.PerformClick()
+            End Using
+            Assert.Equal(2L, CLng(Entorno.Empresa("select count(*) from documentos where banco='ZZB'")))
+            f.grilla1.Row = 2
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+                f.Button2.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("Se elimino"))
+            End Using
+            Assert.Equal("NUEVO", Entorno.Empresa("select concepto from documentos where banco='ZZB'"))
+            Assert.Equal(2, f.grilla1.Rows)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    Private Shared Function Reportes() As FrmCBReportes
+        Dim m = Entorno.Menu()
+        Bancos()
+        m.ReportesToolStripMenuItem4.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmCBReportes
+        For i = 1 To f.grilla2.Rows - 1
+            If f.grilla2.TextMatrix(i, 0) = "ZZB" Then f.grilla2.Row = i
+        Next
+        Return f
+    End Function
+
+    ' J240, J243: issued cheques, received cheques and documents of the bank between the dates
+    ' with their total (documents: credits add, debits subtract), cheques sent to Excel; a click
+    ' on the bank lists its recorded balances.
+    <Fact>
+    Public Sub Reporte_entre_fechas_de_cheques_y_documentos_del_banco()
+        Dim f = Reportes()
+        Try
+            Entorno.Empresa("delete from cheques where banco='ZZB'")
+            Entorno.Empresa("delete from chequesrecibidos where bancodestino='ZZB'")
+            Entorno.Empresa("delete from documentos where banco='ZZB'")
+            Entorno.Empresa("delete from saldosbancarios where banco='ZZB'")
+            Entorno.Empresa("insert into cheques(banco,numerocuenta,tipocuenta,concepto,documento,nombre,valor,chequenumero,fechaelaboracion,fechaencheque,debitado,emitido,anulado) values('ZZB','999','CORRIENTE','PAGO','D','JUAN',10,'7',CURDATE(),CURDATE(),'NO','SI','NO'),('ZZB','999','CORRIENTE','PAGO','D','ANA',20.5,'8',CURDATE(),CURDATE(),'NO','SI','NO'),('ZZB','999','CORRIENTE','PAGO','D','OTRO',99,'9',CURDATE(),'2001-01-01','NO','SI','NO')")
+            Entorno.Empresa("insert into chequesrecibidos(banco,bancodestino,numerocuenta,tipocuenta,concepto,documento,nombre,valor,chequenumero,fechaelaboracion,fechaencheque,debitado,emitido) values('PICHINCHA','ZZB','1','AHORROS','COBRO','F1','PEDRO',7,'31',CURDATE(),CURDATE(),'NO','NO')")
+            Entorno.Empresa("insert into documentos(banco,numerocuenta,tipocuenta,concepto,documentonumero,valor,fecha,hora,referencia,debitocredito,docnum) values('ZZB','999','CORRIENTE','INT','1',50,CURDATE(),9,'R','CREDITO','990003'),('ZZB','999','CORRIENTE','COM','2',20,CURDATE(),9,'R','DEBITO','990004')")
+            Entorno.Empresa("insert into saldosbancarios(banco,fechasaldo,saldo) values('ZZB','2020-03-01',500),('ZZB','2020-04-01',650)")
+            File.Delete("C:\GALLELIX\DOCUMENTO_B.XLS")
+            f.option1.Checked = True
+            f.CHKEXCEL.Checked = True
+            f.Button3.PerformClick()
+            Assert.Equal(3, f.grilla1.Rows)
+            Assert.Equal("$ 30.50", f.Label4.Text)
+            Assert.Contains("ANA", File.ReadAllText("C:\GALLELIX\DOCUMENTO_B.XLS"))
+            f.CHKEXCEL.Checked = False
+            f.option2.Checked = True
+            f.Button3.PerformClick()
+            Assert.Equal("PEDRO", f.grilla1.TextMatrix(1, 5))
+            Assert.Equal("$ 7.00", f.Label4.Text)
+            f.option3.Checked = True
+            f.Button3.PerformClick()
+            Assert.Equal(3, f.grilla3.Rows)
+            Assert.Equal("$ 30.00", f.Label4.Text)
+            Manejar(f, "grilla2_ClickEvent", f.grilla2, EventArgs.Empty)
+            Assert.Equal(3, f.GRILLASALDOS.Rows)
+            Assert.Equal("650", f.GRILLASALDOS.TextMatrix(1, 1))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ' J241: all movements of the bank from the balance of the day before, as a running balance,
+    ' to Excel.
+    <Fact>
+    Public Sub Todos_los_movimientos_del_banco_a_excel_con_saldo()
+        Dim f = Reportes()
+        Try
+            Entorno.Empresa("delete from cheques where banco='ZZB'")
+            Entorno.Empresa("delete from chequesrecibidos where bancodestino='ZZB'")
+            Entorno.Empresa("delete from documentos where banco='ZZB'")
+            Entorno.Empresa("delete from saldosbancarios where banco='ZZB'")
+            Entorno.Empresa("insert into saldosbancarios(banco,fechasaldo,saldo) values('ZZB',CURDATE() - INTERVAL 1 DAY,1000)")
+            Entorno.Empresa("insert into cheques(banco,numerocuenta,tipocuenta,concepto,documento,nombre,valor,chequenumero,fechaelaboracion,fechaencheque,debitado,emitido,anulado,tipodoc,numdoc) values('ZZB','999','CORRIENTE','PAGO','D','JUAN',200,'7',CURDATE(),CURDATE(),'NO','SI','NO','CE','1'),('ZZB','999','CORRIENTE','PAGO','D','ANULADO',300,'8',CURDATE(),CURDATE(),'NO','SI','SI','CE','2')")
+            Entorno.Empresa("insert into documentos(banco,numerocuenta,tipocuenta,concepto,documentonumero,valor,fecha,hora,referencia,debitocredito,docnum,tipodoc,numdoc) values('ZZB','999','CORRIENTE','INT','1',50,CURDATE(),9,'R','CREDITO','990005','ND','3')")
+            File.Delete("C:\GALLELIX\TODOS.XLS")
+            f.Button6.PerformClick()
+            Dim hoja = File.ReadAllText("C:\GALLELIX\TODOS.XLS")
+            Assert.Contains("SALDO 1000", hoja)
+            Assert.Contains("TOTAL SALDO 850", hoja)
+            Assert.DoesNotContain("ANULADO", hoja)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ' J238, J239, J242: the bank reports are the outside program's, started with their switch
+    ' (the cheque report's button is hidden on the form: run through its handler).
+    <Fact>
+    Public Sub Reportes_bancarios_llaman_al_programa_de_reportes()
+        Dim f = Reportes()
+        Try
+            Dim antes = Largo()
+            f.cmbreportes.Text = "Cheques anulados"
+            Manejar(f, "Button1_Click", f.Button1, EventArgs.Empty)
+            Assert.Contains("/CB_CHEAN", Llamada(antes, "PrParametros"))
+            antes = Largo()
+            f.Button2.PerformClick()
+            Assert.Contains("/CB_HSALD", Llamada(antes, "PrParametros"))
+            antes = Largo()
+            f.Button5.PerformClick()
+            Dim l = Llamada(antes, "PrParametros")
+            Assert.Contains("/REPBANCOS", l)
+            Assert.Contains("DIRECTACTUAL=001", l)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+    ' J244, J245, J246, J247: the reconciliation summary of a bank for a period (filled by its
+    ' caller) takes the outstanding cheques, is edited in the grid, recalculated, saved to the
+    ' history when it balances and printed by the outside program.
+    <Fact>
+    Public Sub Conciliacion_se_recalcula_guarda_e_imprime()
+        Dim m = Entorno.Menu()
+        Bancos()
+        Entorno.Empresa("delete from cheques where banco='ZZB'")
+        Entorno.Empresa("insert into cheques(banco,numerocuenta,chequenumero,nombre,valor,fechaencheque,emitido,anulado,debitado,acreditado) values('ZZB','999','5','VIEJO',80,'2020-01-10','SI','NO','NO','NO'),('ZZB','999','6','NUEVO',200,'2020-02-10','SI','NO','NO','NO'),('ZZB','999','7','SIN EMITIR',15,'2020-02-11','NO','NO','NO','NO')")
+        Dim f = GALLELIX.My.MyProject.Forms.FrmCBResumenConciliacion
+        f.txtbanco.Text = "ZZB" : f.txtnumcuenta.Text = "999" : f.txtsaldofin.Text = "1000"
+        f.dtinicio.Value = #2/1/2020# : f.dtfin.Value = #2/29/2020#
+        m.ToolStripMenuItem22.PerformClick()
+        Try
+            Assert.Equal("1000", f.grilla1.TextMatrix(1, 1))
+            Assert.Equal("15", f.grilla1.TextMatrix(6, 1))
+            Assert.Equal("280", f.grilla1.TextMatrix(7, 1))
+            ' Delete clears the cell and typed keys go into it.
+            f.grilla1.Row = 2 : f.grilla1.Col = 1
+            Manejar(f, "grilla_KeyDownEvent", f.grilla1, New AxMSFlexGridLib.DMSFlexGridEvents_KeyDownEvent(46, 0))
+            For Each c In "5,0"
+                Manejar(f, "grilla_KeyPressEvent", f.grilla1, New AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent(AscW(c)))
+            Next
+            Assert.Equal("50", f.grilla1.TextMatrix(2, 1))
+            Using d As New Dialogos()
+                f.Button2.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("Se conciliaron"))
+            End Using
+            Assert.Equal("1215", f.grilla1.TextMatrix(5, 1))
+            Assert.Equal(950.0, Val(f.grilla1.TextMatrix(8, 1)))
+            Using d As New Dialogos()
+                f.Button3.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("Se guardo"))
+            End Using
+            Assert.Equal(8L, CLng(Entorno.Empresa("select count(*) from conciliacionresumenhistorico where fecha='2020-02-01'")))
+            Assert.Equal(1215.0, CDbl(Entorno.Empresa("select valor from conciliacionresumenhistorico where descripcion='SALDO SEGUN LIBROS'")))
+            Dim antes = Largo()
+            f.Button4.PerformClick()
+            Dim l = Llamada(antes, "PrParametros")
+            Assert.Contains("/CB_RESUMCONCIL " & DateValue(#2/1/2020#) & " " & DateValue(#2/29/2020#) & " ZZB", l)
+            antes = Largo()
+            f.Button1.PerformClick()
+            Assert.Contains("/CB_RESUMCONCI1 ", Llamada(antes, "PrParametros"))
+            ' Insert adds a blank row.
+            Manejar(f, "grilla_KeyDownEvent", f.grilla1, New AxMSFlexGridLib.DMSFlexGridEvents_KeyDownEvent(45, 0))
+            Assert.Equal(10, f.grilla1.Rows)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+    Private Shared Function Cierre() As FrmCajaCierre
+        Entorno.Menu().CierreDeCajaToolStripMenuItem.PerformClick()
+        Return GALLELIX.My.MyProject.Forms.FrmCajaCierre
+    End Function
+
+    ' J254 (refusals): no amount, a day already closed and a negative balance close nothing; an
+    ' unbalanced count is closed only if the user goes on.
+    <Fact>
+    Public Sub Cierre_de_caja_se_rechaza_sin_valor_ya_cerrado_o_en_negativo()
+        Dim f = Cierre()
+        Try
+            Entorno.Empresa("delete from cierredia where fecha between '2001-01-16' and '2001-01-17'")
+            Entorno.Empresa("delete from caja where fecha between '2001-01-16' and '2001-01-17'")
+            Entorno.Empresa("insert into cierredia(usuario,fecha,directorio) values(@p0,'2001-01-16','001')", usuario)
+            Entorno.Empresa("insert into caja(directorio,usuario,fecha,tipo,ingreso,egreso,estado) values('001',@p0,'2001-01-17','VENTA',10,0,'REGISTRO'),('001',@p0,'2001-01-17','C.EGR.',0,25,'REGISTRO')", usuario)
+            f.txtvalor.Text = ""
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+                f.Button1.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("Ingrese un valor"))
+            End Using
+            f.txtvalor.Text = "5"
+            f.dtfecha.Value = #1/16/2001#
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+                f.Button1.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("Ya se ha cerrado"))
+            End Using
+            f.dtfecha.Value = #1/17/2001#
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+                f.Button1.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("Saldo Negativo"))
+            End Using
+            Entorno.Empresa("update caja set egreso=4 where fecha='2001-01-17' and tipo='C.EGR.'")
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes), Dialogos.Boton(DialogResult.No))
+                f.Button1.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("No cuadra"))
+            End Using
+            Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from cierredia where fecha='2001-01-17'")))
+            Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from caja where fecha='2001-01-17' and estado='CERRADO'")))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ' J254: closing the cash ends the program (End), so it runs in a process of its own: the child
+    ' half below, started through the test runner with GALLELIX_CIERRE_HIJO set.
+    <Fact>
+    Public Sub Cierre_de_caja_cierra_el_dia_imprime_dos_copias_y_termina()
+        Entorno.Preparar()
+        Entorno.Empresa("delete from cierredia where fecha='2001-01-15'")
+        Entorno.Empresa("delete from caja where fecha='2001-01-15'")
+        Entorno.Empresa("insert into caja(directorio,usuario,fecha,tipo,ingreso,egreso,estado) values('001','USUARIO','2001-01-15','VENTA',100,0,'REGISTRO'),('001','USUARIO','2001-01-15','C.EGR.',0,30,'REGISTRO'),('001','USUARIO','2001-01-15','VENTA',500,0,'ELIMINADO')")
+        Dim antes = Largo()
+        Dim runner = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), ".nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe")
+        Dim psi As New ProcessStartInfo("mono", "'" & runner & "' GALLELIX.Tests.dll -parallel none -method GALLELIX.Tests.ClientesBancosTests.Cierre_de_caja_hijo") With {.UseShellExecute = False, .WorkingDirectory = Environment.CurrentDirectory, .RedirectStandardOutput = True}
+        psi.EnvironmentVariables("GALLELIX_CIERRE_HIJO") = "1"
+        Using p = Process.Start(psi)
+            Dim salida = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            Assert.True(p.ExitCode = 0 AndAlso Not salida.Contains("Total: 1"), salida)
+        End Using
+        Assert.Equal(70.0, CDbl(Entorno.Empresa("select totalingresos-totalegresos from cierredia where fecha='2001-01-15' and usuario='USUARIO' and directorio='001'")))
+        Assert.Equal(70.0, CDbl(Entorno.Empresa("select totalcontadodinero from cierredia where fecha='2001-01-15'")))
+        Assert.Equal(2L, CLng(Entorno.Empresa("select count(*) from caja where fecha='2001-01-15' and estado='CERRADO'")))
+        Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from caja where fecha='2001-01-15' and estado='ELIMINADO'")))
+        Dim copias = 0
+        Dialogos.Esperar(Function()
+                             copias = File.ReadAllText("programas.log").Substring(CInt(antes)).Split({"/CIERRECAJ "}, StringSplitOptions.None).Length - 1
+                             Return copias >= 2
+                         End Function, 20000)
+        Assert.Equal(2, copias)
+        Entorno.Empresa("delete from cierredia where fecha='2001-01-15'")
+    End Sub
+
+    <Fact>
+    Public Sub Cierre_de_caja_hijo()
+        If Environment.GetEnvironmentVariable("GALLELIX_CIERRE_HIJO") Is Nothing Then Return
+        Dim f = Cierre()
+        f.dtfecha.Value = #1/15/2001#
+        f.txtvalor.Text = "70"
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            f.Button1.PerformClick()
+        End Using
+        Assert.True(False, "el cierre no termino el programa")
+    End Sub
+
+    ' J255: «Rev.» adds to the cash the sales of the day that have no cash row, once.
+    <Fact>
+    Public Sub Revision_agrega_a_la_caja_las_ventas_que_faltan()
+        Dim f = Cierre()
+        Try
+            Entorno.Empresa("delete from egresocab where fecha='2001-01-18'")
+            Entorno.Empresa("delete from caja where fecha='2001-01-18'")
+            Entorno.Empresa("insert into egresocab(refegreso,fecha,cliente,estado,contado,usuario) values('ZZ-CJ1','2001-01-18',@p0,'REGISTRO',12,'ZZU'),('ZZ-CJ2','2001-01-18',@p0,'REGISTRO',8,'ZZU'),('ZZ-CJ3','2001-01-18',@p0,'ELIMINADO',9,'ZZU')", Ruc)
+            Entorno.Empresa("insert into caja(directorio,usuario,fecha,referencia,tipo,ingreso,egreso,estado) values('001','ZZU','2001-01-18','ZZ-CJ2','VENTA',8,0,'REGISTRO')")
+            f.dtfecha.Value = #1/18/2001#
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+                f.Button3.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("venta ZZ-CJ1 con valor 12"))
+                Assert.Contains(d.Textos, Function(t) t.Contains("Listo"))
+            End Using
+            Assert.Equal(12.0, CDbl(Entorno.Empresa("select ingreso from caja where referencia='ZZ-CJ1' and tipo='VENTA' and usuario='ZZU' and directorio='001'")))
+            Assert.Equal(2L, CLng(Entorno.Empresa("select count(*) from caja where fecha='2001-01-18'")))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ' J257 (J256 is FueraTests'): the sales-vs-cash sheet is made only for a closed day.
+    <Fact>
+    Public Sub Ventas_contra_caja_solo_de_un_dia_cerrado()
+        Entorno.Menu().ReporteDiaToolStripMenuItem1.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmCajaRep
+        Try
+            Entorno.Empresa("delete from cierredia where fecha='2001-01-19'")
+            Entorno.Empresa("delete from egresocab where fecha='2001-01-19'")
+            Entorno.Empresa("delete from caja where fecha='2001-01-19'")
+            f.dtfecha.Value = #1/19/2001#
+            Using d As New Dialogos()
+                f.Button3.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("no esta cerrado"))
+            End Using
+            Entorno.Empresa("insert into cierredia(pc,usuario,fecha,directorio,totalingresos,totalegresos,totalcontadodinero) values('PC1','USUARIO','2001-01-19','001',60,10,49)")
+            Entorno.Empresa("insert into egresocab(refegreso,fecha,cliente,estado,contado,credito) values('ZZ-RC1','2001-01-19',@p0,'REGISTRO',60,0)", Ruc)
+            Entorno.Empresa("insert into caja(directorio,usuario,fecha,hora,referencia,tipo,ingreso,egreso,estado) values('001','USUARIO','2001-01-19','9','ZZ-RC1','VENTA',60,0,'CERRADO')")
+            File.Delete("C:\GALLELIX\REPORTEDIAVENTASVSCAJA.XLS")
+            f.Button3.PerformClick()
+            Dim hoja = File.ReadAllText("C:\GALLELIX\REPORTEDIAVENTASVSCAJA.XLS")
+            Assert.Contains("ZZ-RC1", hoja)
+            Assert.Contains(">50<", hoja)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+End Class

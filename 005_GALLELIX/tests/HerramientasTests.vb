@@ -1,0 +1,522 @@
+Imports System.Reflection
+Imports GALLELIX
+
+' Payroll (Roles), Herramientas and the company dashboard, each opened from the menu the program
+' shows after login (Entorno.Menu) against company DB GALLELIX001 and main DB GALLELIX.
+Public Class HerramientasTests
+
+    ' Raises a control's KeyDown as a key press would.
+    Private Shared Sub Tecla(c As Control, k As Keys)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {New KeyEventArgs(k)})
+    End Sub
+
+    ' Types text into a control key by key.
+    Private Shared Sub Escribir(c As Control, texto As String)
+        For Each ch In texto
+            GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {New KeyPressEventArgs(ch)})
+        Next
+    End Sub
+
+    ' Runs a form's private handler (events the designer wires but no control can fire here).
+    Private Shared Sub Manejar(f As Object, nombre As String, ParamArray args() As Object)
+        f.GetType().GetMethod(nombre, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.IgnoreCase).Invoke(f, args)
+    End Sub
+
+
+    ' Blocks programas.log gained since the length antes, once one starts with inicio (the stand-in
+    ' of the outside programs writes "<name>|<args>" and the registry settings it was left).
+    Private Shared Function Llamada(antes As Long, inicio As String) As String
+        Dim bloque As String = Nothing
+        Dialogos.Esperar(Function()
+                             If Not File.Exists("programas.log") Then Return False
+                             Dim texto = File.ReadAllText("programas.log")
+                             bloque = texto.Substring(CInt(Math.Min(antes, texto.Length))).Split({vbLf & vbLf}, StringSplitOptions.None).FirstOrDefault(Function(b) b.TrimStart().StartsWith(inicio))
+                             Return bloque IsNot Nothing
+                         End Function, 20000)
+        Assert.True(bloque IsNot Nothing, "no se llamo " & inicio)
+        Return bloque
+    End Function
+
+    ' Answers a FrmListaGrilla picker (PresentarLista) by taking the row whose code is codigo.
+    Private Shared Function Elegir(codigo As String) As Action(Of Form)
+        Return Sub(f)
+                   Dim l = DirectCast(f, FrmListaGrilla)
+                   For r = 1 To l.g1.Rows - 1
+                       If l.g1.get_TextMatrix(r, 0) = codigo Then l.g1.Row = r
+                   Next
+                   Tecla(l, Keys.Enter)
+               End Sub
+    End Function
+
+    ' Clicks a button as the user does: first shows the tab pages that hold it.
+    Private Shared Sub Pulsar(b As Button)
+        Dim c As Control = b
+        Do While c IsNot Nothing
+            If TypeOf c Is TabPage Then DirectCast(c.Parent, TabControl).SelectedTab = DirectCast(c, TabPage)
+            c = c.Parent
+        Loop
+        b.PerformClick()
+    End Sub
+
+    ' The settings screen as the menu opens it, after its warning.
+    Private Shared Function Parametros() As FrmHerrParam
+        Dim m = Entorno.Menu()
+        Using d As New Dialogos()
+            m.ParametrosDelSistemaToolStripMenuItem.PerformClick()
+        End Using
+        Return GALLELIX.My.MyProject.Forms.FrmHerrParam
+    End Function
+
+    Private Shared Function Largo() As Long
+        Return If(File.Exists("programas.log"), File.ReadAllText("programas.log").Length, 0)
+    End Function
+
+    <Fact>
+    Public Sub Empleado_se_guarda_busca_actualiza_y_elimina()
+        Dim m = Entorno.Menu()
+        TIPOUSUARIO = "ADMINISTRADOR"
+        Entorno.Empresa("delete from personal where codigo in ('901','902')")
+        Entorno.Empresa("delete from rol where codigo in ('901','902')")
+        Entorno.Empresa("delete from categoriasemp where descripcion='CATEG H'")
+        Entorno.Empresa("insert into categoriasemp(descripcion,sueldo) values('CATEG H',512.5)")
+        m.MantenimientoDeEmpleadosToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmRolEmpNuevo
+        Try
+            Assert.True(f.cmbcategoria.Items.Contains("CATEG H"))
+            f.cmbcategoria.SelectedItem = "CATEG H"
+            Assert.Equal("512.5", f.txtsueldo.Text)
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+                f.Button7.PerformClick()
+            End Using
+            f.txtcodigo.Text = "901"
+            Using d As New Dialogos()
+                f.Button1.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("Empleado Registrado"))
+            End Using
+            Assert.Equal("PEREZ LOPEZ JUAN PABLO", Entorno.Empresa("select nombre from personal where codigo='901'"))
+            Assert.Equal("2", Entorno.Empresa("select tipocedopas from personal where codigo='901'"))
+            ' the next proposed code follows the highest numeric code
+            Assert.Equal(CInt(Entorno.Empresa("select max(cast(codigo as int)) from personal")) + 1, CInt(f.txtcodigo.Text))
+            f.txtcodigo.Text = "901"
+            Tecla(f.txtcodigo, Keys.Enter)
+            Assert.Equal("Actualizar", f.Button1.Text)
+            Assert.Equal("JUAN PABLO", f.txtnombres.Text)
+            f.txtsueldo.Text = "700"
+            Using d As New Dialogos()
+                f.Button1.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("Actualizado"))
+            End Using
+            Assert.Equal(700.0, Entorno.Empresa("select sueldo from personal where codigo='901'"))
+            ' an unchanged ID type stays a cedula
+            Assert.Equal("2", Entorno.Empresa("select tipocedopas from personal where codigo='901'"))
+            ' delete: refused while payroll rows exist
+            Entorno.Empresa("insert into rol(codigo) values('901')")
+            f.txtcodigo.Text = "901"
+            Tecla(f.txtcodigo, Keys.Enter)
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+                f.Button3.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("Imposible eliminar"))
+            End Using
+            Entorno.Empresa("delete from rol where codigo='901'")
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+                f.Button3.PerformClick()
+            End Using
+            Assert.Equal(0L, Entorno.Empresa("select count(*) from personal where codigo='901'"))
+            ' new: the next code
+            f.Button4.PerformClick()
+            Assert.Equal("Guardar", f.Button1.Text)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Reportes_de_rol_pasan_fechas_empleado_y_mes_a_PrParametros()
+        Dim m = Entorno.Menu()
+        m.ReportesToolStripMenuItem2.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmRolReportes
+        Try
+            ' month presets parse "01/MM/yyyy" day-first, as in the program's Ecuadorian culture
+            Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-EC")
+            f.cmbmes.SelectedItem = "FEBRERO"
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+            Assert.Equal(New Date(Now.Year, 2, 1), f.DTDESDE.Value.Date)
+            Assert.Equal(New Date(Now.Year, 3, 1).AddDays(-1), f.DTHASTA.Value.Date)
+            f.DTDESDE.Value = #3/1/2025# : f.DTHASTA.Value = #3/31/2025#
+            f.txtcodigo.Text = "904"
+            Dim antes = Largo()
+            f.Button1.PerformClick()
+            Assert.Contains("gallelix/empresa/DIRECTACTUAL=001", Llamada(antes, "PrParametros.exe|/REPLPER"))
+            f.Button4.PerformClick()
+            Llamada(antes, "PrParametros.exe|/REPPRDE " & CStr(#3/1/2025#) & " " & CStr(#3/31/2025#) & " 904")
+            f.Button5.PerformClick()
+            Llamada(antes, "PrParametros.exe|/REPPRRS " & CStr(#3/1/2025#) & " " & CStr(#3/31/2025#) & " 904")
+            For Each o In {f.OPTGENERAL, f.OPTINDIVIDUAL, f.OPTANTICIPOS, f.OPTPLANILLAS}
+                o.Checked = True
+                f.Button2.PerformClick()
+            Next
+            Dim b = Llamada(antes, "PrParametros.exe|/REPROLGENERAL")
+            Assert.Contains("gallelix/roles/MESROL=3", b)
+            Assert.Contains("gallelix/roles/AÑOROL=2025", b)
+            Assert.Contains("gallelix/roles/CODIGOEMP=904", b)
+            For Each r In {"/REPROLINDIVIDUAL", "/REPROLDESCUENTOS", "/REPROLPLANILLAS"}
+                Llamada(antes, "PrParametros.exe|" & r)
+            Next
+            f.Button7.PerformClick()
+            Assert.Contains("gallelix/roles/MESROL=3", Llamada(antes, "PrParametros.exe|/REPROLTIPOPAGO"))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Horas_trabajadas_suman_los_pares_entrada_salida_y_llenan_rephoras()
+        Dim m = Entorno.Menu()
+        Entorno.Empresa("delete from personal where codigo='905'")
+        Entorno.Empresa("insert into personal(codigo,nombre) values('905','EMPLEADO HORAS')")
+        Entorno.Empresa("delete from personalregistroes where empleado='905'")
+        For Each r In {"08:00|ENTRADA", "12:30|SALIDA", "14:00|ENTRADA", "17:15|SALIDA"}
+            Entorno.Empresa("insert into personalregistroes(empleado,fecha,hora,tipoes) values('905','2025-03-04',@p0,@p1)", r.Split("|"c)(0), r.Split("|"c)(1))
+        Next
+        m.ReportesToolStripMenuItem2.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmRolReportes
+        Try
+            f.DTDESDE.Value = #3/3/2025# : f.DTHASTA.Value = #3/4/2025#
+            f.txtcodigo.Text = "905"
+            Dim antes = Largo()
+            f.Button6.PerformClick()
+            Assert.Equal(3, f.GRILLA.Rows)
+            Assert.Equal("04:30", f.GRILLA.get_TextMatrix(1, 5))
+            Assert.Equal("07:45", f.lbltotalhoras.Text)
+            Llamada(antes, "PrParametros.exe|/REPROLHORAS")
+            Assert.Equal("03:15", Entorno.Empresa("select horas from rephoras where codigo='905' and entrada='14:00'"))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Respaldo_vuelca_la_base_de_la_empresa_y_la_principal_y_arranca_respaldar()
+        Dim m = Entorno.Menu()
+        Dim carpeta = Path.Combine(Path.GetTempPath(), "herr-respaldo-" & Guid.NewGuid().ToString("N"))
+        Dim adicional = carpeta & "-adicional"
+        Directory.CreateDirectory(carpeta) : Directory.CreateDirectory(adicional)
+        SaveSetting("GALLELIX", "DATOSBASICOS", "CARPETARESPALDO", carpeta)
+        SaveSetting("GALLELIX", "DATOSBASICOS", "CARPETARESPALDOADICIONAL", adicional)
+        SaveSetting("GALLELIX", "SQL", "BASEDATOS", "GALLELIX")
+        Entorno.Empresa("delete from bodegas where codigo='HR1'")
+        Entorno.Empresa("insert into bodegas(codigo,descripcion) values('HR1','BODEGA RESPALDADA')")
+        Using d As New Dialogos()
+            m.InformacionToolStripMenuItem.PerformClick()
+        End Using
+        Dim f = GALLELIX.My.MyProject.Forms.FrmHerrRespaldo
+        Try
+            Assert.Equal(carpeta, f.txtcarpetarespaldo.Text)
+            Dim antes = Largo()
+            Using d As New Dialogos()
+                f.Button1.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("Respaldada informacion " & carpeta & "\RESPALDO001.bak"))
+            End Using
+            Assert.Contains("BODEGA RESPALDADA", File.ReadAllText(carpeta & "\RESPALDO001.bak"))
+            Assert.Contains("BODEGA RESPALDADA", File.ReadAllText(adicional & "\RESPALDO001.bak"))
+            Assert.Contains("CREATE TABLE `usuarios`", File.ReadAllText(carpeta & "\RESPALDO.bak"))
+            Assert.Equal(CStr(DateValue(Now.Date)), GetSetting("GALLELIX", "DATOSBASICOS", "FECHARESPALDOS", ""))
+            Dim b = Llamada(antes, "respaldar.exe|")
+            Assert.Contains("infaco/respaldos/ARCHIVO=RESPALDO001.bak", b)
+            Assert.Contains("infaco/respaldos/DIRECTORIO=" & carpeta & "\", b)
+        Finally
+            f.Close()
+            For Each a In Directory.GetFiles(Path.GetTempPath(), Path.GetFileName(carpeta) & "*")
+                File.Delete(a)
+            Next
+            Directory.Delete(carpeta) : Directory.Delete(adicional)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Usuarios_se_crean_buscan_restringen_por_submenu_y_eliminan()
+        Dim m = Entorno.Menu()
+        TIPOUSUARIO = "ADMINISTRADOR"
+        For Each u In {"HERRUSR1", "HERRUSR2"}
+            Entorno.Sql("GALLELIX", "delete from usuarios where usuario=@p0", u)
+            Entorno.Sql("GALLELIX", "delete from restricciones_por_usuario where usuario=@p0", u)
+        Next
+        m.GestionToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmHerrUsrNuevo
+        Try
+            ' save: short password and a mismatched confirmation are refused
+            f.txtusuario.Text = "HERRUSR1" : f.txtclave.Text = "ab" : f.txtconfirmaclave.Text = "ab"
+            Using d As New Dialogos()
+                f.Button1.PerformClick()
+                f.txtclave.Text = "abc" : f.txtconfirmaclave.Text = "abd"
+                f.Button1.PerformClick()
+                Assert.Equal({"minimo 3 caracteres", "No coincide la clave"}, d.Textos.Select(Function(t) If(t.Contains("minimo 3"), "minimo 3 caracteres", If(t.Contains("No coincide la clave"), "No coincide la clave", t))).ToArray())
+            End Using
+            f.txtconfirmaclave.Text = "abc" : f.OptSuperUsr.Checked = True
+            Using d As New Dialogos()
+                f.Button1.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("Usuario nuevo Creado"))
+            End Using
+            Assert.Equal("SUPERUSUARIO", Entorno.Sql("GALLELIX", "select tipo from usuarios where usuario='HERRUSR1'"))
+            Assert.Equal(EncriptarClave("abc"), Entorno.Sql("GALLELIX", "select clave from usuarios where usuario='HERRUSR1'"))
+            Entorno.Sql("GALLELIX", "insert into usuarios(usuario,clave,tipo) values('HERRUSR2',' ','USUARIO')")
+            ' listing
+            f.TabControl1.SelectedIndex = 1
+            Assert.Contains("HERRUSR2", Enumerable.Range(1, f.G.Rows - 1).Select(Function(r) f.G.get_TextMatrix(r, 0)))
+            f.TabControl1.SelectedIndex = 0
+            ' F1 picks a user and shows it
+            Entorno.Sql("GALLELIX", "update usuarios set ventas=0 where usuario='HERRUSR1'")
+            Using d As New Dialogos(Elegir("HERRUSR1"))
+                Tecla(f.txtusuario, Keys.F1)
+            End Using
+            Assert.Equal("Actualizar", f.Button1.Text)
+            Assert.False(f.chkventas.Checked)
+            Assert.True(f.chkcompras.Checked)
+            ' submenu restrictions: list the menu's items, allow all but one, save, then copy to HERRUSR2
+            f.Button6.PerformClick()
+            Dim item = f.chk_list_menus.Items.Cast(Of String)().First(Function(i) i.EndsWith("SUBMENU Mantenimiento de empleados"))
+            f.Button10.PerformClick()
+            f.chk_list_menus.SetItemChecked(f.chk_list_menus.Items.IndexOf(item), True)
+            Using d As New Dialogos()
+                f.Button7.PerformClick()
+            End Using
+            Assert.Equal(item, Entorno.Sql("GALLELIX", "select menu from restricciones_por_usuario where usuario='HERRUSR1'"))
+            f.Button6.PerformClick()
+            Assert.Equal({item}, f.chk_list_menus.CheckedItems.Cast(Of String)().ToArray())
+            Using d As New Dialogos(Elegir("HERRUSR2"))
+                f.Button11.PerformClick()
+            End Using
+            Assert.Equal(item, Entorno.Sql("GALLELIX", "select menu from restricciones_por_usuario where usuario='HERRUSR2'"))
+            ' delete: after the password check of the logged-in user
+            Using d As New Dialogos(Dialogos.Con(Sub(c) DirectCast(c, FrmUsuarioClave).Button1.PerformClick()), Dialogos.Boton(DialogResult.Yes))
+                f.Button3.PerformClick()
+            End Using
+            Assert.Equal(0L, Entorno.Sql("GALLELIX", "select count(*) from usuarios where usuario='HERRUSR1'"))
+            f.Button4.PerformClick()
+            Assert.Equal("Guardar", f.Button1.Text)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Parametros_cargan_y_bloquean_las_cuentas_de_rol_hasta_la_clave()
+        Entorno.Empresa("delete from rol where codigo='9HERR'")
+        Entorno.Empresa("insert into rol(codigo) values('9HERR')")
+        Entorno.Empresa("delete from configurarol where concepto='HERR CONCEPTO'")
+        Entorno.Empresa("insert into configurarol(concepto,valor) values('HERR CONCEPTO',5)")
+        SaveSetting("GALLELIX", "DATOSBASICOS", "ROLSUELDOS", "5.01.02.09")
+        Dim f = Parametros()
+        Try
+            Assert.Equal("5.01.02.09", f.txtctasueldo.Text)
+            Assert.Contains("HERR CONCEPTO", Enumerable.Range(1, f.g.Rows - 1).Select(Function(r) f.g.get_TextMatrix(r, 0)))
+            Assert.False(f.txtctasueldo.Enabled)
+            Assert.False(f.cmbmespagoxiii.Enabled)
+            ' a wrong password keeps them locked; the user's own unlocks them
+            Using d As New Dialogos(Dialogos.Con(Sub(c)
+                                                     DirectCast(c, FrmUsuarioClave).txtclave.Text = "mala"
+                                                     DirectCast(c, FrmUsuarioClave).Button1.PerformClick()
+                                                 End Sub))
+                Pulsar(f.Button33)
+                Assert.Contains(d.Textos, Function(t) t.Contains("Clave incorrecta"))
+            End Using
+            Assert.False(f.txtctasueldo.Enabled)
+            Using d As New Dialogos(Dialogos.Con(Sub(c) DirectCast(c, FrmUsuarioClave).Button1.PerformClick()))
+                Pulsar(f.Button33)
+            End Using
+            Assert.True(f.txtctasueldo.Enabled)
+            Assert.True(f.cmbmespagoxiii.Enabled)
+        Finally
+            f.Close()
+            Entorno.Empresa("delete from rol where codigo='9HERR'")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Parametros_de_rol_guardan_los_valores_de_la_grilla_y_las_cuentas()
+        Entorno.Empresa("delete from configurarol where concepto='HERR CONCEPTO'")
+        Entorno.Empresa("insert into configurarol(concepto,valor) values('HERR CONCEPTO',5)")
+        Dim f = Parametros()
+        Try
+            Dim fila = Enumerable.Range(1, f.g.Rows - 1).First(Function(r) f.g.get_TextMatrix(r, 0) = "HERR CONCEPTO")
+            f.g.set_TextMatrix(fila, 1, "9.45")
+            f.txtctaxiii.Text = "2.01.07.04.09"
+            f.cmbmespagoxiv.Text = "SEPTIEMBRE"
+            Using d As New Dialogos()
+                Pulsar(f.Button14)
+                Assert.Contains(d.Textos, Function(t) t.Contains("Datos Rol Actualizados"))
+            End Using
+            Assert.Equal(9.45, CDbl(Entorno.Empresa("select valor from configurarol where concepto='HERR CONCEPTO'")))
+            Assert.Equal("2.01.07.04.09", GetSetting("GALLELIX", "DATOSBASICOS", "ROLXIII", ""))
+            Assert.Equal("SEPTIEMBRE", GetSetting("GALLELIX", "DATOSBASICOS", "ROLMESPAGOXIV", ""))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Parametros_de_inventario_cambian_el_metodo_de_costeo_solo_si_se_confirma()
+        Dim f = Parametros()
+        Try
+            Entorno.Empresa("delete from metodoinventario")
+            Entorno.Empresa("insert into metodoinventario(tipo) values('PRECIOPROMEDIO')")
+            f.txtctasobrantemerc.Text = "4.03.01"
+            f.OptUltPre.Checked = True
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.No))
+                Pulsar(f.Button11)
+                Assert.Contains(d.Textos, Function(t) t.Contains("metodo [PRECIOPROMEDIO]"))
+            End Using
+            Assert.Equal("PRECIOPROMEDIO", Entorno.Empresa("select tipo from metodoinventario"))
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+                Pulsar(f.Button11)
+                Assert.Contains(d.Textos, Function(t) t.Contains("Datos Inventario Actualizados"))
+            End Using
+            Assert.Equal("ULTIMOPRECIO", Entorno.Empresa("select tipo from metodoinventario"))
+            Assert.Equal("ULTIMOPRECIO", Entorno.Empresa("select max(costeoinventario) from configuracion"))
+            Assert.Equal("4.03.01", GetSetting("GALLELIX", "DATOSBASICOS", "CTAINVENTARIOSOBRANTE", ""))
+        Finally
+            f.OptPrePro.Checked = True
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+                Pulsar(f.Button11)
+            End Using
+            f.Close()
+            Entorno.Empresa("delete from metodoinventario")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Parametros_de_impresion_se_guardan_y_los_formatos_se_disenan_en_PrParametros()
+        Dim f = Parametros()
+        Try
+            f.cmbfacturas.Text = "IMPRESORA HERR"
+            f.chkticket.Checked = True
+            Using d As New Dialogos()
+                Pulsar(f.Button12)
+            End Using
+            Assert.Equal("IMPRESORA HERR", GetSetting("GALLELIX", "DATOSBASICOS", "IMPRESIONFACT", ""))
+            Assert.Equal("-1", GetSetting("GALLELIX", "DATOSBASICOS", "IMPRESION EN TICKET", ""))
+            f.chkticket.Checked = False
+            Using d As New Dialogos()
+                Pulsar(f.Button12)
+            End Using
+            Dim antes = Largo()
+            For Each b In {f.Button16, f.Button17, f.Button19, f.Button20, f.Button36, f.Button21}
+                Pulsar(b)
+            Next
+            For Each s In {"CONFFFAC", "CONFFNVE", "CONFFNCR", "CONFFRET", "CONFFGRE", "CB_CIMPCH"}
+                Assert.Contains("gallelix/empresa/DIRECTACTUAL=001", Llamada(antes, "PrParametros.exe|/" & s))
+            Next
+            ' Windows settings and the audited query tool (F3 with its key)
+            Pulsar(f.Button46) : Pulsar(f.Button47) : Pulsar(f.Button48)
+            Llamada(antes, "RunDll32.exe|shell32.dll,Control_RunDLL timedate.cpl")
+            Llamada(antes, "Rundll32.exe|shell32.dll,Control_RunDLL Intl.cpl,,0")
+            Llamada(antes, "Rundll32|Shell32.dll,SHHelpShortcuts_RunDLL PrintersFolder")
+            Using d As New Dialogos(Dialogos.Escribir("111"), Dialogos.Escribir("123456"))
+                Tecla(f, Keys.F3)
+                Tecla(f, Keys.F3)
+            End Using
+            Llamada(antes, "PrParametros.exe|/CONSULTAS")
+            Assert.Single(File.ReadAllText("programas.log").Substring(CInt(antes)).Split({vbLf & vbLf}, StringSplitOptions.None).Where(Function(b) b.TrimStart().StartsWith("PrParametros.exe|/CONSULTAS")))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Facturacion_electronica_avisa_al_desactivarla_con_documentos_emitidos()
+        Entorno.Empresa("delete from documentos_electronicos where numero_documento='HERR-1'")
+        Dim f = Parametros()
+        Try
+            f.CMBFACTELECTRONICA.Text = "SI"
+            f.txtfechavencimientocertificado.Text = "31/12/2030"
+            f.txthost.Text = "127.0.0.1"
+            Using d As New Dialogos()
+                Pulsar(f.Button13)
+            End Using
+            Assert.Equal(1, CInt(Entorno.Empresa("select numero from numeracion where documento='FACELECTRO'")))
+            Entorno.Empresa("insert into documentos_electronicos(numero_documento) values('HERR-1')")
+            f.CMBFACTELECTRONICA.Text = "NO"
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.No))
+                Pulsar(f.Button13)
+                Assert.Contains(d.Textos, Function(t) t.Contains("Ya se han generado documentos electronicos"))
+            End Using
+            Assert.Equal(1, CInt(Entorno.Empresa("select numero from numeracion where documento='FACELECTRO'")))
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+                Pulsar(f.Button13)
+            End Using
+            Assert.Equal(0, CInt(Entorno.Empresa("select numero from numeracion where documento='FACELECTRO'")))
+            Assert.Equal(0, FACELETRONICA)
+        Finally
+            Entorno.Empresa("update numeracion set numero=0 where documento='FACELECTRO'")
+            Entorno.Empresa("delete from documentos_electronicos where numero_documento='HERR-1'")
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Plantilla_contable_se_arma_en_la_grilla_se_guarda_abre_y_elimina()
+        Entorno.Empresa("delete from cuentas where cuenta in ('9.91.01','9.91.02')")
+        Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo) values('9.91.01','CAJA HERR','M'),('9.91.02','VENTAS HERR','M')")
+        Entorno.Empresa("delete from plantilla where nombre='PLANT HERR'")
+        Dim f = Parametros()
+        Try
+            Pulsar(f.Button23)
+            f.txtnombreplantilla.Text = "PLANT HERR" : f.txtconceptoplantilla.Text = "COBRO HERR"
+            For Each linea In {({"9.91.01", "2", "25.5"}), ({"9.91.02", "3", "25.5"})}
+                f.gplantilla.Col = 0
+                Using d As New Dialogos(Elegir(linea(0)))
+                    Tecla(f.gplantilla, Keys.F4)
+                End Using
+                f.gplantilla.Col = CInt(linea(1))
+                Escribir(f.gplantilla, linea(2))
+                If linea(0) = "9.91.01" Then Tecla(f.gplantilla, Keys.Enter)
+            Next
+            Assert.Equal("VENTAS HERR", f.gplantilla.get_TextMatrix(2, 1))
+            Using d As New Dialogos()
+                f.btregistra.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("Registrado"))
+            End Using
+            Assert.Equal(25.5, CDbl(Entorno.Empresa("select haber from plantilla where nombre='PLANT HERR' and cuenta='9.91.02'")))
+            Assert.Equal(0.0, CDbl(Entorno.Empresa("select haber from plantilla where nombre='PLANT HERR' and cuenta='9.91.01'")))
+            Using d As New Dialogos(Elegir("PLANT HERR"))
+                Tecla(f.txtnombreplantilla, Keys.F4)
+            End Using
+            Assert.Equal("Actualizar", f.btregistra.Text)
+            Assert.Equal(3, f.gplantilla.Rows)
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+                f.btelimina.PerformClick()
+            End Using
+            Assert.Equal(0L, Entorno.Empresa("select count(*) from plantilla where nombre='PLANT HERR'"))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Compras_y_ventas_toman_el_tipo_de_flujo_y_la_cuenta_elegidos()
+        Entorno.Empresa("delete from tipoflujo where cuenta in ('HF-E','HF-I')")
+        Entorno.Empresa("insert into tipoflujo(cuenta,descripcion,tipoie) values('HF-E','PAGO HERR','E'),('HF-I','COBRO HERR','I')")
+        Dim f = Parametros()
+        Try
+            Using d As New Dialogos(Elegir("HF-E"), Elegir("HF-I"))
+                Tecla(f.txttipoflujocompra, Keys.F7)
+                Tecla(f.txttipoflujoventa, Keys.F7)
+            End Using
+            Assert.Equal("HF-E", f.txttipoflujocompra.Text)
+            Assert.Equal("HF-I", f.txttipoflujoventa.Text)
+            ' an account picked from the F1 list lands in the next account box that gets focus
+            Entorno.Empresa("delete from cuentas where cuenta='9.91.03'")
+            Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo) values('9.91.03','TRANSPORTE HERR','M')")
+            Using d As New Dialogos(Elegir("9.91.03"))
+                Tecla(f, Keys.F1)
+            End Using
+            Manejar(f, "txttransportevtas_GotFocus", f.txttransportevtas, EventArgs.Empty)
+            Assert.Equal("9.91.03", f.txttransportevtas.Text)
+            Manejar(f, "txttransporte_GotFocus", f.txttransporte, EventArgs.Empty)
+            Assert.Equal("", f.txttransporte.Text.Replace(GetSetting("GALLELIX", "DATOSBASICOS", "CTRANSCUENTA", ""), ""))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+End Class

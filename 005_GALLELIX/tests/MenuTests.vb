@@ -1,0 +1,411 @@
+Imports GALLELIX
+
+' The main menu (mdimenu) after a real login (Entorno.Menu): the jobs it runs itself (J8-J27) and
+' every item it offers. Jobs that end the program with End run in a child test process.
+Public Class MenuTests
+
+    ' Items that open no form of their own: outside programs (checked in programas.log by their own
+    ' tests), the window layout, the update check (own test) and the first commit's empty handlers.
+    Private Shared ReadOnly SinForma As String() = {"VentanasEnCascadaToolStripMenuItem", "OpenToolStripMenuItem", "SaveToolStripMenuItem",
+        "SaveAsToolStripMenuItem", "UndoToolStripMenuItem", "PasteToolStripMenuItem", "CategoriasToolStripMenuItem", "ToolStripMenuItem11",
+        "ListadoDeBodegasToolStripMenuItem", "ProductosPorBodegaToolStripMenuItem", "ReportesToolStripMenuItem3", "ProveedoresToolStripMenuItem1",
+        "ClientesToolStripMenuItem", "DefinirCentrosToolStripMenuItem", "FormulaciónToolStripMenuItem", "OrdenesDeProducciónToolStripMenuItem",
+        "ProcesosToolStripMenuItem", "FinalizarOrdenesDeProducciónToolStripMenuItem", "MantenimientoManualDeChequesToolStripMenuItem",
+        "AsignarChequesADepositosToolStripMenuItem", "ToolStripMenuItem2", "Formulario104AToolStripMenuItem", "ReportesToolStripMenuItem5",
+        "CalculadoraToolStripMenuItem", "ManualDelSistemaToolStripMenuItem", "ToolStripLabel4", "tblempresa", "ActualizarSistemaToolStripMenuItem"}
+
+    ' Every leaf item of the menu bar and every toolbar item.
+    Private Shared Iterator Function Hojas(items As ToolStripItemCollection) As IEnumerable(Of ToolStripItem)
+        For Each i As ToolStripItem In items
+            Dim menu = TryCast(i, ToolStripMenuItem)
+            If menu IsNot Nothing AndAlso menu.DropDownItems.Count > 0 Then
+                For Each h In Hojas(menu.DropDownItems)
+                    Yield h
+                Next
+            ElseIf TypeOf i IsNot ToolStripSeparator Then
+                Yield i
+            End If
+        Next
+    End Function
+
+    Private Shared Function Visibles() As List(Of Form)
+        Return Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).ToList()
+    End Function
+
+    ' The block programas.log got for a call whose first line starts with inicio, after desde.
+    Private Shared Function Llamada(inicio As String, desde As Long) As String
+        Dim bloque As String = Nothing
+        Dialogos.Esperar(Function()
+                             If Not File.Exists("programas.log") Then Return False
+                             Dim texto = File.ReadAllText("programas.log")
+                             bloque = texto.Substring(CInt(Math.Min(desde, texto.Length))).Split({vbLf & vbLf}, StringSplitOptions.None).LastOrDefault(Function(b) b.TrimStart().StartsWith(inicio))
+                             Return bloque IsNot Nothing
+                         End Function, 20000)
+        Assert.True(bloque IsNot Nothing, "no se llamo " & inicio)
+        Return bloque
+    End Function
+
+    Private Shared Function FinDelLog() As Long
+        Return If(File.Exists("programas.log"), File.ReadAllText("programas.log").Length, 0)
+    End Function
+
+    ' Databases of this class's own (main GXMENU, company GXMENU001), made fresh once per run.
+    Private Shared propias As Boolean
+    Private Shared Sub BasesPropias()
+        Entorno.Preparar()
+        If propias Then Return
+        Entorno.Bash("mariadb --protocol=tcp -h 127.0.0.1 -P " & Entorno.Puerto & " -u root -e 'drop database if exists GXMENU; drop database if exists GXMENU001' && GALLELIX_DB=GXMENU bash 005_GALLELIX/db/crear.sh >/dev/null")
+        propias = True
+    End Sub
+
+    ' Runs one method of this class in a child test process (End ends that process) and returns
+    ' what it wrote to its file.
+    Private Shared Function EnHijo(metodo As String, Optional entorno As Dictionary(Of String, String) = Nothing) As String
+        Dim archivo = metodo & ".txt"
+        File.Delete(archivo)
+        Dim consola = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), ".nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe")
+        Dim hijo As New ProcessStartInfo("mono", $"""{consola}"" ""{New Uri(GetType(MenuTests).Assembly.CodeBase).LocalPath}"" -method GALLELIX.Tests.MenuTests.{metodo} -parallel none -noshadow") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        hijo.EnvironmentVariables("MENU_HIJO") = metodo
+        If entorno IsNot Nothing Then
+            For Each par In entorno
+                hijo.EnvironmentVariables(par.Key) = par.Value
+            Next
+        End If
+        Using p = Process.Start(hijo)
+            File.WriteAllText(metodo & ".out", p.StandardOutput.ReadToEnd())
+            p.WaitForExit(120000)
+        End Using
+        Return If(File.Exists(archivo), File.ReadAllText(archivo), "")
+    End Function
+
+    ' In the child: answers the dialogs with Yes, noting their texts in <metodo>.txt; a last line
+    ' "SIGUE" tells the parent that End did not end the program.
+    Private Shared Sub ClicEnHijo(item As ToolStripItem, metodo As String)
+        Using d As New Dialogos(Enumerable.Repeat(Dialogos.Con(Sub(f)
+                                                                   File.AppendAllText(metodo & ".txt", Dialogos.TextoDe(f) & vbLf)
+                                                                   f.DialogResult = DialogResult.Yes
+                                                               End Sub), 5).ToArray())
+            item.PerformClick()
+        End Using
+        File.AppendAllText(metodo & ".txt", "SIGUE")
+    End Sub
+
+    <Fact>
+    Public Sub CadaItemDelMenuAbreSuFormaSinError()
+        Dim m = Entorno.Menu()
+        For Each hija In m.MdiChildren
+            hija.Close()
+        Next
+        Dim fallos As New List(Of String)
+        Dim errorHilo As Exception = Nothing
+        Dim manejador As Threading.ThreadExceptionEventHandler = Sub(s, e) errorHilo = e.Exception
+        AddHandler Application.ThreadException, manejador
+        Try
+            For Each item In Hojas(m.MenuStrip.Items).Concat(Hojas(m.ToolStrip.Items)).ToList()
+                ' The update check (J12) has its own test with an FTP server. The manual (J11) is opened
+                ' by shell-executing a .pdf, which Mono 6.8 cannot do (Win32Exception); its toolbar
+                ' button, which names the reader, is tested.
+                If item Is m.ActualizarSistemaToolStripMenuItem OrElse item Is m.ManualDelSistemaToolStripMenuItem Then Continue For
+                Dim antes = Visibles()
+                errorHilo = Nothing
+                Dim textos As List(Of String)
+                Using d As New Dialogos()
+                    Try
+                        item.PerformClick()
+                        Dialogos.Esperar(Function() False, 100)
+                    Catch ex As Exception
+                        errorHilo = ex
+                    End Try
+                    textos = d.Textos
+                End Using
+                Dim nuevas = Visibles().Except(antes).ToList()
+                If errorHilo IsNot Nothing Then
+                    fallos.Add(item.Name & ": " & errorHilo.ToString())
+                ElseIf nuevas.Count = 0 AndAlso textos.Count = 0 AndAlso Not SinForma.Contains(item.Name) Then
+                    fallos.Add(item.Name & ": no abrio nada")
+                End If
+                For Each f In nuevas
+                    f.Hide()
+                    f.Dispose()
+                Next
+            Next
+        Finally
+            RemoveHandler Application.ThreadException, manejador
+        End Try
+        Assert.True(fallos.Count = 0, String.Join(vbLf, fallos))
+    End Sub
+
+    ' J8 (and issue 5): the exit asks "Realmente desea salir?", writes the audit, marks the day and
+    ' ends the program; No leaves the menu open.
+    <Fact>
+    Public Sub SalirDelSistemaPreguntaAuditaMarcaElDiaYTermina()
+        Dim m = Entorno.Menu()
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.No))
+            m.SalirDelSistemaToolStripMenuItem.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("Realmente desea salir?"))
+        End Using
+        Assert.True(m.Visible)
+        Entorno.Sql("GALLELIX", "delete from auditoria where accion='SALIR DEL SISTEMA' and usuario='USUARIO'")
+        SaveSetting("GALLELIX", "CONTROLAR FECHAS", CStr(Now.Date), "")
+        SaveSetting("GALLELIX", "DATOSBASICOS", "INFORME GERENCIAL ENVIAR", "0")
+        Dim visto = EnHijo(NameOf(SalidaPorElMenu))
+        Assert.Contains("Realmente desea salir?", visto)
+        Assert.DoesNotContain("SIGUE", visto)
+        Assert.Equal(1L, CLng(Entorno.Sql("GALLELIX", "select count(*) from auditoria where accion='SALIR DEL SISTEMA' and modulo='INGRESO' and usuario='USUARIO' and directorio='001'")))
+        Assert.Equal("SI", GetSetting("GALLELIX", "CONTROLAR FECHAS", CStr(Now.Date), ""))
+    End Sub
+
+    <HijoDelMenu>
+    Public Sub SalidaPorElMenu()
+        ClicEnHijo(Entorno.Menu().SalirDelSistemaToolStripMenuItem, NameOf(SalidaPorElMenu))
+    End Sub
+
+    ' J9, J11 (toolbar), J21: the calculator, the manual in the reader named in the registry and
+    ' the report generator are started as outside programs.
+    <Fact>
+    Public Sub CalculadoraManualYGeneradorDeReportesArrancanSusProgramas()
+        Dim m = Entorno.Menu()
+        Dim desde = FinDelLog()
+        m.CalculadoraToolStripMenuItem.PerformClick()
+        Llamada("calc.exe|", desde)
+        SaveSetting("GALLELIX", "DATOSBASICOS", "ACROBATREADER", Path.GetFullPath("bin/lector-pdf.exe"))
+        m.ToolStripLabel4.PerformClick()
+        Llamada("lector-pdf.exe|c:\GALLELIX\MANUALINFACO.pdf", desde)
+        m.ReportesToolStripMenuItem5.PerformClick()
+        Llamada("generadorreportes.exe|", desde)
+    End Sub
+
+    ' J10: child windows are laid out in cascade.
+    <Fact>
+    Public Sub VentanasEnCascadaEscalonaLasVentanas()
+        Dim m = Entorno.Menu()
+        m.VendedoresToolStripMenuItem.PerformClick()
+        m.ToolStripMenuItem30.PerformClick()
+        Dim hijas = m.MdiChildren.Where(Function(f) f.Visible).ToList()
+        Assert.True(hijas.Count >= 2)
+        m.VentanasEnCascadaToolStripMenuItem.PerformClick()
+        Application.DoEvents()
+        Assert.Equal(hijas.Count, hijas.Select(Function(f) f.Location).Distinct().Count())
+        For Each f In hijas
+            f.Close()
+        Next
+    End Sub
+
+    ' J13: the visible menus and their items are listed on the clipboard.
+    <Fact>
+    Public Sub ListarMenusCopiaMenusYSubmenusAlPortapapeles()
+        Dim m = Entorno.Menu()
+        Using d As New Dialogos()
+            m.ListarMenusYSubmenusToolStripMenuItem.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("Se copio el listado de los menus"))
+        End Using
+        Dim lista = Clipboard.GetText()
+        Assert.Contains("MENU VENTAS" & vbCrLf, lista)
+        Assert.Contains("sub menu Notas de credito a factura" & vbCrLf, lista)
+        Assert.Contains("MENU HERRAMIENTAS" & vbCrLf, lista)
+    End Sub
+
+    ' J14-J16, J18-J20: report menus save the company folder (and the warehouse) and start
+    ' PrParametros with their switch; the chart of accounts first fills the missing NIIF codes and
+    ' the barcode generator writes an audit row.
+    <Fact>
+    Public Sub ReportesDelMenuArrancanPrParametrosConSuSwitch()
+        Dim m = Entorno.Menu()
+        Entorno.Empresa("delete from cuentas where cuenta='9.9.MENU'")
+        Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta) values('9.9.MENU','CUENTA MENU')")
+        Entorno.Sql("GALLELIX", "delete from auditoria where accion='GENERADOR DE CODIGOS DE BARRAS'")
+        Try
+        Dim desde = FinDelLog()
+        For Each par In {Tuple.Create(CType(m.CategoriasToolStripMenuItem, ToolStripItem), "/CAT"), Tuple.Create(CType(m.ClientesToolStripMenuItem, ToolStripItem), "/CLI"),
+                         Tuple.Create(CType(m.ProveedoresToolStripMenuItem1, ToolStripItem), "/PROV"), Tuple.Create(CType(m.ToolStripMenuItem2, ToolStripItem), "/REPCTAS"),
+                         Tuple.Create(CType(m.ToolStripMenuItem11, ToolStripItem), "/CODBARRAS"), Tuple.Create(CType(m.Formulario104AToolStripMenuItem, ToolStripItem), "/FORM104A")}
+            par.Item1.PerformClick()
+            Assert.Contains("gallelix/empresa/DIRECTACTUAL=001", Llamada("PrParametros.exe|" & par.Item2, desde))
+        Next
+        Assert.Contains("gallelix/bodegaactual/CODIGO=" & Mdlprincipal.CODIGOBODEGA, Llamada("PrParametros.exe|/CODBARRAS", desde))
+        Assert.Equal("9.9.MENU", CStr(Entorno.Empresa("select cuentanif from cuentas where cuenta='9.9.MENU'")))
+        Assert.Equal(1L, CLng(Entorno.Sql("GALLELIX", "select count(*) from auditoria where accion='GENERADOR DE CODIGOS DE BARRAS' and modulo='INVENTARIOS'")))
+        Finally
+            Entorno.Empresa("delete from cuentas where cuenta='9.9.MENU'")
+        End Try
+    End Sub
+
+    ' J22: the opening stock is refused once the kardex has other movements.
+    <Fact>
+    Public Sub InventarioInicialSeNiegaConMovimientosEnElKardex()
+        Dim m = Entorno.Menu()
+        Entorno.Empresa("delete from kardex where codigo='MENU-J22'")
+        Entorno.Empresa("insert into kardex(codigo,concepto,fecha) values('MENU-J22','Venta',CURDATE())")
+        Try
+            Dim antes = Visibles()
+            Using d As New Dialogos()
+                m.CargarInventarioInicialToolStripMenuItem.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("imposible registrar un Inventario Inicial"))
+            End Using
+            Assert.Empty(Visibles().Except(antes))
+        Finally
+            Entorno.Empresa("delete from kardex where codigo='MENU-J22'")
+        End Try
+    End Sub
+
+    ' J23 on a main database of its own: the transfer between branches needs another company; with
+    ' one it opens and lists it.
+    <Fact>
+    Public Sub TraspasoEntreLocalesNecesitaOtraEmpresa()
+        Dim m = Entorno.Menu()
+        BasesPropias()
+        Entorno.Sql("GXMENU", "delete from empresas")
+        Entorno.Sql("GXMENU", "insert into empresas(nombre,directorio) values(@p0,'001')", Mdlprincipal.EMPRESAACTUAL)
+        Dim odbc = Mdlprincipal.NOMBREODBC
+        Try
+            Mdlprincipal.NOMBREODBC = "GXMENU"
+            Dim antes = Visibles()
+            Using d As New Dialogos()
+                m.ToolStripMenuItem32.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("No existe otra empresa para hacer la transferencia"))
+            End Using
+            Assert.Empty(Visibles().Except(antes))
+            Entorno.Sql("GXMENU", "insert into empresas(nombre,directorio) values('LOCAL MENU','002')")
+            m.ToolStripMenuItem32.PerformClick()
+            Dim f = GALLELIX.My.MyProject.Forms.FrmProdTraspasoentrelocal
+            Assert.True(f.Visible)
+            Assert.Equal({"LOCAL MENU"}, f.cmblocal2.Items.Cast(Of Object).Select(Function(x) CStr(x)).ToArray())
+            f.Close()
+        Finally
+            Mdlprincipal.NOMBREODBC = odbc
+        End Try
+    End Sub
+
+    ' J24, J25: a user sees only the modules of his usuarios row, and only the items he has a
+    ' restricciones_por_usuario row for; USUARIO is never restricted.
+    <Fact>
+    Public Sub UsuarioVeSoloSusModulosYSusItems()
+        Entorno.Menu()
+        Entorno.Sql("GALLELIX", "delete from usuarios where usuario='MENULIM'")
+        Entorno.Sql("GALLELIX", "delete from restricciones_por_usuario where usuario='MENULIM'")
+        Entorno.Sql("GALLELIX", "insert into usuarios(usuario,clave,tipo,ventas,moduloinv,compras) values('MENULIM','','USUARIO',1,0,1)")
+        Entorno.Sql("GALLELIX", "insert into restricciones_por_usuario(usuario,menu) values('MENULIM','MENU VENTAS SUBMENU Notas de credito a factura')")
+        Dim anterior = Mdlprincipal.usuario
+        Dim m As New mdimenu
+        Try
+            Mdlprincipal.usuario = "MENULIM"
+            Using d As New Dialogos()
+                m.Show()
+            End Using
+            Assert.True(m.MnuVentas.Available)
+            Assert.True(m.MnuCompras.Available)
+            Assert.False(m.MnuInventarios.Available)
+            Assert.False(m.MnuContabilidad.Available)
+            Assert.True(m.NotasDeCreditoAFacturaToolStripMenuItem.Enabled)
+            Assert.False(m.ToolStripMenuItem18.Enabled)
+            Assert.False(m.ManteinimientoToolStripMenuItem.Enabled)
+        Finally
+            Mdlprincipal.usuario = anterior
+            m.Dispose()
+            Entorno.Sql("GALLELIX", "delete from usuarios where usuario='MENULIM'")
+            Entorno.Sql("GALLELIX", "delete from restricciones_por_usuario where usuario='MENULIM'")
+        End Try
+        Assert.True(Entorno.Menu().ToolStripMenuItem18.Enabled)
+    End Sub
+
+    ' J26, J27 on a company database of their own: an empty bodegas gets 1 and 99 and the first is
+    ' saved as the company's warehouse; a service-only company (CONINVENTARIO 0) relabels the
+    ' inventory menu and hides the stock items; FACELECTRO sets the e-invoicing flag.
+    <Fact>
+    Public Sub BodegaInicialYEmpresaDeServicios()
+        BasesPropias()
+        Entorno.Sql("GXMENU001", "delete from bodegas")
+        Entorno.Sql("GXMENU001", "update numeracion set numero=0 where documento='CONINVENTARIO'")
+        Entorno.Sql("GXMENU001", "update numeracion set numero=1 where documento='FACELECTRO'")
+        Dim guardado = Tuple.Create(Mdlprincipal.NombreCONEXION, Mdlprincipal.EMPRESAACTUAL, Mdlprincipal.CODIGOBODEGA, Mdlprincipal.DESCRIPCIONBODEGA, Mdlprincipal.FACELETRONICA, Mdlprincipal.asientocosto)
+        Dim m As New mdimenu
+        Try
+            Mdlprincipal.NombreCONEXION = "Provider=MSDataShape;DSN=GXMENU001;uid=;pwd="
+            Mdlprincipal.EMPRESAACTUAL = "EMPRESA MENU"
+            SaveSetting("GALLELIX", "BODEGAEMPRESA MENU", "CODIGO", "")
+            m.CrearBodega()
+            Assert.Equal("BODEGA PRINCIPAL|GASTOS", CStr(Entorno.Sql("GXMENU001", "select group_concat(descripcion order by codigo+0 separator '|') from bodegas where codigo in ('1','99')")))
+            Assert.Equal("1", GetSetting("GALLELIX", "BODEGAEMPRESA MENU", "CODIGO"))
+            Mdlprincipal.CODIGOBODEGA = ""
+            m.CrearBodega()
+            Assert.Equal("1", Mdlprincipal.CODIGOBODEGA)
+            Assert.Equal(2L, CLng(Entorno.Sql("GXMENU001", "select count(*) from bodegas")))
+            m.VerSiesInvoServicios()
+            Assert.Equal("Items", m.MnuInventarios.Text)
+            Assert.False(m.KardexToolStripMenuItem.Available)
+            Assert.False(m.TomaFisicaDeInventariosToolStripMenuItem.Available)
+            Assert.Equal(0, Mdlprincipal.asientocosto)
+            Assert.Equal(1, Mdlprincipal.FACELETRONICA)
+        Finally
+            Mdlprincipal.NombreCONEXION = guardado.Item1 : Mdlprincipal.EMPRESAACTUAL = guardado.Item2
+            Mdlprincipal.CODIGOBODEGA = guardado.Item3 : Mdlprincipal.DESCRIPCIONBODEGA = guardado.Item4
+            Mdlprincipal.FACELETRONICA = guardado.Item5 : Mdlprincipal.asientocosto = guardado.Item6
+            m.Dispose()
+        End Try
+    End Sub
+
+    ' J12: the update check downloads datos.txt by FTP (a local pyftpdlib server), writes
+    ' directorio.txt; an installed revision needs nothing; a new one is offered and, accepted,
+    ' starts MMdescarga.exe and ends the program.
+    <Fact>
+    Public Sub ActualizarSistemaDescargaPorFtpYArrancaElDescargador()
+        Entorno.Menu()
+        Dim raiz = Path.Combine(Path.GetTempPath(), "ftp-menu-" & Process.GetCurrentProcess().Id)
+        Directory.CreateDirectory(Path.Combine(raiz, "gallelix"))
+        File.WriteAllText(Path.Combine(raiz, "gallelix", "datos.txt"), "REV-MENU-7" & vbLf & "-" & vbLf & "Mejoras de prueba" & vbLf & "-" & vbLf & "ftp://127.0.0.1/gallelix/rev7" & vbLf)
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        Dim puerto = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        l.Stop()
+        Dim servidor = Process.Start(New ProcessStartInfo("/usr/bin/python3", $"-m pyftpdlib -i 127.0.0.1 -p {puerto} -d ""{raiz}"" -u gallelix -P clave") With {.UseShellExecute = False, .RedirectStandardError = True})
+        Try
+            Dialogos.Esperar(Function()
+                                 Try
+                                     Using c As New Net.Sockets.TcpClient("127.0.0.1", puerto)
+                                         Return True
+                                     End Using
+                                 Catch
+                                     Return False
+                                 End Try
+                             End Function)
+            Dim ajustes As New Dictionary(Of String, String) From {{"MENU_FTP", $"ftp://127.0.0.1:{puerto}/"}}
+            PonerFtp(ajustes("MENU_FTP"))
+            MkDir("c:\GALLELIX\actualizaciones\REV-MENU-7")
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+                Entorno.Menu().ActualizarSistemaToolStripMenuItem.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("No hay actualizaciones pendientes"))
+            End Using
+            Assert.Equal("ftp://127.0.0.1/gallelix/rev7", File.ReadAllText("c:\GALLELIX\directorio.txt"))
+            RmDir("c:\GALLELIX\actualizaciones\REV-MENU-7")
+            Dim desde = FinDelLog()
+            Dim visto = EnHijo(NameOf(ActualizacionAceptada), ajustes)
+            Assert.Contains("Existe una actualizacion pendiente del REV-MENU-7 con la descripcion ( Mejoras de prueba )", visto)
+            Assert.DoesNotContain("SIGUE", visto)
+            Llamada("MMdescarga.exe|", desde)
+        Finally
+            servidor.Kill()
+            Directory.Delete(raiz, True)
+        End Try
+    End Sub
+
+    Private Shared Sub PonerFtp(direccion As String)
+        GALLELIX.My.MySettings.Default("DireccionFTP") = direccion
+        GALLELIX.My.MySettings.Default("UsuarioFTP") = "gallelix"
+        GALLELIX.My.MySettings.Default("ClaveFTP") = "clave"
+    End Sub
+
+    <HijoDelMenu>
+    Public Sub ActualizacionAceptada()
+        Dim m = Entorno.Menu()
+        PonerFtp(Environment.GetEnvironmentVariable("MENU_FTP"))
+        ClicEnHijo(m.ActualizarSistemaToolStripMenuItem, NameOf(ActualizacionAceptada))
+    End Sub
+End Class
+
+' A test that runs only in the child process MenuTests.EnHijo starts.
+Public Class HijoDelMenuAttribute
+    Inherits FactAttribute
+    Public Sub New()
+        If Environment.GetEnvironmentVariable("MENU_HIJO") Is Nothing Then Skip = "corre en un proceso hijo de MenuTests"
+    End Sub
+End Class
