@@ -555,7 +555,7 @@ CREATE TABLE `documentos` (
   `banco` VARCHAR(100),
   `concepto` VARCHAR(500),
   `debitocredito` VARCHAR(100),
-  `docnum` VARCHAR(100),
+  `docnum` INT AUTO_INCREMENT PRIMARY KEY,
   `documentonumero` VARCHAR(100),
   `fecha` DATETIME,
   `hora` DOUBLE DEFAULT 0,
@@ -679,7 +679,9 @@ CREATE TABLE `fichas` (
 );
 CREATE TABLE `formulaindices` (
   `concepto` VARCHAR(500),
-  `nombre` VARCHAR(100)
+  `formula` VARCHAR(500),
+  `nombre` VARCHAR(100),
+  `tabla` VARCHAR(100)
 );
 CREATE TABLE `gastos` (
   `codigoretencion` VARCHAR(100),
@@ -808,7 +810,7 @@ CREATE TABLE `ingresocab` (
   `estado` VARCHAR(100),
   `facturaproveedor` VARCHAR(100),
   `fecha` DATETIME,
-  `fechacaduca` DATETIME,
+  `fechacaduca` VARCHAR(100),
   `fechacreacion` DATETIME,
   `hora` DOUBLE DEFAULT 0,
   `ice` VARCHAR(100),
@@ -883,7 +885,7 @@ CREATE TABLE `ingresonecab` (
   `estado` VARCHAR(100),
   `facturaproveedor` VARCHAR(100),
   `fecha` DATETIME,
-  `fechacaduca` DATETIME,
+  `fechacaduca` VARCHAR(100),
   `fechacreacion` DATETIME,
   `hora` DOUBLE DEFAULT 0,
   `ice` VARCHAR(100),
@@ -958,7 +960,7 @@ CREATE TABLE `ingresonvcab` (
   `estado` VARCHAR(100),
   `facturaproveedor` VARCHAR(100),
   `fecha` DATETIME,
-  `fechacaduca` DATETIME,
+  `fechacaduca` VARCHAR(100),
   `fechacreacion` DATETIME,
   `hora` DOUBLE DEFAULT 0,
   `ice` VARCHAR(100),
@@ -1055,7 +1057,7 @@ CREATE TABLE `lcompracab` (
   `estado` VARCHAR(100),
   `facturaproveedor` VARCHAR(100),
   `fecha` DATETIME,
-  `fechacaduca` DATETIME,
+  `fechacaduca` VARCHAR(100),
   `fechacreacion` DATETIME,
   `hora` DOUBLE DEFAULT 0,
   `ice` VARCHAR(100),
@@ -1184,7 +1186,7 @@ CREATE TABLE `notacreditondcab` (
   `iva` DOUBLE DEFAULT 0,
   `mesesplazo` VARCHAR(100),
   `minuto` DOUBLE DEFAULT 0,
-  `nfactura` DOUBLE DEFAULT 0,
+  `nfactura` VARCHAR(100),
   `numcheque` VARCHAR(100),
   `numeroautorizacion` VARCHAR(500),
   `pago` VARCHAR(100),
@@ -1772,18 +1774,19 @@ CREATE TABLE `notaventadet` (
   `unid` DOUBLE DEFAULT 0,
   `valorantesdesc` DOUBLE DEFAULT 0
 );
+-- Column order as FrmProduccOrden's order lists read SELECT *: number, state, date, responsible, user, time.
 CREATE TABLE `ordenprodcab` (
+  `numeroord` DOUBLE DEFAULT 0,
   `estado` VARCHAR(100),
   `fecha` DATETIME,
-  `hora` DOUBLE DEFAULT 0,
-  `numeroord` DOUBLE DEFAULT 0,
   `responsable` VARCHAR(100),
-  `usuario` VARCHAR(100)
+  `usuario` VARCHAR(100),
+  `hora` VARCHAR(100)
 );
 CREATE TABLE `ordenproddet` (
   `bodegapt` DOUBLE DEFAULT 0,
   `cantidadpt` DOUBLE DEFAULT 0,
-  `codigopt` DOUBLE DEFAULT 0,
+  `codigopt` VARCHAR(100),
   `costopt` DOUBLE DEFAULT 0,
   `costosindirectos` DOUBLE DEFAULT 0,
   `costosmobra` DOUBLE DEFAULT 0,
@@ -1795,7 +1798,7 @@ CREATE TABLE `ordenproddetmp` (
   `cantidadmp` DOUBLE DEFAULT 0,
   `cantidadpt` DOUBLE DEFAULT 0,
   `codigomp` VARCHAR(100),
-  `codigopt` DOUBLE DEFAULT 0,
+  `codigopt` VARCHAR(100),
   `costomp` DOUBLE DEFAULT 0,
   `costopt` DOUBLE DEFAULT 0,
   `numeroord` DOUBLE DEFAULT 0
@@ -1902,9 +1905,12 @@ CREATE TABLE `productos_detalle` (
 );
 CREATE TABLE `productosformula` (
   `bodegapt` DOUBLE DEFAULT 0,
-  `codigopt` DOUBLE DEFAULT 0,
+  `codigopt` VARCHAR(100),
   `costoptindirectos` DOUBLE DEFAULT 0,
-  `costoptmobra` DOUBLE DEFAULT 0
+  `costoptmobra` DOUBLE DEFAULT 0,
+  `bodegamp` VARCHAR(100),
+  `codigomp` VARCHAR(100),
+  `cantidadmp` DOUBLE DEFAULT 0
 );
 CREATE TABLE `proformacab` (
   `anticiponumero` VARCHAR(100),

@@ -30,7 +30,7 @@ Partial Class FrmAuditoria
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmAuditoria"
-        Me.Text = "Auditoría"
+        Me.Text = "Auditoria"
         Me.ResumeLayout(False)
 
     End Sub

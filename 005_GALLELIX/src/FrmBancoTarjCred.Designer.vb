@@ -30,7 +30,7 @@ Partial Class FrmBancoTarjCred
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmBancoTarjCred"
-        Me.Text = "Tarjetas de Crédito"
+        Me.Text = "Tarjetas de credito"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmBodEstablece
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmBodEstablece"
-        Me.Text = "Establecer Bodega"
+        Me.Text = "Establecer bodega"
         Me.ResumeLayout(False)
 
     End Sub

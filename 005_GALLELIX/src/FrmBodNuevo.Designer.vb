@@ -30,7 +30,7 @@ Partial Class FrmBodNuevo
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmBodNuevo"
-        Me.Text = "Bodegas"
+        Me.Text = "Nueva bodega"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmBodTraspaso
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmBodTraspaso"
-        Me.Text = "Traspasos de Bodega"
+        Me.Text = "Traspasos de bodega"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmCBChequeAnula
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmCBChequeAnula"
-        Me.Text = "Anular Cheques Emitidos"
+        Me.Text = "Anular cheques emitidos"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmCBChequeDepositadoBanco
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmCBChequeDepositadoBanco"
-        Me.Text = "Cheques Depositados"
+        Me.Text = "Cheques depositados en banco"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmCBChequeacreditado
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmCBChequeacreditado"
-        Me.Text = "Ingresar Cheques Acreditados"
+        Me.Text = "Ingresar cheques acreditados"
         Me.ResumeLayout(False)
 
     End Sub

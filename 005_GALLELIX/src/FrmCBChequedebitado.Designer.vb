@@ -30,7 +30,7 @@ Partial Class FrmCBChequedebitado
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmCBChequedebitado"
-        Me.Text = "Ingresar Cheques Debitados"
+        Me.Text = "Ingresar cheques debitados"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmCBChequerecibido
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmCBChequerecibido"
-        Me.Text = "Ingresar Cheques Recibidos"
+        Me.Text = "Ingresar cheques recibidos"
         Me.ResumeLayout(False)
 
     End Sub

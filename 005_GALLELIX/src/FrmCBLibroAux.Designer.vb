@@ -30,7 +30,7 @@ Partial Class FrmCBLibroAux
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmCBLibroAux"
-        Me.Text = "Libro Auxiliar de Bancos"
+        Me.Text = "Libro auxiliar de bancos"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmCBLibroAuxReg
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmCBLibroAuxReg"
-        Me.Text = "Registrar Saldos según Libro Auxiliar"
+        Me.Text = "Registrar saldos segun libro auxiliar"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmCajaCierreEliminar
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmCajaCierreEliminar"
-        Me.Text = "Eliminar Cierre Día"
+        Me.Text = "Eliminar cierre dia"
         Me.ResumeLayout(False)
 
     End Sub

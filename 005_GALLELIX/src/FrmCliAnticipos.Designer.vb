@@ -30,7 +30,7 @@ Partial Class FrmCliAnticipos
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmCliAnticipos"
-        Me.Text = "Anticipos de Clientes"
+        Me.Text = "Anticipos de clientes"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmCliCRM
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmCliCRM"
-        Me.Text = "Registro de Eventos de Clientes"
+        Me.Text = "Registro de eventos de clientes"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmCliEnviomasivocorreo
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmCliEnviomasivocorreo"
-        Me.Text = "Envío Masivo de Correo a Clientes"
+        Me.Text = "Envio masivo de correo a clientes"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmCliKardex
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmCliKardex"
-        Me.Text = "Listado de Cuentas por Cobrar"
+        Me.Text = "Listado de cuentas por cobrar"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmCliSaldoNegativo
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmCliSaldoNegativo"
-        Me.Text = "Saldos Negativos"
+        Me.Text = "Saldos negativos"
         Me.ResumeLayout(False)
 
     End Sub

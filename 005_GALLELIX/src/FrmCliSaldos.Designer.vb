@@ -30,7 +30,7 @@ Partial Class FrmCliSaldos
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmCliSaldos"
-        Me.Text = "Saldos Iniciales"
+        Me.Text = "Saldos inciales"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmClixCobrar
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmClixCobrar"
-        Me.Text = "Cuentas por Cobrar"
+        Me.Text = "Cuentas por cobrar"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmClixCobrarEli
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmClixCobrarEli"
-        Me.Text = "Eliminar Cuentas por Cobrar"
+        Me.Text = "Eliminar cuentas por cobrar"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmClixCobrarTarj
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmClixCobrarTarj"
-        Me.Text = "Tarjetas"
+        Me.Text = "Cobros con tarjeta"
         Me.ResumeLayout(False)
 
     End Sub

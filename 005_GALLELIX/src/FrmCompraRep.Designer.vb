@@ -30,7 +30,7 @@ Partial Class FrmCompraRep
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmCompraRep"
-        Me.Text = "Reportes"
+        Me.Text = "Compras"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmContaActivos
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmContaActivos"
-        Me.Text = "Ingreso de Activos"
+        Me.Text = "Ingreso de activos"
         Me.ResumeLayout(False)
 
     End Sub

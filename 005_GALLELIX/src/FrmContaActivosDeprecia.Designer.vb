@@ -30,7 +30,7 @@ Partial Class FrmContaActivosDeprecia
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmContaActivosDeprecia"
-        Me.Text = "Depreciación de Activos"
+        Me.Text = "Depreciacion de activos"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmContaActivosRep
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmContaActivosRep"
-        Me.Text = "Reporte de Activos"
+        Me.Text = "Reporte de activos"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmContaAsiento
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmContaAsiento"
-        Me.Text = "Asiento"
+        Me.Text = "Asientos contables"
         Me.ResumeLayout(False)
 
     End Sub

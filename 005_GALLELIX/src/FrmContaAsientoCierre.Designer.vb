@@ -30,7 +30,7 @@ Partial Class FrmContaAsientoCierre
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmContaAsientoCierre"
-        Me.Text = "Asiento de Cierre"
+        Me.Text = "Asiento de cierre"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmContaCierrePeriodo
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmContaCierrePeriodo"
-        Me.Text = "Cierre de Período"
+        Me.Text = "Cierre de periodo"
         Me.ResumeLayout(False)
 
     End Sub

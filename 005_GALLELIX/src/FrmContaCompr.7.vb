@@ -201,7 +201,7 @@ Partial Public Class FrmContaCompr
         CONTA = New ADODB.Connection
 
         CONTA.CursorLocation = ADODB.CursorLocationEnum.adUseClient
-        CONTA.Open("PROVIDER=Microsoft.Jet.OLEDB.4.0;Data Source=" & NombreBD & contraseñabd)
+        CONTA.Open(NombreCONEXION & NombreBD & contraseñabd)
         REGISTROC = New ADODB.Recordset
         ' Doubling quotes keeps a bank code containing an apostrophe inside the SQL literal. When
         ' no row matches the code, NOMB stays "".
@@ -365,7 +365,7 @@ Partial Public Class FrmContaCompr
         Dim A As Object
 
         conta.CursorLocation = ADODB.CursorLocationEnum.adUseClient
-        conta.Open("PROVIDER=Microsoft.Jet.OLEDB.4.0;Data Source=" & NombreBDCON & CONTRASEÑABDCON)
+        conta.Open(NombreCONEXION & NombreBDCON & CONTRASEÑABDCON)
         ' When debit is not selected, the document is recorded as a credit.
         If optdebito.Checked = True Then
             TIPOBANCO = "DEBITO"
@@ -410,7 +410,7 @@ Partial Public Class FrmContaCompr
         Dim conta As New ADODB.Connection
         conta.CursorLocation = ADODB.CursorLocationEnum.adUseClient
 
-        conta.Open("PROVIDER=Microsoft.Jet.OLEDB.4.0;Data Source=" & NombreBDCON & CONTRASEÑABDCON)
+        conta.Open(NombreCONEXION & NombreBDCON & CONTRASEÑABDCON)
 
 
         Dim REGISTRO As New ADODB.Recordset

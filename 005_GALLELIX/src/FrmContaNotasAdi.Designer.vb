@@ -30,7 +30,7 @@ Partial Class FrmContaNotasAdi
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmContaNotasAdi"
-        Me.Text = "Notas Aclaratorias"
+        Me.Text = "Notas adicionales a los estados"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmContaNotasAdiRep
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmContaNotasAdiRep"
-        Me.Text = "Notas Adicionales"
+        Me.Text = "Reporte de notas adicionales"
         Me.ResumeLayout(False)
 
     End Sub

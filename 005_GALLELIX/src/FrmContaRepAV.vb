@@ -56,7 +56,7 @@ Public Class FrmContaRepAV
         salida = Mid(salida, 1, Len(salida) - 1)
 
         For i = mes To Month(dtfecha.Value)
-            ActualizarLaContabilidad(Year(dtfecha.Value), mes)
+            ActualizarLaContabilidad(Year(dtfecha.Value), i)
         Next
 
         ' SELECT INTO below fails if RINDICES or rindices1 already exist, so both are dropped

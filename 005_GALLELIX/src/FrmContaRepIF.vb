@@ -51,7 +51,7 @@ Public Class FrmContaRepIF
         campos = Mid(campos, 1, Len(campos) - 1)
 
         For i = rango1 To Month(dtfecha.Value)
-            ActualizarLaContabilidad(Year(dtfecha.Value), rango1)
+            ActualizarLaContabilidad(Year(dtfecha.Value), i)
         Next
 
         conn = New ADODB.Connection()

@@ -30,7 +30,7 @@ Partial Class FrmContaRepPyG
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmContaRepPyG"
-        Me.Text = "Estado de Pérdidas y Ganancias"
+        Me.Text = "Estado de perdidas y ganancias"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmCuentaNuevo
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmCuentaNuevo"
-        Me.Text = "Registrar Nueva Cuenta"
+        Me.Text = "Registrar nueva cuenta"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmCuentaSaldos
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmCuentaSaldos"
-        Me.Text = "Modificar Cuenta"
+        Me.Text = "Modificar cuenta"
         Me.ResumeLayout(False)
 
     End Sub

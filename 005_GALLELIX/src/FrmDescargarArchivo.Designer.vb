@@ -30,7 +30,7 @@ Partial Class FrmDescargarArchivo
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmDescargarArchivo"
-        Me.Text = "Descargar Archivo"
+        Me.Text = "Descargar archivo"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmGoogleRuta
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmGoogleRuta"
-        Me.Text = "Ruta Google"
+        Me.Text = "Ruta google"
         Me.ResumeLayout(False)
 
     End Sub

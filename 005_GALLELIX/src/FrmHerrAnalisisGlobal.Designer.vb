@@ -30,7 +30,7 @@ Partial Class FrmHerrAnalisisGlobal
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmHerrAnalisisGlobal"
-        Me.Text = "Análisis Global"
+        Me.Text = "Analisis global"
         Me.ResumeLayout(False)
 
     End Sub

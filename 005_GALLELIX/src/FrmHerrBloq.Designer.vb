@@ -30,7 +30,7 @@ Partial Class FrmHerrBloq
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmHerrBloq"
-        Me.Text = "Bloquear Sistema"
+        Me.Text = "Bloquear sistema"
         Me.ResumeLayout(False)
 
     End Sub

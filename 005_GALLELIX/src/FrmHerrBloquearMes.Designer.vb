@@ -30,7 +30,7 @@ Partial Class FrmHerrBloquearMes
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmHerrBloquearMes"
-        Me.Text = "Bloquear Mes"
+        Me.Text = "Bloquear mes"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmHerrEmpTraspaso
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmHerrEmpTraspaso"
-        Me.Text = "Traspaso de Información"
+        Me.Text = "Traspaso de informacion"
         Me.ResumeLayout(False)
 
     End Sub

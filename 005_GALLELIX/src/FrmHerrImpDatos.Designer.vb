@@ -30,7 +30,7 @@ Partial Class FrmHerrImpDatos
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmHerrImpDatos"
-        Me.Text = "Importar Datos Iniciales de Excel"
+        Me.Text = "Importar datos iniciales de excel"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmINFACOPasosiniciales
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmINFACOPasosiniciales"
-        Me.Text = "Pasos Iniciales para Empezar"
+        Me.Text = "Pasos iniciales"
         Me.ResumeLayout(False)
 
     End Sub

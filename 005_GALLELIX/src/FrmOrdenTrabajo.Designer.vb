@@ -30,7 +30,7 @@ Partial Class FrmOrdenTrabajo
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmOrdenTrabajo"
-        Me.Text = "Orden de Trabajo"
+        Me.Text = "Ordenes de trabajo"
         Me.ResumeLayout(False)
 
     End Sub

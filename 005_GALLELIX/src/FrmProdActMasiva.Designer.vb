@@ -30,7 +30,7 @@ Partial Class FrmProdActMasiva
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmProdActMasiva"
-        Me.Text = "Actualización Masiva de Precios"
+        Me.Text = "Actualizacion masiva de precios"
         Me.ResumeLayout(False)
 
     End Sub

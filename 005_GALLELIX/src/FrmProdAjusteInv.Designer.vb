@@ -30,7 +30,7 @@ Partial Class FrmProdAjusteInv
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmProdAjusteInv"
-        Me.Text = "Ajuste de Inventarios"
+        Me.Text = "Ajuste de inventarios"
         Me.ResumeLayout(False)
 
     End Sub

@@ -6,14 +6,16 @@
 Public Class FrmProdNuevo
 
     ''' <summary>
-    ''' The same default instance is also an MDI child, and a child or a visible form cannot be
-    ''' shown modally: it is taken out of the MDI parent first.
+    ''' The purchase notes call ShowDialog on the default instance, which the menu may already show
+    ''' as an MDI child; a child cannot be modal, so a second window opens modally instead, with the
+    ''' same code.
     ''' </summary>
     Public Shadows Function ShowDialog() As System.Windows.Forms.DialogResult
-        If Me.Visible Then
-            Me.Hide()
+        If Me.MdiParent IsNot Nothing Then
+            Using modal As New FrmProdNuevo
+                Return modal.ShowDialog()
+            End Using
         End If
-        Me.MdiParent = Nothing
         Return MyBase.ShowDialog()
     End Function
 

@@ -30,7 +30,7 @@ Partial Class FrmProduccCalculoCostos
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmProduccCalculoCostos"
-        Me.Text = "Cálculo de Costos"
+        Me.Text = "Calculo de costos"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmProduccFinaliza
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmProduccFinaliza"
-        Me.Text = "Finalizar Orden"
+        Me.Text = "Finalizar orden"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmProduccFormulacion
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmProduccFormulacion"
-        Me.Text = "Formulación"
+        Me.Text = "Formulacion"
         Me.ResumeLayout(False)
 
     End Sub

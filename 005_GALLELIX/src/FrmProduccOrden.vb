@@ -828,7 +828,7 @@ Public Class FrmProduccOrden
                     gmprima.TextMatrix(gmprima.Rows - 1, 3) = rsmp.Fields("descripcion").Value
                     If esNuevaOrden = 1 Then
                         'cantidades de la materia prima
-                        gmprima.TextMatrix(gmprima.Rows - 1, 4) = rs.Fields("cantidadmp").Value * grilla.TextMatrix(j, 3)
+                        gmprima.TextMatrix(gmprima.Rows - 1, 4) = rs.Fields("cantidadmp").Value * Val(grilla.TextMatrix(j, 3))
                     Else
                         ' Stored quantities are already totals for the order, so they are not
                         ' multiplied by the grid quantity again.
@@ -844,7 +844,7 @@ Public Class FrmProduccOrden
 
                     If esNuevaOrden = 1 Then
                         'costo total
-                        gmprima.TextMatrix(gmprima.Rows - 1, 6) = rs.Fields("cantidadmp").Value * grilla.TextMatrix(j, 3) * rsmp.Fields("costo").Value
+                        gmprima.TextMatrix(gmprima.Rows - 1, 6) = rs.Fields("cantidadmp").Value * Val(grilla.TextMatrix(j, 3)) * rsmp.Fields("costo").Value
                     Else
                         gmprima.TextMatrix(gmprima.Rows - 1, 6) = rs.Fields("cantidadmp").Value * rs.Fields("costomp").Value
                     End If

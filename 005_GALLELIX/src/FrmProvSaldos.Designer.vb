@@ -30,7 +30,7 @@ Partial Class FrmProvSaldos
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmProvSaldos"
-        Me.Text = "Saldos Iniciales"
+        Me.Text = "Saldos iniciales"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmProvxPagar
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmProvxPagar"
-        Me.Text = "Cuentas por Pagar"
+        Me.Text = "Cuentas por pagar"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmProvxPagarEli
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmProvxPagarEli"
-        Me.Text = "Eliminar Cuentas por Pagar"
+        Me.Text = "Eliminar cuentas por pagar"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmRepartirUtilidades
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmRepartirUtilidades"
-        Me.Text = "Repartir Utilidades"
+        Me.Text = "Repartir utilidades"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmRolBloquear
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmRolBloquear"
-        Me.Text = "Bloquear Rol"
+        Me.Text = "Bloquear rol"
         Me.ResumeLayout(False)
 
     End Sub

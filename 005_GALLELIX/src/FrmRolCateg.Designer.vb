@@ -30,7 +30,7 @@ Partial Class FrmRolCateg
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmRolCateg"
-        Me.Text = "Categoría Empleados"
+        Me.Text = "Categoria empleados"
         Me.ResumeLayout(False)
 
     End Sub

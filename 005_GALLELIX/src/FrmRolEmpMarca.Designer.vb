@@ -30,7 +30,7 @@ Partial Class FrmRolEmpMarca
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmRolEmpMarca"
-        Me.Text = "Marcación de Personal"
+        Me.Text = "Marcacion de personl"
         Me.ResumeLayout(False)
 
     End Sub

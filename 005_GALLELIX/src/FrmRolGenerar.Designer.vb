@@ -30,7 +30,7 @@ Partial Class FrmRolGenerar
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmRolGenerar"
-        Me.Text = "Generar Rol"
+        Me.Text = "Generar rol"
         Me.ResumeLayout(False)
 
     End Sub

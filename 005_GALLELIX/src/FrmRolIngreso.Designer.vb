@@ -30,7 +30,7 @@ Partial Class FrmRolIngreso
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmRolIngreso"
-        Me.Text = "Ingreso Rol"
+        Me.Text = "Ingresos"
         Me.ResumeLayout(False)
 
     End Sub

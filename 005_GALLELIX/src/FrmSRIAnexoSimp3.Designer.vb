@@ -30,7 +30,7 @@ Partial Class FrmSRIAnexoSimp3
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmSRIAnexoSimp3"
-        Me.Text = "Anexo Simplificado"
+        Me.Text = "Anexo transaccional simplificado"
         Me.ResumeLayout(False)
 
     End Sub

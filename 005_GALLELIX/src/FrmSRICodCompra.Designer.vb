@@ -30,7 +30,7 @@ Partial Class FrmSRICodCompra
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmSRICodCompra"
-        Me.Text = "Códigos de Compra"
+        Me.Text = "Codigos de comprobantes de compra"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmSRICodRenta
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmSRICodRenta"
-        Me.Text = "Códigos de Retención Impuesto Renta"
+        Me.Text = "Codigos de retencion impuesto renta"
         Me.ResumeLayout(False)
 
     End Sub

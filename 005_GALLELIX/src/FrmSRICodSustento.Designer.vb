@@ -30,7 +30,7 @@ Partial Class FrmSRICodSustento
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmSRICodSustento"
-        Me.Text = "Códigos de Sustento Tributario"
+        Me.Text = "Codigos de sustento tributario"
         Me.ResumeLayout(False)
 
     End Sub

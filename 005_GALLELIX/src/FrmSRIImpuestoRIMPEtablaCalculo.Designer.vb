@@ -30,7 +30,7 @@ Partial Class FrmSRIImpuestoRIMPEtablaCalculo
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmSRIImpuestoRIMPEtablaCalculo"
-        Me.Text = "Tabla Cálculo RIMPE"
+        Me.Text = "Tabla calculo RIMPE"
         Me.ResumeLayout(False)
 
     End Sub

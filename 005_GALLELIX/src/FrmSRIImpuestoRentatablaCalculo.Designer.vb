@@ -30,7 +30,7 @@ Partial Class FrmSRIImpuestoRentatablaCalculo
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmSRIImpuestoRentatablaCalculo"
-        Me.Text = "Tabla Cálculo Impuesto a la Renta"
+        Me.Text = "Tabla calculo impuesto a la renta"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmSRITipoPago
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmSRITipoPago"
-        Me.Text = "Tipos de Pago"
+        Me.Text = "Tipos de pago"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmSoporte
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmSoporte"
-        Me.Text = "Soporte MM"
+        Me.Text = "Soporte"
         Me.ResumeLayout(False)
 
     End Sub

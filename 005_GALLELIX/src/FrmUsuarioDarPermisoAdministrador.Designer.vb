@@ -30,7 +30,7 @@ Partial Class FrmUsuarioDarPermisoAdministrador
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmUsuarioDarPermisoAdministrador"
-        Me.Text = "Otorgar Permiso de Administrador"
+        Me.Text = "Otorgar permiso de administrador"
         Me.ResumeLayout(False)
 
     End Sub

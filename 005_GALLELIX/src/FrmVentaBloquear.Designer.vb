@@ -30,7 +30,7 @@ Partial Class FrmVentaBloquear
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmVentaBloquear"
-        Me.Text = "Bloquear Facturas para no Modificar"
+        Me.Text = "Bloquear facturas para no modificar"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmVentaModificaSRI
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmVentaModificaSRI"
-        Me.Text = "Modificar Datos de Ventas SRI"
+        Me.Text = "Modificar datos de ventas"
         Me.ResumeLayout(False)
 
     End Sub

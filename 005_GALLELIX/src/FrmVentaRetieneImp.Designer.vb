@@ -30,7 +30,7 @@ Partial Class FrmVentaRetieneImp
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmVentaRetieneImp"
-        Me.Text = "Retención Ventas"
+        Me.Text = "Retenciones en ventas"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class FrmVentaRetieneImpdoble
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmVentaRetieneImpdoble"
-        Me.Text = "Retención a Factura"
+        Me.Text = "Retencion a factura"
         Me.ResumeLayout(False)
 
     End Sub

@@ -30,7 +30,7 @@ Partial Class Frm_Verifica_SRI
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "Frm_Verifica_SRI"
-        Me.Text = "Verifica Información de Archivo SRI"
+        Me.Text = "Verifica informacion de archivo SRI"
         Me.ResumeLayout(False)
 
     End Sub

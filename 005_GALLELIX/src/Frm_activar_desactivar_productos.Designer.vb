@@ -30,7 +30,7 @@ Partial Class Frm_activar_desactivar_productos
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "Frm_activar_desactivar_productos"
-        Me.Text = "Activar/Desactivar Productos"
+        Me.Text = "Activar / desactivar productos"
         Me.ResumeLayout(False)
 
     End Sub

@@ -27,7 +27,7 @@ Public Class Frm_antiguedad_producto_sin_venta
         cn.CursorLocation = 3
 
         If TipoBase = "ACCESS" Then
-            cn.Open(NombreCONEXION & UNIDADoRED & "\" & NOMBREINFACO & "\" & "USUARIOS.MDB;" & CONTRASEÑABDUSUARIO)
+            cn.Open(NombreCONEXION & NombreBD & contraseñabd)
         Else
             cn.Open(NombreCONEXION)
         End If

@@ -190,6 +190,14 @@ Public Class ClientesBancosTests
                 GetType(Control).GetMethod("OnLostFocus", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.txtci, {EventArgs.Empty})
                 Assert.Contains(d.Textos, Function(t) t.Contains("registrado con Cedula"))
             End Using
+            Entorno.Empresa("delete from clientes where ruc='1707070734001'")
+            Entorno.Empresa("insert into clientes(ruc,nombre) values('1707070734001','ZZCLI RUC')")
+            f.txtci.Text = "1707070734"
+            Assert.Equal("CEDULA", f.CMBTIPOID.Text)
+            Using d As New Dialogos()
+                GetType(Control).GetMethod("OnLostFocus", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.txtci, {EventArgs.Empty})
+                Assert.Contains(d.Textos, Function(t) t.Contains("registrado con RUC"))
+            End Using
             f.txtci.Text = "AB12"
             Assert.Equal("PASAPORTE", f.CMBTIPOID.Text)
             Dim tecla As New KeyPressEventArgs("-"c)
@@ -479,7 +487,8 @@ Public Class ClientesBancosTests
         Dim m = Entorno.Menu()
         Bancos()
         Entorno.Empresa("delete from documentos where banco='ZZB'")
-        Entorno.Empresa("insert into documentos(banco,numerocuenta,tipocuenta,concepto,documentonumero,valor,fecha,hora,referencia,debitocredito,docnum) values('ZZB','999','CORRIENTE','VIEJO','1',10,'2020-01-05',9,'R1','DEBITO','990001'),('ZZB','999','CORRIENTE','NUEVO','2',20,'2020-02-05',9,'R2','CREDITO','990002')")
+        ' Written as the program writes them: docnum is the server's number.
+        Entorno.Empresa("insert into documentos(banco,numerocuenta,tipocuenta,concepto,documentonumero,valor,fecha,hora,referencia,debitocredito) values('ZZB','999','CORRIENTE','VIEJO','1',10,'2020-01-05',9,'R1','DEBITO'),('ZZB','999','CORRIENTE','NUEVO','2',20,'2020-02-05',9,'R2','CREDITO')")
         m.MantenimientoDocumentosDebitocreditoToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmCBDocumentosMant
         Try
@@ -531,7 +540,7 @@ Public Class ClientesBancosTests
             Entorno.Empresa("delete from saldosbancarios where banco='ZZB'")
             Entorno.Empresa("insert into cheques(banco,numerocuenta,tipocuenta,concepto,documento,nombre,valor,chequenumero,fechaelaboracion,fechaencheque,debitado,emitido,anulado) values('ZZB','999','CORRIENTE','PAGO','D','JUAN',10,'7',CURDATE(),CURDATE(),'NO','SI','NO'),('ZZB','999','CORRIENTE','PAGO','D','ANA',20.5,'8',CURDATE(),CURDATE(),'NO','SI','NO'),('ZZB','999','CORRIENTE','PAGO','D','OTRO',99,'9',CURDATE(),'2001-01-01','NO','SI','NO')")
             Entorno.Empresa("insert into chequesrecibidos(banco,bancodestino,numerocuenta,tipocuenta,concepto,documento,nombre,valor,chequenumero,fechaelaboracion,fechaencheque,debitado,emitido) values('PICHINCHA','ZZB','1','AHORROS','COBRO','F1','PEDRO',7,'31',CURDATE(),CURDATE(),'NO','NO')")
-            Entorno.Empresa("insert into documentos(banco,numerocuenta,tipocuenta,concepto,documentonumero,valor,fecha,hora,referencia,debitocredito,docnum) values('ZZB','999','CORRIENTE','INT','1',50,CURDATE(),9,'R','CREDITO','990003'),('ZZB','999','CORRIENTE','COM','2',20,CURDATE(),9,'R','DEBITO','990004')")
+            Entorno.Empresa("insert into documentos(banco,numerocuenta,tipocuenta,concepto,documentonumero,valor,fecha,hora,referencia,debitocredito) values('ZZB','999','CORRIENTE','INT','1',50,CURDATE(),9,'R','CREDITO'),('ZZB','999','CORRIENTE','COM','2',20,CURDATE(),9,'R','DEBITO')")
             Entorno.Empresa("insert into saldosbancarios(banco,fechasaldo,saldo) values('ZZB','2020-03-01',500),('ZZB','2020-04-01',650)")
             File.Delete("C:\GALLELIX\DOCUMENTO_B.XLS")
             f.option1.Checked = True
@@ -569,7 +578,7 @@ Public Class ClientesBancosTests
             Entorno.Empresa("delete from saldosbancarios where banco='ZZB'")
             Entorno.Empresa("insert into saldosbancarios(banco,fechasaldo,saldo) values('ZZB',CURDATE() - INTERVAL 1 DAY,1000)")
             Entorno.Empresa("insert into cheques(banco,numerocuenta,tipocuenta,concepto,documento,nombre,valor,chequenumero,fechaelaboracion,fechaencheque,debitado,emitido,anulado,tipodoc,numdoc) values('ZZB','999','CORRIENTE','PAGO','D','JUAN',200,'7',CURDATE(),CURDATE(),'NO','SI','NO','CE','1'),('ZZB','999','CORRIENTE','PAGO','D','ANULADO',300,'8',CURDATE(),CURDATE(),'NO','SI','SI','CE','2')")
-            Entorno.Empresa("insert into documentos(banco,numerocuenta,tipocuenta,concepto,documentonumero,valor,fecha,hora,referencia,debitocredito,docnum,tipodoc,numdoc) values('ZZB','999','CORRIENTE','INT','1',50,CURDATE(),9,'R','CREDITO','990005','ND','3')")
+            Entorno.Empresa("insert into documentos(banco,numerocuenta,tipocuenta,concepto,documentonumero,valor,fecha,hora,referencia,debitocredito,tipodoc,numdoc) values('ZZB','999','CORRIENTE','INT','1',50,CURDATE(),9,'R','CREDITO','ND','3')")
             File.Delete("C:\GALLELIX\TODOS.XLS")
             f.Button6.PerformClick()
             Dim hoja = File.ReadAllText("C:\GALLELIX\TODOS.XLS")
@@ -745,7 +754,7 @@ Public Class ClientesBancosTests
         Try
             Entorno.Empresa("delete from egresocab where fecha='2001-01-18'")
             Entorno.Empresa("delete from caja where fecha='2001-01-18'")
-            Entorno.Empresa("insert into egresocab(refegreso,fecha,cliente,estado,contado,usuario) values('ZZ-CJ1','2001-01-18',@p0,'REGISTRO',12,'ZZU'),('ZZ-CJ2','2001-01-18',@p0,'REGISTRO',8,'ZZU'),('ZZ-CJ3','2001-01-18',@p0,'ELIMINADO',9,'ZZU')", Ruc)
+            Entorno.Empresa("insert into egresocab(refegreso,fecha,cliente,estado,contado,usuario) values('ZZ-CJ1','2001-01-18','ZZCAJA','REGISTRO',12,'ZZU'),('ZZ-CJ2','2001-01-18','ZZCAJA','REGISTRO',8,'ZZU'),('ZZ-CJ3','2001-01-18','ZZCAJA','ELIMINADO',9,'ZZU')")
             Entorno.Empresa("insert into caja(directorio,usuario,fecha,referencia,tipo,ingreso,egreso,estado) values('001','ZZU','2001-01-18','ZZ-CJ2','VENTA',8,0,'REGISTRO')")
             f.dtfecha.Value = #1/18/2001#
             Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
@@ -775,7 +784,7 @@ Public Class ClientesBancosTests
                 Assert.Contains(d.Textos, Function(t) t.Contains("no esta cerrado"))
             End Using
             Entorno.Empresa("insert into cierredia(pc,usuario,fecha,directorio,totalingresos,totalegresos,totalcontadodinero) values('PC1','USUARIO','2001-01-19','001',60,10,49)")
-            Entorno.Empresa("insert into egresocab(refegreso,fecha,cliente,estado,contado,credito) values('ZZ-RC1','2001-01-19',@p0,'REGISTRO',60,0)", Ruc)
+            Entorno.Empresa("insert into egresocab(refegreso,fecha,cliente,estado,contado,credito) values('ZZ-RC1','2001-01-19','ZZCAJA','REGISTRO',60,0)")
             Entorno.Empresa("insert into caja(directorio,usuario,fecha,hora,referencia,tipo,ingreso,egreso,estado) values('001','USUARIO','2001-01-19','9','ZZ-RC1','VENTA',60,0,'CERRADO')")
             File.Delete("C:\GALLELIX\REPORTEDIAVENTASVSCAJA.XLS")
             f.Button3.PerformClick()

@@ -52,6 +52,12 @@ Public Class ComprasTests
         Return Dialogos.Esperar(Function() File.Exists(Bitacora) AndAlso File.ReadAllText(Bitacora).Substring(desde).Contains(texto))
     End Function
 
+    ' The rest of a row as a save leaves it: no NULLs (0, today or empty text).
+    Private Shared Sub SinNulos(tabla As String, condicion As String, ParamArray valores() As Object)
+        Dim fijar = CStr(Entorno.Empresa("select group_concat(concat(column_name,'=coalesce(',column_name,',',if(data_type='double','0',if(data_type='datetime','CURDATE()','QQ')),')')) from information_schema.columns where table_schema='GALLELIX001' and table_name=@p0", tabla))
+        Entorno.Empresa("update " & tabla & " set " & fijar.Replace("QQ", "''") & " where " & condicion, valores)
+    End Sub
+
     ' Logs in and leaves the rows the purchase jobs read: accounts, settings, supplier, product,
     ' SRI codes and the withholding emission point.
     Private Shared Function Datos() As mdimenu
@@ -64,7 +70,8 @@ Public Class ComprasTests
             SaveSetting(NOMBREINFACO, "DATOSBASICOS", s.Split("|"c)(0), s.Split("|"c)(1))
         Next
         Entorno.Empresa("delete from proveedores where ruc=@p0", RucProveedor)
-        Entorno.Empresa("insert into proveedores(ruc,nombre,direccion,telefono,numeroautorizacion,codigoretencion,imprenta,impiva,tipoid,proveedorcuenta) values(@p0,'PROVEEDOR COMPRAS','QUITO','022000000','1234567890','','0','0','RUC','2.01.01')", RucProveedor)
+        Entorno.Empresa("insert into proveedores(ruc,nombre,direccion,telefono,numeroautorizacion,codigoretencion,imprenta,impiva,tipoid,proveedorcuenta,fechacaduca,parterel) values(@p0,'PROVEEDOR COMPRAS','QUITO','022000000','1234567890','','0','0','RUC','2.01.01','12/2030','NO')", RucProveedor)
+        SinNulos("proveedores", "ruc=@p0", RucProveedor)
         If CLng(Entorno.Empresa("select count(*) from bodegas where codigo='1'")) = 0 Then Entorno.Empresa("insert into bodegas(codigo,descripcion) values('1','MATRIZ')")
         Entorno.Empresa("delete from productos where codigo='CP1'")
         Entorno.Empresa("insert into productos(codigo,cbodega,descripcion,costo,precio,stock,minimo,conosiniva,eti1,unid1,estado_desactivado) values('CP1','1','PRODUCTO COMPRAS',5,10,100,0,'*','UNID',1,'no')")
@@ -79,23 +86,42 @@ Public Class ComprasTests
         Return m
     End Function
 
-    ' Opens the purchase screen from Compras → Factura and loads the supplier with Enter.
-    Private Shared Function AbrirCompra() As FrmCompraNuevo1
-        Datos().FacturaToolStripMenuItem.PerformClick()
+    ' Opens the purchase screen from Compras → Factura and loads the supplier with Enter; the
+    ' supplier has no advance, or unapplied advance 99901 when anticipo is given.
+    Private Shared Function AbrirCompra(anticipo As Double, ParamArray respuestas() As Action(Of Form)) As FrmCompraNuevo1
+        Dim m = Datos()
+        Entorno.Empresa("delete from proveedoranticipos where proveedor=@p0", RucProveedor)
+        If anticipo <> 0 Then Entorno.Empresa("insert into proveedoranticipos(numero,fecha,proveedor,tipo,tipodoc,numfactura,valor) values(99901,CURDATE(),@p0,'SOLO ANTICIPO','','',@p1)", RucProveedor, anticipo)
+        m.FacturaToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmCompraNuevo1
         f.txtruc.Text = RucProveedor
-        Tecla(f.txtruc, Keys.Enter)
+        Using d As New Dialogos(respuestas)
+            Tecla(f.txtruc, Keys.Enter)
+        End Using
         Assert.Equal("PROVEEDOR COMPRAS", f.txtnombre.Text)
         Return f
     End Function
+
+    ' J98: the supplier has an unapplied advance: loading the supplier asks for its number and
+    ' whether to apply it; the advance then counts as payment of the purchase.
+    <Fact>
+    Public Sub AnticipoPendienteSeOfreceAlCargarElProveedor()
+        Dim f = AbrirCompra(5, Dialogos.Escribir("99901"), Dialogos.Boton(DialogResult.Yes))
+        Assert.Equal("99901", f.TXTANTICIPONUMERO.Text)
+        Assert.Equal(5.0, Val(f.txtanticipo.Text))
+        f.Close()
+    End Sub
 
     ' J92 + J94: a FACTURA bought on credit; sustento and income-tax codes picked with F1 (the
     ' code brings its 1% and the number is the emission point's counter plus one); saved with
     ' header (state REGISTRO), payable, withholding voucher, journal entry; the withholding is printed.
     <Fact>
     Public Sub CompraConRetencionSeGuardaYSeImprimeLaRetencion()
-        Dim f = AbrirCompra()
+        Dim f = AbrirCompra(0)
         Entorno.Empresa("delete from ingresocab where proveedor=@p0", RucProveedor)
+        ' The save compares the withholding series with the newest header's: other tests leave
+        ' headers without one, so the newest is a header of this supplier's own, removed after.
+        Entorno.Empresa("insert into ingresocab(refingreso,fecha,proveedor,estado,serieret) values(9999901,CURDATE(),@p0,'REGISTRO','001-001-')", RucProveedor)
         Dim numero = f.txtnumero.Text
         Dim siguiente = CLng(Entorno.Empresa("select max(numeracion) from puntoemision where tipo='RET' and punto_de_venta='001-001-'")) + 1
         Using d As New Dialogos(Elegir("C01"))
@@ -119,8 +145,8 @@ Public Class ComprasTests
         Dim desde = Marca()
         Using d As New Dialogos(Responder("Imprimir Retencion", "Imprimir Compra"))
             f.Button1.PerformClick()
-            Console.WriteLine("J92: " & String.Join(" || ", d.Textos))
         End Using
+        Entorno.Empresa("delete from ingresocab where refingreso=9999901")
         Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from ingresocab where refingreso=@p0 and proveedor=@p1 and facturaproveedor='001-001-000777'", Val(numero), RucProveedor)))
         Assert.Equal(0.1, CDbl(Entorno.Empresa("select sum(valor) from comprobanteretd where numerofactura='001-001-000777' and impuesto='RENTA'")), 2)
         Assert.Equal(11.1, CDbl(Entorno.Empresa("select saldo from proveedorcuenta where ingreso=@p0", Val(numero))), 2)
@@ -131,16 +157,15 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' J107 + J106: Compras → Notas de crédito; F1 in the purchase number lists the processed
-    ' purchase 99701 and loads its supplier and returnable lines; one unit goes back on credit:
-    ' note header and lines, supplier payable row, journal entry CND-.
-    <Fact>
-    Public Sub NotaDeCreditoDeCompraSeGuardaSobreLaCompraProcesada()
+    ' Compras → Notas de crédito: F1 in the purchase number lists the processed purchase 99701
+    ' and loads its supplier and returnable lines; one unit goes back on credit (Guardar).
+    ' Returns the form and the note's number.
+    Private Shared Function NotaDeCredito(ByRef numero As Long) As FrmCompraNC
         Dim m = Datos()
         Entorno.Empresa("delete from ingresocab where refingreso=99701")
         Entorno.Empresa("delete from ingresodet where refingreso=99701")
         Entorno.Empresa("delete from notadebitocab where nfactura='99701'")
-        Entorno.Empresa("insert into ingresocab(refingreso,fecha,facturaproveedor,proveedor,estado,bodegac,retencionimpuesto,retencioniva,ice,transporte,iva,ttotal,contado,credito,descuento) values(99701,CURDATE(),'001-001-000701',@p0,'PROCESADO','1',0,0,0,0,12,22.4,0,22.4,0)", RucProveedor)
+        Entorno.Empresa("insert into ingresocab(refingreso,fecha,facturaproveedor,proveedor,estado,bodegac,retencionimpuesto,retencioniva,ice,transporte,iva,ttotal,contado,credito,descuento,serieret) values(99701,CURDATE(),'001-001-000701',@p0,'PROCESADO','1',0,0,0,0,12,22.4,0,22.4,0,'001-001-')", RucProveedor)
         Entorno.Empresa("insert into ingresodet(refingreso,codigo,costo,cantidad,bodegas,eti,unid) values(99701,'CP1',10,2,'1','UNID',1)")
         m.NotasDeCreditoAFacturasToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmCompraNC
@@ -156,14 +181,40 @@ Public Class ComprasTests
         f.Totales()
         Assert.Equal(11.2, Val(f.txttotal.Text))
         f.txtcontado.Text = "0" : f.txtcredito.Text = "11.2"
-        Dim numero = f.txtnumero.Text
+        numero = CLng(Val(f.txtnumero.Text))
         Using d As New Dialogos(Responder("@", "Imprimir"))
             f.Button1.PerformClick()
-            Console.WriteLine("J106: " & String.Join(" || ", d.Textos))
         End Using
+        Return f
+    End Function
+
+    ' J107 + J106: the note is stored with its lines and a balanced journal entry CND-.
+    <Fact>
+    Public Sub NotaDeCreditoDeCompraSeGuardaSobreLaCompraProcesada()
+        Dim numero As Long
+        Dim f = NotaDeCredito(numero)
         Assert.Equal(11.2, CDbl(Entorno.Empresa("select ttotal from notadebitocab where nfactura='99701'")), 2)
         Assert.Equal(1.0, CDbl(Entorno.Empresa("select sum(cantidad) from notadebitodet d join notadebitocab c on c.refingreso=d.refingreso where c.nfactura='99701'")))
-        Assert.Equal(0.0, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0", "CND-" & Val(numero))), 2)
+        Assert.Equal(0.0, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0", "CND-" & numero)), 2)
+        f.Close()
+    End Sub
+
+    ' J111 + J110: the note is opened by number + Enter and voided (password, confirmation):
+    ' marked ELIMINADO and its journal entry removed.
+    <Fact>
+    Public Sub NotaDeCreditoDeCompraSeAbreYSeAnula()
+        Dim numero As Long
+        Dim f = NotaDeCredito(numero)
+        f.txtnumero.Text = CStr(numero)
+        Tecla(f.txtnumero, Keys.Enter)
+        Assert.Equal(RucProveedor, f.txtruc.Text)
+        Assert.Equal(11.2, Val(f.txttotal.Text), 2)
+        Using d As New Dialogos(Clave(""), Dialogos.Boton(DialogResult.Yes))
+            Pulsar(f.Button3)
+            Assert.Contains(d.Textos, Function(t) t.Contains("Documento " & numero & " eliminado"))
+        End Using
+        Assert.Equal("ELIMINADO", CStr(Entorno.Empresa("select estado from notadebitocab where refingreso=@p0", numero)))
+        Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from transacciones where referencia=@p0", "CND-" & numero)))
         f.Close()
     End Sub
 
@@ -198,6 +249,51 @@ Public Class ComprasTests
             Assert.Contains(d.Textos, Function(t) t.Contains("Registro Actualizado"))
         End Using
         Assert.Equal("PROVEEDOR CAMBIADO", CStr(Entorno.Empresa("select nombre from proveedores where ruc=@p0", Nuevo)))
+        f.Close()
+    End Sub
+
+    ' J144 + J143 + J145: the listing tab shows the suppliers; a double click opens one in update
+    ' mode; «Nuevo» clears the form for a new one.
+    <Fact>
+    Public Sub ListadoDeProveedoresAbreUnoYNuevoLimpia()
+        Datos().MantenimientoToolStripMenuItem2.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmProvNuevo
+        f.TabControl1.SelectedIndex = 1
+        Dim fila = f.DataGridView1.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(0).Value) = RucProveedor)
+        Assert.Equal("PROVEEDOR COMPRAS", CStr(fila.Cells(1).Value))
+        f.DataGridView1.CurrentCell = fila.Cells(0)
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.DataGridView1, {New DataGridViewCellEventArgs(0, fila.Index)})
+        Assert.Equal(0, f.TabControl1.SelectedIndex)
+        Assert.Equal("PROVEEDOR COMPRAS", f.txtnombre1.Text)
+        Assert.Equal("Actualizar", f.Button1.Text)
+        f.Button4.PerformClick()
+        Assert.Equal("Guardar", f.Button1.Text)
+        Assert.Equal("", f.txtci1.Text)
+        Assert.Equal("", f.txtnombre1.Text)
+        f.Close()
+    End Sub
+
+    ' J146: «Eliminar» stays disabled while the supplier has purchases; once it has none the
+    ' supplier is deleted after confirmation.
+    <Fact>
+    Public Sub ProveedorConComprasNoSeElimina()
+        Dim m = Datos()
+        Entorno.Empresa("delete from ingresocab where proveedor=@p0", RucProveedor)
+        Entorno.Empresa("insert into ingresocab(refingreso,fecha,proveedor,estado,serieret) values(99704,CURDATE(),@p0,'REGISTRO','001-001-')", RucProveedor)
+        m.MantenimientoToolStripMenuItem2.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmProvNuevo
+        f.txtci1.Text = RucProveedor
+        Tecla(f.txtci1, Keys.Enter)
+        Assert.Equal("PROVEEDOR COMPRAS", f.txtnombre1.Text)
+        Assert.False(f.Button3.Enabled)
+        Entorno.Empresa("delete from ingresocab where refingreso=99704")
+        Tecla(f.txtci1, Keys.Enter)
+        Assert.True(f.Button3.Enabled)
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            Pulsar(f.Button3)
+            Assert.Contains(d.Textos, Function(t) t.Contains("Registro Eliminado"))
+        End Using
+        Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from proveedores where ruc=@p0", RucProveedor)))
         f.Close()
     End Sub
 
@@ -265,6 +361,244 @@ Public Class ComprasTests
         Assert.Equal(70.0, CDbl(Entorno.Empresa("select saldo from proveedorcuenta where proveedor=@p0 and descripcion='ABONO'", RucProveedor)))
         Assert.True(EnRegistro(desde, "/REPPRVKAR"))
         Assert.Contains(" FAC " & RucProveedor, File.ReadAllText(Bitacora).Substring(desde))
+        f.Close()
+    End Sub
+
+    ' A PROCESADO purchase 99702 of 10 March 2024 (2 × CP1) with its journal entry CC-99702,
+    ' listed by date in the purchase screen's search tab (Button5, Button10).
+    Private Shared Function CompraListada() As FrmCompraNuevo1
+        Dim f = AbrirCompra(0)
+        For Each t In {"ingresocab", "ingresodet"}
+            Entorno.Empresa("delete from " & t & " where refingreso=99702")
+        Next
+        Entorno.Empresa("delete from transacciones where referencia='CC-99702'")
+        Entorno.Empresa("insert into ingresocab(refingreso,fecha,facturaproveedor,proveedor,estado,bodegac,ttotal,serieret,numeroretencion,fechacaduca,iva) values(99702,'2024-03-10','001-001-000702',@p0,'PROCESADO','1',11.2,'001-001-',0,'12/2030',12)", RucProveedor)
+        Entorno.Empresa("insert into ingresodet(refingreso,codigo,costo,cantidad,bodegas,eti,unid,conosiniva,cuentacontable) values(99702,'CP1',5,2,'1','UNID',1,'*','1.01.01')")
+        SinNulos("ingresocab", "refingreso=99702")
+        SinNulos("ingresodet", "refingreso=99702")
+        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,valor,fechareferencia,estado) values('1.01.01','CAJA',99702,1,'COMPRA','CC-99702',11.2,'2024-03-10','REGISTRO'),('2.01.01','PROVEEDORES',99702,2,'COMPRA','CC-99702',-11.2,'2024-03-10','REGISTRO')")
+        f.Button5.PerformClick()
+        f.dtdesde.Value = #3/10/2024# : f.dthasta.Value = #3/10/2024#
+        Pulsar(f.Button10)
+        Dim fila = f.DataGridView1.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(0).Value) = "99702")
+        Assert.Equal(RucProveedor, CStr(fila.Cells(5).Value))
+        f.DataGridView1.CurrentCell = fila.Cells(0)
+        Return f
+    End Function
+
+    ' J100 + J103: purchases searched by date; the journal entry of the listed one is shown by
+    ' the report program.
+    <Fact>
+    Public Sub ComprasPorFechaYSuAsiento()
+        Dim f = CompraListada()
+        Dim desde = Marca()
+        Pulsar(f.Button22)
+        Assert.True(EnRegistro(desde, "PrParametros.exe|/REPDIARIOUNO 99702"))
+        f.Close()
+    End Sub
+
+    ' J102: the withholding of the listed purchase is reprinted with its supplier and number.
+    <Fact>
+    Public Sub RetencionDeCompraListadaSeReimprime()
+        Dim f = CompraListada()
+        Dim desde = Marca()
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            Pulsar(f.Button26)
+        End Using
+        Assert.True(EnRegistro(desde, "PrParametros.exe|/IMPRRET " & RucProveedor))
+        Assert.Contains("001-001-000702", File.ReadAllText(Bitacora).Substring(desde))
+        f.Close()
+    End Sub
+
+    ' J104: «Estado Registro» returns the PROCESADO purchase to REGISTRO and takes its units
+    ' out of stock again; a second try is refused.
+    <Fact>
+    Public Sub CompraProcesadaVuelveARegistro()
+        Dim f = CompraListada()
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            Pulsar(f.Button31)
+        End Using
+        Assert.Equal("REGISTRO", CStr(Entorno.Empresa("select estado from ingresocab where refingreso=99702")))
+        Assert.Equal(98.0, CDbl(Entorno.Empresa("select stock from productos where codigo='CP1'")))
+        Using d As New Dialogos()
+            Pulsar(f.Button31)
+            Assert.Contains(d.Textos, Function(t) t.Contains("NO ES LA ADECUADA"))
+        End Using
+        Assert.Equal(98.0, CDbl(Entorno.Empresa("select stock from productos where codigo='CP1'")))
+        f.Close()
+    End Sub
+
+    ' Answer for FrmUsuarioClave: types the password and accepts.
+    Private Shared Function Clave(texto As String) As Action(Of Form)
+        Return Sub(c)
+                   DirectCast(c, FrmUsuarioClave).txtclave.Text = texto
+                   DirectCast(c, FrmUsuarioClave).Button1.PerformClick()
+               End Sub
+    End Function
+
+    ' J93: a purchase is loaded by number + Enter after the password check and confirmation; a
+    ' PROCESADO one is shown read-only with its state.
+    <Fact>
+    Public Sub CompraSeCargaPorNumeroConClave()
+        Dim f = CompraListada()
+        f.txtnumero.Text = "99702"
+        Using d As New Dialogos(Clave(""), Dialogos.Boton(DialogResult.Yes))
+            Tecla(f.txtnumero, Keys.Enter)
+        End Using
+        Assert.Equal("Actualizar", f.Button1.Text)
+        Assert.False(f.Button1.Enabled)
+        Assert.Equal("PROCESADO", f.lbleliminado.Text)
+        Assert.Equal("001", f.txtnum1.Text)
+        Assert.Equal("CP1", f.g.get_TextMatrix(1, 1))
+        Assert.Equal(11.2, Val(f.txttotal.Text))
+        f.Close()
+    End Sub
+
+    ' J160, J162, J163, J164: the other payables reports hand their options to the report program.
+    <Fact>
+    Public Sub ResumenDeCuentasPorPagar()
+        Dim f = Kardex()
+        Dim desde = Marca()
+        f.Button5.PerformClick()
+        Assert.True(EnRegistro(desde, "PrParametros.exe|/REPCXPA1 " & RucProveedor))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub FacturasVencidasPorTipoDeDocumento()
+        Dim f = Kardex()
+        f.cmbtipodoc.Text = "NVENTA"
+        Dim desde = Marca()
+        f.Button3.PerformClick()
+        Assert.True(EnRegistro(desde, "/REPCOMVEN "))
+        Assert.Contains(" NVENTA", File.ReadAllText(Bitacora).Substring(desde))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AntiguedadDeCuentasPorPagar()
+        Dim f = Kardex()
+        f.cmbtipodoc.Text = "LCOMPRA"
+        Dim desde = Marca()
+        f.Button6.PerformClick()
+        Assert.True(EnRegistro(desde, "/REPCOMVE1 "))
+        Assert.Contains(" LCOMPRA", File.ReadAllText(Bitacora).Substring(desde))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AnticiposDeProveedoresPendientes()
+        Dim f = Kardex()
+        f.chkanticipos.Checked = True
+        Dim desde = Marca()
+        f.Button8.PerformClick()
+        Assert.True(EnRegistro(desde, "/REPPROANTIC "))
+        Assert.Contains("anticipospro/VALOR=-1", File.ReadAllText(Bitacora).Substring(desde), StringComparison.OrdinalIgnoreCase)
+        f.Close()
+    End Sub
+
+    ' J115 + J114: Compras → Nota de débito; F1 loads the purchase 99703 with its supplier; the
+    ' save refuses a missing authorization and a document number out of format 000-000-0000000,
+    ' then writes the debit note with its journal entry CND1-.
+    <Fact>
+    Public Sub NotaDeDebitoDeCompraExigeAutorizacionYFormato()
+        Dim m = Datos()
+        For Each t In {"ingresocab", "ingresodet"}
+            Entorno.Empresa("delete from " & t & " where refingreso=99703")
+        Next
+        Entorno.Empresa("delete from transacciones where referencia in (select concat('CND1-',refingreso) from notadebitondcab where nfactura='99703')")
+        Entorno.Empresa("delete from notadebitondcab where nfactura='99703'")
+        Entorno.Empresa("insert into ingresocab(refingreso,fecha,facturaproveedor,proveedor,estado,bodegac,retencionimpuesto,retencioniva,ice,transporte,iva,ttotal,contado,credito,descuento,serieret) values(99703,CURDATE(),'001-001-000703',@p0,'PROCESADO','1',0,0,0,0,12,22.4,0,22.4,0,'001-001-')", RucProveedor)
+        Entorno.Empresa("insert into ingresodet(refingreso,codigo,costo,cantidad,bodegas,eti,unid) values(99703,'CP1',10,2,'1','UNID',1)")
+        m.ToolStripMenuItem19.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmCompraND
+        Using d As New Dialogos(Elegir("99703"))
+            Tecla(f.txtnumfactura, Keys.F1)
+        End Using
+        Assert.Equal(RucProveedor, f.txtruc.Text)
+        For c = 0 To 10
+            f.g.set_TextMatrix(1, c, {"1", "CP1", "PRODUCTO COMPRAS", "1", "10", "", "2", "*", "UNID", "1", "1.01.01"}(c))
+        Next
+        f.Totales()
+        f.txtcontado.Text = "0" : f.txtcredito.Text = f.txttotal.Text
+        f.txtautoriza.Text = ""
+        f.txtconcepto.Text = "001-001-0000555"
+        Using d As New Dialogos()
+            f.Button1.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("Ingrese numero de autorizacion"))
+        End Using
+        f.txtautoriza.Text = "1234567890"
+        f.txtconcepto.Text = "0010010000555"
+        Using d As New Dialogos()
+            f.Button1.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("formato 000-000-0000000"))
+        End Using
+        f.txtconcepto.Text = "001-001-0000555"
+        Using d As New Dialogos(Responder("@", "Imprimir"))
+            f.Button1.PerformClick()
+        End Using
+        Dim numero = CLng(Entorno.Empresa("select refingreso from notadebitondcab where nfactura='99703'"))
+        Assert.Equal(11.2, CDbl(Entorno.Empresa("select ttotal from notadebitondcab where nfactura='99703'")), 2)
+        Assert.Equal(-11.2, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0 and cuenta='2.01.01'", "CND1-" & numero)), 2)
+        Assert.Equal(0.0, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0", "CND1-" & numero)), 2)
+        f.Close()
+    End Sub
+
+    ' Saves an advance of 20 for the supplier (Proveedores → Anticipos) and lists it by date
+    ' (Button5, Button10) with its row selected; numero is its number.
+    Private Shared Function AnticipoListado(ByRef numero As Long) As FrmProvAnticipos
+        Dim m = Datos()
+        Entorno.Empresa("delete from proveedoranticipos where proveedor=@p0", RucProveedor)
+        m.ToolStripMenuItem29.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmProvAnticipos
+        Using d As New Dialogos(Elegir(RucProveedor))
+            Tecla(f.txtruc, Keys.F1)
+        End Using
+        f.TXTvaloranticipo.Text = "20"
+        numero = CLng(Val(f.txtnumero.Text))
+        Using d As New Dialogos(Responder("@", "IMPRIMIR"))
+            f.Button1.PerformClick()
+        End Using
+        f.Button5.PerformClick()
+        Pulsar(f.Button10)
+        Dim n = numero
+        Dim fila = f.DataGridView1.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CLng(Val(CStr(r.Cells(0).Value))) = n)
+        f.DataGridView1.CurrentCell = fila.Cells(0)
+        Return f
+    End Function
+
+    ' J157 + J158: the listed advance is reprinted and its journal entry shown.
+    <Fact>
+    Public Sub AnticipoListadoSeReimprimeYMuestraSuAsiento()
+        Dim numero As Long
+        Dim f = AnticipoListado(numero)
+        Dim diario = CLng(Entorno.Empresa("select max(diario) from transacciones where referencia=@p0", "ANTPROV-" & numero))
+        Dim desde = Marca()
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            Pulsar(f.Button9)
+        End Using
+        Assert.True(EnRegistro(desde, "PrParametros.exe|/IMPRANTPROV " & numero))
+        Pulsar(f.Button16)
+        Assert.True(EnRegistro(desde, "PrParametros.exe|/REPDIARIOUNO " & diario))
+        f.Close()
+    End Sub
+
+    ' J155 + J154: the advance saved today is listed by date and opened with a double click;
+    ' «Eliminar» (password, confirmation) removes it with its journal entry.
+    <Fact>
+    Public Sub AnticipoSeListaSeAbreYSeAnula()
+        Dim numero As Long
+        Dim f = AnticipoListado(numero)
+        Dim fila = f.DataGridView1.CurrentCell.RowIndex
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.DataGridView1, {New DataGridViewCellEventArgs(0, fila)})
+        Assert.Equal(RucProveedor, f.txtruc.Text)
+        Assert.Equal(20.0, Val(f.TXTvaloranticipo.Text))
+        Using d As New Dialogos(Clave(""), Dialogos.Boton(DialogResult.Yes))
+            Pulsar(f.Button3)
+            Assert.Contains(d.Textos, Function(t) t.Contains("Documento " & numero & " eliminado"))
+        End Using
+        Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from proveedoranticipos where numero=@p0", numero)))
+        Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from transacciones where referencia=@p0", "ANTPROV-" & numero)))
         f.Close()
     End Sub
 

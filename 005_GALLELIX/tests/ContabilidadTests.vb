@@ -7,7 +7,7 @@ Public Class ContabilidadTests
     Private Const Ruc As String = "0999600001"
 
     ' Runs a form's private handler or routine as its event would.
-    Private Shared Function Llamar(objeto As Object, nombre As String, ParamArray argumentos() As Object) As Object
+    Friend Shared Function Llamar(objeto As Object, nombre As String, ParamArray argumentos() As Object) As Object
         Return objeto.GetType().GetMethod(nombre, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.IgnoreCase).Invoke(objeto, argumentos)
     End Function
 
@@ -231,20 +231,22 @@ Public Class ContabilidadTests
     Private Const RucProv As String = "0999600002"
 
     ' Keys reach the grid stand-in as they would from the keyboard.
-    Private Shared Sub Pulsar(c As Control, tecla As Keys)
+    Friend Shared Sub Pulsar(c As Control, tecla As Keys)
         c.GetType().GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {New KeyEventArgs(tecla)})
     End Sub
-    Private Shared Sub Teclear(c As Control, texto As String)
+    Friend Shared Sub Teclear(c As Control, texto As String)
         For Each t In texto
             c.GetType().GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {New KeyPressEventArgs(t)})
         Next
     End Sub
-    ' FrmListaGrilla (PresentarLista): types the filter and takes the first row with Enter.
-    Private Shared Function Elegir(texto As String) As Action(Of Form)
+    ' FrmListaGrilla (PresentarLista): types the filter (it matches descriptions) and takes the
+    ' first row with Enter; closes the list when nothing matched.
+    Friend Shared Function Elegir(texto As String) As Action(Of Form)
         Return Sub(p)
                    Dim caja = Dialogos.Controles(p).First(Function(c) c.Name = "text1")
                    caja.Text = texto
                    Llamar(p, "text1_KeyDown", caja, New KeyEventArgs(Keys.Enter))
+                   If p.Visible Then p.Close()
                End Sub
     End Function
     Private Shared Function Fila(f As FrmContaCompr, i As Integer) As String
@@ -332,6 +334,14 @@ Public Class ContabilidadTests
             Assert.Equal("9.6.01|CAJA PRUEBA|30|", Fila(f, 1))
             Assert.Equal("9.6.02|CLIENTES PRUEBA||30", Fila(f, 2))
             Assert.Equal("0.00", f.txtdif.Text)
+            ' A payment by cheque needs the bank whose account is credited.
+            f.cmbtipocomp.Text = "COMPROBANTE DE EGRESO"
+            f.txtruc.Text = RucProv
+            f.txtcheque.Text = "20"
+            Using d As New Dialogos()
+                Llamar(f, "Button9_Click", f.Button9, EventArgs.Empty)
+                Assert.Contains(d.Textos, Function(t) t.Contains("Ingrese un banco"))
+            End Using
             f.Close()
         Finally
             SaveSetting("GALLELIX", "DATOSBASICOS", "FCAJACUENTA", anterior)
@@ -357,10 +367,13 @@ Public Class ContabilidadTests
                                     Dim lista = DirectCast(p, FrmListaGrillaPlanCuentas)
                                     lista.text1.Text = "CLIENTES PRUEBA"
                                     listado.AddRange(Enumerable.Range(1, lista.g.Rows - 1).Select(Function(i) lista.g.get_TextMatrix(i, 0) & "|" & lista.g.get_TextMatrix(i, 2)))
-                                    lista.g.Row = 1
-                                    Pulsar(lista.g, Keys.Enter)
-                                    lista.g.Row = 2
-                                    Pulsar(lista.g, Keys.Enter)
+                                    ' After this answer returns, so that the refusal's MsgBox is answered too.
+                                    lista.BeginInvoke(New MethodInvoker(Sub()
+                                                                            lista.g.Row = 1
+                                                                            Pulsar(lista.g, Keys.Enter)
+                                                                            lista.g.Row = 2
+                                                                            Pulsar(lista.g, Keys.Enter)
+                                                                        End Sub))
                                 End Sub)
         Using d As New Dialogos(plan)
             f.g.Row = 1
@@ -380,16 +393,454 @@ Public Class ContabilidadTests
         End Using
         Assert.Equal("9.6.02|CLIENTES PRUEBA|15|", Fila(f, 1))
         f.g.Col = 4
-        Using d As New Dialogos(Elegir("Z96"))
+        Using d As New Dialogos(Elegir("FLUJO PRUEBA"))
             Pulsar(f.g, Keys.F1)
         End Using
         Assert.Equal("Z96", f.g.get_TextMatrix(1, 4))
-        Using d As New Dialogos(Elegir("PLANTILLA 96"))
+        Using d As New Dialogos(Elegir("PAGO PLANTILLA"))
             Pulsar(f.g, Keys.F5)
         End Using
         Assert.Equal("PAGO PLANTILLA", f.txtconcepto.Text)
         Assert.Equal({"9.6.01|CAJA PRUEBA|15|0", "9.6.02|CLIENTES PRUEBA|0|15"}, {Fila(f, 1), Fila(f, 2)})
         Assert.Equal("0.00", f.txtdif.Text)
         f.Close()
+    End Sub
+    ' A receipt voucher of its own (99660, customer Ruc, February 2024) with two account lines.
+    Private Shared Sub Comprobante96()
+        DatosCliente()
+        Entorno.Empresa("delete from comprobanteingc where documento=99660")
+        Entorno.Empresa("delete from comprobanteingd where documento=99660")
+        Entorno.Empresa("insert into comprobanteingc(documento,fecha,concepto,cliente,estadocompr,contado) values(99660,'2024-02-10','BUSCAR 96',@p0,'REGISTRO',12)", Ruc)
+        Entorno.Empresa("insert into comprobanteingd(documento,codigo,descripcion,debe,haber) values(99660,'9.6.01','CAJA PRUEBA',12,0),(99660,'9.6.02','CLIENTES PRUEBA',0,12)")
+    End Sub
+    Private Shared Function Documentos(g As DataGridView) As String
+        Return String.Join(" ", DirectCast(g.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("DOCUMENTO")) & "=" & CStr(r("TOTAL"))))
+    End Function
+
+    ' J206: with "Débito/Crédito bancario" and "Conciliación" ticked, a bank account of bancos1 is
+    ' picked and the deposit is recorded in documentos; the main fields are required.
+    <Fact>
+    Public Sub J206_registra_el_documento_bancario_del_comprobante()
+        Entorno.Menu()
+        Entorno.Empresa("delete from bancos1 where banco='BANCO 96'")
+        Entorno.Empresa("insert into bancos1(banco,numerocuenta,tipocuenta) values('BANCO 96','96001','CORRIENTE')")
+        Entorno.Empresa("delete from documentos where documentonumero='96CH1'")
+        Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
+        f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
+        f.chkdebitocreditobanc.Checked = True
+        f.txtconcepto.Text = "DEPOSITO 96"
+        f.txtnumcheque.Text = "96CH1"
+        f.txtcheque.Text = "50"
+        f.CheckBox1.Checked = True
+        Assert.True(f.TabControl1.Visible)
+        Using d As New Dialogos()
+            Llamar(f, "Button17_Click", f.Button17, EventArgs.Empty)
+            Assert.Contains(d.Textos, Function(t) t.Contains("Ingrese los valores"))
+        End Using
+        f.grilla2.Row = Enumerable.Range(1, f.grilla2.Rows - 1).First(Function(i) f.grilla2.get_TextMatrix(i, 0) = "BANCO 96")
+        Llamar(f, "grilla2_ClickEvent", f.grilla2, EventArgs.Empty)
+        Assert.Equal({"96001", "96CH1", "50"}, {f.txtnumerocuenta1.Text, f.txtDocumentoNumero1.Text, f.txtvalor1.Text})
+        f.cmbconcepto1.Text = "Deposito en efectivo"
+        Using d As New Dialogos()
+            Llamar(f, "Button17_Click", f.Button17, EventArgs.Empty)
+            Assert.Contains(d.Textos, Function(t) t.Contains("Se ingreso el documento numero: 96CH1"))
+        End Using
+        Assert.Equal("BANCO 96|CORRIENTE|50|CREDITO|DEPOSITO 96", CStr(Entorno.Empresa("select concat(banco,'|',tipocuenta,'|',valor,'|',debitocredito,'|',referencia) from documentos where documentonumero='96CH1'")))
+        Assert.Equal("Registrado en conciliacion", f.lblregistrado.Text)
+        f.Close()
+    End Sub
+
+    ' J207: a payment voucher's cheque goes to the cheque-issuing screen with the voucher's bank
+    ' account; a receipt can't issue one.
+    <Fact>
+    Public Sub J207_pasa_el_cheque_del_egreso_a_la_emision_de_cheques()
+        Entorno.Menu()
+        Proveedor()
+        Entorno.Empresa("delete from bancos where codigo='B96'")
+        Entorno.Empresa("insert into bancos(banco,codigo,cuenta) values('BANCO 96','B96','9.6.01')")
+        Entorno.Empresa("delete from bancos1 where banco='BANCO 96'")
+        Entorno.Empresa("insert into bancos1(banco,numerocuenta,tipocuenta) values('BANCO 96','96001','CORRIENTE')")
+        Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
+        f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
+        Using d As New Dialogos()
+            Llamar(f, "Button16_Click", f.Button16, EventArgs.Empty)
+            Assert.Contains(d.Textos, Function(t) t.Contains("Seleccione un comprobante de egreso"))
+        End Using
+        f.cmbtipocomp.Text = "COMPROBANTE DE EGRESO"
+        f.txtconcepto.Text = "PAGO CHEQUE 96"
+        f.txtruc.Text = RucProv
+        f.txtnombre.Text = "PROVEEDOR CONTA"
+        f.txtcheque.Text = "70"
+        f.txtnumcheque.Text = "123"
+        f.txtbanco.Text = "B96"
+        Llamar(f, "Button16_Click", f.Button16, EventArgs.Empty)
+        Dim cheque = GALLELIX.My.MyProject.Forms.FrmCBChequeEmision
+        Assert.True(cheque.Visible)
+        Assert.Equal({"BANCO 96", "96001"}, {cheque.lblbanco.Text, cheque.lblnumerocuenta.Text})
+        Assert.Equal({"PAGO CHEQUE 96", "PROVEEDOR CONTA", "70"}, {cheque.grilla1.get_TextMatrix(1, 0), cheque.grilla1.get_TextMatrix(1, 2), cheque.grilla1.get_TextMatrix(1, 3)})
+        cheque.Close()
+        f.Close()
+    End Sub
+
+    ' J208: the voucher is found by dates, by number, by account and by customer; a double click
+    ' shows it for update; the month presets the dates.
+    <Fact>
+    Public Sub J208_busca_comprobantes_y_presenta_el_elegido()
+        Comprobante96()
+        Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
+        f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
+        f.dtdesde.Value = #2/1/2024#
+        f.dthasta.Value = #2/29/2024#
+        Llamar(f, "Button10_Click", f.Button10, EventArgs.Empty)
+        Assert.Contains("99660=12", Documentos(f.DataGridView1))
+        f.txtdesde.Text = "99660"
+        Llamar(f, "Button12_Click", f.Button12, EventArgs.Empty)
+        Assert.Equal("99660=12", Documentos(f.DataGridView2))
+        ' By account the total is that account's debit on the voucher.
+        f.txtcodigo.Text = "9.6.01"
+        Llamar(f, "Button13_Click", f.Button13, EventArgs.Empty)
+        Assert.Contains("99660=12", Documentos(f.DataGridView3))
+        f.txtcodigo.Text = "9.6.02"
+        Llamar(f, "Button13_Click", f.Button13, EventArgs.Empty)
+        Assert.Contains("99660=0", Documentos(f.DataGridView3))
+        f.txtproveedor.Text = Ruc
+        Llamar(f, "Button20_Click", f.Button20, EventArgs.Empty)
+        Assert.Contains("99660=12", Documentos(f.DataGridView4))
+        f.DataGridView2.CurrentCell = f.DataGridView2.Rows(0).Cells(0)
+        Llamar(f, "DataGridView2_CellDoubleClick", f.DataGridView2, New DataGridViewCellEventArgs(0, 0))
+        Assert.Equal({"BUSCAR 96", Ruc, "CLIENTE CONTA", "Actualizar"}, {f.txtconcepto.Text, f.txtruc.Text, f.txtnombre.Text, f.Button1.Text})
+        Assert.Equal("9.6.01|CAJA PRUEBA|12.00|", Fila(f, 1))
+        Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-EC")
+        Try
+            f.cmbmes.Text = "FEBRERO"
+            Llamar(f, "cmbmes_SelectedIndexChanged", f.cmbmes, EventArgs.Empty)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+        Assert.Equal(New Date(Now.Year, 2, 1), f.dtdesde.Value.Date)
+        Assert.Equal(New Date(Now.Year, 3, 1).AddDays(-1), f.dthasta.Value.Date)
+        f.Close()
+        Entorno.Empresa("delete from comprobanteingc where documento=99660")
+        Entorno.Empresa("delete from comprobanteingd where documento=99660")
+    End Sub
+
+    ' J209: each search tab reprints its selected voucher through PrParametros /REPCOMP.
+    <Fact>
+    Public Sub J209_reimprime_el_comprobante_de_cada_busqueda()
+        Comprobante96()
+        Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
+        f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
+        f.txtdesde.Text = "99660"
+        Llamar(f, "Button12_Click", f.Button12, EventArgs.Empty)
+        f.txtproveedor.Text = Ruc
+        Llamar(f, "Button20_Click", f.Button20, EventArgs.Empty)
+        f.cmbtipocomp.Text = "COMPROBANTE DE EGRESO"
+        Dim desde = Marca()
+        f.DataGridView2.CurrentCell = f.DataGridView2.Rows(0).Cells(0)
+        Llamar(f, "Button11_Click", f.Button11, EventArgs.Empty)
+        Assert.True(EnLog(desde, "/REPCOMP CE 99660"))
+        f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
+        f.DataGridView4.CurrentCell = f.DataGridView4.Rows(0).Cells(0)
+        desde = Marca()
+        Llamar(f, "Button18_Click", f.Button18, EventArgs.Empty)
+        Assert.True(EnLog(desde, "/REPCOMP CI 99660"))
+        Assert.Equal("001", GetSetting("GALLELIX", "EMPRESA", "DIRECTACTUAL"))
+        f.Close()
+        Entorno.Empresa("delete from comprobanteingc where documento=99660")
+        Entorno.Empresa("delete from comprobanteingd where documento=99660")
+    End Sub
+
+    ' J210: the scanned voucher is attached from a file and shown in the viewer; without one the
+    ' viewer refuses; cancelling the network folder and answering Yes clears it.
+    <Fact>
+    Public Sub J210_adjunta_y_muestra_la_imagen_del_comprobante()
+        Entorno.Menu()
+        Dim imagen = Path.Combine(Environment.CurrentDirectory, "comprobante96.jpg")
+        Using b As New Drawing.Bitmap(4, 4)
+            b.Save(imagen, Drawing.Imaging.ImageFormat.Jpeg)
+        End Using
+        Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
+        Using d As New Dialogos()
+            Llamar(f, "btn_ver_comprobante_Click", f.btn_ver_comprobante, EventArgs.Empty)
+            Assert.Contains(d.Textos, Function(t) t.Contains("No hay archivo relacionado"))
+        End Using
+        Dim archivo = Dialogos.Con(Sub(p)
+                                     Dialogos.Controles(p).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = imagen
+                                     Dialogos.Controles(p).OfType(Of Button)().First(Function(c) c.Text = "Open").PerformClick()
+                                 End Sub)
+        Using d As New Dialogos(archivo)
+            Llamar(f, "picfoto_Click", f.picfoto, EventArgs.Empty)
+        End Using
+        Assert.Equal(imagen, f.lbl_archivo_relacionado.Text)
+        Llamar(f, "btn_ver_comprobante_Click", f.btn_ver_comprobante, EventArgs.Empty)
+        Dim visor = GALLELIX.My.MyProject.Forms.frm_conta_ver_comprobante
+        Assert.True(visor.Visible)
+        Assert.Same(f.picfoto.Image, visor.picfoto.Image)
+        visor.Close()
+        SaveSetting("GALLELIX", "PATHRED", "COMPROBANTES_FISICOS", "/tmp")
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Cancel), Dialogos.Boton(DialogResult.Yes))
+            Llamar(f, "btn_configurar_red_Click", f.btn_configurar_red, EventArgs.Empty)
+        End Using
+        Assert.Equal("", GetSetting("GALLELIX", "PATHRED", "COMPROBANTES_FISICOS"))
+        Assert.Equal(Drawing.Color.Gray, f.btn_configurar_red.BackColor)
+        f.Close()
+    End Sub
+    ' J218: a sale's entry off by one cent is squared by moving the cent onto its smallest credit.
+    <Fact>
+    Public Sub J218_cuadra_el_centavo_del_asiento_de_venta()
+        Diarios(#3/5/2024#)
+        Entorno.Empresa("delete from transacciones where diario=99613")
+        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado) values('9.6.11','BANCO DIARIO',99613,1,'VENTA','CV-001-001-0099613','EGR',3,10,'2024-03-05','REGISTRO'),('9.6.12','INGRESO DIARIO',99613,2,'VENTA','CV-001-001-0099613','EGR',3,-6,'2024-03-05','REGISTRO'),('9.6.12','INGRESO DIARIO',99613,3,'IVA','CV-001-001-0099613','EGR',3,-3.99,'2024-03-05','REGISTRO')")
+        Dim f = Abrir(Of FrmContaDiarios)(Entorno.Menu().LibroDiarioToolStripMenuItem)
+        f.txtdesde.Text = "99613"
+        Llamar(f, "Button12_Click", f.Button12, EventArgs.Empty)
+        f.DataGridView1.CurrentCell = f.DataGridView1.Rows(0).Cells(0)
+        Llamar(f, "Button8_Click", f.Button8, EventArgs.Empty)
+        Assert.Equal(0.0, CDbl(Entorno.Empresa("select round(sum(valor),2) from transacciones where diario=99613")))
+        Assert.Equal(-4.0, CDbl(Entorno.Empresa("select round(valor,2) from transacciones where diario=99613 and orden=3")))
+        f.Close()
+        Entorno.Empresa("delete from transacciones where diario=99613")
+    End Sub
+
+    ' J219 + J220: the ledger: accounts with their year's balance (zero ones dropped on Yes),
+    ' then each account's movements and period balance; both lists go to the clipboard.
+    <Fact>
+    Public Sub J219_J220_libro_mayor_y_copia_para_excel()
+        Diarios(#3/5/2024#)
+        Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo,tipocuenta,nivel,saldoinicial) values('9.6.19','SIN MOVIMIENTO','M','ACTIVO',3,0)")
+        Dim f = Abrir(Of FrmContaLibroMayorTotal)(Entorno.Menu().LibroMayorToolStripMenuItem)
+        f.dtdesde.Value = #3/1/2024#
+        f.dthasta.Value = #3/31/2024#
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes), Dialogos.Boton(DialogResult.Yes))
+            Llamar(f, "Button3_Click", f.Button3, EventArgs.Empty)
+        End Using
+        Dim cuentas = Enumerable.Range(0, f.g.Rows.Count).Select(Function(i) String.Join("|", Enumerable.Range(0, 5).Select(Function(c) f.g.Rows(i).Cells(c).Value & ""))).ToList()
+        Assert.Contains("9.6.11|BANCO DIARIO|0.00|35.00|2", cuentas)
+        Assert.DoesNotContain(cuentas, Function(c) c.StartsWith("9.6.19|"))
+        f.Button5.PerformClick()
+        Dim mayor = Enumerable.Range(0, f.g1.Rows.Count).Select(Function(i) String.Join("|", Enumerable.Range(0, 5).Select(Function(c) f.g1.Rows(i).Cells(c).Value & ""))).ToList()
+        Dim inicio = mayor.FindIndex(Function(l) l.StartsWith("9.6.11|BANCO DIARIO Saldo Inicial:0.00"))
+        Assert.Equal({"99611|COBRO|CMP.IN.99611|CON|25.00", "99612|VENTA|CV-001-001-0099612|EGR|10.00", "|||Saldo Periodo:|35.00"}, mayor.Skip(inicio + 1).Take(3))
+        Using d As New Dialogos()
+            f.Button2.PerformClick()
+            Assert.Contains("9.6.11" & vbTab & "BANCO DIARIO" & vbTab & "0.00" & vbTab & "35.00", Clipboard.GetText())
+            f.Button4.PerformClick()
+            Assert.Contains("99611" & vbTab & "COBRO" & vbTab & "CMP.IN.99611", Clipboard.GetText())
+            Assert.Equal(2, d.Textos.Where(Function(t) t.Contains("Copiado a portapapeles")).Count())
+        End Using
+        f.Close()
+    End Sub
+
+    ' J230: the monthly movements go to the clipboard, the type column marked "Clave: ".
+    <Fact>
+    Public Sub J230_exporta_los_movimientos_por_mes()
+        Entorno.Menu()
+        Entorno.Empresa("delete from cuentas where cuenta='9.6.21'")
+        Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo,tipocuenta,nivel,saldoinicial,enero,febrero,marzo,abril,mayo,junio,julio,agosto,septiembre,octubre,noviembre,diciembre) values('9.6.21','MES PRUEBA','M','ACTIVO',3,10,5,2,0,0,0,0,0,0,0,0,0,0)")
+        ' Accounts made by the program's account form always carry their type; rows other tests
+        ' insert bare are given an empty one, since the export reads the type of every account.
+        Entorno.Empresa("update cuentas set tipocuenta='' where tipocuenta is null")
+        Dim f As FrmCuentasPorMes
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.No))
+            f = Abrir(Of FrmCuentasPorMes)(Entorno.Menu().MovimientosDeCuentasPorMesToolStripMenuItem)
+        End Using
+        Using d As New Dialogos()
+            f.btn_exportar.PerformClick()
+        End Using
+        Dim linea = Clipboard.GetText().Split({vbCrLf}, StringSplitOptions.None).First(Function(l) l.StartsWith("9.6.21" & vbTab))
+        Assert.StartsWith("9.6.21" & vbTab & "MES PRUEBA" & vbTab, linea)
+        Assert.Contains("Clave: ", linea)
+        f.Close()
+    End Sub
+    ' Accounts 96 (summary, level 1) and 96.1, 96.2 of a type, with April 2024 movements of 30 and 10.
+    Private Shared Sub Grupo96(tipo As String)
+        Entorno.Menu()
+        Entorno.Empresa("delete from cuentas where cuenta in ('96','96.1','96.2')")
+        Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo,tipocuenta,nivel,saldoinicial) values('96','GRUPO 96','R',@p0,1,0),('96.1','UNO IF96','M',@p0,2,0),('96.2','DOS IF96','M',@p0,2,0)", tipo)
+        Entorno.Empresa("delete from transacciones where diario=99614")
+        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado) values('96.1','UNO IF96',99614,1,'GASTO','CMP.DI.99614','CON',4,30,'2024-04-10','REGISTRO'),('96.2','DOS IF96',99614,2,'GASTO','CMP.DI.99614','CON',4,10,'2024-04-10','REGISTRO')")
+    End Sub
+
+    ' J225: vertical analysis: each movement account's share of its group's level-1 total.
+    <Fact>
+    Public Sub J225_analisis_vertical_del_grupo_por_mes()
+        Grupo96("GASTOS")
+        Dim f = Abrir(Of FrmContaRepAV)(Entorno.Menu().AnalisisVerticalToolStripMenuItem)
+        f.dtfecha.Value = #4/15/2024#
+        f.chkacumulado.Checked = False
+        f.ComboBox1.Text = "GASTOS"
+        Dim desde = Marca()
+        f.Button1.PerformClick()
+        Assert.True(EnLog(desde, "/REPCONTAAF GASTOS"))
+        Assert.Equal("40|", CStr(Entorno.Empresa("select concat(meses,'|',coalesce(porcentaje,'')) from rindices1 where cuenta='96'")))
+        Assert.Equal("30|75", CStr(Entorno.Empresa("select concat(meses,'|',porcentaje) from rindices1 where cuenta='96.1'")))
+        Assert.Equal("10|25", CStr(Entorno.Empresa("select concat(meses,'|',porcentaje) from rindices1 where cuenta='96.2'")))
+        ' Cumulative: every month up to April is recomputed from the journal (a March movement
+        ' made since counts), plus the opening balance.
+        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,valor,fechareferencia) values('96.2','DOS IF96',99614,3,10,'2024-03-10')")
+        f.chkacumulado.Checked = True
+        f.Button1.PerformClick()
+        Assert.Equal("30|60", CStr(Entorno.Empresa("select concat(meses,'|',porcentaje) from rindices1 where cuenta='96.1'")))
+        Assert.Equal("20|40", CStr(Entorno.Empresa("select concat(meses,'|',porcentaje) from rindices1 where cuenta='96.2'")))
+        f.Close()
+        Entorno.Empresa("delete from transacciones where diario=99614")
+    End Sub
+
+    ' J226: the ratio picked with F1 is computed from its formula over the accounts named in its
+    ' table, and listed in repindices for the report.
+    <Fact>
+    Public Sub J226_indice_financiero_desde_su_formula()
+        Grupo96("ACTIVO")
+        Entorno.Empresa("delete from formulaindices where nombre='LIQ96'")
+        Entorno.Empresa("insert into formulaindices(nombre,concepto,formula,tabla) values('LIQ96','LIQUIDEZ NOVENTA Y SEIS','UNO / DOS','if96')")
+        Entorno.Empresa("drop table if exists if96")
+        Entorno.Empresa("create table if96(formula VARCHAR(200), total DOUBLE, `UNO IF96` DOUBLE, `DOS IF96` DOUBLE)")
+        Entorno.Empresa("insert into if96(formula) values('[UNO IF96]/[DOS IF96]')")
+        Dim f = Abrir(Of FrmContaRepIF)(Entorno.Menu().IndicesFinancierosToolStripMenuItem)
+        Using d As New Dialogos(Elegir("LIQUIDEZ NOVENTA Y SEIS"))
+            Llamar(f, "txtif_KeyDown", f.txtif, New KeyEventArgs(Keys.F1))
+        End Using
+        Assert.Equal("LIQ96", f.txtif.Text)
+        f.dtfecha.Value = #4/15/2024#
+        f.chkacumulado.Checked = False
+        Dim desde = Marca()
+        f.Button1.PerformClick()
+        Assert.True(EnLog(desde, "/REPCONTAIF LIQ96"))
+        Assert.Equal("30|10|3", CStr(Entorno.Empresa("select concat(`UNO IF96`,'|',`DOS IF96`,'|',total) from if96")))
+        Assert.Equal(3.0, CDbl(Entorno.Empresa("select total from repindices where nombre='LIQ96'")))
+        f.Close()
+        Entorno.Empresa("delete from formulaindices where nombre='LIQ96'")
+        Entorno.Empresa("drop table if exists if96")
+        Entorno.Empresa("delete from transacciones where diario=99614")
+    End Sub
+
+    ' J228: a double click types the new code; "Actualizar Codigos" renames the account in the
+    ' chart, the journal and the voucher lines.
+    <Fact>
+    Public Sub J228_cambia_el_codigo_de_la_cuenta_en_todas_las_tablas()
+        Entorno.Menu()
+        Entorno.Empresa("delete from cuentas where cuenta in ('9.6.31','9.6.32')")
+        Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo,tipocuenta,nivel) values('9.6.31','RECODIFICAR','M','ACTIVO',3)")
+        Entorno.Empresa("delete from transacciones where diario=99616")
+        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,valor,fechareferencia) values('9.6.31','RECODIFICAR',99616,1,5,'2024-05-01')")
+        Entorno.Empresa("delete from comprobanteegrd where documento=99616")
+        Entorno.Empresa("insert into comprobanteegrd(documento,codigo,descripcion,debe) values(99616,'9.6.31','RECODIFICAR',5)")
+        Dim f = Abrir(Of FrmCuentaactualizacodigo)(Entorno.Menu().ToolStripMenuItem41)
+        f.g.Row = Enumerable.Range(1, f.g.Rows - 1).First(Function(i) f.g.get_TextMatrix(i, 0) = "9.6.31")
+        Using d As New Dialogos(Dialogos.Escribir("9.6.32"))
+            Llamar(f, "g_DblClick", f.g, EventArgs.Empty)
+        End Using
+        Assert.Equal("9.6.32", f.g.get_TextMatrix(f.g.Row, 3))
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.OK), Dialogos.Boton(DialogResult.Yes))
+            f.Button2.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("Listo"))
+        End Using
+        Assert.Equal("9.6.32|", f.g.get_TextMatrix(f.g.Row, 0) & "|" & f.g.get_TextMatrix(f.g.Row, 3))
+        Assert.Equal("RECODIFICAR", CStr(Entorno.Empresa("select nombrecuenta from cuentas where cuenta='9.6.32'")))
+        Assert.Equal("9.6.32", CStr(Entorno.Empresa("select cuenta from transacciones where diario=99616")))
+        Assert.Equal("9.6.32", CStr(Entorno.Empresa("select codigo from comprobanteegrd where documento=99616")))
+        f.Close()
+        Entorno.Empresa("delete from transacciones where diario=99616")
+        Entorno.Empresa("delete from comprobanteegrd where documento=99616")
+    End Sub
+    Private Shared Function Renglones(g As AxMSFlexGridLib.AxMSFlexGrid, desde As Integer, hasta As Integer) As List(Of String)
+        Return Enumerable.Range(1, g.Rows - 1).Select(Function(i) String.Join("|", Enumerable.Range(desde, hasta - desde + 1).Select(Function(c) g.get_TextMatrix(i, c)))).ToList()
+    End Function
+
+    ' J232 (no caller: opened directly): the analysis lists postings to a missing account, a
+    ' date outside its period, a movement account under a movement account, and the unbalanced
+    ' entry with its amount.
+    <Fact>
+    Public Sub J232_analiza_niveles_de_cuentas_y_asientos_descuadrados()
+        Entorno.Menu()
+        Entorno.Empresa("delete from cuentas where cuenta in ('9.6.41','9.6.41.1','9.6.49')")
+        Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo,tipocuenta,nivel) values('9.6.41','MOV PADRE','M','ACTIVO',3),('9.6.41.1','MOV HIJO','M','ACTIVO',4)")
+        Entorno.Empresa("delete from transacciones where diario=99617")
+        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,referencia,periodo,valor,fechareferencia) values('9.6.41.1','MOV HIJO',99617,1,'CMP.DI.99617',5,5,'2024-05-02'),('9.6.49','SIN CUENTA',99617,2,'CMP.DI.99617',7,2,'2024-05-02')")
+        ' As for J230: every account the program makes carries its type.
+        Entorno.Empresa("update cuentas set tipocuenta='' where tipocuenta is null")
+        Dim f As New aaFrmAnalizarcuentas
+        f.Show()
+        Using d As New Dialogos()
+            f.Button1.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("registros descuadrados"))
+        End Using
+        Dim filas = Renglones(f.grilla, 0, 2)
+        Assert.Contains("9.6.49|fecha no coincid con periodo|99617", filas)
+        Assert.Contains("9.6.49|no existe|99617", filas)
+        Assert.Contains("9.6.41|CUENTA 9.6.41 DEBE SER DE RESUMEN O TITULAR|", filas)
+        Assert.Contains(Renglones(f.grilla, 1, 5), Function(l) l.StartsWith("DESCUADRADO|99617 ") AndAlso l.EndsWith("|CMP.DI.99617|" & #5/2/2024# & "|7"))
+        f.Close()
+        Entorno.Empresa("delete from transacciones where diario=99617")
+    End Sub
+
+    ' J233 (no caller): supplier credits and payments against the accounting: a credit purchase
+    ' posted with its amount is not listed, one without posting and a debit note without posting
+    ' are; a payment voucher paid in full and posted to the account is not.
+    <Fact>
+    Public Sub J233_compara_credito_de_proveedores_con_la_contabilidad()
+        Entorno.Menu()
+        Entorno.Empresa("delete from ingresocab where refingreso in ('96801','96802')")
+        Entorno.Empresa("insert into ingresocab(refingreso,fecha,credito,estado) values('96801','2024-06-01',40,'REGISTRO'),('96802','2024-06-01',15,'REGISTRO')")
+        Entorno.Empresa("delete from notadebitocab where refingreso='96803'")
+        Entorno.Empresa("insert into notadebitocab(refingreso,fecha,credito,estado,nfactura) values('96803','2024-06-01',8,'REGISTRO','96')")
+        Entorno.Empresa("delete from transacciones where diario=99618")
+        Entorno.Empresa("insert into transacciones(cuenta,diario,orden,referencia,valor,fechareferencia) values('9.6.02',99618,1,'CC-96801',-40,'2024-06-01')")
+        Entorno.Empresa("delete from comprobanteegrc where documento=99663")
+        Entorno.Empresa("delete from comprobanteegrd where documento=99663")
+        Entorno.Empresa("insert into comprobanteegrc(documento,fecha,valor,estadocompr) values(99663,'2024-06-02',20,'REGISTRO')")
+        Entorno.Empresa("insert into comprobanteegrd(documento,codigo,debe) values(99663,'9.6.02',20)")
+        Entorno.Empresa("delete from proveedorcuenta where comprobante='C.EGR. 99663'")
+        Entorno.Empresa("insert into proveedorcuenta(descripcion,comprobante,paga,fecha) values('ABONO','C.EGR. 99663',20,'2024-06-02')")
+        Dim f As New FrmComparaCreditoProvvsConta
+        f.Show()
+        f.txtcuenta.Text = "9.6.02"
+        Using d As New Dialogos()
+            f.Button1.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("listo"))
+        End Using
+        Dim filas = Renglones(f.grilla, 1, 8)
+        Assert.Contains("96802|15||no existe|||15|", filas)
+        Assert.Contains("96803|8||no existe||96||8", filas)
+        Assert.DoesNotContain(filas, Function(l) l.StartsWith("96801|") OrElse l.StartsWith("99663|"))
+        f.Close()
+        Entorno.Empresa("delete from ingresocab where refingreso in ('96801','96802')")
+        Entorno.Empresa("delete from notadebitocab where refingreso='96803'")
+        Entorno.Empresa("delete from transacciones where diario=99618")
+        Entorno.Empresa("delete from comprobanteegrc where documento=99663")
+        Entorno.Empresa("delete from comprobanteegrd where documento=99663")
+        Entorno.Empresa("delete from proveedorcuenta where comprobante='C.EGR. 99663'")
+    End Sub
+
+    ' J234 (no caller): customer credits and receipts against the accounting: a sale posted with
+    ' another amount shows both; a receipt voucher paid only in part and without a line in the
+    ' account is listed twice.
+    <Fact>
+    Public Sub J234_compara_credito_de_clientes_con_la_contabilidad()
+        Entorno.Menu()
+        Entorno.Empresa("delete from egresocab where refegreso='001-001-0096701'")
+        Entorno.Empresa("insert into egresocab(refegreso,fecha,credito,estado) values('001-001-0096701','2024-06-01',50,'REGISTRO')")
+        Entorno.Empresa("delete from transacciones where diario=99619")
+        Entorno.Empresa("insert into transacciones(cuenta,diario,orden,referencia,valor,fechareferencia) values('9.6.02',99619,1,'CV-001-001-0096701',45,'2024-06-01')")
+        Entorno.Empresa("delete from comprobanteingc where documento=99664")
+        Entorno.Empresa("insert into comprobanteingc(documento,fecha,valor,estadocompr) values(99664,'2024-06-02',30,'REGISTRO')")
+        Entorno.Empresa("delete from clientecuenta where comprobante='C.ING. 99664'")
+        Entorno.Empresa("insert into clientecuenta(descripcion,comprobante,paga,fecha) values('ABONO','C.ING. 99664',25,'2024-06-02')")
+        Dim f As New FrmComparaCreditoProvvsConta
+        f.Show()
+        f.txtcuenta.Text = "9.6.02"
+        Using d As New Dialogos()
+            f.Button2.PerformClick()
+        End Using
+        Dim filas = Renglones(f.grilla, 1, 4)
+        Assert.Contains("001-001-0096701|50||45", filas)
+        Assert.Contains("99664|25|30|", filas)
+        Assert.Contains("99664|30||NO EXISTE", filas)
+        f.Close()
+        Entorno.Empresa("delete from egresocab where refegreso='001-001-0096701'")
+        Entorno.Empresa("delete from transacciones where diario=99619")
+        Entorno.Empresa("delete from comprobanteingc where documento=99664")
+        Entorno.Empresa("delete from clientecuenta where comprobante='C.ING. 99664'")
     End Sub
 End Class

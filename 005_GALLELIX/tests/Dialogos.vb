@@ -14,6 +14,7 @@ Public Class Dialogos
     Private ReadOnly reloj As New Timer With {.Interval = 150}
     Private ReadOnly respuestas As New Queue(Of Action(Of Form))
     Private ReadOnly vistos As New HashSet(Of Form)
+    Private ReadOnly respondidos As New Dictionary(Of Form, DateTime)
     Public ReadOnly Textos As New List(Of String)
 
     Public Sub New(ParamArray acciones() As Action(Of Form))
@@ -21,18 +22,33 @@ Public Class Dialogos
             respuestas.Enqueue(a)
         Next
         For Each f As Form In Application.OpenForms
-            vistos.Add(f)
+            If f.Modal AndAlso f.Visible Then vistos.Add(f)
         Next
         AddHandler reloj.Tick, AddressOf Mirar
         reloj.Start()
     End Sub
 
+    ' A dialog answered and closed may be shown again (a form's default instance): it is then new.
     Private Sub Mirar(sender As Object, e As EventArgs)
+        vistos.RemoveWhere(Function(f) Not f.Visible)
+        ' A dialog still open 5 s after its answer is closed, so a test fails instead of hanging.
+        For Each par In respondidos.ToList()
+            If Not par.Key.Visible Then
+                respondidos.Remove(par.Key)
+            ElseIf DateTime.Now > par.Value.AddSeconds(5) Then
+                respondidos.Remove(par.Key)
+                par.Key.Close()
+            End If
+        Next
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If f.Modal AndAlso f.Visible AndAlso vistos.Add(f) Then
                 Textos.Add(TextoDe(f))
                 Dim accion = If(respuestas.Count > 0, respuestas.Dequeue(), Boton(DialogResult.OK))
-                accion(f)
+                respondidos(f) = DateTime.Now
+                ' Run after this tick: Mono fires no timer tick inside the tick handler, so a dialog
+                ' the answer opens (a MsgBox behind Aceptar) would wait forever.
+                Dim dialogo = f
+                f.BeginInvoke(New Action(Sub() accion(dialogo)))
             End If
         Next
     End Sub

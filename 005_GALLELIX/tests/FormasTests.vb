@@ -1,73 +1,62 @@
-Imports MySqlConnector
 Imports GALLELIX
 
 ' Jobs that pass through the forms GALLELIX opens but its first commit lacked (password check,
 ' open documents, bank documents and cheques, opening cash, output choice, product, journal edit),
-' on main DB GALLELIX and company DB GALLELIX001 (005_GALLELIX/db/crear.sh) of the private MariaDB.
+' after the program's login (Entorno.Menu) against main DB GALLELIX and company DB GALLELIX001.
 Public Class FormasTests
     Private Const Ruc As String = "0102030405"
-    Private Shared ReadOnly Puerto As String = If(Environment.GetEnvironmentVariable("DB_PORT"), "3307")
 
-    Shared Sub New()
-        Dim raiz = Path.GetFullPath(Path.Combine(AppContext.BaseDirectory, "..", "..", "..", "..", ".."))
-        While Not File.Exists(Path.Combine(raiz, "stubs", "db", "start.sh")) AndAlso Path.GetDirectoryName(raiz) IsNot Nothing
-            raiz = Path.GetDirectoryName(raiz)
-        End While
-        For Each guion In {"stubs/db/start.sh", "005_GALLELIX/db/crear.sh"}
-            Using p = Process.Start(New ProcessStartInfo("bash", Path.Combine(raiz, guion)) With {.UseShellExecute = False, .WorkingDirectory = raiz})
-                p.WaitForExit()
-            End Using
-        Next
+    Private Shared Sub Sesion()
+        Entorno.Menu()
     End Sub
 
-    Private Shared Function Sql(base As String, texto As String, ParamArray valores() As Object) As Object
-        Using cn As New MySqlConnection($"Server=127.0.0.1;Port={Puerto};User ID=root;Database={base}")
-            cn.Open()
-            Using cmd As New MySqlCommand(texto, cn)
-                For i = 0 To valores.Length - 1
-                    cmd.Parameters.AddWithValue("@p" & i, valores(i))
-                Next
-                Return cmd.ExecuteScalar()
-            End Using
-        End Using
-    End Function
+    ' Disposes the dialogs' default instances while the display is up (Mono's finalizer at the end
+    ' of the run cannot take a dialog off its owner).
+    Private Shared Sub Soltar()
+        GALLELIX.My.MyProject.Forms.FrmUsuarioClave = Nothing
+        GALLELIX.My.MyProject.Forms.FrmImprimir = Nothing
+        GALLELIX.My.MyProject.Forms.FrmVentaPantallaVuelto = Nothing
+        GALLELIX.My.MyProject.Forms.FrmPantallaCuentaCli = Nothing
+    End Sub
 
-    Private Shared Function Empresa(texto As String, ParamArray valores() As Object) As Object
-        Return Sql("GALLELIX001", texto, valores)
-    End Function
-
-    ' What the login leaves set for company 001 on the SQL branch.
-    Private Shared Sub Sesion()
-        Mdlprincipal.Main()
-        NombreCONEXION = "Provider=MSDataShape;DSN=GALLELIX001;uid=;pwd="
-        NombreCONEXIONUSUARIO = "Provider=MSDataShape;DSN=GALLELIX;uid=;pwd="
-        NombreBD = "" : NombreBDCON = ""
-        DIRECTORIOACTUAL = "001" : EMPRESAACTUAL = "PRUEBAS" : CODIGOBODEGA = "1"
-        usuario = "CAJERO" : TIPOUSUARIO = "ADMINISTRADOR"
+    ' Runs the check as user CAJERO, whose password is Secreto1, then gives the session back.
+    Private Shared Sub ComoCajero(prueba As Action)
+        Sesion()
         Sql("GALLELIX", "delete from usuarios where usuario='CAJERO'")
         Sql("GALLELIX", "insert into usuarios(usuario,clave,tipo) values('CAJERO',@p0,'ADMINISTRADOR')", EncriptarClave("Secreto1"))
+        Dim antes = usuario
+        usuario = "CAJERO"
+        Try
+            prueba()
+        Finally
+            usuario = antes
+            Sql("GALLELIX", "delete from usuarios where usuario='CAJERO'")
+            Soltar()
+        End Try
     End Sub
 
     Private Shared Function Clave(texto As String) As Action(Of Form)
         Return Sub(f)
                    Dim c = DirectCast(f, FrmUsuarioClave)
                    c.txtclave.Text = texto
-                   c.Button1.PerformClick()
+                   ' Clicked after the answering tick, so the message it may show gets answered too.
+                   c.BeginInvoke(New Action(Sub() c.Button1.PerformClick()))
                End Sub
     End Function
 
     <Fact>
     Public Sub ClaveDelUsuarioSeAceptaYOtraSeRechaza()
-        Sesion()
-        Using d As New Dialogos(Clave("SECRETO1"))
-            GALLELIX.My.MyProject.Forms.FrmUsuarioClave.ShowDialog()
-        End Using
-        Assert.Equal("SI", CLAVECOMPROBACION)
-        Using d As New Dialogos(Clave("otra"))
-            GALLELIX.My.MyProject.Forms.FrmUsuarioClave.ShowDialog()
-            Assert.Contains(d.Textos, Function(t) t.Contains("Clave incorrecta"))
-        End Using
-        Assert.Equal("NO", CLAVECOMPROBACION)
+        ComoCajero(Sub()
+                       Using d As New Dialogos(Clave("SECRETO1"))
+                           GALLELIX.My.MyProject.Forms.FrmUsuarioClave.ShowDialog()
+                       End Using
+                       Assert.Equal("SI", CLAVECOMPROBACION)
+                       Using d As New Dialogos(Clave("otra"))
+                           GALLELIX.My.MyProject.Forms.FrmUsuarioClave.ShowDialog()
+                           Assert.Contains(d.Textos, Function(t) t.Contains("Clave incorrecta"))
+                       End Using
+                       Assert.Equal("NO", CLAVECOMPROBACION)
+                   End Sub)
     End Sub
 
     <Fact>
@@ -83,6 +72,7 @@ Public Class FormasTests
             GALLELIX.My.MyProject.Forms.FrmUsuarioClave.ShowDialog()
         End Using
         Assert.Equal("NO", CLAVECOMPROBACION)
+        Soltar()
     End Sub
 
     <Fact>
@@ -92,6 +82,10 @@ Public Class FormasTests
         Empresa("insert into clientecuenta(cliente,fecha,factura,descripcion,debe,paga) values(@p0,CURDATE(),'F-1','FACTURA',100,0)", Ruc)
         Empresa("insert into clientecuenta(cliente,fecha,factura,descripcion,debe,paga) values(@p0,CURDATE(),'F-1','ABONO',40,40)", Ruc)
         Empresa("insert into clientecuenta(cliente,fecha,factura,descripcion,debe,paga) values(@p0,CURDATE(),'F-2','FACTURA',50,50)", Ruc)
+        ' The sale screen numbers its first invoice from the emission point.
+        For Each tipo In {"FAC", "GUIAR"}
+            Empresa("insert into puntoemision(tipo,punto_de_venta,numeracion) select @p0,'001-001-',0 from dual where not exists (select * from puntoemision where tipo=@p0)", tipo)
+        Next
         Dim f As New FrmVentaNuevo()
         Using d As New Dialogos()
             f.Show()
@@ -105,6 +99,7 @@ Public Class FormasTests
         Assert.Equal(60.0, Val(g.TextMatrix(1, 3)))
         Assert.Equal("FACTURA", g.TextMatrix(1, 5))
         f.Close()
+        Soltar()
     End Sub
 
     <Fact>
@@ -114,11 +109,11 @@ Public Class FormasTests
         Empresa("insert into bancos1(banco,numerocuenta,tipocuenta) values('BANCO PRUEBA','111','CORRIENTE')")
         Empresa("delete from documentos where banco='BANCO PRUEBA'")
         Empresa("insert into documentos(BANCO,numerocuenta,TIPOCUENTA,CONCEPTO,documentonumero,VALOR,fecha,hora,REFERENCIA,debitocredito) values('BANCO PRUEBA','111','CORRIENTE','Credito por intereses','77',12.5,CURDATE(),'10:00:00','REF','CREDITO')")
+        Empresa("update documentos set docnum=-77 where banco='BANCO PRUEBA'")
         Dim m As New FrmCBDocumentosMant()
         m.Show()
-        For i = 1 To m.grilla2.Rows - 1
-            If m.grilla2.TextMatrix(i, 0) = "BANCO PRUEBA" Then m.grilla2.Row = i
-        Next
+        Dim fila = Enumerable.Range(1, m.grilla2.Rows - 1).First(Function(i) m.grilla2.TextMatrix(i, 0) = "BANCO PRUEBA")
+        m.grilla2.Row = fila
         m.grilla2_click()
         m.grilla1.Row = 1
         Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
@@ -167,16 +162,16 @@ Public Class FormasTests
     Public Sub IngresoDeCajaDelDiaSePideUnaSolaVez()
         Sesion()
         SaveSetting("GALLELIX", "DATOSBASICOS", "INGRESARVALORDIACAJA", "1")
-        Empresa("delete from caja where tipo='INGDIA' and usuario='CAJERO'")
+        Empresa("delete from caja where tipo='INGDIA' and usuario=@p0", usuario)
         Using d As New Dialogos(Dialogos.Con(Sub(f)
                                                   DirectCast(f, FrmCajaIngreso).txtvalor.Text = "25"
                                                   DirectCast(f, FrmCajaIngreso).Button1.PerformClick()
                                               End Sub))
-            GALLELIX.My.MyProject.Forms.mdimenu.registraringresoDiacaja()
+            Entorno.Menu().registraringresoDiacaja()
         End Using
-        Assert.Equal(25.0, CDbl(Empresa("select ingreso from caja where tipo='INGDIA' and usuario='CAJERO' and estado='REGISTRO'")))
+        Assert.Equal(25.0, CDbl(Empresa("select ingreso from caja where tipo='INGDIA' and usuario=@p0 and estado='REGISTRO'", usuario)))
         Using d As New Dialogos()
-            GALLELIX.My.MyProject.Forms.mdimenu.registraringresoDiacaja()
+            Entorno.Menu().registraringresoDiacaja()
             Assert.Empty(d.Textos)
         End Using
         SaveSetting("GALLELIX", "DATOSBASICOS", "INGRESARVALORDIACAJA", "0")
@@ -193,16 +188,15 @@ Public Class FormasTests
             GALLELIX.My.MyProject.Forms.FrmImprimir.ShowDialog()
             Assert.Equal(4, IndicaImpresion)
         End Using
+        Soltar()
     End Sub
 
     <Fact>
     Public Sub ProductoNuevoSeGuardaYSeAbreModalTrasAbrirseEnElMenu()
         Sesion()
         Empresa("delete from productos where codigo='PN-1'")
-        Dim menu As New Form With {.IsMdiContainer = True}
-        menu.Show()
         Dim p = GALLELIX.My.MyProject.Forms.FrmProdNuevo
-        p.MdiParent = menu
+        p.MdiParent = Entorno.Menu()
         p.Show()
         p.txtcodigo.Text = "PN-1"
         p.txtdescripcion.Text = "PRODUCTO NUEVO"
@@ -210,12 +204,12 @@ Public Class FormasTests
         Using d As New Dialogos()
             p.Button1.PerformClick()
         End Using
-        Assert.Equal(3.5, CDbl(Empresa("select precio from productos where codigo='PN-1' and cbodega='1' and conosiniva='*'")))
+        Assert.Equal(3.5, CDbl(Empresa("select precio from productos where codigo='PN-1' and cbodega=@p0 and conosiniva='*'", CODIGOBODEGA)))
         Using d As New Dialogos(Dialogos.Boton(DialogResult.Cancel))
             GALLELIX.My.MyProject.Forms.FrmProdNuevo.txtcodigo.Focus()
             GALLELIX.My.MyProject.Forms.FrmProdNuevo.ShowDialog()
         End Using
-        menu.Close()
+        p.Close()
     End Sub
 
     <Fact>
@@ -249,5 +243,6 @@ Public Class FormasTests
             f.ShowDialog()
         End Using
         Assert.Equal(Format(30, "0.00"), f.lblvuelto.Text)
+        Soltar()
     End Sub
 End Class

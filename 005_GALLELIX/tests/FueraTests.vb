@@ -10,51 +10,28 @@ Imports GALLELIX
 ' without MONO_IOMAP: they name a file of that literal name in the working directory.
 Public Class FueraTests
     Private Const Ruc As String = "1790000001001"
-    Private Shared ReadOnly Puerto As String = If(Environment.GetEnvironmentVariable("DB_PORT"), "3307")
-    Private Shared ReadOnly Raiz As String = Path.GetFullPath(AppContext.BaseDirectory)
+    Private Shared desde As Long
 
-    Shared Sub New()
-        While Not File.Exists(Path.Combine(Raiz, "stubs", "db", "start.sh"))
-            Raiz = Path.GetDirectoryName(Raiz)
-        End While
-        For Each guion In {"stubs/db/start.sh", "005_GALLELIX/db/crear.sh", "stubs/programas/instalar.sh"}
-            Ejecutar("bash", Path.Combine(Raiz, guion) & " " & Environment.CurrentDirectory)
+    Private Shared Sub Sql(ParamArray sentencias() As String)
+        For Each t In sentencias
+            Entorno.Empresa(t)
         Next
     End Sub
 
-    Private Shared Sub Ejecutar(programa As String, argumentos As String)
-        Using p = Process.Start(New ProcessStartInfo(programa, argumentos) With {.UseShellExecute = False})
-            p.WaitForExit()
-        End Using
-    End Sub
-
-    Private Shared Sub Sql(ParamArray sentencias() As String)
-        Using cn As New MySqlConnection($"Server=127.0.0.1;Port={Puerto};User ID=root;Database=GALLELIX001")
-            cn.Open()
-            For Each s In sentencias
-                Using cmd As New MySqlCommand(s, cn)
-                    cmd.ExecuteNonQuery()
-                End Using
-            Next
-        End Using
-    End Sub
-
+    ' The session the login leaves (Entorno.Menu) and the customer the exports show.
     Private Shared Sub Sesion()
-        Mdlprincipal.Main()
-        NombreCONEXION = "Provider=MSDataShape;DSN=GALLELIX001;uid=;pwd="
-        NombreCONEXIONUSUARIO = "Provider=MSDataShape;DSN=GALLELIX;uid=;pwd="
-        NombreBD = "" : NombreBDCON = "" : NombreBDKAR = ""
-        DIRECTORIOACTUAL = "001" : EMPRESAACTUAL = "PRUEBAS" : usuario = "ADMIN"
+        Entorno.Menu()
+        desde = If(File.Exists("programas.log"), New FileInfo("programas.log").Length, 0)
         Sql("delete from clientes where ruc='" & Ruc & "'",
             "insert into clientes(ruc,nombre) values('" & Ruc & "','CLIENTE FUERA')")
     End Sub
 
-    ' The block programas.exe logged for a call whose first line starts with inicio.
+    ' The block programas.exe logged since Sesion for a call whose first line starts with inicio.
     Private Shared Function Llamada(inicio As String) As String
         Dim bloque As String = Nothing
         Dialogos.Esperar(Function()
                              If Not File.Exists("programas.log") Then Return False
-                             bloque = File.ReadAllText("programas.log").Split({vbLf & vbLf}, StringSplitOptions.None).LastOrDefault(Function(b) b.TrimStart().StartsWith(inicio))
+                             bloque = Text.Encoding.UTF8.GetString(File.ReadAllBytes("programas.log").Skip(CInt(desde)).ToArray()).Split({vbLf & vbLf}, StringSplitOptions.None).LastOrDefault(Function(b) b.TrimStart().StartsWith(inicio))
                              Return bloque IsNot Nothing
                          End Function, 20000)
         Assert.NotNull(bloque)
@@ -65,8 +42,8 @@ Public Class FueraTests
     Public Sub Exportar_clientes_a_Excel_escribe_sus_filas_con_las_columnas_de_texto()
         Sesion()
         File.Delete("C:\GALLELIX\LISTADOCLIENTESEXPORTA.XLS")
-        Dim f As New FrmHerrExpDatos()
-        f.Show()
+        Entorno.Menu().ToolStripMenuItem31.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmHerrExpDatos
         f.Button6.PerformClick()
         f.Close()
         Dim ss As XNamespace = "urn:schemas-microsoft-com:office:spreadsheet"
@@ -107,9 +84,12 @@ Public Class FueraTests
     Public Sub Menu_de_reporte_de_bodegas_arranca_PrParametros_con_el_directorio_de_la_empresa()
         Sesion()
         DIRECTORIOACTUAL = "007"
-        Dim m As New mdimenu()
-        m.ReportesToolStripMenuItem3.PerformClick()
-        Assert.Contains("gallelix/empresa/DIRECTACTUAL=007", Llamada("PrParametros.exe|/BOD"))
+        Try
+            Entorno.Menu().ReportesToolStripMenuItem3.PerformClick()
+            Assert.Contains("gallelix/empresa/DIRECTACTUAL=007", Llamada("PrParametros.exe|/BOD"))
+        Finally
+            DIRECTORIOACTUAL = "001"
+        End Try
     End Sub
 
     <Fact>
@@ -145,7 +125,7 @@ Public Class FueraTests
         Threading.Thread.Sleep(1000)
         servidor.Kill()
         Dim correo = recibido.Result
-        Assert.Contains("Subject: INFORME GERENCIAL PRUEBAS", correo)
+        Assert.Contains("Subject: INFORME GERENCIAL " & CStr(Entorno.Sql("GALLELIX", "select nombre from empresas where directorio='001'")), correo)
         Assert.Contains("To: gerencia@empresa.example", correo)
     End Sub
 
@@ -158,9 +138,8 @@ Public Class FueraTests
         SaveSetting("GALLELIX", "DATOSBASICOS", "CLAVE", "clave")
         SaveSetting("GALLELIX", "DATOSBASICOS", "INFORME GERENCIAL ENVIAR", "1")
         SaveSetting("GALLELIX", "CONTROLAR FECHAS", Now.Date, "")
-        Dim m As New mdimenu()
         Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
-            m.ToolStripLabel3.PerformClick()
+            Entorno.Menu().ToolStripLabel3.PerformClick()
         End Using
     End Sub
 End Class

@@ -316,7 +316,8 @@ Public Class HerramientasTests
             ' a wrong password keeps them locked; the user's own unlocks them
             Using d As New Dialogos(Dialogos.Con(Sub(c)
                                                      DirectCast(c, FrmUsuarioClave).txtclave.Text = "mala"
-                                                     DirectCast(c, FrmUsuarioClave).Button1.PerformClick()
+                                                     ' clicked once this answer returns, so the message it shows is answered too
+                                                     c.BeginInvoke(New MethodInvoker(AddressOf DirectCast(c, FrmUsuarioClave).Button1.PerformClick))
                                                  End Sub))
                 Pulsar(f.Button33)
                 Assert.Contains(d.Textos, Function(t) t.Contains("Clave incorrecta"))
@@ -499,8 +500,10 @@ Public Class HerramientasTests
         Entorno.Empresa("insert into tipoflujo(cuenta,descripcion,tipoie) values('HF-E','PAGO HERR','E'),('HF-I','COBRO HERR','I')")
         Dim f = Parametros()
         Try
-            Using d As New Dialogos(Elegir("HF-E"), Elegir("HF-I"))
+            Using d As New Dialogos(Elegir("HF-E"))
                 Tecla(f.txttipoflujocompra, Keys.F7)
+            End Using
+            Using d As New Dialogos(Elegir("HF-I"))
                 Tecla(f.txttipoflujoventa, Keys.F7)
             End Using
             Assert.Equal("HF-E", f.txttipoflujocompra.Text)
@@ -513,10 +516,217 @@ Public Class HerramientasTests
             End Using
             Manejar(f, "txttransportevtas_GotFocus", f.txttransportevtas, EventArgs.Empty)
             Assert.Equal("9.91.03", f.txttransportevtas.Text)
+            ' the pick is used once
+            Dim antes = f.txttransporte.Text
             Manejar(f, "txttransporte_GotFocus", f.txttransporte, EventArgs.Empty)
-            Assert.Equal("", f.txttransporte.Text.Replace(GetSetting("GALLELIX", "DATOSBASICOS", "CTRANSCUENTA", ""), ""))
+            Assert.Equal(antes, f.txttransporte.Text)
         Finally
             f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Exportar_saldos_de_proveedores_resta_los_abonos_de_cada_compra()
+        Const Ruc = "1790099999001"
+        Entorno.Empresa("delete from proveedores where ruc=@p0", Ruc)
+        Entorno.Empresa("insert into proveedores(ruc,nombre) values(@p0,'PROVEEDOR HERR')", Ruc)
+        Entorno.Empresa("delete from proveedorcuenta where proveedor=@p0", Ruc)
+        Entorno.Empresa("insert into proveedorcuenta(proveedor,ingreso,documento,fecha,descripcion,debe,paga) values(@p0,9901,'001-001-9901','2025-03-04','COMPRA',100,0),(@p0,9901,'001-001-9901','2025-03-04','COMPRA',20,0),(@p0,9901,'001-001-9901','2025-03-05','ABONO',0,30.5)", Ruc)
+        File.Delete("C:\GALLELIX\SALDOSPROVEEDORESEXPORTA.XLS")
+        Entorno.Menu().ToolStripMenuItem31.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmHerrExpDatos
+        Try
+            f.Button1.PerformClick()
+        Finally
+            f.Close()
+        End Try
+        Dim ss As Xml.Linq.XNamespace = "urn:schemas-microsoft-com:office:spreadsheet"
+        Dim filas = Xml.Linq.XDocument.Load("C:\GALLELIX\SALDOSPROVEEDORESEXPORTA.XLS").Descendants(ss + "Row").
+            Where(Function(r) r.Elements(ss + "Cell").Any(Function(c) c.Value = Ruc)).
+            Select(Function(r) r.Elements(ss + "Cell").ToDictionary(Function(c) CInt(c.Attribute(ss + "Index")), Function(c) c.Value)).ToList()
+        ' one row for the purchase (120 - 30.5), one zero row each for the empty NV and LC ledgers
+        Assert.Equal(3, filas.Count)
+        Assert.Equal({"001-001-9901", "89.5"}, {filas(0)(9), filas(0)(10)})
+        Assert.Equal({"00", "0"}, {filas(1)(9), filas(1)(10)})
+    End Sub
+
+    <Fact>
+    Public Sub Vision_rapida_cuenta_el_inventario_y_compara_compras_con_ventas_del_mes()
+        Entorno.Empresa("delete from productos where codigo='HERR-NEG'")
+        Entorno.Empresa("insert into productos(codigo,cbodega,descripcion,costo,precio,preciom,precio3,stock,minimo,maximo,conosiniva) values('HERR-NEG','1','NEGATIVO HERR',5,4,4,4,-2,0,10,'*')")
+        For Each t In {"egresocab", "ingresocab", "lcompracab"}
+            Entorno.Empresa("delete from " & t & " where descripcion='HERR VISION'")
+        Next
+        Entorno.Empresa("insert into egresocab(refegreso,fecha,descripcion,estado,ttotal) values('HV-1','2031-03-10','HERR VISION','REGISTRO',100),('HV-2','2031-03-11','HERR VISION','ELIMINADO',900)")
+        Entorno.Empresa("insert into ingresocab(fecha,descripcion,estado,ttotal) values('2031-03-12','HERR VISION','REGISTRO',40)")
+        Entorno.Empresa("insert into lcompracab(fecha,descripcion,estado,ttotal) values('2031-03-13','HERR VISION','REGISTRO',10)")
+        Entorno.Menu().ToolStripMenuItem35.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmVisionRapidaEmpresa
+        Try
+            f.Button1.PerformClick()
+            Assert.Equal(CStr(Entorno.Empresa("select count(*) from productos where stock<0 and cbodega<>'99'")), f.lbl_items_stock_negativo.Text)
+            Assert.Equal("Existe items con stock negativo.", f.lbl_items_stock_negativo_ayuda.Text)
+            Assert.Equal(CStr(Entorno.Empresa("select count(*) from productos where (precio<=costo or preciom<=costo or precio3<=costo) and cbodega<>'99'")), f.lbl_items_mal_definidos.Text)
+            Assert.Equal(Format(CDbl(Entorno.Empresa("select sum(stock*costo) from productos where conosiniva='*' and cbodega<>'99'")), "0.00"), f.lbl_costo_inventario.Text)
+            f.Button2.PerformClick()
+            f.DateTimePicker1.Value = #3/15/2031#
+            Assert.Equal({"100.00", "40.00", "60.00", "10.00", "50.00"}, {f.lbl_ventas_facturas.Text, f.lbl_compras_facturas.Text, f.lbl_diferencia_facturas.Text, f.lbl_lc_compras.Text, f.lbl_total_compras.Text})
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Provincias_se_agregan_con_Insert_y_se_borran_con_Supr()
+        Entorno.Empresa("delete from provincias where codigo='H99'")
+        Entorno.Menu().ProvinciasToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmProvincias
+        Try
+            Using d As New Dialogos(Dialogos.Escribir("H99"), Dialogos.Escribir("PROVINCIA HERR"))
+                Tecla(f.GRILLA, Keys.Insert)
+                Assert.Contains(d.Textos, Function(t) t.Contains("Registro Ingresado"))
+            End Using
+            Assert.Equal("PROVINCIA HERR", Entorno.Empresa("select nombre from provincias where codigo='H99'"))
+            Assert.Equal("H99", f.GRILLA.get_TextMatrix(f.GRILLA.Rows - 1, 0))
+            f.GRILLA.Row = f.GRILLA.Rows - 1 : f.GRILLA.Col = 1
+            Dim filas = f.GRILLA.Rows
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+                Tecla(f.GRILLA, Keys.Delete)
+            End Using
+            Assert.Equal(0L, Entorno.Empresa("select count(*) from provincias where codigo='H99'"))
+            Assert.Equal(filas - 1, f.GRILLA.Rows)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ' FrmReporteCrea has no caller in the program: opened directly.
+    <Fact>
+    Public Sub Reporte_personalizado_se_guarda_prueba_abre_y_elimina()
+        Entorno.Menu()
+        TIPOUSUARIO = "ADMINISTRADOR"
+        Entorno.Empresa("delete from generareporte where nombrereporte='REP HERR'")
+        Entorno.Empresa("drop table if exists rptherr")
+        Dim f As New FrmReporteCrea()
+        f.Show()
+        Try
+            f.Button4.PerformClick()
+            f.txtreporte.Text = "REP HERR" : f.txttituloreporte.Text = "BODEGAS HERR" : f.cmbmodulo.Text = "INVENTARIOS"
+            f.txtselect1.Text = "create table RPTHERR as select codigo,descripcion from bodegas"
+            f.txttablareporte.Text = "TBLHERR"
+            Using d As New Dialogos()
+                f.Button1.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("tiene que comenzar con las letras RPT"))
+            End Using
+            f.txttablareporte.Text = "RPTHERR"
+            f.chkaexcel.Checked = True
+            Using d As New Dialogos()
+                f.Button6.PerformClick()
+                f.Button1.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("Registro guardado"))
+            End Using
+            Assert.Equal(Entorno.Empresa("select count(*) from bodegas"), Entorno.Empresa("select count(*) from rptherr"))
+            Assert.Equal("BODEGAS HERR", Entorno.Empresa("select tituloreporte from generareporte where nombrereporte='REP HERR'"))
+            f.txtreporte.Text = "REP HERR"
+            Tecla(f.txtreporte, Keys.Enter)
+            Assert.Equal("Actualizar", f.Button1.Text)
+            Assert.True(f.chkaexcel.Checked)
+            Assert.Equal("RPTHERR", f.txttablareporte.Text)
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+                f.Button3.PerformClick()
+            End Using
+            Assert.Equal(0L, Entorno.Empresa("select count(*) from generareporte where nombrereporte='REP HERR'"))
+        Finally
+            f.Close()
+            Entorno.Empresa("drop table if exists rptherr")
+        End Try
+    End Sub
+
+    ' A python3 http.server on 127.0.0.1 serving carpeta; returns the process and its base address.
+    Private Shared Function Servidor(carpeta As String, ByRef base As String) As Process
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        Dim puerto = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        l.Stop()
+        Dim p = Process.Start(New ProcessStartInfo("python3", $"-m http.server {puerto} --bind 127.0.0.1 --directory ""{carpeta}""") With {.UseShellExecute = False, .RedirectStandardError = True, .RedirectStandardOutput = True})
+        base = $"http://127.0.0.1:{puerto}/"
+        Dim listo = Dialogos.Esperar(Function()
+                                         Try
+                                             Using c As New Net.Sockets.TcpClient("127.0.0.1", puerto)
+                                                 Return True
+                                             End Using
+                                         Catch
+                                             Return False
+                                         End Try
+                                     End Function)
+        Assert.True(listo, "http.server no arranco")
+        Return p
+    End Function
+
+    <Fact>
+    Public Sub Street_view_y_ruta_piden_a_la_direccion_web_configurada()
+        Dim carpeta = Path.Combine(Path.GetTempPath(), "herr-web-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(carpeta)
+        Using b As New Drawing.Bitmap(4, 3)
+            b.Save(Path.Combine(carpeta, "calle.png"), Drawing.Imaging.ImageFormat.Png)
+        End Using
+        File.WriteAllText(Path.Combine(carpeta, "ruta.xml"), "<DirectionsResponse><status>OK</status><route><summary>AV HERR</summary><copyrights>C</copyrights><waypoint_index>0</waypoint_index><leg>" &
+            "<step><start_location><lat>-2.9</lat><lng>-79.0</lng></start_location><duration><value>60</value><text>1 min</text></duration><distance><text>0.5 km</text></distance><html_instructions>Norte</html_instructions></step>" &
+            "<step><start_location><lat>-2.8</lat><lng>-78.9</lng></start_location><duration><value>120</value><text>2 min</text></duration><distance><text>1 km</text></distance><html_instructions>Este</html_instructions></step>" &
+            "<duration><value>180</value></duration><distance><value>1500</value></distance></leg></route></DirectionsResponse>")
+        Dim base As String = Nothing
+        Dim web = Servidor(carpeta, base)
+        Try
+            GALLELIX.My.MySettings.Default("DireccionStreetView") = base & "calle.png?"
+            GALLELIX.My.MySettings.Default("DireccionRuta") = base & "ruta.xml?"
+            Entorno.Menu().EliminarToolStripMenuItem.PerformClick()
+            Dim f = GALLELIX.My.MyProject.Forms.FrmGoogleStreet
+            Try
+                f.txtDireccion.Text = "AV LOJA 1"
+                f.Button1.PerformClick()
+                Assert.NotNull(f.PictureBox1.Image)
+                Assert.Equal(4, f.PictureBox1.Image.Width)
+                Assert.StartsWith(base & "calle.png?size=" & f.nupAncho.Value & "x" & f.nupAlto.Value & "&location=AV+LOJA+1&heading=" & f.HShorizontal.Value, f.txtURL.Text)
+            Finally
+                f.Close()
+            End Try
+            Dim r As New Ruta()
+            Dim puntos = r.CalcularRuta("AV LOJA", "AV SOLANO", Ruta.TipoTransporte.Andando, Ruta.RestriccionesVias.Sin_Peajes, New ArrayList From {"PARQUE CALDERON"}, True)
+            Assert.Equal("OK", r.Status)
+            Assert.Equal({"-2.9", "-79.0", "1 min", "0.5 km", "Norte", "-2.8", "-78.9", "2 min", "1 km", "Este"}, puntos)
+            Assert.Equal("1500", r.DistanciaTotal(0))
+            Assert.Contains("&origin=AV+LOJA&destination=AV+SOLANO&waypoints=optimize:true|PARQUE+CALDERON|&mode=walking&avoid=tolls", r.PeticionHTTP)
+        Finally
+            web.Kill()
+            web.WaitForExit()
+            Directory.Delete(carpeta, True)
+        End Try
+    End Sub
+
+    ' FrmChat has no caller in the checkout: opened directly. It refuses to close, so it is disposed.
+    <Fact>
+    Public Sub Chat_envia_a_otra_pc_y_recibe_lo_que_le_escriben()
+        Entorno.Menu()
+        Entorno.Sql("GALLELIX", "delete from pcsenred where pc='PC-HERR'")
+        Entorno.Sql("GALLELIX", "insert into pcsenred(pc,usuario) values('PC-HERR','USUARIO')")
+        Entorno.Sql("GALLELIX", "delete from mensajes where destino in ('PC-HERR',@p0)", My.Computer.Name)
+        Dim f As New FrmChat()
+        f.Show()
+        Try
+            Assert.Contains("PC-HERR", f.combo1.Items.Cast(Of Object)().Select(Function(i) CStr(i)))
+            f.combo1.Text = "PC-HERR"
+            f.txtorigen.Text = "HOLA HERR"
+            Tecla(f.txtorigen, Keys.Enter)
+            Assert.Equal("HOLA HERR", Entorno.Sql("GALLELIX", "select mensaje from mensajes where destino='PC-HERR' and origen=@p0", My.Computer.Name))
+            Assert.Contains("HOLA HERR", f.txthistorial.Text)
+            Entorno.Sql("GALLELIX", "insert into mensajes(origen,destino,mensaje) values('PC-HERR',@p0,'RESPUESTA HERR')", My.Computer.Name)
+            Manejar(f, "Timer3_Tick", f.Timer3, EventArgs.Empty)
+            Assert.Contains("MENSAJE DE:PC-HERR", f.txtdestino.Text)
+            Assert.Contains("RESPUESTA HERR", f.txthistorial.Text)
+            Assert.Equal(0L, Entorno.Sql("GALLELIX", "select count(*) from mensajes where destino=@p0", My.Computer.Name))
+        Finally
+            f.Dispose()
+            Entorno.Sql("GALLELIX", "delete from mensajes where destino='PC-HERR'")
         End Try
     End Sub
 End Class

@@ -20,23 +20,35 @@ Public Class InventarioTests
     <Fact>
     Public Sub J178_J183_Reportes_de_inventario_arrancan_PrParametros_con_la_bodega()
         Dim m = Entorno.Menu()
-        File.Delete("programas.log")
         m.InventarioValorizadoToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmProdRepInv
         f.CMBSTOCK.Text = "Con Stock"
+        f.optcodigo.Checked = True
+        f.DTFECHA.Value = #3/31/2026#
+        Dim fecha = CStr(DateValue(#3/31/2026#))
+        File.Delete("programas.log")
         f.RadioButton2.Checked = True
         f.Button2.PerformClick()
         Dim b = Llamada("PrParametros.exe|/PRODINVPR " & CODIGOBODEGA)
         Assert.Contains("REPINV/CONSTOCK=Con Stock", b, StringComparison.OrdinalIgnoreCase)
+        Assert.Contains("REPINV/ORDEN=COD", b, StringComparison.OrdinalIgnoreCase)
         Assert.Contains("EMPRESA/DIRECTACTUAL=001", b, StringComparison.OrdinalIgnoreCase)
+        f.RadioButton4.Checked = True
+        For Each paso In {Tuple.Create(f.Button1, "/PRODLIST " & CODIGOBODEGA), Tuple.Create(f.Button3, "/PRODINVALP3 " & fecha & " " & CODIGOBODEGA),
+                          Tuple.Create(f.Button4, "/PRODINVLIP3 " & fecha & " " & CODIGOBODEGA), Tuple.Create(f.Button7, "/RSTOCMIN " & CODIGOBODEGA), Tuple.Create(f.Button6, "/PRODLISW " & CODIGOBODEGA)}
+            File.Delete("programas.log")
+            paso.Item1.PerformClick()
+            b = Llamada("PrParametros.exe|" & paso.Item2)
+        Next
+        Assert.Contains("REPINV/FECHAHASTA=" & CStr(#3/31/2026#), b, StringComparison.OrdinalIgnoreCase)
         f.Close()
     End Sub
 
-    ' A product of the current warehouse with its own code, made afresh.
+    ' A product of the current warehouse with its own code, made afresh with the columns FrmProdNuevo fills.
     Private Shared Sub Producto(codigo As String, stock As Double, costo As Double)
         Entorno.Empresa("delete from productos where codigo=@p0", codigo)
         Entorno.Empresa("delete from kardex where codigo=@p0", codigo)
-        Entorno.Empresa("insert into productos(codigo,cbodega,descripcion,costo,precio,stock,minimo,estado_desactivado) values(@p0,@p1,@p2,@p3,@p3*2,@p4,0,'no')", codigo, CODIGOBODEGA, "PRODUCTO " & codigo, costo, stock)
+        Entorno.Empresa("insert into productos(codigo,cbodega,descripcion,costo,precio,stock,minimo,estado_desactivado,categoria,etiqueta,codigocuenta,conosiniva,eti1,unid1) values(@p0,@p1,@p2,@p3,@p3*2,@p4,0,'NO',' ',' ',' ',' ','UNID',1)", codigo, CODIGOBODEGA, "PRODUCTO " & codigo, costo, stock)
     End Sub
 
     <Fact>
@@ -127,14 +139,18 @@ Public Class InventarioTests
                End Sub
     End Function
 
-    ' A second branch (company 091, DB GALLELIX091) while the test runs; the main DB's row is
+    ' A second branch (company 091, DB GALLELIX091) while a test runs; the main DB's row is
     ' removed afterwards so other logins keep seeing one company.
-    <Fact>
-    Public Sub J173_J177_Transferencia_a_otro_local_se_registra_en_ambas_empresas_y_se_ve_y_reimprime()
-        Dim m = Entorno.Menu()
+    Private Shared Sub Sucursal()
         Entorno.Bash("bash 005_GALLELIX/db/crear.sh --empresa GALLELIX091 >/dev/null")
         Entorno.Sql("GALLELIX", "delete from empresas where directorio='091'")
         Entorno.Sql("GALLELIX", "insert into empresas(nombre,directorio) values('INV SUCURSAL','091')")
+    End Sub
+
+    <Fact>
+    Public Sub J173_J177_Transferencia_a_otro_local_se_registra_en_ambas_empresas_y_se_ve_y_reimprime()
+        Dim m = Entorno.Menu()
+        Sucursal()
         Try
             Producto("INVTR1", 20, 2)
             Entorno.Sql("GALLELIX091", "delete from productos where codigo='INVTR1'")
@@ -149,12 +165,12 @@ Public Class InventarioTests
             Dim f = GALLELIX.My.MyProject.Forms.FrmProdTraspasoentrelocal
             f.cmblocal2.SelectedItem = "INV SUCURSAL"
             Assert.Equal("De:NUEVA EMPRESA A: INV SUCURSAL", f.txtconcep1.Text)
-            Using d As New Dialogos(Elegir("INV.1"), Elegir("INV.2"), Elegir("INVTR1"))
-                Tecla(f.txtcuentaegreso, Keys.F1)
-                Tecla(f.txtcuentaingreso, Keys.F1)
-                f.GRILLA.Row = 1 : f.GRILLA.Col = 0
-                Tecla(f.GRILLA, Keys.F1)
-            End Using
+            f.GRILLA.Row = 1 : f.GRILLA.Col = 0
+            For Each paso In {Tuple.Create(CType(f.txtcuentaegreso, Control), "INV.1"), Tuple.Create(CType(f.txtcuentaingreso, Control), "INV.2"), Tuple.Create(CType(f.GRILLA, Control), "INVTR1")}
+                Using d As New Dialogos(Elegir(paso.Item2))
+                    Tecla(paso.Item1, Keys.F1)
+                End Using
+            Next
             Assert.Equal({"INV.1", "INV.2"}, {f.txtcuentaegreso.Text, f.txtcuentaingreso.Text})
             Assert.Equal("INV.1", GetSetting("GALLELIX", "TRASPASO LOCAL CUENTA EGRESO", "VALOR"))
             Assert.Equal({"PRODUCTO INVTR1", "20", 2}, {f.GRILLA.get_TextMatrix(1, 1), f.GRILLA.get_TextMatrix(1, 3), f.GRILLA.Col})
@@ -187,5 +203,415 @@ Public Class InventarioTests
         Finally
             Entorno.Sql("GALLELIX", "delete from empresas where directorio='091'")
         End Try
+    End Sub
+
+    ' Not posted: the listed count would zero every product of the shared warehouse.
+    <Fact>
+    Public Sub J169_Listar_para_toma_fisica_parte_de_cero_en_cada_producto_activo()
+        Dim m = Entorno.Menu()
+        Producto("INVTF2", 12, 1)
+        Producto("INVTF3", -2, 1)
+        m.TomaFisicaDeInventariosToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmProdTomaFisica
+        f.Button4.PerformClick()
+        Assert.True(f.check1.Checked)
+        Assert.False(f.Button4.Enabled)
+        Dim fila = Function(c As String) Enumerable.Range(1, f.g.Rows - 1).Single(Function(r) f.g.get_TextMatrix(r, 0) = c)
+        Assert.Equal({"Eliminar", "12", "0"}, {4, 3, 6}.Select(Function(c) f.g.get_TextMatrix(fila("INVTF2"), c)).ToArray())
+        Assert.Equal({"Añadir", "2"}, {4, 3}.Select(Function(c) f.g.get_TextMatrix(fila("INVTF3"), c)).ToArray())
+        f.Close()
+    End Sub
+
+    ' The designer hides Button5 and nothing in the checkout shows it (or writes the temporary
+    ' table), so the test shows it to run the handler the only way it can run.
+    <Fact>
+    Public Sub J170_Toma_fisica_se_recupera_del_archivo_temporal()
+        Dim m = Entorno.Menu()
+        Entorno.Empresa("delete from temporaltomafisica where codigo='INVTT1'")
+        Entorno.Empresa("insert into temporaltomafisica(codigo,descripcion,concepto,cant,accion,disponible,costo,valoraj) values('INVTT1','PRODUCTO INVTT1','TOMA FISICA','2','Añadir','8',1.5,3)")
+        m.TomaFisicaDeInventariosToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmProdTomaFisica
+        f.Button5.Visible = True
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            f.Button5.PerformClick()
+        End Using
+        Dim fila = Enumerable.Range(1, f.g.Rows - 1).Single(Function(r) f.g.get_TextMatrix(r, 0) = "INVTT1")
+        Assert.Equal({"PRODUCTO INVTT1", "TOMA FISICA", "2", "Añadir", "8"}, Enumerable.Range(1, 5).Select(Function(c) f.g.get_TextMatrix(fila, c)).ToArray())
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub J172_Ajuste_pasado_se_reimprime()
+        Dim m = Entorno.Menu()
+        Entorno.Empresa("delete from ajusteinventario where numero=9042")
+        Entorno.Empresa("insert into ajusteinventario(numero,fecha,codigo,cantidad,accion,codigobodega) values(9042,CURDATE(),'INVTF9',1,'Añadir',@p0)", CODIGOBODEGA)
+        m.TomaFisicaDeInventariosToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmProdTomaFisica
+        f.cmbajustes.SelectedItem = f.cmbajustes.Items.Cast(Of Object).First(Function(x) Val(x) = 9042)
+        File.Delete("programas.log")
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            f.Button6.PerformClick()
+        End Using
+        Assert.Contains("EMPRESA/DIRECTACTUAL=001", Llamada("PrParametros.exe|/PRODAJINV 09042 " & CODIGOBODEGA), StringComparison.OrdinalIgnoreCase)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub J169_J171_Codigo_inexistente_no_se_agrega_y_sin_items_no_se_registra()
+        Dim m = Entorno.Menu()
+        Entorno.Empresa("delete from productos where codigo='INVNO1'")
+        m.TomaFisicaDeInventariosToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmProdTomaFisica
+        Using d As New Dialogos()
+            f.txtcodigo.Text = "INVNO1"
+            Tecla(f.txtcodigo, Keys.Enter)
+            Assert.Contains(d.Textos, Function(t) t.Contains("No existe"))
+        End Using
+        Assert.DoesNotContain("INVNO1", Enumerable.Range(0, f.g.Rows).Select(Function(r) f.g.get_TextMatrix(r, 0)))
+        f.g.Rows = 1
+        Dim antes = Entorno.Empresa("select count(*) from ajusteinventario")
+        Using d As New Dialogos()
+            Tecla(f, Keys.F12)
+            Assert.Contains(d.Textos, Function(t) t.Contains("Ingrese items"))
+        End Using
+        Assert.Equal(antes, Entorno.Empresa("select count(*) from ajusteinventario"))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub J184_J185_Productos_con_foto_se_listan_y_se_reportan()
+        Dim m = Entorno.Menu()
+        Producto("INVIM1", 1, 1)
+        Producto("INVIM2", 1, 1)
+        Using b As New Drawing.Bitmap(4, 4)
+            b.Save("invim1.png", Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Entorno.Empresa("update productos set foto=@p0 where codigo='INVIM1'", Path.GetFullPath("invim1.png"))
+        Entorno.Empresa("update productos set foto='OpenFileDialog1' where codigo='INVIM2'")
+        m.ToolStripMenuItem13.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmProdListImagenes
+        f.Button1.PerformClick()
+        Dim codigos = Enumerable.Range(1, f.grilla.Rows - 1).Select(Function(r) f.grilla.get_TextMatrix(r, 0)).ToList()
+        Assert.Contains("INVIM1", codigos)
+        Assert.DoesNotContain("INVIM2", codigos)
+        File.Delete("programas.log")
+        f.Button2.PerformClick()
+        Assert.Contains("REPINV/CODIGOBODEGA=" & CODIGOBODEGA, Llamada("PrParametros.exe|/REPIMAGENES"), StringComparison.OrdinalIgnoreCase)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub J186_J187_Antiguedad_sin_venta_da_dias_desde_la_ultima_venta_y_compra_y_se_copia()
+        Dim m = Entorno.Menu()
+        Producto("INVAN1", 5, 2)
+        Producto("INVAN2", 3, 1)
+        For Each t In {"egresocab", "egresodet", "notaventacab", "notaventadet"}
+            Entorno.Empresa("delete from " & t & " where refegreso in ('INVAN-E','INVAN-N')")
+        Next
+        Entorno.Empresa("delete from ingresocab where refingreso=99042")
+        Entorno.Empresa("delete from ingresodet where refingreso=99042")
+        Entorno.Empresa("insert into egresocab(refegreso,fecha) values('INVAN-E',DATE_SUB(CURDATE(),INTERVAL 40 DAY))")
+        Entorno.Empresa("insert into egresodet(refegreso,codigo,cantidad) values('INVAN-E','INVAN1',1)")
+        Entorno.Empresa("insert into notaventacab(refegreso,fecha) values('INVAN-N',DATE_SUB(CURDATE(),INTERVAL 60 DAY))")
+        Entorno.Empresa("insert into notaventadet(refegreso,codigo,cantidad) values('INVAN-N','INVAN1',1)")
+        Entorno.Empresa("insert into ingresocab(refingreso,fecha) values(99042,DATE_SUB(CURDATE(),INTERVAL 90 DAY))")
+        Entorno.Empresa("insert into ingresodet(refingreso,codigo,cantidad) values(99042,'INVAN1',6)")
+        m.AntiguedadDelInventarioSinRotaciónToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.Frm_antiguedad_producto_sin_venta
+        Dim fila = Function(c As String) f.Dgv_listado.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = c)
+        Assert.Equal({"INVAN1", "5", "2", "10", "40 "}, {0, 2, 3, 4, 6}.Select(Function(c) CStr(fila("INVAN1").Cells(c).Value)).ToArray())
+        Assert.Equal(Today.AddDays(-90), CDate(fila("INVAN1").Cells(7).Value))
+        Assert.Equal(Today.AddDays(-40), CDate(fila("INVAN1").Cells(8).Value))
+        Assert.Equal({"Nunca se ha vendido", "Sin compras", "Sin ventas"}, {5, 7, 8}.Select(Function(c) CStr(fila("INVAN2").Cells(c).Value)).ToArray())
+        Using d As New Dialogos()
+            f.btn_exportar.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("Copiado a portapapeles"))
+        End Using
+        Assert.Contains("INVAN1" & vbTab & "PRODUCTO INVAN1" & vbTab & "5" & vbTab & "2" & vbTab & "10" & vbTab, Clipboard.GetText())
+        f.Close()
+    End Sub
+
+    ' Documents of their own for product INVKA1: stock 10 at start, a sale of 3 and a transfer of 2
+    ' with their kardex rows, a purchase of 6 without one.
+    Private Shared Sub Movimientos()
+        Producto("INVKA1", 5, 1)
+        Entorno.Empresa("update productos set stockinicial=10 where codigo='INVKA1'")
+        Entorno.Empresa("delete from egresocab where refegreso='INVKA-E'")
+        Entorno.Empresa("delete from egresodet where refegreso='INVKA-E'")
+        Entorno.Empresa("delete from transferencialocal where codigo='INVKA1'")
+        Entorno.Empresa("delete from ingresocab where refingreso=99043")
+        Entorno.Empresa("delete from ingresodet where refingreso=99043")
+        Entorno.Empresa("insert into egresocab(refegreso,fecha,estado) values('INVKA-E',CURDATE(),'PROCESADO')")
+        Entorno.Empresa("insert into egresodet(refegreso,codigo,cantidad,bodegas) values('INVKA-E','INVKA1',3,@p0)", CODIGOBODEGA)
+        Entorno.Empresa("insert into transferencialocal(numero,fecha,codigo,cantidad) values(99043,CURDATE(),'INVKA1',2)")
+        Entorno.Empresa("insert into ingresocab(refingreso,fecha,estado) values(99043,CURDATE(),'PROCESADO')")
+        Entorno.Empresa("insert into ingresodet(refingreso,codigo,cantidad,bodegas) values(99043,'INVKA1',6,@p0)", CODIGOBODEGA)
+        Entorno.Empresa("insert into kardex(numero,fecha,referencia,codigo,bodega,ingreso,egreso,compraoventa) values(0,CURDATE(),'0','INVKA1',@p0,'10','0','INICIAL'),(0,CURDATE(),'INVKA-E','INVKA1',@p0,'0','3','VENTA'),(0,CURDATE(),'99043','INVKA1',@p0,'0','2','TRANSFERENCIA')", CODIGOBODEGA)
+    End Sub
+
+    ' Neither analysis form has a caller in the checkout: they are opened directly.
+    <Fact>
+    Public Sub J188_J189_Buscador_de_productos_elige_y_el_analisis_rehace_el_historial()
+        Entorno.Menu()
+        Movimientos()
+        Dim f As New aaFrmAnalizarKardexVsArchivos
+        f.Show()
+        Dim filas As Integer
+        Using d As New Dialogos(Dialogos.Con(Sub(l)
+                                                 Dim p = DirectCast(l, FrmListaGrillaProd)
+                                                 p.text1.Text = "oducto invka"
+                                                 filas = p.DataGridView1.Rows.Cast(Of DataGridViewRow).Count(Function(r) CStr(r.Cells(0).Value) = "INVKA1")
+                                                 p.DataGridView1.CurrentCell = p.DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "INVKA1").Cells(0)
+                                                 Tecla(p.text1, Keys.Enter)
+                                             End Sub))
+            Tecla(f.txtcodigo, Keys.F1)
+        End Using
+        Assert.Equal(1, filas)
+        Assert.Equal("INVKA1", f.txtcodigo.Text)
+        f.Button1.PerformClick()
+        Assert.Equal({"INICIAL", "FACTURA", "TRANSFERENCIA"}, Enumerable.Range(1, f.grilla.Rows - 1).Select(Function(r) f.grilla.get_TextMatrix(r, 0)).ToArray())
+        Assert.Equal({"5", "5", "5"}, {f.TXTSTOCK.Text, f.TXTSTOCKARCHIVO.Text, f.TXTSTOCKKARDEX.Text})
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub J190_Kardex_contra_documentos_marca_la_compra_sin_kardex()
+        Entorno.Menu()
+        Movimientos()
+        Dim f As New FrmAnalisisKardexvsdocumentosInv
+        f.Show()
+        Using d As New Dialogos(Elegir("INVKA1"))
+            Tecla(f.txtcodigo, Keys.F1)
+        End Using
+        f.Button1.PerformClick()
+        Dim compra = Enumerable.Range(1, f.grilla.Rows - 1).Single(Function(r) f.grilla.get_TextMatrix(r, 1) = "99043")
+        Assert.Equal({"COMPRAS FAC", "6", "NE", "6"}, {0, 2, 3, 4}.Select(Function(c) f.grilla.get_TextMatrix(compra, c)).ToArray())
+        Dim venta = Enumerable.Range(1, f.grilla.Rows - 1).Single(Function(r) f.grilla.get_TextMatrix(r, 1) = "INVKA-E")
+        Assert.Equal({"3", "3", "0"}, {2, 3, 4}.Select(Function(c) f.grilla.get_TextMatrix(venta, c)).ToArray())
+        f.Close()
+    End Sub
+
+    ' Finished product INVPT1 (warehouse 1) made of 2 INVMP1 (warehouse INV3, cost 3) per unit,
+    ' labour 1.5 and indirect 0.5 per unit; the cost accounts the production settings name.
+    Private Shared Sub Formula()
+        Producto("INVPT1", 0, 0)
+        Entorno.Empresa("delete from productos where codigo='INVMP1'")
+        Entorno.Empresa("insert into productos(codigo,cbodega,descripcion,costo,stock,eti1,estado_desactivado) values('INVMP1','INV3','MATERIA INVMP1',3,100,'PERCHA 1','NO')")
+        Entorno.Empresa("delete from productosformula where codigopt='INVPT1'")
+        Entorno.Empresa("insert into productosformula(codigopt,bodegapt,codigomp,bodegamp,cantidadmp,costoptmobra,costoptindirectos) values('INVPT1',@p0,'INVMP1','INV3',2,1.5,0.5)", CODIGOBODEGA)
+        Entorno.Empresa("delete from bodegas where codigo='INV3'")
+        Entorno.Empresa("insert into bodegas(codigo,descripcion,ctacontable) values('INV3','MATERIA PRIMA','INV.MP')")
+        Entorno.Empresa("delete from cuentas where cuenta like 'INV.%'")
+        Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo) values('INV.MO','MANO DE OBRA','M'),('INV.CI','COSTOS INDIRECTOS','M'),('INV.PP','PRODUCTOS EN PROCESO','M'),('INV.MP','MATERIA PRIMA','M')")
+        SaveSetting("GALLELIX", "DATOSBASICOS", "CTACOSTOMOBRA", "INV.MO")
+        SaveSetting("GALLELIX", "DATOSBASICOS", "CTACOSTOSINDIRECTOS", "INV.CI")
+        SaveSetting("GALLELIX", "DATOSBASICOS", "CTAPRODUCTOSENPROCESO", "INV.PP")
+    End Sub
+
+    <Fact>
+    Public Sub J192_J194_Orden_de_produccion_explota_la_formula_se_guarda_con_su_asiento_e_imprime()
+        Dim m = Entorno.Menu()
+        Assert.Equal("1", CODIGOBODEGA)
+        Formula()
+        m.OrdenesToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmProduccOrden
+        Dim numero = f.txtnumero.Text
+        Assert.Equal(CStr(Val(Entorno.Empresa("select coalesce(max(numeroord),0) from ordenprodcab")) + 1), numero)
+        f.grilla.Row = 1 : f.grilla.Col = 1
+        Using d As New Dialogos(Elegir("INVPT1"))
+            Tecla(f.grilla, Keys.F1)
+        End Using
+        Teclear(f.grilla, "10")
+        Assert.Equal({"INVPT1", "10", "6", "60.00000", "15.00", "5.00", "8.00"}, {1, 3, 4, 5, 8, 9, 10}.Select(Function(c) f.grilla.get_TextMatrix(1, c)).ToArray())
+        Assert.Equal({"INVPT1", "INV3", "INVMP1", "20", "3", "60", "100"}, {0, 1, 2, 4, 5, 6, 7}.Select(Function(c) f.gmprima.get_TextMatrix(1, c)).ToArray())
+        f.txtresponsable.Text = "JEFE PLANTA"
+        File.Delete("programas.log")
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.OK), Dialogos.Boton(DialogResult.Yes))
+            f.Button1.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("Registro Guardado"))
+        End Using
+        Llamada("PrParametros.exe|/IMPORDE " & numero)
+        Assert.Equal("REGISTRO JEFE PLANTA", Entorno.Empresa("select concat(estado,' ',responsable) from ordenprodcab where numeroord=@p0", numero))
+        Assert.Equal("10 1.5 0.5", Entorno.Empresa("select concat(cantidadpt,' ',costosmobra,' ',costosindirectos) from ordenproddet where numeroord=@p0 and codigopt='INVPT1'", numero))
+        Assert.Equal("20 3 10", Entorno.Empresa("select concat(cantidadmp,' ',costomp,' ',cantidadpt) from ordenproddetmp where numeroord=@p0 and codigomp='INVMP1'", numero))
+        Assert.Equal("6 80 0", Entorno.Empresa("select concat(count(*),' ',sum(case when cuenta='INV.PP' then valor else 0 end),' ',sum(valor)) from transacciones where referencia=@p0", "OPr." & numero))
+        Assert.Equal(CStr(Val(numero) + 1), f.txtnumero.Text)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub J193_Producto_terminado_repetido_se_borra_y_sin_costos_no_se_guarda()
+        Dim m = Entorno.Menu()
+        Formula()
+        Entorno.Empresa("update productosformula set costoptmobra=0 where codigopt='INVPT1'")
+        m.OrdenesToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmProduccOrden
+        For fila = 1 To 2
+            If fila = 2 Then Tecla(f.grilla, Keys.Enter)
+            Using d As New Dialogos(Elegir("INVPT1"), Dialogos.Boton(DialogResult.OK))
+                Tecla(f.grilla, Keys.F1)
+                Teclear(f.grilla, "1")
+                Assert.Equal(fila = 2, d.Textos.Any(Function(t) t.Contains("Item duplicado")))
+            End Using
+        Next
+        Assert.Equal({"INVPT1", ""}, {f.grilla.get_TextMatrix(1, 1), f.grilla.get_TextMatrix(2, 1)})
+        Dim antes = Entorno.Empresa("select count(*) from ordenprodcab")
+        Using d As New Dialogos()
+            f.Button1.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("costo de mano de obra"))
+        End Using
+        Assert.Equal(antes, Entorno.Empresa("select count(*) from ordenprodcab"))
+        f.Close()
+    End Sub
+
+    ' An order of its own (99050, today): 10 INVPT1 from 20 INVMP1 at 3, with one journal line.
+    <Fact>
+    Public Sub J195_J197_Ordenes_se_listan_abren_reimprimen_y_anulan()
+        Dim m = Entorno.Menu()
+        Formula()
+        For Each t In {"ordenprodcab", "ordenproddet", "ordenproddetmp"}
+            Entorno.Empresa("delete from " & t & " where numeroord=99050")
+        Next
+        Entorno.Empresa("delete from transacciones where referencia='OPr.99050'")
+        Entorno.Empresa("insert into ordenprodcab(numeroord,estado,fecha,responsable,usuario,hora) values(99050,'REGISTRO',CURDATE(),'JEFE','USUARIO','10:00:00')")
+        Entorno.Empresa("insert into ordenproddet(numeroord,bodegapt,codigopt,cantidadpt,costopt,costosmobra,costosindirectos) values(99050,1,'INVPT1',10,6,1.5,0.5)")
+        Entorno.Empresa("insert into ordenproddetmp(numeroord,bodegapt,codigopt,bodegamp,codigomp,cantidadmp,costomp,cantidadpt) values(99050,1,'INVPT1','INV3','INVMP1',20,3,10)")
+        Entorno.Empresa("insert into transacciones(diario,cuenta,referencia,valor) values(0,'INV.PP','OPr.99050',80)")
+        m.OrdenesToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmProduccOrden
+        f.Button5.PerformClick()
+        f.dtdesde.Value = Today : f.dthasta.Value = Today
+        f.Button10.PerformClick()
+        Dim fila = f.DataGridView1.Rows.Cast(Of DataGridViewRow).Single(Function(r) Val(r.Cells(0).Value) = 99050)
+        f.DataGridView1.CurrentCell = fila.Cells(0)
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.DataGridView1, {New DataGridViewCellEventArgs(0, fila.Index)})
+        Assert.Equal({"Actualizar", "99050", "JEFE"}, {f.Button1.Text, f.txtnumero.Text, f.txtresponsable.Text})
+        Assert.Equal({"INVPT1", "10", "6", "60.00000"}, {1, 3, 4, 5}.Select(Function(c) f.grilla.get_TextMatrix(1, c)).ToArray())
+        Assert.Equal({"INVMP1", "20", "3"}, {2, 4, 5}.Select(Function(c) f.gmprima.get_TextMatrix(1, c)).ToArray())
+        File.Delete("programas.log")
+        f.Button5.PerformClick()
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            f.Button14.PerformClick()
+        End Using
+        Llamada("PrParametros.exe|/IMPORDE 99050")
+        Using d As New Dialogos(Dialogos.Con(Sub(c)
+                                                 DirectCast(c, FrmUsuarioClave).txtclave.Text = ""
+                                                 DirectCast(c, FrmUsuarioClave).Button1.PerformClick()
+                                             End Sub), Dialogos.Boton(DialogResult.Yes))
+            f.Button3.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("Documento 99050 eliminado"))
+        End Using
+        Assert.Equal("ELIMINADO", Entorno.Empresa("select estado from ordenprodcab where numeroord=99050"))
+        Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from transacciones where referencia='OPr.99050'")))
+        f.Close()
+    End Sub
+
+    ' Frmkardexvsproducc has no caller in the checkout: opened directly. Order 99101's material has
+    ' no kardex exit, order 99102's has one.
+    <Fact>
+    Public Sub J198_J199_Produccion_finalizada_contra_kardex_lista_y_genera_las_salidas_que_faltan()
+        Entorno.Menu()
+        For Each t In {"ordenprodcab", "ordenproddetmp"}
+            Entorno.Empresa("delete from " & t & " where numeroord in (99101,99102)")
+        Next
+        Entorno.Empresa("delete from kardex where referencia in ('99101','99102') and compraoventa='ORDPROD'")
+        Entorno.Empresa("insert into ordenprodcab(numeroord,estado,fecha) values(99101,'FINALIZADO','2026-03-05'),(99102,'FINALIZADO','2026-03-06')")
+        Entorno.Empresa("insert into ordenproddetmp(numeroord,bodegamp,codigomp,cantidadmp,costomp) values(99101,'3','INVMP2',4,2.5),(99102,'3','INVMP3',6,1)")
+        Entorno.Empresa("insert into kardex(numero,fecha,referencia,codigo,bodega,egreso,costo,compraoventa) values(0,'2026-03-06','99102','INVMP3','3','6',1,'ORDPROD')")
+        Dim f As New Frmkardexvsproducc
+        f.Show()
+        Dim fila = Function(n As String) Enumerable.Range(1, f.grilla.Rows - 1).Single(Function(r) f.grilla.get_TextMatrix(r, 0) = n)
+        Using d As New Dialogos()
+            f.Button1.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("99101"))
+        End Using
+        Assert.Equal({"INVMP2", "", "DIF"}, {1, 5, 9}.Select(Function(c) f.grilla.get_TextMatrix(fila("99101"), c)).ToArray())
+        Assert.Equal({"INVMP3", "6", ""}, {5, 6, 9}.Select(Function(c) f.grilla.get_TextMatrix(fila("99102"), c)).ToArray())
+        Using d As New Dialogos()
+            f.Button2.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("listo"))
+        End Using
+        Assert.Equal("2026-03-05 4 2.5 3", Entorno.Empresa("select concat(date(fecha),' ',egreso,' ',costo,' ',bodega) from kardex where referencia='99101' and compraoventa='ORDPROD' and codigo='INVMP2'"))
+        Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from kardex where referencia='99102' and compraoventa='ORDPROD'")))
+    End Sub
+
+    ' J89/J90 (jobs.md 3.6) use this group's products; the brief puts the form in this group.
+    <Fact>
+    Public Sub J89_J90_Estadisticas_de_ventas_por_producto_filtran_por_categoria_y_fecha_y_se_copian()
+        Dim m = Entorno.Menu()
+        Producto("INVES1", 9, 1)
+        Entorno.Empresa("update productos set categoria='INVCATE' where codigo='INVES1'")
+        Entorno.Empresa("delete from egresocab where refegreso like 'INVES-%'")
+        Entorno.Empresa("delete from egresodet where refegreso like 'INVES-%'")
+        Entorno.Empresa("insert into egresocab(refegreso,fecha,estado) values('INVES-1',CURDATE(),'PROCESADO'),('INVES-2',CURDATE(),'PROCESADO'),('INVES-3',CURDATE(),'ELIMINADO'),('INVES-4',DATE_SUB(CURDATE(),INTERVAL 1 DAY),'PROCESADO')")
+        Entorno.Empresa("insert into egresodet(refegreso,codigo,descripcionp,cantidad,precio) values('INVES-1','INVES1','PRODUCTO INVES1',2,10),('INVES-2','INVES1','PRODUCTO INVES1',3,20),('INVES-3','INVES1','PRODUCTO INVES1',7,5),('INVES-4','INVES1','PRODUCTO INVES1',1,50)")
+        SaveSetting("GALLELIX", "DATOSBASICOS", "FIVA", "12")
+        m.EstadisticasDeVentasPorProductoEntreFechasToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.Frm_estadisticas_ventas_producto
+        Assert.Contains("INVCATE", f.cmb_categoria.Items.Cast(Of Object).Select(Function(x) x.ToString()))
+        f.cmb_categoria.Text = "INVCATE"
+        f.btn_hoy.PerformClick()
+        Assert.Equal(1, f.Dgv_listado.Rows.Count)
+        Assert.Equal({"INVES1", "INVCATE", "5", "17.92", "89.60"}, {0, 1, 3, 4, 5}.Select(Function(c) CStr(f.Dgv_listado.Rows(0).Cells(c).Value)).ToArray())
+        Assert.Equal({"5", "89.60"}, {f.lbl_suma_veces.Text, f.lbl_suma_valor.Text})
+        f.btn_ayer.PerformClick()
+        Assert.Equal({"1", "56.00"}, {f.lbl_suma_veces.Text, f.lbl_suma_valor.Text})
+        Using d As New Dialogos()
+            f.btn_exportar_xls.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("Copiado a portapapeles"))
+        End Using
+        Assert.Equal("INVES1" & vbTab & "INVCATE" & vbTab & "PRODUCTO INVES1" & vbTab & "1" & vbTab & "56.00" & vbTab & "56.00" & vbTab & vbCrLf, Clipboard.GetText())
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub J173_Transferencia_en_mes_bloqueado_o_con_cantidad_cero_no_se_registra()
+        Dim m = Entorno.Menu()
+        Sucursal()
+        Try
+            Entorno.Empresa("delete from bloqueomes where anio='2020' and mes=1")
+            Entorno.Empresa("insert into bloqueomes(anio,mes) values('2020',1)")
+            m.ToolStripMenuItem32.PerformClick()
+            Dim f = GALLELIX.My.MyProject.Forms.FrmProdTraspasoentrelocal
+            f.txtcuentaegreso.Text = "INV.1" : f.txtcuentaingreso.Text = "INV.2"
+            f.GRILLA.set_TextMatrix(1, 0, "INVTR1")
+            Dim antes = Entorno.Empresa("select count(*) from transferencialocal")
+            f.dtfecha.Value = #1/15/2020#
+            Using d As New Dialogos()
+                f.Button2.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("mes esta bloqueado"))
+            End Using
+            f.dtfecha.Value = Today
+            Using d As New Dialogos()
+                f.Button2.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("cantidades 0"))
+            End Using
+            Assert.Equal(antes, Entorno.Empresa("select count(*) from transferencialocal"))
+            f.Close()
+        Finally
+            Entorno.Sql("GALLELIX", "delete from empresas where directorio='091'")
+            Entorno.Empresa("delete from bloqueomes where anio='2020' and mes=1")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub J192_Falta_de_materia_prima_pregunta_y_No_no_guarda()
+        Dim m = Entorno.Menu()
+        Formula()
+        Entorno.Empresa("update productos set stock=5 where codigo='INVMP1'")
+        m.OrdenesToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmProduccOrden
+        f.grilla.Row = 1
+        Using d As New Dialogos(Elegir("INVPT1"))
+            Tecla(f.grilla, Keys.F1)
+        End Using
+        Teclear(f.grilla, "10")
+        Dim antes = Entorno.Empresa("select count(*) from ordenprodcab")
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.No))
+            f.Button1.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("El codigo INVMP1 no tiene stock 5 para la produccion de 20"))
+        End Using
+        Assert.Equal(antes, Entorno.Empresa("select count(*) from ordenprodcab"))
+        f.Close()
     End Sub
 End Class

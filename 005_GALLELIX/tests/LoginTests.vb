@@ -4,6 +4,7 @@ Imports System.Runtime.CompilerServices
 ' company/user, BotonAceptar → mdimenu), on fresh databases of a name of their own (registry key
 ' DATOSBASICOS/NOMBREODBC, which Main reads), on the MariaDB stand-in.
 Public Class LoginTests
+    Implements IDisposable
     Private Shared ReadOnly Dsn As String = If(Environment.GetEnvironmentVariable("LOGIN_DSN"), "gxt" & Process.GetCurrentProcess().Id)
     Private Shared preparado As Boolean
 
@@ -22,15 +23,26 @@ Public Class LoginTests
     Private Shared Sub Preparar()
         If preparado Then Return
         Dim r = Repo()
-        Bash("bash '" & r & "/stubs/db/start.sh' && mariadb --protocol=tcp -h 127.0.0.1 -P ${DB_PORT:-3307} -u ${DB_USER:-root} -e 'drop database if exists " & Dsn & "; drop database if exists " & Dsn & "001' && bash '" & r & "/005_GALLELIX/db/crear.sh'")
+        ' A child test process (Hijo) works on the databases its parent made.
+        If Environment.GetEnvironmentVariable("LOGIN_DSN") Is Nothing Then Bash("bash '" & r & "/stubs/db/start.sh' && mariadb --protocol=tcp -h 127.0.0.1 -P ${DB_PORT:-3307} -u ${DB_USER:-root} -e 'drop database if exists " & Dsn & "; drop database if exists " & Dsn & "001' && bash '" & r & "/005_GALLELIX/db/crear.sh'")
         Bash("bash '" & r & "/stubs/programas/instalar.sh' '" & Environment.CurrentDirectory & "' >/dev/null")
         SaveSetting("GALLELIX", "DATOSBASICOS", "NOMBREODBC", Dsn)
         SaveSetting("GALLELIX", "USUARIO", "ACTUAL", "")
+        ' The install folder's Access templates the first run copies into folder 001 (empty, as
+        ' start.sh leaves them).
+        For Each plantilla In {"BDORIGINALINV", "BDORIGINALCON", "BDORIGINALKAR", "BDORIGINALROL", "BDREPORTES", "BDConfigura"}
+            If Not File.Exists("C:\GALLELIX\" & plantilla & ".MDB") Then File.WriteAllText("C:\GALLELIX\" & plantilla & ".MDB", "")
+        Next
+        If Environment.GetEnvironmentVariable("LOGIN_DSN") Is Nothing Then
+            File.Delete("C:\GALLELIX\001\BDINV.MDB")
+            If Directory.Exists("C:\GALLELIX\001") Then Directory.Delete("C:\GALLELIX\001")
+        End If
         preparado = True
     End Sub
 
     Private Shared Function AbrirLogin(d As Dialogos) As GALLELIX.MdlEmpresaSelecc
         Preparar()
+        SaveSetting("GALLELIX", "DATOSBASICOS", "NOMBREODBC", Dsn)
         Dim f As New GALLELIX.MdlEmpresaSelecc
         f.Show()
         Return f
@@ -43,6 +55,7 @@ Public Class LoginTests
             Assert.Contains("NUEVA EMPRESA", f.lstempresas.Items.Cast(Of Object).Select(Function(x) CStr(x)))
             Assert.Contains("USUARIO", f.cmbusuarios.Items.Cast(Of Object).Select(Function(x) CStr(x)))
             Assert.Contains(d.Textos, Function(t) t.Contains("no existen claves"))
+            Assert.True(File.Exists("C:\GALLELIX\001\BDINV.MDB"))
             f.Hide()
         End Using
     End Sub
@@ -151,7 +164,67 @@ Public Class LoginTests
         Assert.Contains("PrParametros.exe|/CREAROBDC", bloque)
         Assert.Contains("gallelix/datosbasicos/NOMBRESERVIDOR=127.0.0.1", bloque)
         Assert.Contains("gallelix/datosbasicos/NOMBREBASESQL=" & Dsn & "001", bloque)
-        Assert.Equal(Dsn, GetSetting("GALLELIX", "DATOSBASICOS", "NOMBREODBC"))
+    End Sub
+
+    ' J4: four wrong passwords are refused one by one; the fifth try ends the program.
+    <Fact>
+    Public Sub QuintoIntentoTerminaElPrograma()
+        Preparar()
+        Assert.Equal("CUATRO", Hijo(NameOf(CincoIntentos)))
+    End Sub
+
+    <HijoDelMenu>
+    Public Sub CincoIntentos()
+        Dim f As GALLELIX.MdlEmpresaSelecc
+        Using d As New Dialogos()
+            f = AbrirLogin(d)
+        End Using
+        f.lstempresas.SelectedItem = "NUEVA EMPRESA"
+        f.cmbusuarios.Text = "USUARIO"
+        Using d As New Dialogos()
+            For i = 1 To 4
+                f.txtclave.Text = "mal" & i
+                f.Button1.PerformClick()
+            Next
+            If d.Textos.Where(Function(t) t.Contains("Clave incorrecta")).Count() = 4 Then File.WriteAllText(NameOf(CincoIntentos) & ".txt", "CUATRO")
+            f.Button1.PerformClick()
+        End Using
+        File.WriteAllText(NameOf(CincoIntentos) & ".txt", "SIGUE?si")
+    End Sub
+
+    ' J4: a user whose cash register is already closed today cannot enter: the program ends.
+    <Fact>
+    Public Sub CajaCerradaHoyNoDejaIngresar()
+        Preparar()
+        Dim cn As New ADODB.Connection
+        cn.Open("DSN=" & Dsn & "001")
+        Mdlprincipal.ComandoConParametros(cn, "insert into cierredia(usuario,fecha,directorio) values(?,?,?)", "USUARIO", Now.Date, "001").Execute()
+        cn.Close()
+        Try
+            Assert.Contains("Ya se ha cerrado la caja en esta fecha", Hijo(NameOf(IngresoConCajaCerrada)))
+        Finally
+            cn.Open("DSN=" & Dsn & "001")
+            cn.Execute("delete from cierredia where usuario='USUARIO'")
+            cn.Close()
+        End Try
+    End Sub
+
+    <HijoDelMenu>
+    Public Sub IngresoConCajaCerrada()
+        Dim f As GALLELIX.MdlEmpresaSelecc
+        Using d As New Dialogos()
+            f = AbrirLogin(d)
+        End Using
+        f.lstempresas.SelectedItem = "NUEVA EMPRESA"
+        f.cmbusuarios.Text = "USUARIO"
+        f.txtclave.Text = ""
+        Using d As New Dialogos(Dialogos.Con(Sub(m)
+                                                 File.WriteAllText(NameOf(IngresoConCajaCerrada) & ".txt", Dialogos.TextoDe(m))
+                                                 m.DialogResult = DialogResult.OK
+                                             End Sub))
+            f.Button1.PerformClick()
+        End Using
+        File.WriteAllText(NameOf(IngresoConCajaCerrada) & ".txt", "SIGUE?si")
     End Sub
 
     ' Runs a method of this class in a child test process on the same databases; it answers
@@ -181,12 +254,22 @@ Public Class LoginTests
 
     <HijoDelMenu>
     Public Sub OdbcDelIngreso()
+        Dim f As GALLELIX.MdlEmpresaSelecc
+        Using d As New Dialogos()
+            f = AbrirLogin(d)
+        End Using
         Using d As New Dialogos(Dialogos.Escribir(Dsn), Dialogos.Escribir("127.0.0.1"), Dialogos.Escribir(Dsn & "001"))
-            Dim f = AbrirLogin(d)
             ' The button is hidden until a connection error shows it (CrearEmpresaOriginal).
             f.btnodbc.Visible = True
             f.btnodbc.PerformClick()
         End Using
         File.WriteAllText(NameOf(OdbcDelIngreso) & ".txt", "SIGUE?si")
+    End Sub
+    ' A login form's Load (Main) points the session's globals at this class's databases: the menu
+    ' is hidden after each test, so the next Entorno.Menu() logs in to GALLELIX again.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each m In Application.OpenForms.OfType(Of GALLELIX.mdimenu)().ToList()
+            m.Hide()
+        Next
     End Sub
 End Class

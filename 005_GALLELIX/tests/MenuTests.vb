@@ -402,10 +402,11 @@ Public Class MenuTests
     End Sub
 End Class
 
-' A test that runs only in the child process MenuTests.EnHijo starts.
+' A test that runs only in a child test process (MenuTests.EnHijo, LoginTests.Hijo): the job ends the
+' program with End.
 Public Class HijoDelMenuAttribute
     Inherits FactAttribute
     Public Sub New()
-        If Environment.GetEnvironmentVariable("MENU_HIJO") Is Nothing Then Skip = "corre en un proceso hijo de MenuTests"
+        If Environment.GetEnvironmentVariable("MENU_HIJO") Is Nothing Then Skip = "corre en un proceso hijo"
     End Sub
 End Class

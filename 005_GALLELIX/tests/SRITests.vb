@@ -1,0 +1,183 @@
+Imports GALLELIX
+
+' SRI jobs (ATS review and correction, branch merge), from the menu of a real login
+' (Entorno.Menu). Rows of their own: supplier 0999600003, purchase 96901 of July 2024.
+Public Class SRITests
+    Private Const Ruc As String = "0999600003"
+
+    Private Shared Function Abrir() As FrmCompraModificaSRI
+        Entorno.Menu().ModificarDatosDeComprasToolStripMenuItem.PerformClick()
+        Return Application.OpenForms.OfType(Of FrmCompraModificaSRI)().First()
+    End Function
+
+    ' A credit purchase of July 2024 with its SRI data, and the codes the F1 lists offer.
+    Private Shared Sub Compra()
+        Entorno.Menu()
+        Entorno.Empresa("delete from proveedores where ruc=@p0", Ruc)
+        Entorno.Empresa("insert into proveedores(ruc,nombre,direccion) values(@p0,'PROVEEDOR SRI','AV 3')", Ruc)
+        Entorno.Empresa("delete from ingresocab where refingreso=96901")
+        Entorno.Empresa("insert into ingresocab(refingreso,proveedor,fecha,facturaproveedor,tsubtotalsiniva,tsubtotalconiva,retencionimpuesto,retencioniva,numeroautorizacion,codigoretencion,fechacaduca,numeroretencion,codigosustento,bienoservicio,codret2,tipopagosri,estado,descripcion) values(96901,@p0,'2024-07-05','001-001-0000969','10','20',1,0,'1234567890','312','2025-12-31','969001','01','B','','01','REGISTRO','COMPRA')", Ruc)
+        Entorno.Empresa("delete from tablacodigossustento where codigo='96'")
+        Entorno.Empresa("insert into tablacodigossustento(codigo,concepto) values('96','SUSTENTO PRUEBA SRI')")
+        Entorno.Empresa("delete from tablaretencionesrenta where codigo='396'")
+        Entorno.Empresa("insert into tablaretencionesrenta(codigo,concepto,porcentaje) values('396','RETENCION PRUEBA SRI',2)")
+    End Sub
+
+    Private Shared Function Cargar() As FrmCompraModificaSRI
+        Dim f = Abrir()
+        f.DTFECHA.Value = #7/15/2024#
+        f.cmbtipodoc.Text = "FACTURA"
+        Using d As New Dialogos(ContabilidadTests.Elegir("PROVEEDOR SRI"))
+            ContabilidadTests.Llamar(f, "txtproveedor_KeyDown", f.txtproveedor, New KeyEventArgs(Keys.F1))
+        End Using
+        Assert.Equal(Ruc, f.txtproveedor.Text)
+        f.Button1.PerformClick()
+        Return f
+    End Function
+
+    Private Shared Function Fila(f As FrmCompraModificaSRI, i As Integer) As String
+        Return String.Join("|", Enumerable.Range(0, f.G.Cols).Select(Function(c) f.G.get_TextMatrix(i, c)))
+    End Function
+
+    ' J248: the month's invoices of the supplier picked with F1, with their ATS data; "Ventas"
+    ' lists the month's totals per customer and marks a wrong RUC.
+    <Fact>
+    Public Sub J248_presenta_las_compras_del_mes_y_las_ventas_por_cliente()
+        Compra()
+        Entorno.Empresa("delete from clientes where ruc='0999600004'")
+        Entorno.Empresa("insert into clientes(ruc,nombre,tipoid) values('0999600004','CLIENTE SRI','CEDULA')")
+        Entorno.Empresa("delete from egresocab where refegreso='001-001-0096902'")
+        Entorno.Empresa("insert into egresocab(refegreso,cliente,fecha,tsubtotalconiva,tsubtotalsiniva,tvaloriva,estado) values('001-001-0096902','0999600004','2024-07-06',100,5,12,'REGISTRO')")
+        Dim f = Cargar()
+        Assert.Equal(2, f.G.Rows)
+        Assert.StartsWith("96901|001-001-0000969|", Fila(f, 1))
+        Assert.EndsWith("|" & Ruc & "|PROVEEDOR SRI|30|1|0|1234567890|312|", Fila(f, 1).Substring(0, Fila(f, 1).IndexOf("|312|") + 5))
+        Assert.EndsWith("|969001|01||B||01", Fila(f, 1))
+        f.txtproveedor.Text = ""
+        f.chkventas.Checked = True
+        f.Button1.PerformClick()
+        Dim ventas = Enumerable.Range(1, f.G.Rows - 1).Select(Function(i) Fila(f, i)).ToList()
+        Assert.Contains("0999600004|CLIENTE SRI|CEDULA|100|5|12|CEDULA/RUC  INCORRECTO", ventas)
+        Assert.False(f.Button2.Enabled)
+        f.Close()
+        Entorno.Empresa("delete from egresocab where refegreso='001-001-0096902'")
+    End Sub
+
+    ' J249: editing the SRI cells: double click types a value, F4 pastes the value the cell had,
+    ' Delete clears, typing appends, F1 lists the withholding and support codes.
+    <Fact>
+    Public Sub J249_edita_los_campos_sri_en_la_grilla()
+        Compra()
+        Dim f = Cargar()
+        f.G.Row = 1
+        f.G.Col = 8
+        Using d As New Dialogos(Dialogos.Escribir("1111111111"))
+            ContabilidadTests.Llamar(f, "G_DblClick", f.G, EventArgs.Empty)
+        End Using
+        Assert.Equal("1111111111", f.G.get_TextMatrix(1, 8))
+        f.G.Col = 13
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            ContabilidadTests.Pulsar(f.G, Keys.F4)
+            Assert.Contains(d.Textos, Function(t) t.Contains("Pegar contenido 1234567890"))
+        End Using
+        Assert.Equal("1234567890", f.G.get_TextMatrix(1, 13))
+        f.G.Col = 1
+        ContabilidadTests.Pulsar(f.G, Keys.Delete)
+        ContabilidadTests.Teclear(f.G, "001-002-0000970")
+        Assert.Equal("001-002-0000970", f.G.get_TextMatrix(1, 1))
+        f.G.Col = 5
+        ContabilidadTests.Teclear(f.G, "9")
+        Assert.Equal("30", f.G.get_TextMatrix(1, 5))
+        f.G.Col = 9
+        Using d As New Dialogos(ContabilidadTests.Elegir("RETENCION PRUEBA SRI"))
+            ContabilidadTests.Pulsar(f.G, Keys.F1)
+        End Using
+        Assert.Equal("396", f.G.get_TextMatrix(1, 9))
+        f.G.Col = 12
+        Using d As New Dialogos(ContabilidadTests.Elegir("SUSTENTO PRUEBA SRI"))
+            ContabilidadTests.Pulsar(f.G, Keys.F1)
+        End Using
+        Assert.Equal("96", f.G.get_TextMatrix(1, 12))
+        f.Close()
+    End Sub
+
+    ' J250: the corrected data is saved for every row; an invoice number out of the
+    ' 000-000-0000000 format stops the save before anything is written.
+    <Fact>
+    Public Sub J250_guarda_los_datos_sri_corregidos()
+        Compra()
+        Dim f = Cargar()
+        f.G.set_TextMatrix(1, 1, "0010020000970")
+        f.G.set_TextMatrix(1, 8, "2222222222")
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            f.Button2.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("El formato de Factura es 000-000-0000000"))
+        End Using
+        Assert.Equal("1234567890", CStr(Entorno.Empresa("select numeroautorizacion from ingresocab where refingreso=96901")))
+        f.G.set_TextMatrix(1, 1, "001-002-0000970")
+        f.G.set_TextMatrix(1, 9, "396")
+        f.G.set_TextMatrix(1, 12, "96")
+        f.G.set_TextMatrix(1, 14, "S")
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            f.Button2.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("Cambios guardados con exito"))
+        End Using
+        Assert.Equal("001-002-0000970|2222222222|396|96|S", CStr(Entorno.Empresa("select concat(facturaproveedor,'|',numeroautorizacion,'|',codigoretencion,'|',codigosustento,'|',bienoservicio) from ingresocab where refingreso=96901")))
+        f.Close()
+    End Sub
+
+    ' J251: the electronic withholdings' authorizations in generados go to the month's purchases
+    ' with the same withholding number.
+    <Fact>
+    Public Sub J251_copia_las_autorizaciones_de_retenciones_electronicas()
+        Compra()
+        Entorno.Empresa("delete from generados where factura='969001'")
+        Entorno.Empresa("insert into generados(factura,numeroautoriza,tipodoc) values('969001','AUT969001','RETENCION')")
+        Dim f = Abrir()
+        f.DTFECHA.Value = #7/15/2024#
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            ContabilidadTests.Llamar(f, "Button3_Click", f.Button3, EventArgs.Empty)
+        End Using
+        Assert.Equal("AUT969001", CStr(Entorno.Empresa("select numeroautorizacionretencion from ingresocab where refingreso=96901")))
+        f.Close()
+        Entorno.Empresa("delete from generados where factura='969001'")
+    End Sub
+    ' J252: two branches' sales and customers are merged into the joint company (directory 99):
+    ' the second branch's sales keep their number with a trailing 0, a customer of both is kept
+    ' once; the same branch twice is refused.
+    <Fact>
+    Public Sub J252_une_los_datos_de_dos_sucursales_para_el_sri()
+        Entorno.Menu()
+        For Each b In {"GALLELIX096", "GALLELIX097", "GALLELIX99"}
+            Entorno.Bash("bash 005_GALLELIX/db/crear.sh --empresa " & b & " >/dev/null")
+        Next
+        Entorno.Sql("GALLELIX", "delete from empresas where directorio in ('096','097')")
+        Entorno.Sql("GALLELIX", "insert into empresas(nombre,directorio) values('SUCURSAL 96','096'),('SUCURSAL 97','097')")
+        For Each b In {"GALLELIX096", "GALLELIX097"}
+            Entorno.Sql(b, "delete from clientes")
+            Entorno.Sql(b, "delete from egresocab")
+            Entorno.Sql(b, "insert into clientes(ruc,nombre,direccion,telefono,tipoid,parterel) values('0999600005','CLIENTE COMUN','C','1','CEDULA','NO')")
+            Entorno.Sql(b, "insert into egresocab(descripcion,refegreso,fecha,cliente,estado,tsubtotalconiva,tsubtotalsiniva,tvaloriva,transporte) values('VENTA','001-001-0000001','2024-08-01','0999600005','REGISTRO','100','0','12','0')")
+        Next
+        Entorno.Sql("GALLELIX097", "insert into clientes(ruc,nombre,direccion,telefono,tipoid,parterel) values('0999600006','CLIENTE DOS','D','2','CEDULA','NO')")
+        Entorno.Menu().ToolStripMenuItem25.PerformClick()
+        Dim f = Application.OpenForms.OfType(Of FrmSRIunirempresas)().First()
+        Assert.Contains("SUCURSAL 97", f.cmblocal2.Items.Cast(Of String)())
+        f.cmblocal1.Text = "SUCURSAL 96"
+        f.cmblocal2.Text = "SUCURSAL 96"
+        Using d As New Dialogos()
+            f.Button1.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("Tiene que escoger diferente empresa"))
+        End Using
+        f.cmblocal2.Text = "SUCURSAL 97"
+        f.chkcontable.Checked = False
+        Using d As New Dialogos()
+            f.Button1.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("Datos Unidos de sri"))
+        End Using
+        Assert.Equal("0999600005,0999600006", CStr(Entorno.Sql("GALLELIX99", "select group_concat(ruc order by ruc) from clientes")))
+        Assert.Equal("001-001-0000001,001-001-00000010", CStr(Entorno.Sql("GALLELIX99", "select group_concat(refegreso order by refegreso) from egresocab")))
+        f.Close()
+        Entorno.Sql("GALLELIX", "delete from empresas where directorio in ('096','097')")
+    End Sub
+End Class
