@@ -14,7 +14,8 @@ for p in $proyectos; do
 done
 [ "${1:-}" = "--no-test" ] && exit $falla
 
-pruebas="002_FichaRespaldo/tests/FichaRespaldo.Tests.vbproj 004_espacio/tests/espacio.Tests.vbproj 006_WindowsApplication1/tests/WindowsApplication1.Tests.vbproj"
+pruebas="002_FichaRespaldo/tests/FichaRespaldo.Tests.vbproj 004_espacio/tests/espacio.Tests.vbproj 006_WindowsApplication1/tests/WindowsApplication1.Tests.vbproj
+ 005_GALLELIX/tests/GALLELIX.Tests.vbproj"
 [ -z "${DISPLAY:-}" ] && { Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 & export DISPLAY=:99; sleep 2; }
 [ -f stubs/db/start.sh ] && { bash stubs/db/start.sh || falla=1; }
 consola=~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
@@ -24,14 +25,19 @@ for p in $pruebas; do
   dotnet build "$p" -nologo -v q -clp:ErrorsOnly || { falla=1; fallaron=$((fallaron+1)); continue; }
   dll=$(ls "$(dirname "$p")"/bin/Debug/net48/$(basename "$p" .vbproj).dll)
   entorno=""; [ -f "$(dirname "$p")/mono.env" ] && entorno=$(grep -v '^#' "$(dirname "$p")/mono.env" | xargs)
-  salida=$( cd "$(dirname "$dll")" && env $entorno timeout 1200 mono "$consola" "$(basename "$dll")" -parallel none -noshadow 2>&1 )
-  rc=$?
-  echo "$salida"
-  [ $rc -ne 0 ] && falla=1
-  total=$(echo "$salida" | grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*' | tail -1)
-  t=$(echo "$total" | sed 's/Total: \([0-9]*\).*/\1/'); f=$(echo "$total" | sed 's/.*Failed: \([0-9]*\)/\1/')
-  [ -z "$total" ] && { falla=1; fallaron=$((fallaron+1)); continue; }
-  pasaron=$((pasaron+t-f)); fallaron=$((fallaron+f))
+  raiz=$(basename "$p" .vbproj)
+  # one run per test class, each with its own time limit, so a hung window fails only its class
+  for clase in $(grep -l '<Fact' "$(dirname "$p")"/*.vb | xargs grep -ho '^Public Class [A-Za-z0-9_]*Tests\b' | awk '{print $3}'); do
+    salida=$( cd "$(dirname "$dll")" && env $entorno timeout 900 mono "$consola" "$(basename "$dll")" -parallel none -noshadow -noappdomain -class "$raiz.$clase" 2>&1 )
+    rc=$?
+    echo "$salida" | grep -vE '^\s+at |^\s*$'
+    total=$(echo "$salida" | grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*' | tail -1)
+    if [ $rc -ne 0 ] || [ -z "$total" ]; then falla=1; fi
+    [ -z "$total" ] && { echo "!! $clase: no result (rc=$rc)"; fallaron=$((fallaron+1)); continue; }
+    t=$(echo "$total" | sed 's/Total: \([0-9]*\).*/\1/'); f=$(echo "$total" | sed 's/.*Failed: \([0-9]*\)/\1/')
+    k=$(echo "$salida" | grep -o 'Skipped: [0-9]*' | tail -1 | sed 's/Skipped: //')
+    pasaron=$((pasaron+t-f-${k:-0})); fallaron=$((fallaron+f))
+  done
 done
 echo "$pasaron passed, $fallaron failed"
 exit $falla

@@ -660,4 +660,198 @@ Public Class ComprasTests
         Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from comprobanteingc where documento=@p0", numero)))
         f.Close()
     End Sub
+    ' J147: «Modificar RUC» moves the loaded supplier, its payables and purchase headers to the
+    ' RUC typed in the input box; a RUC of another supplier is refused.
+    <Fact>
+    Public Sub RucDeProveedorSeCambiaEnTodasSusTablas()
+        Const Viejo As String = "1790022222001", Nuevo As String = "1790022223001"
+        Dim m = Datos()
+        For Each r In {Viejo, Nuevo}
+            Entorno.Empresa("delete from proveedores where ruc=@p0", r)
+            Entorno.Empresa("delete from ingresocab where proveedor=@p0", r)
+            Entorno.Empresa("delete from proveedorcuenta where proveedor=@p0", r)
+        Next
+        Entorno.Empresa("insert into proveedores(ruc,nombre,direccion,tipoid,proveedorcuenta) values(@p0,'PROVEEDOR RUC','QUITO','RUC','2.01.01')", Viejo)
+        Entorno.Empresa("update proveedores set fechacaduca='12/2030' where ruc=@p0", Viejo)
+        SinNulos("proveedores", "ruc=@p0", Viejo)
+        Entorno.Empresa("insert into ingresocab(refingreso,fecha,proveedor,estado,serieret) values(99705,CURDATE(),@p0,'REGISTRO','001-001-')", Viejo)
+        Entorno.Empresa("insert into proveedorcuenta(proveedor,fecha,ingreso,descripcion,debe,paga,saldo) values(@p0,CURDATE(),99705,'COMPRA',10,0,10)", Viejo)
+        m.MantenimientoToolStripMenuItem2.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmProvNuevo
+        f.txtci1.Text = Viejo
+        Tecla(f.txtci1, Keys.Enter)
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes), Dialogos.Escribir(RucProveedor), Dialogos.Boton(DialogResult.OK))
+            Pulsar(f.Button11)
+            Assert.Contains(d.Textos, Function(t) t.Contains("Ruc existente"))
+        End Using
+        Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from proveedores where ruc=@p0", Viejo)))
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes), Dialogos.Escribir(Nuevo), Dialogos.Boton(DialogResult.OK))
+            Pulsar(f.Button11)
+            Assert.Contains(d.Textos, Function(t) t.Contains("RUC/CI actualizado"))
+        End Using
+        Assert.Equal("PROVEEDOR RUC", CStr(Entorno.Empresa("select nombre from proveedores where ruc=@p0", Nuevo)))
+        Assert.Equal(Nuevo, CStr(Entorno.Empresa("select proveedor from ingresocab where refingreso=99705")))
+        Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from proveedorcuenta where proveedor=@p0", Nuevo)))
+        Assert.Equal(Nuevo, f.txtci1.Text)
+        Entorno.Empresa("delete from ingresocab where refingreso=99705")
+        f.Close()
+    End Sub
+
+    ' J148: F1 in the withholding code brings its percentage; F1 in the ledger account fills it.
+    <Fact>
+    Public Sub CodigoDeRetencionYCuentaDelProveedorConF1()
+        Datos().MantenimientoToolStripMenuItem2.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmProvNuevo
+        Using d As New Dialogos(Elegir("C312"))
+            Tecla(f.txtcodret, Keys.F1)
+        End Using
+        Assert.Equal("C312", f.txtcodret.Text)
+        Assert.Equal(1.0, Val(f.txtRENTA.Text))
+        Using d As New Dialogos(Elegir("2.01.02"))
+            Tecla(f.txtcuentacontable1, Keys.F1)
+        End Using
+        Assert.Equal("2.01.02", f.txtcuentacontable1.Text)
+        f.Close()
+    End Sub
+
+    ' J149 + J150: ID type from the length, the key filters, the e-mail domain and lower case;
+    ' «Proveedor Ejm» fills the demo supplier.
+    <Fact>
+    Public Sub AyudasDeIngresoDelProveedor()
+        Datos().MantenimientoToolStripMenuItem2.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmProvNuevo
+        Dim foco = GetType(Control).GetMethod("OnLostFocus", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Dim tecleo = Function(caja As String, e As KeyPressEventArgs) GetType(FrmProvNuevo).GetMethod(caja & "_KeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {Nothing, e})
+        For Each c In {"1710034065|CEDULA", "1790011674001|RUC", "A123|PASAPORTE"}
+            f.txtci1.Text = c.Split("|"c)(0)
+            foco.Invoke(f.txtci1, {EventArgs.Empty})
+            Assert.Equal(c.Split("|"c)(1), f.CMBTIPOID.Text)
+        Next
+        For Each c In {"-|1|1", "7|0|0", " |1|0", ".|1|1"}
+            Dim k = c.Split("|"c)
+            Dim e1 As New KeyPressEventArgs(k(0)(0)), e2 As New KeyPressEventArgs(k(0)(0))
+            tecleo("txtci1", e1)
+            tecleo("txtnombre1", e2)
+            Assert.Equal(c & (k(1) = "1"), c & e1.Handled)
+            Assert.Equal(c & (k(2) = "1"), c & e2.Handled)
+        Next
+        f.txtemail1.Text = "Compras"
+        f.CMBCORREOS.SelectedIndex = 3
+        foco.Invoke(f.txtemail1, {EventArgs.Empty})
+        Assert.Equal("compras@gmail.com", f.txtemail1.Text)
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            f.Button12.PerformClick()
+        End Using
+        Assert.Equal("PROVEEDOR DEMOSTRACION", f.txtnombre1.Text)
+        Assert.Equal("RUC", f.CMBTIPOID.Text)
+        f.Close()
+    End Sub
+    ' J153 + J156: «Nuevo» clears the advance and takes the next number; the bank diagnostic
+    ' (Button13_Click, which nothing calls) files the cheque of an advance paid through a bank once.
+    <Fact>
+    Public Sub NuevoAnticipoYChequesDeAnticiposPorBanco()
+        Dim m = Datos()
+        Entorno.Empresa("delete from proveedoranticipos where proveedor=@p0", RucProveedor)
+        Entorno.Empresa("delete from cheques where tipodoc='ANTPROV' and numdoc='99902'")
+        Entorno.Empresa("delete from bancos1 where banco='BANCO COMPRAS'")
+        Entorno.Empresa("insert into bancos1(banco,numerocuenta,tipocuenta) values('BANCO COMPRAS','2200','CORRIENTE')")
+        Entorno.Empresa("insert into proveedoranticipos(numero,fecha,proveedor,tipo,tipodoc,numfactura,valor,banco,numcheque) values(99902,CURDATE(),@p0,'SOLO ANTICIPO','','',30,'BANCO COMPRAS',456)", RucProveedor)
+        m.ToolStripMenuItem29.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmProvAnticipos
+        f.TXTvaloranticipo.Text = "15"
+        f.txtnumero.Text = "5"
+        f.Button4.PerformClick()
+        Assert.Equal("", f.TXTvaloranticipo.Text)
+        Assert.Equal(CLng(Entorno.Empresa("select max(numero) from proveedoranticipos")) + 1, CLng(Val(f.txtnumero.Text)))
+        Assert.Equal("SOLO ANTICIPO", f.cmbtipo.Text)
+        Assert.Equal("Guardar", f.Button1.Text)
+        Dim diagnostico = GetType(FrmProvAnticipos).GetMethod("Button13_Click", BindingFlags.Instance Or BindingFlags.NonPublic)
+        For vez = 1 To 2
+            Using d As New Dialogos(Responder("registras"))
+                diagnostico.Invoke(f, {Nothing, EventArgs.Empty})
+                Assert.Contains(d.Textos, Function(t) t.Contains("Anticipos registrados en banco"))
+            End Using
+        Next
+        Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from cheques where tipodoc='ANTPROV' and numdoc='99902' and numerocuenta='2200' and chequenumero=456 and valor=30")))
+        Entorno.Empresa("delete from proveedoranticipos where numero=99902")
+        f.Close()
+    End Sub
+    ' J112: the note saved on purchase 99701 is listed by product (Button13) and its journal
+    ' entry CND- shown by the report program.
+    <Fact>
+    Public Sub NotaDeCreditoListadaMuestraSuAsiento()
+        Dim numero As Long
+        Dim f = NotaDeCredito(numero)
+        Dim diario = CLng(Entorno.Empresa("select max(diario) from transacciones where referencia=@p0", "CND-" & numero))
+        f.Button5.PerformClick()
+        f.txtcodigo.Text = "CP1"
+        Pulsar(f.Button13)
+        For r = 1 To f.g4.Rows - 1
+            If f.g4.get_TextMatrix(r, 0) = CStr(numero) Then f.g4.Row = r
+        Next
+        Assert.Equal(CStr(numero), f.g4.get_TextMatrix(f.g4.Row, 0))
+        Dim desde = Marca()
+        Pulsar(f.Button18)
+        Assert.True(EnRegistro(desde, "PrParametros.exe|/REPDIARIOUNO " & diario))
+        f.Close()
+    End Sub
+
+    ' J113: the list offers FACTURA (NOTA DE DEBITO series); a type typed in, then «Nuevo», takes
+    ' its own series and rules (NVENTA without VAT, NENTREGA with fixed codes).
+    <Fact>
+    Public Sub NuevaNotaDeCreditoSigueLaSerieDelTipo()
+        Datos().NotasDeCreditoAFacturasToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmCompraNC
+        Dim serie = Function(d As String) CLng(Entorno.Empresa("select max(numero) from numeracion where documento=@p0", d)) + 1
+        f.cmbtipodoc.Text = "NVENTA"
+        f.Button4.PerformClick()
+        Assert.Equal(serie("NOTA DE DEBITO NV"), CLng(Val(f.txtnumero.Text)))
+        Assert.Equal("0", f.txtivaporc.Text)
+        Assert.False(f.txtporcrenta.Enabled)
+        f.cmbtipodoc.Text = "NENTREGA"
+        f.Button4.PerformClick()
+        Assert.Equal(serie("NOTA DE DEBITO NE"), CLng(Val(f.txtnumero.Text)))
+        Assert.Equal("000", f.txtcodret.Text)
+        Assert.False(f.txtcodret.Enabled)
+        f.txtruc.Text = RucProveedor
+        f.cmbtipodoc.SelectedIndex = -1
+        f.cmbtipodoc.SelectedIndex = 0
+        Assert.True(f.txtcodret.Enabled)
+        Assert.Equal(serie("NOTA DE DEBITO"), CLng(Val(f.txtnumero.Text)))
+        Assert.Equal("", f.txtruc.Text)
+        Assert.Equal("Guardar", f.Button1.Text)
+        f.Close()
+    End Sub
+
+    ' J118 + J119 + J120: Compras → Nota de débito; a debit note of the supplier is listed by
+    ' supplier (Button11), opened with a double click, its journal entry CND1- shown; «Nuevo»
+    ' starts over in the NOTA DE DEBITO1 series (FACTURA only).
+    <Fact>
+    Public Sub NotaDeDebitoSeBuscaSeAbreYMuestraSuAsiento()
+        Dim m = Datos()
+        Entorno.Empresa("delete from notadebitondcab where refingreso=99706")
+        Entorno.Empresa("delete from transacciones where referencia='CND1-99706'")
+        Entorno.Empresa("insert into notadebitondcab(refingreso,fecha,fechacaduca,nfactura,facturaproveedor,proveedor,estado,bodegac,iva,ttotal,descripcion) values(99706,CURDATE(),CURDATE(),'99703','001-001-0000556',@p0,'PROCESADO','1',12,11.2,'ND PRUEBA')", RucProveedor)
+        SinNulos("notadebitondcab", "refingreso=99706")
+        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,valor,fechareferencia,estado) values('1.01.01','CAJA',99706,1,'ND','CND1-99706',11.2,CURDATE(),'REGISTRO'),('2.01.01','PROVEEDORES',99706,2,'ND','CND1-99706',-11.2,CURDATE(),'REGISTRO')")
+        m.ToolStripMenuItem19.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmCompraND
+        f.Button5.PerformClick()
+        f.txtproveedor.Text = RucProveedor
+        Pulsar(f.Button11)
+        For r = 1 To f.g2.Rows - 1
+            If f.g2.get_TextMatrix(r, 0) = "99706" Then f.g2.Row = r
+        Next
+        Assert.Equal("99706", f.g2.get_TextMatrix(f.g2.Row, 0))
+        Dim desde = Marca()
+        Pulsar(f.Button15)
+        Assert.True(EnRegistro(desde, "PrParametros.exe|/REPDIARIOUNO 99706"))
+        f.g2.GetType().GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.g2, {EventArgs.Empty})
+        Assert.Equal(RucProveedor, f.txtruc.Text)
+        Assert.Equal(11.2, Val(f.txttotal.Text), 2)
+        f.Button4.PerformClick()
+        Assert.Equal(CLng(Entorno.Empresa("select max(numero) from numeracion where documento='NOTA DE DEBITO1'")) + 1, CLng(Val(f.txtnumero.Text)))
+        Assert.Equal("", f.txtruc.Text)
+        f.Close()
+    End Sub
 End Class

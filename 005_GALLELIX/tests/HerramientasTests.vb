@@ -573,6 +573,10 @@ Public Class HerramientasTests
             Assert.Equal({"100.00", "40.00", "60.00", "10.00", "50.00"}, {f.lbl_ventas_facturas.Text, f.lbl_compras_facturas.Text, f.lbl_diferencia_facturas.Text, f.lbl_lc_compras.Text, f.lbl_total_compras.Text})
         Finally
             f.Close()
+            For Each t In {"egresocab", "ingresocab", "lcompracab"}
+                Entorno.Empresa("delete from " & t & " where descripcion='HERR VISION'")
+            Next
+            Entorno.Empresa("delete from productos where codigo='HERR-NEG'")
         End Try
     End Sub
 
@@ -728,5 +732,310 @@ Public Class HerramientasTests
             f.Dispose()
             Entorno.Sql("GALLELIX", "delete from mensajes where destino='PC-HERR'")
         End Try
+    End Sub
+
+    ' The menu handler that would open FrmHerrReporteCrear is not wired: opened directly.
+    <Fact>
+    Public Sub Consulta_de_prueba_llena_la_grilla()
+        Entorno.Menu()
+        Entorno.Empresa("delete from egresocab where descripcion='HERR CONSULTA'")
+        Entorno.Empresa("insert into egresocab(refegreso,fecha,descripcion,estado,cliente,ttotal) values('HC-1','2031-04-01','HERR CONSULTA','REGISTRO','1790000001001',12.5),('HC-2','2031-04-02','HERR CONSULTA','REGISTRO','1790000001001',7)")
+        Dim f As New FrmHerrReporteCrear()
+        f.Show()
+        Try
+            f.txtselect.Text = "select refegreso,fecha,estado,cliente,descripcion,ttotal from egresocab where descripcion='HERR CONSULTA' order by refegreso"
+            f.Button1.PerformClick()
+            Assert.Equal("HC-2", CStr(f.MyDataGridView.Rows(1).Cells(0).Value))
+            Assert.Equal("TOTAL", f.MyDataGridView.Columns(5).HeaderText)
+            ' preview and print need an installed printer (Mono asks CUPS): none on this machine
+        Finally
+            f.Close()
+            Entorno.Empresa("delete from egresocab where descripcion='HERR CONSULTA'")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Acerca_de_muestra_la_empresa_se_desvanece_y_alterna_la_imagen()
+        Entorno.Menu().PrintToolStripButton.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmAcercade
+        Try
+            Assert.Equal(nombredeempresa, f.lblempresa.Text)
+            Assert.Contains(My.Computer.Info.OSFullName, f.lblcompuinfo.Text)
+            Dim visible = f.PictureBox2.Visible
+            f.Button3.PerformClick()
+            Assert.NotEqual(visible, f.PictureBox2.Visible)
+            f.Timer1.Enabled = False
+            f.Opacity = 1
+            Manejar(f, "Timer1_Tick", f.Timer1, EventArgs.Empty)
+            Assert.Equal(0.92, f.Opacity, 2)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ' FrmHerrFacturaFormato has no caller: opened directly; the arrows move the number box.
+    <Fact>
+    Public Sub Regla_de_formato_mueve_el_numero_con_las_flechas()
+        Dim f As New FrmHerrFacturaFormato()
+        f.Show()
+        Try
+            Dim arriba = f.txtnumero.Top
+            Tecla(f, Keys.Down) : Tecla(f, Keys.Down) : Tecla(f, Keys.Up)
+            Assert.Equal(arriba + 1, f.txtnumero.Top)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ' Enter in the menu's search box lists the hits in FrmBusquedaGlobal; a double-click opens the record.
+    <Fact>
+    Public Sub Busqueda_global_copia_el_codigo_y_abre_la_pantalla_del_registro()
+        Dim m = Entorno.Menu()
+        Entorno.Empresa("delete from proveedores where ruc='1790099999001'")
+        Entorno.Empresa("insert into proveedores(ruc,nombre) values('1790099999001','PROVEEDOR BUSQUEDA ZQX')")
+        m.TextBox1.Text = "BUSQUEDA ZQX"
+        Manejar(m, "TextBox1_KeyDown", m.TextBox1, New KeyEventArgs(Keys.Enter))
+        Dim f = GALLELIX.My.MyProject.Forms.FrmBusquedaGlobal
+        Assert.True(f.Visible)
+        Assert.Equal(2, f.grilla.Rows)
+        Assert.Equal("PROVEEDORES", f.grilla.get_TextMatrix(1, 0))
+        Assert.Equal("1790099999001", f.grilla.get_TextMatrix(1, 1))
+        f.grilla.Row = 1
+        Using d As New Dialogos()
+            Manejar(f, "grilla_DblClick", f.grilla, EventArgs.Empty)
+            Assert.Contains(d.Textos, Function(t) t.Contains("Copiado a portapapeles"))
+        End Using
+        Dim p = GALLELIX.My.MyProject.Forms.FrmProvNuevo
+        Try
+            Assert.True(p.Visible)
+            Assert.Same(m, p.MdiParent)
+            Assert.Equal("1790099999001", Clipboard.GetText())
+            Assert.False(f.Visible)
+        Finally
+            p.Close()
+        End Try
+    End Sub
+
+    ' Jobs that end the program (End) run in a child test process (the method named, marked
+    ' <HerrHijo>); this one waits for it and reads what it left.
+    Private Shared Sub EnHijo(metodo As String)
+        Dim consola = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), ".nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe")
+        Dim hijo As New ProcessStartInfo("mono", $"""{consola}"" ""{GetType(HerramientasTests).Assembly.Location}"" -method GALLELIX.Tests.HerramientasTests.{metodo} -parallel none -noshadow") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        hijo.EnvironmentVariables("HERR_HIJO") = metodo
+        Using p = Process.Start(hijo)
+            Dim salida = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            Assert.DoesNotContain("[FAIL]", salida)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Parametros_de_inicio_se_guardan_y_el_sistema_se_cierra()
+        SaveSetting("GALLELIX", "DATOSBASICOS", "AVISARDIA", "15")
+        Try
+            EnHijo(NameOf(InicioHijo))
+            Assert.Equal("21", GetSetting("GALLELIX", "DATOSBASICOS", "AVISARDIA", ""))
+            Assert.Equal("-1", GetSetting("GALLELIX", "DATOSBASICOS", "RESPALDOAUTOMATICO_SQL", ""))
+            Assert.Equal("0", GetSetting("GALLELIX", "CONFIGURACION", "CIRUC", ""))
+        Finally
+            SaveSetting("GALLELIX", "DATOSBASICOS", "RESPALDOAUTOMATICO_SQL", "0")
+            SaveSetting("GALLELIX", "CONFIGURACION", "CIRUC", "1")
+        End Try
+    End Sub
+
+    <HerrHijo>
+    Public Sub InicioHijo()
+        Dim f = Parametros()
+        f.txtdia.Text = "21"
+        f.chkrespaldoauto.Checked = True
+        f.chkruc.Checked = False
+        f.txtunidadred.Text = GetSetting("GALLELIX", "DATOSBASICOS", "UNIDADORED", "C:")
+        Using d As New Dialogos()
+            Pulsar(f.Button10)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Restricciones_de_modulo_se_guardan_y_el_sistema_se_cierra()
+        Entorno.Sql("GALLELIX", "delete from usuarios where usuario='HERRUSR3'")
+        Entorno.Sql("GALLELIX", "insert into usuarios(usuario,clave,tipo,ventas,compras) values('HERRUSR3',' ','USUARIO',1,1)")
+        EnHijo(NameOf(RestriccionesHijo))
+        Assert.Equal(0, CInt(Entorno.Sql("GALLELIX", "select ventas from usuarios where usuario='HERRUSR3'")))
+        Assert.Equal(-1, CInt(Entorno.Sql("GALLELIX", "select compras from usuarios where usuario='HERRUSR3'")))
+    End Sub
+
+    <HerrHijo>
+    Public Sub RestriccionesHijo()
+        Entorno.Menu().GestionToolStripMenuItem.PerformClick()
+        TIPOUSUARIO = "ADMINISTRADOR"
+        Dim f = GALLELIX.My.MyProject.Forms.FrmHerrUsrNuevo
+        f.txtusuario.Text = "HERRUSR3"
+        f.PresentarUsr()
+        f.chkventas.Checked = False
+        Using d As New Dialogos()
+            f.Button5.PerformClick()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Rol_anual_a_Excel_suma_por_empleado_los_valores_del_anio()
+        Dim m = Entorno.Menu()
+        Entorno.Empresa("delete from rol where codigo='906'")
+        For Each fecha In {"2011-03-31", "2011-04-30", "2012-01-31"}
+            Entorno.Empresa("insert into rol(codigo,nombre,fecha,totalsueldo,valorhe50,valorhe100,comisiones,vacacionesvalor,fondoreserva,fondoreservaporpagar,xiii,xiiiporpagar,xiv,xivporpagar,aporteiess,impuestorenta,aportepatronal) values('906','EMPLEADO ANUAL',@p0,500,10,20,5,'0',30,11.5,'40','1.5','25','2','47.25',3,60.75)", fecha)
+        Next
+        File.Delete("C:\GALLELIX\ROLANUAL2011.XLS")
+        m.ReportesToolStripMenuItem2.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmRolReportes
+        Try
+            f.DTDESDE.Value = #6/15/2011#
+            f.Button8.PerformClick()
+        Finally
+            f.Close()
+            Entorno.Empresa("delete from rol where codigo='906'")
+        End Try
+        Dim ss As Xml.Linq.XNamespace = "urn:schemas-microsoft-com:office:spreadsheet"
+        Dim fila = Xml.Linq.XDocument.Load("C:\GALLELIX\ROLANUAL2011.XLS").Descendants(ss + "Row").Single(Function(r) r.Elements(ss + "Cell").Any(Function(c) c.Value = "906"))
+        ' C..M: salary, overtime 50%+100%, commissions, holidays, reserve fund paid+pending, C..F, XIII, XIV, IESS, income tax, employer
+        Assert.Equal({"906", "EMPLEADO ANUAL", "1000", "60", "10", "0", "83", "1070", "83", "54", "94.5", "6", "121.5"}, fila.Elements(ss + "Cell").Select(Function(c) c.Value).ToArray())
+    End Sub
+
+    ' Runs accion with DATOSBASICOS HOST/PUERTO/EMAIL/CLAVE pointed at a python3 aiosmtpd server on a
+    ' free port of 127.0.0.1; puts the settings back after and returns the message the server printed.
+    Private Shared Function Correo(accion As Action) As String
+        Dim claves = {"HOST", "PUERTO", "EMAIL", "CLAVE"}
+        Dim previos = claves.Select(Function(k) GetSetting("GALLELIX", "DATOSBASICOS", k, Nothing)).ToArray()
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        Dim puerto = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        l.Stop()
+        Dim salida As New Text.StringBuilder
+        Dim p = Process.Start(New ProcessStartInfo("/usr/bin/python3", "-u -m aiosmtpd -n -l 127.0.0.1:" & puerto) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        AddHandler p.OutputDataReceived, Sub(s, e)
+                                             SyncLock salida
+                                                 salida.AppendLine(e.Data)
+                                             End SyncLock
+                                         End Sub
+        p.BeginOutputReadLine()
+        Try
+            Assert.True(Dialogos.Esperar(Function()
+                                             Try
+                                                 Using c As New Net.Sockets.TcpClient("127.0.0.1", puerto)
+                                                     Return True
+                                                 End Using
+                                             Catch
+                                                 Return False
+                                             End Try
+                                         End Function), "aiosmtpd no arranco")
+            For Each par In {"HOST|127.0.0.1", "PUERTO|" & puerto, "EMAIL|gerencia@empresa.example", "CLAVE|clave"}
+                SaveSetting("GALLELIX", "DATOSBASICOS", par.Split("|"c)(0), par.Split("|"c)(1))
+            Next
+            accion()
+            Dialogos.Esperar(Function() salida.ToString().Contains("END MESSAGE"))
+            SyncLock salida
+                Return salida.ToString()
+            End SyncLock
+        Finally
+            p.Kill()
+            p.Close()
+            For i = 0 To claves.Length - 1
+                If previos(i) Is Nothing Then DeleteSetting("GALLELIX", "DATOSBASICOS", claves(i)) Else SaveSetting("GALLELIX", "DATOSBASICOS", claves(i), previos(i))
+            Next
+        End Try
+    End Function
+
+    <Fact>
+    Public Sub Informe_gerencial_guarda_enviar_al_salir_y_se_envia_al_mail_si_se_confirma()
+        Dim previo = GetSetting("GALLELIX", "DATOSBASICOS", "INFORME GERENCIAL ENVIAR", "0")
+        Dim f = Parametros()
+        Try
+            f.chkinformegerencial.Checked = True
+            ' answered No: the preference is stored all the same and no mail goes out
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.No))
+                Pulsar(f.Button25)
+                Assert.DoesNotContain(d.Textos, Function(t) t.Contains("Listo informe"))
+            End Using
+            Assert.Equal("-1", GetSetting("GALLELIX", "DATOSBASICOS", "INFORME GERENCIAL ENVIAR", ""))
+            Dim mensaje = Correo(Sub()
+                                     Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+                                         Pulsar(f.Button25)
+                                         Assert.Contains(d.Textos, Function(t) t.Contains("Listo informe enviado al mail"))
+                                     End Using
+                                 End Sub)
+            Assert.Contains("Subject: INFORME GERENCIAL " & EMPRESAACTUAL, mensaje)
+            Assert.Contains("To: gerencia@empresa.example", mensaje)
+            Assert.Contains("Caja egresos: ", mensaje)
+        Finally
+            f.Close()
+            SaveSetting("GALLELIX", "DATOSBASICOS", "INFORME GERENCIAL ENVIAR", previo)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Analisis_de_desfase_envia_a_soporte_solo_los_diarios_descuadrados()
+        Entorno.Empresa("delete from transacciones where diario in (990901,990902)")
+        Entorno.Empresa("insert into transacciones(diario,valor) values(990901,100),(990901,-100),(990902,50),(990902,-20.5)")
+        Dim f = Parametros()
+        Try
+            Dim mensaje = Correo(Sub()
+                                     Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+                                         Pulsar(f.Button26)
+                                         Assert.Contains(d.Textos, Function(t) t.Contains("Listo enviado al mail soporte"))
+                                     End Using
+                                 End Sub)
+            Assert.Contains("To: soporte@soporte-tecnico.example", mensaje)
+            Assert.Contains("Subject: DESFASE INFORMACION " & EMPRESAACTUAL, mensaje)
+            Assert.Matches("Diario 990902: 29[.,]50", mensaje)
+            Assert.DoesNotContain("Diario 990901", mensaje)
+        Finally
+            f.Close()
+            Entorno.Empresa("delete from transacciones where diario in (990901,990902)")
+        End Try
+    End Sub
+
+    ' Each pick runs in a fresh opening of the window: the code disposes FolderBrowserDialog1 after
+    ' each use, and Mono then shows no dialog for it again (it answers OK at once).
+    <Fact>
+    Public Sub Respaldo_toma_las_carpetas_elegidas_en_el_dialogo_y_cancelar_no_cambia_nada()
+        Dim m = Entorno.Menu()
+        Dim carpeta = Path.Combine(Path.GetTempPath(), "herr-carpeta-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(carpeta)
+        ' opens the window from the menu and clicks boton, answering the folder browser by pressing
+        ' its button texto after choosing ruta (when given)
+        Dim usar = Function(boton As Func(Of FrmHerrRespaldo, Button), texto As String, ruta As String) As FrmHerrRespaldo
+                       Using d As New Dialogos()
+                           m.InformacionToolStripMenuItem.PerformClick()
+                       End Using
+                       Dim f = GALLELIX.My.MyProject.Forms.FrmHerrRespaldo
+                       Using d As New Dialogos(Dialogos.Con(Sub(dlg)
+                                                                If ruta IsNot Nothing Then f.FolderBrowserDialog1.SelectedPath = ruta
+                                                                Dialogos.Controles(dlg).OfType(Of Button)().First(Function(b) b.Text = texto).PerformClick()
+                                                            End Sub))
+                           boton(f).PerformClick()
+                           Assert.Equal(1, d.Textos.Count)
+                       End Using
+                       Return f
+                   End Function
+        Try
+            Dim f = usar(Function(x) x.Button37, "OK", carpeta)
+            Assert.Equal(carpeta, f.txtcarpetarespaldo.Text)
+            f.Close()
+            f = usar(Function(x) x.Button3, "OK", carpeta)
+            Assert.Equal(carpeta, f.txtcarpetaadicional.Text)
+            f.Close()
+            f = usar(Function(x) x.Button3, "Cancel", Path.GetTempPath())
+            Assert.Equal(GetSetting("GALLELIX", "DATOSBASICOS", "CARPETARESPALDOADICIONAL", "C:\GALLELIX"), f.txtcarpetaadicional.Text)
+            f.Close()
+        Finally
+            Directory.Delete(carpeta)
+        End Try
+    End Sub
+End Class
+
+' A test that runs only in the child process HerramientasTests.EnHijo starts for it.
+Public Class HerrHijoAttribute
+    Inherits FactAttribute
+    Public Sub New(<Runtime.CompilerServices.CallerMemberName> Optional metodo As String = "")
+        If Environment.GetEnvironmentVariable("HERR_HIJO") <> metodo Then Skip = "corre en el proceso hijo que abre HerramientasTests.EnHijo"
     End Sub
 End Class

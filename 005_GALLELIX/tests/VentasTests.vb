@@ -409,4 +409,79 @@ Public Class VentasTests
         GALLELIX.My.MyProject.Forms.FrmVentaTouch.Close()
         SaveSetting("GALLELIX", "SEI", "INGRESOS", "0")
     End Sub
+
+    Private Shared Sub DobleClic(c As Control)
+        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ' Customer by RUC, product by F1 in the grid, the quantity typed (a sale not yet saved).
+    Private Shared Sub Lineas(v As FrmVentaNuevo, cantidad As String)
+        v.txtruc.Text = Ruc
+        Tecla(v.txtruc, Keys.Enter)
+        v.g.Row = 1 : v.g.Col = 1
+        Using d As New Dialogos(Elegir("PRODUCTO VENTAS"))
+            Tecla(v.g, Keys.F1)
+        End Using
+        Teclear(v.g, cantidad)
+    End Sub
+
+    ' J41: a 30-day term makes the sale CREDITO with the whole total on credit; the seller and the
+    ' SRI payment form come from their F1 lists and a double-click puts the total in the SRI grid;
+    ' the invoice and the receivable are written so. On the next sale bank, cash-flow type and
+    ' card come from F1 too, and the card takes over the amount of a COMBINADO payment.
+    <Fact>
+    Public Sub DatosDePagoSeEligenConF1YQuedanEnLaVenta()
+        Dim v = AbrirVenta()
+        Entorno.Empresa("delete from vendedores where codigo=977")
+        Entorno.Empresa("insert into vendedores(codigo,nombre) values(977,'VENDEDOR VENTAS')")
+        Entorno.Empresa("delete from bancos where codigo='VTB'")
+        Entorno.Empresa("insert into bancos(codigo,banco,cuenta) values('VTB','BANCO VENTAS','VT.CAJA')")
+        Entorno.Empresa("delete from tarjetas where nombre='TARJETA VENTAS'")
+        Entorno.Empresa("insert into tarjetas(nombre,cuenta,porcentajecomision,retencioniva,retencionrenta) values('TARJETA VENTAS','VT.CAJA',0,0,'0')")
+        Entorno.Empresa("delete from tipoflujo where cuenta='VT.FLUJO'")
+        Entorno.Empresa("insert into tipoflujo(cuenta,descripcion,tipoie) values('VT.FLUJO','FLUJO VENTAS','I')")
+        ' A credit sale posts to the customer's own account.
+        Entorno.Empresa("delete from cuentas where cuenta='VT.CXC'")
+        Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo) values('VT.CXC','CLIENTES VENTAS','M')")
+        Entorno.Empresa("update clientes set clientecuenta='VT.CXC' where ruc=@p0", Ruc)
+        v.Button4.PerformClick()
+        Dim numero = v.txtnumero.Text
+        Lineas(v, "2")
+        v.cmbplazo.SelectedItem = "30"
+        Assert.Equal("CREDITO", v.cmbtipopago.Text)
+        Assert.Equal(22.4, Val(v.txtcredito.Text))
+        Using d As New Dialogos(Elegir("VENDEDOR VENTAS"))
+            Tecla(v.txtvendedor, Keys.F1)
+        End Using
+        Assert.Equal("977", v.txtvendedor.Text)
+        Using d As New Dialogos(Elegir("SIN UTILIZACION"))
+            Tecla(v.txttipopagosri, Keys.F1)
+        End Using
+        Assert.Equal("01", v.txttipopagosri.Text)
+        v.grillatipopagosri.Row = 1
+        DobleClic(v.grillatipopagosri)
+        Assert.Equal(22.4, Val(v.grillatipopagosri.get_TextMatrix(1, 2)))
+        Using d As New Dialogos()
+            v.Button1.PerformClick()
+        End Using
+        Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from egresocab where refegreso=@p0 and pago='CREDITO' and plazo='30' and vendedor=977 and credito=22.4 and tipopagosri='01'", numero)))
+        Assert.Equal(22.4, CDbl(Entorno.Empresa("select credito from clientecuenta where factura=@p0 and cliente=@p1", numero, Ruc)))
+        Lineas(v, "1")
+        Using d As New Dialogos(Elegir("BANCO VENTAS"))
+            Tecla(v.txtbanco, Keys.F1)
+        End Using
+        Assert.Equal("VTB", v.txtbanco.Text)
+        Using d As New Dialogos(Elegir("FLUJO VENTAS"))
+            Tecla(v.txttipoflujo, Keys.F1)
+        End Using
+        Assert.Equal("VT.FLUJO", v.txttipoflujo.Text)
+        ' A card payment is a COMBINADO one (CONTADO would put the cash back).
+        v.cmbtipopago.SelectedItem = "COMBINADO"
+        Using d As New Dialogos(Elegir("TARJETA VENTAS"))
+            Tecla(v.txtnombretarjeta, Keys.F1)
+        End Using
+        Assert.Equal("TARJETA VENTAS", v.txtnombretarjeta.Text)
+        Assert.Equal(11.2, Val(v.txtvalortarjeta.Text))
+        Assert.Equal("", v.txtcontado.Text)
+    End Sub
 End Class
