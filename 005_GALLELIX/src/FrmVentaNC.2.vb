@@ -111,7 +111,7 @@ Partial Public Class FrmVentaNC
                 ' one number.
                 rsult.Open("select max(numero) as num from kardex;", CNT, ADODB.CursorTypeEnum.adOpenForwardOnly, 1)
                 If rsult.EOF = False Then
-                    numkardex = IIf(IsDBNull(rsult("num").Value), 1, rsult("num").Value + 1)
+                    numkardex = IIf(IsDBNull(rsult("num").Value), 1, Val(rsult("num").Value & "") + 1)
                 End If
                 rsult.Close()
                 rs = New ADODB.Recordset

@@ -314,7 +314,7 @@ Partial Public Class FrmVentaNC
             recordKardex = New ADODB.Recordset
             recordKardex.Open("select max(numero) as num from kardex;", Co2, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockOptimistic)
             If recordKardex.EOF = False Then
-                numerokardex = recordKardex.Fields("num").Value + 1
+                numerokardex = Val(recordKardex.Fields("num").Value & "") + 1
             End If
             recordKardex.Close()
             For k = 1 To g.Rows - 1

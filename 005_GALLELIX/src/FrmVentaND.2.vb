@@ -279,7 +279,7 @@ Partial Public Class FrmVentaND
             Dim rstkardex As ADODB.Recordset
             rstkardex = New ADODB.Recordset
             rstkardex.Open("select max(numero) as num from kardex;", oConbcokar, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
-            If Not rstkardex.EOF Then numerod = rstkardex("num").Value + 1
+            If Not rstkardex.EOF Then numerod = Val(rstkardex("num").Value & "") + 1
             rstkardex.Close()
 
             For n = 1 To g.Rows - 1

@@ -186,7 +186,7 @@ Partial Public Class FrmVentaNuevo
                     ' The next ledger number is max(numero)+1, or 1 when the table is empty. For
                     ' example, a max of 41 gives 42. Every ledger line written by this void shares
                     ' this one number.
-                    id = IIf(IsDBNull(xrecord.Fields("num").Value), 1, xrecord.Fields("num").Value + 1)
+                    id = IIf(IsDBNull(xrecord.Fields("num").Value), 1, Val(xrecord.Fields("num").Value & "") + 1)
                 End If
 
                 xrecord.Close()

@@ -120,6 +120,7 @@ Public Class ClientesBancosTests
         Dim m = Entorno.Menu()
         TIPOUSUARIO = "ADMINISTRADOR"
         Clientes()
+        Entorno.Empresa("delete from clientes where ruc='1707070701'")
         m.ManteinimientoToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmCliNuevo
         Try

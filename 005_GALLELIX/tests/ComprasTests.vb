@@ -814,7 +814,13 @@ Public Class ComprasTests
         Assert.Equal("000", f.txtcodret.Text)
         Assert.False(f.txtcodret.Enabled)
         f.txtruc.Text = RucProveedor
-        f.cmbtipodoc.SelectedIndex = -1
+        f.cmbtipodoc.Text = "OTRO"
+        Using d As New Dialogos()
+            f.Button4.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("No ha elegido el documento correcto"))
+            f.cmbtipodoc.SelectedIndex = -1
+        End Using
+        Assert.Equal(RucProveedor, f.txtruc.Text)
         f.cmbtipodoc.SelectedIndex = 0
         Assert.True(f.txtcodret.Enabled)
         Assert.Equal(serie("NOTA DE DEBITO"), CLng(Val(f.txtnumero.Text)))
@@ -833,6 +839,9 @@ Public Class ComprasTests
         Entorno.Empresa("delete from transacciones where referencia='CND1-99706'")
         Entorno.Empresa("insert into notadebitondcab(refingreso,fecha,fechacaduca,nfactura,facturaproveedor,proveedor,estado,bodegac,iva,ttotal,descripcion) values(99706,CURDATE(),CURDATE(),'99703','001-001-0000556',@p0,'PROCESADO','1',12,11.2,'ND PRUEBA')", RucProveedor)
         SinNulos("notadebitondcab", "refingreso=99706")
+        Entorno.Empresa("delete from notadebitonddet where refingreso=99706")
+        Entorno.Empresa("insert into notadebitonddet(refingreso,codigo,descripcionp,costo,cantidad,bodegas,eti,unid,conosiniva) values(99706,'CP1','PRODUCTO COMPRAS',10,1,'1','UNID',1,'*')")
+        SinNulos("notadebitonddet", "refingreso=99706")
         Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,valor,fechareferencia,estado) values('1.01.01','CAJA',99706,1,'ND','CND1-99706',11.2,CURDATE(),'REGISTRO'),('2.01.01','PROVEEDORES',99706,2,'ND','CND1-99706',-11.2,CURDATE(),'REGISTRO')")
         m.ToolStripMenuItem19.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmCompraND
@@ -848,10 +857,100 @@ Public Class ComprasTests
         Assert.True(EnRegistro(desde, "PrParametros.exe|/REPDIARIOUNO 99706"))
         f.g2.GetType().GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.g2, {EventArgs.Empty})
         Assert.Equal(RucProveedor, f.txtruc.Text)
+        Assert.Equal("CP1", f.g.get_TextMatrix(1, 1))
         Assert.Equal(11.2, Val(f.txttotal.Text), 2)
         f.Button4.PerformClick()
         Assert.Equal(CLng(Entorno.Empresa("select max(numero) from numeracion where documento='NOTA DE DEBITO1'")) + 1, CLng(Val(f.txtnumero.Text)))
         Assert.Equal("", f.txtruc.Text)
+        f.Close()
+    End Sub
+    ' J96: leaving the number checks it against the supplier's purchases (a repeat is refused and
+    ' cleared); digits only, a double click steps the series, the authorization is composed.
+    <Fact>
+    Public Sub NumeroDeFacturaDelProveedorNoSeRepite()
+        Dim f = AbrirCompra(0)
+        Entorno.Empresa("delete from ingresocab where refingreso=99709")
+        Entorno.Empresa("insert into ingresocab(refingreso,fecha,facturaproveedor,proveedor,estado,serieret) values(99709,CURDATE(),'001-001-000709',@p0,'PROCESADO','001-001-')", RucProveedor)
+        Dim salir = GetType(Control).GetMethod("OnLeave", BindingFlags.Instance Or BindingFlags.NonPublic)
+        f.txtnum1.Text = "001" : f.txtnum2.Text = "001" : f.txtnum3.Text = "000709"
+        Using d As New Dialogos()
+            salir.Invoke(f.txtnum3, {EventArgs.Empty})
+            Assert.Contains(d.Textos, Function(t) t.Contains("Ya se ha ingresado la Factura-> 001-001-000709 en el registro Nro. 99709"))
+        End Using
+        Assert.Equal("", f.txtnum3.Text)
+        f.txtnum3.Text = "000710"
+        Using d As New Dialogos()
+            salir.Invoke(f.txtnum3, {EventArgs.Empty})
+            Assert.Empty(d.Textos)
+        End Using
+        Assert.Equal("000710", f.txtnum3.Text)
+        Dim e1 As New KeyPressEventArgs("-"c), e2 As New KeyPressEventArgs("5"c)
+        GetType(FrmCompraNuevo1).GetMethod("txtnum1_KeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {Nothing, e1})
+        GetType(FrmCompraNuevo1).GetMethod("txtnum1_KeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {Nothing, e2})
+        Assert.True(e1.Handled)
+        Assert.False(e2.Handled)
+        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.txtnum2, {EventArgs.Empty})
+        Assert.Equal("002", f.txtnum2.Text)
+        f.dtfecha.Value = #3/10/2024#
+        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.txtautoriza, {EventArgs.Empty})
+        Assert.Equal("1003202401" & RucProveedor & "2001002000710ABCDEFGHIJ", f.txtautoriza.Text)
+        Entorno.Empresa("delete from ingresocab where refingreso=99709")
+        f.Close()
+    End Sub
+
+    ' J101: the search tab lists the purchases of the supplier typed in (Button11).
+    <Fact>
+    Public Sub ComprasDeUnProveedor()
+        Dim f = CompraListada()
+        f.txtproveedor.Text = RucProveedor
+        Pulsar(f.Button11)
+        Dim filas = f.DataGridView2.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).ToList()
+        Assert.Contains(filas, Function(r) CStr(r.Cells(0).Value) = "99702" AndAlso CStr(r.Cells(4).Value) = "001-001-000702")
+        Assert.All(filas, Sub(r) Assert.Equal(RucProveedor, CStr(r.Cells(5).Value)))
+        f.Close()
+    End Sub
+
+    ' J105: «Cartera» (a button the form keeps hidden, so its handler is called) shows the
+    ' supplier's open purchases with their balance (debe less paid); settled ones are left out.
+    <Fact>
+    Public Sub CarteraDelProveedorDesdeLaCompra()
+        Dim f = AbrirCompra(0)
+        For Each t In {"proveedorcuenta", "proveedorcuentanv", "proveedorcuentane", "proveedorcuentalc", "proveedorcuentanotadebito"}
+            Entorno.Empresa("delete from " & t & " where proveedor=@p0", RucProveedor)
+        Next
+        Entorno.Empresa("delete from ingresocab where refingreso in (99711,99712)")
+        Entorno.Empresa("insert into ingresocab(refingreso,fecha,facturaproveedor,proveedor,estado,serieret) values(99711,CURDATE(),'001-001-000711',@p0,'PROCESADO','001-001-'),(99712,CURDATE(),'001-001-000712',@p0,'PROCESADO','001-001-')", RucProveedor)
+        Entorno.Empresa("insert into proveedorcuenta(proveedor,fecha,ingreso,descripcion,debe,paga,saldo,documento) values(@p0,CURDATE(),99711,'COMPRA',50,0,50,'FACTURA'),(@p0,CURDATE(),99711,'ABONO',20,20,30,'FACTURA'),(@p0,CURDATE(),99712,'COMPRA',10,0,10,'FACTURA'),(@p0,CURDATE(),99712,'ABONO',10,10,0,'FACTURA')", RucProveedor)
+        Dim filas As New List(Of String)
+        Using d As New Dialogos(Dialogos.Con(Sub(p)
+                                                 Dim g = DirectCast(p, FrmPantallaCuentaCli).grilla
+                                                 For r = 1 To g.Rows - 1
+                                                     filas.Add(g.get_TextMatrix(r, 1) & "|" & g.get_TextMatrix(r, 3))
+                                                 Next
+                                                 p.Close()
+                                             End Sub))
+            GetType(FrmCompraNuevo1).GetMethod("btncartera_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {Nothing, EventArgs.Empty})
+        End Using
+        Assert.Equal({"99711|30"}, filas.ToArray())
+        Entorno.Empresa("delete from ingresocab where refingreso in (99711,99712)")
+        f.Close()
+    End Sub
+    ' J165: paid invoices of the supplier in the period: days late against the term (one paid
+    ' late, one early), the share paid late.
+    <Fact>
+    Public Sub FacturasPagadasConDiasDeAtraso()
+        Entorno.Menu()
+        Entorno.Empresa("delete from proveedorcuenta where proveedor=@p0", RucProveedor)
+        Entorno.Empresa("delete from ingresocab where refingreso in (99713,99714)")
+        Entorno.Empresa("insert into ingresocab(refingreso,fecha,proveedor,estado,plazo,credito,tsubtotalconiva,tsubtotalsiniva,tvaloriva,retencionimpuesto,retencioniva,serieret) values(99713,'2024-01-01',@p0,'PROCESADO',10,100,0,0,0,0,0,'001-001-'),(99714,'2024-01-02',@p0,'PROCESADO',30,40,0,0,0,0,0,'001-001-')", RucProveedor)
+        Entorno.Empresa("insert into proveedorcuenta(proveedor,fecha,ingreso,descripcion,debe,paga,saldo) values(@p0,'2024-01-01',99713,'COMPRA',100,0,100),(@p0,'2024-01-15',99713,'ABONO',0,100,0),(@p0,'2024-01-02',99714,'COMPRA',40,0,40),(@p0,'2024-01-06',99714,'ABONO',0,40,0)", RucProveedor)
+        Dim f = Kardex()
+        f.dtdesde.Value = #1/1/2024# : f.dthasta.Value = #1/31/2024#
+        Pulsar(f.Button11)
+        Dim filas = Enumerable.Range(1, f.GRILLA.Rows - 1).Select(Function(r) f.GRILLA.get_TextMatrix(r, 0) & "|" & f.GRILLA.get_TextMatrix(r, 8) & "|" & f.GRILLA.get_TextMatrix(r, 9).Trim()).ToArray()
+        Assert.Equal({"FAC-99714|-26|FACTURA CANCELADA ANTES DE TIEMPO", "FAC-99713|4|FACTURA ATRASADA NO CANCELADA A TIEMPO"}, filas)
+        Assert.Equal("50", f.LBLPORCENTAJEATRASO.Text)
+        Entorno.Empresa("delete from ingresocab where refingreso in (99713,99714)")
         f.Close()
     End Sub
 End Class

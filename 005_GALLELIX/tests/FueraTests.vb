@@ -117,7 +117,7 @@ Public Class FueraTests
         Dim recibido = servidor.StandardOutput.ReadToEndAsync()
         Threading.Thread.Sleep(1500)
         Dim consola = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), ".nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe")
-        Dim hijo As New ProcessStartInfo("mono", $"""{consola}"" ""{GetType(FueraTests).Assembly.Location}"" -method GALLELIX.Tests.FueraTests.Salida -parallel none -noshadow") With {.UseShellExecute = False}
+        Dim hijo As New ProcessStartInfo("mono", $"""{consola}"" ""{New Uri(GetType(FueraTests).Assembly.CodeBase).LocalPath}"" -method GALLELIX.Tests.FueraTests.Salida -parallel none -noshadow") With {.UseShellExecute = False}
         hijo.EnvironmentVariables("FUERA_SMTP") = puertoSmtp.ToString()
         Using p = Process.Start(hijo)
             p.WaitForExit(120000)

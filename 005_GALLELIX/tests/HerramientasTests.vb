@@ -817,15 +817,17 @@ Public Class HerramientasTests
     End Sub
 
     ' Jobs that end the program (End) run in a child test process (the method named, marked
-    ' <HerrHijo>); this one waits for it and reads what it left.
+    ' <HerrHijo>); this one waits for it and reads what it left. The dll is named by CodeBase: under
+    ' shadow copying Location is a copy with no runner beside it. A child that ends by End prints no
+    ' summary; one that failed, was skipped or never started does.
     Private Shared Sub EnHijo(metodo As String)
         Dim consola = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), ".nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe")
-        Dim hijo As New ProcessStartInfo("mono", $"""{consola}"" ""{GetType(HerramientasTests).Assembly.Location}"" -method GALLELIX.Tests.HerramientasTests.{metodo} -parallel none -noshadow") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Dim hijo As New ProcessStartInfo("mono", $"""{consola}"" ""{New Uri(GetType(HerramientasTests).Assembly.CodeBase).LocalPath}"" -method GALLELIX.Tests.HerramientasTests.{metodo} -parallel none -noshadow") With {.UseShellExecute = False, .RedirectStandardOutput = True}
         hijo.EnvironmentVariables("HERR_HIJO") = metodo
         Using p = Process.Start(hijo)
             Dim salida = p.StandardOutput.ReadToEnd()
             p.WaitForExit()
-            Assert.DoesNotContain("[FAIL]", salida)
+            Assert.True(p.ExitCode = 0 AndAlso Not salida.Contains("TEST EXECUTION SUMMARY"), salida)
         End Using
     End Sub
 

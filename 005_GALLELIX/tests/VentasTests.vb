@@ -79,6 +79,8 @@ Public Class VentasTests
             SaveSetting("GALLELIX", "DATOSBASICOS", "F" & c & "CUENTA", "VT." & c)
         Next
         SaveSetting("GALLELIX", "DATOSBASICOS", "FVENTASCUENTA", "VT.VENTAS")
+        ' No recovery copy pending, so opening the sale screen asks nothing (J49 sets one itself).
+        SaveSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO", "BIEN")
         SaveSetting("GALLELIX", "DATOSBASICOS", "FCVTACUENTA", "")
     End Sub
 
@@ -154,6 +156,7 @@ Public Class VentasTests
             Assert.Contains(d.Textos, Function(t) t.Contains("Stock no disponible"))
         End Using
         Assert.Equal("100", v.g.get_TextMatrix(1, 3))
+        SaveSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO", "BIEN")
     End Sub
 
     ' J32 + J30 + J31: search the day's invoices, double-click one to load it, void it with the
@@ -483,5 +486,262 @@ Public Class VentasTests
         Assert.Equal("TARJETA VENTAS", v.txtnombretarjeta.Text)
         Assert.Equal(11.2, Val(v.txtvalortarjeta.Text))
         Assert.Equal("", v.txtcontado.Text)
+        SaveSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO", "BIEN")
+    End Sub
+
+    ' J38: an RUC not on file opens FrmCliNuevo with it; the customer saved there is shown in the
+    ' sale, and Label68 shows the e-mail. An ID that passes neither check is asked about first.
+    <Fact>
+    Public Sub ClienteNuevoSeCreaDesdeLaVentaYMuestraSuCorreo()
+        Dim v = AbrirVenta()
+        Const Nuevo As String = "1715551246"
+        Entorno.Empresa("delete from clientes where ruc=@p0", Nuevo)
+        v.Button4.PerformClick()
+        v.txtruc.Text = Nuevo
+        Using d As New Dialogos(Dialogos.Con(Sub(f)
+                                                 Dim c = DirectCast(f, FrmCliNuevo)
+                                                 Assert.Equal(Nuevo, c.txtci.Text)
+                                                 c.txtnombre.Text = "CLIENTE NUEVO VENTAS"
+                                                 c.txtcuentacontable.Text = "VT.CAJA"
+                                                 c.txtemail.Text = "nuevo@ventas.test"
+                                                 c.Button1.PerformClick()
+                                             End Sub))
+            Tecla(v.txtruc, Keys.Enter)
+            Assert.Contains(d.Textos, Function(t) t.Contains("Registro guardado"))
+        End Using
+        Assert.Equal("CLIENTE NUEVO VENTAS", v.txtnombre.Text)
+        Assert.Equal("nuevo@ventas.test", CStr(Entorno.Empresa("select email from clientes where ruc=@p0", Nuevo)))
+        Using d As New Dialogos()
+            GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(v.Label68, {EventArgs.Empty})
+            Assert.Contains(d.Textos, Function(t) t.Contains("nuevo@ventas.test"))
+        End Using
+        v.txtruc.Text = "1700000009"
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.No))
+            Tecla(v.txtruc, Keys.Enter)
+            Assert.Contains(d.Textos, Function(t) t.Contains("no paso por ninguno"))
+            Assert.Equal(1, d.Textos.Count)
+        End Using
+    End Sub
+
+    ' J49: lines typed and not saved are kept in the registry; the sale screen opened again offers
+    ' them and, accepted, brings back customer, lines and totals.
+    <Fact>
+    Public Sub VentaNoGuardadaSeRecuperaAlAbrirLaPantalla()
+        Dim v = AbrirVenta()
+        v.Button4.PerformClick()
+        Lineas(v, "2")
+        Assert.Equal("MAL", GetSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO"))
+        v.Close()
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            Entorno.Menu().OptionsToolStripMenuItem.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("archivo de recuperaci"))
+        End Using
+        v = GALLELIX.My.MyProject.Forms.FrmVentaNuevo
+        Assert.Equal(Ruc, v.txtruc.Text)
+        Assert.Equal("CLIENTE VENTAS", v.txtnombre.Text)
+        Assert.Equal(Prod, v.g.get_TextMatrix(1, 1))
+        Assert.Equal("2", v.g.get_TextMatrix(1, 3))
+        Assert.Equal(22.4, Val(v.txttotal.Text))
+        Assert.Equal("BIEN", GetSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO"))
+    End Sub
+
+    ' J40: 10% on all lines lowers the price; an amount of 2.00 on the total becomes the header
+    ' discount %; an amount on a line that already has a % is refused; re-pricing brings the
+    ' list price back; an amount with VAT on the line (Yes) becomes its %.
+    <Fact>
+    Public Sub DescuentosPorPorcentajeYPorValor()
+        Dim v = AbrirVenta()
+        v.Button4.PerformClick()
+        Lineas(v, "2")
+        Using d As New Dialogos(Dialogos.Escribir("10"))
+            v.Button35.PerformClick()
+        End Using
+        Assert.Equal("9", v.g.get_TextMatrix(1, 4))
+        Assert.Equal(20.16, Val(v.txttotal.Text))
+        Using d As New Dialogos(Dialogos.Escribir("2"))
+            v.Button24.PerformClick()
+        End Using
+        Assert.Equal(2.0, Val(v.txtdescuento.Text))
+        Assert.Equal(17.92, Val(v.txttotal.Text))
+        Using d As New Dialogos()
+            v.Button34.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("ya tiene un descuento"))
+        End Using
+        v.txtdescuentoporc.Text = "0"
+        v.Button15.PerformClick()
+        Assert.Equal("10", v.g.get_TextMatrix(1, 4))
+        Assert.Equal(22.4, Val(v.txttotal.Text))
+        Using d As New Dialogos(Dialogos.Escribir("11.2"), Dialogos.Boton(DialogResult.Yes))
+            v.Button34.PerformClick()
+        End Using
+        Assert.Equal("50", v.g.get_TextMatrix(1, 10))
+        Assert.Equal(11.2, Val(v.txttotal.Text))
+        SaveSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO", "BIEN")
+    End Sub
+
+    ' J42: a customer with an unapplied advance is offered it when the RUC is entered; the chosen
+    ' advance lowers the cash and the saved invoice takes it (numfactura set).
+    <Fact>
+    Public Sub AnticipoDelClienteSeAplicaALaFactura()
+        Dim v = AbrirVenta()
+        Entorno.Empresa("delete from clienteanticipos where cliente=@p0", Ruc)
+        Entorno.Empresa("insert into clienteanticipos(cliente,numero,numfactura,tipodoc,valor) values(@p0,9771,'','',5)", Ruc)
+        Entorno.Empresa("delete from cuentas where cuenta='VT.ANT'")
+        Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo) values('VT.ANT','ANTICIPOS VENTAS','M')")
+        SaveSetting("GALLELIX", "DATOSBASICOS", "FANTICIPOCLICUENTA", "VT.ANT")
+        v.Button4.PerformClick()
+        Dim numero = v.txtnumero.Text
+        v.txtruc.Text = Ruc
+        Using d As New Dialogos(Dialogos.Escribir("9771"), Dialogos.Boton(DialogResult.Yes))
+            Tecla(v.txtruc, Keys.Enter)
+            Assert.Contains(d.Textos, Function(t) t.Contains("9771-> 5"))
+        End Using
+        Assert.Equal("5", v.txtanticipo.Text)
+        v.g.Row = 1 : v.g.Col = 1
+        Using d As New Dialogos(Elegir("PRODUCTO VENTAS"))
+            Tecla(v.g, Keys.F1)
+        End Using
+        Teclear(v.g, "2")
+        Assert.Equal(17.4, Val(v.txtcontado.Text))
+        v.grillatipopagosri.set_TextMatrix(1, 2, v.txttotal.Text)
+        Using d As New Dialogos()
+            v.Button1.PerformClick()
+        End Using
+        Assert.Equal(numero, CStr(Entorno.Empresa("select numfactura from clienteanticipos where cliente=@p0 and numero=9771", Ruc)))
+        Assert.Equal(5.0, CDbl(Entorno.Empresa("select valoranticipo from egresocab where refegreso=@p0", numero)))
+    End Sub
+
+    ' J44: a delivery note marked for invoicing is pending for its customer: the invoice lists it
+    ' with a warning, a click on it loads its lines, and saving marks it invoiced.
+    <Fact>
+    Public Sub NotaDeEntregaPendienteSeFactura()
+        Dim v = AbrirVenta()
+        Entorno.Empresa("update notaentregacab set facturado=1 where cliente=@p0", Ruc)
+        v.cmbtipodoc.Text = "NENTREGA"
+        v.Button4.PerformClick()
+        v.chkparafacturar.Checked = True
+        Dim nota = Vender(v, "3")
+        Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from notaentregacab where refegreso=@p0 and facturado=0", nota)))
+        v.cmbtipodoc.Text = "FACTURA"
+        v.Button4.PerformClick()
+        Dim factura = v.txtnumero.Text
+        v.txtruc.Text = Ruc
+        Using d As New Dialogos()
+            Tecla(v.txtruc, Keys.Enter)
+            Assert.Contains(d.Textos, Function(t) t.Contains("notas de entrega pendientes"))
+        End Using
+        Assert.Equal(nota, v.gne.get_TextMatrix(1, 0))
+        v.gne.Row = 1 : v.gne.Col = 0
+        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(v.gne, {EventArgs.Empty})
+        Assert.Equal(Prod, v.g.get_TextMatrix(1, 1))
+        Assert.Equal("3", v.g.get_TextMatrix(1, 3))
+        Assert.Equal("CONTADO", v.cmbtipopago.Text)
+        v.grillatipopagosri.set_TextMatrix(1, 2, v.txttotal.Text)
+        Using d As New Dialogos()
+            v.Button1.PerformClick()
+        End Using
+        Assert.Equal(factura, CStr(Entorno.Empresa("select numerofactura from notaentregacab where refegreso=@p0 and facturado=1", nota)))
+    End Sub
+
+    ' J47: two lines copied to the clipboard (one alone is refused) are pasted into a new
+    ' document as the same lines.
+    <Fact>
+    Public Sub LineasSeCopianYSePeganEnOtroDocumento()
+        Dim v = AbrirVenta()
+        v.Button4.PerformClick()
+        Lineas(v, "2")
+        Using d As New Dialogos()
+            v.Button36.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("minimo dos registros"))
+        End Using
+        v.g.Rows = 3
+        v.g.Row = 2 : v.g.Col = 1
+        Using d As New Dialogos(Elegir("PRODUCTO VENTAS"))
+            Tecla(v.g, Keys.F1)
+        End Using
+        Teclear(v.g, "3")
+        Using d As New Dialogos()
+            v.Button36.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("Copiado a portapapeles"))
+        End Using
+        v.Button4.PerformClick()
+        v.Button37.PerformClick()
+        Assert.Equal(3, v.g.Rows)
+        Assert.Equal({Prod, Prod}, {v.g.get_TextMatrix(1, 1), v.g.get_TextMatrix(2, 1)})
+        Assert.Equal({"2", "3"}, {v.g.get_TextMatrix(1, 3), v.g.get_TextMatrix(2, 3)})
+        Assert.Equal("10", v.g.get_TextMatrix(2, 4))
+        SaveSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO", "BIEN")
+    End Sub
+
+    ' J48: the account statement lists the customer's open invoices with their balance (the
+    ' invoice less its payments); settled ones are left out.
+    <Fact>
+    Public Sub CarteraDelClienteMuestraSusFacturasPendientes()
+        Dim v = AbrirVenta()
+        Entorno.Empresa("delete from clientecuenta where cliente=@p0 and factura like 'VT-CAR%'", Ruc)
+        For Each f In {({"VT-CAR1", "FACTURA", "50", "0"}), ({"VT-CAR1", "ABONO", "0", "20"}), ({"VT-CAR2", "FACTURA", "10", "10"})}
+            Entorno.Empresa("insert into clientecuenta(cliente,fecha,factura,descripcion,debe,paga) values(@p0,CURDATE(),@p1,@p2,@p3,@p4)", Ruc, f(0), f(1), f(2), f(3))
+        Next
+        v.Button4.PerformClick()
+        v.txtruc.Text = Ruc
+        Tecla(v.txtruc, Keys.Enter)
+        Dim filas As New List(Of String)
+        Using d As New Dialogos(Dialogos.Con(Sub(f)
+                                                 Dim g = DirectCast(f, FrmPantallaCuentaCli).grilla
+                                                 For i = 1 To g.Rows - 1
+                                                     filas.Add(g.get_TextMatrix(i, 1) & "=" & g.get_TextMatrix(i, 3))
+                                                 Next
+                                                 f.Close()
+                                             End Sub))
+            v.btncartera.PerformClick()
+        End Using
+        Assert.Contains("VT-CAR1=30", filas)
+        Assert.DoesNotContain(filas, Function(x) x.StartsWith("VT-CAR2"))
+    End Sub
+
+    ' J56 + J57 + J58 + J55: a saved credit note is found by date, reprinted (/IMPNCCLI), its
+    ' journal entry shown (/REPDIARIOUNO); double-clicked it loads, and voiding it with the
+    ' password marks it ELIMINADO and takes the returned stock out again.
+    <Fact>
+    Public Sub NotaDeCreditoSeBuscaReimprimeMuestraAsientoYSeAnula()
+        Dim v = AbrirVenta()
+        v.Button4.PerformClick()
+        Dim factura = Vender(v, "4")
+        Entorno.Menu().NotasDeCreditoAFacturaToolStripMenuItem.PerformClick()
+        Dim nc = GALLELIX.My.MyProject.Forms.FrmVentaNC
+        nc.Button4.PerformClick()
+        Dim numero = nc.txtnumero.Text
+        Using d As New Dialogos(ElegirEnLista(factura))
+            Tecla(nc.txtnumfactura, Keys.F1)
+        End Using
+        nc.g.Row = 1 : nc.g.Col = 1
+        Using d As New Dialogos(Elegir("PRODUCTO VENTAS"))
+            Tecla(nc.g, Keys.F1)
+        End Using
+        Teclear(nc.g, "3")
+        Using d As New Dialogos()
+            nc.Button1.PerformClick()
+        End Using
+        Assert.Equal(99.0, Stock())
+        nc.dtdesde.Value = Date.Today : nc.dthasta.Value = Date.Today
+        nc.Button10.PerformClick()
+        Dim fila = Enumerable.Range(1, nc.g1.Rows - 1).First(Function(i) nc.g1.get_TextMatrix(i, 0) = numero)
+        nc.g1.Row = fila
+        Dim antes = Largo()
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            nc.Button14.PerformClick()
+        End Using
+        Assert.StartsWith("PrParametros.exe|/IMPNCCLI " & numero & " FACTURA", Llamada(antes, "PrParametros.exe|/IMPNCCLI"))
+        Dim diario = CLng(Entorno.Empresa("select max(diario) from transacciones where referencia=@p0", "NC-" & numero))
+        antes = Largo()
+        nc.Button15.PerformClick()
+        Assert.StartsWith("PrParametros.exe|/REPDIARIOUNO " & diario, Llamada(antes, "PrParametros.exe|/REPDIARIOUNO"))
+        DobleClic(nc.g1)
+        Assert.Equal(numero, nc.txtnumero.Text)
+        Using d As New Dialogos(Clave, Dialogos.Boton(DialogResult.Yes))
+            nc.Button3.PerformClick()
+        End Using
+        Assert.Equal("ELIMINADO", CStr(Entorno.Empresa("select estado from notacreditocab where refegreso=@p0", numero)))
+        Assert.Equal(96.0, Stock())
     End Sub
 End Class
