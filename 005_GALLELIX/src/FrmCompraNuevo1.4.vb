@@ -52,7 +52,7 @@ Partial Public Class FrmCompraNuevo1
         End If
     End Sub
 
-    Private Sub TextBox19_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox19_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtbanco.KeyDown
         If e.KeyCode = Keys.F1 Then
             PresentarLista("select codigo,BANCO from BANCOS order by BANCO", "CODIGO   |  BANCO                            ", NombreBD, contraseñabd)
             If CodigoSeleccionado <> "" Then

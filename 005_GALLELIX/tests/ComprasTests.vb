@@ -953,4 +953,291 @@ Public Class ComprasTests
         Entorno.Empresa("delete from ingresocab where refingreso in (99713,99714)")
         f.Close()
     End Sub
+    ' J95: quantity typed in the grid warns over the product's maximum; totals take the discount %
+    ' (or an amount through «D»), ICE into the VAT base; an unknown code is reported.
+    <Fact>
+    Public Sub LineasDeCompraAvisanSobreStockYCalculanTotales()
+        Dim f = AbrirCompra(0)
+        Entorno.Empresa("update productos set maximo=50 where codigo='CP1'")
+        For c = 0 To 9
+            f.g.set_TextMatrix(1, c, {"1", "CP1", "PRODUCTO COMPRAS", "", "5", "", "45", "*", "UNID", "1"}(c))
+        Next
+        f.g.Row = 1 : f.g.Col = 3
+        Dim tecla = GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Using d As New Dialogos(Responder("@"))
+            tecla.Invoke(f.g, {New KeyPressEventArgs("1"c)})
+            Assert.Empty(d.Textos)
+            tecla.Invoke(f.g, {New KeyPressEventArgs("0"c)})
+            Assert.Contains(d.Textos, Function(t) t.Contains("lo maximo es -> 50"))
+        End Using
+        Assert.Equal("10", f.g.get_TextMatrix(1, 3))
+        f.txtivaporc.Text = "12"
+        f.txtdescuentoporc.Text = "10"
+        f.TXTICE.Text = "5"
+        Assert.Equal({"50.00", "5.00", "45.00", "6.00", "56.00"}, {f.txtsubtotal.Text, f.txtdescuento.Text, f.txtiva.Text, f.txtvaloriva.Text, f.txttotal.Text})
+        Using d As New Dialogos(Dialogos.Escribir("10"))
+            f.Button30.PerformClick()
+        End Using
+        Assert.Equal(20.0, Val(f.txtdescuentoporc.Text))
+        Assert.Equal(0L, f.VerSiExisteCodigo())
+        f.g.set_TextMatrix(1, 1, "NOEXISTE")
+        Using d As New Dialogos(Responder("@"))
+            Assert.Equal(1L, f.VerSiExisteCodigo())
+            Assert.Contains(d.Textos, Function(t) t.Contains("Codigo no existe->NOEXISTE"))
+        End Using
+        Entorno.Empresa("update productos set maximo=0 where codigo='CP1'")
+        f.Close()
+    End Sub
+    ' J97: the term sets cash or credit; bank, cash-flow type and SRI payment form picked with F1;
+    ' F1 in the card receipt lists the paid card receipts CBTAR-, loads the card's supplier and the
+    ' commissions; a receipt already used by a purchase is refused.
+    <Fact>
+    Public Sub DatosDePagoConF1YReciboDeTarjeta()
+        Dim f = AbrirCompra(0)
+        Entorno.Empresa("delete from bancos where codigo='BC97'")
+        Entorno.Empresa("insert into bancos(codigo,banco,cuenta) values('BC97','BANCO J97','1.01.01')")
+        Entorno.Empresa("delete from tipoflujo where cuenta='F97'")
+        Entorno.Empresa("insert into tipoflujo(cuenta,descripcion,tipoie) values('F97','PAGO PROVEEDORES','E')")
+        Entorno.Empresa("delete from tipospagossri where codigo='S97'")
+        Entorno.Empresa("insert into tipospagossri(codigo,descripcion) values('S97','TARJETA')")
+        Entorno.Empresa("delete from tarjetas where nombre='TARJETA J97'")
+        Entorno.Empresa("insert into tarjetas(nombre,ruc,cuenta) values('TARJETA J97',@p0,'1.01.01')", RucProveedor)
+        Entorno.Empresa("delete from egresocab where numdiario=99797")
+        Entorno.Empresa("insert into egresocab(numdiario,tarjetacred,fechacobrotarjeta,numdocumento,comtarjetadig,comivadig) values(99797,'TARJETA J97','2024-05-02','D97',3,0.36),(99797,'TARJETA J97','2024-05-02','D97',1,0)")
+        Entorno.Empresa("delete from transacciones where referencia='CBTAR-000099797'")
+        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,valor,fechareferencia,estado) values('1.01.01','CAJA',99797,1,'TARJETA','CBTAR-000099797',0,CURDATE(),'REGISTRO')")
+        Entorno.Empresa("delete from ingresocab where refingreso=99797")
+        f.cmbplazo.SelectedIndex = 2
+        Assert.Equal("CREDITO", f.cmbtipopago.Text)
+        f.cmbplazo.SelectedIndex = 0
+        Assert.Equal("CONTADO", f.cmbtipopago.Text)
+        For Each c In {"BC97|txtbanco", "F97|txttipoflujo", "S97|txttipopagosri"}
+            Dim caja = DirectCast(Dialogos.Controles(f).Single(Function(x) x.Name = c.Split("|"c)(1)), TextBox)
+            Using d As New Dialogos(Elegir(c.Split("|"c)(0)))
+                Tecla(caja, Keys.F1)
+            End Using
+            Assert.Equal(c.Split("|"c)(0), caja.Text)
+        Next
+        f.txtruc.Text = ""
+        Using d As New Dialogos(Elegir("CBTAR-000099797"), Dialogos.Boton(DialogResult.OK))
+            Tecla(f.TXTNUMRECIBOTARJETA, Keys.F1)
+            Assert.Contains(d.Textos, Function(t) t.Contains("Num Documento: D97"))
+        End Using
+        Assert.Equal(RucProveedor, f.txtruc.Text)
+        Assert.Equal("COMISION CON IVA: 3 SIN IVA: 1 IVA: 0.36", f.txtconcepto.Text)
+        Entorno.Empresa("insert into ingresocab(refingreso,fecha,proveedor,estado,numrecibotarjeta,serieret) values(99797,CURDATE(),@p0,'PROCESADO','CBTAR-000099797','001-001-')", RucProveedor)
+        Using d As New Dialogos(Elegir("CBTAR-000099797"), Dialogos.Boton(DialogResult.OK))
+            Tecla(f.TXTNUMRECIBOTARJETA, Keys.F1)
+            Assert.Contains(d.Textos, Function(t) t.Contains("ocupado en la compra 99797"))
+        End Using
+        Assert.Equal("", f.TXTNUMRECIBOTARJETA.Text)
+        Entorno.Empresa("delete from ingresocab where refingreso=99797")
+        f.Close()
+    End Sub
+    ' J117: a PROCESADO debit note on purchase 99716 is voided (password, confirmation): its
+    ' payable and journal entry go, the purchase's debt drops by the note's credit, state ELIMINADO;
+    ' opened again it can't be voided.
+    <Fact>
+    Public Sub NotaDeDebitoDeCompraSeAnula()
+        Dim m = Datos()
+        Entorno.Empresa("delete from notadebitondcab where refingreso=99717")
+        Entorno.Empresa("insert into notadebitondcab(refingreso,fecha,fechacaduca,nfactura,proveedor,estado,bodegac,contado,credito,cheque,ttotal) values(99717,CURDATE(),CURDATE(),'99716',@p0,'PROCESADO','1',0,11.2,0,11.2)", RucProveedor)
+        SinNulos("notadebitondcab", "refingreso=99717")
+        Entorno.Empresa("delete from proveedorcuenta where proveedor=@p0 and ingreso=99716", RucProveedor)
+        Entorno.Empresa("insert into proveedorcuenta(proveedor,fecha,ingreso,descripcion,debe,paga,saldo,contado) values(@p0,CURDATE(),99716,'COMPRA',30,0,30,0)", RucProveedor)
+        Entorno.Empresa("delete from proveedorcuentandnd where ingreso=99717")
+        Entorno.Empresa("insert into proveedorcuentandnd(proveedor,fecha,ingreso,descripcion,debe,paga,saldo) values(@p0,CURDATE(),99717,'NOTA DEBITO',11.2,0,11.2)", RucProveedor)
+        Entorno.Empresa("delete from transacciones where referencia='CND1-99717'")
+        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,valor,fechareferencia,estado) values('2.01.01','PROVEEDORES',99717,1,'ND','CND1-99717',-11.2,CURDATE(),'REGISTRO')")
+        m.ToolStripMenuItem19.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmCompraND
+        f.txtnumero.Text = "99717"
+        Tecla(f.txtnumero, Keys.Enter)
+        Assert.Equal(RucProveedor, f.txtruc.Text)
+        Using d As New Dialogos(Clave(""), Dialogos.Boton(DialogResult.Yes))
+            Pulsar(f.Button3)
+            Assert.Contains(d.Textos, Function(t) t.Contains("Documento 99717 eliminado"))
+        End Using
+        Assert.Equal("ELIMINADO", CStr(Entorno.Empresa("select estado from notadebitondcab where refingreso=99717")))
+        Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from proveedorcuentandnd where ingreso=99717")))
+        Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from transacciones where referencia='CND1-99717'")))
+        Assert.Equal(18.8, CDbl(Entorno.Empresa("select saldo from proveedorcuenta where proveedor=@p0 and ingreso=99716", RucProveedor)), 2)
+        f.txtnumero.Text = "99717"
+        Tecla(f.txtnumero, Keys.Enter)
+        Assert.False(f.Button3.Enabled)
+        Assert.Equal("ELIMINADO", f.lbleliminado.Text)
+        f.Close()
+    End Sub
+    ' J108: on the credit note of purchase 99708, F1 in the code column lists its returnable
+    ' products and fills the line (cost, stock, ledger account); more than bought is refused; F1 in
+    ' the account column; ICE and payment type recompute; supplier and withholding code with F1
+    ' (a code whose % differs is refused); Enter adds a line, Delete on an empty cell drops it.
+    <Fact>
+    Public Sub LineasDeNotaDeCreditoSeEditan()
+        Dim m = Datos()
+        Entorno.Empresa("update productos set codigocuenta='1.01.05' where codigo='CP1'")
+        Entorno.Empresa("delete from ingresocab where refingreso=99708")
+        Entorno.Empresa("delete from ingresodet where refingreso=99708")
+        Entorno.Empresa("insert into ingresocab(refingreso,fecha,facturaproveedor,proveedor,estado,bodegac,retencionimpuesto,retencioniva,ice,transporte,iva,ttotal,contado,credito,descuento,serieret) values(99708,CURDATE(),'001-001-000708',@p0,'PROCESADO','1',0,0,0,0,12,22.4,0,22.4,0,'001-001-')", RucProveedor)
+        Entorno.Empresa("insert into ingresodet(refingreso,codigo,costo,cantidad,bodegas,eti,unid) values(99708,'CP1',10,2,'1','UNID',1)")
+        m.NotasDeCreditoAFacturasToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmCompraNC
+        Using d As New Dialogos(Elegir("99708"))
+            Tecla(f.txtnumfactura, Keys.F1)
+        End Using
+        f.g.set_TextMatrix(1, 0, "1")
+        f.g.Row = 1 : f.g.Col = 1
+        Using d As New Dialogos(Elegir("CP1"))
+            Tecla(f.g, Keys.F1)
+        End Using
+        Assert.Equal({"PRODUCTO COMPRAS", "10", "2", "1.01.05"}, {f.g.get_TextMatrix(1, 2), f.g.get_TextMatrix(1, 4), f.g.get_TextMatrix(1, 6), f.g.get_TextMatrix(1, 10)})
+        Assert.Equal(3, f.g.Col)
+        Dim pulso = GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic)
+        f.g.set_TextMatrix(1, 3, "")
+        Using d As New Dialogos(Responder("@"))
+            pulso.Invoke(f.g, {New KeyPressEventArgs("5"c)})
+            Assert.Contains(d.Textos, Function(t) t.Contains("Stock no disponible, MAXIMO ->2"))
+        End Using
+        pulso.Invoke(f.g, {New KeyPressEventArgs("1"c)})
+        Assert.Equal(1.0, Val(f.g.get_TextMatrix(1, 3)))
+        f.txtivaporc.Text = "12"
+        f.TXTICE.Text = "5"
+        Assert.Equal({"10.00", "1.80", "16.80"}, {f.txtiva.Text, f.txtvaloriva.Text, f.txttotal.Text})
+        f.cmbtipopago.SelectedItem = "CREDITO"
+        Assert.Equal(16.8, Val(f.txtcredito.Text))
+        f.g.Col = 10
+        Using d As New Dialogos(Elegir("1.01.06"))
+            Tecla(f.g, Keys.F1)
+        End Using
+        Assert.Equal("1.01.06", f.g.get_TextMatrix(1, 10))
+        f.txtruc.Text = ""
+        Using d As New Dialogos(Elegir(RucProveedor))
+            Tecla(f.txtruc, Keys.F1)
+        End Using
+        Assert.Equal("PROVEEDOR COMPRAS", f.txtnombre.Text)
+        For Each c In {"1|C312", "2|"}
+            f.txtporcrenta.Text = c.Split("|"c)(0)
+            Using d As New Dialogos(Elegir("C312"), Dialogos.Boton(DialogResult.OK))
+                Tecla(f.txtcodret, Keys.F1)
+            End Using
+            Assert.Equal(c.Split("|"c)(1), f.txtcodret.Text)
+        Next
+        Dim filas = f.g.Rows
+        f.g.Row = 1 : f.g.Col = 3
+        Tecla(f.g, Keys.Enter)
+        Assert.Equal(filas + 1, f.g.Rows)
+        f.g.Row = f.g.Rows - 1 : f.g.Col = 3
+        Tecla(f.g, Keys.Delete)
+        Assert.Equal(filas, f.g.Rows)
+        f.Close()
+    End Sub
+    ' J116: on the debit note of purchase 99719, F5 takes the product's first unit and cost; the
+    ' quantity is capped at the purchased one unless «Con valores» (check1) is ticked, which also
+    ' sets the first line to UNID 1; bank with F1; CREDITO carries the total; Delete clears a cell.
+    <Fact>
+    Public Sub LineasDeNotaDeDebitoSeEditan()
+        Dim m = Datos()
+        Entorno.Empresa("delete from bancos where codigo='BC16'")
+        Entorno.Empresa("insert into bancos(codigo,banco,cuenta) values('BC16','BANCO J116','1.01.01')")
+        Entorno.Empresa("delete from ingresocab where refingreso=99719")
+        Entorno.Empresa("delete from ingresodet where refingreso=99719")
+        Entorno.Empresa("insert into ingresocab(refingreso,fecha,facturaproveedor,proveedor,estado,bodegac,retencionimpuesto,retencioniva,ice,transporte,iva,ttotal,contado,credito,descuento,serieret) values(99719,CURDATE(),'001-001-000719',@p0,'PROCESADO','1',0,0,0,0,12,22.4,0,22.4,0,'001-001-')", RucProveedor)
+        Entorno.Empresa("insert into ingresodet(refingreso,codigo,costo,cantidad,bodegas,eti,unid) values(99719,'CP1',10,2,'1','UNID',1)")
+        m.ToolStripMenuItem19.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmCompraND
+        Using d As New Dialogos(Elegir("99719"))
+            Tecla(f.txtnumfactura, Keys.F1)
+        End Using
+        For c = 0 To 7
+            f.g.set_TextMatrix(1, c, {"1", "CP1", "PRODUCTO COMPRAS", "", "10", "", "2", "*"}(c))
+        Next
+        f.g.Row = 1 : f.g.Col = 4
+        Tecla(f.g, Keys.F5)
+        Assert.Equal({"5", "UNID", "1"}, {f.g.get_TextMatrix(1, 4), f.g.get_TextMatrix(1, 8), f.g.get_TextMatrix(1, 9)})
+        f.check1.Checked = False
+        Assert.Equal({"", ""}, {f.g.get_TextMatrix(1, 8), f.g.get_TextMatrix(1, 9)})
+        f.check1.Checked = True
+        Assert.Equal({"UNID", "1"}, {f.g.get_TextMatrix(1, 8), f.g.get_TextMatrix(1, 9)})
+        Dim pulso = GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic)
+        f.g.Col = 3
+        Using d As New Dialogos(Responder("@"))
+            pulso.Invoke(f.g, {New KeyPressEventArgs("4"c)})
+            Assert.Empty(d.Textos)
+            Assert.Equal("4", f.g.get_TextMatrix(1, 3))
+            f.check1.Checked = False
+            pulso.Invoke(f.g, {New KeyPressEventArgs("0"c)})
+            Assert.Contains(d.Textos, Function(t) t.Contains("Stock no disponible, MAXIMO ->2"))
+        End Using
+        f.g.set_TextMatrix(1, 3, "2")
+        f.txtivaporc.Text = "12"
+        f.cmbtipopago.SelectedItem = "CONTADO"
+        f.cmbtipopago.SelectedItem = "CREDITO"
+        Assert.Equal(11.2, Val(f.txtcredito.Text))
+        Using d As New Dialogos(Elegir("BC16"))
+            Tecla(f.txtbanco, Keys.F1)
+        End Using
+        Assert.Equal("BC16", f.txtbanco.Text)
+        f.g.Col = 3
+        Tecla(f.g, Keys.Delete)
+        Assert.Equal("", f.g.get_TextMatrix(1, 3))
+        Assert.Equal(0.0, Val(f.txtsubtotal.Text))
+        f.Close()
+    End Sub
+    ' Answers the open-file dialog with this file.
+    Private Shared Function Archivo(ruta As String) As Action(Of Form)
+        Return Sub(dlg)
+                   Dialogos.Controles(dlg).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = ruta
+                   Dialogos.Controles(dlg).OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+               End Sub
+    End Function
+
+    ' J99: «XML» reads the supplier's e-invoice: RUC (and the supplier), authorization, number
+    ' parts and date fill the purchase; a file without the tags gets the format message.
+    <Fact>
+    Public Sub CompraSeLlenaDesdeElXmlDelProveedor()
+        Dim m = Datos()
+        Entorno.Empresa("delete from proveedoranticipos where proveedor=@p0", RucProveedor)
+        Dim xml = Path.Combine(Environment.CurrentDirectory, "compra99.xml")
+        File.WriteAllText(xml, "<factura><infoTributaria><razonSocial>PROVEEDOR COMPRAS</razonSocial><ruc>" & RucProveedor & "</ruc><estab>002</estab><ptoEmi>003</ptoEmi><secuencial>000000123</secuencial></infoTributaria><numeroAutorizacion>1503202401179001167400120020030000001231234567813</numeroAutorizacion><infoFactura><fechaEmision>2024-03-15</fechaEmision></infoFactura></factura>")
+        m.FacturaToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmCompraNuevo1
+        Using d As New Dialogos(Archivo(xml))
+            Pulsar(f.Button32)
+        End Using
+        Assert.Equal({RucProveedor, "PROVEEDOR COMPRAS", "1503202401179001167400120020030000001231234567813", "002", "003", "123"}, {f.txtruc.Text, f.txtnombre.Text, f.txtautoriza.Text, f.txtnum1.Text, f.txtnum2.Text, f.txtnum3.Text})
+        Assert.Equal(#3/15/2024#, f.dtfecha.Value.Date)
+        File.WriteAllText(xml, "<factura></factura>")
+        Using d As New Dialogos(Archivo(xml), Dialogos.Boton(DialogResult.OK))
+            Pulsar(f.Button32)
+            Assert.Contains(d.Textos, Function(t) t.Contains("formato de xml no es el estandar"))
+        End Using
+        Assert.Equal("", f.txtruc.Text)
+        f.Close()
+    End Sub
+    ' J109: on the credit note of purchase 99729, «XML» fills authorization, document number and
+    ' date; the invoice the XML modifies is checked against the loaded purchase (warns otherwise).
+    <Fact>
+    Public Sub NotaDeCreditoSeLlenaDesdeElXml()
+        Dim m = Datos()
+        Entorno.Empresa("delete from ingresocab where refingreso=99729")
+        Entorno.Empresa("delete from ingresodet where refingreso=99729")
+        Entorno.Empresa("insert into ingresocab(refingreso,fecha,facturaproveedor,proveedor,estado,bodegac,retencionimpuesto,retencioniva,ice,transporte,iva,ttotal,contado,credito,descuento,serieret) values(99729,CURDATE(),'001-001-000729',@p0,'PROCESADO','1',0,0,0,0,12,22.4,0,22.4,0,'001-001-')", RucProveedor)
+        Entorno.Empresa("insert into ingresodet(refingreso,codigo,costo,cantidad,bodegas,eti,unid) values(99729,'CP1',10,2,'1','UNID',1)")
+        m.NotasDeCreditoAFacturasToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmCompraNC
+        Using d As New Dialogos(Elegir("99729"))
+            Tecla(f.txtnumfactura, Keys.F1)
+        End Using
+        Dim xml = Path.Combine(Environment.CurrentDirectory, "nc109.xml")
+        For Each afectada In {"729", "730"}
+            File.WriteAllText(xml, "<notaCredito><infoTributaria><estab>002</estab><ptoEmi>003</ptoEmi><secuencial>000000055</secuencial></infoTributaria><numeroAutorizacion>1234567890</numeroAutorizacion><infoNotaCredito><fechaEmision>2024-03-15</fechaEmision><numDocModificado>001-001-000000" & afectada & "</numDocModificado></infoNotaCredito></notaCredito>")
+            Using d As New Dialogos(Archivo(xml), Dialogos.Boton(DialogResult.OK))
+                Pulsar(f.btn_xml)
+                Assert.Equal(afectada = "730", d.Textos.Any(Function(t) t.Contains("no coincide con el numero de la factura")))
+            End Using
+        Next
+        Assert.Equal({"1234567890", "002-003-55"}, {f.txtautoriza.Text, f.txtconcepto.Text})
+        Assert.Equal(#3/15/2024#, f.dtfecha.Value.Date)
+        f.Close()
+    End Sub
 End Class

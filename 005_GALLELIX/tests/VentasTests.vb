@@ -112,6 +112,8 @@ Public Class VentasTests
     Private Shared Function AbrirVenta() As FrmVentaNuevo
         Datos()
         Entorno.Menu().OptionsToolStripMenuItem.PerformClick()
+        ' The screen stays open between tests: back to invoices, as it opens.
+        GALLELIX.My.MyProject.Forms.FrmVentaNuevo.cmbtipodoc.Text = "FACTURA"
         Return GALLELIX.My.MyProject.Forms.FrmVentaNuevo
     End Function
 
@@ -724,6 +726,8 @@ Public Class VentasTests
         End Using
         Assert.Equal(99.0, Stock())
         nc.dtdesde.Value = Date.Today : nc.dthasta.Value = Date.Today
+        nc.Button5.PerformClick()
+        nc.TabControl.SelectedTab = nc.TabPage1
         nc.Button10.PerformClick()
         Dim fila = Enumerable.Range(1, nc.g1.Rows - 1).First(Function(i) nc.g1.get_TextMatrix(i, 0) = numero)
         nc.g1.Row = fila
@@ -743,5 +747,95 @@ Public Class VentasTests
         End Using
         Assert.Equal("ELIMINADO", CStr(Entorno.Empresa("select estado from notacreditocab where refegreso=@p0", numero)))
         Assert.Equal(96.0, Stock())
+    End Sub
+
+    ' J62 + J63: a saved debit note is found by date and its journal entry (NDCLI-) is shown
+    ' through PrParametros /REPDIARIOUNO.
+    <Fact>
+    Public Sub NotaDeDebitoSeBuscaPorFechaYMuestraSuAsiento()
+        Dim v = AbrirVenta()
+        v.Button4.PerformClick()
+        Dim factura = Vender(v, "1")
+        Entorno.Menu().ToolStripMenuItem18.PerformClick()
+        Dim nd = GALLELIX.My.MyProject.Forms.FrmVentaND
+        Dim numero = nd.txtnumero.Text
+        Using d As New Dialogos(ElegirEnLista(factura))
+            Tecla(nd.txtnumfactura, Keys.F1)
+        End Using
+        nd.g.Row = 1 : nd.g.Col = 1
+        Using d As New Dialogos(Elegir("PRODUCTO VENTAS"))
+            Tecla(nd.g, Keys.F1)
+        End Using
+        Teclear(nd.g, "1")
+        Using d As New Dialogos()
+            nd.Button1.PerformClick()
+        End Using
+        nd.dtdesde.Value = Date.Today : nd.dthasta.Value = Date.Today
+        nd.Button5.PerformClick()
+        nd.TabControl.SelectedTab = nd.TabPage1
+        nd.Button10.PerformClick()
+        nd.g1.Row = Enumerable.Range(1, nd.g1.Rows - 1).First(Function(i) nd.g1.get_TextMatrix(i, 0) = numero)
+        Dim diario = CLng(Entorno.Empresa("select max(diario) from transacciones where referencia=@p0", "NDCLI-" & numero))
+        Dim antes = Largo()
+        nd.Button15.PerformClick()
+        Assert.StartsWith("PrParametros.exe|/REPDIARIOUNO " & diario, Llamada(antes, "PrParametros.exe|/REPDIARIOUNO"))
+    End Sub
+
+    ' J84: Reportes → Ventas, profit by seller: each invoice of the range goes to the clipboard with
+    ' its seller's name, cost, price and profit (2 units costing 5 sold at 10).
+    <Fact>
+    Public Sub UtilidadPorVendedorSeCopiaAlPortapapeles()
+        Dim v = AbrirVenta()
+        Entorno.Empresa("delete from vendedores where codigo=977")
+        Entorno.Empresa("insert into vendedores(codigo,nombre) values(977,'VENDEDOR VENTAS')")
+        v.Button4.PerformClick()
+        v.txtvendedor.Text = "977"
+        ' A day of its own: rows other tests write straight into egresocab carry no seller.
+        Dim dia = New Date(2031, 3, 3)
+        v.dtfecha.Value = dia
+        Dim numero = Vender(v, "2")
+        Entorno.Menu().ToolStripMenuItem3.PerformClick()
+        Dim r = GALLELIX.My.MyProject.Forms.FrmVentaRep
+        r.dtdesde.Value = dia : r.dthasta.Value = dia
+        Using d As New Dialogos()
+            r.btn_rep_util_por_vendedor.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("portapapeles"))
+        End Using
+        Dim linea = Clipboard.GetText().Split({vbNewLine}, StringSplitOptions.None).Single(Function(l) l.StartsWith(numero & vbTab))
+        Assert.EndsWith(vbTab & "977" & vbTab & "VENDEDOR VENTAS" & vbTab & "10.00" & vbTab & "20.00" & vbTab & "10.00" & vbTab, linea)
+    End Sub
+
+    ' J88 (+ J87's caller): reprinting a listed delivery note opens its PDF screen with the saved
+    ' viewer; the viewer chosen there in the file dialog is saved for the next time.
+    <Fact>
+    Public Sub NotaDeEntregaListadaAbreSuPantallaYGuardaElVisor()
+        Dim v = AbrirVenta()
+        SaveSetting("GALLELIX", "DATOSBASICOS", "ACROBATREADER", "visor-anterior.exe")
+        v.cmbtipodoc.Text = "NENTREGA"
+        v.Button4.PerformClick()
+        Dim nota = Vender(v, "1")
+        v.Button5.PerformClick()
+        v.TabControl.SelectedTab = CType(v.DataGridView1.Parent, TabPage)
+        v.Button10.PerformClick()
+        v.DataGridView1.CurrentCell = v.DataGridView1.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = nota).Cells(0)
+        Dim visto = "", etiqueta = ""
+        Dim nuevo = Path.GetFullPath("visor-ventas.exe")
+        File.WriteAllText(nuevo, "")
+        Using d As New Dialogos(Dialogos.Con(Sub(f)
+                                                 Dim n = DirectCast(f, frm_reporte_nentrega)
+                                                 visto = n.txt_acrobat_reader_ubicacion.Text
+                                                 etiqueta = n.lbl_nota_entrega.Text
+                                                 n.btn_buscar_acrobar_reader.PerformClick()
+                                                 n.Close()
+                                             End Sub),
+                                Dialogos.Con(Sub(dlg)
+                                                 Dialogos.Controles(dlg).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = nuevo
+                                                 Dialogos.Controles(dlg).OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+                                             End Sub))
+            v.Button14.PerformClick()
+        End Using
+        Assert.Equal("visor-anterior.exe", visto)
+        Assert.Equal(CStr(Val(nota)), etiqueta)
+        Assert.Equal(nuevo, GetSetting("GALLELIX", "DATOSBASICOS", "ACROBATREADER"))
     End Sub
 End Class

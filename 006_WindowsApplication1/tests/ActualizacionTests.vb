@@ -36,7 +36,7 @@ Public Class ActualizacionTests
         For Each kv In servidos
             File.WriteAllBytes(Path.Combine(ftp, kv.Key), If(kv.Key.EndsWith(".gz"), Gz(kv.Value), Text.Encoding.UTF8.GetBytes(kv.Value)))
         Next
-        Dim bin = AppDomain.CurrentDomain.BaseDirectory
+        Dim bin = Path.GetDirectoryName(New Uri(GetType(ActualizacionTests).Assembly.CodeBase).LocalPath)
         For Each f In Directory.GetFiles(bin, "System.*.dll").Concat(Directory.GetFiles(bin, "WindowsApplication1.exe*"))
             File.Copy(f, Path.Combine(app, Path.GetFileName(f)))
         Next
