@@ -101,7 +101,7 @@ Partial Public Class FrmCompraNC
                         ' this run.
                         rstemp.Open("select max(numero) as num from kardex;", cnt2, ADODB.CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
                         If rstemp.EOF = False Then
-                            ingreso = rstemp.Fields("num").Value + 1
+                            ingreso = Val(rstemp.Fields("num").Value & "") + 1
                         End If
                         rstemp.Close()
                         Dim sumatotal As Double

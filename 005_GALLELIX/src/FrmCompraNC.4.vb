@@ -343,7 +343,7 @@ Partial Public Class FrmCompraNC
             ' One kardex number (max + 1) is taken before the loop, so every line of this note
             ' shares the same kardex numero.
             rskar99.Open("select max(numero) as num from kardex;", contempconta2, CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
-            If Not rskar99.EOF Then numeroKardex = rskar99.Fields("num").Value + 1
+            If Not rskar99.EOF Then numeroKardex = Val(rskar99.Fields("num").Value & "") + 1
             rskar99.Close()
 
             rskark = New ADODB.Recordset

@@ -115,7 +115,7 @@ Partial Public Class FrmCompraND
                         correlativo = 0
                         coincidencia.Open("select max(numero) as num from kardex;", otraconexion1, CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
                         If coincidencia.EOF = False Then
-                            correlativo = coincidencia.Fields("num").Value + 1
+                            correlativo = Val(coincidencia.Fields("num").Value & "") + 1
                         End If
                         coincidencia.Close()
 

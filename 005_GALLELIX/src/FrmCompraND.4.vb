@@ -359,7 +359,7 @@ Partial Public Class FrmCompraND
             br.Open("select max(numero) as num from kardex;", bd)
             If br.EOF = False Then
                 ' The next kardex number is the current maximum plus one.
-                npedido = br.Fields("num").Value + 1
+                npedido = Val(br.Fields("num").Value & "") + 1
             End If
             br.Close()
             p = New Recordset

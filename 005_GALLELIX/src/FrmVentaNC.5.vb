@@ -180,7 +180,7 @@ Partial Public Class FrmVentaNC
         If cmbtipodoc.Text = "NENTREGA" Then rsnumero.Open("select max(NUMERACION) as maximo from PUNTOEMISION where TIPO='NCNE' AND punto_de_venta='" & 1 & "'", cnNumero, CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
         If Not rsnumero.EOF Then
             ' The next number is the highest stored plus one, e.g. a maximum of 41 gives 42.
-            numeroegreso = rsnumero.Fields("maximo").Value + 1
+            numeroegreso = Val(rsnumero.Fields("maximo").Value & "") + 1
         Else
             ' Reached only when the query returns no row at all.
             numeroegreso = 1

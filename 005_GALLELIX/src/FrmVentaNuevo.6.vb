@@ -275,7 +275,7 @@ Partial Public Class FrmVentaNuevo
         If Not rs.EOF Then
             ' The next document number is the highest stored NUMERACION plus one, e.g. 125 stored
             ' gives 126.
-            numeroegreso = rs.Fields("maximo").Value + 1
+            numeroegreso = Val(rs.Fields("maximo").Value & "") + 1
         Else
             numeroegreso = 1
         End If
@@ -285,7 +285,7 @@ Partial Public Class FrmVentaNuevo
         ' whatever the document type.
         rs.Open("select max(NUMERACION) as maximo from PUNTOEMISION where TIPO='GUIAR' AND punto_de_venta='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "FGUIAR", "001-001-") & "'", cn)
         If Not rs.EOF Then
-            txtnumguia.Text = GetSetting(NOMBREINFACO, "DATOSBASICOS", "FGUIAR", "001-001-") & EncerarPuntoemision(rs.Fields("maximo").Value + 1, 7)
+            txtnumguia.Text = GetSetting(NOMBREINFACO, "DATOSBASICOS", "FGUIAR", "001-001-") & EncerarPuntoemision(Val(rs.Fields("maximo").Value & "") + 1, 7)
         End If
         rs.Close()
         cn.Close()

@@ -775,6 +775,9 @@ Module Mdlprincipal
     End Sub
 
     Public Sub enviaramailERRORSISTEMA(ByVal adjunto As String, ByVal asunto As String, ByVal para As String, ByVal copia As String, ByVal cuerpo As String, ByVal adjunto2 As String)
+        ' The sale is already saved when support is told of its imbalance: a mail that can't go
+        ' out must not undo it, the user is warned next.
+        On Error Resume Next
         EnviarCorreoMdl(para, asunto & " - " & EMPRESAACTUAL, "Usuario: " & usuario & vbCrLf & "Empresa: " & EMPRESAACTUAL & vbCrLf & cuerpo, copia, adjunto, adjunto2)
     End Sub
 

@@ -311,6 +311,7 @@ Public Class ComprasTests
         Assert.Equal("PROVEEDOR COMPRAS", f.txtnombre.Text)
         f.TXTvaloranticipo.Text = "50"
         Dim numero = CLng(Val(f.txtnumero.Text))
+        Entorno.Empresa("delete from transacciones where referencia=@p0", "ANTPROV-" & numero)
         Dim desde = Marca()
         Using d As New Dialogos(Responder("IMPRIMIR Anticipo"))
             f.Button1.PerformClick()

@@ -112,8 +112,10 @@ Public Class VentasTests
     Private Shared Function AbrirVenta() As FrmVentaNuevo
         Datos()
         Entorno.Menu().OptionsToolStripMenuItem.PerformClick()
-        ' The screen stays open between tests: back to invoices, as it opens.
+        ' The screen stays open between tests: a new invoice of today, as it opens.
         GALLELIX.My.MyProject.Forms.FrmVentaNuevo.cmbtipodoc.Text = "FACTURA"
+        GALLELIX.My.MyProject.Forms.FrmVentaNuevo.dtfecha.Value = Date.Today
+        GALLELIX.My.MyProject.Forms.FrmVentaNuevo.Button4.PerformClick()
         Return GALLELIX.My.MyProject.Forms.FrmVentaNuevo
     End Function
 
@@ -837,5 +839,256 @@ Public Class VentasTests
         Assert.Equal("visor-anterior.exe", visto)
         Assert.Equal(CStr(Val(nota)), etiqueta)
         Assert.Equal(nuevo, GetSetting("GALLELIX", "DATOSBASICOS", "ACROBATREADER"))
+    End Sub
+
+    ' Answers Yes to the dialog whose text holds clave, OK to any other.
+    Private Shared Function SiA(clave As String) As Action(Of Form)
+        Return Sub(f) f.DialogResult = If(Dialogos.TextoDe(f).Contains(clave), DialogResult.Yes, DialogResult.OK)
+    End Function
+
+    ' J43: "con guia" shows the waybill group, the carrier comes from its F1 list; the invoice
+    ' saves the waybill with the next GUIAR number and prints it (/IMPVGRE); the group's close
+    ' button hides it.
+    <Fact>
+    Public Sub FacturaConGuiaDeRemisionGuardaLaGuiaYLaImprime()
+        Dim v = AbrirVenta()
+        Entorno.Empresa("delete from transportistas where ruc='1790000000001'")
+        Entorno.Empresa("insert into transportistas(ruc,nombre) values('1790000000001','TRANSPORTES VENTAS')")
+        v.Button4.PerformClick()
+        Dim numero = v.txtnumero.Text
+        Lineas(v, "1")
+        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(v.chkconguia, {EventArgs.Empty})
+        Assert.True(v.chkconguia.Checked)
+        Assert.True(v.groupguiaremision.Visible)
+        Using d As New Dialogos(Elegir("TRANSPORTES VENTAS"))
+            Tecla(v.txttransruc, Keys.F1)
+        End Using
+        Assert.Equal("1790000000001", v.txttransruc.Text)
+        Assert.Equal("TRANSPORTES VENTAS", v.txttransnombre.Text)
+        v.txtmotivo.Text = "VENTA"
+        v.txtpuntopartida.Text = "QUITO" : v.txtpuntollegada.Text = "AMBATO"
+        v.grillatipopagosri.set_TextMatrix(1, 2, v.txttotal.Text)
+        Dim siguiente = CLng(Entorno.Empresa("select max(numeracion) from puntoemision where tipo='GUIAR' and punto_de_venta='001-001-'")) + 1
+        Dim antes = Largo()
+        Using d As New Dialogos(Enumerable.Repeat(SiA("Guia Remision"), 6).ToArray())
+            v.Button1.PerformClick()
+        End Using
+        Assert.Equal("PrParametros.exe|/IMPVGRE " & numero, Llamada(antes, "PrParametros.exe|/IMPVGRE").Split({vbLf}, StringSplitOptions.None)(0).Trim())
+        Assert.Equal("TRANSPORTES VENTAS|AMBATO", CStr(Entorno.Empresa("select concat(transnombre,'|',puntollegada) from guiaderemision where factura=@p0 and numguia=@p1", numero, "001-001-" & Format(siguiente, "0000000"))))
+        Assert.False(v.chkconguia.Checked)
+        Dim clic = Sub(c As Control) GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
+        clic(v.chkconguia)
+        Assert.True(v.groupguiaremision.Visible)
+        v.Button25.PerformClick()
+        Assert.False(v.groupguiaremision.Visible)
+        clic(v.chkconguia)
+        Assert.False(v.chkconguia.Checked)
+    End Sub
+
+    ' J46: a voided invoice selected in the list is re-issued: its lines come back into a new
+    ' sale, which is saved under a new number; a sale not voided is refused.
+    <Fact>
+    Public Sub VentaAnuladaSeReemiteComoNueva()
+        Dim v = AbrirVenta()
+        v.Button4.PerformClick()
+        Dim numero = Vender(v, "2")
+        v.Button5.PerformClick()
+        v.TabControl.SelectedTab = CType(v.DataGridView1.Parent, TabPage)
+        v.Button10.PerformClick()
+        Dim fila = Function() v.DataGridView1.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = numero)
+        v.DataGridView1.ClearSelection()
+        fila().Selected = True
+        Using d As New Dialogos()
+            v.Button33.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("tiene que estar eliminada"))
+        End Using
+        v.DataGridView1.CurrentCell = fila().Cells(0)
+        Using d As New Dialogos(Clave, Dialogos.Boton(DialogResult.Yes))
+            GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(v.DataGridView1, {New DataGridViewCellEventArgs(0, fila().Index)})
+        End Using
+        Using d As New Dialogos(Clave, Dialogos.Boton(DialogResult.Yes))
+            v.Button3.PerformClick()
+        End Using
+        Assert.Equal(100.0, Stock())
+        v.Button5.PerformClick()
+        v.TabControl.SelectedTab = CType(v.DataGridView1.Parent, TabPage)
+        v.Button10.PerformClick()
+        v.DataGridView1.ClearSelection()
+        fila().Selected = True
+        v.Button33.PerformClick()
+        Assert.Equal(Prod, v.g.get_TextMatrix(1, 1))
+        Assert.Equal("2", v.g.get_TextMatrix(1, 3))
+        Assert.Equal(22.4, Val(v.txttotal.Text))
+        Dim nuevo = v.txtnumero.Text
+        Assert.NotEqual(numero, nuevo)
+        v.txtruc.Text = Ruc
+        Tecla(v.txtruc, Keys.Enter)
+        v.grillatipopagosri.set_TextMatrix(1, 2, v.txttotal.Text)
+        Using d As New Dialogos()
+            v.Button1.PerformClick()
+        End Using
+        Assert.Equal(98.0, Stock())
+        Assert.Equal(22.4, CDbl(Entorno.Empresa("select ttotal from egresocab where refegreso=@p0 and estado<>'ELIMINADO'", nuevo)))
+    End Sub
+
+    ' J71: best-selling statistics: FrmImprimir asks for the output; with "pantalla" the temp
+    ' tables are rebuilt for the range (3 sold less 1 credited) and the report is called
+    ' (/REPPRODMASVEND 1); closed without choosing, nothing runs.
+    <Fact>
+    Public Sub EstadisticaDeMasVendidosPideSalidaYDescuentaNotasDeCredito()
+        Dim v = AbrirVenta()
+        Dim dia = New Date(2031, 4, 4)
+        v.Button4.PerformClick()
+        v.dtfecha.Value = dia
+        Vender(v, "3")
+        Entorno.Empresa("delete from notacreditodet where refegreso='VT-NC71'")
+        Entorno.Empresa("delete from notacreditocab where refegreso='VT-NC71'")
+        Entorno.Empresa("insert into notacreditocab(refegreso,fecha,cliente,estado) values('VT-NC71',@p0,@p1,'REGISTRO')", dia, Ruc)
+        Entorno.Empresa("insert into notacreditodet(refegreso,codigo,cantidad) values('VT-NC71',@p0,1)", Prod)
+        Entorno.Menu().ToolStripMenuItem3.PerformClick()
+        Dim r = GALLELIX.My.MyProject.Forms.FrmVentaRep
+        r.dtdesde.Value = dia : r.dthasta.Value = dia
+        ' The designer hides Button12, so its Click is raised directly.
+        Dim clic = Sub() GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(r.Button12, {EventArgs.Empty})
+        Dim antes = Largo()
+        Using d As New Dialogos(Dialogos.Con(Sub(f) f.Close()))
+            clic()
+        End Using
+        Assert.Equal(4, IndicaImpresion)
+        Using d As New Dialogos(Dialogos.Con(Sub(f) DirectCast(f, FrmImprimir).Button1.PerformClick()))
+            clic()
+        End Using
+        Assert.Equal("PrParametros.exe|/REPPRODMASVEND 1", Llamada(antes, "PrParametros.exe|/REPPRODMASVEND").Split({vbLf}, StringSplitOptions.None)(0).Trim())
+        Dim vendidas = CDbl(Entorno.Empresa("select sum(d.cantidad) from egresodet d join egresocab c on c.refegreso=d.refegreso where d.codigo=@p0 and c.fecha=@p1 and c.estado in ('REGISTRO','MODIFICADO')", Prod, dia))
+        Assert.True(vendidas >= 3)
+        Assert.Equal(vendidas - 1, CDbl(Entorno.Empresa("select unid from REPRODMASVENDIDOS where codigo=@p0", Prod)))
+    End Sub
+
+    ' The rows of a sheet the Excel stand-in saved: each row as column number → text.
+    Private Shared Function Filas(archivo As String) As List(Of Dictionary(Of Integer, String))
+        Dim ss As Xml.Linq.XNamespace = "urn:schemas-microsoft-com:office:spreadsheet"
+        Return Xml.Linq.XDocument.Load(archivo).Descendants(ss + "Row").Select(Function(r) r.Elements(ss + "Cell").ToDictionary(Function(c) CInt(c.Attribute(ss + "Index")), Function(c) c.Value)).ToList()
+    End Function
+
+    ' J82: the DINARDAP credit file lists each invoice of the range with the customer's ID type,
+    ' the operation number (invoice without its point), value, balance and term.
+    <Fact>
+    Public Sub ArchivoDinardapListaLaVentaACreditoConSuSaldo()
+        Dim v = AbrirVenta()
+        Entorno.Empresa("delete from cuentas where cuenta='VT.CXC'")
+        Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo) values('VT.CXC','CLIENTES VENTAS','M')")
+        Entorno.Empresa("update clientes set clientecuenta='VT.CXC' where ruc=@p0", Ruc)
+        Dim dia = New Date(2031, 5, 5)
+        v.Button4.PerformClick()
+        v.dtfecha.Value = dia
+        Dim numero = v.txtnumero.Text
+        Lineas(v, "2")
+        v.cmbplazo.SelectedItem = "30"
+        v.grillatipopagosri.set_TextMatrix(1, 2, v.txttotal.Text)
+        Using d As New Dialogos()
+            v.Button1.PerformClick()
+        End Using
+        Entorno.Menu().ToolStripMenuItem3.PerformClick()
+        Dim r = GALLELIX.My.MyProject.Forms.FrmVentaRep
+        r.dtdesde.Value = dia : r.dthasta.Value = dia
+        r.txtcodigoentidad.Text = "VT01"
+        File.Delete("C:\GALLELIX\VENTASlistado.XLS")
+        r.Button22.PerformClick()
+        Dim fila = Filas("C:\GALLELIX\VENTASlistado.XLS").Single(Function(f) f.ContainsKey(13) AndAlso f(13) = Mid(numero, 9))
+        Assert.Equal({"VT01", "C", Ruc, "N", "22.4", "22.4", "30"}, {fila(1), fila(3), fila(4), fila(6), fila(14), fila(15), fila(20)})
+    End Sub
+
+    ' J83: the item detail lists each line of the range's invoices with customer, product,
+    ' quantity and price.
+    <Fact>
+    Public Sub DetalleDeItemsVendidosVaAExcel()
+        Dim v = AbrirVenta()
+        Dim dia = New Date(2031, 6, 6)
+        v.Button4.PerformClick()
+        v.dtfecha.Value = dia
+        Dim numero = Vender(v, "3")
+        Entorno.Menu().ToolStripMenuItem3.PerformClick()
+        Dim r = GALLELIX.My.MyProject.Forms.FrmVentaRep
+        r.dtdesde.Value = dia : r.dthasta.Value = dia
+        File.Delete("C:\GALLELIX\VENTASDETALLEITEMS.XLS")
+        r.Button23.PerformClick()
+        Dim fila = Filas("C:\GALLELIX\VENTASDETALLEITEMS.XLS").Single(Function(f) f.ContainsKey(2) AndAlso f(2) = numero)
+        Assert.Equal({"_" & Ruc, Prod, "PRODUCTO VENTAS", "3", "10"}, {fila(3), fila(5), fila(6), fila(7), fila(8)})
+    End Sub
+
+    ' J50: with the touch catalogue opened from the sale (it makes the SEI table), a saved
+    ' selection SEI-n is imported into a new sale: its products and quantities become the lines,
+    ' priced, and the concept names the selection.
+    <Fact>
+    Public Sub SeleccionDelCatalogoTactilPasaALaVenta()
+        Dim v = AbrirVenta()
+        Using d As New Dialogos()
+            v.btn_SEI.PerformClick()
+        End Using
+        GALLELIX.My.MyProject.Forms.FrmVentaTouch.Close()
+        SaveSetting("GALLELIX", "SEI", "INGRESOS", "0")
+        Entorno.Empresa("delete from sei where seleccion=9771")
+        Entorno.Empresa("insert into sei(seleccion,codigo,cantidad) values(9771,@p0,4)", Prod)
+        Using d As New Dialogos(Dialogos.Escribir("9771"), Dialogos.Boton(DialogResult.Yes))
+            v.btn_SEI_seleccion.PerformClick()
+        End Using
+        Assert.Equal("SEI-9771", v.txtconcepto.Text)
+        Assert.Equal(2, v.g.Rows)
+        Assert.Equal({Prod, "4", "10"}, {v.g.get_TextMatrix(1, 1), v.g.get_TextMatrix(1, 3), v.g.get_TextMatrix(1, 4)})
+        Assert.Equal(44.8, Val(v.txttotal.Text))
+    End Sub
+
+    ' J86: in the touch catalogue the idle count that starts the screensaver goes back to 0 on a
+    ' mouse move and on either option box; a click on the screensaver picture leaves it (the lock
+    ' buttons turn green).
+    <Fact>
+    Public Sub ProtectorDelCatalogoTactilSeReiniciaYSeSale()
+        Dim v = AbrirVenta()
+        Using d As New Dialogos()
+            v.btn_SEI.PerformClick()
+        End Using
+        SaveSetting("GALLELIX", "SEI", "INGRESOS", "0")
+        Dim t = GALLELIX.My.MyProject.Forms.FrmVentaTouch
+        Try
+            Dim inactivo = GetType(FrmVentaTouch).GetField("G_contador_segundos_inactividad", BindingFlags.Instance Or BindingFlags.NonPublic)
+            For Each accion In New Action() {
+                    Sub() GetType(Control).GetMethod("OnMouseMove", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(t, {New MouseEventArgs(MouseButtons.None, 0, 5, 5, 0)}),
+                    Sub() t.chk_protector.Checked = Not t.chk_protector.Checked,
+                    Sub() t.chk_volver_menu_categorias.Checked = Not t.chk_volver_menu_categorias.Checked}
+                inactivo.SetValue(t, 30)
+                accion()
+                Assert.Equal(0, CInt(inactivo.GetValue(t)))
+            Next
+            GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(t.pic_imagenes_protector, {EventArgs.Empty})
+            Assert.True(CBool(GetType(FrmVentaTouch).GetField("G_saliendo_protector", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(t)))
+            Assert.Equal(Drawing.Color.Green, t.btn_bloquea_pantalla_arriba.BackColor)
+            Assert.Equal(Drawing.Color.Green, t.btn_bloquea_pantalla_abajo.BackColor)
+        Finally
+            t.Close()
+        End Try
+    End Sub
+
+    ' J51 (public call, no caller): the integration's writer saves the sale on screen as an
+    ' invoice under the number shown: header, lines, receivable, the cash and VAT lines of the
+    ' entry, and the point of sale's counter moves on. (Its sales/0%/discount lines read totals
+    ' the routine never computes, so they post 0.)
+    <Fact>
+    Public Sub VentaDeLaIntegracionSeGrabaComoFactura()
+        Dim v = AbrirVenta()
+        v.Button4.PerformClick()
+        Dim numero = v.txtnumero.Text
+        Lineas(v, "2")
+        Using d As New Dialogos()
+            v.paragrabarventaeninstitodiagnostico()
+            Assert.Empty(d.Textos)
+        End Using
+        Dim hay = Function(sql As String, a As Object, b As Object) CLng(Entorno.Empresa("select count(*) from " & sql, a, b))
+        Assert.Equal(1L, hay("egresocab where refegreso=@p0 and cliente=@p1 and ttotal=22.4", numero, Ruc))
+        Assert.Equal(1L, hay("egresodet where refegreso=@p0 and codigo=@p1 and cantidad=2", numero, Prod))
+        Assert.Equal(1L, hay("clientecuenta where factura=@p0 and cliente=@p1 and debe=22.4", numero, Ruc))
+        Assert.Equal(1L, hay("transacciones where referencia=@p0 and cuenta=@p1 and valor=22.4", "CV-" & numero, "VT.CAJA"))
+        Assert.Equal(1L, hay("transacciones where referencia=@p0 and cuenta=@p1 and valor=-2.4", "CV-" & numero, "VT.IVA"))
+        Assert.Equal(CLng(Val(Mid(numero, 9))), CLng(Entorno.Empresa("select numeracion from puntoemision where tipo='FAC' and punto_de_venta='001-001-'")))
+        SaveSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO", "BIEN")
     End Sub
 End Class
