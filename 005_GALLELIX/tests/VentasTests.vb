@@ -79,6 +79,8 @@ Public Class VentasTests
             SaveSetting("GALLELIX", "DATOSBASICOS", "F" & c & "CUENTA", "VT." & c)
         Next
         SaveSetting("GALLELIX", "DATOSBASICOS", "FVENTASCUENTA", "VT.VENTAS")
+        ' No advance of the customer pending (J42 makes its own), so entering the RUC asks nothing.
+        Entorno.Empresa("delete from clienteanticipos where cliente=@p0", Ruc)
         ' No recovery copy pending, so opening the sale screen asks nothing (J49 sets one itself).
         SaveSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO", "BIEN")
         SaveSetting("GALLELIX", "DATOSBASICOS", "FCVTACUENTA", "")

@@ -20,7 +20,15 @@ Module Programas
             If raiz IsNot Nothing Then Volcar(raiz, "", texto)
         End Using
         texto.AppendLine()
-        File.AppendAllText("programas.log", texto.ToString())
+        ' Calls started at the same moment each wait for the log, which one process writes at a time.
+        For intento = 1 To 100
+            Try
+                File.AppendAllText("programas.log", texto.ToString())
+                Exit For
+            Catch ex As IOException
+                Threading.Thread.Sleep(50)
+            End Try
+        Next
 
         Dim guion = Path.Combine(Path.GetDirectoryName(propio), Path.ChangeExtension(nombre, ".sh"))
         If Not File.Exists(guion) Then Return 0
