@@ -63,6 +63,8 @@ Public Class VentasTests
             If CLng(Entorno.Empresa("select count(*) from puntoemision where tipo=@p0 and punto_de_venta=@p1", t, punto)) = 0 Then
                 Entorno.Empresa("insert into puntoemision(tipo,punto_de_venta,numeracion,autorizacion,fechacaduca,numerohasta) values(@p0,@p1,0,'1234567890',CURDATE(),0)", t, punto)
             End If
+            ' A point another screen made first may lack the authorization the sale asks for.
+            Entorno.Empresa("update puntoemision set autorizacion='1234567890' where tipo=@p0 and punto_de_venta=@p1 and autorizacion is null", t, punto)
         Next
         If CLng(Entorno.Empresa("select count(*) from bodegas where codigo='1'")) = 0 Then Entorno.Empresa("insert into bodegas(codigo,descripcion) values('1','MATRIZ')")
         Entorno.Empresa("delete from productos where codigo=@p0", Prod)
