@@ -32,11 +32,13 @@ for p in $pruebas; do
     rc=$?
     echo "$salida" | grep -vE '^\s+at |^\s*$'
     total=$(echo "$salida" | grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*' | tail -1)
-    if [ $rc -ne 0 ] || [ -z "$total" ]; then falla=1; fi
-    [ -z "$total" ] && { echo "!! $clase: no result (rc=$rc)"; fallaron=$((fallaron+1)); continue; }
+    # judged by the summary: Mono may still crash tearing down windows after it is written
+    [ -z "$total" ] && { echo "!! $clase: no result (rc=$rc)"; falla=1; fallaron=$((fallaron+1)); continue; }
     t=$(echo "$total" | sed 's/Total: \([0-9]*\).*/\1/'); f=$(echo "$total" | sed 's/.*Failed: \([0-9]*\)/\1/')
     k=$(echo "$salida" | grep -o 'Skipped: [0-9]*' | tail -1 | sed 's/Skipped: //')
     pasaron=$((pasaron+t-f-${k:-0})); fallaron=$((fallaron+f))
+    e=$(echo "$total" | sed 's/.*Errors: \([0-9]*\),.*/\1/')
+    [ "$f" -ne 0 ] || [ "$e" -ne 0 ] && falla=1
   done
 done
 echo "$pasaron passed, $fallaron failed"

@@ -20,15 +20,22 @@ Module Programas
             If raiz IsNot Nothing Then Volcar(raiz, "", texto)
         End Using
         texto.AppendLine()
-        ' Calls started at the same moment each wait for the log, which one process writes at a time.
+        ' Calls started at the same moment take turns: the one that creates programas.lock writes
+        ' (Mono's appends from several processes can overwrite each other).
+        Dim turno As FileStream = Nothing
         For intento = 1 To 100
             Try
-                File.AppendAllText("programas.log", texto.ToString())
+                turno = New FileStream("programas.lock", FileMode.CreateNew)
                 Exit For
             Catch ex As IOException
                 Threading.Thread.Sleep(50)
             End Try
         Next
+        File.AppendAllText("programas.log", texto.ToString())
+        If turno IsNot Nothing Then
+            turno.Dispose()
+            File.Delete("programas.lock")
+        End If
 
         Dim guion = Path.Combine(Path.GetDirectoryName(propio), Path.ChangeExtension(nombre, ".sh"))
         If Not File.Exists(guion) Then Return 0
