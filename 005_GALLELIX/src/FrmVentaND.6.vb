@@ -50,7 +50,7 @@ Partial Public Class FrmVentaND
         Dim cnt As New ADODB.Connection
         cnt.CursorLocation = CursorLocationEnum.adUseClient
         cnt.Open(NombreCONEXION & NombreBDCON & CONTRASEÑABDCON)
-        Dim rs As ADODB.Recordset = ComandoND(cn, "select * from notacreditondcab where refegreso=?", txtnumero.Text).Execute()
+        Dim rs As ADODB.Recordset = ComandoConParametros(cn, "select * from notacreditondcab where refegreso=?", txtnumero.Text).Execute()
         If rs.EOF Then
             rs.Close() : cn.Close() : cnt.Close()
             Exit Sub
@@ -67,17 +67,17 @@ Partial Public Class FrmVentaND
         Try
             cn.BeginTrans()
             cnt.BeginTrans()
-            ComandoND(cn, "update notacreditondcab set estado='ELIMINADO' where refegreso=?", txtnumero.Text).Execute()
-            ComandoND(cn, "delete from clientecuentancnd where factura=?", txtnumero.Text).Execute()
-            ComandoND(cnt, "delete from transacciones where referencia=?", "NDCLI-" & txtnumero.Text).Execute()
-            rs = ComandoND(cn, "select * from clientecuenta where cliente=? and factura=? and descripcion='FACTURA' and debe<>0 and paga<>0", cliente, factura).Execute()
+            ComandoConParametros(cn, "update notacreditondcab set estado='ELIMINADO' where refegreso=?", txtnumero.Text).Execute()
+            ComandoConParametros(cn, "delete from clientecuentancnd where factura=?", txtnumero.Text).Execute()
+            ComandoConParametros(cnt, "delete from transacciones where referencia=?", "NDCLI-" & txtnumero.Text).Execute()
+            rs = ComandoConParametros(cn, "select * from clientecuenta where cliente=? and factura=? and descripcion='FACTURA' and debe<>0 and paga<>0", cliente, factura).Execute()
             If rs.EOF = False Then
-                ComandoND(cn, "update clientecuenta set debe=debe-?,paga=paga-? where cliente=? and factura=? and descripcion='FACTURA' and debe<>0 and paga<>0", valor, valor, cliente, factura).Execute()
+                ComandoConParametros(cn, "update clientecuenta set debe=debe-?,paga=paga-? where cliente=? and factura=? and descripcion='FACTURA' and debe<>0 and paga<>0", valor, valor, cliente, factura).Execute()
             Else
-                ComandoND(cn, "update clientecuenta set debe=debe-? where cliente=? and factura=? and descripcion='FACTURA' and paga=0", valor, cliente, factura).Execute()
+                ComandoConParametros(cn, "update clientecuenta set debe=debe-? where cliente=? and factura=? and descripcion='FACTURA' and paga=0", valor, cliente, factura).Execute()
             End If
             rs.Close()
-            ComandoND(cn, "update clientecuenta set saldo=debe-paga where cliente=? and factura=? and descripcion='FACTURA'", cliente, factura).Execute()
+            ComandoConParametros(cn, "update clientecuenta set saldo=debe-paga where cliente=? and factura=? and descripcion='FACTURA'", cliente, factura).Execute()
             cn.CommitTrans()
             cnt.CommitTrans()
             cn.Close()
@@ -203,7 +203,7 @@ Partial Public Class FrmVentaND
         Dim cn As New ADODB.Connection
         cn.CursorLocation = CursorLocationEnum.adUseClient
         cn.Open(NombreCONEXION & NombreBD & contraseñabd)
-        Dim rs As ADODB.Recordset = ComandoND(cn, "select cab.*,cli.nombre,cli.telefono,cli.direccion from notacreditondcab cab,clientes cli where cab.cliente=cli.ruc and cab.refegreso=?", numero).Execute()
+        Dim rs As ADODB.Recordset = ComandoConParametros(cn, "select cab.*,cli.nombre,cli.telefono,cli.direccion from notacreditondcab cab,clientes cli where cab.cliente=cli.ruc and cab.refegreso=?", numero).Execute()
         If rs.EOF = False Then
             Button1.Enabled = False
             cmbtipodoc.Enabled = False
@@ -232,7 +232,7 @@ Partial Public Class FrmVentaND
             txtporcrenta.Text = Val(rs.Fields("retencionimpuesto").Value & "")
             txtporciva.Text = Val(rs.Fields("retencioniva").Value & "")
             g.Rows = 1
-            Dim rs2 As ADODB.Recordset = ComandoND(cn, "select * from notacreditonddet where refegreso=?", numero).Execute()
+            Dim rs2 As ADODB.Recordset = ComandoConParametros(cn, "select * from notacreditonddet where refegreso=?", numero).Execute()
             While rs2.EOF = False
                 g.Rows = g.Rows + 1
                 g.TextMatrix(g.Rows - 1, 0) = rs2.Fields("bodegas").Value & ""
@@ -271,7 +271,7 @@ Partial Public Class FrmVentaND
         Dim cn As New ADODB.Connection
         cn.CursorLocation = CursorLocationEnum.adUseClient
         cn.Open(NombreCONEXION & NombreBD & contraseñabd)
-        Dim rs As ADODB.Recordset = ComandoND(cn, "select ruc,nombre,direccion,telefono from clientes where ruc=?", Trim(txtruc.Text)).Execute()
+        Dim rs As ADODB.Recordset = ComandoConParametros(cn, "select ruc,nombre,direccion,telefono from clientes where ruc=?", Trim(txtruc.Text)).Execute()
         If rs.EOF = False Then
             txtnombre.Text = rs.Fields("nombre").Value & ""
             txtdir.Text = rs.Fields("direccion").Value & ""
@@ -289,7 +289,7 @@ Partial Public Class FrmVentaND
         Dim cn As New ADODB.Connection
         cn.CursorLocation = CursorLocationEnum.adUseClient
         cn.Open(NombreCONEXION & NombreBD & contraseñabd)
-        Dim rs As ADODB.Recordset = ComandoND(cn, "select codigo,descripcion from productos where codigo=? and cbodega=?", Trim(txtcodigo.Text), CODIGOBODEGA).Execute()
+        Dim rs As ADODB.Recordset = ComandoConParametros(cn, "select codigo,descripcion from productos where codigo=? and cbodega=?", Trim(txtcodigo.Text), CODIGOBODEGA).Execute()
         If rs.EOF = False Then
             txtcodigo.Text = rs.Fields("codigo").Value & ""
             txtdescripcionprod.Text = rs.Fields("descripcion").Value & ""
@@ -299,16 +299,4 @@ Partial Public Class FrmVentaND
         rs.Close()
         cn.Close()
     End Sub
-
-    Private Function ComandoND(ByVal conexion As ADODB.Connection, ByVal sql As String, ByVal ParamArray valores() As Object) As ADODB.Command
-        Dim cmd As New ADODB.Command
-        cmd.ActiveConnection = conexion
-        cmd.CommandText = sql
-        cmd.CommandType = CommandTypeEnum.adCmdText
-        For Each valor As Object In valores
-            Dim texto As String = If(valor Is Nothing OrElse IsDBNull(valor), "", CStr(valor))
-            cmd.Parameters.Append(cmd.CreateParameter("", DataTypeEnum.adVarWChar, ParameterDirectionEnum.adParamInput, Math.Max(1, texto.Length), texto))
-        Next
-        Return cmd
-    End Function
 End Class
