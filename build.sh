@@ -18,6 +18,10 @@ pruebas="002_FichaRespaldo/tests/FichaRespaldo.Tests.vbproj 004_espacio/tests/es
  005_GALLELIX/tests/GALLELIX.Tests.vbproj"
 [ -z "${DISPLAY:-}" ] && { Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 & export DISPLAY=:99; sleep 2; }
 [ -f stubs/db/start.sh ] && { bash stubs/db/start.sh || falla=1; }
+# the tests begin on fresh GALLELIX databases and settings, also where an earlier run left them
+rm -rf ~/.mono/registry/CurrentUser/software/"vb and vba program settings"/{fichapjv,gallelix,gallelixsocio,infaco}
+sql() { mariadb --protocol=tcp -h 127.0.0.1 -P "${DB_PORT:-3307}" -u "${DB_USER:-root}" ${DB_PASSWORD:+-p"$DB_PASSWORD"} "$@"; }
+for b in $(sql -N -e "show databases like 'gallelix%'" 2>/dev/null); do sql -e "drop database \`$b\`"; done
 consola=~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
 pasaron=0; fallaron=0
 for p in $pruebas; do

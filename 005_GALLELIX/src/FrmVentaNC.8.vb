@@ -202,4 +202,8 @@ Partial Public Class FrmVentaNC
         rs.Close()
         cn.Close()
     End Sub
+
+    Private Sub g_KeyDownEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyDownEvent) Handles g.KeyDownEvent
+        If TeclaGrillaProductosFactura(g, e.keyCode) Then Totales()
+    End Sub
 End Class

@@ -84,10 +84,15 @@ Module Mdlprincipal
         Dim cmd As New ADODB.Command
         cmd.ActiveConnection = cn
         cmd.CommandText = sql
+        cmd.CommandType = ADODB.CommandTypeEnum.adCmdText
         For Each valor As Object In valores
-            ' Dates travel as yyyy-MM-dd HH:mm:ss text, which both databases read unambiguously.
-            If TypeOf valor Is Date Then valor = Format(valor, "yyyy-MM-dd HH:mm:ss")
-            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, Math.Max(Len(CStr(valor)), 1), CStr(valor)))
+            If TypeOf valor Is String OrElse TypeOf valor Is Date OrElse valor Is Nothing OrElse IsDBNull(valor) Then
+                ' fechas como texto ISO, que ambas bases leen
+                Dim texto As String = If(valor Is Nothing OrElse IsDBNull(valor), "", If(TypeOf valor Is Date, Format(valor, "yyyy-MM-dd HH:mm:ss"), CStr(valor)))
+                cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, Math.Max(1, texto.Length), texto))
+            Else
+                cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adDouble, ADODB.ParameterDirectionEnum.adParamInput, 8, CDbl(valor)))
+            End If
         Next
         Return cmd
     End Function
@@ -256,32 +261,59 @@ Module Mdlprincipal
     End Sub
 
     ' ==== procedimientos generales ====
-    ' --- ayudas de este bloque: valores como parametros (?) en el SQL nuevo ---
-    Private Function ComandoMdl(ByVal cn As ADODB.Connection, ByVal sql As String, ByVal ParamArray valores() As Object) As ADODB.Command
-        Dim cmd As New ADODB.Command
-        cmd.ActiveConnection = cn
-        cmd.CommandText = sql
-        cmd.CommandType = ADODB.CommandTypeEnum.adCmdText
-        For Each valor As Object In valores
-            If TypeOf valor Is String OrElse TypeOf valor Is Date OrElse valor Is Nothing OrElse IsDBNull(valor) Then
-                ' fechas como texto ISO, que ambas bases leen
-                Dim texto As String = If(valor Is Nothing OrElse IsDBNull(valor), "", If(TypeOf valor Is Date, Format(valor, "yyyy-MM-dd HH:mm:ss"), CStr(valor)))
-                cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, Math.Max(1, texto.Length), texto))
-            Else
-                cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adDouble, ADODB.ParameterDirectionEnum.adParamInput, 8, CDbl(valor)))
+
+    ''' <summary>
+    ''' Keys of the line grid of FrmVentaNC and FrmVentaND (their handler was missing): F1 lists the
+    ''' lines of the chosen document still open (work table productosFactura, built by
+    ''' CargarProductosdeFactura) and fills the current row with warehouse, code, description, price,
+    ''' open quantity, VAT flag, unit and conversion; Enter goes to the next row, adding one after a
+    ''' row with a quantity; Supr clears the cell. True when the form must recompute its totals.
+    ''' </summary>
+    Public Function TeclaGrillaProductosFactura(ByVal g As AxMSFlexGridLib.AxMSFlexGrid, ByVal tecla As Integer) As Boolean
+        If tecla = 112 Then
+            PresentarLista("select codigo,descripcion from productosFactura order by descripcion", "CODIGO                         |  DESCRIPCION                                                    ", NombreBD, contraseñabd)
+            If CodigoSeleccionado <> "" Then
+                Dim cn As New ADODB.Connection
+                cn.CursorLocation = ADODB.CursorLocationEnum.adUseClient
+                cn.Open(NombreCONEXION & NombreBD & contraseñabd)
+                Dim rs As ADODB.Recordset = ComandoConParametros(cn, "select * from productosFactura where codigo=?", CodigoSeleccionado).Execute()
+                If rs.EOF = False Then
+                    g.TextMatrix(g.Row, 0) = rs.Fields("cbodega").Value & ""
+                    g.TextMatrix(g.Row, 1) = rs.Fields("codigo").Value & ""
+                    g.TextMatrix(g.Row, 2) = Trim(rs.Fields("descripcion").Value & "")
+                    g.TextMatrix(g.Row, 4) = Val(rs.Fields("precio").Value & "")
+                    g.TextMatrix(g.Row, 6) = Val(rs.Fields("stock").Value & "")
+                    g.TextMatrix(g.Row, 7) = Trim(rs.Fields("conosiniva").Value & "")
+                    g.TextMatrix(g.Row, 8) = rs.Fields("eti1").Value & ""
+                    g.TextMatrix(g.Row, 9) = IIf(Val(rs.Fields("unid1").Value & "") <= 0, 1, Val(rs.Fields("unid1").Value & ""))
+                    g.Col = 3
+                End If
+                rs.Close()
+                cn.Close()
+                CodigoSeleccionado = ""
+                DescripcionSeleccionado = ""
+                TeclaGrillaProductosFactura = True
             End If
-        Next
-        Return cmd
+        End If
+        If tecla = 46 Then
+            g.Text = ""
+            TeclaGrillaProductosFactura = True
+        End If
+        If tecla = 13 And g.TextMatrix(g.Row, 3) <> "" Then
+            If g.Row = g.Rows - 1 Then g.Rows = g.Rows + 1
+            g.Row = g.Row + 1
+            g.Col = 1
+        End If
     End Function
 
     Private Function AbrirMdl(ByVal cn As ADODB.Connection, ByVal sql As String, ByVal ParamArray valores() As Object) As ADODB.Recordset
         Dim rs As New ADODB.Recordset
-        rs.Open(ComandoMdl(cn, sql, valores), , ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
+        rs.Open(ComandoConParametros(cn, sql, valores), , ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         Return rs
     End Function
 
     Private Sub EjecutarMdl(ByVal cn As ADODB.Connection, ByVal sql As String, ByVal ParamArray valores() As Object)
-        ComandoMdl(cn, sql, valores).Execute()
+        ComandoConParametros(cn, sql, valores).Execute()
     End Sub
 
     Private Function ConectarMdl(ByVal cadena As String) As ADODB.Connection
@@ -620,7 +652,7 @@ Module Mdlprincipal
     Public Sub ActualizarSaldoKardexProveedor(ByVal ruc As String)
         Dim cn As ADODB.Connection = ConectarMdl(NombreCONEXION & NombreBD & contraseñabd)
         Dim rs As New ADODB.Recordset
-        rs.Open(ComandoMdl(cn, "select * from proveedorcuenta where proveedor=? order by fecha,ingreso", ruc), , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
+        rs.Open(ComandoConParametros(cn, "select * from proveedorcuenta where proveedor=? order by fecha,ingreso", ruc), , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         Dim saldo As Double = 0
         While rs.EOF = False
             saldo = Math.Round(saldo + NumeroMdl(rs.Fields("debe").Value) - NumeroMdl(rs.Fields("paga").Value), 2)

@@ -334,6 +334,28 @@ Public Class HerramientasTests
         End Try
     End Sub
 
+    ' J273: «Cargar Datos ejemplo Empresa» writes the demo company to the current company's row and
+    ' makes it the current one; the demo authorization is declined. The company is put back.
+    <Fact>
+    Public Sub Datos_de_ejemplo_renombran_la_empresa_actual()
+        Dim f = Parametros()
+        Dim nombre = EMPRESAACTUAL
+        Dim otras = Entorno.Empresa("select count(*) from puntoemision where coalesce(autorizacion,'')<>'1234567890'")
+        Try
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes), Dialogos.Boton(DialogResult.OK), Dialogos.Boton(DialogResult.No))
+                Pulsar(f.Button24)
+                Assert.Contains(d.Textos, Function(t) t.Contains("Datos de ejemplo para la Empresa Actualizado"))
+            End Using
+            Assert.Equal("EMPRESA EJEMPLO|0100000000001|CUENCA", CStr(Entorno.Sql("GALLELIX", "select concat(nombre,'|',ruc,'|',ciudad) from empresas where directorio='001'")))
+            Assert.Equal("EMPRESA EJEMPLO", EMPRESAACTUAL)
+            Assert.Equal(otras, Entorno.Empresa("select count(*) from puntoemision where coalesce(autorizacion,'')<>'1234567890'"))
+        Finally
+            f.Close()
+            Entorno.Sql("GALLELIX", "update empresas set nombre=@p0 where directorio='001'", nombre)
+            EMPRESAACTUAL = nombre
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Parametros_de_rol_guardan_los_valores_de_la_grilla_y_las_cuentas()
         Entorno.Empresa("delete from configurarol where concepto='HERR CONCEPTO'")
@@ -582,7 +604,9 @@ Public Class HerramientasTests
 
     <Fact>
     Public Sub Provincias_se_agregan_con_Insert_y_se_borran_con_Supr()
-        Entorno.Empresa("delete from provincias where codigo='H99'")
+        Entorno.Empresa("delete from provincias where codigo in ('H98','H99')")
+        ' a grid keeps its last row (MSFlexGrid refuses to remove it): one more province stays
+        Entorno.Empresa("insert into provincias(codigo,nombre) values('H98','OTRA HERR')")
         Entorno.Menu().ProvinciasToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmProvincias
         Try
@@ -601,6 +625,7 @@ Public Class HerramientasTests
             Assert.Equal(filas - 1, f.GRILLA.Rows)
         Finally
             f.Close()
+            Entorno.Empresa("delete from provincias where codigo='H98'")
         End Try
     End Sub
 
