@@ -8,16 +8,6 @@ Public Class ClientesBancosTests
     Private Const Ruc As String = "1707070700"
     Private Const Ruc2 As String = "1707070718"
 
-    ' Raises a control's KeyDown as a key press would.
-    Private Shared Sub Tecla(c As Control, k As Keys)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {New KeyEventArgs(k)})
-    End Sub
-
-    ' Runs a form's private handler (events that can't be fired from here).
-    Private Shared Sub Manejar(f As Object, nombre As String, ParamArray args() As Object)
-        f.GetType().GetMethod(nombre, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.IgnoreCase).Invoke(f, args)
-    End Sub
-
     Private Shared Function Largo() As Long
         Return If(File.Exists("programas.log"), File.ReadAllText("programas.log").Length, 0)
     End Function

@@ -9,10 +9,6 @@ Public Class ComprasTests
     Private Const Ruc As String = "1710034065"
     Private Const RucProveedor As String = "1790011674001"
 
-    Private Shared Sub Tecla(c As Control, k As Keys)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {New KeyEventArgs(k)})
-    End Sub
-
     ' Answers a FrmListaGrilla picker (PresentarLista) with the row whose code is codigo.
     Private Shared Function Elegir(codigo As String) As Action(Of Form)
         Return Sub(f)
@@ -31,16 +27,6 @@ Public Class ComprasTests
                                                   f.DialogResult = If(t.Contains(si), DialogResult.Yes, If(t.Contains(no), DialogResult.No, DialogResult.OK))
                                               End Sub), 20).ToArray()
     End Function
-
-    ' Clicks a button as the user does: first shows the tab pages that hold it.
-    Private Shared Sub Pulsar(b As Button)
-        Dim c As Control = b
-        Do While c IsNot Nothing
-            If TypeOf c Is TabPage Then DirectCast(c.Parent, TabControl).SelectedTab = DirectCast(c, TabPage)
-            c = c.Parent
-        Loop
-        b.PerformClick()
-    End Sub
 
     ' The outside programs' stand-in writes its line to programas.log once it has started.
     ' Marca() is its length before the job runs.

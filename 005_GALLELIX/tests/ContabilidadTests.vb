@@ -64,8 +64,8 @@ Public Class ContabilidadTests
                                       Dim pantalla = DirectCast(p, FrmPantallaCuentaCli)
                                       listados.Add(pantalla.grilla.get_TextMatrix(1, 1) & "=" & pantalla.grilla.get_TextMatrix(1, 3))
                                       pantalla.grilla.Row = 1
-                                      For Each tecla In "40"
-                                          pantalla.grilla.GetType().GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(pantalla.grilla, {New KeyPressEventArgs(tecla)})
+                                      For Each letra In "40"
+                                          pantalla.grilla.GetType().GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(pantalla.grilla, {New KeyPressEventArgs(letra)})
                                       Next
                                       pantalla.grilla.GetType().GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(pantalla.grilla, {EventArgs.Empty})
                                       p.DialogResult = DialogResult.Cancel

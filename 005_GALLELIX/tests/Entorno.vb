@@ -1,3 +1,4 @@
+Imports System.Reflection
 Imports System.Runtime.CompilerServices
 Imports MySqlConnector
 Imports GALLELIX
@@ -62,4 +63,24 @@ Public Module Entorno
         Assert.True(GALLELIX.My.MyProject.Forms.mdimenu.Visible, "el ingreso no abrio el menu")
         Return GALLELIX.My.MyProject.Forms.mdimenu
     End Function
+
+    ' Raises a control's KeyDown as a key press would.
+    Public Sub Tecla(c As Control, k As Keys)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {New KeyEventArgs(k)})
+    End Sub
+
+    ' Runs a form's private handler (events that can't be fired from here).
+    Public Sub Manejar(f As Object, nombre As String, ParamArray args() As Object)
+        f.GetType().GetMethod(nombre, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.IgnoreCase).Invoke(f, args)
+    End Sub
+
+    ' Clicks a button as the user does: first shows the tab pages that hold it.
+    Public Sub Pulsar(b As Button)
+        Dim c As Control = b
+        Do While c IsNot Nothing
+            If TypeOf c Is TabPage Then DirectCast(c.Parent, TabControl).SelectedTab = DirectCast(c, TabPage)
+            c = c.Parent
+        Loop
+        b.PerformClick()
+    End Sub
 End Module

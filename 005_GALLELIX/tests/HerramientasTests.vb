@@ -5,21 +5,11 @@ Imports GALLELIX
 ' shows after login (Entorno.Menu) against company DB GALLELIX001 and main DB GALLELIX.
 Public Class HerramientasTests
 
-    ' Raises a control's KeyDown as a key press would.
-    Private Shared Sub Tecla(c As Control, k As Keys)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {New KeyEventArgs(k)})
-    End Sub
-
     ' Types text into a control key by key.
     Private Shared Sub Escribir(c As Control, texto As String)
         For Each ch In texto
             GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {New KeyPressEventArgs(ch)})
         Next
-    End Sub
-
-    ' Runs a form's private handler (events the designer wires but no control can fire here).
-    Private Shared Sub Manejar(f As Object, nombre As String, ParamArray args() As Object)
-        f.GetType().GetMethod(nombre, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.IgnoreCase).Invoke(f, args)
     End Sub
 
 
@@ -47,16 +37,6 @@ Public Class HerramientasTests
                    Tecla(l, Keys.Enter)
                End Sub
     End Function
-
-    ' Clicks a button as the user does: first shows the tab pages that hold it.
-    Private Shared Sub Pulsar(b As Button)
-        Dim c As Control = b
-        Do While c IsNot Nothing
-            If TypeOf c Is TabPage Then DirectCast(c.Parent, TabControl).SelectedTab = DirectCast(c, TabPage)
-            c = c.Parent
-        Loop
-        b.PerformClick()
-    End Sub
 
     ' The settings screen as the menu opens it, after its warning.
     Private Shared Function Parametros() As FrmHerrParam

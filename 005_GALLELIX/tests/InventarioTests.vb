@@ -124,10 +124,6 @@ Public Class InventarioTests
         End Try
     End Sub
 
-    Private Shared Sub Tecla(c As Control, k As Keys)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {New KeyEventArgs(k)})
-    End Sub
-
     ' Answers a FrmListaGrilla picker (PresentarLista) with the row whose code is codigo.
     Private Shared Function Elegir(codigo As String) As Action(Of Form)
         Return Sub(f)

@@ -9,10 +9,6 @@ Public Class VentasTests
     Private Const Ruc As String = "1715551238"
     Private Const Prod As String = "VT1"
 
-    Private Shared Sub Tecla(c As Control, k As Keys)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {New KeyEventArgs(k)})
-    End Sub
-
     Private Shared Sub Teclear(c As Control, texto As String)
         For Each ch In texto
             GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {New KeyPressEventArgs(ch)})
