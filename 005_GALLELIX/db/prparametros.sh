@@ -3,8 +3,8 @@
 # Only /CREAROBDC is served: on the SQL branch it "creates the ODBC DSN" of the company whose
 # directory was just saved in EMPRESA/NUMEMPRESA, i.e. the database NOMBREODBC & directory
 # (crear.sh --empresa). Other switches (reports, print layouts) are not available: exit 1.
-# The start command places this file in the working directory as the literal name
-# "c:\GALLELIX\PrParametros.exe" (no MONO_IOMAP: Shell takes that name relative to it).
+# The outside programs' stand-in (stubs/programas) records each PrParametros call and hands it
+# on to this script, which instalar.sh links beside it as PrParametros.sh.
 AQUI=$(cd "$(dirname "$(readlink -f "$0")")" && pwd)
 REG="$HOME/.mono/registry/CurrentUser/software/vb and vba program settings/gallelix"
 valor() { tr -d '\n' < "$REG/$1/values.xml" 2>/dev/null | grep -o "name=\"$2\"[^>]*>[^<]*" | sed 's/.*>//'; }

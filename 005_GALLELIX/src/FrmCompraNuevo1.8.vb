@@ -379,4 +379,10 @@ Partial Public Class FrmCompraNuevo1
     Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button21.Click
         ReimprimirCompraDe(DataGridView4)
     End Sub
+
+    ' Leaving the third part of the supplier's document number runs the duplicate check, which
+    ' nothing called.
+    Private Sub txtnum3_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtnum3.Leave
+        ValidarFacturaRepetida()
+    End Sub
 End Class

@@ -12,9 +12,6 @@ Partial Public Class FrmHerrParam
         End If
     End Sub
 
-    Private Sub Txtctagastos_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Txtctagastos.TextChanged
-    End Sub
-
     Private Sub txtctacompralc_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtctacompralc.GotFocus
         If CodigoSeleccionado <> "" Then
             txtctacompralc.Text = CodigoSeleccionado
@@ -27,9 +24,6 @@ Partial Public Class FrmHerrParam
             txtctacompralc.Text = CodigoSeleccionado
             CodigoSeleccionado = ""
         End If
-    End Sub
-
-    Private Sub txtctacompralc_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtctacompralc.TextChanged
     End Sub
 
     Private Sub txtctacomprane_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtctacomprane.GotFocus
@@ -46,17 +40,11 @@ Partial Public Class FrmHerrParam
         End If
     End Sub
 
-    Private Sub txtctacomprane_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtctacomprane.TextChanged
-    End Sub
-
     Private Sub txtctacompranv_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtctacompranv.GotFocus
         If CodigoSeleccionado <> "" Then
             txtctacompranv.Text = CodigoSeleccionado
             CodigoSeleccionado = ""
         End If
-    End Sub
-
-    Private Sub txtctacompranv_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtctacompranv.TextChanged
     End Sub
 
     Private Sub txtctacontado_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtctacontado.GotFocus
@@ -70,9 +58,6 @@ Partial Public Class FrmHerrParam
         buscar_descripcion_cuenta(txtctacontado.Text)
     End Sub
 
-    Private Sub txtctacontado_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtctacontado.TextChanged
-    End Sub
-
     Private Sub txtctacontadov_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtctacontadov.GotFocus
         If CodigoSeleccionado <> "" Then
             txtctacontadov.Text = CodigoSeleccionado
@@ -82,9 +67,6 @@ Partial Public Class FrmHerrParam
 
     Private Sub txtctacontadov_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txtctacontadov.MouseMove
         buscar_descripcion_cuenta(txtctacontadov.Text)
-    End Sub
-
-    Private Sub txtctacontadov_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtctacontadov.TextChanged
     End Sub
 
     Private Sub txtctacredito_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtctacredito.GotFocus
@@ -105,9 +87,6 @@ Partial Public Class FrmHerrParam
         buscar_descripcion_cuenta(txtctacreditov.Text)
     End Sub
 
-    Private Sub txtctacreditov_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtctacreditov.TextChanged
-    End Sub
-
     Private Sub txtctadescuento_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtctadescuento.GotFocus
         If CodigoSeleccionado <> "" Then
             txtctadescuento.Text = CodigoSeleccionado
@@ -126,9 +105,6 @@ Partial Public Class FrmHerrParam
         buscar_descripcion_cuenta(txtctadescuentov.Text)
     End Sub
 
-    Private Sub txtctadescuentov_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtctadescuentov.TextChanged
-    End Sub
-
     Private Sub txtctadevcompra_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtctadevcompra.GotFocus
         If CodigoSeleccionado <> "" Then
             txtctadevcompra.Text = CodigoSeleccionado
@@ -140,9 +116,6 @@ Partial Public Class FrmHerrParam
         buscar_descripcion_cuenta(txtctadevcompra.Text)
     End Sub
 
-    Private Sub txtctadevcompra_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtctadevcompra.TextChanged
-    End Sub
-
     Private Sub txtctadevventa_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtctadevventa.GotFocus
         If CodigoSeleccionado <> "" Then
             txtctadevventa.Text = CodigoSeleccionado
@@ -152,9 +125,6 @@ Partial Public Class FrmHerrParam
 
     Private Sub txtctadevventa_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txtctadevventa.MouseMove
         buscar_descripcion_cuenta(txtctadevventa.Text)
-    End Sub
-
-    Private Sub txtctadevventa_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtctadevventa.TextChanged
     End Sub
 
     Private Sub txtctaiva_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtctaiva.GotFocus
@@ -171,9 +141,6 @@ Partial Public Class FrmHerrParam
         End If
     End Sub
 
-    Private Sub txtctaiva0_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtctaiva0.TextChanged
-    End Sub
-
     Private Sub txtctaretiva_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtctaretiva.GotFocus
         If CodigoSeleccionado <> "" Then
             txtctaretiva.Text = CodigoSeleccionado
@@ -186,9 +153,6 @@ Partial Public Class FrmHerrParam
             txtctaretivav.Text = CodigoSeleccionado
             CodigoSeleccionado = ""
         End If
-    End Sub
-
-    Private Sub txtctaretivav_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtctaretivav.TextChanged
     End Sub
 
     Private Sub txtctaretrta_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtctaretrta.GotFocus
@@ -205,9 +169,6 @@ Partial Public Class FrmHerrParam
         End If
     End Sub
 
-    Private Sub txtctaretrtav_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtctaretrtav.TextChanged
-    End Sub
-
     Private Sub txtctavaliva_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtctavaliva.GotFocus
         If CodigoSeleccionado <> "" Then
             txtctavaliva.Text = CodigoSeleccionado
@@ -217,9 +178,6 @@ Partial Public Class FrmHerrParam
 
     Private Sub txtctavaliva_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txtctavaliva.MouseMove
         buscar_descripcion_cuenta(txtctavaliva.Text)
-    End Sub
-
-    Private Sub txtctavaliva_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtctavaliva.TextChanged
     End Sub
 
     Private Sub txtctavaloriva_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtctavaloriva.GotFocus
@@ -233,9 +191,6 @@ Partial Public Class FrmHerrParam
         buscar_descripcion_cuenta(txtctavaloriva.Text)
     End Sub
 
-    Private Sub txtctavaloriva_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtctavaloriva.TextChanged
-    End Sub
-
     Private Sub txtctaventas0_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtctaventas0.GotFocus
         If CodigoSeleccionado <> "" Then
             txtctaventas0.Text = CodigoSeleccionado
@@ -245,9 +200,6 @@ Partial Public Class FrmHerrParam
 
     Private Sub txtctaventas0_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txtctaventas0.MouseMove
         buscar_descripcion_cuenta(txtctaventas0.Text)
-    End Sub
-
-    Private Sub txtctaventas0_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtctaventas0.TextChanged
     End Sub
 
     Private Sub txtctaventas12_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtctaventas12.GotFocus
@@ -261,9 +213,6 @@ Partial Public Class FrmHerrParam
         buscar_descripcion_cuenta(txtctaventas12.Text)
     End Sub
 
-    Private Sub txtctaventas12_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtctaventas12.TextChanged
-    End Sub
-
     Private Sub txtctaventasne_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtctaventasne.GotFocus
         If CodigoSeleccionado <> "" Then
             txtctaventasne.Text = CodigoSeleccionado
@@ -275,9 +224,6 @@ Partial Public Class FrmHerrParam
         buscar_descripcion_cuenta(txtctaventasne.Text)
     End Sub
 
-    Private Sub txtctaventasne_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtctaventasne.TextChanged
-    End Sub
-
     Private Sub txtctaventasnv_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtctaventasnv.GotFocus
         If CodigoSeleccionado <> "" Then
             txtctaventasnv.Text = CodigoSeleccionado
@@ -287,8 +233,5 @@ Partial Public Class FrmHerrParam
 
     Private Sub txtctaventasnv_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txtctaventasnv.MouseMove
         buscar_descripcion_cuenta(txtctaventasnv.Text)
-    End Sub
-
-    Private Sub txtctaventasnv_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtctaventasnv.TextChanged
     End Sub
 End Class

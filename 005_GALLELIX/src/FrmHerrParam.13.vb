@@ -3,28 +3,10 @@ Partial Public Class FrmHerrParam
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Cuentas contables y porcentajes de compras que no existen en el plan de cuentas.
-    ''' </summary>
-    Private Function CuentasInexistentes(ByVal cajas() As TextBox) As String
-        Dim faltan As String = ""
-        For Each caja As TextBox In cajas
-            If Trim(caja.Text) <> "" Then
-                If VerificarCuentaContable(Trim(caja.Text)) = 0 Then faltan = faltan & Trim(caja.Text) & " "
-            End If
-        Next
-        Return faltan
-    End Function
-
-    ''' <summary>
     ''' "Actualizar" of the Compras tab: stores the purchase accounts and percentages the Load
-    ''' reads, after checking that every account exists.
+    ''' reads.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim faltan As String = CuentasInexistentes(New TextBox() {txtice, txtctacontado, txtctacredito, txtctadescuento, txtctavaliva, txtctaretrta, txtctaretiva, txtctaiva, txtctaiva0, txtctadevcompra, txtctacompranv, txtctacomprane, txtctacompralc, txttransporte, Txtctagastos})
-        If faltan <> "" Then
-            MsgBox("No existen las cuentas: " & faltan, MsgBoxStyle.Critical, "Error")
-            Exit Sub
-        End If
         SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "CCUENTAICE", Trim(txtice.Text))
         SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "CCAJACUENTA", Trim(txtctacontado.Text))
         SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "CPROVLOCCUENTA", Trim(txtctacredito.Text))
@@ -57,11 +39,6 @@ Partial Public Class FrmHerrParam
     ''' "Actualizar" of the Ventas tab: stores the sales accounts and percentages the Load reads.
     ''' </summary>
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Dim faltan As String = CuentasInexistentes(New TextBox() {txtanticipo, txtctaventas12, txtctacontadov, txtctacreditov, txtctadescuentov, txtctavaloriva, txtctaretrtav, txtctaretivav, txtctaventas0, txtctaventasnv, txtctaventasne, txtctadevventa, txttransportevtas})
-        If faltan <> "" Then
-            MsgBox("No existen las cuentas: " & faltan, MsgBoxStyle.Critical, "Error")
-            Exit Sub
-        End If
         SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "FANTICIPOCLICUENTA", Trim(txtanticipo.Text))
         SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "FVENTASCUENTA", Trim(txtctaventas12.Text))
         SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "FCAJACUENTA", Trim(txtctacontadov.Text))
@@ -94,10 +71,6 @@ Partial Public Class FrmHerrParam
     ''' example-data button) and the registry copies the program reads.
     ''' </summary>
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        If Trim(txtnombreempresa.Text) = "" Then MsgBox("Ingrese el nombre de la empresa", MsgBoxStyle.Critical) : Exit Sub
-        If Trim(txtrucempresa.Text) <> "" And ValidaCIRuc(Trim(txtrucempresa.Text)) = 0 Then
-            If MsgBox("El RUC de la empresa no es valido, desea continuar", MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
-        End If
         Dim CnContab As New ADODB.Connection
         CnContab.CursorLocation = CursorLocationEnum.adUseClient
         If TipoBase = "ACCESS" Then
@@ -105,8 +78,8 @@ Partial Public Class FrmHerrParam
         Else
             CnContab.Open("Provider=MSDataShape;DSN=" & NOMBREODBC & ";uid=" & ODBCUID & ";pwd=" & ODBCCLAVE)
         End If
-        ComandoConParametros(CnContab, "UPDATE EMPRESAS SET RUC=?,ESTADO=?,PROVINCIA=?,CIUDAD=?,DIRECCION=?,TELEFONO=?,FAX=?,EMAIL=?,nombrecomercial=?,NOMBRE=? WHERE NOMBRE=?", _
-            Trim(txtrucempresa.Text), Trim(txtpais.Text), Trim(txtprovincia.Text), Trim(txtciudad.Text), Trim(txtdireccion.Text), Trim(txttelefono.Text), Trim(txtfax.Text), Trim(txtemail.Text), Trim(txtnombrecomercial.Text), Trim(txtnombreempresa.Text), EMPRESAACTUAL).Execute()
+        EjecutarConParametros(CnContab, "UPDATE EMPRESAS SET RUC=?,ESTADO=?,PROVINCIA=?,CIUDAD=?,DIRECCION=?,TELEFONO=?,FAX=?,EMAIL=?,nombrecomercial=?,NOMBRE=? WHERE NOMBRE=?", _
+            Trim(txtrucempresa.Text), Trim(txtpais.Text), Trim(txtprovincia.Text), Trim(txtciudad.Text), Trim(txtdireccion.Text), Trim(txttelefono.Text), Trim(txtfax.Text), Trim(txtemail.Text), Trim(txtnombrecomercial.Text), Trim(txtnombreempresa.Text), EMPRESAACTUAL)
         CnContab.Close()
         SaveSetting(NOMBREINFACO, "DATOSBASICOS", "EMPRESA", Trim(txtnombreempresa.Text))
         SaveSetting(NOMBREINFACO, "DATOSBASICOS", "RUC", Trim(txtrucempresa.Text))

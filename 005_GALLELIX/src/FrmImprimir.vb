@@ -3,11 +3,10 @@
 ''' 2 impresora, 3 archivo, 4 cancelled (Cancelar or the close box).
 ''' </summary>
 Public Class FrmImprimir
-    Private elegido As Boolean
 
     Private Sub FrmImprimir_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+        ' Each showing starts cancelled; only Aceptar sets the choice.
         If Me.Visible Then
-            elegido = False
             IndicaImpresion = 4
         End If
     End Sub
@@ -20,14 +19,7 @@ Public Class FrmImprimir
         Else
             IndicaImpresion = 3
         End If
-        elegido = True
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
-    End Sub
-
-    Private Sub FrmImprimir_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If Not elegido Then
-            IndicaImpresion = 4
-        End If
     End Sub
 End Class

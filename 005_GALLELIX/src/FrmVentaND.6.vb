@@ -95,10 +95,6 @@ Partial Public Class FrmVentaND
         End Try
     End Sub
 
-    Private Sub cmbtipopago_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbtipopago.Click
-
-    End Sub
-
     Private Sub cmbtipopago_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbtipopago.KeyDown
         If e.KeyCode = Keys.Enter Then
             Windows.Forms.SendKeys.Send("{TAB}")
@@ -138,10 +134,6 @@ Partial Public Class FrmVentaND
                 Call PresentarCli()
             End If
         End If
-    End Sub
-
-    Private Sub txtruc_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtruc.TextChanged
-
     End Sub
 
     ''' <summary>

@@ -324,6 +324,13 @@ Module Mdlprincipal
     End Function
 
     ' primer campo de la primera fila, "" si no hay filas o es nulo
+    ' 1 when the query returns a row, else 0; closes the connection.
+    Private Function ExisteMdl(ByVal cn As ADODB.Connection, ByVal sql As String, ByVal ParamArray valores() As Object) As Integer
+        Dim rs As ADODB.Recordset = AbrirMdl(cn, sql, valores)
+        ExisteMdl = If(rs.EOF, 0, 1)
+        rs.Close()
+        cn.Close()
+    End Function
     Private Function ValorMdl(ByVal cn As ADODB.Connection, ByVal sql As String, ByVal ParamArray valores() As Object) As Object
         Dim rs As ADODB.Recordset = AbrirMdl(cn, sql, valores)
         ValorMdl = ""
@@ -517,11 +524,7 @@ Module Mdlprincipal
     End Function
 
     Public Function VerificarCuentaContable(ByVal cuenta As String) As Integer
-        Dim cn As ADODB.Connection = ConectarMdl(NombreCONEXION & NombreBDCON & CONTRASEÑABDCON)
-        Dim rs As ADODB.Recordset = AbrirMdl(cn, "select cuenta from cuentas where cuenta=?", cuenta)
-        VerificarCuentaContable = If(rs.EOF, 0, 1)
-        rs.Close()
-        cn.Close()
+        Return ExisteMdl(ConectarMdl(NombreCONEXION & NombreBDCON & CONTRASEÑABDCON), "select cuenta from cuentas where cuenta=?", cuenta)
     End Function
 
     ' Copia en la base de roles las claves de rol que FrmHerrParam acaba de guardar.
@@ -561,47 +564,27 @@ Module Mdlprincipal
 
     ' 1 = año cerrado (FrmContaCierrePeriodo).
     Public Function VerificarCierre(ByVal anio As Integer) As Integer
-        Dim cn As ADODB.Connection = ConectarMdl(NombreCONEXION & NombreBDCON & CONTRASEÑABDCON)
-        Dim rs As ADODB.Recordset = AbrirMdl(cn, "select anio from cierreperiodo where anio=?", anio)
-        VerificarCierre = If(rs.EOF, 0, 1)
-        rs.Close()
-        cn.Close()
+        Return ExisteMdl(ConectarMdl(NombreCONEXION & NombreBDCON & CONTRASEÑABDCON), "select anio from cierreperiodo where anio=?", anio)
     End Function
 
     ' 1 = mes bloqueado (FrmHerrBloquearMes).
     Public Function verificarmesaniobloqueo(ByVal mes As Integer, ByVal anio As Integer) As Integer
-        Dim cn As ADODB.Connection = ConectarMdl(NombreCONEXION & NombreBD & contraseñabd)
-        Dim rs As ADODB.Recordset = AbrirMdl(cn, "select mes from bloqueomes where mes=? and anio=?", mes, anio)
-        verificarmesaniobloqueo = If(rs.EOF, 0, 1)
-        rs.Close()
-        cn.Close()
+        Return ExisteMdl(ConectarMdl(NombreCONEXION & NombreBD & contraseñabd), "select mes from bloqueomes where mes=? and anio=?", mes, anio)
     End Function
 
     ' 1 = ventas bloqueadas hasta una fecha igual o posterior (FrmVentaBloquear).
     Public Function verbloqueoventa(ByVal fecha As Date) As Integer
-        Dim cn As ADODB.Connection = ConectarMdl(NombreCONEXION & NombreBD & contraseñabd)
-        Dim rs As ADODB.Recordset = AbrirMdl(cn, "select fecha from bloqueoventa where fecha>=?", DateValue(fecha))
-        verbloqueoventa = If(rs.EOF, 0, 1)
-        rs.Close()
-        cn.Close()
+        Return ExisteMdl(ConectarMdl(NombreCONEXION & NombreBD & contraseñabd), "select fecha from bloqueoventa where fecha>=?", DateValue(fecha))
     End Function
 
     ' 1 = el documento tiene nota de credito vigente (columna nfactura de la cabecera de la nota).
     Public Function VerificarNCDeCompras(ByVal tablanc As String, ByVal numerocompra As Long) As Integer
-        Dim cn As ADODB.Connection = ConectarMdl(NombreCONEXION & NombreBD & contraseñabd)
-        Dim rs As ADODB.Recordset = AbrirMdl(cn, "select refingreso from " & tablanc & " where nfactura=? and estado<>'ELIMINADO'", CStr(numerocompra))
-        VerificarNCDeCompras = If(rs.EOF, 0, 1)
-        rs.Close()
-        cn.Close()
+        Return ExisteMdl(ConectarMdl(NombreCONEXION & NombreBD & contraseñabd), "select refingreso from " & tablanc & " where nfactura=? and estado<>'ELIMINADO'", CStr(numerocompra))
     End Function
 
     Public Function VerificarNCDeVentas(ByVal tablanc As String, ByVal numeroventa As String) As Integer
         If Trim(tablanc) = "" Then Return 0
-        Dim cn As ADODB.Connection = ConectarMdl(NombreCONEXION & NombreBD & contraseñabd)
-        Dim rs As ADODB.Recordset = AbrirMdl(cn, "select refegreso from " & tablanc & " where nfactura=? and estado<>'ELIMINADO'", numeroventa)
-        VerificarNCDeVentas = If(rs.EOF, 0, 1)
-        rs.Close()
-        cn.Close()
+        Return ExisteMdl(ConectarMdl(NombreCONEXION & NombreBD & contraseñabd), "select refegreso from " & tablanc & " where nfactura=? and estado<>'ELIMINADO'", numeroventa)
     End Function
 
     ' Compra PROCESADO -> REGISTRO: saca del stock lo que entro y lo anota en el kardex.

@@ -8,23 +8,6 @@ Public Class ClientesBancosTests
     Private Const Ruc As String = "1707070700"
     Private Const Ruc2 As String = "1707070718"
 
-    Private Shared Function Largo() As Long
-        Return If(File.Exists("programas.log"), File.ReadAllText("programas.log").Length, 0)
-    End Function
-
-    ' The outside program's call logged since the length antes (stand-in stubs/programas).
-    Private Shared Function Llamada(antes As Long, inicio As String) As String
-        Dim bloque As String = Nothing
-        Dialogos.Esperar(Function()
-                             If Not File.Exists("programas.log") Then Return False
-                             Dim texto = File.ReadAllText("programas.log")
-                             bloque = texto.Substring(CInt(Math.Min(antes, texto.Length))).Split({vbLf & vbLf}, StringSplitOptions.None).FirstOrDefault(Function(b) b.TrimStart().StartsWith(inicio))
-                             Return bloque IsNot Nothing
-                         End Function, 20000)
-        Assert.True(bloque IsNot Nothing, "no se llamo " & inicio)
-        Return bloque
-    End Function
-
     Private Shared Sub Clientes()
         Entorno.Empresa("delete from clientes where ruc in (@p0,@p1,'1707070726')", Ruc, Ruc2)
         Entorno.Empresa("delete from egresocab where refegreso='ZZ-1'")
@@ -242,17 +225,6 @@ Public Class ClientesBancosTests
         Entorno.Empresa("delete from cuentas where cuenta='1.01.02'")
         Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo) values('1.01.02','BANCO ZZ','M')")
     End Sub
-
-    ' Picks the row whose first column is codigo in the F1 list (FrmListaGrilla) and accepts it.
-    Private Shared Function Elegir(codigo As String) As Action(Of Form)
-        Return Sub(l)
-                   Dim g = DirectCast(l, FrmListaGrilla)
-                   For i = 1 To g.g1.Rows - 1
-                       If g.g1.TextMatrix(i, 0) = codigo Then g.g1.Row = i
-                   Next
-                   Tecla(g, Keys.Enter)
-               End Sub
-    End Function
 
     ' J129, J130, J131, J133, J132, J134: a bounced cheque is registered with its receivable,
     ' bank debit and balanced journal entry, listed, opened, its entry shown, then voided.

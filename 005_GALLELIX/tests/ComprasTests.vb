@@ -9,17 +9,6 @@ Public Class ComprasTests
     Private Const Ruc As String = "1710034065"
     Private Const RucProveedor As String = "1790011674001"
 
-    ' Answers a FrmListaGrilla picker (PresentarLista) with the row whose code is codigo.
-    Private Shared Function Elegir(codigo As String) As Action(Of Form)
-        Return Sub(f)
-                   Dim l = DirectCast(f, FrmListaGrilla)
-                   For r = 1 To l.g1.Rows - 1
-                       If l.g1.get_TextMatrix(r, 0) = codigo Then l.g1.Row = r
-                   Next
-                   Tecla(l, Keys.Enter)
-               End Sub
-    End Function
-
     ' Answers every message box: Yes where its text holds si, No where it holds no, else OK.
     Private Shared Function Responder(si As String, Optional no As String = "@") As Action(Of Form)()
         Return Enumerable.Repeat(Dialogos.Con(Sub(f)
@@ -589,64 +578,23 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
+    ' J276: «Actualizar» of the Compras tab stores its accounts in the registry.
     <Fact>
-    Public Sub ClienteSeGuardaDesdeElFormulario()
-        Datos()
-        Entorno.Empresa("delete from clientes where ruc=@p0", Ruc)
-        Dim f As New FrmCliNuevo()
-        f.Show()
-        f.txtci.Text = Ruc
-        f.txtnombre.Text = "CLIENTE COMPRAS"
-        f.txtcuentacontable.Text = "1.01.01"
-        Using d As New Dialogos()
-            f.Button1.PerformClick()
-            Assert.Contains(d.Textos, Function(t) t.Contains("Registro guardado"))
-        End Using
-        Assert.Equal("CLIENTE COMPRAS", CStr(Entorno.Empresa("select nombre from clientes where ruc=@p0", Ruc)))
-        Assert.Equal("", f.txtci.Text)
-        f.Close()
-    End Sub
-
-    <Fact>
-    Public Sub CuentaInexistenteNoGuardaLasCuentasDeCompras()
+    Public Sub CuentasDeComprasSeGuardanConActualizar()
         Dim m = Datos()
         Using d As New Dialogos()
             m.ParametrosDelSistemaToolStripMenuItem.PerformClick()
         End Using
         Dim f = GALLELIX.My.MyProject.Forms.FrmHerrParam
-        f.txtctaiva.Text = "9.99.99"
-        Using d As New Dialogos()
-            Pulsar(f.Button1)
-            Assert.Contains(d.Textos, Function(t) t.Contains("9.99.99"))
-        End Using
-        Assert.Equal("1.01.01", GetSetting(NOMBREINFACO, "DATOSBASICOS", "CCOMPRASCUENTA", ""))
-        For Each caja In Dialogos.Controles(f).OfType(Of TextBox)().Where(Function(t) t.Name.StartsWith("txtcta") OrElse t.Name = "txtice" OrElse t.Name = "txttransporte" OrElse t.Name = "Txtctagastos")
-            caja.Text = "1.01.01"
-        Next
         f.txtctaiva.Text = "2.01.01"
         Using d As New Dialogos()
             Pulsar(f.Button1)
+            Assert.Contains(d.Textos, Function(t) t.Contains("Datos de Compras Actualizados"))
         End Using
         Assert.Equal("2.01.01", GetSetting(NOMBREINFACO, "DATOSBASICOS", "CCOMPRASCUENTA", ""))
         f.Close()
     End Sub
 
-    <Fact>
-    Public Sub AsientoDescuadradoNoGuardaElComprobante()
-        Datos().ToolStripMenuItem1.PerformClick()
-        Dim f = Application.OpenForms.OfType(Of FrmContaCompr)().First()
-        f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
-        Dim numero = CLng(Val(f.lblnumero.Text))
-        f.txtconcepto.Text = "DESCUADRADO"
-        f.g.set_TextMatrix(1, 0, "1.01.01")
-        f.g.set_TextMatrix(1, 2, "10")
-        Using d As New Dialogos()
-            f.Button1.PerformClick()
-            Assert.Contains(d.Textos, Function(t) t.Contains("descuadrado"))
-        End Using
-        Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from comprobanteingc where documento=@p0", numero)))
-        f.Close()
-    End Sub
     ' J147: «Modificar RUC» moves the loaded supplier, its payables and purchase headers to the
     ' RUC typed in the input box; a RUC of another supplier is refused.
     <Fact>

@@ -6,11 +6,6 @@ Imports GALLELIX
 Public Class ContabilidadTests
     Private Const Ruc As String = "0999600001"
 
-    ' Runs a form's private handler or routine as its event would.
-    Friend Shared Function Llamar(objeto As Object, nombre As String, ParamArray argumentos() As Object) As Object
-        Return objeto.GetType().GetMethod(nombre, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.IgnoreCase).Invoke(objeto, argumentos)
-    End Function
-
     Private Shared Function Abrir(Of T As Form)(item As ToolStripMenuItem) As T
         item.PerformClick()
         Return Application.OpenForms.OfType(Of T)().First()
@@ -71,7 +66,7 @@ Public Class ContabilidadTests
                                       p.DialogResult = DialogResult.Cancel
                                   End Sub)
         Using d As New Dialogos(elegir)
-            Llamar(f, "txtfacturas_KeyDown", f.txtfacturas, New KeyEventArgs(Keys.F1))
+            Manejar(f, "txtfacturas_KeyDown", f.txtfacturas, New KeyEventArgs(Keys.F1))
         End Using
         Assert.Equal({"001-001-0096001=100"}, listados)
         Assert.Equal("40", f.GrillaCliProv.get_TextMatrix(1, 2))
@@ -97,7 +92,7 @@ Public Class ContabilidadTests
                                                  listados.Add(DirectCast(p, FrmPantallaCuentaCli).grilla.get_TextMatrix(1, 3))
                                                  p.DialogResult = DialogResult.Cancel
                                              End Sub))
-            Llamar(f, "txtfacturas_KeyDown", f.txtfacturas, New KeyEventArgs(Keys.F1))
+            Manejar(f, "txtfacturas_KeyDown", f.txtfacturas, New KeyEventArgs(Keys.F1))
         End Using
         Assert.Equal("60", listados.Last())
         f.Close()
@@ -132,10 +127,10 @@ Public Class ContabilidadTests
         f.Button4.PerformClick()
         Assert.Contains("99612=10", Listados(f.DataGridView1))
         f.txtdesde.Text = "99612"
-        Llamar(f, "Button12_Click", f.Button12, EventArgs.Empty)
+        Manejar(f, "Button12_Click", f.Button12, EventArgs.Empty)
         Assert.Equal("99612=10", Listados(f.DataGridView1))
         f.txtcodigo.Text = "9.6.12"
-        Llamar(f, "Button13_Click", f.Button13, EventArgs.Empty)
+        Manejar(f, "Button13_Click", f.Button13, EventArgs.Empty)
         Assert.Equal("99612=10 99611=25", Listados(f.DataGridView1))
 
         f.DataGridView1.CurrentCell = f.DataGridView1.Rows(1).Cells(0)
@@ -168,11 +163,11 @@ Public Class ContabilidadTests
         f.Button3.PerformClick()
         Assert.Equal("0.00", f.txtdebe.Text)
         Assert.Equal("35.00", f.txthaber.Text)
-        Llamar(f, "Button5_Click", f.Button5, EventArgs.Empty)
+        Manejar(f, "Button5_Click", f.Button5, EventArgs.Empty)
         Assert.Equal(-35.0, CDbl(Entorno.Empresa("select saldoactual from saldoscuentasgeneral where cuenta='9.6.12'")))
         Dim desde = Marca()
         f.Button1.PerformClick()
-        Llamar(f, "Button4_Click", f.Button4, EventArgs.Empty)
+        Manejar(f, "Button4_Click", f.Button4, EventArgs.Empty)
         Assert.True(EnLog(desde, "/REPSALDOSCUENTA 9.6.12"))
         Assert.True(EnLog(desde, "/REPSALDOSCUENTG"))
         f.Close()
@@ -230,10 +225,6 @@ Public Class ContabilidadTests
     ' ---- Vouchers (FrmContaCompr): type, party, entry, bank, cheque, search, reprint, image ----
     Private Const RucProv As String = "0999600002"
 
-    ' Keys reach the grid stand-in as they would from the keyboard.
-    Friend Shared Sub Pulsar(c As Control, tecla As Keys)
-        c.GetType().GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {New KeyEventArgs(tecla)})
-    End Sub
     Friend Shared Sub Teclear(c As Control, texto As String)
         For Each t In texto
             c.GetType().GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {New KeyPressEventArgs(t)})
@@ -245,7 +236,7 @@ Public Class ContabilidadTests
         Return Sub(p)
                    Dim caja = Dialogos.Controles(p).First(Function(c) c.Name = "text1")
                    caja.Text = texto
-                   Llamar(p, "text1_KeyDown", caja, New KeyEventArgs(Keys.Enter))
+                   Manejar(p, "text1_KeyDown", caja, New KeyEventArgs(Keys.Enter))
                    If p.Visible Then p.Close()
                End Sub
     End Function
@@ -291,20 +282,20 @@ Public Class ContabilidadTests
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
         f.cmbtipocomp.Text = "COMPROBANTE DE EGRESO"
         Using d As New Dialogos(Elegir("PROVEEDOR CONTA"))
-            Llamar(f, "txtruc_KeyDown", f.txtruc, New KeyEventArgs(Keys.F1))
+            Manejar(f, "txtruc_KeyDown", f.txtruc, New KeyEventArgs(Keys.F1))
         End Using
         Assert.Equal({RucProv, "PROVEEDOR CONTA", "AV 2"}, {f.txtruc.Text, f.txtnombre.Text, f.txtdireccion.Text})
         f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
         Using d As New Dialogos(Dialogos.Con(Sub(p)
                                                  Dim lista = DirectCast(p, FrmListaGrillaCli)
                                                  lista.text1.Text = "CLIENTE CONTA"
-                                                 Llamar(lista, "text1_KeyDown", lista.text1, New KeyEventArgs(Keys.Enter))
+                                                 Manejar(lista, "text1_KeyDown", lista.text1, New KeyEventArgs(Keys.Enter))
                                              End Sub))
-            Llamar(f, "txtruc_KeyDown", f.txtruc, New KeyEventArgs(Keys.F1))
+            Manejar(f, "txtruc_KeyDown", f.txtruc, New KeyEventArgs(Keys.F1))
         End Using
         Assert.Equal({Ruc, "CLIENTE CONTA", "CALLE 1"}, {f.txtruc.Text, f.txtnombre.Text, f.txtdireccion.Text})
         Dim guion As New KeyPressEventArgs("-"c)
-        Llamar(f, "txtruc_KeyPress", f.txtruc, guion)
+        Manejar(f, "txtruc_KeyPress", f.txtruc, guion)
         Assert.True(guion.Handled)
         f.Close()
     End Sub
@@ -320,15 +311,15 @@ Public Class ContabilidadTests
             Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
             f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
             Using d As New Dialogos()
-                Llamar(f, "Button9_Click", f.Button9, EventArgs.Empty)
+                Manejar(f, "Button9_Click", f.Button9, EventArgs.Empty)
                 Assert.Contains(d.Textos, Function(t) t.Contains("Primero ingrese un cliente"))
             End Using
             f.txtruc.Text = Ruc
             f.txtvalorfactura.Text = "30"
-            Llamar(f, "txtcontado_DoubleClick", f.txtcontado, EventArgs.Empty)
+            Manejar(f, "txtcontado_DoubleClick", f.txtcontado, EventArgs.Empty)
             Assert.Equal("30", f.txtcontado.Text)
             Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
-                Llamar(f, "Button9_Click", f.Button9, EventArgs.Empty)
+                Manejar(f, "Button9_Click", f.Button9, EventArgs.Empty)
             End Using
             Assert.Equal(3, f.g.Rows)
             Assert.Equal("9.6.01|CAJA PRUEBA|30|", Fila(f, 1))
@@ -339,7 +330,7 @@ Public Class ContabilidadTests
             f.txtruc.Text = RucProv
             f.txtcheque.Text = "20"
             Using d As New Dialogos()
-                Llamar(f, "Button9_Click", f.Button9, EventArgs.Empty)
+                Manejar(f, "Button9_Click", f.Button9, EventArgs.Empty)
                 Assert.Contains(d.Textos, Function(t) t.Contains("Ingrese un banco"))
             End Using
             f.Close()
@@ -370,15 +361,15 @@ Public Class ContabilidadTests
                                     ' After this answer returns, so that the refusal's MsgBox is answered too.
                                     lista.BeginInvoke(New MethodInvoker(Sub()
                                                                             lista.g.Row = 1
-                                                                            Pulsar(lista.g, Keys.Enter)
+                                                                            Tecla(lista.g, Keys.Enter)
                                                                             lista.g.Row = 2
-                                                                            Pulsar(lista.g, Keys.Enter)
+                                                                            Tecla(lista.g, Keys.Enter)
                                                                         End Sub))
                                 End Sub)
         Using d As New Dialogos(plan)
             f.g.Row = 1
             f.g.Col = 0
-            Pulsar(f.g, Keys.F1)
+            Tecla(f.g, Keys.F1)
             Assert.Contains(d.Textos, Function(t) t.Contains("no es de movimiento"))
         End Using
         Assert.Equal({"9.6|R", "9.6.02|M"}, listado)
@@ -394,11 +385,11 @@ Public Class ContabilidadTests
         Assert.Equal("9.6.02|CLIENTES PRUEBA|15|", Fila(f, 1))
         f.g.Col = 4
         Using d As New Dialogos(Elegir("FLUJO PRUEBA"))
-            Pulsar(f.g, Keys.F1)
+            Tecla(f.g, Keys.F1)
         End Using
         Assert.Equal("Z96", f.g.get_TextMatrix(1, 4))
         Using d As New Dialogos(Elegir("PAGO PLANTILLA"))
-            Pulsar(f.g, Keys.F5)
+            Tecla(f.g, Keys.F5)
         End Using
         Assert.Equal("PAGO PLANTILLA", f.txtconcepto.Text)
         Assert.Equal({"9.6.01|CAJA PRUEBA|15|0", "9.6.02|CLIENTES PRUEBA|0|15"}, {Fila(f, 1), Fila(f, 2)})
@@ -434,15 +425,15 @@ Public Class ContabilidadTests
         f.CheckBox1.Checked = True
         Assert.True(f.TabControl1.Visible)
         Using d As New Dialogos()
-            Llamar(f, "Button17_Click", f.Button17, EventArgs.Empty)
+            Manejar(f, "Button17_Click", f.Button17, EventArgs.Empty)
             Assert.Contains(d.Textos, Function(t) t.Contains("Ingrese los valores"))
         End Using
         f.grilla2.Row = Enumerable.Range(1, f.grilla2.Rows - 1).First(Function(i) f.grilla2.get_TextMatrix(i, 0) = "BANCO 96")
-        Llamar(f, "grilla2_ClickEvent", f.grilla2, EventArgs.Empty)
+        Manejar(f, "grilla2_ClickEvent", f.grilla2, EventArgs.Empty)
         Assert.Equal({"96001", "96CH1", "50"}, {f.txtnumerocuenta1.Text, f.txtDocumentoNumero1.Text, f.txtvalor1.Text})
         f.cmbconcepto1.Text = "Deposito en efectivo"
         Using d As New Dialogos()
-            Llamar(f, "Button17_Click", f.Button17, EventArgs.Empty)
+            Manejar(f, "Button17_Click", f.Button17, EventArgs.Empty)
             Assert.Contains(d.Textos, Function(t) t.Contains("Se ingreso el documento numero: 96CH1"))
         End Using
         Assert.Equal("BANCO 96|CORRIENTE|50|CREDITO|DEPOSITO 96", CStr(Entorno.Empresa("select concat(banco,'|',tipocuenta,'|',valor,'|',debitocredito,'|',referencia) from documentos where documentonumero='96CH1'")))
@@ -463,7 +454,7 @@ Public Class ContabilidadTests
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
         f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
         Using d As New Dialogos()
-            Llamar(f, "Button16_Click", f.Button16, EventArgs.Empty)
+            Manejar(f, "Button16_Click", f.Button16, EventArgs.Empty)
             Assert.Contains(d.Textos, Function(t) t.Contains("Seleccione un comprobante de egreso"))
         End Using
         f.cmbtipocomp.Text = "COMPROBANTE DE EGRESO"
@@ -473,7 +464,7 @@ Public Class ContabilidadTests
         f.txtcheque.Text = "70"
         f.txtnumcheque.Text = "123"
         f.txtbanco.Text = "B96"
-        Llamar(f, "Button16_Click", f.Button16, EventArgs.Empty)
+        Manejar(f, "Button16_Click", f.Button16, EventArgs.Empty)
         Dim cheque = GALLELIX.My.MyProject.Forms.FrmCBChequeEmision
         Assert.True(cheque.Visible)
         Assert.Equal({"BANCO 96", "96001"}, {cheque.lblbanco.Text, cheque.lblnumerocuenta.Text})
@@ -491,30 +482,30 @@ Public Class ContabilidadTests
         f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
         f.dtdesde.Value = #2/1/2024#
         f.dthasta.Value = #2/29/2024#
-        Llamar(f, "Button10_Click", f.Button10, EventArgs.Empty)
+        Manejar(f, "Button10_Click", f.Button10, EventArgs.Empty)
         Assert.Contains("99660=12", Documentos(f.DataGridView1))
         f.txtdesde.Text = "99660"
-        Llamar(f, "Button12_Click", f.Button12, EventArgs.Empty)
+        Manejar(f, "Button12_Click", f.Button12, EventArgs.Empty)
         Assert.Equal("99660=12", Documentos(f.DataGridView2))
         ' By account the total is that account's debit on the voucher.
         f.txtcodigo.Text = "9.6.01"
-        Llamar(f, "Button13_Click", f.Button13, EventArgs.Empty)
+        Manejar(f, "Button13_Click", f.Button13, EventArgs.Empty)
         Assert.Contains("99660=12", Documentos(f.DataGridView3))
         f.txtcodigo.Text = "9.6.02"
-        Llamar(f, "Button13_Click", f.Button13, EventArgs.Empty)
+        Manejar(f, "Button13_Click", f.Button13, EventArgs.Empty)
         Assert.Contains("99660=0", Documentos(f.DataGridView3))
         f.txtproveedor.Text = Ruc
-        Llamar(f, "Button20_Click", f.Button20, EventArgs.Empty)
+        Manejar(f, "Button20_Click", f.Button20, EventArgs.Empty)
         Assert.Contains("99660=12", Documentos(f.DataGridView4))
         f.DataGridView2.CurrentCell = f.DataGridView2.Rows(0).Cells(0)
-        Llamar(f, "DataGridView2_CellDoubleClick", f.DataGridView2, New DataGridViewCellEventArgs(0, 0))
+        Manejar(f, "DataGridView2_CellDoubleClick", f.DataGridView2, New DataGridViewCellEventArgs(0, 0))
         Assert.Equal({"BUSCAR 96", Ruc, "CLIENTE CONTA", "Actualizar"}, {f.txtconcepto.Text, f.txtruc.Text, f.txtnombre.Text, f.Button1.Text})
         Assert.Equal("9.6.01|CAJA PRUEBA|12.00|", Fila(f, 1))
         Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-EC")
         Try
             f.cmbmes.Text = "FEBRERO"
-            Llamar(f, "cmbmes_SelectedIndexChanged", f.cmbmes, EventArgs.Empty)
+            Manejar(f, "cmbmes_SelectedIndexChanged", f.cmbmes, EventArgs.Empty)
         Finally
             Threading.Thread.CurrentThread.CurrentCulture = cultura
         End Try
@@ -532,18 +523,18 @@ Public Class ContabilidadTests
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
         f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
         f.txtdesde.Text = "99660"
-        Llamar(f, "Button12_Click", f.Button12, EventArgs.Empty)
+        Manejar(f, "Button12_Click", f.Button12, EventArgs.Empty)
         f.txtproveedor.Text = Ruc
-        Llamar(f, "Button20_Click", f.Button20, EventArgs.Empty)
+        Manejar(f, "Button20_Click", f.Button20, EventArgs.Empty)
         f.cmbtipocomp.Text = "COMPROBANTE DE EGRESO"
         Dim desde = Marca()
         f.DataGridView2.CurrentCell = f.DataGridView2.Rows(0).Cells(0)
-        Llamar(f, "Button11_Click", f.Button11, EventArgs.Empty)
+        Manejar(f, "Button11_Click", f.Button11, EventArgs.Empty)
         Assert.True(EnLog(desde, "/REPCOMP CE 99660"))
         f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
         f.DataGridView4.CurrentCell = f.DataGridView4.Rows(0).Cells(0)
         desde = Marca()
-        Llamar(f, "Button18_Click", f.Button18, EventArgs.Empty)
+        Manejar(f, "Button18_Click", f.Button18, EventArgs.Empty)
         Assert.True(EnLog(desde, "/REPCOMP CI 99660"))
         Assert.Equal("001", GetSetting("GALLELIX", "EMPRESA", "DIRECTACTUAL"))
         f.Close()
@@ -562,7 +553,7 @@ Public Class ContabilidadTests
         End Using
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
         Using d As New Dialogos()
-            Llamar(f, "btn_ver_comprobante_Click", f.btn_ver_comprobante, EventArgs.Empty)
+            Manejar(f, "btn_ver_comprobante_Click", f.btn_ver_comprobante, EventArgs.Empty)
             Assert.Contains(d.Textos, Function(t) t.Contains("No hay archivo relacionado"))
         End Using
         Dim archivo = Dialogos.Con(Sub(p)
@@ -570,17 +561,17 @@ Public Class ContabilidadTests
                                      Dialogos.Controles(p).OfType(Of Button)().First(Function(c) c.Text = "Open").PerformClick()
                                  End Sub)
         Using d As New Dialogos(archivo)
-            Llamar(f, "picfoto_Click", f.picfoto, EventArgs.Empty)
+            Manejar(f, "picfoto_Click", f.picfoto, EventArgs.Empty)
         End Using
         Assert.Equal(imagen, f.lbl_archivo_relacionado.Text)
-        Llamar(f, "btn_ver_comprobante_Click", f.btn_ver_comprobante, EventArgs.Empty)
+        Manejar(f, "btn_ver_comprobante_Click", f.btn_ver_comprobante, EventArgs.Empty)
         Dim visor = GALLELIX.My.MyProject.Forms.frm_conta_ver_comprobante
         Assert.True(visor.Visible)
         Assert.Same(f.picfoto.Image, visor.picfoto.Image)
         visor.Close()
         SaveSetting("GALLELIX", "PATHRED", "COMPROBANTES_FISICOS", "/tmp")
         Using d As New Dialogos(Dialogos.Boton(DialogResult.Cancel), Dialogos.Boton(DialogResult.Yes))
-            Llamar(f, "btn_configurar_red_Click", f.btn_configurar_red, EventArgs.Empty)
+            Manejar(f, "btn_configurar_red_Click", f.btn_configurar_red, EventArgs.Empty)
         End Using
         Assert.Equal("", GetSetting("GALLELIX", "PATHRED", "COMPROBANTES_FISICOS"))
         Assert.Equal(Drawing.Color.Gray, f.btn_configurar_red.BackColor)
@@ -594,9 +585,9 @@ Public Class ContabilidadTests
         Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado) values('9.6.11','BANCO DIARIO',99613,1,'VENTA','CV-001-001-0099613','EGR',3,10,'2024-03-05','REGISTRO'),('9.6.12','INGRESO DIARIO',99613,2,'VENTA','CV-001-001-0099613','EGR',3,-6,'2024-03-05','REGISTRO'),('9.6.12','INGRESO DIARIO',99613,3,'IVA','CV-001-001-0099613','EGR',3,-3.99,'2024-03-05','REGISTRO')")
         Dim f = Abrir(Of FrmContaDiarios)(Entorno.Menu().LibroDiarioToolStripMenuItem)
         f.txtdesde.Text = "99613"
-        Llamar(f, "Button12_Click", f.Button12, EventArgs.Empty)
+        Manejar(f, "Button12_Click", f.Button12, EventArgs.Empty)
         f.DataGridView1.CurrentCell = f.DataGridView1.Rows(0).Cells(0)
-        Llamar(f, "Button8_Click", f.Button8, EventArgs.Empty)
+        Manejar(f, "Button8_Click", f.Button8, EventArgs.Empty)
         Assert.Equal(0.0, CDbl(Entorno.Empresa("select round(sum(valor),2) from transacciones where diario=99613")))
         Assert.Equal(-4.0, CDbl(Entorno.Empresa("select round(valor,2) from transacciones where diario=99613 and orden=3")))
         f.Close()
@@ -613,7 +604,7 @@ Public Class ContabilidadTests
         f.dtdesde.Value = #3/1/2024#
         f.dthasta.Value = #3/31/2024#
         Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes), Dialogos.Boton(DialogResult.Yes))
-            Llamar(f, "Button3_Click", f.Button3, EventArgs.Empty)
+            Manejar(f, "Button3_Click", f.Button3, EventArgs.Empty)
         End Using
         Dim cuentas = Enumerable.Range(0, f.g.Rows.Count).Select(Function(i) String.Join("|", Enumerable.Range(0, 5).Select(Function(c) f.g.Rows(i).Cells(c).Value & ""))).ToList()
         Assert.Contains("9.6.11|BANCO DIARIO|0.00|35.00|2", cuentas)
@@ -699,7 +690,7 @@ Public Class ContabilidadTests
         Entorno.Empresa("insert into if96(formula) values('[UNO IF96]/[DOS IF96]')")
         Dim f = Abrir(Of FrmContaRepIF)(Entorno.Menu().IndicesFinancierosToolStripMenuItem)
         Using d As New Dialogos(Elegir("LIQUIDEZ NOVENTA Y SEIS"))
-            Llamar(f, "txtif_KeyDown", f.txtif, New KeyEventArgs(Keys.F1))
+            Manejar(f, "txtif_KeyDown", f.txtif, New KeyEventArgs(Keys.F1))
         End Using
         Assert.Equal("LIQ96", f.txtif.Text)
         f.dtfecha.Value = #4/15/2024#
@@ -729,7 +720,7 @@ Public Class ContabilidadTests
         Dim f = Abrir(Of FrmCuentaactualizacodigo)(Entorno.Menu().ToolStripMenuItem41)
         f.g.Row = Enumerable.Range(1, f.g.Rows - 1).First(Function(i) f.g.get_TextMatrix(i, 0) = "9.6.31")
         Using d As New Dialogos(Dialogos.Escribir("9.6.32"))
-            Llamar(f, "g_DblClick", f.g, EventArgs.Empty)
+            Manejar(f, "g_DblClick", f.g, EventArgs.Empty)
         End Using
         Assert.Equal("9.6.32", f.g.get_TextMatrix(f.g.Row, 3))
         Using d As New Dialogos(Dialogos.Boton(DialogResult.OK), Dialogos.Boton(DialogResult.Yes))

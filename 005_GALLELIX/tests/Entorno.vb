@@ -83,4 +83,33 @@ Public Module Entorno
         Loop
         b.PerformClick()
     End Sub
+
+    ' Length of programas.log now: a job's calls are read from there on.
+    Public Function Largo() As Long
+        Return If(File.Exists("programas.log"), File.ReadAllText("programas.log").Length, 0)
+    End Function
+
+    ' The outside program's call logged since the length antes (stand-in stubs/programas).
+    Public Function Llamada(antes As Long, inicio As String) As String
+        Dim bloque As String = Nothing
+        Dialogos.Esperar(Function()
+                             If Not File.Exists("programas.log") Then Return False
+                             Dim texto = File.ReadAllText("programas.log")
+                             bloque = texto.Substring(CInt(Math.Min(antes, texto.Length))).Split({vbLf & vbLf}, StringSplitOptions.None).FirstOrDefault(Function(b) b.TrimStart().StartsWith(inicio))
+                             Return bloque IsNot Nothing
+                         End Function, 20000)
+        Assert.True(bloque IsNot Nothing, "no se llamo " & inicio)
+        Return bloque
+    End Function
+
+    ' Answers a FrmListaGrilla picker (PresentarLista) by taking the row whose code is codigo.
+    Public Function Elegir(codigo As String) As Action(Of Form)
+        Return Sub(f)
+                   Dim l = DirectCast(f, FrmListaGrilla)
+                   For r = 1 To l.g1.Rows - 1
+                       If l.g1.get_TextMatrix(r, 0) = codigo Then l.g1.Row = r
+                   Next
+                   Tecla(l, Keys.Enter)
+               End Sub
+    End Function
 End Module

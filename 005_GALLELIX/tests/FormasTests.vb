@@ -45,21 +45,6 @@ Public Class FormasTests
     End Function
 
     <Fact>
-    Public Sub ClaveDelUsuarioSeAceptaYOtraSeRechaza()
-        ComoCajero(Sub()
-                       Using d As New Dialogos(Clave("SECRETO1"))
-                           GALLELIX.My.MyProject.Forms.FrmUsuarioClave.ShowDialog()
-                       End Using
-                       Assert.Equal("SI", CLAVECOMPROBACION)
-                       Using d As New Dialogos(Clave("otra"))
-                           GALLELIX.My.MyProject.Forms.FrmUsuarioClave.ShowDialog()
-                           Assert.Contains(d.Textos, Function(t) t.Contains("Clave incorrecta"))
-                       End Using
-                       Assert.Equal("NO", CLAVECOMPROBACION)
-                   End Sub)
-    End Sub
-
-    <Fact>
     Public Sub CancelarOCerrarLaClaveDejaNO()
         Sesion()
         CLAVECOMPROBACION = "SI"

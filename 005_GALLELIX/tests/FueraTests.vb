@@ -22,8 +22,8 @@ Public Class FueraTests
     Private Shared Sub Sesion()
         Entorno.Menu()
         desde = If(File.Exists("programas.log"), New FileInfo("programas.log").Length, 0)
-        Sql("delete from clientes where ruc='" & Ruc & "'",
-            "insert into clientes(ruc,nombre) values('" & Ruc & "','CLIENTE FUERA')")
+        Entorno.Empresa("delete from clientes where ruc=@p0", Ruc)
+        Entorno.Empresa("insert into clientes(ruc,nombre) values(@p0,'CLIENTE FUERA')", Ruc)
     End Sub
 
     ' The block programas.exe logged since Sesion for a call whose first line starts with inicio.
@@ -59,9 +59,9 @@ Public Class FueraTests
     Public Sub Nota_de_entrega_en_PDF_lleva_las_lineas_y_se_abre_en_el_visor()
         Sesion()
         Sql("delete from notaentregacab where refegreso='0000042'", "delete from notaentregadet where refegreso='0000042'",
-            "insert into notaentregacab(refegreso,fecha,cliente,descripcion,apagar) values('0000042',CURDATE(),'" & Ruc & "','ENTREGA',27)",
             "insert into notaentregadet(refegreso,codigo,descripcionp,cantidad,precio) values('0000042','P7','PRODUCTO SIETE',3,4.5)",
             "insert into notaentregadet(refegreso,codigo,descripcionp,cantidad,precio) values('0000042','P8','PRODUCTO OCHO',1,13.5)")
+        Entorno.Empresa("insert into notaentregacab(refegreso,fecha,cliente,descripcion,apagar) values('0000042',CURDATE(),@p0,'ENTREGA',27)", Ruc)
         SaveSetting("GALLELIX", "DATOSBASICOS", "ACROBATREADER", Path.GetFullPath("bin/lector-pdf.exe"))
         File.Delete("C:\GALLELIX\comprobantes\42.pdf")
         Dim f As New frm_reporte_nentrega()

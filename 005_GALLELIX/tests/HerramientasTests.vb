@@ -13,31 +13,6 @@ Public Class HerramientasTests
     End Sub
 
 
-    ' Blocks programas.log gained since the length antes, once one starts with inicio (the stand-in
-    ' of the outside programs writes "<name>|<args>" and the registry settings it was left).
-    Private Shared Function Llamada(antes As Long, inicio As String) As String
-        Dim bloque As String = Nothing
-        Dialogos.Esperar(Function()
-                             If Not File.Exists("programas.log") Then Return False
-                             Dim texto = File.ReadAllText("programas.log")
-                             bloque = texto.Substring(CInt(Math.Min(antes, texto.Length))).Split({vbLf & vbLf}, StringSplitOptions.None).FirstOrDefault(Function(b) b.TrimStart().StartsWith(inicio))
-                             Return bloque IsNot Nothing
-                         End Function, 20000)
-        Assert.True(bloque IsNot Nothing, "no se llamo " & inicio)
-        Return bloque
-    End Function
-
-    ' Answers a FrmListaGrilla picker (PresentarLista) by taking the row whose code is codigo.
-    Private Shared Function Elegir(codigo As String) As Action(Of Form)
-        Return Sub(f)
-                   Dim l = DirectCast(f, FrmListaGrilla)
-                   For r = 1 To l.g1.Rows - 1
-                       If l.g1.get_TextMatrix(r, 0) = codigo Then l.g1.Row = r
-                   Next
-                   Tecla(l, Keys.Enter)
-               End Sub
-    End Function
-
     ' The settings screen as the menu opens it, after its warning.
     Private Shared Function Parametros() As FrmHerrParam
         Dim m = Entorno.Menu()
@@ -45,10 +20,6 @@ Public Class HerramientasTests
             m.ParametrosDelSistemaToolStripMenuItem.PerformClick()
         End Using
         Return GALLELIX.My.MyProject.Forms.FrmHerrParam
-    End Function
-
-    Private Shared Function Largo() As Long
-        Return If(File.Exists("programas.log"), File.ReadAllText("programas.log").Length, 0)
     End Function
 
     <Fact>

@@ -124,17 +124,6 @@ Public Class InventarioTests
         End Try
     End Sub
 
-    ' Answers a FrmListaGrilla picker (PresentarLista) with the row whose code is codigo.
-    Private Shared Function Elegir(codigo As String) As Action(Of Form)
-        Return Sub(f)
-                   Dim l = DirectCast(f, FrmListaGrilla)
-                   For r = 1 To l.g1.Rows - 1
-                       If l.g1.get_TextMatrix(r, 0) = codigo Then l.g1.Row = r
-                   Next
-                   Tecla(l, Keys.Enter)
-               End Sub
-    End Function
-
     ' A second branch (company 091, DB GALLELIX091) while a test runs; the main DB's row is
     ' removed afterwards so other logins keep seeing one company.
     Private Shared Sub Sucursal()

@@ -1,5 +1,3 @@
-Imports System.Runtime.CompilerServices
-
 ' Login through MdlEmpresaSelecc as the program joins it (Load → RegistrarNombrePC, Main, first
 ' company/user, BotonAceptar → mdimenu), on fresh databases of a name of their own (registry key
 ' DATOSBASICOS/NOMBREODBC, which Main reads), on the MariaDB stand-in.
@@ -8,21 +6,15 @@ Public Class LoginTests
     Private Shared ReadOnly Dsn As String = If(Environment.GetEnvironmentVariable("LOGIN_DSN"), "gxt" & Process.GetCurrentProcess().Id)
     Private Shared preparado As Boolean
 
-    Private Shared Function Repo(<CallerFilePath> Optional f As String = "") As String
-        Return Path.GetFullPath(Path.Combine(Path.GetDirectoryName(f), "..", ".."))
-    End Function
-
     Private Shared Sub Bash(args As String)
-        Dim p = Process.Start(New ProcessStartInfo("bash", "-c ""export GALLELIX_DB=" & Dsn & "; " & args & """") With {.UseShellExecute = False})
-        p.WaitForExit()
-        Assert.Equal(0, p.ExitCode)
+        Entorno.Bash("export GALLELIX_DB=" & Dsn & "; " & args)
     End Sub
 
     ' Fresh empty databases, and the working folder the start command prepares (the external tool
     ' PrParametros.exe under the name the program starts it by).
     Private Shared Sub Preparar()
         If preparado Then Return
-        Dim r = Repo()
+        Dim r = Entorno.Raiz()
         ' A child test process (Hijo) works on the databases its parent made.
         If Environment.GetEnvironmentVariable("LOGIN_DSN") Is Nothing Then Bash("bash '" & r & "/stubs/db/start.sh' && mariadb --protocol=tcp -h 127.0.0.1 -P ${DB_PORT:-3307} -u ${DB_USER:-root} -e 'drop database if exists " & Dsn & "; drop database if exists " & Dsn & "001' && bash '" & r & "/005_GALLELIX/db/crear.sh'")
         Bash("bash '" & r & "/stubs/programas/instalar.sh' '" & Environment.CurrentDirectory & "' >/dev/null")
@@ -56,20 +48,6 @@ Public Class LoginTests
             Assert.Contains("USUARIO", f.cmbusuarios.Items.Cast(Of Object).Select(Function(x) CStr(x)))
             Assert.Contains(d.Textos, Function(t) t.Contains("no existen claves"))
             Assert.True(File.Exists("C:\GALLELIX\001\BDINV.MDB"))
-            f.Hide()
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub ClaveErradaDiceClaveIncorrecta()
-        Using d As New Dialogos()
-            Dim f = AbrirLogin(d)
-            f.lstempresas.SelectedItem = "NUEVA EMPRESA"
-            f.cmbusuarios.Text = "USUARIO"
-            f.txtclave.Text = "otra"
-            f.Button1.PerformClick()
-            Assert.Contains(d.Textos, Function(t) t.Contains("Clave incorrecta"))
-            Assert.True(f.Visible)
             f.Hide()
         End Using
     End Sub

@@ -32,23 +32,6 @@ Public Class MenuTests
         Return Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).ToList()
     End Function
 
-    ' The block programas.log got for a call whose first line starts with inicio, after desde.
-    Private Shared Function Llamada(inicio As String, desde As Long) As String
-        Dim bloque As String = Nothing
-        Dialogos.Esperar(Function()
-                             If Not File.Exists("programas.log") Then Return False
-                             Dim texto = File.ReadAllText("programas.log")
-                             bloque = texto.Substring(CInt(Math.Min(desde, texto.Length))).Split({vbLf & vbLf}, StringSplitOptions.None).LastOrDefault(Function(b) b.TrimStart().StartsWith(inicio))
-                             Return bloque IsNot Nothing
-                         End Function, 20000)
-        Assert.True(bloque IsNot Nothing, "no se llamo " & inicio)
-        Return bloque
-    End Function
-
-    Private Shared Function FinDelLog() As Long
-        Return If(File.Exists("programas.log"), File.ReadAllText("programas.log").Length, 0)
-    End Function
-
     ' Databases of this class's own (main GXMENU, company GXMENU001), made fresh once per run.
     Private Shared propias As Boolean
     Private Shared Sub BasesPropias()
@@ -165,14 +148,14 @@ Public Class MenuTests
     <Fact>
     Public Sub CalculadoraManualYGeneradorDeReportesArrancanSusProgramas()
         Dim m = Entorno.Menu()
-        Dim desde = FinDelLog()
+        Dim desde = Largo()
         m.CalculadoraToolStripMenuItem.PerformClick()
-        Llamada("calc.exe|", desde)
+        Llamada(desde, "calc.exe|")
         SaveSetting("GALLELIX", "DATOSBASICOS", "ACROBATREADER", Path.GetFullPath("bin/lector-pdf.exe"))
         m.ToolStripLabel4.PerformClick()
-        Llamada("lector-pdf.exe|c:\GALLELIX\MANUALINFACO.pdf", desde)
+        Llamada(desde, "lector-pdf.exe|c:\GALLELIX\MANUALINFACO.pdf")
         m.ReportesToolStripMenuItem5.PerformClick()
-        Llamada("generadorreportes.exe|", desde)
+        Llamada(desde, "generadorreportes.exe|")
     End Sub
 
     ' J10: child windows are laid out in cascade.
@@ -215,14 +198,14 @@ Public Class MenuTests
         Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta) values('9.9.MENU','CUENTA MENU')")
         Entorno.Sql("GALLELIX", "delete from auditoria where accion='GENERADOR DE CODIGOS DE BARRAS'")
         Try
-        Dim desde = FinDelLog()
+        Dim desde = Largo()
         For Each par In {Tuple.Create(CType(m.CategoriasToolStripMenuItem, ToolStripItem), "/CAT"), Tuple.Create(CType(m.ClientesToolStripMenuItem, ToolStripItem), "/CLI"),
                          Tuple.Create(CType(m.ProveedoresToolStripMenuItem1, ToolStripItem), "/PROV"), Tuple.Create(CType(m.ToolStripMenuItem2, ToolStripItem), "/REPCTAS"),
                          Tuple.Create(CType(m.ToolStripMenuItem11, ToolStripItem), "/CODBARRAS"), Tuple.Create(CType(m.Formulario104AToolStripMenuItem, ToolStripItem), "/FORM104A")}
             par.Item1.PerformClick()
-            Assert.Contains("gallelix/empresa/DIRECTACTUAL=001", Llamada("PrParametros.exe|" & par.Item2, desde))
+            Assert.Contains("gallelix/empresa/DIRECTACTUAL=001", Llamada(desde, "PrParametros.exe|" & par.Item2))
         Next
-        Assert.Contains("gallelix/bodegaactual/CODIGO=" & Mdlprincipal.CODIGOBODEGA, Llamada("PrParametros.exe|/CODBARRAS", desde))
+        Assert.Contains("gallelix/bodegaactual/CODIGO=" & Mdlprincipal.CODIGOBODEGA, Llamada(desde, "PrParametros.exe|/CODBARRAS"))
         Assert.Equal("9.9.MENU", CStr(Entorno.Empresa("select cuentanif from cuentas where cuenta='9.9.MENU'")))
         Assert.Equal(1L, CLng(Entorno.Sql("GALLELIX", "select count(*) from auditoria where accion='GENERADOR DE CODIGOS DE BARRAS' and modulo='INVENTARIOS'")))
         Finally
@@ -377,11 +360,11 @@ Public Class MenuTests
             End Using
             Assert.Equal("ftp://127.0.0.1/gallelix/rev7", File.ReadAllText("c:\GALLELIX\directorio.txt"))
             RmDir("c:\GALLELIX\actualizaciones\REV-MENU-7")
-            Dim desde = FinDelLog()
+            Dim desde = Largo()
             Dim visto = EnHijo(NameOf(ActualizacionAceptada), ajustes)
             Assert.Contains("Existe una actualizacion pendiente del REV-MENU-7 con la descripcion ( Mejoras de prueba )", visto)
             Assert.DoesNotContain("SIGUE", visto)
-            Llamada("MMdescarga.exe|", desde)
+            Llamada(desde, "MMdescarga.exe|")
         Finally
             servidor.Kill()
             Directory.Delete(raiz, True)

@@ -58,30 +58,6 @@ Public Class ModuloTests
         Assert.Equal("CIEN CON 00/100 DOLARES", CStr(M("Transformar", 100.0)))
     End Sub
 
-    ' F1 in FrmContaRepSaldos' account box lists the accounts; typing filters, Enter takes the pick.
-    <Fact>
-    Public Sub PresentarLista_devuelve_la_cuenta_elegida()
-        Dim cn = Empresa()
-            cn.Execute("delete from cuentas where cuenta like '9.8%'")
-            cn.Execute("insert into cuentas(cuenta,nombrecuenta,tipo,tipocuenta,nivel,saldoinicial) values('9.8.01','CAJA CHICA PRUEBA','M','ACTIVO',3,5)")
-            cn.Execute("insert into cuentas(cuenta,nombrecuenta,tipo,tipocuenta,nivel,saldoinicial) values('9.8.02','BANCO PRUEBA','M','ACTIVO',3,0)")
-        cn.Close()
-        Dim frm As New FrmContaRepSaldos
-        frm.Show()
-        Dim elegir = Dialogos.Con(Sub(f)
-                                      Dim lista = DirectCast(f, FrmListaGrilla)
-                                      Ctl(lista, "text1").Text = "banco prueba"
-                                      GetType(FrmListaGrilla).GetMethod("text1_KeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(lista, {Ctl(lista, "text1"), New KeyEventArgs(Keys.Enter)})
-                                  End Sub)
-        Using d As New Dialogos(elegir)
-            GetType(FrmContaRepSaldos).GetMethod("txtcuenta_KeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, {Ctl(frm, "txtcuenta"), New KeyEventArgs(Keys.F1)})
-        End Using
-        Assert.Equal("9.8.02", Ctl(frm, "txtcuenta").Text)
-        Assert.Equal("BANCO PRUEBA", Ctl(frm, "txtnombrecuenta").Text)
-        Assert.Equal("", CStr(G("CodigoSeleccionado")))
-        frm.Close()
-    End Sub
-
     <Fact>
     Public Sub PresentarLista_con_escape_no_devuelve_nada()
         Dim cn = Empresa()

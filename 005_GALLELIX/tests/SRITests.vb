@@ -28,7 +28,7 @@ Public Class SRITests
         f.DTFECHA.Value = #7/15/2024#
         f.cmbtipodoc.Text = "FACTURA"
         Using d As New Dialogos(ContabilidadTests.Elegir("PROVEEDOR SRI"))
-            ContabilidadTests.Llamar(f, "txtproveedor_KeyDown", f.txtproveedor, New KeyEventArgs(Keys.F1))
+            Manejar(f, "txtproveedor_KeyDown", f.txtproveedor, New KeyEventArgs(Keys.F1))
         End Using
         Assert.Equal(Ruc, f.txtproveedor.Text)
         f.Button1.PerformClick()
@@ -72,17 +72,17 @@ Public Class SRITests
         f.G.Row = 1
         f.G.Col = 8
         Using d As New Dialogos(Dialogos.Escribir("1111111111"))
-            ContabilidadTests.Llamar(f, "G_DblClick", f.G, EventArgs.Empty)
+            Manejar(f, "G_DblClick", f.G, EventArgs.Empty)
         End Using
         Assert.Equal("1111111111", f.G.get_TextMatrix(1, 8))
         f.G.Col = 13
         Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
-            ContabilidadTests.Pulsar(f.G, Keys.F4)
+            Tecla(f.G, Keys.F4)
             Assert.Contains(d.Textos, Function(t) t.Contains("Pegar contenido 1234567890"))
         End Using
         Assert.Equal("1234567890", f.G.get_TextMatrix(1, 13))
         f.G.Col = 1
-        ContabilidadTests.Pulsar(f.G, Keys.Delete)
+        Tecla(f.G, Keys.Delete)
         ContabilidadTests.Teclear(f.G, "001-002-0000970")
         Assert.Equal("001-002-0000970", f.G.get_TextMatrix(1, 1))
         f.G.Col = 5
@@ -90,12 +90,12 @@ Public Class SRITests
         Assert.Equal("30", f.G.get_TextMatrix(1, 5))
         f.G.Col = 9
         Using d As New Dialogos(ContabilidadTests.Elegir("RETENCION PRUEBA SRI"))
-            ContabilidadTests.Pulsar(f.G, Keys.F1)
+            Tecla(f.G, Keys.F1)
         End Using
         Assert.Equal("396", f.G.get_TextMatrix(1, 9))
         f.G.Col = 12
         Using d As New Dialogos(ContabilidadTests.Elegir("SUSTENTO PRUEBA SRI"))
-            ContabilidadTests.Pulsar(f.G, Keys.F1)
+            Tecla(f.G, Keys.F1)
         End Using
         Assert.Equal("96", f.G.get_TextMatrix(1, 12))
         f.Close()
@@ -136,7 +136,7 @@ Public Class SRITests
         Dim f = Abrir()
         f.DTFECHA.Value = #7/15/2024#
         Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
-            ContabilidadTests.Llamar(f, "Button3_Click", f.Button3, EventArgs.Empty)
+            Manejar(f, "Button3_Click", f.Button3, EventArgs.Empty)
         End Using
         Assert.Equal("AUT969001", CStr(Entorno.Empresa("select numeroautorizacionretencion from ingresocab where refingreso=96901")))
         f.Close()

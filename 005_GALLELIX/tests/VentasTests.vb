@@ -33,24 +33,6 @@ Public Class VentasTests
                End Sub
     End Function
 
-    Private Shared Function Largo() As Long
-        Return If(File.Exists("programas.log"), File.ReadAllText("programas.log").Length, 0)
-    End Function
-
-    ' The block the outside programs' stand-in logged since antes for a call starting inicio
-    ' ("PrParametros.exe|/REPVLV"): the command line, then the registry values set before it.
-    Private Shared Function Llamada(antes As Long, inicio As String) As String
-        Dim bloque As String = Nothing
-        Dialogos.Esperar(Function()
-                             If Not File.Exists("programas.log") Then Return False
-                             Dim texto = File.ReadAllText("programas.log")
-                             bloque = texto.Substring(CInt(Math.Min(antes, texto.Length))).Split({vbLf & vbLf}, StringSplitOptions.None).FirstOrDefault(Function(b) b.TrimStart().StartsWith(inicio))
-                             Return bloque IsNot Nothing
-                         End Function, 20000)
-        Assert.True(bloque IsNot Nothing, "no se llamo " & inicio)
-        Return bloque
-    End Function
-
     Private Shared Sub Datos()
         Dim m = Entorno.Menu()
         For Each t In {"FAC", "NV", "NE", "PR", "NC", "NCNV", "NCNE", "NDCLI", "GUIAR"}

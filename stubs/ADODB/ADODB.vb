@@ -134,7 +134,6 @@ Public Class Recordset
     Private ReadOnly fieldList As New Fields
     Private baseColumns As New List(Of String)
     Private baseTables As New List(Of String)
-    Private autoIncrement As New List(Of Boolean)
     Private rows As New List(Of Object())
     Private originals As New List(Of Object())
     Private position As Integer
@@ -165,10 +164,9 @@ Public Class Recordset
                     fieldList.List.Add(New Field(Me, i, reader.GetName(i)))
                     Dim info = schema.Rows(i)
                     Dim table = info("BaseTableName") & ""
-                    If table <> "" AndAlso (info("BaseSchemaName") & "") <> "" Then table = Quote(info("BaseSchemaName")) & "." & Quote(table)
+                    If table <> "" AndAlso (info("BaseSchemaName") & "") <> "" Then table = SqlServerStandIn.Quote(info("BaseSchemaName")) & "." & SqlServerStandIn.Quote(table)
                     baseTables.Add(table)
                     baseColumns.Add(info("BaseColumnName") & "")
-                    autoIncrement.Add(info("IsAutoIncrement").Equals(True))
                 Next
                 While reader.Read()
                     Dim row(reader.FieldCount - 1) As Object
@@ -184,7 +182,6 @@ Public Class Recordset
         fieldList.List.Clear()
         baseColumns.Clear()
         baseTables.Clear()
-        autoIncrement.Clear()
         rows.Clear()
         originals.Clear()
         position = 0
@@ -266,7 +263,7 @@ Public Class Recordset
     End Sub
 
     ' INSERT of the assigned columns for AddNew; else UPDATE of the assigned columns in the row
-    ' found by the table's primary key, or by all original values when the key is not at hand.
+    ' found by all its original values (the tables the programs edit this way have no key).
     Public Sub Update()
         If Not adding AndAlso changed.Count = 0 Then Return
         Dim table = ""
@@ -281,24 +278,21 @@ Public Class Recordset
         Dim columns As New List(Of String)
         For Each i In changed
             If baseColumns(i) = "" Then Throw New InvalidOperationException("Field " & fieldList.List(i).Name & " cannot be updated.")
-            columns.Add(Quote(baseColumns(i)))
+            columns.Add(SqlServerStandIn.Quote(baseColumns(i)))
             cmd.Parameters.Add(New MySqlParameter With {.Value = row(i)})
         Next
         If adding Then
             cmd.CommandText = "INSERT INTO " & table & " (" & String.Join(", ", columns) & ") VALUES (" & String.Join(", ", columns.Select(Function(c) "?")) & ")"
             cmd.ExecuteNonQuery()
-            For i = 0 To row.Length - 1
-                If autoIncrement(i) AndAlso Not changed.Contains(i) Then row(i) = cmd.LastInsertedId
-            Next
         Else
-            Dim keys = KeyOrdinals(table)
             Dim conditions As New List(Of String)
-            For Each i In keys
+            For i = 0 To baseColumns.Count - 1
+                If baseColumns(i) = "" Then Continue For
                 Dim original = originals(position)(i)
                 If IsDBNull(original) Then
-                    conditions.Add(Quote(baseColumns(i)) & " IS NULL")
+                    conditions.Add(SqlServerStandIn.Quote(baseColumns(i)) & " IS NULL")
                 Else
-                    conditions.Add(Quote(baseColumns(i)) & If(TypeOf original Is Single, " = CAST(? AS FLOAT)", " = ?"))
+                    conditions.Add(SqlServerStandIn.Quote(baseColumns(i)) & If(TypeOf original Is Single, " = CAST(? AS FLOAT)", " = ?"))
                     cmd.Parameters.Add(New MySqlParameter With {.Value = original})
                 End If
             Next
@@ -309,31 +303,6 @@ Public Class Recordset
         adding = False
         changed.Clear()
     End Sub
-
-    Private Function KeyOrdinals(table As String) As List(Of Integer)
-        Dim names = Split(table.Replace("`", ""), ".")
-        Dim key As New List(Of Integer)
-        Using cmd As New MySqlCommand("SELECT COLUMN_NAME FROM information_schema.KEY_COLUMN_USAGE WHERE TABLE_SCHEMA = ? AND TABLE_NAME = ? AND CONSTRAINT_NAME = 'PRIMARY'", connection.Link)
-            cmd.Parameters.Add(New MySqlParameter With {.Value = names(0)})
-            cmd.Parameters.Add(New MySqlParameter With {.Value = names(names.Length - 1)})
-            Using reader = cmd.ExecuteReader()
-                While reader.Read()
-                    Dim i = baseColumns.FindIndex(Function(c) c.Equals(reader.GetString(0), StringComparison.OrdinalIgnoreCase))
-                    If i < 0 Then key.Clear() : Exit While
-                    key.Add(i)
-                End While
-            End Using
-        End Using
-        If key.Count > 0 Then Return key
-        For i = 0 To baseColumns.Count - 1
-            If baseColumns(i) <> "" Then key.Add(i)
-        Next
-        Return key
-    End Function
-
-    Private Shared Function Quote(name As String) As String
-        Return "`" & name.Replace("`", "``") & "`"
-    End Function
 End Class
 
 Public Class Fields
@@ -479,18 +448,6 @@ Public Class Field
 
     Public Shared Operator /(a As Object, b As Field) As Object
         Return a / b.Value
-    End Operator
-
-    Public Shared Operator &(a As Field, b As Field) As Object
-        Return a.Value & b.Value
-    End Operator
-
-    Public Shared Operator &(a As Field, b As Object) As Object
-        Return a.Value & b
-    End Operator
-
-    Public Shared Operator &(a As Object, b As Field) As Object
-        Return a & b.Value
     End Operator
 
     Public Shared Operator =(a As Field, b As Field) As Object

@@ -64,7 +64,7 @@ Namespace AxMSFlexGridLib
         Private colCount As Integer
         Private ReadOnly fixedRowCount As Integer = 1
         Private ReadOnly fixedColCount As Integer = 0
-        Private curRow, curCol, selRow, selCol As Integer
+        Private curRow, curCol, selCol As Integer
         Private rowParked As Boolean ' cursor pushed into the fixed row while no other row existed
         Private firstRow, firstCol As Integer ' first scrollable row/column on screen
         Private formatText As String = ""
@@ -102,7 +102,7 @@ Namespace AxMSFlexGridLib
             Controls.Add(hBar)
             Cols = 2
             Rows = 2
-            curRow = fixedRowCount : selRow = curRow
+            curRow = fixedRowCount
             curCol = fixedColCount : selCol = curCol
             rowParked = False
             firstRow = fixedRowCount
@@ -344,8 +344,8 @@ Namespace AxMSFlexGridLib
         End Property
 
         ''' <summary>
-        ''' Sorts the non-fixed rows (or the rows Row..RowSel when several are selected) by the
-        ''' columns Col..ColSel, left to right, keeping the order of equal rows.
+        ''' Sorts the non-fixed rows by the columns Col..ColSel, left to right, keeping the order of
+        ''' equal rows.
         ''' 1/2 generic (numbers as numbers, else text), 3/4 numeric, 5/6 text ignoring case,
         ''' 7/8 text; odd ascending, even descending. 0 (none) and 9 (custom) leave the rows as they are.
         ''' </summary>
@@ -353,10 +353,6 @@ Namespace AxMSFlexGridLib
             Set(ByVal value As Integer)
                 If value < 1 OrElse value > 8 Then Return
                 Dim r1 = fixedRowCount, r2 = rowList.Count - 1
-                If selRow <> curRow Then
-                    r1 = Math.Max(fixedRowCount, Math.Min(curRow, selRow))
-                    r2 = Math.Max(curRow, selRow)
-                End If
                 If r2 - r1 < 1 Then Return
                 Dim c1 = Math.Min(curCol, selCol), c2 = Math.Max(curCol, selCol)
                 Dim part = rowList.GetRange(r1, r2 - r1 + 1)
@@ -727,14 +723,14 @@ Namespace AxMSFlexGridLib
         Private Sub MoveTo(ByVal r As Integer, ByVal c As Integer, ByVal byUser As Boolean)
             rowParked = False
             If r = curRow AndAlso c = curCol Then
-                selRow = r : selCol = c
+                selCol = c
                 If byUser Then ShowCell(r, c)
                 Invalidate()
                 Return
             End If
             RaiseEvent LeaveCell(Me, EventArgs.Empty)
             curRow = r : curCol = c
-            selRow = r : selCol = c
+            selCol = c
             If byUser Then ShowCell(r, c)
             Invalidate()
             RaiseEvent EnterCell(Me, EventArgs.Empty)
@@ -752,8 +748,6 @@ Namespace AxMSFlexGridLib
                 curRow = fixedRowCount
                 rowParked = False
             End If
-            selRow = Math.Min(selRow, n - 1)
-            If rowParked Then selRow = curRow
             curCol = Math.Min(curCol, colCount - 1)
             selCol = Math.Min(selCol, colCount - 1)
         End Sub
@@ -796,8 +790,7 @@ Namespace AxMSFlexGridLib
         End Function
 
         Private Function InSelection(ByVal r As Integer, ByVal c As Integer) As Boolean
-            Return r >= Math.Min(curRow, selRow) AndAlso r <= Math.Max(curRow, selRow) AndAlso
-                   c >= Math.Min(curCol, selCol) AndAlso c <= Math.Max(curCol, selCol)
+            Return r = curRow AndAlso c >= Math.Min(curCol, selCol) AndAlso c <= Math.Max(curCol, selCol)
         End Function
 
         Private Shared Function CompareTexts(ByVal a As String, ByVal b As String, ByVal mode As Integer) As Integer

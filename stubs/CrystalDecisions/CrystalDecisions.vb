@@ -39,10 +39,8 @@ Namespace CrystalDecisions.CrystalReports.Engine
 
     Public Class ReportDocument
         Public ReadOnly Property Database As New Database
-        Public Property FileName As String = ""
 
         Public Sub Load(ByVal filename As String)
-            Me.FileName = filename
         End Sub
     End Class
 End Namespace
