@@ -522,17 +522,17 @@ Public Class ContabilidadTests
         Comprobante96()
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
         f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
-        f.txtdesde.Text = "99660"
-        Manejar(f, "Button12_Click", f.Button12, EventArgs.Empty)
+        f.dtdesde.Value = #2/10/2024# : f.dthasta.Value = #2/10/2024#
+        Manejar(f, "Button10_Click", f.Button10, EventArgs.Empty)
         f.txtproveedor.Text = Ruc
         Manejar(f, "Button20_Click", f.Button20, EventArgs.Empty)
         f.cmbtipocomp.Text = "COMPROBANTE DE EGRESO"
         Dim desde = Marca()
-        f.DataGridView2.CurrentCell = f.DataGridView2.Rows(0).Cells(0)
-        Manejar(f, "Button11_Click", f.Button11, EventArgs.Empty)
+        f.DataGridView1.CurrentCell = f.DataGridView1.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = "99660").Cells(0)
+        Manejar(f, "Button14_Click", f.Button14, EventArgs.Empty)
         Assert.True(EnLog(desde, "/REPCOMP CE 99660"))
         f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
-        f.DataGridView4.CurrentCell = f.DataGridView4.Rows(0).Cells(0)
+        f.DataGridView4.CurrentCell = f.DataGridView4.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = "99660").Cells(0)
         desde = Marca()
         Manejar(f, "Button18_Click", f.Button18, EventArgs.Empty)
         Assert.True(EnLog(desde, "/REPCOMP CI 99660"))

@@ -398,8 +398,7 @@ Namespace Global.System.Data.OleDb
         End Sub
 
         Private Shared Sub LoadFunctions(database As String)
-            ' stubs/ADODB copies mssql-functions.sql beside every program that references it
-            Dim path = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "mssql-functions.sql")
+            Dim path = FunctionsFile()
             Using cn As New Global.MySqlConnector.MySqlConnection(Builder(database).ConnectionString)
                 cn.Open()
                 Using cmd As New Global.MySqlConnector.MySqlCommand(IO.File.ReadAllText(path), cn)
@@ -407,6 +406,24 @@ Namespace Global.System.Data.OleDb
                 End Using
             End Using
         End Sub
+
+        ' DB_FUNCTIONS_SQL, else mssql-functions.sql beside the program (stubs/ADODB copies it
+        ' there), else stubs/db/mssql-functions.sql above the program or the working directory.
+        Private Shared Function FunctionsFile() As String
+            Dim p = Environment.GetEnvironmentVariable("DB_FUNCTIONS_SQL")
+            If p <> "" Then Return p
+            p = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "mssql-functions.sql")
+            If IO.File.Exists(p) Then Return p
+            For Each start In {AppDomain.CurrentDomain.BaseDirectory, IO.Directory.GetCurrentDirectory()}
+                Dim d = New IO.DirectoryInfo(start)
+                While d IsNot Nothing
+                    p = IO.Path.Combine(d.FullName, "stubs", "db", "mssql-functions.sql")
+                    If IO.File.Exists(p) Then Return p
+                    d = d.Parent
+                End While
+            Next
+            Throw New IO.FileNotFoundException("mssql-functions.sql not found (set DB_FUNCTIONS_SQL)")
+        End Function
 
         Private Shared Function Tool(name As String, database As String) As Diagnostics.Process
             Dim info As New Diagnostics.ProcessStartInfo(name)
