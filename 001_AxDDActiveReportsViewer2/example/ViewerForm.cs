@@ -6,7 +6,8 @@ using AxDDActiveReportsViewer2;
 namespace ViewerExample
 {
     // A form that hosts the report viewer, opens the report document named on the command line
-    // through the viewer's Pages and shows the page count once the viewer says it has loaded.
+    // through the viewer's Pages and shows the page count once the viewer says it has loaded
+    // (an event of the AxHost wrapper) and the zoom when it changes (an event of the interop type).
     // It runs where the viewer's ActiveX control is installed (Windows); here it only builds.
     public class ViewerForm : Form
     {
@@ -30,6 +31,7 @@ namespace ViewerExample
         private void ViewerForm_Load(object sender, EventArgs e)
         {
             viewer.ToolbarVisible = true;
+            ((DDActiveReportsViewer2.IARViewerEvents_Event)viewer.GetOcx()).ZoomChanged += Viewer_ZoomChanged;
             viewer.Pages.Load(reportFile);
             viewer.Refresh();
         }
@@ -37,6 +39,11 @@ namespace ViewerExample
         private void Viewer_LoadCompleted(object sender, EventArgs e)
         {
             Text = reportFile + " - " + viewer.Pages.Count() + " page(s)";
+        }
+
+        private void Viewer_ZoomChanged()
+        {
+            Text = reportFile + " - " + viewer.Zoom + "%";
         }
 
         [STAThread]

@@ -6,7 +6,7 @@ namespace DDActiveReportsViewer2
     /// one connection point and one list. The connection point is fetched lazily on the first add
     /// and released when the list's last entry is removed.
     /// </summary>
-    internal sealed class IARViewerEvents_EventProvider : IARViewerEvents_Event, System.IDisposable
+    internal sealed partial class IARViewerEvents_EventProvider : IARViewerEvents_Event, System.IDisposable
     {
         /// <summary>
         /// Set once by the constructor and never cleared, so Init can fetch the connection point

@@ -82,6 +82,104 @@ namespace DDActiveReportsViewer2
     [ComEventInterface(typeof(IARViewerEvents), typeof(IARViewerEvents_EventProvider)), ComVisible(false)]
     public interface IARViewerEvents_Event
     {
+        event IARViewerEvents_MouseDownEventHandler MouseDown;
+        event IARViewerEvents_MouseMoveEventHandler MouseMove;
+        event IARViewerEvents_MouseUpEventHandler MouseUp;
+        event IARViewerEvents_DblClickEventHandler DblClick;
+        event IARViewerEvents_KeyDownEventHandler KeyDown;
+        event IARViewerEvents_KeyPressEventHandler KeyPress;
+        event IARViewerEvents_KeyUpEventHandler KeyUp;
+        event IARViewerEvents_ToolbarClickEventHandler ToolbarClick;
+        event IARViewerEvents__HyperLinkOldEventHandler _HyperLinkOld;
+        event IARViewerEvents_LoadCompletedEventHandler LoadCompleted;
+        event IARViewerEvents_TOCClickEventHandler TOCClick;
+        event IARViewerEvents_TOCSelChangeEventHandler TOCSelChange;
+        event IARViewerEvents__ErrorOldEventHandler _ErrorOld;
+        event IARViewerEvents_PrintAbortedEventHandler PrintAborted;
+        event IARViewerEvents_FindProgressEventHandler FindProgress;
+        event IARViewerEvents_MouseOverEventHandler MouseOver;
+        event IARViewerEvents_hyperLinkEventHandler hyperLink;
+        event IARViewerEvents_ZoomChangedEventHandler ZoomChanged;
+        event IARViewerEvents_PageModeChangedEventHandler PageModeChanged;
+        event IARViewerEvents_ControlLoadedEventHandler ControlLoaded;
+        event IARViewerEvents_ErrorEventHandler Error;
+    }
+
+    /// <summary>
+    /// Each event of IARViewerEvents_Event reaches the provider's add_/remove_ pair of its name.
+    /// </summary>
+    internal sealed partial class IARViewerEvents_EventProvider
+    {
+        event IARViewerEvents_MouseDownEventHandler IARViewerEvents_Event.MouseDown { add { add_MouseDown(value); } remove { remove_MouseDown(value); } }
+        event IARViewerEvents_MouseMoveEventHandler IARViewerEvents_Event.MouseMove { add { add_MouseMove(value); } remove { remove_MouseMove(value); } }
+        event IARViewerEvents_MouseUpEventHandler IARViewerEvents_Event.MouseUp { add { add_MouseUp(value); } remove { remove_MouseUp(value); } }
+        event IARViewerEvents_DblClickEventHandler IARViewerEvents_Event.DblClick { add { add_DblClick(value); } remove { remove_DblClick(value); } }
+        event IARViewerEvents_KeyDownEventHandler IARViewerEvents_Event.KeyDown { add { add_KeyDown(value); } remove { remove_KeyDown(value); } }
+        event IARViewerEvents_KeyPressEventHandler IARViewerEvents_Event.KeyPress { add { add_KeyPress(value); } remove { remove_KeyPress(value); } }
+        event IARViewerEvents_KeyUpEventHandler IARViewerEvents_Event.KeyUp { add { add_KeyUp(value); } remove { remove_KeyUp(value); } }
+        event IARViewerEvents_ToolbarClickEventHandler IARViewerEvents_Event.ToolbarClick { add { add_ToolbarClick(value); } remove { remove_ToolbarClick(value); } }
+        event IARViewerEvents__HyperLinkOldEventHandler IARViewerEvents_Event._HyperLinkOld { add { add__HyperLinkOld(value); } remove { remove__HyperLinkOld(value); } }
+        event IARViewerEvents_LoadCompletedEventHandler IARViewerEvents_Event.LoadCompleted { add { add_LoadCompleted(value); } remove { remove_LoadCompleted(value); } }
+        event IARViewerEvents_TOCClickEventHandler IARViewerEvents_Event.TOCClick { add { add_TOCClick(value); } remove { remove_TOCClick(value); } }
+        event IARViewerEvents_TOCSelChangeEventHandler IARViewerEvents_Event.TOCSelChange { add { add_TOCSelChange(value); } remove { remove_TOCSelChange(value); } }
+        event IARViewerEvents__ErrorOldEventHandler IARViewerEvents_Event._ErrorOld { add { add__ErrorOld(value); } remove { remove__ErrorOld(value); } }
+        event IARViewerEvents_PrintAbortedEventHandler IARViewerEvents_Event.PrintAborted { add { add_PrintAborted(value); } remove { remove_PrintAborted(value); } }
+        event IARViewerEvents_FindProgressEventHandler IARViewerEvents_Event.FindProgress { add { add_FindProgress(value); } remove { remove_FindProgress(value); } }
+        event IARViewerEvents_MouseOverEventHandler IARViewerEvents_Event.MouseOver { add { add_MouseOver(value); } remove { remove_MouseOver(value); } }
+        event IARViewerEvents_hyperLinkEventHandler IARViewerEvents_Event.hyperLink { add { add_hyperLink(value); } remove { remove_hyperLink(value); } }
+        event IARViewerEvents_ZoomChangedEventHandler IARViewerEvents_Event.ZoomChanged { add { add_ZoomChanged(value); } remove { remove_ZoomChanged(value); } }
+        event IARViewerEvents_PageModeChangedEventHandler IARViewerEvents_Event.PageModeChanged { add { add_PageModeChanged(value); } remove { remove_PageModeChanged(value); } }
+        event IARViewerEvents_ControlLoadedEventHandler IARViewerEvents_Event.ControlLoaded { add { add_ControlLoaded(value); } remove { remove_ControlLoaded(value); } }
+        event IARViewerEvents_ErrorEventHandler IARViewerEvents_Event.Error { add { add_Error(value); } remove { remove_Error(value); } }
+    }
+
+    /// <summary>
+    /// The coclass's events, which the runtime connects through IARViewerEvents_EventProvider.
+    /// </summary>
+    public partial class ARViewer2Class
+    {
+        [method: MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern event IARViewerEvents_MouseDownEventHandler MouseDown;
+        [method: MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern event IARViewerEvents_MouseMoveEventHandler MouseMove;
+        [method: MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern event IARViewerEvents_MouseUpEventHandler MouseUp;
+        [method: MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern event IARViewerEvents_DblClickEventHandler DblClick;
+        [method: MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern event IARViewerEvents_KeyDownEventHandler KeyDown;
+        [method: MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern event IARViewerEvents_KeyPressEventHandler KeyPress;
+        [method: MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern event IARViewerEvents_KeyUpEventHandler KeyUp;
+        [method: MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern event IARViewerEvents_ToolbarClickEventHandler ToolbarClick;
+        [method: MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern event IARViewerEvents__HyperLinkOldEventHandler _HyperLinkOld;
+        [method: MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern event IARViewerEvents_LoadCompletedEventHandler LoadCompleted;
+        [method: MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern event IARViewerEvents_TOCClickEventHandler TOCClick;
+        [method: MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern event IARViewerEvents_TOCSelChangeEventHandler TOCSelChange;
+        [method: MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern event IARViewerEvents__ErrorOldEventHandler _ErrorOld;
+        [method: MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern event IARViewerEvents_PrintAbortedEventHandler PrintAborted;
+        [method: MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern event IARViewerEvents_FindProgressEventHandler FindProgress;
+        [method: MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern event IARViewerEvents_MouseOverEventHandler MouseOver;
+        [method: MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern event IARViewerEvents_hyperLinkEventHandler hyperLink;
+        [method: MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern event IARViewerEvents_ZoomChangedEventHandler ZoomChanged;
+        [method: MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern event IARViewerEvents_PageModeChangedEventHandler PageModeChanged;
+        [method: MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern event IARViewerEvents_ControlLoadedEventHandler ControlLoaded;
+        [method: MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern event IARViewerEvents_ErrorEventHandler Error;
     }
 
     /// <summary>
