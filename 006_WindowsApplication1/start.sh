@@ -11,9 +11,9 @@ for s in DireccionFTP:FTP_URL UsuarioFTP:FTP_USER ClaveFTP:FTP_PASSWORD; do
 done
 dir=$(head -n1 "$app/directorio.txt" | tr -d '\r')
 rev=$(head -n1 "c:/$dir/actualizaciones/datos.txt" | tr -d '\r')
-# Mono's MkDir makes the literal name "c:\<folder>\actualizaciones\<rev>", not the folder the program's files go to:
-# that folder is made beforehand and a literal one left by an earlier run is removed.
-rm -rf "c:\\$dir\\actualizaciones\\$rev"
+# Mono's Directory.Exists and MkDir see the literal name "c:\<folder>\actualizaciones\<rev>", not the folder the
+# program's files go to: the code's delete-and-recreate is done here, and a literal folder of an earlier run is removed.
+rm -rf "c:\\$dir\\actualizaciones\\$rev" "c:/$dir/actualizaciones/$rev"
 mkdir -p "c:/$dir/actualizaciones/$rev"
 # VB's Shell under Mono finds the program by its literal name "c:\<folder>\<folder>.exe" in the working directory.
 ln -sfn "c:/$dir/$dir.exe" "c:\\$dir\\$dir.exe"

@@ -8,6 +8,8 @@ Public Class ActualizacionTests
     Private ReadOnly raiz As String = Path.Combine(Path.GetTempPath(), "upd006-" & Guid.NewGuid().ToString("N"))
     Private ReadOnly work As String = Path.Combine(raiz, "work")
     Private ReadOnly inst As String = Path.Combine(work, "c:", Carpeta)
+    ' the program the updater starts: a stand-in that leaves started.txt in its working directory
+    Private Const Programa As String = "#!/bin/sh" & vbLf & "echo ok > started.txt" & vbLf
 
     Private Shared Function Gz(ByVal texto As String) As Byte()
         Using ms As New MemoryStream()
@@ -29,23 +31,26 @@ Public Class ActualizacionTests
         Return Process.Start(psi)
     End Function
 
-    ' Serves ftp/updates/ (the files given) and runs the updater with datos.txt listing the names given.
+    ' Serves ftp/updates/ (only the files given) and runs the updater with datos.txt listing the names given;
+    ' the program is installed beforehand unless the update carries it.
     Private Sub Actualizar(ByVal servidos As Dictionary(Of String, String), ByVal listados As String())
         Dim ftp = Path.Combine(raiz, "ftp", "updates"), app = Path.Combine(raiz, "app")
+        If Directory.Exists(ftp) Then Directory.Delete(ftp, True)
         Directory.CreateDirectory(ftp) : Directory.CreateDirectory(app)
         For Each kv In servidos
             File.WriteAllBytes(Path.Combine(ftp, kv.Key), If(kv.Key.EndsWith(".gz"), Gz(kv.Value), Text.Encoding.UTF8.GetBytes(kv.Value)))
         Next
         Dim bin = Path.GetDirectoryName(New Uri(GetType(ActualizacionTests).Assembly.CodeBase).LocalPath)
         For Each f In Directory.GetFiles(bin, "System.*.dll").Concat(Directory.GetFiles(bin, "WindowsApplication1.exe*"))
-            File.Copy(f, Path.Combine(app, Path.GetFileName(f)))
+            File.Copy(f, Path.Combine(app, Path.GetFileName(f)), True)
         Next
         File.WriteAllText(Path.Combine(app, "directorio.txt"), Carpeta & vbCrLf)
         Directory.CreateDirectory(Path.Combine(inst, "actualizaciones"))
         File.WriteAllText(Path.Combine(inst, "actualizaciones", "datos.txt"), Revision & vbCrLf & "1" & vbCrLf & "2" & vbCrLf & "3" & vbCrLf & String.Join(vbCrLf, listados) & vbCrLf)
-        ' the installed program: a stand-in that leaves started.txt in its working directory
-        File.WriteAllText(Path.Combine(inst, Carpeta & ".exe"), "#!/bin/sh" & vbLf & "echo ok > started.txt" & vbLf)
-        Ejecutar("chmod", "+x """ & Path.Combine(inst, Carpeta & ".exe") & """", work).WaitForExit()
+        If Not servidos.Keys.Any(Function(n) n.StartsWith(Carpeta & ".exe")) Then
+            File.WriteAllText(Path.Combine(inst, Carpeta & ".exe"), Programa)
+            Ejecutar("chmod", "+x """ & Path.Combine(inst, Carpeta & ".exe") & """", work).WaitForExit()
+        End If
 
         Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
         l.Start() : Dim puerto = CType(l.LocalEndpoint, Net.IPEndPoint).Port : l.Stop()
@@ -103,6 +108,23 @@ Public Class ActualizacionTests
         Assert.Equal("tercero", File.ReadAllText(Path.Combine(inst, "tres.txt")))
         Assert.False(File.Exists(Path.Combine(inst, "falta.txt")))
         Assert.True(Iniciado(), "the installed program was not started")
+    End Sub
+
+    <Fact>
+    Public Sub ArrancaElProgramaQueTraeLaActualizacion()
+        Actualizar(New Dictionary(Of String, String) From {{Carpeta & ".exe.gz", Programa}}, {Carpeta & ".exe.gz"})
+        Assert.Equal(Programa, File.ReadAllText(Path.Combine(inst, Carpeta & ".exe")))
+        Assert.True(Iniciado(), "the program the update carries was not started")
+    End Sub
+
+    <Fact>
+    Public Sub OtraVezLaMismaRevisionNoDejaArchivosDeLaAnterior()
+        Actualizar(New Dictionary(Of String, String) From {{"viejo.txt", "antes"}, {"uno.txt.gz", "primero"}}, {"viejo.txt", "uno.txt.gz"})
+        File.Delete(Path.Combine(inst, "viejo.txt"))
+        Actualizar(New Dictionary(Of String, String) From {{"uno.txt.gz", "otra vez"}}, {"uno.txt.gz"})
+        Assert.Equal("otra vez", File.ReadAllText(Path.Combine(inst, "uno.txt")))
+        Assert.False(File.Exists(Path.Combine(inst, "viejo.txt")), "a file of the earlier run was installed again")
+        Assert.Equal({"uno.txt"}, Directory.GetFiles(Path.Combine(inst, "actualizaciones", Revision)).Select(Function(f) Path.GetFileName(f)).ToArray())
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
