@@ -17,4 +17,7 @@ rm -rf "c:\\$dir\\actualizaciones\\$rev" "c:/$dir/actualizaciones/$rev"
 mkdir -p "c:/$dir/actualizaciones/$rev"
 # VB's Shell under Mono finds the program by its literal name "c:\<folder>\<folder>.exe" in the working directory.
 ln -sfn "c:/$dir/$dir.exe" "c:\\$dir\\$dir.exe"
-MONO_IOMAP=all exec mono "$app/WindowsApplication1.exe"
+# Started by that name, it looks for its libraries in the working directory: its own folder goes on MONO_PATH, as on
+# Windows, through a link whose name has no ":" (MONO_PATH's separator).
+ln -sfn "c:/$dir" ".$dir"
+MONO_PATH="$PWD/.$dir" MONO_IOMAP=all exec mono "$app/WindowsApplication1.exe"
