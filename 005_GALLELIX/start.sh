@@ -6,6 +6,8 @@
 # programs' stand-in into WORKDIR (stubs/programas/instalar.sh) with WORKDIR/bin on PATH, and starts
 # GALLELIX.exe from the build output in WORKDIR. No MONO_IOMAP: the program's c:\GALLELIX\... paths
 # are literal file names in WORKDIR, and Shell finds c:\GALLELIX\PrParametros.exe there.
+# Culture es-MX (LC_ALL): the code writes and reads dates day-first and joins numbers into SQL with
+# the culture's decimal separator, so it needs dd/MM/yyyy with a decimal point (see README).
 set -e
 AQUI=$(cd "$(dirname "$(readlink -f "$0")")" && pwd)
 RAIZ=$(cd "$AQUI/.." && pwd)
@@ -27,4 +29,4 @@ for f in BDORIGINALINV BDORIGINALCON BDORIGINALKAR BDORIGINALROL BDREPORTES BDCo
   [ -e "$DIR/C:\\GALLELIX\\$f.MDB" ] || : > "$DIR/C:\\GALLELIX\\$f.MDB"
 done
 cd "$DIR"
-exec mono "$EXE"
+exec env LC_ALL=es_MX.UTF-8 mono "$EXE"

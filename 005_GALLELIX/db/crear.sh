@@ -7,7 +7,7 @@
 set -e
 AQUI=$(cd "$(dirname "$0")" && pwd)
 FUNCIONES="$AQUI/../../stubs/db/mssql-functions.sql"
-sql() { mariadb --protocol=tcp -h "${DB_HOST:-127.0.0.1}" -P "${DB_PORT:-3307}" -u "${DB_USER:-root}" ${DB_PASSWORD:+-p"$DB_PASSWORD"} "$@"; }
+sql() { mariadb --default-character-set=utf8mb4 --protocol=tcp -h "${DB_HOST:-127.0.0.1}" -P "${DB_PORT:-3307}" -u "${DB_USER:-root}" ${DB_PASSWORD:+-p"$DB_PASSWORD"} "$@"; }
 crear() { # name schema-file
   if [ -n "$(sql -N -e "SHOW DATABASES LIKE '$1'")" ]; then return 0; fi
   sql -e "CREATE DATABASE \`$1\`"

@@ -75,6 +75,23 @@ Module Mdlprincipal
         nombredeempresa = NOMBREINFACO
         VARIABLEPDFMMFIRMAE = NOMBREODBC
         VARIABLEPDFZALVOTIXE = NOMBREODBC
+        RemoveHandler Application.Idle, AddressOf SoltarMensajes
+        AddHandler Application.Idle, AddressOf SoltarMensajes
+    End Sub
+
+    ''' <summary>
+    ''' Mono's MsgBox leaves its window, undisposed, owned by the form that was active. Finalized
+    ''' with that form (at exit, or when the form is collected) it lays the form out after the
+    ''' form's fonts were freed: a fatal "GDI+ status: InvalidParameter". So a shown message window
+    ''' is let go of by its owner as soon as it is hidden.
+    ''' </summary>
+    Private Sub SoltarMensajes(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            For Each o As Form In f.OwnedForms
+                RemoveHandler o.VisibleChanged, AddressOf SoltarMensajes
+                If o.Visible Then AddHandler o.VisibleChanged, AddressOf SoltarMensajes Else o.Owner = Nothing
+            Next
+        Next
     End Sub
 
     ''' <summary>

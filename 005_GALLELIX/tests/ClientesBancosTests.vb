@@ -747,13 +747,15 @@ Public Class ClientesBancosTests
                 Assert.Contains(d.Textos, Function(t) t.Contains("no esta cerrado"))
             End Using
             Entorno.Empresa("insert into cierredia(pc,usuario,fecha,directorio,totalingresos,totalegresos,totalcontadodinero) values('PC1','USUARIO','2001-01-19','001',60,10,49)")
-            Entorno.Empresa("insert into egresocab(refegreso,fecha,cliente,estado,contado,credito) values('ZZ-RC1','2001-01-19','ZZCAJA','REGISTRO',60,0)")
+            Entorno.Empresa("insert into egresocab(refegreso,fecha,cliente,estado,contado,credito) values('ZZ-RC1','2001-01-19','0912345678','REGISTRO',60,0)")
             Entorno.Empresa("insert into caja(directorio,usuario,fecha,hora,referencia,tipo,ingreso,egreso,estado) values('001','USUARIO','2001-01-19','9','ZZ-RC1','VENTA',60,0,'CERRADO')")
             File.Delete("C:\GALLELIX\REPORTEDIAVENTASVSCAJA.XLS")
             f.Button3.PerformClick()
             Dim hoja = File.ReadAllText("C:\GALLELIX\REPORTEDIAVENTASVSCAJA.XLS")
             Assert.Contains("ZZ-RC1", hoja)
             Assert.Contains(">50<", hoja)
+            ' the customer is written "'" & code: Excel's text mark, not part of the cell
+            Assert.Contains("<Data ss:Type=""String"">0912345678</Data>", hoja)
         Finally
             f.Close()
         End Try

@@ -142,10 +142,14 @@ Public Class ContabilidadTests
         f.CheckBox1.Checked = True
         f.Button5.PerformClick()
         f.Button6.PerformClick()
-        For Each orden In {"/REPDIARIOUNO 99611", "/REPDIARIOMES 2024 03", "/REPDIARIOPER 03/01/2024 03/31/2024", "/REPDIARIOEFE", "/REPNOTASAC"}
+        For Each orden In {"/REPDIARIOUNO 99611", "/REPDIARIOMES 2024 03", "/REPDIARIOPER 01/03/2024 31/03/2024", "/REPDIARIOEFE", "/REPNOTASAC"}
             Assert.True(EnLog(desde, orden), orden)
         Next
         Assert.Equal("2024-03-31", CDate(GetSetting("GALLELIX", "DIARIOS", "FECHAHASTA")).ToString("yyyy-MM-dd"))
+        ' the month preset builds "01/12/yyyy" and reads it day-first
+        f.cmbmes.Text = "DICIEMBRE"
+        Manejar(f, "cmbmes_SelectedIndexChanged", f.cmbmes, EventArgs.Empty)
+        Assert.Equal({New Date(Now.Year, 12, 1), New Date(Now.Year, 12, 31)}, {f.dtdesde.Value.Date, f.dthasta.Value.Date})
         f.Close()
     End Sub
 
@@ -501,14 +505,8 @@ Public Class ContabilidadTests
         Manejar(f, "DataGridView2_CellDoubleClick", f.DataGridView2, New DataGridViewCellEventArgs(0, 0))
         Assert.Equal({"BUSCAR 96", Ruc, "CLIENTE CONTA", "Actualizar"}, {f.txtconcepto.Text, f.txtruc.Text, f.txtnombre.Text, f.Button1.Text})
         Assert.Equal("9.6.01|CAJA PRUEBA|12.00|", Fila(f, 1))
-        Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-EC")
-        Try
-            f.cmbmes.Text = "FEBRERO"
-            Manejar(f, "cmbmes_SelectedIndexChanged", f.cmbmes, EventArgs.Empty)
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = cultura
-        End Try
+        f.cmbmes.Text = "FEBRERO"
+        Manejar(f, "cmbmes_SelectedIndexChanged", f.cmbmes, EventArgs.Empty)
         Assert.Equal(New Date(Now.Year, 2, 1), f.dtdesde.Value.Date)
         Assert.Equal(New Date(Now.Year, 3, 1).AddDays(-1), f.dthasta.Value.Date)
         f.Close()

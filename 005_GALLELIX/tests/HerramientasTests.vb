@@ -87,11 +87,8 @@ Public Class HerramientasTests
         m.ReportesToolStripMenuItem2.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmRolReportes
         Try
-            ' month presets parse "01/MM/yyyy" day-first, as in the program's Ecuadorian culture
-            Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
-            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-EC")
+            ' month presets parse "01/MM/yyyy" day-first, in the program's culture
             f.cmbmes.SelectedItem = "FEBRERO"
-            Threading.Thread.CurrentThread.CurrentCulture = cultura
             Assert.Equal(New Date(Now.Year, 2, 1), f.DTDESDE.Value.Date)
             Assert.Equal(New Date(Now.Year, 3, 1).AddDays(-1), f.DTHASTA.Value.Date)
             f.DTDESDE.Value = #3/1/2025# : f.DTHASTA.Value = #3/31/2025#
@@ -233,6 +230,7 @@ Public Class HerramientasTests
                 f.Button7.PerformClick()
             End Using
             Assert.Equal(item, Entorno.Sql("GALLELIX", "select menu from restricciones_por_usuario where usuario='HERRUSR1'"))
+            Assert.Equal(Format(Now, "yyyy-MM-dd"), Entorno.Sql("GALLELIX", "select date_format(fecha,'%Y-%m-%d') from restricciones_por_usuario where usuario='HERRUSR1'"))
             f.Button6.PerformClick()
             Assert.Equal({item}, f.chk_list_menus.CheckedItems.Cast(Of String)().ToArray())
             Using d As New Dialogos(Elegir("HERRUSR2"))

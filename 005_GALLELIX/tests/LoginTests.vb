@@ -129,7 +129,10 @@ Public Class LoginTests
         cn.Open("DSN=" & Dsn)
         cn.Execute("delete from auditoria where accion='SALIR DEL SISTEMA'")
         cn.Close()
-        Assert.Equal("SIGUE?no", Hijo(NameOf(SalidaDelIngreso)))
+        Assert.Equal("SIGUE?no 0", Hijo(NameOf(SalidaDelIngreso)))
+        ' and ends cleanly: Mono's message windows, finalized with their owner, raised a fatal GDI+
+        ' error after End
+        Assert.DoesNotContain("Unhandled Exception", File.ReadAllText(NameOf(SalidaDelIngreso) & ".err"))
         cn.Open("DSN=" & Dsn)
         Dim rs As New ADODB.Recordset
         rs.Open("select usuario from auditoria where accion='SALIR DEL SISTEMA'", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
@@ -210,22 +213,35 @@ Public Class LoginTests
     Private Shared Function Hijo(metodo As String) As String
         File.WriteAllText(metodo & ".txt", "SIGUE?no")
         Dim consola = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), ".nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe")
-        Dim inicio As New ProcessStartInfo("mono", $"""{consola}"" ""{New Uri(GetType(LoginTests).Assembly.CodeBase).LocalPath}"" -method GALLELIX.Tests.LoginTests.{metodo} -parallel none -noshadow") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Dim inicio As New ProcessStartInfo("mono", $"""{consola}"" ""{New Uri(GetType(LoginTests).Assembly.CodeBase).LocalPath}"" -method GALLELIX.Tests.LoginTests.{metodo} -parallel none -noshadow") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
         inicio.EnvironmentVariables("MENU_HIJO") = metodo
         inicio.EnvironmentVariables("LOGIN_DSN") = Dsn
         Using p = Process.Start(inicio)
+            Dim errores = p.StandardError.ReadToEndAsync()
             p.StandardOutput.ReadToEnd()
             p.WaitForExit()
+            File.WriteAllText(metodo & ".err", errores.Result)
         End Using
         Return File.ReadAllText(metodo & ".txt")
     End Function
 
+    ' The login runs as the program's main form (Application.Run), to which Mono's MsgBox gives its
+    ' windows.
     <HijoDelMenu>
     Public Sub SalidaDelIngreso()
+        Preparar()
         Using d As New Dialogos()
-            Dim f = AbrirLogin(d)
-            f.cmbusuarios.Text = "USUARIO"
-            f.Button2.PerformClick()
+            Dim f As New GALLELIX.MdlEmpresaSelecc
+            Dim reloj As New Timer With {.Interval = 1000}
+            AddHandler reloj.Tick, Sub()
+                                       reloj.Stop()
+                                       ' the windows of Load's messages are no longer the login's
+                                       File.WriteAllText(NameOf(SalidaDelIngreso) & ".txt", "SIGUE?no " & f.OwnedForms.Length)
+                                       f.cmbusuarios.Text = "USUARIO"
+                                       f.Button2.PerformClick()
+                                   End Sub
+            AddHandler f.Shown, Sub() reloj.Start()
+            Application.Run(f)
         End Using
         File.WriteAllText(NameOf(SalidaDelIngreso) & ".txt", "SIGUE?si")
     End Sub
@@ -243,6 +259,30 @@ Public Class LoginTests
         End Using
         File.WriteAllText(NameOf(OdbcDelIngreso) & ".txt", "SIGUE?si")
     End Sub
+
+    ' J1: with the database server down, the connection failure (ADO's 0x80004005) is shown once and
+    ' CrearEmpresaOriginal's branch for it (Crear ODBC) ends the program.
+    <Fact>
+    Public Sub SinServidorMuestraElErrorYTermina()
+        Preparar()
+        Dim visto = Hijo(NameOf(IngresoSinServidor))
+        Assert.Contains("Unable to connect", visto)
+        Assert.DoesNotContain("SIGUE", visto)
+    End Sub
+
+    <HijoDelMenu>
+    Public Sub IngresoSinServidor()
+        Preparar()
+        Environment.SetEnvironmentVariable("DB_PORT", "1")
+        Using d As New Dialogos(Dialogos.Con(Sub(m)
+                                                 File.WriteAllText(NameOf(IngresoSinServidor) & ".txt", Dialogos.TextoDe(m))
+                                                 m.DialogResult = DialogResult.OK
+                                             End Sub))
+            AbrirLogin(d)
+        End Using
+        File.AppendAllText(NameOf(IngresoSinServidor) & ".txt", "SIGUE?si")
+    End Sub
+
     ' A login form's Load (Main) points the session's globals at this class's databases: the menu
     ' is hidden after each test, so the next Entorno.Menu() logs in to GALLELIX again.
     Public Sub Dispose() Implements IDisposable.Dispose

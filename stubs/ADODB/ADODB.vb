@@ -49,8 +49,14 @@ Public Class Connection
     Public Property CommandTimeout As Integer = 30
     Public Property ConnectionTimeout As Integer = 15
 
+    ' A server that can't be reached or a database that can't be opened is ADO's connection
+    ' failure: a COMException with HRESULT 0x80004005 (Err.Number -2147467259).
     Public Sub Open(ConnectionString As String, Optional UserID As String = "", Optional Password As String = "")
-        Link = SqlServerStandIn.Connect(ConnectionString)
+        Try
+            Link = SqlServerStandIn.Connect(ConnectionString)
+        Catch ex As MySqlException
+            Throw New Runtime.InteropServices.COMException(ex.Message, &H80004005)
+        End Try
     End Sub
 
     Public Sub Execute(CommandText As String, Optional ByRef RecordsAffected As Object = Nothing, Optional Options As Integer = -1)

@@ -5,7 +5,8 @@
 ' as an "XML Spreadsheet 2003" (SpreadsheetML) file under the name the program gives (e.g.
 ' C:\GALLELIX\TODOS.XLS), which Excel and LibreOffice open. No window is shown: Visible and
 ' UserControl are only kept. As in Excel, a text that reads as a number is stored as a number
-' unless its column is formatted as text ("@").
+' unless its column is formatted as text ("@") or it begins with an apostrophe, Excel's mark for
+' text, which is not part of the value.
 Imports System.Globalization
 Imports System.Xml
 
@@ -114,6 +115,8 @@ Public Class ExcelWorksheet
         tipo = Nothing
         If v Is Nothing OrElse TypeOf v Is DBNull OrElse (TypeOf v Is String AndAlso CStr(v) = "") Then
             Return "|"
+        ElseIf TypeOf v Is String AndAlso CStr(v).StartsWith("'") Then
+            tipo = "String" : texto = CStr(v).Substring(1)
         ElseIf formato = "@" Then
             tipo = "String" : texto = Convert.ToString(v)
         ElseIf TypeOf v Is Date Then

@@ -12,7 +12,8 @@
 ' SqlServerStandIn.Rewrite is the one place where SQL Server dialect the server does not take is
 ' turned into MariaDB's (TOP n, SELECT ... INTO, UPDATE ... FROM, string "+", CAST AS NVARCHAR,
 ' CONVERT(varchar,x,112), batches with IF EXISTS/USE, [bracketed] type names, 'yyyyMMdd HH:mm:ss'
-' literals); BACKUP DATABASE, RESTORE DATABASE and CREATE DATABASE are carried out here.
+' and day-first 'dd/MM/yyyy [hh:mm:ss a. m.]' literals); BACKUP DATABASE, RESTORE DATABASE and
+' CREATE DATABASE are carried out here.
 ' GETDATE, LEN, STR and sysobjects come from stubs/db/mssql-functions.sql in each database.
 
 Namespace Global.System.Data.OleDb
@@ -233,7 +234,17 @@ Namespace Global.System.Data.OleDb
             s = RewriteBracketTypes(s)
             ' 'yyyyMMdd HH:mm:ss' is read as an invalid date; 'yyyy-MM-dd HH:mm:ss' is not.
             s = Text.RegularExpressions.Regex.Replace(s, "'(\d{4})(\d{2})(\d{2}) (\d{2}:\d{2}:\d{2})'", "'$1-$2-$3 $4'")
+            ' Day-first literals, as SQL Server reads them for a Spanish login (dateformat dmy): the
+            ' program's culture writes 'dd/MM/yyyy' and 'dd/MM/yyyy hh:mm:ss a. m.'.
+            s = Text.RegularExpressions.Regex.Replace(s, "'(\d{1,2})/(\d{1,2})/(\d{4})(?: (\d{1,2}):(\d{2})(?::(\d{2}))?(?: ?([ap])\.? ?m\.?)?)?'", AddressOf Dmy, Flags)
             Return s
+        End Function
+
+        Private Shared Function Dmy(m As Text.RegularExpressions.Match) As String
+            Dim g = m.Groups
+            Dim h = Val(g(4).Value) Mod If(g(7).Success, 12, 24)
+            If g(7).Value.ToLowerInvariant() = "p" Then h += 12
+            Return "'" & g(3).Value & "-" & g(2).Value.PadLeft(2, "0"c) & "-" & g(1).Value.PadLeft(2, "0"c) & If(g(4).Success, " " & CStr(h).PadLeft(2, "0"c) & ":" & g(5).Value & ":" & If(g(6).Success, g(6).Value, "00"), "") & "'"
         End Function
 
         ' The text with the contents of '...' literals blanked, so patterns never match inside them.
