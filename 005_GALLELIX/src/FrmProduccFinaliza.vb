@@ -1,3 +1,38 @@
+''' <summary>
+''' Finalizar orden: a production order still in REGISTRO becomes FINALIZADO, after which the order
+''' screen opens it read-only and refuses to save it again (FrmProduccOrden).
+''' </summary>
 Public Class FrmProduccFinaliza
 
+    Private Sub FrmProduccFinaliza_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.Top = 1
+        Me.Left = 1
+        ListarOrdenes()
+    End Sub
+
+    Private Sub ListarOrdenes()
+        Listar(DataGridView1, BaseEmpresa, "select numeroord as ORDEN,fecha as FECHA,responsable as RESPONSABLE from ordenprodcab where estado='REGISTRO' order by numeroord")
+        txtnumero.Text = ""
+        Me.ActiveControl = txtnumero
+    End Sub
+
+    Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
+        txtnumero.Text = DataGridView1.SelectedCells(0).Value.ToString
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        If TablaDe(BaseEmpresa, "select numeroord from ordenprodcab where numeroord=? and estado='REGISTRO'", Val(txtnumero.Text)).Rows.Count = 0 Then
+            MsgBox("No existe una orden registrada con el numero " & txtnumero.Text, MsgBoxStyle.Information, "Finalizar orden")
+            Exit Sub
+        End If
+        If MsgBox("Finalizar la orden " & Val(txtnumero.Text), MsgBoxStyle.YesNo, "Finalizar orden") = MsgBoxResult.No Then Exit Sub
+        EjecutarEn(BaseEmpresa, "update ordenprodcab set estado='FINALIZADO' where numeroord=?", Val(txtnumero.Text))
+        RegistrarAuditoria(txtnumero.Text, "FINALIZAR ORDEN PRODUCCION", "PRODUCCION", usuario)
+        MsgBox("Orden " & Val(txtnumero.Text) & " finalizada", MsgBoxStyle.Information, "Finalizar orden")
+        ListarOrdenes()
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Me.Close()
+    End Sub
 End Class

@@ -22,16 +22,181 @@ Partial Class FrmRolEmpMarca
     'No lo modifique con el editor de código.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.txtempleado = New System.Windows.Forms.TextBox
+        Me.lblnombre = New System.Windows.Forms.Label
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.dtfecha = New System.Windows.Forms.DateTimePicker
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.txthora = New System.Windows.Forms.TextBox
+        Me.Label4 = New System.Windows.Forms.Label
+        Me.cmbtipo = New System.Windows.Forms.ComboBox
+        Me.Button1 = New System.Windows.Forms.Button
+        Me.Button4 = New System.Windows.Forms.Button
+        Me.Button3 = New System.Windows.Forms.Button
+        Me.Button2 = New System.Windows.Forms.Button
+        Me.DataGridView1 = New System.Windows.Forms.DataGridView
+        CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(12, 18)
+        Me.Label1.Name = "Label1"
+        Me.Label1.TabIndex = 0
+        Me.Label1.Text = "Empleado (F1)"
+        '
+        'txtempleado
+        '
+        Me.txtempleado.Location = New System.Drawing.Point(150, 15)
+        Me.txtempleado.Name = "txtempleado"
+        Me.txtempleado.Size = New System.Drawing.Size(100, 20)
+        Me.txtempleado.TabIndex = 1
+        '
+        'lblnombre
+        '
+        Me.lblnombre.AutoSize = True
+        Me.lblnombre.Location = New System.Drawing.Point(260, 18)
+        Me.lblnombre.Name = "lblnombre"
+        Me.lblnombre.TabIndex = 2
+        Me.lblnombre.Text = ""
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Location = New System.Drawing.Point(12, 44)
+        Me.Label2.Name = "Label2"
+        Me.Label2.TabIndex = 3
+        Me.Label2.Text = "Fecha"
+        '
+        'dtfecha
+        '
+        Me.dtfecha.Format = System.Windows.Forms.DateTimePickerFormat.Short
+        Me.dtfecha.Location = New System.Drawing.Point(150, 41)
+        Me.dtfecha.Name = "dtfecha"
+        Me.dtfecha.Size = New System.Drawing.Size(100, 20)
+        Me.dtfecha.TabIndex = 4
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.Location = New System.Drawing.Point(12, 70)
+        Me.Label3.Name = "Label3"
+        Me.Label3.TabIndex = 5
+        Me.Label3.Text = "Hora"
+        '
+        'txthora
+        '
+        Me.txthora.Location = New System.Drawing.Point(150, 67)
+        Me.txthora.Name = "txthora"
+        Me.txthora.Size = New System.Drawing.Size(60, 20)
+        Me.txthora.TabIndex = 6
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.Location = New System.Drawing.Point(12, 96)
+        Me.Label4.Name = "Label4"
+        Me.Label4.TabIndex = 7
+        Me.Label4.Text = "Tipo"
+        '
+        'cmbtipo
+        '
+        Me.cmbtipo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbtipo.FormattingEnabled = True
+        Me.cmbtipo.Items.AddRange(New Object() {"ENTRADA", "SALIDA"})
+        Me.cmbtipo.Location = New System.Drawing.Point(150, 93)
+        Me.cmbtipo.Name = "cmbtipo"
+        Me.cmbtipo.Size = New System.Drawing.Size(100, 21)
+        Me.cmbtipo.TabIndex = 8
+        '
+        'Button1
+        '
+        Me.Button1.Location = New System.Drawing.Point(150, 127)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Size = New System.Drawing.Size(85, 24)
+        Me.Button1.TabIndex = 9
+        Me.Button1.Text = "Guardar"
+        Me.Button1.UseVisualStyleBackColor = True
+        '
+        'Button4
+        '
+        Me.Button4.Location = New System.Drawing.Point(245, 127)
+        Me.Button4.Name = "Button4"
+        Me.Button4.Size = New System.Drawing.Size(85, 24)
+        Me.Button4.TabIndex = 10
+        Me.Button4.Text = "Nuevo"
+        Me.Button4.UseVisualStyleBackColor = True
+        '
+        'Button3
+        '
+        Me.Button3.Location = New System.Drawing.Point(340, 127)
+        Me.Button3.Name = "Button3"
+        Me.Button3.Size = New System.Drawing.Size(85, 24)
+        Me.Button3.TabIndex = 11
+        Me.Button3.Text = "Eliminar"
+        Me.Button3.UseVisualStyleBackColor = True
+        '
+        'Button2
+        '
+        Me.Button2.Location = New System.Drawing.Point(435, 127)
+        Me.Button2.Name = "Button2"
+        Me.Button2.Size = New System.Drawing.Size(85, 24)
+        Me.Button2.TabIndex = 12
+        Me.Button2.Text = "Cerrar"
+        Me.Button2.UseVisualStyleBackColor = True
+        '
+        'DataGridView1
+        '
+        Me.DataGridView1.AllowUserToAddRows = False
+        Me.DataGridView1.AllowUserToDeleteRows = False
+        Me.DataGridView1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.DataGridView1.Location = New System.Drawing.Point(12, 163)
+        Me.DataGridView1.Name = "DataGridView1"
+        Me.DataGridView1.ReadOnly = True
+        Me.DataGridView1.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.DataGridView1.Size = New System.Drawing.Size(560, 220)
+        Me.DataGridView1.TabIndex = 13
         '
         'FrmRolEmpMarca
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(600, 400)
+        Me.ClientSize = New System.Drawing.Size(584, 395)
+        Me.Controls.Add(Me.DataGridView1)
+        Me.Controls.Add(Me.Button2)
+        Me.Controls.Add(Me.Button3)
+        Me.Controls.Add(Me.Button4)
+        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.cmbtipo)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.txthora)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.dtfecha)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.lblnombre)
+        Me.Controls.Add(Me.txtempleado)
+        Me.Controls.Add(Me.Label1)
         Me.Name = "FrmRolEmpMarca"
         Me.Text = "Marcacion de personl"
+        CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
+        Me.PerformLayout()
 
     End Sub
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtempleado As System.Windows.Forms.TextBox
+    Friend WithEvents lblnombre As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents dtfecha As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txthora As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents cmbtipo As System.Windows.Forms.ComboBox
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
 End Class
