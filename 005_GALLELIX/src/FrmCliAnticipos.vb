@@ -49,7 +49,7 @@ Public Class FrmCliAnticipos
     End Sub
 
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
-        txtnumero.Text = DataGridView1.SelectedCells(0).Value.ToString
+        txtnumero.Text = DataGridView1.CurrentRow.Cells(0).Value & ""
         PresentarAnticipo()
     End Sub
 

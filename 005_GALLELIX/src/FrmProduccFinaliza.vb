@@ -17,7 +17,7 @@ Public Class FrmProduccFinaliza
     End Sub
 
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
-        txtnumero.Text = DataGridView1.SelectedCells(0).Value.ToString
+        txtnumero.Text = DataGridView1.CurrentRow.Cells(0).Value & ""
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click

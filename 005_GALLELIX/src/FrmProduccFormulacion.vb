@@ -58,9 +58,9 @@ Public Class FrmProduccFormulacion
     End Sub
 
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
-        txtbodegamp.Text = DataGridView1.SelectedCells(0).Value.ToString
-        txtcodigomp.Text = DataGridView1.SelectedCells(1).Value.ToString
-        txtcantidadmp.Text = DataGridView1.SelectedCells(2).Value.ToString
+        txtbodegamp.Text = DataGridView1.CurrentRow.Cells(0).Value & ""
+        txtcodigomp.Text = DataGridView1.CurrentRow.Cells(1).Value & ""
+        txtcantidadmp.Text = DataGridView1.CurrentRow.Cells(2).Value & ""
         lbldescripcionmp.Text = Descripcion(txtcodigomp.Text, txtbodegamp.Text)
     End Sub
 

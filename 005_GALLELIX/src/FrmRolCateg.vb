@@ -18,8 +18,8 @@ Public Class FrmRolCateg
     End Sub
 
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
-        txtdescripcion.Text = DataGridView1.SelectedCells(0).Value.ToString
-        txtsueldo.Text = DataGridView1.SelectedCells(1).Value.ToString
+        txtdescripcion.Text = DataGridView1.CurrentRow.Cells(0).Value & ""
+        txtsueldo.Text = DataGridView1.CurrentRow.Cells(1).Value & ""
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click

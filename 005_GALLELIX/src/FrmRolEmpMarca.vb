@@ -39,9 +39,9 @@ Public Class FrmRolEmpMarca
     End Sub
 
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
-        txtempleado.Text = DataGridView1.SelectedCells(0).Value.ToString
-        txthora.Text = DataGridView1.SelectedCells(1).Value.ToString
-        cmbtipo.Text = DataGridView1.SelectedCells(2).Value.ToString
+        txtempleado.Text = DataGridView1.CurrentRow.Cells(0).Value & ""
+        txthora.Text = DataGridView1.CurrentRow.Cells(1).Value & ""
+        cmbtipo.Text = DataGridView1.CurrentRow.Cells(2).Value & ""
         PresentarEmpleado()
     End Sub
 

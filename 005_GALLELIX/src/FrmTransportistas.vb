@@ -26,7 +26,7 @@ Public Class FrmTransportistas
     End Sub
 
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
-        txtruc.Text = DataGridView1.SelectedCells(0).Value.ToString
+        txtruc.Text = DataGridView1.CurrentRow.Cells(0).Value & ""
         PresentarTransportista()
     End Sub
 

@@ -29,7 +29,7 @@ Public Class FrmVendNuevo
     End Sub
 
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
-        txtcodigo.Text = DataGridView1.SelectedCells(0).Value.ToString
+        txtcodigo.Text = DataGridView1.CurrentRow.Cells(0).Value & ""
         PresentarVendedor()
     End Sub
 

@@ -36,8 +36,8 @@ Public Class FrmVentaRetieneImpdoble
     End Sub
 
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
-        txtnumerofact.Text = DataGridView1.SelectedCells(0).Value.ToString
-        txtruc.Text = DataGridView1.SelectedCells(1).Value.ToString
+        txtnumerofact.Text = DataGridView1.CurrentRow.Cells(0).Value & ""
+        txtruc.Text = DataGridView1.CurrentRow.Cells(1).Value & ""
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click

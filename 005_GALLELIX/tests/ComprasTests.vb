@@ -88,8 +88,9 @@ Public Class ComprasTests
     End Sub
 
     ' J92 + J94: a FACTURA bought on credit; sustento and income-tax codes picked with F1 (the
-    ' code brings its 1% and the number is the emission point's counter plus one); saved with
-    ' header (state REGISTRO), payable, withholding voucher, journal entry; the withholding is printed.
+    ' code brings its 1% and the number is the emission point's counter plus one); its line goes
+    ' into warehouse 2, refused until Bodegas → Nueva bodega makes it; saved with header (state
+    ' REGISTRO), payable, withholding voucher, journal entry; the withholding is printed.
     <Fact>
     Public Sub CompraConRetencionSeGuardaYSeImprimeLaRetencion()
         Dim f = AbrirCompra(0)
@@ -110,19 +111,26 @@ Public Class ComprasTests
         Assert.Equal(siguiente, CLng(Val(f.txtnumret.Text)))
         f.txtnum1.Text = "001" : f.txtnum2.Text = "001" : f.txtnum3.Text = "000777"
         For c = 0 To 9
-            f.g.set_TextMatrix(1, c, {"1", "CP1", "PRODUCTO COMPRAS", "2", "5", "10", "100", "*", "UNID", "1"}(c))
+            f.g.set_TextMatrix(1, c, {"2", "CP1", "PRODUCTO COMPRAS", "2", "5", "10", "100", "*", "UNID", "1"}(c))
         Next
         f.Totales()
         Assert.Equal(11.2, Val(f.txttotal.Text))
         f.cmbtipopago.Text = "CREDITO"
         Assert.Equal(0.1, Val(f.txtvalorretrenta.Text))
         f.txtcredito.Text = "11.1"
+        Entorno.Empresa("delete from bodegas where codigo='2'")
+        Using d As New Dialogos()
+            f.Button1.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("no existe bodega ->[ 2 ]"))
+        End Using
+        NuevaBodega("2", "BODEGA COMPRAS", "1.01.01")
         Dim desde = Marca()
         Using d As New Dialogos(Responder("Imprimir Retencion", "Imprimir Compra"))
             f.Button1.PerformClick()
         End Using
         Entorno.Empresa("delete from ingresocab where refingreso=9999901")
         Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from ingresocab where refingreso=@p0 and proveedor=@p1 and facturaproveedor='001-001-000777'", Val(numero), RucProveedor)))
+        Assert.Equal("2", CStr(Entorno.Empresa("select bodegas from ingresodet where refingreso=@p0 and codigo='CP1'", Val(numero))))
         Assert.Equal(0.1, CDbl(Entorno.Empresa("select sum(valor) from comprobanteretd where numerofactura='001-001-000777' and impuesto='RENTA'")), 2)
         Assert.Equal(11.1, CDbl(Entorno.Empresa("select saldo from proveedorcuenta where ingreso=@p0", Val(numero))), 2)
         Assert.Equal(0.0, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0", "CC-" & Val(numero))), 2)

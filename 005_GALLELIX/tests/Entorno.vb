@@ -102,6 +102,17 @@ Public Module Entorno
         Return bloque
     End Function
 
+    ' Bodegas → Nueva bodega: code, description and account, Guardar.
+    Public Sub NuevaBodega(codigo As String, descripcion As String, cuenta As String)
+        Menu().NewToolStripMenuItem.PerformClick()
+        Dim b = GALLELIX.My.MyProject.Forms.FrmBodNuevo
+        b.txtcodigo.Text = codigo : b.txtdescripcion.Text = descripcion : b.txtctacontable.Text = cuenta
+        Using d As New Dialogos()
+            b.Button1.PerformClick()
+        End Using
+        b.Close()
+    End Sub
+
     ' Answers a FrmListaGrilla picker (PresentarLista) by taking the row whose code is codigo.
     Public Function Elegir(codigo As String) As Action(Of Form)
         Return Sub(f)

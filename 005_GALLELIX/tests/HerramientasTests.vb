@@ -22,14 +22,36 @@ Public Class HerramientasTests
         Return GALLELIX.My.MyProject.Forms.FrmHerrParam
     End Function
 
+    ' Rol de pagos → Categoria empleados: name and salary, Guardar.
+    Private Shared Sub Categoria(descripcion As String, sueldo As String)
+        Entorno.Menu().CategoriaEmpleadosToolStripMenuItem.PerformClick()
+        Dim c = GALLELIX.My.MyProject.Forms.FrmRolCateg
+        c.txtdescripcion.Text = descripcion : c.txtsueldo.Text = sueldo
+        Using d As New Dialogos()
+            c.Button1.PerformClick()
+        End Using
+        c.Close()
+    End Sub
+
+    ' Rol de pagos → Generar rol for the month of mes (again if it exists); with eliminar, the
+    ' month's payroll is deleted instead.
+    Private Shared Sub Rol(mes As Date, Optional eliminar As Boolean = False)
+        Entorno.Menu().ToolStripMenuItem8.PerformClick()
+        Dim r = GALLELIX.My.MyProject.Forms.FrmRolGenerar
+        r.dtmes.Value = mes
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            If eliminar Then r.Button3.PerformClick() Else r.Button1.PerformClick()
+        End Using
+        r.Close()
+    End Sub
+
     <Fact>
     Public Sub Empleado_se_guarda_busca_actualiza_y_elimina()
         Dim m = Entorno.Menu()
         TIPOUSUARIO = "ADMINISTRADOR"
         Entorno.Empresa("delete from personal where codigo in ('901','902')")
         Entorno.Empresa("delete from rol where codigo in ('901','902')")
-        Entorno.Empresa("delete from categoriasemp where descripcion='CATEG H'")
-        Entorno.Empresa("insert into categoriasemp(descripcion,sueldo) values('CATEG H',512.5)")
+        Categoria("CATEG H", "512.5")
         m.MantenimientoDeEmpleadosToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmRolEmpNuevo
         Try
@@ -60,15 +82,15 @@ Public Class HerramientasTests
             Assert.Equal(700.0, Entorno.Empresa("select sueldo from personal where codigo='901'"))
             ' an unchanged ID type stays a cedula
             Assert.Equal("2", Entorno.Empresa("select tipocedopas from personal where codigo='901'"))
-            ' delete: refused while payroll rows exist
-            Entorno.Empresa("insert into rol(codigo) values('901')")
+            ' delete: refused while payroll rows exist, until the month's payroll is deleted
+            Rol(#1/1/2030#)
             f.txtcodigo.Text = "901"
             Tecla(f.txtcodigo, Keys.Enter)
             Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
                 f.Button3.PerformClick()
                 Assert.Contains(d.Textos, Function(t) t.Contains("Imposible eliminar"))
             End Using
-            Entorno.Empresa("delete from rol where codigo='901'")
+            Rol(#1/1/2030#, eliminar:=True)
             Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
                 f.Button3.PerformClick()
             End Using
@@ -127,9 +149,19 @@ Public Class HerramientasTests
         Entorno.Empresa("delete from personal where codigo='905'")
         Entorno.Empresa("insert into personal(codigo,nombre) values('905','EMPLEADO HORAS')")
         Entorno.Empresa("delete from personalregistroes where empleado='905'")
+        ' Rol de pagos → Marcacion de personal: employee, day, time and kind of each mark
+        m.MarcacionDePersonlToolStripMenuItem.PerformClick()
+        Dim marca = GALLELIX.My.MyProject.Forms.FrmRolEmpMarca
+        marca.dtfecha.Value = #3/4/2025#
         For Each r In {"08:00|ENTRADA", "12:30|SALIDA", "14:00|ENTRADA", "17:15|SALIDA"}
-            Entorno.Empresa("insert into personalregistroes(empleado,fecha,hora,tipoes) values('905','2025-03-04',@p0,@p1)", r.Split("|"c)(0), r.Split("|"c)(1))
+            marca.txtempleado.Text = "905"
+            marca.txthora.Text = r.Split("|"c)(0) : marca.cmbtipo.Text = r.Split("|"c)(1)
+            Using d As New Dialogos()
+                marca.Button1.PerformClick()
+            End Using
         Next
+        Assert.Equal(4, marca.DataGridView1.Rows.Cast(Of DataGridViewRow)().Count(Function(r) CStr(r.Cells(0).Value) = "905"))
+        marca.Close()
         m.ReportesToolStripMenuItem2.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmRolReportes
         Try
@@ -253,8 +285,9 @@ Public Class HerramientasTests
 
     <Fact>
     Public Sub Parametros_cargan_y_bloquean_las_cuentas_de_rol_hasta_la_clave()
-        Entorno.Empresa("delete from rol where codigo='9HERR'")
-        Entorno.Empresa("insert into rol(codigo) values('9HERR')")
+        Entorno.Empresa("delete from personal where codigo='9HERR'")
+        Entorno.Empresa("insert into personal(codigo,nombre,sueldo) values('9HERR','EMPLEADO HERR',400)")
+        Rol(#2/1/2031#)
         Entorno.Empresa("delete from configurarol where concepto='HERR CONCEPTO'")
         Entorno.Empresa("insert into configurarol(concepto,valor) values('HERR CONCEPTO',5)")
         SaveSetting("GALLELIX", "DATOSBASICOS", "ROLSUELDOS", "5.01.02.09")
@@ -281,7 +314,7 @@ Public Class HerramientasTests
             Assert.True(f.cmbmespagoxiii.Enabled)
         Finally
             f.Close()
-            Entorno.Empresa("delete from rol where codigo='9HERR'")
+            Entorno.Empresa("delete from rol where fecha='2031-02-28'")
         End Try
     End Sub
 
@@ -855,12 +888,31 @@ Public Class HerramientasTests
         End Using
     End Sub
 
+    ' An employee of a category made in Categoria empleados (salary 480, accumulating XIII) gets the
+    ' payroll rows Generar rol computes for March and April 2011 and January 2012, by the settings'
+    ' formulas (reserve fund and XIII a twelfth, holidays a 24th, contributions 9.45% and 12.15%,
+    ' XIV a twelfth of the basic 400); the annual report sums 2011's.
     <Fact>
     Public Sub Rol_anual_a_Excel_suma_por_empleado_los_valores_del_anio()
         Dim m = Entorno.Menu()
-        Entorno.Empresa("delete from rol where codigo='906'")
-        For Each fecha In {"2011-03-31", "2011-04-30", "2012-01-31"}
-            Entorno.Empresa("insert into rol(codigo,nombre,fecha,totalsueldo,valorhe50,valorhe100,comisiones,vacacionesvalor,fondoreserva,fondoreservaporpagar,xiii,xiiiporpagar,xiv,xivporpagar,aporteiess,impuestorenta,aportepatronal) values('906','EMPLEADO ANUAL',@p0,500,10,20,5,'0',30,11.5,'40','1.5','25','2','47.25',3,60.75)", fecha)
+        For Each c In {"% AP PERSONAL|9.45", "% AP PATRONAL|12.15", "BASICO|400"}
+            Entorno.Empresa("delete from configurarol where concepto=@p0", c.Split("|"c)(0))
+            Entorno.Empresa("insert into configurarol(concepto,valor) values(@p0,@p1)", c.Split("|"c)(0), c.Split("|"c)(1))
+        Next
+        Entorno.Empresa("delete from personal where codigo='906'")
+        Categoria("CATEG ANUAL", "480")
+        m.MantenimientoDeEmpleadosToolStripMenuItem.PerformClick()
+        Dim e = GALLELIX.My.MyProject.Forms.FrmRolEmpNuevo
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            e.Button7.PerformClick()
+            e.txtcodigo.Text = "906"
+            e.cmbcategoria.SelectedItem = "CATEG ANUAL"
+            e.chkacumulaxiii.Checked = True
+            e.Button1.PerformClick()
+        End Using
+        e.Close()
+        For Each mes In {#3/1/2011#, #4/1/2011#, #1/1/2012#}
+            Rol(mes)
         Next
         File.Delete("C:\GALLELIX\ROLANUAL2011.XLS")
         m.ReportesToolStripMenuItem2.PerformClick()
@@ -870,12 +922,12 @@ Public Class HerramientasTests
             f.Button8.PerformClick()
         Finally
             f.Close()
-            Entorno.Empresa("delete from rol where codigo='906'")
+            Entorno.Empresa("delete from rol where year(fecha) in (2011,2012)")
         End Try
         Dim ss As Xml.Linq.XNamespace = "urn:schemas-microsoft-com:office:spreadsheet"
         Dim fila = Xml.Linq.XDocument.Load("C:\GALLELIX\ROLANUAL2011.XLS").Descendants(ss + "Row").Single(Function(r) r.Elements(ss + "Cell").Any(Function(c) c.Value = "906"))
         ' C..M: salary, overtime 50%+100%, commissions, holidays, reserve fund paid+pending, C..F, XIII, XIV, IESS, income tax, employer
-        Assert.Equal({"906", "EMPLEADO ANUAL", "1000", "60", "10", "0", "83", "1070", "83", "54", "94.5", "6", "121.5"}, fila.Elements(ss + "Cell").Select(Function(c) c.Value).ToArray())
+        Assert.Equal({"906", "PEREZ LOPEZ JUAN PABLO", "960", "0", "0", "40", "80", "1000", "80", "66.66", "90.72", "0", "116.64"}, fila.Elements(ss + "Cell").Select(Function(c) c.Value).ToArray())
     End Sub
 
     ' Runs accion with DATOSBASICOS HOST/PUERTO/EMAIL/CLAVE pointed at a python3 aiosmtpd server on a

@@ -377,15 +377,24 @@ Public Class InventarioTests
     End Sub
 
     ' Finished product INVPT1 (warehouse 1) made of 2 INVMP1 (warehouse INV3, cost 3) per unit,
-    ' labour 1.5 and indirect 0.5 per unit; the cost accounts the production settings name.
-    Private Shared Sub Formula()
+    ' labour (1.5 unless given) and indirect 0.5 per unit, entered in Produccion → Formulacion;
+    ' warehouse INV3 with its raw-material account made in Bodegas; the cost accounts the
+    ' production settings name.
+    Private Shared Sub Formula(Optional manoDeObra As String = "1.5")
         Producto("INVPT1", 0, 0)
         Entorno.Empresa("delete from productos where codigo='INVMP1'")
         Entorno.Empresa("insert into productos(codigo,cbodega,descripcion,costo,stock,eti1,estado_desactivado) values('INVMP1','INV3','MATERIA INVMP1',3,100,'PERCHA 1','NO')")
-        Entorno.Empresa("delete from productosformula where codigopt='INVPT1'")
-        Entorno.Empresa("insert into productosformula(codigopt,bodegapt,codigomp,bodegamp,cantidadmp,costoptmobra,costoptindirectos) values('INVPT1',@p0,'INVMP1','INV3',2,1.5,0.5)", CODIGOBODEGA)
-        Entorno.Empresa("delete from bodegas where codigo='INV3'")
-        Entorno.Empresa("insert into bodegas(codigo,descripcion,ctacontable) values('INV3','MATERIA PRIMA','INV.MP')")
+        NuevaBodega("INV3", "MATERIA PRIMA", "INV.MP")
+        Entorno.Menu().FormulacionToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmProduccFormulacion
+        f.txtcodigopt.Text = "INVPT1"
+        Tecla(f.txtcodigopt, Keys.Enter)
+        f.txtmobra.Text = manoDeObra : f.txtindirectos.Text = "0.5"
+        f.txtbodegamp.Text = "INV3" : f.txtcodigomp.Text = "INVMP1" : f.txtcantidadmp.Text = "2"
+        Using d As New Dialogos()
+            f.Button1.PerformClick()
+        End Using
+        f.Close()
         Entorno.Empresa("delete from cuentas where cuenta like 'INV.%'")
         Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo) values('INV.MO','MANO DE OBRA','M'),('INV.CI','COSTOS INDIRECTOS','M'),('INV.PP','PRODUCTOS EN PROCESO','M'),('INV.MP','MATERIA PRIMA','M')")
         SaveSetting("GALLELIX", "DATOSBASICOS", "CTACOSTOMOBRA", "INV.MO")
@@ -427,8 +436,7 @@ Public Class InventarioTests
     <Fact>
     Public Sub J193_Producto_terminado_repetido_se_borra_y_sin_costos_no_se_guarda()
         Dim m = Entorno.Menu()
-        Formula()
-        Entorno.Empresa("update productosformula set costoptmobra=0 where codigopt='INVPT1'")
+        Formula("0")
         m.OrdenesToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmProduccOrden
         For fila = 1 To 2
@@ -610,5 +618,70 @@ Public Class InventarioTests
         Assert.Equal("PRODUCTO J191", ds.PRODUCTOS.FindByCODIGOCBODEGA("ab1", "1").DESCRIPCION)
         Assert.Null(ds.PRODUCTOS.FindByCODIGOCBODEGA("AB1", "2"))
         Assert.Equal("MATRIZ", ds.BODEGAS.FindByCODIGO("1").DESCRIPCION)
+    End Sub
+
+    ' Bodegas → Nueva bodega makes a second warehouse with its account; Establecer bodega makes it
+    ' the session's, shows it in the toolbar and keeps it for the next login; warehouse 1 is set
+    ' back the same way.
+    <Fact>
+    Public Sub Bodega_nueva_se_establece_como_la_actual()
+        Dim m = Entorno.Menu()
+        NuevaBodega("INV2", "BODEGA DOS", "INV.MP")
+        Assert.Equal("BODEGA DOS|INV.MP", CStr(Entorno.Empresa("select concat(descripcion,'|',ctacontable) from bodegas where codigo='INV2'")))
+        Dim establecer = Sub(codigo As String)
+                             m.EstablecerBodegaToolStripMenuItem.PerformClick()
+                             Dim f = GALLELIX.My.MyProject.Forms.FrmBodEstablece
+                             f.DataGridView1.CurrentCell = f.DataGridView1.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(0).Value) = codigo).Cells(0)
+                             Using d As New Dialogos()
+                                 f.Button1.PerformClick()
+                             End Using
+                         End Sub
+        establecer("INV2")
+        Try
+            Assert.Equal("INV2", CODIGOBODEGA)
+            Assert.Equal("BODEGA: BODEGA DOS", m.TLblBodega.Text)
+            Assert.Equal("INV2", GetSetting("GALLELIX", "BODEGA" & EMPRESAACTUAL, "CODIGO", ""))
+        Finally
+            establecer("1")
+        End Try
+        Assert.Equal("1", CODIGOBODEGA)
+    End Sub
+
+    ' Produccion → Finalizar orden: an order saved in REGISTRO is listed; a double-click takes its
+    ' number and Finalizar makes it FINALIZADO, after which the order screen opens it read-only.
+    <Fact>
+    Public Sub Orden_guardada_se_finaliza_y_ya_no_se_modifica()
+        Dim m = Entorno.Menu()
+        Formula()
+        m.OrdenesToolStripMenuItem.PerformClick()
+        Dim o = GALLELIX.My.MyProject.Forms.FrmProduccOrden
+        Dim numero = o.txtnumero.Text
+        o.grilla.Row = 1 : o.grilla.Col = 1
+        Using d As New Dialogos(Elegir("INVPT1"))
+            Tecla(o.grilla, Keys.F1)
+        End Using
+        Teclear(o.grilla, "1")
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.OK), Dialogos.Boton(DialogResult.No))
+            o.Button1.PerformClick()
+        End Using
+        m.FinalizarOrdenToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmProduccFinaliza
+        Dim fila = f.DataGridView1.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(0).Value) = numero)
+        f.DataGridView1.CurrentCell = fila.Cells(0)
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.DataGridView1, {New DataGridViewCellEventArgs(0, fila.Index)})
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            f.Button1.PerformClick()
+        End Using
+        f.Close()
+        Assert.Equal("FINALIZADO", Entorno.Empresa("select estado from ordenprodcab where numeroord=@p0", numero))
+        o.Button5.PerformClick()
+        o.dtdesde.Value = Today : o.dthasta.Value = Today
+        o.Button10.PerformClick()
+        fila = o.DataGridView1.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(0).Value) = numero)
+        o.DataGridView1.CurrentCell = fila.Cells(0)
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(o.DataGridView1, {New DataGridViewCellEventArgs(0, fila.Index)})
+        Assert.False(o.Button1.Enabled Or o.Button3.Enabled)
+        Assert.Equal("FINALIZADO", o.lbleliminado.Text)
+        o.Close()
     End Sub
 End Class

@@ -101,6 +101,19 @@ Public Class VentasTests
         Return GALLELIX.My.MyProject.Forms.FrmVentaNuevo
     End Function
 
+    ' Ventas → Vendedores: a new seller takes the next code; Guardar. Returns the code.
+    Private Shared Function NuevoVendedor(nombre As String) As String
+        Entorno.Menu().VendedoresToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmVendNuevo
+        Dim codigo = f.txtcodigo.Text
+        f.txtnombre.Text = nombre
+        Using d As New Dialogos()
+            f.Button1.PerformClick()
+        End Using
+        f.Close()
+        Return codigo
+    End Function
+
     ' J29 + J39: the line is priced from the product (PVP without VAT), totals follow the typed
     ' quantity, the sale is written and stock goes down.
     <Fact>
@@ -415,14 +428,13 @@ Public Class VentasTests
     End Sub
 
     ' J41: a 30-day term makes the sale CREDITO with the whole total on credit; the seller and the
-    ' SRI payment form come from their F1 lists and a double-click puts the total in the SRI grid;
+    ' SRI payment form come from their F1 lists (the seller made in Ventas → Vendedores) and a double-click puts the total in the SRI grid;
     ' the invoice and the receivable are written so. On the next sale bank, cash-flow type and
     ' card come from F1 too, and the card takes over the amount of a COMBINADO payment.
     <Fact>
     Public Sub DatosDePagoSeEligenConF1YQuedanEnLaVenta()
         Dim v = AbrirVenta()
-        Entorno.Empresa("delete from vendedores where codigo=977")
-        Entorno.Empresa("insert into vendedores(codigo,nombre) values(977,'VENDEDOR VENTAS')")
+        Dim vendedor = NuevoVendedor("VENDEDOR PAGOS")
         Entorno.Empresa("delete from bancos where codigo='VTB'")
         Entorno.Empresa("insert into bancos(codigo,banco,cuenta) values('VTB','BANCO VENTAS','VT.CAJA')")
         Entorno.Empresa("delete from tarjetas where nombre='TARJETA VENTAS'")
@@ -439,10 +451,10 @@ Public Class VentasTests
         v.cmbplazo.SelectedItem = "30"
         Assert.Equal("CREDITO", v.cmbtipopago.Text)
         Assert.Equal(22.4, Val(v.txtcredito.Text))
-        Using d As New Dialogos(Elegir("VENDEDOR VENTAS"))
+        Using d As New Dialogos(Elegir("VENDEDOR PAGOS"))
             Tecla(v.txtvendedor, Keys.F1)
         End Using
-        Assert.Equal("977", v.txtvendedor.Text)
+        Assert.Equal(vendedor, v.txtvendedor.Text)
         Using d As New Dialogos(Elegir("SIN UTILIZACION"))
             Tecla(v.txttipopagosri, Keys.F1)
         End Using
@@ -453,7 +465,7 @@ Public Class VentasTests
         Using d As New Dialogos()
             v.Button1.PerformClick()
         End Using
-        Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from egresocab where refegreso=@p0 and pago='CREDITO' and plazo='30' and vendedor=977 and credito=22.4 and tipopagosri='01'", numero)))
+        Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from egresocab where refegreso=@p0 and pago='CREDITO' and plazo='30' and vendedor=@p1 and credito=22.4 and tipopagosri='01'", numero, vendedor)))
         Assert.Equal(22.4, CDbl(Entorno.Empresa("select credito from clientecuenta where factura=@p0 and cliente=@p1", numero, Ruc)))
         Lineas(v, "1")
         Using d As New Dialogos(Elegir("BANCO VENTAS"))
@@ -565,22 +577,31 @@ Public Class VentasTests
         SaveSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO", "BIEN")
     End Sub
 
-    ' J42: a customer with an unapplied advance is offered it when the RUC is entered; the chosen
-    ' advance lowers the cash and the saved invoice takes it (numfactura set).
+    ' J42: an advance entered in Anticipos de clientes (next number, no invoice yet) is offered when
+    ' the customer's RUC is entered in the sale; the chosen advance lowers the cash and the saved invoice takes it (numfactura set).
     <Fact>
     Public Sub AnticipoDelClienteSeAplicaALaFactura()
         Dim v = AbrirVenta()
-        Entorno.Empresa("delete from clienteanticipos where cliente=@p0", Ruc)
-        Entorno.Empresa("insert into clienteanticipos(cliente,numero,numfactura,tipodoc,valor) values(@p0,9771,'','',5)", Ruc)
+        Entorno.Menu().ToolStripMenuItem14.PerformClick()
+        Dim a = GALLELIX.My.MyProject.Forms.FrmCliAnticipos
+        Dim anticipo = a.txtnumero.Text
+        a.txtcliente.Text = Ruc
+        Tecla(a.txtcliente, Keys.Enter)
+        Assert.Equal("CLIENTE VENTAS", a.lblnombre.Text)
+        a.txtvalor.Text = "5"
+        Using d As New Dialogos()
+            a.Button1.PerformClick()
+        End Using
+        a.Close()
         Entorno.Empresa("delete from cuentas where cuenta='VT.ANT'")
         Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo) values('VT.ANT','ANTICIPOS VENTAS','M')")
         SaveSetting("GALLELIX", "DATOSBASICOS", "FANTICIPOCLICUENTA", "VT.ANT")
         v.Button4.PerformClick()
         Dim numero = v.txtnumero.Text
         v.txtruc.Text = Ruc
-        Using d As New Dialogos(Dialogos.Escribir("9771"), Dialogos.Boton(DialogResult.Yes))
+        Using d As New Dialogos(Dialogos.Escribir(anticipo), Dialogos.Boton(DialogResult.Yes))
             Tecla(v.txtruc, Keys.Enter)
-            Assert.Contains(d.Textos, Function(t) t.Contains("9771-> 5"))
+            Assert.Contains(d.Textos, Function(t) t.Contains(anticipo & "-> 5"))
         End Using
         Assert.Equal("5", v.txtanticipo.Text)
         v.g.Row = 1 : v.g.Col = 1
@@ -593,7 +614,7 @@ Public Class VentasTests
         Using d As New Dialogos()
             v.Button1.PerformClick()
         End Using
-        Assert.Equal(numero, CStr(Entorno.Empresa("select numfactura from clienteanticipos where cliente=@p0 and numero=9771", Ruc)))
+        Assert.Equal(numero, CStr(Entorno.Empresa("select numfactura from clienteanticipos where cliente=@p0 and numero=@p1", Ruc, anticipo)))
         Assert.Equal(5.0, CDbl(Entorno.Empresa("select valoranticipo from egresocab where refegreso=@p0", numero)))
     End Sub
 
@@ -770,10 +791,9 @@ Public Class VentasTests
     <Fact>
     Public Sub UtilidadPorVendedorSeCopiaAlPortapapeles()
         Dim v = AbrirVenta()
-        Entorno.Empresa("delete from vendedores where codigo=977")
-        Entorno.Empresa("insert into vendedores(codigo,nombre) values(977,'VENDEDOR VENTAS')")
+        Dim vendedor = NuevoVendedor("VENDEDOR UTILIDAD")
         v.Button4.PerformClick()
-        v.txtvendedor.Text = "977"
+        v.txtvendedor.Text = vendedor
         ' A day of its own: rows other tests write straight into egresocab carry no seller.
         Dim dia = New Date(2031, 3, 3)
         v.dtfecha.Value = dia
@@ -786,7 +806,7 @@ Public Class VentasTests
             Assert.Contains(d.Textos, Function(t) t.Contains("portapapeles"))
         End Using
         Dim linea = Clipboard.GetText().Split({vbNewLine}, StringSplitOptions.None).Single(Function(l) l.StartsWith(numero & vbTab))
-        Assert.EndsWith(vbTab & "977" & vbTab & "VENDEDOR VENTAS" & vbTab & "10.00" & vbTab & "20.00" & vbTab & "10.00" & vbTab, linea)
+        Assert.EndsWith(vbTab & vendedor & vbTab & "VENDEDOR UTILIDAD" & vbTab & "10.00" & vbTab & "20.00" & vbTab & "10.00" & vbTab, linea)
     End Sub
 
     ' J88 (+ J87's caller): reprinting a listed delivery note opens its PDF screen with the saved
@@ -828,14 +848,20 @@ Public Class VentasTests
         Return Sub(f) f.DialogResult = If(Dialogos.TextoDe(f).Contains(clave), DialogResult.Yes, DialogResult.OK)
     End Function
 
-    ' J43: "con guia" shows the waybill group, the carrier comes from its F1 list; the invoice
+    ' J43: "con guia" shows the waybill group, the carrier made in Ventas → Transportistas comes
+    ' from its F1 list; the invoice
     ' saves the waybill with the next GUIAR number and prints it (/IMPVGRE); the group's close
     ' button hides it.
     <Fact>
     Public Sub FacturaConGuiaDeRemisionGuardaLaGuiaYLaImprime()
         Dim v = AbrirVenta()
-        Entorno.Empresa("delete from transportistas where ruc='1790000000001'")
-        Entorno.Empresa("insert into transportistas(ruc,nombre) values('1790000000001','TRANSPORTES VENTAS')")
+        Entorno.Menu().ToolStripMenuItem30.PerformClick()
+        Dim t = GALLELIX.My.MyProject.Forms.FrmTransportistas
+        t.txtruc.Text = "1790000000001" : t.txtnombre.Text = "TRANSPORTES VENTAS"
+        Using d As New Dialogos()
+            t.Button1.PerformClick()
+        End Using
+        t.Close()
         v.Button4.PerformClick()
         Dim numero = v.txtnumero.Text
         Lineas(v, "1")
@@ -1072,5 +1098,74 @@ Public Class VentasTests
         Assert.Equal(1L, hay("transacciones where referencia=@p0 and cuenta=@p1 and valor=-2.4", "CV-" & numero, "VT.IVA"))
         Assert.Equal(CLng(Val(Mid(numero, 9))), CLng(Entorno.Empresa("select numeracion from puntoemision where tipo='FAC' and punto_de_venta='001-001-'")))
         SaveSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO", "BIEN")
+    End Sub
+
+    ' Ventas → Vendedores: a change keeps the seller's code and Eliminar removes it; the menu's
+    ' search opens the screen on a seller hit with the code on the clipboard, which pasted with
+    ' Enter shows that seller.
+    <Fact>
+    Public Sub VendedorSeBuscaCambiaYEliminaEnSuPantalla()
+        Dim codigo = NuevoVendedor("VENDEDOR BUSQUEDA ZQV")
+        Dim m = Entorno.Menu()
+        m.TextBox1.Text = "BUSQUEDA ZQV"
+        Manejar(m, "TextBox1_KeyDown", m.TextBox1, New KeyEventArgs(Keys.Enter))
+        Dim b = GALLELIX.My.MyProject.Forms.FrmBusquedaGlobal
+        Assert.Equal("VENDEDORES", b.grilla.get_TextMatrix(1, 0))
+        b.grilla.Row = 1
+        Using d As New Dialogos()
+            Manejar(b, "grilla_DblClick", b.grilla, EventArgs.Empty)
+        End Using
+        Dim f = GALLELIX.My.MyProject.Forms.FrmVendNuevo
+        Assert.True(f.Visible)
+        f.txtcodigo.Text = Clipboard.GetText()
+        Tecla(f.txtcodigo, Keys.Enter)
+        Assert.Equal("VENDEDOR BUSQUEDA ZQV", f.txtnombre.Text)
+        f.txtnombre.Text = "VENDEDOR CAMBIADO ZQV"
+        Using d As New Dialogos()
+            f.Button1.PerformClick()
+        End Using
+        Assert.Equal("VENDEDOR CAMBIADO ZQV", CStr(Entorno.Empresa("select group_concat(nombre) from vendedores where codigo=@p0", codigo)))
+        f.txtcodigo.Text = codigo
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            f.Button3.PerformClick()
+        End Using
+        Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from vendedores where codigo=@p0", codigo)))
+        f.Close()
+    End Sub
+
+    ' J30: a withholding registered on an issued invoice in Ventas → Retencion a factura (the
+    ' invoice brings its customer) keeps the invoice, loaded again, from being saved or voided;
+    ' deleted there, the invoice is free again.
+    <Fact>
+    Public Sub RetencionAFacturaBloqueaLaFacturaHastaEliminarla()
+        Dim v = AbrirVenta()
+        v.Button4.PerformClick()
+        Dim numero = Vender(v, "1")
+        Entorno.Menu().RetencionAFacturaToolStripMenuItem.PerformClick()
+        Dim r = GALLELIX.My.MyProject.Forms.FrmVentaRetieneImpdoble
+        r.txtnumerofact.Text = numero
+        Tecla(r.txtnumerofact, Keys.Enter)
+        Assert.Equal(Ruc, r.txtruc.Text)
+        Using d As New Dialogos()
+            r.Button1.PerformClick()
+        End Using
+        Dim abrir = Function() As List(Of String)
+                        v.Button4.PerformClick()
+                        v.txtnumero.Text = numero
+                        Using d As New Dialogos(Clave, Dialogos.Boton(DialogResult.Yes))
+                            Tecla(v.txtnumero, Keys.Enter)
+                            Return d.Textos
+                        End Using
+                    End Function
+        Assert.Contains(abrir(), Function(t) t.Contains("Ventas->Retencion a factura"))
+        Assert.False(v.Button1.Enabled Or v.Button3.Enabled)
+        r.txtnumerofact.Text = numero
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            r.Button3.PerformClick()
+        End Using
+        r.Close()
+        Assert.DoesNotContain(abrir(), Function(t) t.Contains("Ventas->Retencion a factura"))
+        Assert.True(v.Button1.Enabled And v.Button3.Enabled)
+        v.Button4.PerformClick()
     End Sub
 End Class
