@@ -6,8 +6,7 @@
 Public Class FrmBodEstablece
 
     Private Sub FrmBodEstablece_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Top = 1
-        Me.Left = 1
+        PrepararMantenimiento(Me, Nothing, AddressOf Establecer, Nothing)
         Listar(DataGridView1, BaseEmpresa, "select codigo as CODIGO,descripcion as DESCRIPCION from bodegas order by codigo")
     End Sub
 
@@ -24,13 +23,5 @@ Public Class FrmBodEstablece
 
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
         Establecer()
-    End Sub
-
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Establecer()
-    End Sub
-
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Me.Close()
     End Sub
 End Class

@@ -5,9 +5,8 @@
 Public Class FrmBodNuevo
 
     Private Sub FrmBodNuevo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Top = 1
-        Me.Left = 1
-        ActivarNuevo()
+        PrepararMantenimiento(Me, AddressOf ActivarNuevo, AddressOf Guardar,
+                              Sub() Borrar(BaseEmpresa, "bodegas", "codigo", Trim(txtcodigo.Text)))
     End Sub
 
     Public Sub ActivarNuevo()
@@ -19,10 +18,10 @@ Public Class FrmBodNuevo
     End Sub
 
     Private Sub PresentarBodega()
-        Dim dt As DataTable = TablaDe(BaseEmpresa, "select descripcion,ctacontable from bodegas where codigo=?", Trim(txtcodigo.Text))
-        If dt.Rows.Count = 0 Then Exit Sub
-        txtdescripcion.Text = dt.Rows(0)("descripcion") & ""
-        txtctacontable.Text = dt.Rows(0)("ctacontable") & ""
+        Dim fila As DataRow = FilaDe(BaseEmpresa, "select descripcion,ctacontable from bodegas where codigo=?", Trim(txtcodigo.Text))
+        If fila Is Nothing Then Exit Sub
+        txtdescripcion.Text = fila("descripcion") & ""
+        txtctacontable.Text = fila("ctacontable") & ""
     End Sub
 
     Private Sub txtcodigo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtcodigo.KeyDown
@@ -30,12 +29,7 @@ Public Class FrmBodNuevo
     End Sub
 
     Private Sub txtctacontable_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtctacontable.KeyDown
-        If e.KeyCode = Keys.F1 Then
-            PresentarLista("select cuenta,nombrecuenta from cuentas where tipo='M' order by cuenta", "CUENTA                     |  NOMBRE DE CUENTA                                  ", NombreBDCON, CONTRASEÑABDCON)
-            If CodigoSeleccionado <> "" Then txtctacontable.Text = CodigoSeleccionado
-            CodigoSeleccionado = ""
-            DescripcionSeleccionado = ""
-        End If
+        If e.KeyCode = Keys.F1 Then ElegirEnLista(txtctacontable, "select cuenta,nombrecuenta from cuentas where tipo='M' order by cuenta", "CUENTA                     |  NOMBRE DE CUENTA                                  ", NombreBDCON, CONTRASEÑABDCON)
     End Sub
 
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
@@ -43,28 +37,13 @@ Public Class FrmBodNuevo
         PresentarBodega()
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Guardar()
         If Trim(txtcodigo.Text) = "" Or Trim(txtdescripcion.Text) = "" Then
             MsgBox("Ingrese el codigo y la descripcion", MsgBoxStyle.Information, "Bodegas")
             Exit Sub
         End If
-        EjecutarEn(BaseEmpresa, "delete from bodegas where codigo=?", Trim(txtcodigo.Text))
-        EjecutarEn(BaseEmpresa, "insert into bodegas(codigo,descripcion,ctacontable) values(?,?,?)", Trim(txtcodigo.Text), Trim(txtdescripcion.Text), Trim(txtctacontable.Text))
+        Reemplazar(BaseEmpresa, "bodegas", "codigo", "descripcion,ctacontable", Trim(txtcodigo.Text), Trim(txtdescripcion.Text), Trim(txtctacontable.Text))
         MsgBox("Bodega guardada", MsgBoxStyle.Information, "Bodegas")
         ActivarNuevo()
-    End Sub
-
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        If Not ConfirmaEliminar() Then Exit Sub
-        EjecutarEn(BaseEmpresa, "delete from bodegas where codigo=?", Trim(txtcodigo.Text))
-        ActivarNuevo()
-    End Sub
-
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        ActivarNuevo()
-    End Sub
-
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Me.Close()
     End Sub
 End Class

@@ -5,8 +5,7 @@
 Public Class FrmProduccFinaliza
 
     Private Sub FrmProduccFinaliza_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Top = 1
-        Me.Left = 1
+        PrepararMantenimiento(Me, Nothing, AddressOf Finalizar, Nothing)
         ListarOrdenes()
     End Sub
 
@@ -20,8 +19,8 @@ Public Class FrmProduccFinaliza
         txtnumero.Text = DataGridView1.CurrentRow.Cells(0).Value & ""
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        If TablaDe(BaseEmpresa, "select numeroord from ordenprodcab where numeroord=? and estado='REGISTRO'", Val(txtnumero.Text)).Rows.Count = 0 Then
+    Private Sub Finalizar()
+        If TextoDe(BaseEmpresa, "select numeroord from ordenprodcab where numeroord=? and estado='REGISTRO'", Val(txtnumero.Text)) = "" Then
             MsgBox("No existe una orden registrada con el numero " & txtnumero.Text, MsgBoxStyle.Information, "Finalizar orden")
             Exit Sub
         End If
@@ -30,9 +29,5 @@ Public Class FrmProduccFinaliza
         RegistrarAuditoria(txtnumero.Text, "FINALIZAR ORDEN PRODUCCION", "PRODUCCION", usuario)
         MsgBox("Orden " & Val(txtnumero.Text) & " finalizada", MsgBoxStyle.Information, "Finalizar orden")
         ListarOrdenes()
-    End Sub
-
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Me.Close()
     End Sub
 End Class

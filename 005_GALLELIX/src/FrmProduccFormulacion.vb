@@ -6,25 +6,25 @@
 ''' </summary>
 Public Class FrmProduccFormulacion
 
+    Private Const ClavesFormula As String = "codigopt,bodegapt,codigomp,bodegamp"
+
     Private Sub FrmProduccFormulacion_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Top = 1
-        Me.Left = 1
+        PrepararMantenimiento(Me, AddressOf ActivarNuevo, AddressOf Guardar, AddressOf Eliminar)
         Me.ActiveControl = txtcodigopt
     End Sub
 
     Private Function Descripcion(ByVal codigo As String, ByVal bodega As String) As String
-        Dim dt As DataTable = TablaDe(BaseEmpresa, "select descripcion from productos where codigo=? and cbodega=?", Trim(codigo), Trim(bodega))
-        Return If(dt.Rows.Count > 0, dt.Rows(0)("descripcion") & "", "")
+        Return TextoDe(BaseEmpresa, "select descripcion from productos where codigo=? and cbodega=?", Trim(codigo), Trim(bodega))
     End Function
 
     ' La formula del producto terminado y sus costos por unidad.
     Private Sub PresentarFormula()
         lbldescripcionpt.Text = Descripcion(txtcodigopt.Text, CODIGOBODEGA)
         Listar(DataGridView1, BaseEmpresa, "select bodegamp as BODEGA,codigomp as CODIGO,cantidadmp as CANTIDAD from productosformula where codigopt=? and bodegapt=? order by codigomp", Trim(txtcodigopt.Text), CODIGOBODEGA)
-        Dim dt As DataTable = TablaDe(BaseEmpresa, "select costoptmobra,costoptindirectos from productosformula where codigopt=? and bodegapt=?", Trim(txtcodigopt.Text), CODIGOBODEGA)
-        If dt.Rows.Count > 0 Then
-            txtmobra.Text = dt.Rows(0)("costoptmobra") & ""
-            txtindirectos.Text = dt.Rows(0)("costoptindirectos") & ""
+        Dim fila As DataRow = FilaDe(BaseEmpresa, "select costoptmobra,costoptindirectos from productosformula where codigopt=? and bodegapt=?", Trim(txtcodigopt.Text), CODIGOBODEGA)
+        If fila IsNot Nothing Then
+            txtmobra.Text = fila("costoptmobra") & ""
+            txtindirectos.Text = fila("costoptindirectos") & ""
         End If
         ActivarNuevo()
     End Sub
@@ -48,12 +48,7 @@ Public Class FrmProduccFormulacion
     End Sub
 
     Private Sub txtcodigomp_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtcodigomp.KeyDown
-        If e.KeyCode = Keys.F1 Then
-            PresentarLista("select codigo,descripcion from productos order by descripcion", "CODIGO                         |  DESCRIPCION                                                    ", NombreBD, contraseñabd)
-            If CodigoSeleccionado <> "" Then txtcodigomp.Text = CodigoSeleccionado
-            CodigoSeleccionado = ""
-            DescripcionSeleccionado = ""
-        End If
+        If e.KeyCode = Keys.F1 Then ElegirEnLista(txtcodigomp, "select codigo,descripcion from productos order by descripcion", "CODIGO                         |  DESCRIPCION                                                    ", NombreBD, contraseñabd)
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Enter Then lbldescripcionmp.Text = Descripcion(txtcodigomp.Text, txtbodegamp.Text)
     End Sub
 
@@ -64,29 +59,19 @@ Public Class FrmProduccFormulacion
         lbldescripcionmp.Text = Descripcion(txtcodigomp.Text, txtbodegamp.Text)
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Guardar()
         If Descripcion(txtcodigopt.Text, CODIGOBODEGA) = "" Or Descripcion(txtcodigomp.Text, txtbodegamp.Text) = "" Or Val(txtcantidadmp.Text) <= 0 Then
             MsgBox("Ingrese un producto terminado de esta bodega, una materia prima existente en su bodega y su cantidad", MsgBoxStyle.Information, "Formulacion")
             Exit Sub
         End If
-        EjecutarEn(BaseEmpresa, "delete from productosformula where codigopt=? and bodegapt=? and codigomp=? and bodegamp=?", Trim(txtcodigopt.Text), CODIGOBODEGA, Trim(txtcodigomp.Text), Trim(txtbodegamp.Text))
-        EjecutarEn(BaseEmpresa, "insert into productosformula(codigopt,bodegapt,codigomp,bodegamp,cantidadmp) values(?,?,?,?,?)", Trim(txtcodigopt.Text), CODIGOBODEGA, Trim(txtcodigomp.Text), Trim(txtbodegamp.Text), Val(txtcantidadmp.Text))
+        Reemplazar(BaseEmpresa, "productosformula", ClavesFormula, "cantidadmp", Trim(txtcodigopt.Text), CODIGOBODEGA, Trim(txtcodigomp.Text), Trim(txtbodegamp.Text), Val(txtcantidadmp.Text))
         EjecutarEn(BaseEmpresa, "update productosformula set costoptmobra=?,costoptindirectos=? where codigopt=? and bodegapt=?", Val(txtmobra.Text), Val(txtindirectos.Text), Trim(txtcodigopt.Text), CODIGOBODEGA)
         MsgBox("Formula guardada", MsgBoxStyle.Information, "Formulacion")
         PresentarFormula()
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        If Not ConfirmaEliminar() Then Exit Sub
-        EjecutarEn(BaseEmpresa, "delete from productosformula where codigopt=? and bodegapt=? and codigomp=? and bodegamp=?", Trim(txtcodigopt.Text), CODIGOBODEGA, Trim(txtcodigomp.Text), Trim(txtbodegamp.Text))
+    Private Sub Eliminar()
+        Borrar(BaseEmpresa, "productosformula", ClavesFormula, Trim(txtcodigopt.Text), CODIGOBODEGA, Trim(txtcodigomp.Text), Trim(txtbodegamp.Text))
         PresentarFormula()
-    End Sub
-
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        ActivarNuevo()
-    End Sub
-
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Me.Close()
     End Sub
 End Class

@@ -5,9 +5,8 @@
 Public Class FrmRolCateg
 
     Private Sub FrmRolCateg_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Top = 1
-        Me.Left = 1
-        ActivarNuevo()
+        PrepararMantenimiento(Me, AddressOf ActivarNuevo, AddressOf Guardar,
+                              Sub() Borrar(BaseRol, "categoriasemp", "descripcion", Trim(txtdescripcion.Text)))
     End Sub
 
     Public Sub ActivarNuevo()
@@ -22,28 +21,13 @@ Public Class FrmRolCateg
         txtsueldo.Text = DataGridView1.CurrentRow.Cells(1).Value & ""
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Guardar()
         If Trim(txtdescripcion.Text) = "" Then
             MsgBox("Ingrese la categoria", MsgBoxStyle.Information, "Categorias")
             Exit Sub
         End If
-        EjecutarEn(BaseRol, "delete from categoriasemp where descripcion=?", Trim(txtdescripcion.Text))
-        EjecutarEn(BaseRol, "insert into categoriasemp(descripcion,sueldo) values(?,?)", Trim(txtdescripcion.Text), Val(txtsueldo.Text))
+        Reemplazar(BaseRol, "categoriasemp", "descripcion", "sueldo", Trim(txtdescripcion.Text), Val(txtsueldo.Text))
         MsgBox("Categoria guardada", MsgBoxStyle.Information, "Categorias")
         ActivarNuevo()
-    End Sub
-
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        If Not ConfirmaEliminar() Then Exit Sub
-        EjecutarEn(BaseRol, "delete from categoriasemp where descripcion=?", Trim(txtdescripcion.Text))
-        ActivarNuevo()
-    End Sub
-
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        ActivarNuevo()
-    End Sub
-
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Me.Close()
     End Sub
 End Class

@@ -4,14 +4,15 @@
 ''' </summary>
 Public Class FrmRolEmpMarca
 
+    Private Const ClavesMarca As String = "empleado,fecha,hora"
+
     Private Sub FrmRolEmpMarca_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Top = 1
-        Me.Left = 1
         dtfecha.Value = Now.Date
-        ActivarNuevo()
+        PrepararMantenimiento(Me, AddressOf ActivarNuevo, AddressOf Guardar,
+                              Sub() Borrar(BaseRol, "personalregistroes", ClavesMarca, Trim(txtempleado.Text), dtfecha.Value.Date, txthora.Text))
     End Sub
 
-    ' Las marcaciones del dia elegido.
+    ' Las marcaciones del dia elegido; el empleado queda para la siguiente.
     Public Sub ActivarNuevo()
         Listar(DataGridView1, BaseRol, "select empleado as EMPLEADO,hora as HORA,tipoes as TIPO from personalregistroes where fecha=? order by empleado,hora", dtfecha.Value.Date)
         txthora.Text = Format(Now, "HH:mm")
@@ -20,17 +21,11 @@ Public Class FrmRolEmpMarca
     End Sub
 
     Private Sub PresentarEmpleado()
-        Dim dt As DataTable = TablaDe(BaseRol, "select nombre from personal where codigo=?", Trim(txtempleado.Text))
-        lblnombre.Text = If(dt.Rows.Count > 0, dt.Rows(0)("nombre") & "", "")
+        lblnombre.Text = TextoDe(BaseRol, "select nombre from personal where codigo=?", Trim(txtempleado.Text))
     End Sub
 
     Private Sub txtempleado_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtempleado.KeyDown
-        If e.KeyCode = Keys.F1 Then
-            PresentarLista("select codigo,nombre from personal order by nombre", "CODIGO            |  NOMBRE                                                    ", NombreBDROL, CONTRASEÑABDROL)
-            If CodigoSeleccionado <> "" Then txtempleado.Text = CodigoSeleccionado
-            CodigoSeleccionado = ""
-            DescripcionSeleccionado = ""
-        End If
+        If e.KeyCode = Keys.F1 Then ElegirEnLista(txtempleado, "select codigo,nombre from personal order by nombre", "CODIGO            |  NOMBRE                                                    ", NombreBDROL, CONTRASEÑABDROL)
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Enter Then PresentarEmpleado()
     End Sub
 
@@ -45,29 +40,14 @@ Public Class FrmRolEmpMarca
         PresentarEmpleado()
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Guardar()
         PresentarEmpleado()
         If lblnombre.Text = "" Or Trim(txthora.Text) = "" Then
             MsgBox("Ingrese un empleado existente y la hora como HH:MM", MsgBoxStyle.Information, "Marcacion")
             Exit Sub
         End If
-        EjecutarEn(BaseRol, "delete from personalregistroes where empleado=? and fecha=? and hora=?", Trim(txtempleado.Text), dtfecha.Value.Date, txthora.Text)
-        EjecutarEn(BaseRol, "insert into personalregistroes(empleado,fecha,hora,tipoes) values(?,?,?,?)", Trim(txtempleado.Text), dtfecha.Value.Date, txthora.Text, cmbtipo.Text)
+        Reemplazar(BaseRol, "personalregistroes", ClavesMarca, "tipoes", Trim(txtempleado.Text), dtfecha.Value.Date, txthora.Text, cmbtipo.Text)
         MsgBox(cmbtipo.Text & " registrada", MsgBoxStyle.Information, "Marcacion")
         ActivarNuevo()
-    End Sub
-
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        If Not ConfirmaEliminar() Then Exit Sub
-        EjecutarEn(BaseRol, "delete from personalregistroes where empleado=? and fecha=? and hora=?", Trim(txtempleado.Text), dtfecha.Value.Date, txthora.Text)
-        ActivarNuevo()
-    End Sub
-
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        ActivarNuevo()
-    End Sub
-
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Me.Close()
     End Sub
 End Class

@@ -9,9 +9,9 @@
 Public Class FrmRolGenerar
 
     Private Sub FrmRolGenerar_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Top = 1
-        Me.Left = 1
         dtmes.Value = Now.Date
+        PrepararMantenimiento(Me, Nothing, AddressOf Generar, Nothing)
+        AddHandler Button3.Click, AddressOf Eliminar
         ListarRol()
     End Sub
 
@@ -27,28 +27,33 @@ Public Class FrmRolGenerar
         ListarRol()
     End Sub
 
-    ' Valor del concepto en configurarol; 0 si no existe.
-    Private Function Concepto(ByVal nombre As String) As Double
-        Dim dt As DataTable = TablaDe(BaseRol, "select valor from configurarol where concepto=?", nombre)
-        Return If(dt.Rows.Count > 0, Val(dt.Rows(0)("valor") & ""), 0)
+    ' Un campo numerico; vacio o nulo es 0.
+    Private Function Numero(ByVal valor As Object) As Double
+        Return If(IsDBNull(valor) OrElse Trim(valor & "") = "", 0, CDbl(valor))
     End Function
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    ' Valor del concepto en configurarol; 0 si no existe.
+    Private Function Concepto(ByVal nombre As String) As Double
+        Dim fila As DataRow = FilaDe(BaseRol, "select valor from configurarol where concepto=?", nombre)
+        Return If(fila Is Nothing, 0, Numero(fila(0)))
+    End Function
+
+    Private Sub Generar()
         Dim fecha As Date = FinDeMes()
-        If TablaDe(BaseRol, "select codigo from rol where fecha=?", fecha).Rows.Count > 0 Then
+        If TextoDe(BaseRol, "select codigo from rol where fecha=?", fecha) <> "" Then
             If MsgBox("Ya existe el rol de " & Format(fecha, "MM/yyyy") & ", desea generarlo de nuevo", MsgBoxStyle.YesNo, "Generar rol") = MsgBoxResult.No Then Exit Sub
         End If
         Dim personal As Double = Concepto("% AP PERSONAL") / 100
         Dim patronal As Double = Concepto("% AP PATRONAL") / 100
         Dim xiv As Double = Math.Round(Concepto("BASICO") / 12, 2)
-        EjecutarEn(BaseRol, "delete from rol where fecha=?", fecha)
+        Borrar(BaseRol, "rol", "fecha", fecha)
         For Each emp As DataRow In TablaDe(BaseRol, "select codigo,nombre,sueldo,inactivo,acumulafreserva,acumulaxiii,acumulaxiv from personal order by codigo").Rows
-            If Val(emp("inactivo") & "") <> 0 Then Continue For
-            Dim base As Double = Val(emp("sueldo") & "")
+            If Numero(emp("inactivo")) <> 0 Then Continue For
+            Dim base As Double = Numero(emp("sueldo"))
             Dim doceavo As Double = Math.Round(base / 12, 2)
-            Dim fondo As Boolean = Val(emp("acumulafreserva") & "") <> 0
-            Dim xiii As Boolean = Val(emp("acumulaxiii") & "") <> 0
-            Dim acumulaxiv As Boolean = Val(emp("acumulaxiv") & "") <> 0
+            Dim fondo As Boolean = Numero(emp("acumulafreserva")) <> 0
+            Dim xiii As Boolean = Numero(emp("acumulaxiii")) <> 0
+            Dim acumulaxiv As Boolean = Numero(emp("acumulaxiv")) <> 0
             EjecutarEn(BaseRol, "insert into rol(codigo,nombre,fecha,totalsueldo,valorhe50,valorhe100,comisiones,impuestorenta,vacacionesvalor,fondoreserva,fondoreservaporpagar,xiii,xiiiporpagar,xiv,xivporpagar,aporteiess,aportepatronal) values(?,?,?,?,0,0,0,0,?,?,?,?,?,?,?,?,?)",
                        emp("codigo") & "", emp("nombre") & "", fecha, base, Math.Round(base / 24, 2),
                        If(fondo, 0, doceavo), If(fondo, doceavo, 0), If(xiii, 0, doceavo), If(xiii, doceavo, 0), If(acumulaxiv, 0, xiv), If(acumulaxiv, xiv, 0),
@@ -59,13 +64,10 @@ Public Class FrmRolGenerar
         ListarRol()
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        If Not ConfirmaEliminar() Then Exit Sub
-        EjecutarEn(BaseRol, "delete from rol where fecha=?", FinDeMes())
+    ' Borra el rol del mes.
+    Private Sub Eliminar()
+        If MsgBox("Desea eliminar el rol de " & Format(FinDeMes(), "MM/yyyy"), MsgBoxStyle.YesNo, "Generar rol") = MsgBoxResult.No Then Exit Sub
+        Borrar(BaseRol, "rol", "fecha", FinDeMes())
         ListarRol()
-    End Sub
-
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Me.Close()
     End Sub
 End Class

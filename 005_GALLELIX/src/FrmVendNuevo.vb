@@ -6,22 +6,20 @@
 Public Class FrmVendNuevo
 
     Private Sub FrmVendNuevo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Top = 1
-        Me.Left = 1
-        ActivarNuevo()
+        PrepararMantenimiento(Me, AddressOf ActivarNuevo, AddressOf Guardar,
+                              Sub() Borrar(BaseEmpresa, "vendedores", "codigo", Val(txtcodigo.Text)))
     End Sub
 
     ' Un vendedor nuevo toma el siguiente codigo.
     Public Sub ActivarNuevo()
         Listar(DataGridView1, BaseEmpresa, "select codigo as CODIGO,nombre as NOMBRE from vendedores order by nombre")
-        txtcodigo.Text = CStr(Val(TablaDe(BaseEmpresa, "select max(codigo) from vendedores").Rows(0)(0) & "") + 1)
+        txtcodigo.Text = CStr(Val(TextoDe(BaseEmpresa, "select max(codigo) from vendedores")) + 1)
         txtnombre.Text = ""
         Me.ActiveControl = txtnombre
     End Sub
 
     Private Sub PresentarVendedor()
-        Dim dt As DataTable = TablaDe(BaseEmpresa, "select nombre from vendedores where codigo=?", Val(txtcodigo.Text))
-        If dt.Rows.Count > 0 Then txtnombre.Text = dt.Rows(0)("nombre") & ""
+        txtnombre.Text = TextoDe(BaseEmpresa, "select nombre from vendedores where codigo=?", Val(txtcodigo.Text))
     End Sub
 
     Private Sub txtcodigo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtcodigo.KeyDown
@@ -33,28 +31,13 @@ Public Class FrmVendNuevo
         PresentarVendedor()
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Guardar()
         If Val(txtcodigo.Text) = 0 Or Trim(txtnombre.Text) = "" Then
             MsgBox("Ingrese el codigo y el nombre", MsgBoxStyle.Information, "Vendedores")
             Exit Sub
         End If
-        EjecutarEn(BaseEmpresa, "delete from vendedores where codigo=?", Val(txtcodigo.Text))
-        EjecutarEn(BaseEmpresa, "insert into vendedores(codigo,nombre) values(?,?)", Val(txtcodigo.Text), Trim(txtnombre.Text))
+        Reemplazar(BaseEmpresa, "vendedores", "codigo", "nombre", Val(txtcodigo.Text), Trim(txtnombre.Text))
         MsgBox("Vendedor guardado", MsgBoxStyle.Information, "Vendedores")
         ActivarNuevo()
-    End Sub
-
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        If Not ConfirmaEliminar() Then Exit Sub
-        EjecutarEn(BaseEmpresa, "delete from vendedores where codigo=?", Val(txtcodigo.Text))
-        ActivarNuevo()
-    End Sub
-
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        ActivarNuevo()
-    End Sub
-
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Me.Close()
     End Sub
 End Class

@@ -6,9 +6,8 @@
 Public Class FrmVentaRetieneImpdoble
 
     Private Sub FrmVentaRetieneImpdoble_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Top = 1
-        Me.Left = 1
-        ActivarNuevo()
+        PrepararMantenimiento(Me, AddressOf ActivarNuevo, AddressOf Guardar,
+                              Sub() Borrar(BaseEmpresa, "retienedespuesfact", "numerofact", Trim(txtnumerofact.Text)))
     End Sub
 
     Public Sub ActivarNuevo()
@@ -19,20 +18,11 @@ Public Class FrmVentaRetieneImpdoble
     End Sub
 
     ' El cliente de la factura.
-    Private Sub PresentarFactura()
-        Dim dt As DataTable = TablaDe(BaseEmpresa, "select cliente from egresocab where refegreso=?", Trim(txtnumerofact.Text))
-        txtruc.Text = If(dt.Rows.Count > 0, dt.Rows(0)("cliente") & "", "")
-        If txtruc.Text = "" Then MsgBox("No existe la factura " & txtnumerofact.Text, MsgBoxStyle.Information, "Retencion a factura")
-    End Sub
-
     Private Sub txtnumerofact_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtnumerofact.KeyDown
-        If e.KeyCode = Keys.F1 Then
-            PresentarLista("select refegreso,cliente from egresocab order by refegreso", "FACTURA                 |  CLIENTE                                                   ", NombreBD, contraseñabd)
-            If CodigoSeleccionado <> "" Then txtnumerofact.Text = CodigoSeleccionado
-            CodigoSeleccionado = ""
-            DescripcionSeleccionado = ""
-        End If
-        If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Enter Then PresentarFactura()
+        If e.KeyCode = Keys.F1 Then ElegirEnLista(txtnumerofact, "select refegreso,cliente from egresocab order by refegreso", "FACTURA                 |  CLIENTE                                                   ", NombreBD, contraseñabd)
+        If e.KeyCode <> Keys.F1 And e.KeyCode <> Keys.Enter Then Exit Sub
+        txtruc.Text = TextoDe(BaseEmpresa, "select cliente from egresocab where refegreso=?", Trim(txtnumerofact.Text))
+        If txtruc.Text = "" Then MsgBox("No existe la factura " & txtnumerofact.Text, MsgBoxStyle.Information, "Retencion a factura")
     End Sub
 
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
@@ -40,28 +30,13 @@ Public Class FrmVentaRetieneImpdoble
         txtruc.Text = DataGridView1.CurrentRow.Cells(1).Value & ""
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Guardar()
         If Trim(txtnumerofact.Text) = "" Or Trim(txtruc.Text) = "" Then
             MsgBox("Ingrese la factura y el RUC del cliente", MsgBoxStyle.Information, "Retencion a factura")
             Exit Sub
         End If
-        EjecutarEn(BaseEmpresa, "delete from retienedespuesfact where numerofact=?", Trim(txtnumerofact.Text))
-        EjecutarEn(BaseEmpresa, "insert into retienedespuesfact(numerofact,ruc) values(?,?)", Trim(txtnumerofact.Text), Trim(txtruc.Text))
+        Reemplazar(BaseEmpresa, "retienedespuesfact", "numerofact", "ruc", Trim(txtnumerofact.Text), Trim(txtruc.Text))
         MsgBox("Retencion registrada a la factura " & txtnumerofact.Text, MsgBoxStyle.Information, "Retencion a factura")
         ActivarNuevo()
-    End Sub
-
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        If Not ConfirmaEliminar() Then Exit Sub
-        EjecutarEn(BaseEmpresa, "delete from retienedespuesfact where numerofact=?", Trim(txtnumerofact.Text))
-        ActivarNuevo()
-    End Sub
-
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        ActivarNuevo()
-    End Sub
-
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Me.Close()
     End Sub
 End Class

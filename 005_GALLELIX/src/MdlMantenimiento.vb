@@ -1,8 +1,8 @@
 ''' <summary>
 ''' What the table maintenance screens (vendedores, transportistas, anticipos de clientes,
 ''' retenciones a factura, bodegas, formulas, ordenes, categorias, marcaciones y rol) share:
-''' statements with their values as parameters, on the company database or the payroll one
-''' (the same DSN on the SQL branch), and their lists.
+''' their buttons, statements with the values as parameters on the company database or the
+''' payroll one (the same DSN on the SQL branch), their lists and pickers.
 ''' </summary>
 Module MdlMantenimiento
 
@@ -14,12 +14,48 @@ Module MdlMantenimiento
         Return NombreCONEXION & NombreBDROL & CONTRASEÑABDROL
     End Function
 
+    ''' <summary>
+    ''' The buttons by name, as in the other maintenance forms: Button1 Guardar, Button4 Nuevo,
+    ''' Button3 Eliminar (after a confirmation, then Nuevo), Button2 Cerrar; a screen without Nuevo
+    ''' or Eliminar passes Nothing. The screen opens at the top left with Nuevo done.
+    ''' </summary>
+    Public Sub PrepararMantenimiento(ByVal f As Form, ByVal nuevo As Action, ByVal guardar As Action, ByVal eliminar As Action)
+        f.Top = 1
+        f.Left = 1
+        AddHandler f.Controls("Button1").Click, Sub() guardar()
+        AddHandler f.Controls("Button2").Click, Sub() f.Close()
+        If eliminar IsNot Nothing Then
+            AddHandler f.Controls("Button3").Click, Sub()
+                                                        If MsgBox("Desea eliminar Registro", MsgBoxStyle.YesNo, "Informacion") <> MsgBoxResult.Yes Then Exit Sub
+                                                        eliminar()
+                                                        If nuevo IsNot Nothing Then nuevo()
+                                                    End Sub
+        End If
+        If nuevo IsNot Nothing Then
+            AddHandler f.Controls("Button4").Click, Sub() nuevo()
+            nuevo()
+        End If
+    End Sub
+
     Public Sub EjecutarEn(ByVal base As String, ByVal sql As String, ByVal ParamArray valores() As Object)
         Dim cn As New ADODB.Connection
         cn.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         cn.Open(base)
         ComandoConParametros(cn, sql, valores).Execute()
         cn.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Saves the row of a key: deletes it and inserts it again. claves and otras are the column
+    ''' lists ("codigo", "descripcion,ctacontable"); valores are the keys' values, then the others'.
+    ''' </summary>
+    Public Sub Reemplazar(ByVal base As String, ByVal tabla As String, ByVal claves As String, ByVal otras As String, ByVal ParamArray valores() As Object)
+        Borrar(base, tabla, claves, valores.Take(claves.Split(","c).Length).ToArray())
+        EjecutarEn(base, "insert into " & tabla & "(" & claves & "," & otras & ") values(" & String.Join(",", Enumerable.Repeat("?", valores.Length)) & ")", valores)
+    End Sub
+
+    Public Sub Borrar(ByVal base As String, ByVal tabla As String, ByVal claves As String, ByVal ParamArray valores() As Object)
+        EjecutarEn(base, "delete from " & tabla & " where " & String.Join(" and ", claves.Split(","c).Select(Function(c) c & "=?")), valores)
     End Sub
 
     ' Las filas de la consulta: para las listas y para leer un registro.
@@ -33,13 +69,28 @@ Module MdlMantenimiento
         Return dt
     End Function
 
+    ' La primera fila de la consulta, Nothing si no hay.
+    Public Function FilaDe(ByVal base As String, ByVal sql As String, ByVal ParamArray valores() As Object) As DataRow
+        Dim dt As DataTable = TablaDe(base, sql, valores)
+        Return If(dt.Rows.Count > 0, dt.Rows(0), Nothing)
+    End Function
+
+    ' El primer campo de la primera fila como texto, "" si no hay.
+    Public Function TextoDe(ByVal base As String, ByVal sql As String, ByVal ParamArray valores() As Object) As String
+        Dim fila As DataRow = FilaDe(base, sql, valores)
+        Return If(fila Is Nothing, "", fila(0) & "")
+    End Function
+
     ' La lista toma los nombres de columna de la consulta como titulos.
     Public Sub Listar(ByVal lista As DataGridView, ByVal base As String, ByVal sql As String, ByVal ParamArray valores() As Object)
         lista.DataSource = TablaDe(base, sql, valores)
     End Sub
 
-    ' Confirmacion antes de eliminar, como en las otras pantallas de mantenimiento.
-    Public Function ConfirmaEliminar() As Boolean
-        Return MsgBox("Desea eliminar Registro", MsgBoxStyle.YesNo, "Informacion") = MsgBoxResult.Yes
-    End Function
+    ' El codigo elegido con F1 en la lista (PresentarLista) queda en la caja; sin eleccion no cambia.
+    Public Sub ElegirEnLista(ByVal caja As TextBox, ByVal sql As String, ByVal encabezado As String, ByVal basedatos As String, ByVal clave As String)
+        PresentarLista(sql, encabezado, basedatos, clave)
+        If CodigoSeleccionado <> "" Then caja.Text = CodigoSeleccionado
+        CodigoSeleccionado = ""
+        DescripcionSeleccionado = ""
+    End Sub
 End Module
