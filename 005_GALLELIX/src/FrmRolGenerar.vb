@@ -1,7 +1,8 @@
 ''' <summary>
 ''' Generar rol: the month's payroll row (rol, dated the month's last day) of each active employee,
 ''' by the formulas the settings screen shows under "Formulas usadas" (FrmHerrParam, Roles tab) with
-''' the percentages and basic salary of configurarol. No overtime, commission or income tax is
+''' configurarol's contribution percentages (APORTE PERSONAL IESS, APORTE PATRONAL IESS) and basic
+''' wage (SALARIO BASICO UNIFICADO). No overtime, commission or income tax is
 ''' entered anywhere, so h50 and h100 are 0 and the base is the employee's salary (the category's,
 ''' as FrmRolEmpNuevo takes it). An employee who accumulates the reserve fund, XIII or XIV gets it
 ''' in the "por pagar" column, otherwise in the paid one. Generating a month again replaces it.
@@ -43,9 +44,9 @@ Public Class FrmRolGenerar
         If TextoDe(BaseRol, "select codigo from rol where fecha=?", fecha) <> "" Then
             If MsgBox("Ya existe el rol de " & Format(fecha, "MM/yyyy") & ", desea generarlo de nuevo", MsgBoxStyle.YesNo, "Generar rol") = MsgBoxResult.No Then Exit Sub
         End If
-        Dim personal As Double = Concepto("% AP PERSONAL") / 100
-        Dim patronal As Double = Concepto("% AP PATRONAL") / 100
-        Dim xiv As Double = Math.Round(Concepto("BASICO") / 12, 2)
+        Dim personal As Double = Concepto("APORTE PERSONAL IESS") / 100
+        Dim patronal As Double = Concepto("APORTE PATRONAL IESS") / 100
+        Dim xiv As Double = Math.Round(Concepto("SALARIO BASICO UNIFICADO") / 12, 2)
         Borrar(BaseRol, "rol", "fecha", fecha)
         For Each emp As DataRow In TablaDe(BaseRol, "select codigo,nombre,sueldo,inactivo,acumulafreserva,acumulaxiii,acumulaxiv from personal order by codigo").Rows
             If Numero(emp("inactivo")) <> 0 Then Continue For

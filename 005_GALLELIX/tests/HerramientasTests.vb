@@ -890,12 +890,13 @@ Public Class HerramientasTests
 
     ' An employee of a category made in Categoria empleados (salary 480, accumulating XIII) gets the
     ' payroll rows Generar rol computes for March and April 2011 and January 2012, by the settings'
-    ' formulas (reserve fund and XIII a twelfth, holidays a 24th, contributions 9.45% and 12.15%,
-    ' XIV a twelfth of the basic 400); the annual report sums 2011's.
+    ' formulas (reserve fund and XIII a twelfth, holidays a 24th, contributions 9.45% and 11.15%,
+    ' XIV a twelfth of the basic wage 450); the annual report sums 2011's.
     <Fact>
     Public Sub Rol_anual_a_Excel_suma_por_empleado_los_valores_del_anio()
         Dim m = Entorno.Menu()
-        For Each c In {"% AP PERSONAL|9.45", "% AP PATRONAL|12.15", "BASICO|400"}
+        ' the payroll variables as the company schema ships them (issue 16)
+        For Each c In {"APORTE PERSONAL IESS|9.45", "APORTE PATRONAL IESS|11.15", "SALARIO BASICO UNIFICADO|450"}
             Entorno.Empresa("delete from configurarol where concepto=@p0", c.Split("|"c)(0))
             Entorno.Empresa("insert into configurarol(concepto,valor) values(@p0,@p1)", c.Split("|"c)(0), c.Split("|"c)(1))
         Next
@@ -927,7 +928,7 @@ Public Class HerramientasTests
         Dim ss As Xml.Linq.XNamespace = "urn:schemas-microsoft-com:office:spreadsheet"
         Dim fila = Xml.Linq.XDocument.Load("C:\GALLELIX\ROLANUAL2011.XLS").Descendants(ss + "Row").Single(Function(r) r.Elements(ss + "Cell").Any(Function(c) c.Value = "906"))
         ' C..M: salary, overtime 50%+100%, commissions, holidays, reserve fund paid+pending, C..F, XIII, XIV, IESS, income tax, employer
-        Assert.Equal({"906", "PEREZ LOPEZ JUAN PABLO", "960", "0", "0", "40", "80", "1000", "80", "66.66", "90.72", "0", "116.64"}, fila.Elements(ss + "Cell").Select(Function(c) c.Value).ToArray())
+        Assert.Equal({"906", "PEREZ LOPEZ JUAN PABLO", "960", "0", "0", "40", "80", "1000", "80", "75", "90.72", "0", "107.04"}, fila.Elements(ss + "Cell").Select(Function(c) c.Value).ToArray())
     End Sub
 
     ' Runs accion with DATOSBASICOS HOST/PUERTO/EMAIL/CLAVE pointed at a python3 aiosmtpd server on a
