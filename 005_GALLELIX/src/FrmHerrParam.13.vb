@@ -25,8 +25,20 @@ Partial Public Class FrmHerrParam
         SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "CLCOMPRACUENTA", Trim(txtctacompralc.Text))
         SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "CTRANSCUENTA", Trim(txttransporte.Text))
         SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "CGASTOS", Trim(Txtctagastos.Text))
-        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "CAUTORIZACIONRET" & DIRECTORIOACTUAL, Trim(txtautorizaretencion.Text))
+        ' CAUTORIZACIONRET (its box is hidden) is written by the numbering screen, FrmHerrPuntoEmision.
         SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "CNUMEROSERIERET" & DIRECTORIOACTUAL, Trim(txtnumeroserieret.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "FANTICIPOPROVCUENTA", Trim(txtanticipoprov.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "CCODIGORETDEFAULT", Trim(txtcodigoretdefault.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "CTIPOFLUJO", Trim(txttipoflujocompra.Text))
+        ' The purchase counters the Load shows from numeracion.
+        Dim cn As New ADODB.Connection
+        cn.CursorLocation = CursorLocationEnum.adUseClient
+        cn.Open(NombreCONEXION & NombreBD & contraseñabd)
+        EjecutarConParametros(cn, "update numeracion set numero=? where documento='COMPRA'", Val(txtnumcomprafac.Text))
+        EjecutarConParametros(cn, "update numeracion set numero=? where documento='COMPRANV'", Val(txtnumcompranv.Text))
+        EjecutarConParametros(cn, "update numeracion set numero=? where documento='COMPRANE'", Val(txtnumcomprane.Text))
+        EjecutarConParametros(cn, "update numeracion set numero=? where documento='COMPRALC'", Val(txtnumcompraLC.Text))
+        cn.Close()
         RegistrarAuditoria("COMPRAS", "ACTUALIZACION DE PARAMETROS", "HERRAMIENTAS", usuario)
         MsgBox("Datos de Compras Actualizados", MsgBoxStyle.Information, "Informacion")
     End Sub
@@ -62,6 +74,17 @@ Partial Public Class FrmHerrParam
         SaveSetting(Mdlprincipal.NOMBREINFACO, "PARAMETROS", "CLIENTEDEFAULT", Trim(txtclidefault.Text))
         SaveSetting(Mdlprincipal.NOMBREINFACO, "VENTAS", "AVISARANTESDIAS", Val(txtndias.Text))
         SaveSetting(Mdlprincipal.NOMBREINFACO, "VENTAS", "AVISARANTESNFACTURAS", Val(txtnfacturas.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "VTIPOFLUJO", Trim(txttipoflujoventa.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "PROPINACUENTA", Trim(txtpropina.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "VCOMISIONTARJETASCUENTA", Trim(txtcomisiontarjeta.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "FMAXIMOVTACONSUMIDORFINAL", Trim(txtmaximoventaconsumidorfinal.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "MAXITEMS", Trim(txtmaxitemsvta.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "MAXITEMSNV", Trim(txtmaxitemsnv.Text))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "VTIPODOCDEFAULT", CMBTIPODOCDEFAULT.Text)
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "preciodefault", IIf(optpreciomay.Checked, "PMAY", IIf(optprecio3.Checked, "P3", "PVP")))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "PRODUCTO", "DESTINOIMPRESION", cmb_preguntar_destino_imp.Text)
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "PRODUCTO", "1DEFAULT", Val(chkdefault1.Checked))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "PARAMETROS", "CONTROLSTOCK", IIf(chkstock.Checked, 1, 0))
         RegistrarAuditoria("VENTAS", "ACTUALIZACION DE PARAMETROS", "HERRAMIENTAS", usuario)
         MsgBox("Datos de Ventas Actualizados", MsgBoxStyle.Information, "Informacion")
     End Sub

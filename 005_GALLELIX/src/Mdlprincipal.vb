@@ -171,6 +171,12 @@ Module Mdlprincipal
         cn.Close()
     End Function
 
+    ' Tipo de documento de PUNTOEMISION -> clave DATOSBASICOS que guarda su serie.
+    Public Function ClavesPuntoEmision() As String(,)
+        Return {{"FAC", "FPUNTOVENTA"}, {"NV", "FPUNTOVENTANV"}, {"NE", "FPUNTOVENTANE"}, {"NC", "FPUNTOVENTANC"},
+            {"NDCLI", "FPUNTOVENTAND"}, {"GUIAR", "FGUIAR"}, {"RET", "CNUMEROSERIERET" & DIRECTORIOACTUAL}, {"LCOMPRA", "LCOMPRAPUNTOEMISION" & DIRECTORIOACTUAL}}
+    End Function
+
     ''' <summary>
     ''' With DATOSBASICOS/"CARGAR PUNTO EMISIONBD" on, the emission-point series that numbering
     ''' reads from the registry are taken from table PUNTOEMISION of the current company (first
@@ -178,8 +184,7 @@ Module Mdlprincipal
     ''' </summary>
     Public Sub Establecerpuntoemisionbase()
         If Val(GetSetting(NOMBREINFACO, "DATOSBASICOS", "CARGAR PUNTO EMISIONBD", "0")) = 0 Then Exit Sub
-        Dim claves(,) As String = {{"FAC", "FPUNTOVENTA"}, {"NV", "FPUNTOVENTANV"}, {"NE", "FPUNTOVENTANE"}, {"NC", "FPUNTOVENTANC"},
-            {"NDCLI", "FPUNTOVENTAND"}, {"GUIAR", "FGUIAR"}, {"RET", "CNUMEROSERIERET" & DIRECTORIOACTUAL}, {"LCOMPRA", "LCOMPRAPUNTOEMISION" & DIRECTORIOACTUAL}}
+        Dim claves(,) As String = ClavesPuntoEmision()
         Dim cn As New ADODB.Connection
         cn.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         cn.Open(NombreCONEXION & NombreBD & contraseñabd)
@@ -306,17 +311,17 @@ Module Mdlprincipal
         End If
     End Function
 
-    Private Function AbrirMdl(ByVal cn As ADODB.Connection, ByVal sql As String, ByVal ParamArray valores() As Object) As ADODB.Recordset
+    Public Function AbrirMdl(ByVal cn As ADODB.Connection, ByVal sql As String, ByVal ParamArray valores() As Object) As ADODB.Recordset
         Dim rs As New ADODB.Recordset
         rs.Open(ComandoConParametros(cn, sql, valores), , ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         Return rs
     End Function
 
-    Private Sub EjecutarMdl(ByVal cn As ADODB.Connection, ByVal sql As String, ByVal ParamArray valores() As Object)
+    Public Sub EjecutarMdl(ByVal cn As ADODB.Connection, ByVal sql As String, ByVal ParamArray valores() As Object)
         ComandoConParametros(cn, sql, valores).Execute()
     End Sub
 
-    Private Function ConectarMdl(ByVal cadena As String) As ADODB.Connection
+    Public Function ConectarMdl(ByVal cadena As String) As ADODB.Connection
         Dim cn As New ADODB.Connection
         cn.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         cn.Open(cadena)

@@ -4,7 +4,7 @@ Partial Public Class mdimenu
     ''' <summary>
     ''' Runs when MdlEmpresaSelecc shows the menu after login (company, user and connection already
     ''' set): the session's warehouse, the inventory/e-invoicing switches of the company, the user's
-    ''' modules and menu items, and the opening cash entry when configured.
+    ''' modules and menu items, and the opening cash entry and the chat when configured.
     ''' </summary>
     Private Sub mdimenu_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = NOMBREINFACO & " - " & EMPRESAACTUAL
@@ -26,6 +26,8 @@ Partial Public Class mdimenu
             End If
         Next
         registraringresoDiacaja()
+        ' The Inicio tab's "chat" option (FrmHerrParam Button10) starts the chat with the menu.
+        If Val(GetSetting(NOMBREINFACO, "DATOSBASICOS", "INICIARCHAT", "0")) <> 0 Then FrmChat.Show()
     End Sub
 
 End Class

@@ -445,9 +445,11 @@ Namespace Global.System.Data.OleDb
 
         ''' <summary>
         ''' BACKUP DATABASE x TO DISK='f': a dump of x (tables, data, functions, views) written to f,
-        ''' opened by this program, so f is found as the program's own file calls find it.
+        ''' opened by this program, so f is found as the program's own file calls find it. In a full
+        ''' path, as a folder dialog gives it, "\" separates folders as it does for SQL Server.
         ''' </summary>
         Private Shared Sub Backup(database As String, file As String)
+            If file.StartsWith("/") Then file = file.Replace("\", "/")
             Using output As New IO.FileStream(file, IO.FileMode.Create, IO.FileAccess.Write)
                 Dim p = Tool("mariadb-dump", database)
                 p.StandardOutput.BaseStream.CopyTo(output)
