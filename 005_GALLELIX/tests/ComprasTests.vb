@@ -37,13 +37,11 @@ Public Class ComprasTests
     ' SRI codes and the withholding emission point.
     Private Shared Function Datos() As mdimenu
         Dim m = Entorno.Menu()
-        For Each c In {"1.01.01|CAJA", "2.01.01|PROVEEDORES", "2.01.02|RETENCION RENTA", "1.01.05|IVA COMPRAS", "1.01.06|ANTICIPOS PROVEEDORES"}
+        For Each c In {"1.01.01|CAJA", "2.01.01|PROVEEDORES", "2.01.02|RETENCION RENTA", "2.01.03|RETENCION IVA", "1.01.05|IVA COMPRAS", "1.01.06|ANTICIPOS PROVEEDORES"}
             Entorno.Empresa("delete from cuentas where cuenta=@p0", c.Split("|"c)(0))
             Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo) values(@p0,@p1,'M')", c.Split("|"c)(0), c.Split("|"c)(1))
         Next
-        For Each s In {"CCOMPRASCUENTA|1.01.01", "CIVA0CUENTA|1.01.01", "CPROVLOCCUENTA|2.01.01", "CIVACUENTA|1.01.05", "CCAJACUENTA|1.01.01", "CAUTORIZACIONRET001|1234567890", "CNUMEROSERIERET001|001-001-", "FIVA|12", "FANTICIPOPROVCUENTA|1.01.06", "FCAJACUENTA|1.01.01", "CDEVCOMPRACUENTA|1.01.01"}
-            SaveSetting(NOMBREINFACO, "DATOSBASICOS", s.Split("|"c)(0), s.Split("|"c)(1))
-        Next
+        Configurar()
         Entorno.Empresa("delete from proveedores where ruc=@p0", RucProveedor)
         Entorno.Empresa("insert into proveedores(ruc,nombre,direccion,telefono,numeroautorizacion,codigoretencion,imprenta,impiva,tipoid,proveedorcuenta,fechacaduca,parterel) values(@p0,'PROVEEDOR COMPRAS','QUITO','022000000','1234567890','','0','0','RUC','2.01.01','12/2030','NO')", RucProveedor)
         SinNulos("proveedores", "ruc=@p0", RucProveedor)
@@ -54,12 +52,41 @@ Public Class ComprasTests
         Entorno.Empresa("insert into tablaretencionesrenta(codigo,concepto,porcentaje) values('C312','COMPRAS PRUEBA',1)")
         Entorno.Empresa("delete from tablacodigossustento where codigo='C01'")
         Entorno.Empresa("insert into tablacodigossustento(codigo,concepto) values('C01','SUSTENTO PRUEBA')")
-        If CLng(Entorno.Empresa("select count(*) from compracuentaretrenta where porcentaje=1")) = 0 Then Entorno.Empresa("insert into compracuentaretrenta(cuenta,porcentaje) values('2.01.02',1)")
-        If CLng(Entorno.Empresa("select count(*) from puntoemision where tipo='RET' and punto_de_venta='001-001-'")) = 0 Then
-            Entorno.Empresa("insert into puntoemision(tipo,punto_de_venta,numeracion,autorizacion,fechacaduca,numerohasta) values('RET','001-001-',0,'1234567890',CURDATE(),0)")
-        End If
         Return m
     End Function
+
+    ' The settings the purchase jobs read, made once through Herramientas › Parámetros: the
+    ' accounts of the Compras and Ventas tabs (Actualizar), the accounts of the 1% income-tax and
+    ' 30% VAT withholdings (Establecer % Renta/IVA, accounts picked with F1) and the withholding's
+    ' authorization (Cambiar Numeración de Documentos).
+    Private Shared configurado As Boolean
+    Private Shared Sub Configurar()
+        If configurado Then Return
+        Dim p = Entorno.Parametros()
+        p.txtctaiva.Text = "1.01.01" : p.txtctaiva0.Text = "1.01.01" : p.txtctacredito.Text = "2.01.01" : p.txtctavaliva.Text = "1.01.05"
+        p.txtctacontado.Text = "1.01.01" : p.txtanticipoprov.Text = "1.01.06" : p.txtctadevcompra.Text = "1.01.01"
+        p.txtivav.Text = "12" : p.txtctacontadov.Text = "1.01.01"
+        Using d As New Dialogos()
+            Pulsar(p.Button1)
+            Pulsar(p.Button3)
+        End Using
+        Using d As New Dialogos(Dialogos.Con(Sub(f)
+                                                 Dim r = DirectCast(f, FrmHerrConfCompraRet)
+                                                 r.txtporcentaje.Text = "1"
+                                                 Tecla(r.txtcuenta, Keys.F1)
+                                                 r.Button1.PerformClick()
+                                                 r.optiva.Checked = True
+                                                 r.txtporcentaje.Text = "30"
+                                                 Tecla(r.txtcuenta, Keys.F1)
+                                                 r.Button1.PerformClick()
+                                                 r.Close()
+                                             End Sub), Elegir("2.01.02"), Dialogos.Boton(DialogResult.OK), Elegir("2.01.03"))
+            Pulsar(p.Button5)
+        End Using
+        p.Close()
+        Entorno.Autorizar("1234567890", "RET")
+        configurado = True
+    End Sub
 
     ' Opens the purchase screen from Compras → Factura and loads the supplier with Enter; the
     ' supplier has no advance, or unapplied advance 99901 when anticipo is given.
@@ -87,36 +114,47 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' J92 + J94: a FACTURA bought on credit; sustento and income-tax codes picked with F1 (the
-    ' code brings its 1% and the number is the emission point's counter plus one); saved with
-    ' header (state REGISTRO), payable, withholding voucher, journal entry; the withholding is printed.
-    <Fact>
-    Public Sub CompraConRetencionSeGuardaYSeImprimeLaRetencion()
+    ' A FACTURA of supplier invoice 001-001-factura filled in the purchase screen: sustento C01
+    ' and income-tax code C312 (1%) picked with F1, two units of CP1 at 5 (11.20 with VAT), 30% of
+    ' the VAT withheld, the rest on credit. The save compares the withholding series with the
+    ' newest header's: other tests leave headers without one, so the newest is a header 9999901 of
+    ' this supplier's own, removed after.
+    Private Shared Function CompraConRetencion(factura As String) As FrmCompraNuevo1
         Dim f = AbrirCompra(0)
         Entorno.Empresa("delete from ingresocab where proveedor=@p0", RucProveedor)
-        ' The save compares the withholding series with the newest header's: other tests leave
-        ' headers without one, so the newest is a header of this supplier's own, removed after.
         Entorno.Empresa("insert into ingresocab(refingreso,fecha,proveedor,estado,serieret) values(9999901,CURDATE(),@p0,'REGISTRO','001-001-')", RucProveedor)
-        Dim numero = f.txtnumero.Text
-        Dim siguiente = CLng(Entorno.Empresa("select max(numeracion) from puntoemision where tipo='RET' and punto_de_venta='001-001-'")) + 1
         Using d As New Dialogos(Elegir("C01"))
             Tecla(f.txtcodsust, Keys.F1)
         End Using
         Using d As New Dialogos(Elegir("C312"))
             Tecla(f.txtcodret, Keys.F1)
         End Using
-        Assert.Equal("C01", f.txtcodsust.Text)
-        Assert.Equal(1.0, Val(f.txtporcrenta.Text))
-        Assert.Equal(siguiente, CLng(Val(f.txtnumret.Text)))
-        f.txtnum1.Text = "001" : f.txtnum2.Text = "001" : f.txtnum3.Text = "000777"
+        f.txtnum1.Text = "001" : f.txtnum2.Text = "001" : f.txtnum3.Text = factura
         For c = 0 To 9
             f.g.set_TextMatrix(1, c, {"1", "CP1", "PRODUCTO COMPRAS", "2", "5", "10", "100", "*", "UNID", "1"}(c))
         Next
-        f.Totales()
-        Assert.Equal(11.2, Val(f.txttotal.Text))
         f.cmbtipopago.Text = "CREDITO"
+        f.txtporciva.Text = "30"
+        f.Totales()
+        f.txtcredito.Text = "10.74"
+        Return f
+    End Function
+
+    ' J92 + J94: a FACTURA bought on credit; sustento and income-tax codes picked with F1 (the
+    ' code brings its 1% and the number is the emission point's counter plus one) and 30% of the VAT
+    ' withheld; saved with header (state REGISTRO), payable, withholding voucher, balanced journal
+    ' entry with the VAT withholding's account; the withholding is printed.
+    <Fact>
+    Public Sub CompraConRetencionSeGuardaYSeImprimeLaRetencion()
+        Dim siguiente = CLng(Entorno.Empresa("select max(numeracion) from puntoemision where tipo='RET' and punto_de_venta='001-001-'")) + 1
+        Dim f = CompraConRetencion("000777")
+        Dim numero = f.txtnumero.Text
+        Assert.Equal("C01", f.txtcodsust.Text)
+        Assert.Equal(1.0, Val(f.txtporcrenta.Text))
+        Assert.Equal(siguiente, CLng(Val(f.txtnumret.Text)))
+        Assert.Equal(11.2, Val(f.txttotal.Text))
         Assert.Equal(0.1, Val(f.txtvalorretrenta.Text))
-        f.txtcredito.Text = "11.1"
+        Assert.Equal(0.36, Val(f.txtvalorretiva.Text))
         Dim desde = Marca()
         Using d As New Dialogos(Responder("Imprimir Retencion", "Imprimir Compra"))
             f.Button1.PerformClick()
@@ -124,7 +162,9 @@ Public Class ComprasTests
         Entorno.Empresa("delete from ingresocab where refingreso=9999901")
         Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from ingresocab where refingreso=@p0 and proveedor=@p1 and facturaproveedor='001-001-000777'", Val(numero), RucProveedor)))
         Assert.Equal(0.1, CDbl(Entorno.Empresa("select sum(valor) from comprobanteretd where numerofactura='001-001-000777' and impuesto='RENTA'")), 2)
-        Assert.Equal(11.1, CDbl(Entorno.Empresa("select saldo from proveedorcuenta where ingreso=@p0", Val(numero))), 2)
+        Assert.Equal(0.36, CDbl(Entorno.Empresa("select sum(valor) from comprobanteretd where numerofactura='001-001-000777' and impuesto='IVA'")), 2)
+        Assert.Equal(10.74, CDbl(Entorno.Empresa("select saldo from proveedorcuenta where ingreso=@p0", Val(numero))), 2)
+        Assert.Equal(0.36, Math.Abs(CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0 and cuenta='2.01.03'", "CC-" & Val(numero)))), 2)
         Assert.Equal(0.0, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0", "CC-" & Val(numero))), 2)
         Assert.Equal(siguiente, CLng(Entorno.Empresa("select numeracion from puntoemision where tipo='RET' and punto_de_venta='001-001-'")))
         Assert.True(EnRegistro(desde, "PrParametros.exe|/IMPRRET " & RucProveedor))
@@ -1174,5 +1214,42 @@ Public Class ComprasTests
         Assert.Equal({"1234567890", "002-003-55"}, {f.txtautoriza.Text, f.txtconcepto.Text})
         Assert.Equal(#3/15/2024#, f.dtfecha.Value.Date)
         f.Close()
+    End Sub
+    ' Herramientas › Bloquear mes and Contabilidad › Cierre de periodo: a purchase dated in the
+    ' locked month, or in the closed year, is refused with the program's message; Desbloquear and
+    ' Abrir año take the locks away.
+    <Fact>
+    Public Sub MesBloqueadoYAnioCerradoRechazanLaCompra()
+        Dim f = CompraConRetencion("000778")
+        f.dtfecha.Value = #2/10/2019#
+        Dim m = Entorno.Menu()
+        m.BloquearMesToolStripMenuItem.PerformClick()
+        Dim b = GALLELIX.My.MyProject.Forms.FrmHerrBloquearMes
+        b.cmbmes.SelectedIndex = 1 : b.txtanio.Text = "2019"
+        b.Button1.PerformClick()
+        Assert.Contains("2019-02", b.lstbloqueos.Items.Cast(Of String)())
+        Using d As New Dialogos()
+            f.Button1.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("Este mes esta bloqueado por seguridad, imposible continuar"))
+        End Using
+        b.lstbloqueos.SelectedItem = "2019-02"
+        b.Button3.PerformClick()
+        Assert.DoesNotContain("2019-02", b.lstbloqueos.Items.Cast(Of String)())
+        b.Close()
+        m.CierreDePeriodoToolStripMenuItem.PerformClick()
+        Dim c2 = GALLELIX.My.MyProject.Forms.FrmContaCierrePeriodo
+        c2.txtanio.Text = "2019"
+        c2.Button1.PerformClick()
+        Using d As New Dialogos()
+            f.Button1.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("Este año esta cerrado"))
+            Assert.DoesNotContain(d.Textos, Function(t) t.Contains("bloqueado"))
+        End Using
+        c2.lstanios.SelectedItem = "2019"
+        c2.Button3.PerformClick()
+        Assert.Empty(c2.lstanios.Items)
+        c2.Close()
+        f.Close()
+        Entorno.Empresa("delete from ingresocab where refingreso=9999901")
     End Sub
 End Class

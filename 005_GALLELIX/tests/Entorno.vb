@@ -64,6 +64,33 @@ Public Module Entorno
         Return GALLELIX.My.MyProject.Forms.mdimenu
     End Function
 
+    ' Herramientas › Parámetros del sistema, opened from the menu.
+    Public Function Parametros() As FrmHerrParam
+        Dim m = Menu()
+        Using d As New Dialogos()
+            m.ParametrosDelSistemaToolStripMenuItem.PerformClick()
+        End Using
+        Return GALLELIX.My.MyProject.Forms.FrmHerrParam
+    End Function
+
+    ' Its Inicio tab's "Cambiar Numeración de Documentos": saves the SRI authorization of each
+    ' document type at the series its documents use (keeping the type's numbering).
+    Public Sub Autorizar(autorizacion As String, ParamArray tipos() As String)
+        Dim p = Parametros()
+        Using d As New Dialogos(Dialogos.Con(Sub(f)
+                                                 Dim n = DirectCast(f, FrmHerrPuntoEmision)
+                                                 For Each t In tipos
+                                                     n.cmbtipo.Text = t
+                                                     n.txtautorizacion.Text = autorizacion
+                                                     n.Button1.PerformClick()
+                                                 Next
+                                                 n.Close()
+                                             End Sub))
+            Pulsar(p.Button7)
+        End Using
+        p.Close()
+    End Sub
+
     ' Raises a control's KeyDown as a key press would.
     Public Sub Tecla(c As Control, k As Keys)
         GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {New KeyEventArgs(k)})

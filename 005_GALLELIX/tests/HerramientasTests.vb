@@ -14,14 +14,6 @@ Public Class HerramientasTests
 
 
     ' The settings screen as the menu opens it, after its warning.
-    Private Shared Function Parametros() As FrmHerrParam
-        Dim m = Entorno.Menu()
-        Using d As New Dialogos()
-            m.ParametrosDelSistemaToolStripMenuItem.PerformClick()
-        End Using
-        Return GALLELIX.My.MyProject.Forms.FrmHerrParam
-    End Function
-
     <Fact>
     Public Sub Empleado_se_guarda_busca_actualiza_y_elimina()
         Dim m = Entorno.Menu()
@@ -153,7 +145,6 @@ Public Class HerramientasTests
         Dim carpeta = Path.Combine(Path.GetTempPath(), "herr-respaldo-" & Guid.NewGuid().ToString("N"))
         Dim adicional = carpeta & "-adicional"
         Directory.CreateDirectory(carpeta) : Directory.CreateDirectory(adicional)
-        SaveSetting("GALLELIX", "DATOSBASICOS", "CARPETARESPALDO", carpeta)
         SaveSetting("GALLELIX", "DATOSBASICOS", "CARPETARESPALDOADICIONAL", adicional)
         SaveSetting("GALLELIX", "SQL", "BASEDATOS", "GALLELIX")
         Entorno.Empresa("delete from bodegas where codigo='HR1'")
@@ -163,25 +154,29 @@ Public Class HerramientasTests
         End Using
         Dim f = GALLELIX.My.MyProject.Forms.FrmHerrRespaldo
         Try
+            ' the folder is chosen in the dialog; the backup lands inside it
+            Using d As New Dialogos(Dialogos.Con(Sub(dlg)
+                                                     f.FolderBrowserDialog1.SelectedPath = carpeta
+                                                     Dialogos.Controles(dlg).OfType(Of Button)().First(Function(x) x.Text = "OK").PerformClick()
+                                                 End Sub))
+                f.Button37.PerformClick()
+            End Using
             Assert.Equal(carpeta, f.txtcarpetarespaldo.Text)
             Dim antes = Largo()
             Using d As New Dialogos()
                 f.Button1.PerformClick()
                 Assert.Contains(d.Textos, Function(t) t.Contains("Respaldada informacion " & carpeta & "\RESPALDO001.bak"))
             End Using
-            Assert.Contains("BODEGA RESPALDADA", File.ReadAllText(carpeta & "\RESPALDO001.bak"))
-            Assert.Contains("BODEGA RESPALDADA", File.ReadAllText(adicional & "\RESPALDO001.bak"))
-            Assert.Contains("CREATE TABLE `usuarios`", File.ReadAllText(carpeta & "\RESPALDO.bak"))
+            Assert.Contains("BODEGA RESPALDADA", File.ReadAllText(Path.Combine(carpeta, "RESPALDO001.bak")))
+            Assert.Contains("BODEGA RESPALDADA", File.ReadAllText(Path.Combine(adicional, "RESPALDO001.bak")))
+            Assert.Contains("CREATE TABLE `usuarios`", File.ReadAllText(Path.Combine(carpeta, "RESPALDO.bak")))
             Assert.Equal(CStr(DateValue(Now.Date)), GetSetting("GALLELIX", "DATOSBASICOS", "FECHARESPALDOS", ""))
             Dim b = Llamada(antes, "respaldar.exe|")
             Assert.Contains("infaco/respaldos/ARCHIVO=RESPALDO001.bak", b)
             Assert.Contains("infaco/respaldos/DIRECTORIO=" & carpeta & "\", b)
         Finally
             f.Close()
-            For Each a In Directory.GetFiles(Path.GetTempPath(), Path.GetFileName(carpeta) & "*")
-                File.Delete(a)
-            Next
-            Directory.Delete(carpeta) : Directory.Delete(adicional)
+            Directory.Delete(carpeta, True) : Directory.Delete(adicional, True)
         End Try
     End Sub
 
@@ -815,7 +810,9 @@ Public Class HerramientasTests
             Assert.Equal("21", GetSetting("GALLELIX", "DATOSBASICOS", "AVISARDIA", ""))
             Assert.Equal("-1", GetSetting("GALLELIX", "DATOSBASICOS", "RESPALDOAUTOMATICO_SQL", ""))
             Assert.Equal("0", GetSetting("GALLELIX", "CONFIGURACION", "CIRUC", ""))
+            EnHijo(NameOf(ChatHijo))
         Finally
+            SaveSetting("GALLELIX", "DATOSBASICOS", "INICIARCHAT", "0")
             SaveSetting("GALLELIX", "DATOSBASICOS", "RESPALDOAUTOMATICO_SQL", "0")
             SaveSetting("GALLELIX", "CONFIGURACION", "CIRUC", "1")
         End Try
@@ -827,6 +824,7 @@ Public Class HerramientasTests
         f.txtdia.Text = "21"
         f.chkrespaldoauto.Checked = True
         f.chkruc.Checked = False
+        f.chkchat.Checked = True
         f.txtunidadred.Text = GetSetting("GALLELIX", "DATOSBASICOS", "UNIDADORED", "C:")
         Using d As New Dialogos()
             Pulsar(f.Button10)
@@ -1006,6 +1004,50 @@ Public Class HerramientasTests
             f.Close()
         Finally
             Directory.Delete(carpeta)
+        End Try
+    End Sub
+
+    ' The next start after the Inicio tab asked for the chat: the chat opens with the menu.
+    <HerrHijo>
+    Public Sub ChatHijo()
+        Dim m = Entorno.Menu()
+        Assert.True(Application.OpenForms.OfType(Of FrmChat)().Any(Function(c) c.Visible), "no se abrio el chat")
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            m.SalirDelSistemaToolStripMenuItem.PerformClick()
+        End Using
+    End Sub
+
+    ' FrmHerrParam's Compras and Ventas "Actualizar" keep every value their tab shows: each box,
+    ' choice and check is shown again when the screen is opened anew. The first values are put
+    ' back the same way.
+    <Fact>
+    Public Sub Actualizar_de_compras_y_ventas_guarda_cada_valor_de_su_ficha()
+        Dim valores = Function(f As FrmHerrParam) Dialogos.Controles(f.TabPage4).Concat(Dialogos.Controles(f.TabPage5)).Where(Function(c) TypeOf c Is TextBox OrElse TypeOf c Is ComboBox OrElse TypeOf c Is CheckBox OrElse TypeOf c Is RadioButton).ToDictionary(Function(c) c.Name, Function(c) If(TypeOf c Is CheckBox, CStr(DirectCast(c, CheckBox).Checked), If(TypeOf c Is RadioButton, CStr(DirectCast(c, RadioButton).Checked), c.Text)))
+        Dim guardar = Sub(f As FrmHerrParam, nuevos As Dictionary(Of String, String))
+                          For Each c In Dialogos.Controles(f.TabPage4).Concat(Dialogos.Controles(f.TabPage5)).Where(Function(x) nuevos.ContainsKey(x.Name))
+                              If TypeOf c Is CheckBox Then DirectCast(c, CheckBox).Checked = CBool(nuevos(c.Name)) Else If TypeOf c Is RadioButton Then DirectCast(c, RadioButton).Checked = CBool(nuevos(c.Name)) Else c.Text = nuevos(c.Name)
+                          Next
+                          Using d As New Dialogos()
+                              Pulsar(f.Button1)
+                              Pulsar(f.Button3)
+                              Assert.Contains(d.Textos, Function(t) t.Contains("Datos de Compras Actualizados"))
+                              Assert.Contains(d.Textos, Function(t) t.Contains("Datos de Ventas Actualizados"))
+                          End Using
+                          f.Close()
+                      End Sub
+        Dim primeros = valores(Parametros())
+        ' Not of these: the hidden withholding authorization (the numbering screen's) and the seller
+        ' choice (the Load doesn't read it); the price options go as one.
+        Dim otros = primeros.Where(Function(v) v.Key <> "txtautorizaretencion" AndAlso v.Key <> "chkelegirvendedor" AndAlso Not v.Key.StartsWith("opt")).ToDictionary(Function(v) v.Key, Function(v) If(v.Value = "True" OrElse v.Value = "False", CStr(Not CBool(v.Value)), CStr(700 + primeros.Keys.ToList().IndexOf(v.Key))))
+        otros("CMBTIPODOCDEFAULT") = "NVENTA" : otros("cmb_preguntar_destino_imp") = "Pdf" : otros("optpreciomay") = "True"
+        Try
+            guardar(GALLELIX.My.MyProject.Forms.FrmHerrParam, otros)
+            Dim vistos = valores(Parametros())
+            For Each v In otros
+                Assert.Equal(v.Key & "=" & v.Value, v.Key & "=" & vistos(v.Key))
+            Next
+        Finally
+            guardar(Parametros(), primeros.Where(Function(v) v.Key <> "txtautorizaretencion").ToDictionary(Function(v) v.Key, Function(v) v.Value))
         End Try
     End Sub
 End Class

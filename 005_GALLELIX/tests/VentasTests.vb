@@ -33,17 +33,12 @@ Public Class VentasTests
                End Sub
     End Function
 
+    Private Shared autorizado As Boolean
     Private Shared Sub Datos()
         Dim m = Entorno.Menu()
-        For Each t In {"FAC", "NV", "NE", "PR", "NC", "NCNV", "NCNE", "NDCLI", "GUIAR"}
-            ' Proformas, delivery notes and their credit notes count under point of sale "1".
-            Dim punto = If({"PR", "NE", "NCNV", "NCNE"}.Contains(t), "1", "001-001-")
-            If CLng(Entorno.Empresa("select count(*) from puntoemision where tipo=@p0 and punto_de_venta=@p1", t, punto)) = 0 Then
-                Entorno.Empresa("insert into puntoemision(tipo,punto_de_venta,numeracion,autorizacion,fechacaduca,numerohasta) values(@p0,@p1,0,'1234567890',CURDATE(),0)", t, punto)
-            End If
-            ' A point another screen made first may lack the authorization the sale asks for.
-            Entorno.Empresa("update puntoemision set autorizacion='1234567890' where tipo=@p0 and punto_de_venta=@p1 and autorizacion is null", t, punto)
-        Next
+        ' The SRI authorization of each document the sales issue, once (Cambiar Numeración de Documentos).
+        If Not autorizado Then Entorno.Autorizar("1234567890", "FAC", "NV", "NE", "PR", "NC", "NCNV", "NCNE", "NDCLI", "GUIAR")
+        autorizado = True
         If CLng(Entorno.Empresa("select count(*) from bodegas where codigo='1'")) = 0 Then Entorno.Empresa("insert into bodegas(codigo,descripcion) values('1','MATRIZ')")
         Entorno.Empresa("delete from productos where codigo=@p0", Prod)
         Entorno.Empresa("insert into productos(codigo,cbodega,descripcion,costo,precio,preciom,precio3,stock,minimo,conosiniva,eti1,unid1,estado_desactivado) values(@p0,'1','PRODUCTO VENTAS',5,11.2,10,9,100,0,'*','UNID',1,'no')", Prod)
@@ -1072,5 +1067,30 @@ Public Class VentasTests
         Assert.Equal(1L, hay("transacciones where referencia=@p0 and cuenta=@p1 and valor=-2.4", "CV-" & numero, "VT.IVA"))
         Assert.Equal(CLng(Val(Mid(numero, 9))), CLng(Entorno.Empresa("select numeracion from puntoemision where tipo='FAC' and punto_de_venta='001-001-'")))
         SaveSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO", "BIEN")
+    End Sub
+    ' Ventas › Bloquear facturas para no modificar: an invoice dated on or before the lock date
+    ' opens with the program's message and can't be saved again; Desbloquear takes the lock away.
+    <Fact>
+    Public Sub FacturaDeFechaBloqueadaNoSeModifica()
+        Dim v = AbrirVenta()
+        Dim numero = Vender(v, "1")
+        Entorno.Menu().BloquearFacturasParaNoModificarToolStripMenuItem.PerformClick()
+        Dim b = GALLELIX.My.MyProject.Forms.FrmVentaBloquear
+        Try
+            b.dtfecha.Value = Date.Today
+            b.Button1.PerformClick()
+            Assert.Equal("Facturas bloqueadas hasta el " & Format(Date.Today, "dd/MM/yyyy"), b.lblbloqueo.Text)
+            v.txtnumero.Text = numero
+            Using d As New Dialogos(Clave)
+                Tecla(v.txtnumero, Keys.Enter)
+                Assert.Contains(d.Textos, Function(t) t.Contains("la Fecha de esta Factura esta bloqueada, no se puede modificar"))
+            End Using
+            Assert.False(v.Button1.Enabled)
+        Finally
+            b.Button3.PerformClick()
+        End Try
+        Assert.Equal("Sin bloqueo", b.lblbloqueo.Text)
+        b.Close()
+        v.Button4.PerformClick()
     End Sub
 End Class
