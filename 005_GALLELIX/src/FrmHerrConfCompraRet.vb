@@ -21,6 +21,10 @@ Public Class FrmHerrConfCompraRet
         Nuevo()
     End Sub
 
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        Nuevo()
+    End Sub
+
     Sub Nuevo()
         porcentajeanterior = ""
         txtporcentaje.Text = ""
@@ -51,13 +55,9 @@ Public Class FrmHerrConfCompraRet
     End Sub
 
     Private Sub txtcuenta_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtcuenta.KeyDown
-        If e.KeyCode = Keys.F1 Then
-            PresentarLista("select CUENTA,NOMBRECUENTA from cuentas where tipo='M' order by cuenta", "CUENTA            |  NOMBRE DE CUENTA                                ", NombreBDCON, CONTRASEÑABDCON)
-            If CodigoSeleccionado <> "" Then
-                txtcuenta.Text = CodigoSeleccionado
-                CodigoSeleccionado = ""
-            End If
-        End If
+        If e.KeyCode <> Keys.F1 Then Exit Sub
+        PresentarLista("select CUENTA,NOMBRECUENTA from cuentas where tipo='M' order by cuenta", "CUENTA            |  NOMBRE DE CUENTA                                ", NombreBDCON, CONTRASEÑABDCON)
+        If CodigoSeleccionado <> "" Then txtcuenta.Text = CodigoSeleccionado : CodigoSeleccionado = ""
     End Sub
 
     ' Guardar / Actualizar: one account per percentage, so the row of the typed percentage and the
@@ -80,10 +80,6 @@ Public Class FrmHerrConfCompraRet
         Dim cn As ADODB.Connection = ConectarMdl(NombreCONEXION & NombreBD & contraseñabd)
         EjecutarMdl(cn, "delete from " & Tabla() & " where porcentaje=?", Val(porcentajeanterior))
         cn.Close()
-        Nuevo()
-    End Sub
-
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Nuevo()
     End Sub
 
