@@ -524,6 +524,9 @@ CREATE TABLE `configurarol` (
   `concepto` VARCHAR(500),
   `valor` DOUBLE DEFAULT 0
 );
+-- The payroll variables FrmHerrParam's Rol tab edits (percentages, and the basic wage).
+INSERT INTO configurarol (concepto, valor) VALUES ('APORTE PERSONAL IESS', 9.45),
+  ('APORTE PATRONAL IESS', 11.15), ('FONDOS DE RESERVA', 8.33), ('SALARIO BASICO UNIFICADO', 450);
 CREATE TABLE `cuentas` (
   `abril` DOUBLE DEFAULT 0,
   `agosto` DOUBLE DEFAULT 0,
@@ -547,6 +550,82 @@ CREATE TABLE `cuentas` (
   `tipocuenta` VARCHAR(100),
   `total` DOUBLE DEFAULT 0
 );
+-- The standard chart of accounts a new company starts with: the five top groups (tipocuenta),
+-- their summary levels (tipo R) down to the movement accounts (tipo M); nivel is the number of
+-- parts of the code. It holds the payroll accounts FrmHerrParam names as defaults and one
+-- movement account for each ledger setting of FrmHerrParam's tabs.
+INSERT INTO cuentas (cuenta, nombrecuenta, tipo, tipocuenta, nivel) VALUES
+('1','ACTIVO','R','ACTIVO',1),
+('1.01','ACTIVO CORRIENTE','R','ACTIVO',2),
+('1.01.01','EFECTIVO Y EQUIVALENTES AL EFECTIVO','R','ACTIVO',3),
+('1.01.01.01','CAJA','M','ACTIVO',4),
+('1.01.01.02','BANCOS','M','ACTIVO',4),
+('1.01.02','ACTIVOS FINANCIEROS','R','ACTIVO',3),
+('1.01.02.01','CLIENTES','M','ACTIVO',4),
+('1.01.02.02','ANTICIPOS A EMPLEADOS','M','ACTIVO',4),
+('1.01.03','INVENTARIOS','R','ACTIVO',3),
+('1.01.03.01','INVENTARIO DE MERCADERIAS','M','ACTIVO',4),
+('1.01.03.02','PRODUCTOS EN PROCESO','M','ACTIVO',4),
+('1.01.04','PAGOS ANTICIPADOS','R','ACTIVO',3),
+('1.01.04.01','ANTICIPOS A PROVEEDORES','M','ACTIVO',4),
+('1.01.05','ACTIVOS POR IMPUESTOS CORRIENTES','R','ACTIVO',3),
+('1.01.05.01','CREDITO TRIBUTARIO IVA','M','ACTIVO',4),
+('1.01.05.02','RETENCIONES EN LA FUENTE RECIBIDAS','M','ACTIVO',4),
+('1.01.05.03','ANTICIPO DE IMPUESTO A LA RENTA','M','ACTIVO',4),
+('1.01.05.04','RETENCIONES DE IVA RECIBIDAS','M','ACTIVO',4),
+('2','PASIVO','R','PASIVO',1),
+('2.01','PASIVO CORRIENTE','R','PASIVO',2),
+('2.01.03','CUENTAS Y DOCUMENTOS POR PAGAR','R','PASIVO',3),
+('2.01.03.01','PROVEEDORES LOCALES','M','PASIVO',4),
+('2.01.07','OTRAS OBLIGACIONES CORRIENTES','R','PASIVO',3),
+('2.01.07.01','CON LA ADMINISTRACION TRIBUTARIA','R','PASIVO',4),
+('2.01.07.01.01','IVA COBRADO EN VENTAS','M','PASIVO',5),
+('2.01.07.01.02','RETENCIONES EN LA FUENTE POR PAGAR','M','PASIVO',5),
+('2.01.07.01.03','RETENCIONES DE IVA POR PAGAR','M','PASIVO',5),
+('2.01.07.03','CON EL IESS','R','PASIVO',4),
+('2.01.07.03.01','APORTE PERSONAL IESS POR PAGAR','M','PASIVO',5),
+('2.01.07.03.02','APORTE PATRONAL IESS POR PAGAR','M','PASIVO',5),
+('2.01.07.03.04','FONDOS DE RESERVA POR PAGAR','M','PASIVO',5),
+('2.01.07.04','POR BENEFICIOS DE LEY A EMPLEADOS','R','PASIVO',4),
+('2.01.07.04.01','DECIMO TERCER SUELDO POR PAGAR','M','PASIVO',5),
+('2.01.07.04.02','DECIMO CUARTO SUELDO POR PAGAR','M','PASIVO',5),
+('2.01.07.04.03','SUELDOS POR PAGAR','M','PASIVO',5),
+('2.01.07.04.04','VACACIONES POR PAGAR','M','PASIVO',5),
+('2.01.10','OTROS PASIVOS CORRIENTES','R','PASIVO',3),
+('2.01.10.01','ANTICIPOS DE CLIENTES','M','PASIVO',4),
+('3','PATRIMONIO','R','CAPITAL',1),
+('3.01','CAPITAL','R','CAPITAL',2),
+('3.01.01','CAPITAL SUSCRITO','M','CAPITAL',3),
+('4','INGRESOS','R','VENTAS',1),
+('4.01','INGRESOS DE ACTIVIDADES ORDINARIAS','R','VENTAS',2),
+('4.01.01','VENTAS TARIFA 12%','M','VENTAS',3),
+('4.01.02','VENTAS TARIFA 0%','M','VENTAS',3),
+('4.01.03','VENTAS CON NOTA DE VENTA','M','VENTAS',3),
+('4.01.04','VENTAS CON NOTA DE ENTREGA','M','VENTAS',3),
+('4.01.05','TRANSPORTE EN VENTAS','M','VENTAS',3),
+('4.01.10','DESCUENTO EN VENTAS','M','VENTAS',3),
+('4.01.11','DEVOLUCIONES EN VENTAS','M','VENTAS',3),
+('4.02','OTROS INGRESOS','R','VENTAS',2),
+('4.02.01','SOBRANTE DE INVENTARIO','M','VENTAS',3),
+('5','COSTOS Y GASTOS','R','GASTOS',1),
+('5.01','COSTO DE VENTAS Y PRODUCCION','R','GASTOS',2),
+('5.01.01','COSTO DE VENTAS','M','GASTOS',3),
+('5.01.02','MANO DE OBRA DIRECTA','R','GASTOS',3),
+('5.01.02.01','SUELDOS Y SALARIOS','M','GASTOS',4),
+('5.01.02.02','HORAS EXTRAS','M','GASTOS',4),
+('5.01.02.03','VACACIONES','M','GASTOS',4),
+('5.01.03','COSTOS INDIRECTOS DE FABRICACION','M','GASTOS',3),
+('5.01.04','COMPRAS','M','GASTOS',3),
+('5.01.05','DESCUENTO EN COMPRAS','M','GASTOS',3),
+('5.01.06','DEVOLUCIONES EN COMPRAS','M','GASTOS',3),
+('5.01.07','TRANSPORTE EN COMPRAS','M','GASTOS',3),
+('5.01.08','ICE EN COMPRAS','M','GASTOS',3),
+('5.02','GASTOS','R','GASTOS',2),
+('5.02.01','GASTOS DE ADMINISTRACION Y VENTAS','R','GASTOS',3),
+('5.02.01.10','COMISIONES','M','GASTOS',4),
+('5.02.01.11','GASTOS GENERALES','M','GASTOS',4),
+('5.02.01.12','COMISIONES DE TARJETAS DE CREDITO','M','GASTOS',4),
+('5.02.01.13','FALTANTE DE INVENTARIO','M','GASTOS',4);;
 CREATE TABLE `datosbasicosrol` (
   `clave` VARCHAR(100),
   `valor` VARCHAR(500)
@@ -770,24 +849,24 @@ CREATE TABLE `guiaderemision` (
   `transruc` VARCHAR(100)
 );
 CREATE TABLE `impcheques` (
-  `acreditado` VARCHAR(100),
-  `anulado` VARCHAR(100),
   `banco` VARCHAR(100),
-  `chequenumero` VARCHAR(100),
-  `concepto` VARCHAR(500),
-  `debitado` VARCHAR(100),
-  `depositonumero` VARCHAR(100),
-  `documento` VARCHAR(100),
-  `emitido` VARCHAR(100),
-  `fechacobro` DATETIME,
-  `fechaelaboracion` DATETIME,
-  `fechaencheque` DATETIME,
-  `lugar` VARCHAR(100),
-  `nombre` VARCHAR(100),
   `numerocuenta` VARCHAR(100),
   `tipocuenta` VARCHAR(100),
+  `concepto` VARCHAR(500),
+  `documento` VARCHAR(100),
+  `nombre` VARCHAR(100),
   `valor` DOUBLE DEFAULT 0,
-  `valorenletras` DOUBLE DEFAULT 0
+  `valorenletras` DOUBLE DEFAULT 0,
+  `chequenumero` VARCHAR(100),
+  `lugar` VARCHAR(100),
+  `fechaelaboracion` DATETIME,
+  `fechaencheque` DATETIME,
+  `fechacobro` DATETIME,
+  `anulado` VARCHAR(100),
+  `emitido` VARCHAR(100),
+  `acreditado` VARCHAR(100),
+  `debitado` VARCHAR(100),
+  `depositonumero` VARCHAR(100)
 );
 CREATE TABLE `ingresocab` (
   `anticiponumero` VARCHAR(100),
@@ -1685,7 +1764,10 @@ CREATE TABLE `notaentregacab` (
   `valoranticipo` DOUBLE DEFAULT 0,
   `valorcomisiontarjeta` DOUBLE DEFAULT 0,
   `valortarjeta` DOUBLE DEFAULT 0,
-  `vendedor` VARCHAR(100)
+  `vendedor` VARCHAR(100),
+  `fechacobrotarjeta` DATETIME,
+  `numdiario` VARCHAR(100),
+  `tarjetapagada` VARCHAR(100)
 );
 CREATE TABLE `notaentregadet` (
   `bodegas` VARCHAR(100),
@@ -1756,7 +1838,10 @@ CREATE TABLE `notaventacab` (
   `valoranticipo` DOUBLE DEFAULT 0,
   `valorcomisiontarjeta` DOUBLE DEFAULT 0,
   `valortarjeta` DOUBLE DEFAULT 0,
-  `vendedor` VARCHAR(100)
+  `vendedor` VARCHAR(100),
+  `fechacobrotarjeta` DATETIME,
+  `numdiario` VARCHAR(100),
+  `tarjetapagada` VARCHAR(100)
 );
 CREATE TABLE `notaventadet` (
   `bodegas` VARCHAR(100),
@@ -1808,6 +1893,8 @@ CREATE TABLE `parroquias` (
   `nombre` VARCHAR(100)
 );
 CREATE TABLE `personal` (
+  `codigo` VARCHAR(100),
+  `nombre` VARCHAR(100),
   `acumulafreserva` VARCHAR(100),
   `acumulaxiii` VARCHAR(100),
   `acumulaxiv` VARCHAR(100),
@@ -1822,7 +1909,6 @@ CREATE TABLE `personal` (
   `cedula` VARCHAR(100),
   `celular` VARCHAR(100),
   `ciudad` VARCHAR(100),
-  `codigo` VARCHAR(100),
   `codigoiess` VARCHAR(100),
   `direccion` VARCHAR(500),
   `direccionnum` VARCHAR(500),
@@ -1834,7 +1920,6 @@ CREATE TABLE `personal` (
   `fondodereservasino` VARCHAR(100),
   `gastosrepresentacion` VARCHAR(100),
   `inactivo` VARCHAR(100),
-  `nombre` VARCHAR(100),
   `nombres` VARCHAR(100),
   `numeroiess` VARCHAR(100),
   `planillas` VARCHAR(100),
@@ -1964,7 +2049,10 @@ CREATE TABLE `proformacab` (
   `valoranticipo` DOUBLE DEFAULT 0,
   `valorcomisiontarjeta` DOUBLE DEFAULT 0,
   `valortarjeta` DOUBLE DEFAULT 0,
-  `vendedor` VARCHAR(100)
+  `vendedor` VARCHAR(100),
+  `fechacobrotarjeta` DATETIME,
+  `numdiario` VARCHAR(100),
+  `tarjetapagada` VARCHAR(100)
 );
 CREATE TABLE `proformadet` (
   `bodegas` VARCHAR(100),
@@ -2273,11 +2361,35 @@ CREATE TABLE `tablacodigossustento` (
   `codigo` VARCHAR(100),
   `concepto` VARCHAR(500)
 );
+-- SRI tax-support codes (codigo de sustento tributario) in common use.
+INSERT INTO tablacodigossustento (codigo, concepto) VALUES
+('00','CASOS ESPECIALES CUYO SUSTENTO NO APLICA EN LAS OPCIONES ANTERIORES'),
+('01','CREDITO TRIBUTARIO PARA DECLARACION DE IVA (SERVICIOS Y BIENES DISTINTOS DE INVENTARIOS Y ACTIVOS FIJOS)'),
+('02','COSTO O GASTO PARA DECLARACION DE IR (SERVICIOS Y BIENES DISTINTOS DE INVENTARIOS Y ACTIVOS FIJOS)'),
+('03','ACTIVO FIJO - CREDITO TRIBUTARIO PARA DECLARACION DE IVA'),
+('04','ACTIVO FIJO - COSTO O GASTO PARA DECLARACION DE IR'),
+('05','LIQUIDACION GASTOS DE VIAJE, HOSPEDAJE Y ALIMENTACION GASTOS IR'),
+('06','INVENTARIO - CREDITO TRIBUTARIO PARA DECLARACION DE IVA'),
+('07','INVENTARIO - COSTO O GASTO PARA DECLARACION DE IR');
 CREATE TABLE `tablaretencionesrenta` (
   `codigo` VARCHAR(100),
   `concepto` VARCHAR(500),
   `porcentaje` DOUBLE DEFAULT 0
 );
+-- SRI income-tax withholding codes in common use, with their percentages.
+INSERT INTO tablaretencionesrenta (codigo, concepto, porcentaje) VALUES
+('303','HONORARIOS PROFESIONALES Y DIETAS',10),
+('304','SERVICIOS PREDOMINA EL INTELECTO',8),
+('307','SERVICIOS PREDOMINA LA MANO DE OBRA',2),
+('309','SERVICIOS PRESTADOS POR MEDIOS DE COMUNICACION Y AGENCIAS DE PUBLICIDAD',1),
+('310','TRANSPORTE PRIVADO DE PASAJEROS O SERVICIO PUBLICO O PRIVADO DE CARGA',1),
+('312','TRANSFERENCIA DE BIENES MUEBLES DE NATURALEZA CORPORAL',1),
+('320','ARRENDAMIENTO DE BIENES INMUEBLES',8),
+('322','SEGUROS Y REASEGUROS (PRIMAS Y CESIONES)',1),
+('332','OTRAS COMPRAS DE BIENES Y SERVICIOS NO SUJETAS A RETENCION',0),
+('340','OTRAS RETENCIONES APLICABLES EL 1%',1),
+('341','OTRAS RETENCIONES APLICABLES EL 2%',2),
+('342','OTRAS RETENCIONES APLICABLES EL 8%',8);
 CREATE TABLE `tarjetas` (
   `cuenta` VARCHAR(100),
   `nombre` VARCHAR(100),
@@ -2301,10 +2413,26 @@ CREATE TABLE `tipoflujo` (
   `descripcion` VARCHAR(500),
   `tipoie` VARCHAR(100)
 );
+-- Cash-flow types of operating activities: collections (tipoie I) and payments (E).
+INSERT INTO tipoflujo (cuenta, descripcion, tipoie) VALUES
+('95010101','COBROS PROCEDENTES DE LAS VENTAS DE BIENES Y PRESTACION DE SERVICIOS','I'),
+('95010105','OTROS COBROS POR ACTIVIDADES DE OPERACION','I'),
+('95010201','PAGOS A PROVEEDORES POR EL SUMINISTRO DE BIENES Y SERVICIOS','E'),
+('95010203','PAGOS A Y POR CUENTA DE LOS EMPLEADOS','E');
 CREATE TABLE `tipospagossri` (
   `codigo` VARCHAR(100),
   `descripcion` VARCHAR(500)
 );
+-- SRI payment forms.
+INSERT INTO tipospagossri (codigo, descripcion) VALUES
+('01','SIN UTILIZACION DEL SISTEMA FINANCIERO'),
+('15','COMPENSACION DE DEUDAS'),
+('16','TARJETA DE DEBITO'),
+('17','DINERO ELECTRONICO'),
+('18','TARJETA PREPAGO'),
+('19','TARJETA DE CREDITO'),
+('20','OTROS CON UTILIZACION DEL SISTEMA FINANCIERO'),
+('21','ENDOSO DE TITULOS');
 CREATE TABLE `tomafisica` (
   `bodega` VARCHAR(100),
   `cantidad` DOUBLE DEFAULT 0,
