@@ -11,11 +11,9 @@ Public Class ClientesBancosTests
     Private Shared Sub Clientes()
         Entorno.Empresa("delete from clientes where ruc in (@p0,@p1,'1707070726')", Ruc, Ruc2)
         Entorno.Empresa("delete from egresocab where refegreso='ZZ-1'")
-        Entorno.Empresa("insert into clientes(ruc,nombre,direccion,telefono,notas,fax,tipocliente,clientecuenta,estado,provincia,ciudad,email,tipoid,cupomaximocredito,descuentoporc,imprenta,impiva,parterel,plazocliente,codcanton,codprovincia,codparroquia,sexo,estadocivil) values(@p0,'ZZCLI UNO','QUITO','022','','','','1.01.03','','','','a@b.ec','CEDULA',0,0,0,0,'NO',0,'','','','','')", Ruc)
-        Entorno.Empresa("insert into clientes(ruc,nombre,direccion,telefono,notas,fax,tipocliente,clientecuenta,estado,provincia,ciudad,email,tipoid,cupomaximocredito,descuentoporc,imprenta,impiva,parterel,plazocliente,codcanton,codprovincia,codparroquia,sexo,estadocivil) values(@p0,'ZZCLI DOS','QUITO','022','','','','1.01.03','','','','a@b.ec','CEDULA',0,0,0,0,'NO',0,'','','','','')", Ruc2)
+        Entorno.Empresa("insert into clientes(ruc,nombre,direccion,telefono,notas,fax,tipocliente,clientecuenta,estado,provincia,ciudad,email,tipoid,cupomaximocredito,descuentoporc,imprenta,impiva,parterel,plazocliente,codcanton,codprovincia,codparroquia,sexo,estadocivil) values(@p0,'ZZCLI UNO','QUITO','022','','','','1.01.02.01','','','','a@b.ec','CEDULA',0,0,0,0,'NO',0,'','','','','')", Ruc)
+        Entorno.Empresa("insert into clientes(ruc,nombre,direccion,telefono,notas,fax,tipocliente,clientecuenta,estado,provincia,ciudad,email,tipoid,cupomaximocredito,descuentoporc,imprenta,impiva,parterel,plazocliente,codcanton,codprovincia,codparroquia,sexo,estadocivil) values(@p0,'ZZCLI DOS','QUITO','022','','','','1.01.02.01','','','','a@b.ec','CEDULA',0,0,0,0,'NO',0,'','','','','')", Ruc2)
         Entorno.Empresa("insert into egresocab(refegreso,fecha,cliente,estado) values('ZZ-1',CURDATE(),@p0,'REGISTRO')", Ruc2)
-        Entorno.Empresa("delete from cuentas where cuenta='1.01.03'")
-        Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo) values('1.01.03','CLIENTES','M')")
     End Sub
 
     ' J121, J122, J123
@@ -57,7 +55,7 @@ Public Class ClientesBancosTests
         Try
             f.txtci.Text = "1707070726"
             f.txtnombre.Text = "ZZCLI TRES"
-            f.txtcuentacontable.Text = "1.01.03"
+            f.txtcuentacontable.Text = "1.01.02.01"
             Using d As New Dialogos()
                 Tecla(f, Keys.F12)
                 Assert.Contains(d.Textos, Function(t) t.Contains("Registro guardado"))
@@ -80,7 +78,7 @@ Public Class ClientesBancosTests
                 Tecla(f, Keys.F12)
                 Assert.Contains(d.Textos, Function(t) t.Contains("no existe"))
             End Using
-            Assert.Equal("1.01.03", Entorno.Empresa("select clientecuenta from clientes where ruc=@p0", Ruc))
+            Assert.Equal("1.01.02.01", Entorno.Empresa("select clientecuenta from clientes where ruc=@p0", Ruc))
         Finally
             f.Close()
         End Try
@@ -99,7 +97,7 @@ Public Class ClientesBancosTests
         Try
             f.txtci.Text = "1707070701"
             f.txtnombre.Text = "ZZCLI MAL"
-            f.txtcuentacontable.Text = "1.01.03"
+            f.txtcuentacontable.Text = "1.01.02.01"
             Using d As New Dialogos(Dialogos.Boton(DialogResult.No))
                 f.Button1.PerformClick()
                 Assert.Contains(d.Textos, Function(t) t.Contains("RUC/CI mal ingresado"))
@@ -219,11 +217,9 @@ Public Class ClientesBancosTests
     End Sub
     Private Shared Sub Bancos()
         Entorno.Empresa("delete from bancos where codigo='ZZB'")
-        Entorno.Empresa("insert into bancos(codigo,banco,cuenta) values('ZZB','ZZBANCO','1.01.02')")
+        Entorno.Empresa("insert into bancos(codigo,banco,cuenta) values('ZZB','ZZBANCO','1.01.01.02')")
         Entorno.Empresa("delete from bancos1 where banco in ('ZZB','ZZBANCO')")
         Entorno.Empresa("insert into bancos1(banco,numerocuenta,tipocuenta) values('ZZB','999','CORRIENTE')")
-        Entorno.Empresa("delete from cuentas where cuenta='1.01.02'")
-        Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo) values('1.01.02','BANCO ZZ','M')")
     End Sub
 
     ' J129, J130, J131, J133, J132, J134: a bounced cheque is registered with its receivable,
@@ -251,8 +247,8 @@ Public Class ClientesBancosTests
             Assert.Equal("ZZB", f.TXTBANCODESTINO.Text)
             f.txtvalor.Text = "100"
             f.txtvalorprotesto.Text = "5"
-            Assert.Equal("1.01.03", f.GRILLA.TextMatrix(1, 0))
-            Assert.Equal("1.01.02", f.GRILLA.TextMatrix(2, 0))
+            Assert.Equal("1.01.02.01", f.GRILLA.TextMatrix(1, 0))
+            Assert.Equal("1.01.01.02", f.GRILLA.TextMatrix(2, 0))
             f.txtdocumento.Text = "CH-55"
             f.txtconcepto.Text = "FONDOS"
             f.txtbanco.Text = "PICHINCHA"
@@ -346,10 +342,10 @@ Public Class ClientesBancosTests
             End Using
             Assert.Equal("ZZCLI UNO", f.txtnombre.Text)
             Assert.Equal("QUITO", f.txtdir.Text)
-            Using d As New Dialogos(Elegir("1.01.02"))
+            Using d As New Dialogos(Elegir("1.01.01.02"))
                 Tecla(f.txtcuenta, Keys.F1)
             End Using
-            Assert.Equal("1.01.02", f.txtcuenta.Text)
+            Assert.Equal("1.01.01.02", f.txtcuenta.Text)
             f.txtconcepto.Text = "INTERESES"
             f.txtvalor.Text = "40"
             Dim antes = Largo()

@@ -3,8 +3,8 @@ Imports GALLELIX
 
 ' Purchases and suppliers (jobs.md sections 4 and 6) from the program's start: Entorno.Menu()
 ' logs in, the menu item opens the form, dialogs are answered with Dialogos. Rows of their own:
-' supplier 1790011674001, product CP1, withholding code C312, sustento code C01; also the
-' customer/settings/voucher tests that came with this file.
+' supplier 1790011674001, product CP1; accounts and SRI codes (withholding 312, sustento 01) are
+' the company schema's own; also the customer/settings/voucher tests that came with this file.
 Public Class ComprasTests
     Private Const Ruc As String = "1710034065"
     Private Const RucProveedor As String = "1790011674001"
@@ -37,24 +37,16 @@ Public Class ComprasTests
     ' SRI codes and the withholding emission point.
     Private Shared Function Datos() As mdimenu
         Dim m = Entorno.Menu()
-        For Each c In {"1.01.01|CAJA", "2.01.01|PROVEEDORES", "2.01.02|RETENCION RENTA", "1.01.05|IVA COMPRAS", "1.01.06|ANTICIPOS PROVEEDORES"}
-            Entorno.Empresa("delete from cuentas where cuenta=@p0", c.Split("|"c)(0))
-            Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo) values(@p0,@p1,'M')", c.Split("|"c)(0), c.Split("|"c)(1))
-        Next
-        For Each s In {"CCOMPRASCUENTA|1.01.01", "CIVA0CUENTA|1.01.01", "CPROVLOCCUENTA|2.01.01", "CIVACUENTA|1.01.05", "CCAJACUENTA|1.01.01", "CAUTORIZACIONRET001|1234567890", "CNUMEROSERIERET001|001-001-", "FIVA|12", "FANTICIPOPROVCUENTA|1.01.06", "FCAJACUENTA|1.01.01", "CDEVCOMPRACUENTA|1.01.01"}
+        For Each s In {"CCOMPRASCUENTA|5.01.04", "CIVA0CUENTA|5.01.04", "CPROVLOCCUENTA|2.01.03.01", "CIVACUENTA|1.01.05.01", "CCAJACUENTA|1.01.01.01", "CAUTORIZACIONRET001|1234567890", "CNUMEROSERIERET001|001-001-", "FIVA|12", "FANTICIPOPROVCUENTA|1.01.04.01", "FCAJACUENTA|1.01.01.01", "CDEVCOMPRACUENTA|5.01.06"}
             SaveSetting(NOMBREINFACO, "DATOSBASICOS", s.Split("|"c)(0), s.Split("|"c)(1))
         Next
         Entorno.Empresa("delete from proveedores where ruc=@p0", RucProveedor)
-        Entorno.Empresa("insert into proveedores(ruc,nombre,direccion,telefono,numeroautorizacion,codigoretencion,imprenta,impiva,tipoid,proveedorcuenta,fechacaduca,parterel) values(@p0,'PROVEEDOR COMPRAS','QUITO','022000000','1234567890','','0','0','RUC','2.01.01','12/2030','NO')", RucProveedor)
+        Entorno.Empresa("insert into proveedores(ruc,nombre,direccion,telefono,numeroautorizacion,codigoretencion,imprenta,impiva,tipoid,proveedorcuenta,fechacaduca,parterel) values(@p0,'PROVEEDOR COMPRAS','QUITO','022000000','1234567890','','0','0','RUC','2.01.03.01','12/2030','NO')", RucProveedor)
         SinNulos("proveedores", "ruc=@p0", RucProveedor)
         If CLng(Entorno.Empresa("select count(*) from bodegas where codigo='1'")) = 0 Then Entorno.Empresa("insert into bodegas(codigo,descripcion) values('1','MATRIZ')")
         Entorno.Empresa("delete from productos where codigo='CP1'")
         Entorno.Empresa("insert into productos(codigo,cbodega,descripcion,costo,precio,stock,minimo,conosiniva,eti1,unid1,estado_desactivado) values('CP1','1','PRODUCTO COMPRAS',5,10,100,0,'*','UNID',1,'no')")
-        Entorno.Empresa("delete from tablaretencionesrenta where codigo='C312'")
-        Entorno.Empresa("insert into tablaretencionesrenta(codigo,concepto,porcentaje) values('C312','COMPRAS PRUEBA',1)")
-        Entorno.Empresa("delete from tablacodigossustento where codigo='C01'")
-        Entorno.Empresa("insert into tablacodigossustento(codigo,concepto) values('C01','SUSTENTO PRUEBA')")
-        If CLng(Entorno.Empresa("select count(*) from compracuentaretrenta where porcentaje=1")) = 0 Then Entorno.Empresa("insert into compracuentaretrenta(cuenta,porcentaje) values('2.01.02',1)")
+        If CLng(Entorno.Empresa("select count(*) from compracuentaretrenta where porcentaje=1")) = 0 Then Entorno.Empresa("insert into compracuentaretrenta(cuenta,porcentaje) values('2.01.07.01.02',1)")
         If CLng(Entorno.Empresa("select count(*) from puntoemision where tipo='RET' and punto_de_venta='001-001-'")) = 0 Then
             Entorno.Empresa("insert into puntoemision(tipo,punto_de_venta,numeracion,autorizacion,fechacaduca,numerohasta) values('RET','001-001-',0,'1234567890',CURDATE(),0)")
         End If
@@ -99,13 +91,13 @@ Public Class ComprasTests
         Entorno.Empresa("insert into ingresocab(refingreso,fecha,proveedor,estado,serieret) values(9999901,CURDATE(),@p0,'REGISTRO','001-001-')", RucProveedor)
         Dim numero = f.txtnumero.Text
         Dim siguiente = CLng(Entorno.Empresa("select max(numeracion) from puntoemision where tipo='RET' and punto_de_venta='001-001-'")) + 1
-        Using d As New Dialogos(Elegir("C01"))
+        Using d As New Dialogos(Elegir("01"))
             Tecla(f.txtcodsust, Keys.F1)
         End Using
-        Using d As New Dialogos(Elegir("C312"))
+        Using d As New Dialogos(Elegir("312"))
             Tecla(f.txtcodret, Keys.F1)
         End Using
-        Assert.Equal("C01", f.txtcodsust.Text)
+        Assert.Equal("01", f.txtcodsust.Text)
         Assert.Equal(1.0, Val(f.txtporcrenta.Text))
         Assert.Equal(siguiente, CLng(Val(f.txtnumret.Text)))
         f.txtnum1.Text = "001" : f.txtnum2.Text = "001" : f.txtnum3.Text = "000777"
@@ -151,7 +143,7 @@ Public Class ComprasTests
         Assert.Equal("PROVEEDOR COMPRAS", f.txtnombre.Text)
         Assert.Equal("22.40", f.lbltotal.Text)
         For c = 0 To 10
-            f.g.set_TextMatrix(1, c, {"1", "CP1", "PRODUCTO COMPRAS", "1", "10", "", "2", "*", "UNID", "1", "1.01.01"}(c))
+            f.g.set_TextMatrix(1, c, {"1", "CP1", "PRODUCTO COMPRAS", "1", "10", "", "2", "*", "UNID", "1", "1.01.01.01"}(c))
         Next
         f.Totales()
         Assert.Equal(11.2, Val(f.txttotal.Text))
@@ -207,7 +199,7 @@ Public Class ComprasTests
         f.CMBTIPOID.Text = "RUC"
         f.txtnombre1.Text = "PROVEEDOR NUEVO"
         f.txtdireccion1.Text = "GUAYAQUIL"
-        f.txtcuentacontable1.Text = "2.01.01"
+        f.txtcuentacontable1.Text = "2.01.03.01"
         Using d As New Dialogos(Responder("@"))
             f.Button1.PerformClick()
             Assert.Contains(d.Textos, Function(t) t.Contains("Registro guardado"))
@@ -293,7 +285,7 @@ Public Class ComprasTests
             Assert.Contains(d.Textos, Function(t) t.Contains("Registro Guardado"))
         End Using
         Assert.Equal(50.0, CDbl(Entorno.Empresa("select valor from proveedoranticipos where numero=@p0 and proveedor=@p1", numero, RucProveedor)))
-        Assert.Equal(50.0, CDbl(Entorno.Empresa("select valor from transacciones where referencia=@p0 and cuenta='1.01.06'", "ANTPROV-" & numero)))
+        Assert.Equal(50.0, CDbl(Entorno.Empresa("select valor from transacciones where referencia=@p0 and cuenta='1.01.04.01'", "ANTPROV-" & numero)))
         Assert.Equal(0.0, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0", "ANTPROV-" & numero)))
         Assert.True(EnRegistro(desde, "PrParametros.exe|/IMPRANTPROV " & numero))
         Assert.Equal(numero + 1, CLng(Val(f.txtnumero.Text)))
@@ -349,10 +341,10 @@ Public Class ComprasTests
         Next
         Entorno.Empresa("delete from transacciones where referencia='CC-99702'")
         Entorno.Empresa("insert into ingresocab(refingreso,fecha,facturaproveedor,proveedor,estado,bodegac,ttotal,serieret,numeroretencion,fechacaduca,iva) values(99702,'2024-03-10','001-001-000702',@p0,'PROCESADO','1',11.2,'001-001-',0,'12/2030',12)", RucProveedor)
-        Entorno.Empresa("insert into ingresodet(refingreso,codigo,costo,cantidad,bodegas,eti,unid,conosiniva,cuentacontable) values(99702,'CP1',5,2,'1','UNID',1,'*','1.01.01')")
+        Entorno.Empresa("insert into ingresodet(refingreso,codigo,costo,cantidad,bodegas,eti,unid,conosiniva,cuentacontable) values(99702,'CP1',5,2,'1','UNID',1,'*','1.01.01.01')")
         SinNulos("ingresocab", "refingreso=99702")
         SinNulos("ingresodet", "refingreso=99702")
-        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,valor,fechareferencia,estado) values('1.01.01','CAJA',99702,1,'COMPRA','CC-99702',11.2,'2024-03-10','REGISTRO'),('2.01.01','PROVEEDORES',99702,2,'COMPRA','CC-99702',-11.2,'2024-03-10','REGISTRO')")
+        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,valor,fechareferencia,estado) values('1.01.01.01','CAJA',99702,1,'COMPRA','CC-99702',11.2,'2024-03-10','REGISTRO'),('2.01.03.01','PROVEEDORES',99702,2,'COMPRA','CC-99702',-11.2,'2024-03-10','REGISTRO')")
         f.Button5.PerformClick()
         f.dtdesde.Value = #3/10/2024# : f.dthasta.Value = #3/10/2024#
         Pulsar(f.Button10)
@@ -493,7 +485,7 @@ Public Class ComprasTests
         End Using
         Assert.Equal(RucProveedor, f.txtruc.Text)
         For c = 0 To 10
-            f.g.set_TextMatrix(1, c, {"1", "CP1", "PRODUCTO COMPRAS", "1", "10", "", "2", "*", "UNID", "1", "1.01.01"}(c))
+            f.g.set_TextMatrix(1, c, {"1", "CP1", "PRODUCTO COMPRAS", "1", "10", "", "2", "*", "UNID", "1", "1.01.01.01"}(c))
         Next
         f.Totales()
         f.txtcontado.Text = "0" : f.txtcredito.Text = f.txttotal.Text
@@ -515,7 +507,7 @@ Public Class ComprasTests
         End Using
         Dim numero = CLng(Entorno.Empresa("select refingreso from notadebitondcab where nfactura='99703'"))
         Assert.Equal(11.2, CDbl(Entorno.Empresa("select ttotal from notadebitondcab where nfactura='99703'")), 2)
-        Assert.Equal(-11.2, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0 and cuenta='2.01.01'", "CND1-" & numero)), 2)
+        Assert.Equal(-11.2, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0 and cuenta='2.01.03.01'", "CND1-" & numero)), 2)
         Assert.Equal(0.0, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0", "CND1-" & numero)), 2)
         f.Close()
     End Sub
@@ -586,12 +578,12 @@ Public Class ComprasTests
             m.ParametrosDelSistemaToolStripMenuItem.PerformClick()
         End Using
         Dim f = GALLELIX.My.MyProject.Forms.FrmHerrParam
-        f.txtctaiva.Text = "2.01.01"
+        f.txtctaiva.Text = "2.01.03.01"
         Using d As New Dialogos()
             Pulsar(f.Button1)
             Assert.Contains(d.Textos, Function(t) t.Contains("Datos de Compras Actualizados"))
         End Using
-        Assert.Equal("2.01.01", GetSetting(NOMBREINFACO, "DATOSBASICOS", "CCOMPRASCUENTA", ""))
+        Assert.Equal("2.01.03.01", GetSetting(NOMBREINFACO, "DATOSBASICOS", "CCOMPRASCUENTA", ""))
         f.Close()
     End Sub
 
@@ -606,7 +598,7 @@ Public Class ComprasTests
             Entorno.Empresa("delete from ingresocab where proveedor=@p0", r)
             Entorno.Empresa("delete from proveedorcuenta where proveedor=@p0", r)
         Next
-        Entorno.Empresa("insert into proveedores(ruc,nombre,direccion,tipoid,proveedorcuenta) values(@p0,'PROVEEDOR RUC','QUITO','RUC','2.01.01')", Viejo)
+        Entorno.Empresa("insert into proveedores(ruc,nombre,direccion,tipoid,proveedorcuenta) values(@p0,'PROVEEDOR RUC','QUITO','RUC','2.01.03.01')", Viejo)
         Entorno.Empresa("update proveedores set fechacaduca='12/2030' where ruc=@p0", Viejo)
         SinNulos("proveedores", "ruc=@p0", Viejo)
         Entorno.Empresa("insert into ingresocab(refingreso,fecha,proveedor,estado,serieret) values(99705,CURDATE(),@p0,'REGISTRO','001-001-')", Viejo)
@@ -637,15 +629,15 @@ Public Class ComprasTests
     Public Sub CodigoDeRetencionYCuentaDelProveedorConF1()
         Datos().MantenimientoToolStripMenuItem2.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmProvNuevo
-        Using d As New Dialogos(Elegir("C312"))
+        Using d As New Dialogos(Elegir("312"))
             Tecla(f.txtcodret, Keys.F1)
         End Using
-        Assert.Equal("C312", f.txtcodret.Text)
+        Assert.Equal("312", f.txtcodret.Text)
         Assert.Equal(1.0, Val(f.txtRENTA.Text))
-        Using d As New Dialogos(Elegir("2.01.02"))
+        Using d As New Dialogos(Elegir("2.01.07.01.02"))
             Tecla(f.txtcuentacontable1, Keys.F1)
         End Using
-        Assert.Equal("2.01.02", f.txtcuentacontable1.Text)
+        Assert.Equal("2.01.07.01.02", f.txtcuentacontable1.Text)
         f.Close()
     End Sub
 
@@ -777,7 +769,7 @@ Public Class ComprasTests
         Entorno.Empresa("delete from notadebitonddet where refingreso=99706")
         Entorno.Empresa("insert into notadebitonddet(refingreso,codigo,descripcionp,costo,cantidad,bodegas,eti,unid,conosiniva) values(99706,'CP1','PRODUCTO COMPRAS',10,1,'1','UNID',1,'*')")
         SinNulos("notadebitonddet", "refingreso=99706")
-        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,valor,fechareferencia,estado) values('1.01.01','CAJA',99706,1,'ND','CND1-99706',11.2,CURDATE(),'REGISTRO'),('2.01.01','PROVEEDORES',99706,2,'ND','CND1-99706',-11.2,CURDATE(),'REGISTRO')")
+        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,valor,fechareferencia,estado) values('1.01.01.01','CAJA',99706,1,'ND','CND1-99706',11.2,CURDATE(),'REGISTRO'),('2.01.03.01','PROVEEDORES',99706,2,'ND','CND1-99706',-11.2,CURDATE(),'REGISTRO')")
         m.ToolStripMenuItem19.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmCompraND
         f.Button5.PerformClick()
@@ -930,23 +922,19 @@ Public Class ComprasTests
     Public Sub DatosDePagoConF1YReciboDeTarjeta()
         Dim f = AbrirCompra(0)
         Entorno.Empresa("delete from bancos where codigo='BC97'")
-        Entorno.Empresa("insert into bancos(codigo,banco,cuenta) values('BC97','BANCO J97','1.01.01')")
-        Entorno.Empresa("delete from tipoflujo where cuenta='F97'")
-        Entorno.Empresa("insert into tipoflujo(cuenta,descripcion,tipoie) values('F97','PAGO PROVEEDORES','E')")
-        Entorno.Empresa("delete from tipospagossri where codigo='S97'")
-        Entorno.Empresa("insert into tipospagossri(codigo,descripcion) values('S97','TARJETA')")
+        Entorno.Empresa("insert into bancos(codigo,banco,cuenta) values('BC97','BANCO J97','1.01.01.01')")
         Entorno.Empresa("delete from tarjetas where nombre='TARJETA J97'")
-        Entorno.Empresa("insert into tarjetas(nombre,ruc,cuenta) values('TARJETA J97',@p0,'1.01.01')", RucProveedor)
+        Entorno.Empresa("insert into tarjetas(nombre,ruc,cuenta) values('TARJETA J97',@p0,'1.01.01.01')", RucProveedor)
         Entorno.Empresa("delete from egresocab where numdiario=99797")
         Entorno.Empresa("insert into egresocab(numdiario,tarjetacred,fechacobrotarjeta,numdocumento,comtarjetadig,comivadig) values(99797,'TARJETA J97','2024-05-02','D97',3,0.36),(99797,'TARJETA J97','2024-05-02','D97',1,0)")
         Entorno.Empresa("delete from transacciones where referencia='CBTAR-000099797'")
-        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,valor,fechareferencia,estado) values('1.01.01','CAJA',99797,1,'TARJETA','CBTAR-000099797',0,CURDATE(),'REGISTRO')")
+        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,valor,fechareferencia,estado) values('1.01.01.01','CAJA',99797,1,'TARJETA','CBTAR-000099797',0,CURDATE(),'REGISTRO')")
         Entorno.Empresa("delete from ingresocab where refingreso=99797")
         f.cmbplazo.SelectedIndex = 2
         Assert.Equal("CREDITO", f.cmbtipopago.Text)
         f.cmbplazo.SelectedIndex = 0
         Assert.Equal("CONTADO", f.cmbtipopago.Text)
-        For Each c In {"BC97|txtbanco", "F97|txttipoflujo", "S97|txttipopagosri"}
+        For Each c In {"BC97|txtbanco", "95010201|txttipoflujo", "19|txttipopagosri"}
             Dim caja = DirectCast(Dialogos.Controles(f).Single(Function(x) x.Name = c.Split("|"c)(1)), TextBox)
             Using d As New Dialogos(Elegir(c.Split("|"c)(0)))
                 Tecla(caja, Keys.F1)
@@ -983,7 +971,7 @@ Public Class ComprasTests
         Entorno.Empresa("delete from proveedorcuentandnd where ingreso=99717")
         Entorno.Empresa("insert into proveedorcuentandnd(proveedor,fecha,ingreso,descripcion,debe,paga,saldo) values(@p0,CURDATE(),99717,'NOTA DEBITO',11.2,0,11.2)", RucProveedor)
         Entorno.Empresa("delete from transacciones where referencia='CND1-99717'")
-        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,valor,fechareferencia,estado) values('2.01.01','PROVEEDORES',99717,1,'ND','CND1-99717',-11.2,CURDATE(),'REGISTRO')")
+        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,valor,fechareferencia,estado) values('2.01.03.01','PROVEEDORES',99717,1,'ND','CND1-99717',-11.2,CURDATE(),'REGISTRO')")
         m.ToolStripMenuItem19.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmCompraND
         f.txtnumero.Text = "99717"
@@ -1010,7 +998,7 @@ Public Class ComprasTests
     <Fact>
     Public Sub LineasDeNotaDeCreditoSeEditan()
         Dim m = Datos()
-        Entorno.Empresa("update productos set codigocuenta='1.01.05' where codigo='CP1'")
+        Entorno.Empresa("update productos set codigocuenta='1.01.03.01' where codigo='CP1'")
         Entorno.Empresa("delete from ingresocab where refingreso=99708")
         Entorno.Empresa("delete from ingresodet where refingreso=99708")
         Entorno.Empresa("insert into ingresocab(refingreso,fecha,facturaproveedor,proveedor,estado,bodegac,retencionimpuesto,retencioniva,ice,transporte,iva,ttotal,contado,credito,descuento,serieret) values(99708,CURDATE(),'001-001-000708',@p0,'PROCESADO','1',0,0,0,0,12,22.4,0,22.4,0,'001-001-')", RucProveedor)
@@ -1025,7 +1013,7 @@ Public Class ComprasTests
         Using d As New Dialogos(Elegir("CP1"))
             Tecla(f.g, Keys.F1)
         End Using
-        Assert.Equal({"PRODUCTO COMPRAS", "10", "2", "1.01.05"}, {f.g.get_TextMatrix(1, 2), f.g.get_TextMatrix(1, 4), f.g.get_TextMatrix(1, 6), f.g.get_TextMatrix(1, 10)})
+        Assert.Equal({"PRODUCTO COMPRAS", "10", "2", "1.01.03.01"}, {f.g.get_TextMatrix(1, 2), f.g.get_TextMatrix(1, 4), f.g.get_TextMatrix(1, 6), f.g.get_TextMatrix(1, 10)})
         Assert.Equal(3, f.g.Col)
         Dim pulso = GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic)
         f.g.set_TextMatrix(1, 3, "")
@@ -1041,18 +1029,18 @@ Public Class ComprasTests
         f.cmbtipopago.SelectedItem = "CREDITO"
         Assert.Equal(16.8, Val(f.txtcredito.Text))
         f.g.Col = 10
-        Using d As New Dialogos(Elegir("1.01.06"))
+        Using d As New Dialogos(Elegir("1.01.04.01"))
             Tecla(f.g, Keys.F1)
         End Using
-        Assert.Equal("1.01.06", f.g.get_TextMatrix(1, 10))
+        Assert.Equal("1.01.04.01", f.g.get_TextMatrix(1, 10))
         f.txtruc.Text = ""
         Using d As New Dialogos(Elegir(RucProveedor))
             Tecla(f.txtruc, Keys.F1)
         End Using
         Assert.Equal("PROVEEDOR COMPRAS", f.txtnombre.Text)
-        For Each c In {"1|C312", "2|"}
+        For Each c In {"1|312", "2|"}
             f.txtporcrenta.Text = c.Split("|"c)(0)
-            Using d As New Dialogos(Elegir("C312"), Dialogos.Boton(DialogResult.OK))
+            Using d As New Dialogos(Elegir("312"), Dialogos.Boton(DialogResult.OK))
                 Tecla(f.txtcodret, Keys.F1)
             End Using
             Assert.Equal(c.Split("|"c)(1), f.txtcodret.Text)
@@ -1073,7 +1061,7 @@ Public Class ComprasTests
     Public Sub LineasDeNotaDeDebitoSeEditan()
         Dim m = Datos()
         Entorno.Empresa("delete from bancos where codigo='BC16'")
-        Entorno.Empresa("insert into bancos(codigo,banco,cuenta) values('BC16','BANCO J116','1.01.01')")
+        Entorno.Empresa("insert into bancos(codigo,banco,cuenta) values('BC16','BANCO J116','1.01.01.01')")
         Entorno.Empresa("delete from ingresocab where refingreso=99719")
         Entorno.Empresa("delete from ingresodet where refingreso=99719")
         Entorno.Empresa("insert into ingresocab(refingreso,fecha,facturaproveedor,proveedor,estado,bodegac,retencionimpuesto,retencioniva,ice,transporte,iva,ttotal,contado,credito,descuento,serieret) values(99719,CURDATE(),'001-001-000719',@p0,'PROCESADO','1',0,0,0,0,12,22.4,0,22.4,0,'001-001-')", RucProveedor)

@@ -1,8 +1,8 @@
 Imports System.Reflection
 Imports GALLELIX
 
-' Contabilidad and SRI jobs, from the menu of a real login (Entorno.Menu). Rows of their own:
-' accounts 9.6.*, customer/supplier RUC 0999600001.
+' Contabilidad and SRI jobs, from the menu of a real login (Entorno.Menu), on the company schema's
+' chart of accounts. Rows of their own: customer/supplier RUC 0999600001.
 Public Class ContabilidadTests
     Private Const Ruc As String = "0999600001"
 
@@ -24,10 +24,8 @@ Public Class ContabilidadTests
     ' Customer with its receivable account and one open invoice of 100.
     Private Shared Sub DatosCliente()
         Entorno.Menu()
-        Entorno.Empresa("delete from cuentas where cuenta like '9.6.%'")
-        Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo,tipocuenta,nivel) values('9.6.01','CAJA PRUEBA','M','ACTIVO',3),('9.6.02','CLIENTES PRUEBA','M','ACTIVO',3)")
         Entorno.Empresa("delete from clientes where ruc=@p0", Ruc)
-        Entorno.Empresa("insert into clientes(ruc,nombre,direccion,clientecuenta) values(@p0,'CLIENTE CONTA','CALLE 1','9.6.02')", Ruc)
+        Entorno.Empresa("insert into clientes(ruc,nombre,direccion,clientecuenta) values(@p0,'CLIENTE CONTA','CALLE 1','1.01.02.01')", Ruc)
         Entorno.Empresa("delete from clientecuenta where cliente=@p0", Ruc)
         Entorno.Empresa("insert into clientecuenta(cliente,fecha,factura,tipopago,descripcion,documento,debe,paga,saldo) values(@p0,'2024-01-10','001-001-0096001','CREDITO','FACTURA','001-001-0096001',100,0,100)", Ruc)
     End Sub
@@ -71,7 +69,7 @@ Public Class ContabilidadTests
         Assert.Equal({"001-001-0096001=100"}, listados)
         Assert.Equal("40", f.GrillaCliProv.get_TextMatrix(1, 2))
         Assert.Equal("40.00", f.txtvalorfactura.Text)
-        Asiento(f, "9.6.01|CAJA PRUEBA|40||", "9.6.02|CLIENTES PRUEBA||40|")
+        Asiento(f, "1.01.01.01|CAJA|40||", "1.01.02.01|CLIENTES||40|")
         f.txtcontado.Text = "40"
         Dim numero = CLng(f.lblnumero.Text)
         Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
@@ -101,11 +99,9 @@ Public Class ContabilidadTests
     Private Shared Sub Diarios(fecha As Date)
         Entorno.Menu()
         Entorno.Empresa("delete from transacciones where diario in (99611,99612)")
-        Entorno.Empresa("delete from cuentas where cuenta like '9.6.1%'")
-        Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo,tipocuenta,nivel,saldoinicial) values('9.6.11','BANCO DIARIO','M','ACTIVO',3,0),('9.6.12','INGRESO DIARIO','M','ACTIVO',3,0)")
         Dim insertar = "insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado) values"
-        Entorno.Empresa(insertar & "('9.6.11','BANCO DIARIO',99611,1,'COBRO','CMP.IN.99611','CON',@p1,25,@p0,'REGISTRO'),('9.6.12','INGRESO DIARIO',99611,2,'COBRO','CMP.IN.99611','CON',@p1,-25,@p0,'REGISTRO')", fecha, fecha.Month)
-        Entorno.Empresa(insertar & "('9.6.11','BANCO DIARIO',99612,1,'VENTA','CV-001-001-0099612','EGR',@p1,10,@p0,'REGISTRO'),('9.6.12','INGRESO DIARIO',99612,2,'VENTA','CV-001-001-0099612','EGR',@p1,-10,@p0,'REGISTRO')", fecha, fecha.Month)
+        Entorno.Empresa(insertar & "('1.01.05.03','ANTICIPO DE IMPUESTO A LA RENTA',99611,1,'COBRO','CMP.IN.99611','CON',@p1,25,@p0,'REGISTRO'),('3.01.01','CAPITAL SUSCRITO',99611,2,'COBRO','CMP.IN.99611','CON',@p1,-25,@p0,'REGISTRO')", fecha, fecha.Month)
+        Entorno.Empresa(insertar & "('1.01.05.03','ANTICIPO DE IMPUESTO A LA RENTA',99612,1,'VENTA','CV-001-001-0099612','EGR',@p1,10,@p0,'REGISTRO'),('3.01.01','CAPITAL SUSCRITO',99612,2,'VENTA','CV-001-001-0099612','EGR',@p1,-10,@p0,'REGISTRO')", fecha, fecha.Month)
     End Sub
 
     Private Shared Function Listados(g As DataGridView) As String
@@ -129,7 +125,7 @@ Public Class ContabilidadTests
         f.txtdesde.Text = "99612"
         Manejar(f, "Button12_Click", f.Button12, EventArgs.Empty)
         Assert.Equal("99612=10", Listados(f.DataGridView1))
-        f.txtcodigo.Text = "9.6.12"
+        f.txtcodigo.Text = "3.01.01"
         Manejar(f, "Button13_Click", f.Button13, EventArgs.Empty)
         Assert.Equal("99612=10 99611=25", Listados(f.DataGridView1))
 
@@ -155,20 +151,20 @@ Public Class ContabilidadTests
     Public Sub J221_J224_saldos_de_cuentas()
         Diarios(Now.Date)
         Dim f = Abrir(Of FrmContaRepSaldos)(Entorno.Menu().SaldosDeCuentasToolStripMenuItem)
-        f.txtcuenta.Text = "9.6.11"
+        f.txtcuenta.Text = "1.01.05.03"
         f.Button3.PerformClick()
         Assert.Equal("35.00", f.txtdebe.Text)
         Assert.Equal("35.00", DirectCast(f.Controls.Find("textD" & Now.Month, True)(0), TextBox).Text)
-        f.txtcuenta.Text = "9.6.12"
+        f.txtcuenta.Text = "3.01.01"
         f.Button3.PerformClick()
         Assert.Equal("0.00", f.txtdebe.Text)
         Assert.Equal("35.00", f.txthaber.Text)
         Manejar(f, "Button5_Click", f.Button5, EventArgs.Empty)
-        Assert.Equal(-35.0, CDbl(Entorno.Empresa("select saldoactual from saldoscuentasgeneral where cuenta='9.6.12'")))
+        Assert.Equal(-35.0, CDbl(Entorno.Empresa("select saldoactual from saldoscuentasgeneral where cuenta='3.01.01'")))
         Dim desde = Marca()
         f.Button1.PerformClick()
         Manejar(f, "Button4_Click", f.Button4, EventArgs.Empty)
-        Assert.True(EnLog(desde, "/REPSALDOSCUENTA 9.6.12"))
+        Assert.True(EnLog(desde, "/REPSALDOSCUENTA 3.01.01"))
         Assert.True(EnLog(desde, "/REPSALDOSCUENTG"))
         f.Close()
     End Sub
@@ -182,9 +178,9 @@ Public Class ContabilidadTests
         f.txtconcepto.Text = "SIN ABONO"
         Dim numero = CLng(f.lblnumero.Text)
         Using d As New Dialogos()
-            Asiento(f, "9.6.01|CAJA PRUEBA|40||", "9.6.02|CLIENTES PRUEBA||30|")
+            Asiento(f, "1.01.01.01|CAJA|40||", "1.01.02.01|CLIENTES||30|")
             f.Button1.PerformClick()
-            Asiento(f, "9.6.01|CAJA PRUEBA|40||", "9.6.02|CLIENTES PRUEBA||40|")
+            Asiento(f, "1.01.01.01|CAJA|40||", "1.01.02.01|CLIENTES||40|")
             f.Button1.PerformClick()
             Assert.Contains(d.Textos, Function(t) t.Contains("descuadrado"))
             Assert.Contains(d.Textos, Function(t) t.Contains("No se cancelara ninguna"))
@@ -197,30 +193,36 @@ Public Class ContabilidadTests
     <Fact>
     Public Sub J227_J253_catalogo_de_flujo_y_calendario_sri()
         Entorno.Menu()
-        Entorno.Empresa("delete from tipoflujo where cuenta='Z96'")
-        Entorno.Empresa("insert into tipoflujo(cuenta,descripcion,tipoie) values('Z96','FLUJO PRUEBA','I')")
         Dim f = Abrir(Of FrmContaTipoFlujo)(Entorno.Menu().ToolStripMenuItem24)
         Dim filas = Enumerable.Range(1, f.grilla.Rows - 1).Select(Function(i) f.grilla.get_TextMatrix(i, 0) & "|" & f.grilla.get_TextMatrix(i, 1) & "|" & f.grilla.get_TextMatrix(i, 2))
-        Assert.Contains("Z96|FLUJO PRUEBA|I", filas)
+        Assert.Contains("95010201|PAGOS A PROVEEDORES POR EL SUMINISTRO DE BIENES Y SERVICIOS|E", filas)
         f.Close()
         Dim c = Abrir(Of FrmSRIFechasdeclaracion)(Entorno.Menu().FechasDeDeclaracionToolStripMenuItem)
         Assert.True(c.Visible)
         Assert.Same(Entorno.Menu(), c.MdiParent)
         c.Close()
     End Sub
+    ' Opening balance, January and February of account 2.01.07.03.02, as the year's postings
+    ' leave them.
+    Private Shared Sub Meses(inicial As Double, enero As Double, febrero As Double)
+        Entorno.Empresa("update cuentas set saldoinicial=@p0,enero=@p1,febrero=@p2,marzo=0 where cuenta='2.01.07.03.02'", inicial, enero, febrero)
+    End Sub
     ' J229: each month's balance with the opening balance, on answering Yes.
     <Fact>
     Public Sub J229_movimientos_de_cuentas_por_mes_acumulados()
         Entorno.Menu()
-        Entorno.Empresa("delete from cuentas where cuenta='9.6.21'")
-        Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo,tipocuenta,nivel,saldoinicial,enero,febrero,marzo,abril,mayo,junio,julio,agosto,septiembre,octubre,noviembre,diciembre) values('9.6.21','MES PRUEBA','M','ACTIVO',3,10,5,2,0,0,0,0,0,0,0,0,0,0)")
-        Dim f As FrmCuentasPorMes
-        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
-            f = Abrir(Of FrmCuentasPorMes)(Entorno.Menu().MovimientosDeCuentasPorMesToolStripMenuItem)
-        End Using
-        Dim fila = f.Dgv_listado.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = "9.6.21")
-        Assert.Equal({"10.00", "15.00", "17.00", "17.00"}, Enumerable.Range(5, 4).Select(Function(c) CStr(fila.Cells(c).Value)))
-        f.Close()
+        Meses(10, 5, 2)
+        Try
+            Dim f As FrmCuentasPorMes
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+                f = Abrir(Of FrmCuentasPorMes)(Entorno.Menu().MovimientosDeCuentasPorMesToolStripMenuItem)
+            End Using
+            Dim fila = f.Dgv_listado.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = "2.01.07.03.02")
+            Assert.Equal({"10.00", "15.00", "17.00", "17.00"}, Enumerable.Range(5, 4).Select(Function(c) CStr(fila.Cells(c).Value)))
+            f.Close()
+        Finally
+            Meses(0, 0, 0)
+        End Try
     End Sub
     ' ---- Vouchers (FrmContaCompr): type, party, entry, bank, cheque, search, reprint, image ----
     Private Const RucProv As String = "0999600002"
@@ -245,7 +247,7 @@ Public Class ContabilidadTests
     End Function
     Private Shared Sub Proveedor()
         Entorno.Empresa("delete from proveedores where ruc=@p0", RucProv)
-        Entorno.Empresa("insert into proveedores(ruc,nombre,direccion,proveedorcuenta) values(@p0,'PROVEEDOR CONTA','AV 2','9.6.02')", RucProv)
+        Entorno.Empresa("insert into proveedores(ruc,nombre,direccion,proveedorcuenta) values(@p0,'PROVEEDOR CONTA','AV 2','2.01.03.01')", RucProv)
     End Sub
 
     ' J201: each voucher type shows its own cheque/bank controls and proposes its next number.
@@ -306,7 +308,7 @@ Public Class ContabilidadTests
     Public Sub J204_genera_el_asiento_en_pantalla_desde_contado_y_cliente()
         DatosCliente()
         Dim anterior = GetSetting("GALLELIX", "DATOSBASICOS", "FCAJACUENTA", "")
-        SaveSetting("GALLELIX", "DATOSBASICOS", "FCAJACUENTA", "9.6.01")
+        SaveSetting("GALLELIX", "DATOSBASICOS", "FCAJACUENTA", "1.01.01.01")
         Try
             Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
             f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
@@ -322,8 +324,8 @@ Public Class ContabilidadTests
                 Manejar(f, "Button9_Click", f.Button9, EventArgs.Empty)
             End Using
             Assert.Equal(3, f.g.Rows)
-            Assert.Equal("9.6.01|CAJA PRUEBA|30|", Fila(f, 1))
-            Assert.Equal("9.6.02|CLIENTES PRUEBA||30", Fila(f, 2))
+            Assert.Equal("1.01.01.01|CAJA|30|", Fila(f, 1))
+            Assert.Equal("1.01.02.01|CLIENTES||30", Fila(f, 2))
             Assert.Equal("0.00", f.txtdif.Text)
             ' A payment by cheque needs the bank whose account is credited.
             f.cmbtipocomp.Text = "COMPROBANTE DE EGRESO"
@@ -345,18 +347,14 @@ Public Class ContabilidadTests
     <Fact>
     Public Sub J205_J231_edita_el_asiento_con_plan_de_cuentas_flujo_y_plantilla()
         DatosCliente()
-        Entorno.Empresa("delete from cuentas where cuenta='9.6'")
-        Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo,tipocuenta,nivel) values('9.6','GRUPO PRUEBA','R','ACTIVO',2)")
         Entorno.Empresa("delete from plantilla where nombre='PLANTILLA 96'")
-        Entorno.Empresa("insert into plantilla(nombre,concepto,cuenta,debe,haber) values('PLANTILLA 96','PAGO PLANTILLA','9.6.01',15,0),('PLANTILLA 96','PAGO PLANTILLA','9.6.02',0,15)")
-        Entorno.Empresa("delete from tipoflujo where cuenta='Z96'")
-        Entorno.Empresa("insert into tipoflujo(cuenta,descripcion,tipoie) values('Z96','FLUJO PRUEBA','I')")
+        Entorno.Empresa("insert into plantilla(nombre,concepto,cuenta,debe,haber) values('PLANTILLA 96','PAGO PLANTILLA','1.01.01.01',15,0),('PLANTILLA 96','PAGO PLANTILLA','1.01.02.01',0,15)")
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
         f.cmbtipocomp.Text = "COMPROBANTE DE DIARIO"
         Dim listado As New List(Of String)
         Dim plan = Dialogos.Con(Sub(p)
                                     Dim lista = DirectCast(p, FrmListaGrillaPlanCuentas)
-                                    lista.text1.Text = "CLIENTES PRUEBA"
+                                    lista.text1.Text = "1.01.02.01"
                                     listado.AddRange(Enumerable.Range(1, lista.g.Rows - 1).Select(Function(i) lista.g.get_TextMatrix(i, 0) & "|" & lista.g.get_TextMatrix(i, 2)))
                                     ' After this answer returns, so that the refusal's MsgBox is answered too.
                                     lista.BeginInvoke(New MethodInvoker(Sub()
@@ -372,8 +370,8 @@ Public Class ContabilidadTests
             Tecla(f.g, Keys.F1)
             Assert.Contains(d.Textos, Function(t) t.Contains("no es de movimiento"))
         End Using
-        Assert.Equal({"9.6|R", "9.6.02|M"}, listado)
-        Assert.Equal("9.6.02|CLIENTES PRUEBA||", Fila(f, 1))
+        Assert.Equal({"1.01.02|R", "1.01.02.01|M"}, listado)
+        Assert.Equal("1.01.02.01|CLIENTES||", Fila(f, 1))
         Assert.Equal(2, f.g.Col)
         Teclear(f.g, "15")
         Assert.Equal("15", f.txttotaldebe.Text)
@@ -382,17 +380,17 @@ Public Class ContabilidadTests
             Teclear(f.g, "5")
             Assert.Contains(d.Textos, Function(t) t.Contains("Imposible realizar"))
         End Using
-        Assert.Equal("9.6.02|CLIENTES PRUEBA|15|", Fila(f, 1))
+        Assert.Equal("1.01.02.01|CLIENTES|15|", Fila(f, 1))
         f.g.Col = 4
-        Using d As New Dialogos(Elegir("FLUJO PRUEBA"))
+        Using d As New Dialogos(Elegir("PAGOS A PROVEEDORES"))
             Tecla(f.g, Keys.F1)
         End Using
-        Assert.Equal("Z96", f.g.get_TextMatrix(1, 4))
+        Assert.Equal("95010201", f.g.get_TextMatrix(1, 4))
         Using d As New Dialogos(Elegir("PAGO PLANTILLA"))
             Tecla(f.g, Keys.F5)
         End Using
         Assert.Equal("PAGO PLANTILLA", f.txtconcepto.Text)
-        Assert.Equal({"9.6.01|CAJA PRUEBA|15|0", "9.6.02|CLIENTES PRUEBA|0|15"}, {Fila(f, 1), Fila(f, 2)})
+        Assert.Equal({"1.01.01.01|CAJA|15|0", "1.01.02.01|CLIENTES|0|15"}, {Fila(f, 1), Fila(f, 2)})
         Assert.Equal("0.00", f.txtdif.Text)
         f.Close()
     End Sub
@@ -402,7 +400,7 @@ Public Class ContabilidadTests
         Entorno.Empresa("delete from comprobanteingc where documento=99660")
         Entorno.Empresa("delete from comprobanteingd where documento=99660")
         Entorno.Empresa("insert into comprobanteingc(documento,fecha,concepto,cliente,estadocompr,contado) values(99660,'2024-02-10','BUSCAR 96',@p0,'REGISTRO',12)", Ruc)
-        Entorno.Empresa("insert into comprobanteingd(documento,codigo,descripcion,debe,haber) values(99660,'9.6.01','CAJA PRUEBA',12,0),(99660,'9.6.02','CLIENTES PRUEBA',0,12)")
+        Entorno.Empresa("insert into comprobanteingd(documento,codigo,descripcion,debe,haber) values(99660,'1.01.01.01','CAJA',12,0),(99660,'1.01.02.01','CLIENTES',0,12)")
     End Sub
     Private Shared Function Documentos(g As DataGridView) As String
         Return String.Join(" ", DirectCast(g.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("DOCUMENTO")) & "=" & CStr(r("TOTAL"))))
@@ -448,7 +446,7 @@ Public Class ContabilidadTests
         Entorno.Menu()
         Proveedor()
         Entorno.Empresa("delete from bancos where codigo='B96'")
-        Entorno.Empresa("insert into bancos(banco,codigo,cuenta) values('BANCO 96','B96','9.6.01')")
+        Entorno.Empresa("insert into bancos(banco,codigo,cuenta) values('BANCO 96','B96','1.01.01.02')")
         Entorno.Empresa("delete from bancos1 where banco='BANCO 96'")
         Entorno.Empresa("insert into bancos1(banco,numerocuenta,tipocuenta) values('BANCO 96','96001','CORRIENTE')")
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
@@ -488,10 +486,10 @@ Public Class ContabilidadTests
         Manejar(f, "Button12_Click", f.Button12, EventArgs.Empty)
         Assert.Equal("99660=12", Documentos(f.DataGridView2))
         ' By account the total is that account's debit on the voucher.
-        f.txtcodigo.Text = "9.6.01"
+        f.txtcodigo.Text = "1.01.01.01"
         Manejar(f, "Button13_Click", f.Button13, EventArgs.Empty)
         Assert.Contains("99660=12", Documentos(f.DataGridView3))
-        f.txtcodigo.Text = "9.6.02"
+        f.txtcodigo.Text = "1.01.02.01"
         Manejar(f, "Button13_Click", f.Button13, EventArgs.Empty)
         Assert.Contains("99660=0", Documentos(f.DataGridView3))
         f.txtproveedor.Text = Ruc
@@ -500,7 +498,7 @@ Public Class ContabilidadTests
         f.DataGridView2.CurrentCell = f.DataGridView2.Rows(0).Cells(0)
         Manejar(f, "DataGridView2_CellDoubleClick", f.DataGridView2, New DataGridViewCellEventArgs(0, 0))
         Assert.Equal({"BUSCAR 96", Ruc, "CLIENTE CONTA", "Actualizar"}, {f.txtconcepto.Text, f.txtruc.Text, f.txtnombre.Text, f.Button1.Text})
-        Assert.Equal("9.6.01|CAJA PRUEBA|12.00|", Fila(f, 1))
+        Assert.Equal("1.01.01.01|CAJA|12.00|", Fila(f, 1))
         Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-EC")
         Try
@@ -582,7 +580,7 @@ Public Class ContabilidadTests
     Public Sub J218_cuadra_el_centavo_del_asiento_de_venta()
         Diarios(#3/5/2024#)
         Entorno.Empresa("delete from transacciones where diario=99613")
-        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado) values('9.6.11','BANCO DIARIO',99613,1,'VENTA','CV-001-001-0099613','EGR',3,10,'2024-03-05','REGISTRO'),('9.6.12','INGRESO DIARIO',99613,2,'VENTA','CV-001-001-0099613','EGR',3,-6,'2024-03-05','REGISTRO'),('9.6.12','INGRESO DIARIO',99613,3,'IVA','CV-001-001-0099613','EGR',3,-3.99,'2024-03-05','REGISTRO')")
+        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado) values('1.01.05.03','ANTICIPO DE IMPUESTO A LA RENTA',99613,1,'VENTA','CV-001-001-0099613','EGR',3,10,'2024-03-05','REGISTRO'),('3.01.01','CAPITAL SUSCRITO',99613,2,'VENTA','CV-001-001-0099613','EGR',3,-6,'2024-03-05','REGISTRO'),('3.01.01','CAPITAL SUSCRITO',99613,3,'IVA','CV-001-001-0099613','EGR',3,-3.99,'2024-03-05','REGISTRO')")
         Dim f = Abrir(Of FrmContaDiarios)(Entorno.Menu().LibroDiarioToolStripMenuItem)
         f.txtdesde.Text = "99613"
         Manejar(f, "Button12_Click", f.Button12, EventArgs.Empty)
@@ -599,7 +597,6 @@ Public Class ContabilidadTests
     <Fact>
     Public Sub J219_J220_libro_mayor_y_copia_para_excel()
         Diarios(#3/5/2024#)
-        Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo,tipocuenta,nivel,saldoinicial) values('9.6.19','SIN MOVIMIENTO','M','ACTIVO',3,0)")
         Dim f = Abrir(Of FrmContaLibroMayorTotal)(Entorno.Menu().LibroMayorToolStripMenuItem)
         f.dtdesde.Value = #3/1/2024#
         f.dthasta.Value = #3/31/2024#
@@ -607,15 +604,15 @@ Public Class ContabilidadTests
             Manejar(f, "Button3_Click", f.Button3, EventArgs.Empty)
         End Using
         Dim cuentas = Enumerable.Range(0, f.g.Rows.Count).Select(Function(i) String.Join("|", Enumerable.Range(0, 5).Select(Function(c) f.g.Rows(i).Cells(c).Value & ""))).ToList()
-        Assert.Contains("9.6.11|BANCO DIARIO|0.00|35.00|2", cuentas)
-        Assert.DoesNotContain(cuentas, Function(c) c.StartsWith("9.6.19|"))
+        Assert.Contains("1.01.05.03|ANTICIPO DE IMPUESTO A LA RENTA|0.00|35.00|2", cuentas)
+        Assert.DoesNotContain(cuentas, Function(c) c.StartsWith("2.01.07.04.04|"))
         f.Button5.PerformClick()
         Dim mayor = Enumerable.Range(0, f.g1.Rows.Count).Select(Function(i) String.Join("|", Enumerable.Range(0, 5).Select(Function(c) f.g1.Rows(i).Cells(c).Value & ""))).ToList()
-        Dim inicio = mayor.FindIndex(Function(l) l.StartsWith("9.6.11|BANCO DIARIO Saldo Inicial:0.00"))
+        Dim inicio = mayor.FindIndex(Function(l) l.StartsWith("1.01.05.03|ANTICIPO DE IMPUESTO A LA RENTA Saldo Inicial:0.00"))
         Assert.Equal({"99611|COBRO|CMP.IN.99611|CON|25.00", "99612|VENTA|CV-001-001-0099612|EGR|10.00", "|||Saldo Periodo:|35.00"}, mayor.Skip(inicio + 1).Take(3))
         Using d As New Dialogos()
             f.Button2.PerformClick()
-            Assert.Contains("9.6.11" & vbTab & "BANCO DIARIO" & vbTab & "0.00" & vbTab & "35.00", Clipboard.GetText())
+            Assert.Contains("1.01.05.03" & vbTab & "ANTICIPO DE IMPUESTO A LA RENTA" & vbTab & "0.00" & vbTab & "35.00", Clipboard.GetText())
             f.Button4.PerformClick()
             Assert.Contains("99611" & vbTab & "COBRO" & vbTab & "CMP.IN.99611", Clipboard.GetText())
             Assert.Equal(2, d.Textos.Where(Function(t) t.Contains("Copiado a portapapeles")).Count())
@@ -627,11 +624,6 @@ Public Class ContabilidadTests
     <Fact>
     Public Sub J230_exporta_los_movimientos_por_mes()
         Entorno.Menu()
-        Entorno.Empresa("delete from cuentas where cuenta='9.6.21'")
-        Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo,tipocuenta,nivel,saldoinicial,enero,febrero,marzo,abril,mayo,junio,julio,agosto,septiembre,octubre,noviembre,diciembre) values('9.6.21','MES PRUEBA','M','ACTIVO',3,10,5,2,0,0,0,0,0,0,0,0,0,0)")
-        ' Accounts made by the program's account form always carry their type; rows other tests
-        ' insert bare are given an empty one, since the export reads the type of every account.
-        Entorno.Empresa("update cuentas set tipocuenta='' where tipocuenta is null")
         Dim f As FrmCuentasPorMes
         Using d As New Dialogos(Dialogos.Boton(DialogResult.No))
             f = Abrir(Of FrmCuentasPorMes)(Entorno.Menu().MovimientosDeCuentasPorMesToolStripMenuItem)
@@ -639,24 +631,22 @@ Public Class ContabilidadTests
         Using d As New Dialogos()
             f.btn_exportar.PerformClick()
         End Using
-        Dim linea = Clipboard.GetText().Split({vbCrLf}, StringSplitOptions.None).First(Function(l) l.StartsWith("9.6.21" & vbTab))
-        Assert.StartsWith("9.6.21" & vbTab & "MES PRUEBA" & vbTab, linea)
+        Dim linea = Clipboard.GetText().Split({vbCrLf}, StringSplitOptions.None).First(Function(l) l.StartsWith("2.01.07.03.02" & vbTab))
+        Assert.StartsWith("2.01.07.03.02" & vbTab & "APORTE PATRONAL IESS POR PAGAR" & vbTab, linea)
         Assert.Contains("Clave: ", linea)
         f.Close()
     End Sub
-    ' Accounts 96 (summary, level 1) and 96.1, 96.2 of a type, with April 2024 movements of 30 and 10.
-    Private Shared Sub Grupo96(tipo As String)
+    ' April 2024 movements of 30 and 10 on two movement accounts of one group of the chart.
+    Private Shared Sub Grupo96(uno As String, dos As String)
         Entorno.Menu()
-        Entorno.Empresa("delete from cuentas where cuenta in ('96','96.1','96.2')")
-        Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo,tipocuenta,nivel,saldoinicial) values('96','GRUPO 96','R',@p0,1,0),('96.1','UNO IF96','M',@p0,2,0),('96.2','DOS IF96','M',@p0,2,0)", tipo)
         Entorno.Empresa("delete from transacciones where diario=99614")
-        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado) values('96.1','UNO IF96',99614,1,'GASTO','CMP.DI.99614','CON',4,30,'2024-04-10','REGISTRO'),('96.2','DOS IF96',99614,2,'GASTO','CMP.DI.99614','CON',4,10,'2024-04-10','REGISTRO')")
+        Entorno.Empresa("insert into transacciones(cuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado) values(@p0,99614,1,'GASTO','CMP.DI.99614','CON',4,30,'2024-04-10','REGISTRO'),(@p1,99614,2,'GASTO','CMP.DI.99614','CON',4,10,'2024-04-10','REGISTRO')", uno, dos)
     End Sub
 
     ' J225: vertical analysis: each movement account's share of its group's level-1 total.
     <Fact>
     Public Sub J225_analisis_vertical_del_grupo_por_mes()
-        Grupo96("GASTOS")
+        Grupo96("5.01.02.01", "5.02.01.10")
         Dim f = Abrir(Of FrmContaRepAV)(Entorno.Menu().AnalisisVerticalToolStripMenuItem)
         f.dtfecha.Value = #4/15/2024#
         f.chkacumulado.Checked = False
@@ -664,16 +654,16 @@ Public Class ContabilidadTests
         Dim desde = Marca()
         f.Button1.PerformClick()
         Assert.True(EnLog(desde, "/REPCONTAAF GASTOS"))
-        Assert.Equal("40|", CStr(Entorno.Empresa("select concat(meses,'|',coalesce(porcentaje,'')) from rindices1 where cuenta='96'")))
-        Assert.Equal("30|75", CStr(Entorno.Empresa("select concat(meses,'|',porcentaje) from rindices1 where cuenta='96.1'")))
-        Assert.Equal("10|25", CStr(Entorno.Empresa("select concat(meses,'|',porcentaje) from rindices1 where cuenta='96.2'")))
+        Assert.Equal("40|", CStr(Entorno.Empresa("select concat(meses,'|',coalesce(porcentaje,'')) from rindices1 where cuenta='5'")))
+        Assert.Equal("30|75", CStr(Entorno.Empresa("select concat(meses,'|',porcentaje) from rindices1 where cuenta='5.01.02.01'")))
+        Assert.Equal("10|25", CStr(Entorno.Empresa("select concat(meses,'|',porcentaje) from rindices1 where cuenta='5.02.01.10'")))
         ' Cumulative: every month up to April is recomputed from the journal (a March movement
         ' made since counts), plus the opening balance.
-        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,valor,fechareferencia) values('96.2','DOS IF96',99614,3,10,'2024-03-10')")
+        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,valor,fechareferencia) values('5.02.01.10','COMISIONES',99614,3,10,'2024-03-10')")
         f.chkacumulado.Checked = True
         f.Button1.PerformClick()
-        Assert.Equal("30|60", CStr(Entorno.Empresa("select concat(meses,'|',porcentaje) from rindices1 where cuenta='96.1'")))
-        Assert.Equal("20|40", CStr(Entorno.Empresa("select concat(meses,'|',porcentaje) from rindices1 where cuenta='96.2'")))
+        Assert.Equal("30|60", CStr(Entorno.Empresa("select concat(meses,'|',porcentaje) from rindices1 where cuenta='5.01.02.01'")))
+        Assert.Equal("20|40", CStr(Entorno.Empresa("select concat(meses,'|',porcentaje) from rindices1 where cuenta='5.02.01.10'")))
         f.Close()
         Entorno.Empresa("delete from transacciones where diario=99614")
     End Sub
@@ -682,12 +672,12 @@ Public Class ContabilidadTests
     ' table, and listed in repindices for the report.
     <Fact>
     Public Sub J226_indice_financiero_desde_su_formula()
-        Grupo96("ACTIVO")
+        Grupo96("1.01.02.02", "1.01.03.02")
         Entorno.Empresa("delete from formulaindices where nombre='LIQ96'")
         Entorno.Empresa("insert into formulaindices(nombre,concepto,formula,tabla) values('LIQ96','LIQUIDEZ NOVENTA Y SEIS','UNO / DOS','if96')")
         Entorno.Empresa("drop table if exists if96")
-        Entorno.Empresa("create table if96(formula VARCHAR(200), total DOUBLE, `UNO IF96` DOUBLE, `DOS IF96` DOUBLE)")
-        Entorno.Empresa("insert into if96(formula) values('[UNO IF96]/[DOS IF96]')")
+        Entorno.Empresa("create table if96(formula VARCHAR(200), total DOUBLE, `ANTICIPOS A EMPLEADOS` DOUBLE, `PRODUCTOS EN PROCESO` DOUBLE)")
+        Entorno.Empresa("insert into if96(formula) values('[ANTICIPOS A EMPLEADOS]/[PRODUCTOS EN PROCESO]')")
         Dim f = Abrir(Of FrmContaRepIF)(Entorno.Menu().IndicesFinancierosToolStripMenuItem)
         Using d As New Dialogos(Elegir("LIQUIDEZ NOVENTA Y SEIS"))
             Manejar(f, "txtif_KeyDown", f.txtif, New KeyEventArgs(Keys.F1))
@@ -698,7 +688,7 @@ Public Class ContabilidadTests
         Dim desde = Marca()
         f.Button1.PerformClick()
         Assert.True(EnLog(desde, "/REPCONTAIF LIQ96"))
-        Assert.Equal("30|10|3", CStr(Entorno.Empresa("select concat(`UNO IF96`,'|',`DOS IF96`,'|',total) from if96")))
+        Assert.Equal("30|10|3", CStr(Entorno.Empresa("select concat(`ANTICIPOS A EMPLEADOS`,'|',`PRODUCTOS EN PROCESO`,'|',total) from if96")))
         Assert.Equal(3.0, CDbl(Entorno.Empresa("select total from repindices where nombre='LIQ96'")))
         f.Close()
         Entorno.Empresa("delete from formulaindices where nombre='LIQ96'")
@@ -711,59 +701,62 @@ Public Class ContabilidadTests
     <Fact>
     Public Sub J228_cambia_el_codigo_de_la_cuenta_en_todas_las_tablas()
         Entorno.Menu()
-        Entorno.Empresa("delete from cuentas where cuenta in ('9.6.31','9.6.32')")
-        Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo,tipocuenta,nivel) values('9.6.31','RECODIFICAR','M','ACTIVO',3)")
         Entorno.Empresa("delete from transacciones where diario=99616")
-        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,valor,fechareferencia) values('9.6.31','RECODIFICAR',99616,1,5,'2024-05-01')")
+        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,valor,fechareferencia) values('4.02.01','SOBRANTE DE INVENTARIO',99616,1,5,'2024-05-01')")
         Entorno.Empresa("delete from comprobanteegrd where documento=99616")
-        Entorno.Empresa("insert into comprobanteegrd(documento,codigo,descripcion,debe) values(99616,'9.6.31','RECODIFICAR',5)")
-        Dim f = Abrir(Of FrmCuentaactualizacodigo)(Entorno.Menu().ToolStripMenuItem41)
-        f.g.Row = Enumerable.Range(1, f.g.Rows - 1).First(Function(i) f.g.get_TextMatrix(i, 0) = "9.6.31")
-        Using d As New Dialogos(Dialogos.Escribir("9.6.32"))
-            Manejar(f, "g_DblClick", f.g, EventArgs.Empty)
-        End Using
-        Assert.Equal("9.6.32", f.g.get_TextMatrix(f.g.Row, 3))
-        Using d As New Dialogos(Dialogos.Boton(DialogResult.OK), Dialogos.Boton(DialogResult.Yes))
-            f.Button2.PerformClick()
-            Assert.Contains(d.Textos, Function(t) t.Contains("Listo"))
-        End Using
-        Assert.Equal("9.6.32|", f.g.get_TextMatrix(f.g.Row, 0) & "|" & f.g.get_TextMatrix(f.g.Row, 3))
-        Assert.Equal("RECODIFICAR", CStr(Entorno.Empresa("select nombrecuenta from cuentas where cuenta='9.6.32'")))
-        Assert.Equal("9.6.32", CStr(Entorno.Empresa("select cuenta from transacciones where diario=99616")))
-        Assert.Equal("9.6.32", CStr(Entorno.Empresa("select codigo from comprobanteegrd where documento=99616")))
-        f.Close()
-        Entorno.Empresa("delete from transacciones where diario=99616")
-        Entorno.Empresa("delete from comprobanteegrd where documento=99616")
+        Entorno.Empresa("insert into comprobanteegrd(documento,codigo,descripcion,debe) values(99616,'4.02.01','SOBRANTE DE INVENTARIO',5)")
+        Try
+            Dim f = Abrir(Of FrmCuentaactualizacodigo)(Entorno.Menu().ToolStripMenuItem41)
+            f.g.Row = Enumerable.Range(1, f.g.Rows - 1).First(Function(i) f.g.get_TextMatrix(i, 0) = "4.02.01")
+            Using d As New Dialogos(Dialogos.Escribir("4.02.09"))
+                Manejar(f, "g_DblClick", f.g, EventArgs.Empty)
+            End Using
+            Assert.Equal("4.02.09", f.g.get_TextMatrix(f.g.Row, 3))
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.OK), Dialogos.Boton(DialogResult.Yes))
+                f.Button2.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("Listo"))
+            End Using
+            Assert.Equal("4.02.09|", f.g.get_TextMatrix(f.g.Row, 0) & "|" & f.g.get_TextMatrix(f.g.Row, 3))
+            Assert.Equal("SOBRANTE DE INVENTARIO", CStr(Entorno.Empresa("select nombrecuenta from cuentas where cuenta='4.02.09'")))
+            Assert.Equal("4.02.09", CStr(Entorno.Empresa("select cuenta from transacciones where diario=99616")))
+            Assert.Equal("4.02.09", CStr(Entorno.Empresa("select codigo from comprobanteegrd where documento=99616")))
+            f.Close()
+        Finally
+            Entorno.Empresa("update cuentas set cuenta='4.02.01' where cuenta='4.02.09'")
+            Entorno.Empresa("delete from transacciones where diario=99616")
+            Entorno.Empresa("delete from comprobanteegrd where documento=99616")
+        End Try
     End Sub
     Private Shared Function Renglones(g As AxMSFlexGridLib.AxMSFlexGrid, desde As Integer, hasta As Integer) As List(Of String)
         Return Enumerable.Range(1, g.Rows - 1).Select(Function(i) String.Join("|", Enumerable.Range(desde, hasta - desde + 1).Select(Function(c) g.get_TextMatrix(i, c)))).ToList()
     End Function
 
     ' J232 (no caller: opened directly): the analysis lists postings to a missing account, a
-    ' date outside its period, a movement account under a movement account, and the unbalanced
-    ' entry with its amount.
+    ' date outside its period, a movement account under a movement account (summary account
+    ' 1.01.04 made a movement one for the run), and the unbalanced entry with its amount.
     <Fact>
     Public Sub J232_analiza_niveles_de_cuentas_y_asientos_descuadrados()
         Entorno.Menu()
-        Entorno.Empresa("delete from cuentas where cuenta in ('9.6.41','9.6.41.1','9.6.49')")
-        Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo,tipocuenta,nivel) values('9.6.41','MOV PADRE','M','ACTIVO',3),('9.6.41.1','MOV HIJO','M','ACTIVO',4)")
+        Entorno.Empresa("update cuentas set tipo='M' where cuenta='1.01.04'")
         Entorno.Empresa("delete from transacciones where diario=99617")
-        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,referencia,periodo,valor,fechareferencia) values('9.6.41.1','MOV HIJO',99617,1,'CMP.DI.99617',5,5,'2024-05-02'),('9.6.49','SIN CUENTA',99617,2,'CMP.DI.99617',7,2,'2024-05-02')")
-        ' As for J230: every account the program makes carries its type.
-        Entorno.Empresa("update cuentas set tipocuenta='' where tipocuenta is null")
+        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,referencia,periodo,valor,fechareferencia) values('1.01.04.01','ANTICIPOS A PROVEEDORES',99617,1,'CMP.DI.99617',5,5,'2024-05-02'),('9.6.49','SIN CUENTA',99617,2,'CMP.DI.99617',7,2,'2024-05-02')")
         Dim f As New aaFrmAnalizarcuentas
         f.Show()
-        Using d As New Dialogos()
-            f.Button1.PerformClick()
-            Assert.Contains(d.Textos, Function(t) t.Contains("registros descuadrados"))
-        End Using
-        Dim filas = Renglones(f.grilla, 0, 2)
-        Assert.Contains("9.6.49|fecha no coincid con periodo|99617", filas)
-        Assert.Contains("9.6.49|no existe|99617", filas)
-        Assert.Contains("9.6.41|CUENTA 9.6.41 DEBE SER DE RESUMEN O TITULAR|", filas)
-        Assert.Contains(Renglones(f.grilla, 1, 5), Function(l) l.StartsWith("DESCUADRADO|99617 ") AndAlso l.EndsWith("|CMP.DI.99617|" & #5/2/2024# & "|7"))
-        f.Close()
-        Entorno.Empresa("delete from transacciones where diario=99617")
+        Try
+            Using d As New Dialogos()
+                f.Button1.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("registros descuadrados"))
+            End Using
+            Dim filas = Renglones(f.grilla, 0, 2)
+            Assert.Contains("9.6.49|fecha no coincid con periodo|99617", filas)
+            Assert.Contains("9.6.49|no existe|99617", filas)
+            Assert.Contains("1.01.04|CUENTA 1.01.04 DEBE SER DE RESUMEN O TITULAR|", filas)
+            Assert.Contains(Renglones(f.grilla, 1, 5), Function(l) l.StartsWith("DESCUADRADO|99617 ") AndAlso l.EndsWith("|CMP.DI.99617|" & #5/2/2024# & "|7"))
+            f.Close()
+        Finally
+            Entorno.Empresa("update cuentas set tipo='R' where cuenta='1.01.04'")
+            Entorno.Empresa("delete from transacciones where diario=99617")
+        End Try
     End Sub
 
     ' J233 (no caller): supplier credits and payments against the accounting: a credit purchase
@@ -777,16 +770,16 @@ Public Class ContabilidadTests
         Entorno.Empresa("delete from notadebitocab where refingreso='96803'")
         Entorno.Empresa("insert into notadebitocab(refingreso,fecha,credito,estado,nfactura) values('96803','2024-06-01',8,'REGISTRO','96')")
         Entorno.Empresa("delete from transacciones where diario=99618")
-        Entorno.Empresa("insert into transacciones(cuenta,diario,orden,referencia,valor,fechareferencia) values('9.6.02',99618,1,'CC-96801',-40,'2024-06-01')")
+        Entorno.Empresa("insert into transacciones(cuenta,diario,orden,referencia,valor,fechareferencia) values('2.01.03.01',99618,1,'CC-96801',-40,'2024-06-01')")
         Entorno.Empresa("delete from comprobanteegrc where documento=99663")
         Entorno.Empresa("delete from comprobanteegrd where documento=99663")
         Entorno.Empresa("insert into comprobanteegrc(documento,fecha,valor,estadocompr) values(99663,'2024-06-02',20,'REGISTRO')")
-        Entorno.Empresa("insert into comprobanteegrd(documento,codigo,debe) values(99663,'9.6.02',20)")
+        Entorno.Empresa("insert into comprobanteegrd(documento,codigo,debe) values(99663,'2.01.03.01',20)")
         Entorno.Empresa("delete from proveedorcuenta where comprobante='C.EGR. 99663'")
         Entorno.Empresa("insert into proveedorcuenta(descripcion,comprobante,paga,fecha) values('ABONO','C.EGR. 99663',20,'2024-06-02')")
         Dim f As New FrmComparaCreditoProvvsConta
         f.Show()
-        f.txtcuenta.Text = "9.6.02"
+        f.txtcuenta.Text = "2.01.03.01"
         Using d As New Dialogos()
             f.Button1.PerformClick()
             Assert.Contains(d.Textos, Function(t) t.Contains("listo"))
@@ -813,14 +806,14 @@ Public Class ContabilidadTests
         Entorno.Empresa("delete from egresocab where refegreso='001-001-0096701'")
         Entorno.Empresa("insert into egresocab(refegreso,fecha,credito,estado) values('001-001-0096701','2024-06-01',50,'REGISTRO')")
         Entorno.Empresa("delete from transacciones where diario=99619")
-        Entorno.Empresa("insert into transacciones(cuenta,diario,orden,referencia,valor,fechareferencia) values('9.6.02',99619,1,'CV-001-001-0096701',45,'2024-06-01')")
+        Entorno.Empresa("insert into transacciones(cuenta,diario,orden,referencia,valor,fechareferencia) values('1.01.02.01',99619,1,'CV-001-001-0096701',45,'2024-06-01')")
         Entorno.Empresa("delete from comprobanteingc where documento=99664")
         Entorno.Empresa("insert into comprobanteingc(documento,fecha,valor,estadocompr) values(99664,'2024-06-02',30,'REGISTRO')")
         Entorno.Empresa("delete from clientecuenta where comprobante='C.ING. 99664'")
         Entorno.Empresa("insert into clientecuenta(descripcion,comprobante,paga,fecha) values('ABONO','C.ING. 99664',25,'2024-06-02')")
         Dim f As New FrmComparaCreditoProvvsConta
         f.Show()
-        f.txtcuenta.Text = "9.6.02"
+        f.txtcuenta.Text = "1.01.02.01"
         Using d As New Dialogos()
             f.Button2.PerformClick()
         End Using

@@ -48,6 +48,11 @@ Public Class HerramientasTests
             Assert.Equal("2", Entorno.Empresa("select tipocedopas from personal where codigo='901'"))
             ' the next proposed code follows the highest numeric code
             Assert.Equal(CInt(Entorno.Empresa("select max(cast(codigo as int)) from personal")) + 1, CInt(f.txtcodigo.Text))
+            ' F1 lists the employees by name and brings back the chosen one's code
+            Using d As New Dialogos(Elegir("901"))
+                Tecla(f.txtcodigo, Keys.F1)
+            End Using
+            Assert.Equal({"901", "PEREZ LOPEZ JUAN PABLO"}, {f.txtcodigo.Text, f.txtnombre.Text})
             f.txtcodigo.Text = "901"
             Tecla(f.txtcodigo, Keys.Enter)
             Assert.Equal("Actualizar", f.Button1.Text)
@@ -255,13 +260,11 @@ Public Class HerramientasTests
     Public Sub Parametros_cargan_y_bloquean_las_cuentas_de_rol_hasta_la_clave()
         Entorno.Empresa("delete from rol where codigo='9HERR'")
         Entorno.Empresa("insert into rol(codigo) values('9HERR')")
-        Entorno.Empresa("delete from configurarol where concepto='HERR CONCEPTO'")
-        Entorno.Empresa("insert into configurarol(concepto,valor) values('HERR CONCEPTO',5)")
         SaveSetting("GALLELIX", "DATOSBASICOS", "ROLSUELDOS", "5.01.02.09")
         Dim f = Parametros()
         Try
             Assert.Equal("5.01.02.09", f.txtctasueldo.Text)
-            Assert.Contains("HERR CONCEPTO", Enumerable.Range(1, f.g.Rows - 1).Select(Function(r) f.g.get_TextMatrix(r, 0)))
+            Assert.Contains("APORTE PATRONAL IESS", Enumerable.Range(1, f.g.Rows - 1).Select(Function(r) f.g.get_TextMatrix(r, 0)))
             Assert.False(f.txtctasueldo.Enabled)
             Assert.False(f.cmbmespagoxiii.Enabled)
             ' a wrong password keeps them locked; the user's own unlocks them
@@ -309,22 +312,21 @@ Public Class HerramientasTests
 
     <Fact>
     Public Sub Parametros_de_rol_guardan_los_valores_de_la_grilla_y_las_cuentas()
-        Entorno.Empresa("delete from configurarol where concepto='HERR CONCEPTO'")
-        Entorno.Empresa("insert into configurarol(concepto,valor) values('HERR CONCEPTO',5)")
         Dim f = Parametros()
         Try
-            Dim fila = Enumerable.Range(1, f.g.Rows - 1).First(Function(r) f.g.get_TextMatrix(r, 0) = "HERR CONCEPTO")
-            f.g.set_TextMatrix(fila, 1, "9.45")
+            Dim fila = Enumerable.Range(1, f.g.Rows - 1).First(Function(r) f.g.get_TextMatrix(r, 0) = "APORTE PATRONAL IESS")
+            f.g.set_TextMatrix(fila, 1, "12.15")
             f.txtctaxiii.Text = "2.01.07.04.09"
             f.cmbmespagoxiv.Text = "SEPTIEMBRE"
             Using d As New Dialogos()
                 Pulsar(f.Button14)
                 Assert.Contains(d.Textos, Function(t) t.Contains("Datos Rol Actualizados"))
             End Using
-            Assert.Equal(9.45, CDbl(Entorno.Empresa("select valor from configurarol where concepto='HERR CONCEPTO'")))
+            Assert.Equal(12.15, CDbl(Entorno.Empresa("select valor from configurarol where concepto='APORTE PATRONAL IESS'")))
             Assert.Equal("2.01.07.04.09", GetSetting("GALLELIX", "DATOSBASICOS", "ROLXIII", ""))
             Assert.Equal("SEPTIEMBRE", GetSetting("GALLELIX", "DATOSBASICOS", "ROLMESPAGOXIV", ""))
         Finally
+            Entorno.Empresa("update configurarol set valor=11.15 where concepto='APORTE PATRONAL IESS'")
             f.Close()
         End Try
     End Sub
@@ -430,29 +432,27 @@ Public Class HerramientasTests
 
     <Fact>
     Public Sub Plantilla_contable_se_arma_en_la_grilla_se_guarda_abre_y_elimina()
-        Entorno.Empresa("delete from cuentas where cuenta in ('9.91.01','9.91.02')")
-        Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo) values('9.91.01','CAJA HERR','M'),('9.91.02','VENTAS HERR','M')")
         Entorno.Empresa("delete from plantilla where nombre='PLANT HERR'")
         Dim f = Parametros()
         Try
             Pulsar(f.Button23)
             f.txtnombreplantilla.Text = "PLANT HERR" : f.txtconceptoplantilla.Text = "COBRO HERR"
-            For Each linea In {({"9.91.01", "2", "25.5"}), ({"9.91.02", "3", "25.5"})}
+            For Each linea In {({"1.01.01.01", "2", "25.5"}), ({"4.01.01", "3", "25.5"})}
                 f.gplantilla.Col = 0
                 Using d As New Dialogos(Elegir(linea(0)))
                     Tecla(f.gplantilla, Keys.F4)
                 End Using
                 f.gplantilla.Col = CInt(linea(1))
                 Escribir(f.gplantilla, linea(2))
-                If linea(0) = "9.91.01" Then Tecla(f.gplantilla, Keys.Enter)
+                If linea(0) = "1.01.01.01" Then Tecla(f.gplantilla, Keys.Enter)
             Next
-            Assert.Equal("VENTAS HERR", f.gplantilla.get_TextMatrix(2, 1))
+            Assert.Equal("VENTAS TARIFA 12%", f.gplantilla.get_TextMatrix(2, 1))
             Using d As New Dialogos()
                 f.btregistra.PerformClick()
                 Assert.Contains(d.Textos, Function(t) t.Contains("Registrado"))
             End Using
-            Assert.Equal(25.5, CDbl(Entorno.Empresa("select haber from plantilla where nombre='PLANT HERR' and cuenta='9.91.02'")))
-            Assert.Equal(0.0, CDbl(Entorno.Empresa("select haber from plantilla where nombre='PLANT HERR' and cuenta='9.91.01'")))
+            Assert.Equal(25.5, CDbl(Entorno.Empresa("select haber from plantilla where nombre='PLANT HERR' and cuenta='4.01.01'")))
+            Assert.Equal(0.0, CDbl(Entorno.Empresa("select haber from plantilla where nombre='PLANT HERR' and cuenta='1.01.01.01'")))
             Using d As New Dialogos(Elegir("PLANT HERR"))
                 Tecla(f.txtnombreplantilla, Keys.F4)
             End Using
@@ -469,26 +469,22 @@ Public Class HerramientasTests
 
     <Fact>
     Public Sub Compras_y_ventas_toman_el_tipo_de_flujo_y_la_cuenta_elegidos()
-        Entorno.Empresa("delete from tipoflujo where cuenta in ('HF-E','HF-I')")
-        Entorno.Empresa("insert into tipoflujo(cuenta,descripcion,tipoie) values('HF-E','PAGO HERR','E'),('HF-I','COBRO HERR','I')")
         Dim f = Parametros()
         Try
-            Using d As New Dialogos(Elegir("HF-E"))
+            Using d As New Dialogos(Elegir("95010201"))
                 Tecla(f.txttipoflujocompra, Keys.F7)
             End Using
-            Using d As New Dialogos(Elegir("HF-I"))
+            Using d As New Dialogos(Elegir("95010101"))
                 Tecla(f.txttipoflujoventa, Keys.F7)
             End Using
-            Assert.Equal("HF-E", f.txttipoflujocompra.Text)
-            Assert.Equal("HF-I", f.txttipoflujoventa.Text)
+            Assert.Equal("95010201", f.txttipoflujocompra.Text)
+            Assert.Equal("95010101", f.txttipoflujoventa.Text)
             ' an account picked from the F1 list lands in the next account box that gets focus
-            Entorno.Empresa("delete from cuentas where cuenta='9.91.03'")
-            Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo) values('9.91.03','TRANSPORTE HERR','M')")
-            Using d As New Dialogos(Elegir("9.91.03"))
+            Using d As New Dialogos(Elegir("4.01.05"))
                 Tecla(f, Keys.F1)
             End Using
             Manejar(f, "txttransportevtas_GotFocus", f.txttransportevtas, EventArgs.Empty)
-            Assert.Equal("9.91.03", f.txttransportevtas.Text)
+            Assert.Equal("4.01.05", f.txttransportevtas.Text)
             ' the pick is used once
             Dim antes = f.txttransporte.Text
             Manejar(f, "txttransporte_GotFocus", f.txttransporte, EventArgs.Empty)

@@ -140,24 +140,19 @@ Public Class InventarioTests
             Producto("INVTR1", 20, 2)
             Entorno.Sql("GALLELIX091", "delete from productos where codigo='INVTR1'")
             Entorno.Empresa("delete from transferencialocal where codigo='INVTR1'")
-            For Each b In {"GALLELIX001", "GALLELIX091"}
-                Entorno.Sql(b, "delete from cuentas where cuenta like 'INV.%'")
-                Entorno.Sql(b, "insert into cuentas(cuenta,nombrecuenta,tipo) values('INV.1','COSTO TRASPASO','M'),('INV.2','PROVEEDOR TRASPASO','M'),('INV.3','INVENTARIO MERCADERIA','M')")
-                Entorno.Sql(b, "delete from transacciones where cuenta like 'INV.%'")
-            Next
-            SaveSetting("GALLELIX", "DATOSBASICOS", "FINVMERCUENTA", "INV.3")
+            SaveSetting("GALLELIX", "DATOSBASICOS", "FINVMERCUENTA", "1.01.03.01")
             m.ToolStripMenuItem32.PerformClick()
             Dim f = GALLELIX.My.MyProject.Forms.FrmProdTraspasoentrelocal
             f.cmblocal2.SelectedItem = "INV SUCURSAL"
             Assert.Equal("De:NUEVA EMPRESA A: INV SUCURSAL", f.txtconcep1.Text)
             f.GRILLA.Row = 1 : f.GRILLA.Col = 0
-            For Each paso In {Tuple.Create(CType(f.txtcuentaegreso, Control), "INV.1"), Tuple.Create(CType(f.txtcuentaingreso, Control), "INV.2"), Tuple.Create(CType(f.GRILLA, Control), "INVTR1")}
+            For Each paso In {Tuple.Create(CType(f.txtcuentaegreso, Control), "5.01.01"), Tuple.Create(CType(f.txtcuentaingreso, Control), "2.01.03.01"), Tuple.Create(CType(f.GRILLA, Control), "INVTR1")}
                 Using d As New Dialogos(Elegir(paso.Item2))
                     Tecla(paso.Item1, Keys.F1)
                 End Using
             Next
-            Assert.Equal({"INV.1", "INV.2"}, {f.txtcuentaegreso.Text, f.txtcuentaingreso.Text})
-            Assert.Equal("INV.1", GetSetting("GALLELIX", "TRASPASO LOCAL CUENTA EGRESO", "VALOR"))
+            Assert.Equal({"5.01.01", "2.01.03.01"}, {f.txtcuentaegreso.Text, f.txtcuentaingreso.Text})
+            Assert.Equal("5.01.01", GetSetting("GALLELIX", "TRASPASO LOCAL CUENTA EGRESO", "VALOR"))
             Assert.Equal({"PRODUCTO INVTR1", "20", 2}, {f.GRILLA.get_TextMatrix(1, 1), f.GRILLA.get_TextMatrix(1, 3), f.GRILLA.Col})
             Teclear(f.GRILLA, "5")
             Dim numero = f.lblnumero.Text
@@ -171,8 +166,8 @@ Public Class InventarioTests
             Assert.Equal(5.0, CDbl(Entorno.Sql("GALLELIX091", "select stock from productos where codigo='INVTR1' and cbodega=@p0", CODIGOBODEGA)))
             Assert.Equal("TRANSFERENCIA 5 15", Entorno.Empresa("select concat(compraoventa,' ',egreso,' ',saldo) from kardex where codigo='INVTR1'"))
             Assert.Equal("TRANSFERENCIA 5", Entorno.Sql("GALLELIX091", "select concat(compraoventa,' ',ingreso) from kardex where codigo='INVTR1' and compraoventa='TRANSFERENCIA'"))
-            Assert.Equal(-10.0, CDbl(Entorno.Empresa("select sum(valor) from transacciones where cuenta='INV.3' and referencia=@p0", "TRASPL-" & numero)))
-            Assert.Equal(10.0, CDbl(Entorno.Sql("GALLELIX091", "select sum(valor) from transacciones where cuenta='INV.3' and referencia=@p0", "TRASPL-" & numero)))
+            Assert.Equal(-10.0, CDbl(Entorno.Empresa("select sum(valor) from transacciones where cuenta='1.01.03.01' and referencia=@p0", "TRASPL-" & numero)))
+            Assert.Equal(10.0, CDbl(Entorno.Sql("GALLELIX091", "select sum(valor) from transacciones where cuenta='1.01.03.01' and referencia=@p0", "TRASPL-" & numero)))
 
             Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
                 f.cmbtransferencias.SelectedItem = f.cmbtransferencias.Items.Cast(Of Object).First(Function(x) Val(x) = Val(numero))
@@ -385,12 +380,10 @@ Public Class InventarioTests
         Entorno.Empresa("delete from productosformula where codigopt='INVPT1'")
         Entorno.Empresa("insert into productosformula(codigopt,bodegapt,codigomp,bodegamp,cantidadmp,costoptmobra,costoptindirectos) values('INVPT1',@p0,'INVMP1','INV3',2,1.5,0.5)", CODIGOBODEGA)
         Entorno.Empresa("delete from bodegas where codigo='INV3'")
-        Entorno.Empresa("insert into bodegas(codigo,descripcion,ctacontable) values('INV3','MATERIA PRIMA','INV.MP')")
-        Entorno.Empresa("delete from cuentas where cuenta like 'INV.%'")
-        Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo) values('INV.MO','MANO DE OBRA','M'),('INV.CI','COSTOS INDIRECTOS','M'),('INV.PP','PRODUCTOS EN PROCESO','M'),('INV.MP','MATERIA PRIMA','M')")
-        SaveSetting("GALLELIX", "DATOSBASICOS", "CTACOSTOMOBRA", "INV.MO")
-        SaveSetting("GALLELIX", "DATOSBASICOS", "CTACOSTOSINDIRECTOS", "INV.CI")
-        SaveSetting("GALLELIX", "DATOSBASICOS", "CTAPRODUCTOSENPROCESO", "INV.PP")
+        Entorno.Empresa("insert into bodegas(codigo,descripcion,ctacontable) values('INV3','MATERIA PRIMA','1.01.03.01')")
+        SaveSetting("GALLELIX", "DATOSBASICOS", "CTACOSTOMOBRA", "5.01.02.01")
+        SaveSetting("GALLELIX", "DATOSBASICOS", "CTACOSTOSINDIRECTOS", "5.01.03")
+        SaveSetting("GALLELIX", "DATOSBASICOS", "CTAPRODUCTOSENPROCESO", "1.01.03.02")
     End Sub
 
     <Fact>
@@ -419,7 +412,7 @@ Public Class InventarioTests
         Assert.Equal("REGISTRO JEFE PLANTA", Entorno.Empresa("select concat(estado,' ',responsable) from ordenprodcab where numeroord=@p0", numero))
         Assert.Equal("10 1.5 0.5", Entorno.Empresa("select concat(cantidadpt,' ',costosmobra,' ',costosindirectos) from ordenproddet where numeroord=@p0 and codigopt='INVPT1'", numero))
         Assert.Equal("20 3 10", Entorno.Empresa("select concat(cantidadmp,' ',costomp,' ',cantidadpt) from ordenproddetmp where numeroord=@p0 and codigomp='INVMP1'", numero))
-        Assert.Equal("6 80 0", Entorno.Empresa("select concat(count(*),' ',sum(case when cuenta='INV.PP' then valor else 0 end),' ',sum(valor)) from transacciones where referencia=@p0", "OPr." & numero))
+        Assert.Equal("6 80 0", Entorno.Empresa("select concat(count(*),' ',sum(case when cuenta='1.01.03.02' then valor else 0 end),' ',sum(valor)) from transacciones where referencia=@p0", "OPr." & numero))
         Assert.Equal(CStr(Val(numero) + 1), f.txtnumero.Text)
         f.Close()
     End Sub
@@ -461,7 +454,7 @@ Public Class InventarioTests
         Entorno.Empresa("insert into ordenprodcab(numeroord,estado,fecha,responsable,usuario,hora) values(99050,'REGISTRO',CURDATE(),'JEFE','USUARIO','10:00:00')")
         Entorno.Empresa("insert into ordenproddet(numeroord,bodegapt,codigopt,cantidadpt,costopt,costosmobra,costosindirectos) values(99050,1,'INVPT1',10,6,1.5,0.5)")
         Entorno.Empresa("insert into ordenproddetmp(numeroord,bodegapt,codigopt,bodegamp,codigomp,cantidadmp,costomp,cantidadpt) values(99050,1,'INVPT1','INV3','INVMP1',20,3,10)")
-        Entorno.Empresa("insert into transacciones(diario,cuenta,referencia,valor) values(0,'INV.PP','OPr.99050',80)")
+        Entorno.Empresa("insert into transacciones(diario,cuenta,referencia,valor) values(0,'1.01.03.02','OPr.99050',80)")
         m.OrdenesToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmProduccOrden
         f.Button5.PerformClick()
@@ -558,7 +551,7 @@ Public Class InventarioTests
             Entorno.Empresa("insert into bloqueomes(anio,mes) values('2020',1)")
             m.ToolStripMenuItem32.PerformClick()
             Dim f = GALLELIX.My.MyProject.Forms.FrmProdTraspasoentrelocal
-            f.txtcuentaegreso.Text = "INV.1" : f.txtcuentaingreso.Text = "INV.2"
+            f.txtcuentaegreso.Text = "5.01.01" : f.txtcuentaingreso.Text = "2.01.03.01"
             f.GRILLA.set_TextMatrix(1, 0, "INVTR1")
             Dim antes = Entorno.Empresa("select count(*) from transferencialocal")
             f.dtfecha.Value = #1/15/2020#

@@ -194,10 +194,7 @@ Public Class MenuTests
     <Fact>
     Public Sub ReportesDelMenuArrancanPrParametrosConSuSwitch()
         Dim m = Entorno.Menu()
-        Entorno.Empresa("delete from cuentas where cuenta='9.9.MENU'")
-        Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta) values('9.9.MENU','CUENTA MENU')")
         Entorno.Sql("GALLELIX", "delete from auditoria where accion='GENERADOR DE CODIGOS DE BARRAS'")
-        Try
         Dim desde = Largo()
         For Each par In {Tuple.Create(CType(m.CategoriasToolStripMenuItem, ToolStripItem), "/CAT"), Tuple.Create(CType(m.ClientesToolStripMenuItem, ToolStripItem), "/CLI"),
                          Tuple.Create(CType(m.ProveedoresToolStripMenuItem1, ToolStripItem), "/PROV"), Tuple.Create(CType(m.ToolStripMenuItem2, ToolStripItem), "/REPCTAS"),
@@ -206,11 +203,8 @@ Public Class MenuTests
             Assert.Contains("gallelix/empresa/DIRECTACTUAL=001", Llamada(desde, "PrParametros.exe|" & par.Item2))
         Next
         Assert.Contains("gallelix/bodegaactual/CODIGO=" & Mdlprincipal.CODIGOBODEGA, Llamada(desde, "PrParametros.exe|/CODBARRAS"))
-        Assert.Equal("9.9.MENU", CStr(Entorno.Empresa("select cuentanif from cuentas where cuenta='9.9.MENU'")))
+        Assert.Equal("1.01.01.01", CStr(Entorno.Empresa("select cuentanif from cuentas where cuenta='1.01.01.01'")))
         Assert.Equal(1L, CLng(Entorno.Sql("GALLELIX", "select count(*) from auditoria where accion='GENERADOR DE CODIGOS DE BARRAS' and modulo='INVENTARIOS'")))
-        Finally
-            Entorno.Empresa("delete from cuentas where cuenta='9.9.MENU'")
-        End Try
     End Sub
 
     ' J22: the opening stock is refused once the kardex has other movements.

@@ -10,17 +10,13 @@ Public Class SRITests
         Return Application.OpenForms.OfType(Of FrmCompraModificaSRI)().First()
     End Function
 
-    ' A credit purchase of July 2024 with its SRI data, and the codes the F1 lists offer.
+    ' A credit purchase of July 2024 with its SRI data.
     Private Shared Sub Compra()
         Entorno.Menu()
         Entorno.Empresa("delete from proveedores where ruc=@p0", Ruc)
         Entorno.Empresa("insert into proveedores(ruc,nombre,direccion) values(@p0,'PROVEEDOR SRI','AV 3')", Ruc)
         Entorno.Empresa("delete from ingresocab where refingreso=96901")
         Entorno.Empresa("insert into ingresocab(refingreso,proveedor,fecha,facturaproveedor,tsubtotalsiniva,tsubtotalconiva,retencionimpuesto,retencioniva,numeroautorizacion,codigoretencion,fechacaduca,numeroretencion,codigosustento,bienoservicio,codret2,tipopagosri,estado,descripcion) values(96901,@p0,'2024-07-05','001-001-0000969','10','20',1,0,'1234567890','312','2025-12-31','969001','01','B','','01','REGISTRO','COMPRA')", Ruc)
-        Entorno.Empresa("delete from tablacodigossustento where codigo='96'")
-        Entorno.Empresa("insert into tablacodigossustento(codigo,concepto) values('96','SUSTENTO PRUEBA SRI')")
-        Entorno.Empresa("delete from tablaretencionesrenta where codigo='396'")
-        Entorno.Empresa("insert into tablaretencionesrenta(codigo,concepto,porcentaje) values('396','RETENCION PRUEBA SRI',2)")
     End Sub
 
     Private Shared Function Cargar() As FrmCompraModificaSRI
@@ -89,15 +85,15 @@ Public Class SRITests
         ContabilidadTests.Teclear(f.G, "9")
         Assert.Equal("30", f.G.get_TextMatrix(1, 5))
         f.G.Col = 9
-        Using d As New Dialogos(ContabilidadTests.Elegir("RETENCION PRUEBA SRI"))
+        Using d As New Dialogos(ContabilidadTests.Elegir("PREDOMINA LA MANO DE OBRA"))
             Tecla(f.G, Keys.F1)
         End Using
-        Assert.Equal("396", f.G.get_TextMatrix(1, 9))
+        Assert.Equal("307", f.G.get_TextMatrix(1, 9))
         f.G.Col = 12
-        Using d As New Dialogos(ContabilidadTests.Elegir("SUSTENTO PRUEBA SRI"))
+        Using d As New Dialogos(ContabilidadTests.Elegir("INVENTARIO - CREDITO TRIBUTARIO"))
             Tecla(f.G, Keys.F1)
         End Using
-        Assert.Equal("96", f.G.get_TextMatrix(1, 12))
+        Assert.Equal("06", f.G.get_TextMatrix(1, 12))
         f.Close()
     End Sub
 
@@ -115,14 +111,14 @@ Public Class SRITests
         End Using
         Assert.Equal("1234567890", CStr(Entorno.Empresa("select numeroautorizacion from ingresocab where refingreso=96901")))
         f.G.set_TextMatrix(1, 1, "001-002-0000970")
-        f.G.set_TextMatrix(1, 9, "396")
-        f.G.set_TextMatrix(1, 12, "96")
+        f.G.set_TextMatrix(1, 9, "307")
+        f.G.set_TextMatrix(1, 12, "06")
         f.G.set_TextMatrix(1, 14, "S")
         Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
             f.Button2.PerformClick()
             Assert.Contains(d.Textos, Function(t) t.Contains("Cambios guardados con exito"))
         End Using
-        Assert.Equal("001-002-0000970|2222222222|396|96|S", CStr(Entorno.Empresa("select concat(facturaproveedor,'|',numeroautorizacion,'|',codigoretencion,'|',codigosustento,'|',bienoservicio) from ingresocab where refingreso=96901")))
+        Assert.Equal("001-002-0000970|2222222222|307|06|S", CStr(Entorno.Empresa("select concat(facturaproveedor,'|',numeroautorizacion,'|',codigoretencion,'|',codigosustento,'|',bienoservicio) from ingresocab where refingreso=96901")))
         f.Close()
     End Sub
 

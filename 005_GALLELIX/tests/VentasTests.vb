@@ -49,16 +49,12 @@ Public Class VentasTests
         Entorno.Empresa("insert into productos(codigo,cbodega,descripcion,costo,precio,preciom,precio3,stock,minimo,conosiniva,eti1,unid1,estado_desactivado) values(@p0,'1','PRODUCTO VENTAS',5,11.2,10,9,100,0,'*','UNID',1,'no')", Prod)
         Entorno.Empresa("delete from clientes where ruc=@p0", Ruc)
         Entorno.Empresa("insert into clientes(ruc,nombre,direccion,telefono,plazocliente,descuentoporc,imprenta,impiva,cupomaximocredito) values(@p0,'CLIENTE VENTAS','QUITO','022000000',0,0,0,0,0)", Ruc)
-        If CLng(Entorno.Empresa("select count(*) from tipospagosSRI where codigo='01'")) = 0 Then Entorno.Empresa("insert into tipospagosSRI(codigo,descripcion) values('01','SIN UTILIZACION DEL SISTEMA FINANCIERO')")
         SaveSetting("GALLELIX", "DATOSBASICOS", "FIVA", "12")
-        ' Sales accounts as the configuration leaves them (cash, sales, VAT, 0% sales, discount,
-        ' transport); no cost-of-sales account, so no cost entry.
-        For Each c In {"CAJA", "VENTAS", "IVA", "IVA0", "DSCTO", "TRANS", "DEVOLUCION"}
-            Entorno.Empresa("delete from cuentas where cuenta=@p0", "VT." & c)
-            Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo) values(@p0,@p1,'M')", "VT." & c, c & " VENTAS")
-            SaveSetting("GALLELIX", "DATOSBASICOS", "F" & c & "CUENTA", "VT." & c)
+        ' Sales accounts of the chart as the configuration leaves them (cash, sales, VAT, 0% sales,
+        ' discount, transport, returns); no cost-of-sales account, so no cost entry.
+        For Each c In {"CAJA|1.01.01.01", "VENTAS|4.01.01", "IVA|2.01.07.01.01", "IVA0|4.01.02", "DSCTO|4.01.10", "TRANS|4.01.05", "DEVOLUCION|4.01.11"}
+            SaveSetting("GALLELIX", "DATOSBASICOS", "F" & c.Split("|"c)(0) & "CUENTA", c.Split("|"c)(1))
         Next
-        SaveSetting("GALLELIX", "DATOSBASICOS", "FVENTASCUENTA", "VT.VENTAS")
         ' No advance of the customer pending (J42 makes its own), so entering the RUC asks nothing.
         Entorno.Empresa("delete from clienteanticipos where cliente=@p0", Ruc)
         ' No recovery copy pending, so opening the sale screen asks nothing (J49 sets one itself).
@@ -124,7 +120,7 @@ Public Class VentasTests
         Assert.Equal(98.0, Stock())
         Assert.NotEqual(numero, v.txtnumero.Text)
         ' The journal entry: cash 22.40 against sales 20.00 and VAT 2.40.
-        Assert.Equal(22.4, CDbl(Entorno.Empresa("select valor from transacciones where referencia=@p0 and cuenta='VT.CAJA'", "CV-" & numero)))
+        Assert.Equal(22.4, CDbl(Entorno.Empresa("select valor from transacciones where referencia=@p0 and cuenta='1.01.01.01'", "CV-" & numero)))
         Assert.Equal(0.0, Math.Round(CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0", "CV-" & numero)), 2))
     End Sub
 
@@ -424,15 +420,11 @@ Public Class VentasTests
         Entorno.Empresa("delete from vendedores where codigo=977")
         Entorno.Empresa("insert into vendedores(codigo,nombre) values(977,'VENDEDOR VENTAS')")
         Entorno.Empresa("delete from bancos where codigo='VTB'")
-        Entorno.Empresa("insert into bancos(codigo,banco,cuenta) values('VTB','BANCO VENTAS','VT.CAJA')")
+        Entorno.Empresa("insert into bancos(codigo,banco,cuenta) values('VTB','BANCO VENTAS','1.01.01.01')")
         Entorno.Empresa("delete from tarjetas where nombre='TARJETA VENTAS'")
-        Entorno.Empresa("insert into tarjetas(nombre,cuenta,porcentajecomision,retencioniva,retencionrenta) values('TARJETA VENTAS','VT.CAJA',0,0,'0')")
-        Entorno.Empresa("delete from tipoflujo where cuenta='VT.FLUJO'")
-        Entorno.Empresa("insert into tipoflujo(cuenta,descripcion,tipoie) values('VT.FLUJO','FLUJO VENTAS','I')")
+        Entorno.Empresa("insert into tarjetas(nombre,cuenta,porcentajecomision,retencioniva,retencionrenta) values('TARJETA VENTAS','1.01.01.01',0,0,'0')")
         ' A credit sale posts to the customer's own account.
-        Entorno.Empresa("delete from cuentas where cuenta='VT.CXC'")
-        Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo) values('VT.CXC','CLIENTES VENTAS','M')")
-        Entorno.Empresa("update clientes set clientecuenta='VT.CXC' where ruc=@p0", Ruc)
+        Entorno.Empresa("update clientes set clientecuenta='1.01.02.01' where ruc=@p0", Ruc)
         v.Button4.PerformClick()
         Dim numero = v.txtnumero.Text
         Lineas(v, "2")
@@ -460,10 +452,10 @@ Public Class VentasTests
             Tecla(v.txtbanco, Keys.F1)
         End Using
         Assert.Equal("VTB", v.txtbanco.Text)
-        Using d As New Dialogos(Elegir("FLUJO VENTAS"))
+        Using d As New Dialogos(Elegir("COBROS PROCEDENTES"))
             Tecla(v.txttipoflujo, Keys.F1)
         End Using
-        Assert.Equal("VT.FLUJO", v.txttipoflujo.Text)
+        Assert.Equal("95010101", v.txttipoflujo.Text)
         ' A card payment is a COMBINADO one (CONTADO would put the cash back).
         v.cmbtipopago.SelectedItem = "COMBINADO"
         Using d As New Dialogos(Elegir("TARJETA VENTAS"))
@@ -488,7 +480,7 @@ Public Class VentasTests
                                                  Dim c = DirectCast(f, FrmCliNuevo)
                                                  Assert.Equal(Nuevo, c.txtci.Text)
                                                  c.txtnombre.Text = "CLIENTE NUEVO VENTAS"
-                                                 c.txtcuentacontable.Text = "VT.CAJA"
+                                                 c.txtcuentacontable.Text = "1.01.02.01"
                                                  c.txtemail.Text = "nuevo@ventas.test"
                                                  c.Button1.PerformClick()
                                              End Sub))
@@ -572,9 +564,7 @@ Public Class VentasTests
         Dim v = AbrirVenta()
         Entorno.Empresa("delete from clienteanticipos where cliente=@p0", Ruc)
         Entorno.Empresa("insert into clienteanticipos(cliente,numero,numfactura,tipodoc,valor) values(@p0,9771,'','',5)", Ruc)
-        Entorno.Empresa("delete from cuentas where cuenta='VT.ANT'")
-        Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo) values('VT.ANT','ANTICIPOS VENTAS','M')")
-        SaveSetting("GALLELIX", "DATOSBASICOS", "FANTICIPOCLICUENTA", "VT.ANT")
+        SaveSetting("GALLELIX", "DATOSBASICOS", "FANTICIPOCLICUENTA", "2.01.10.01")
         v.Button4.PerformClick()
         Dim numero = v.txtnumero.Text
         v.txtruc.Text = Ruc
@@ -957,9 +947,7 @@ Public Class VentasTests
     <Fact>
     Public Sub ArchivoDinardapListaLaVentaACreditoConSuSaldo()
         Dim v = AbrirVenta()
-        Entorno.Empresa("delete from cuentas where cuenta='VT.CXC'")
-        Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo) values('VT.CXC','CLIENTES VENTAS','M')")
-        Entorno.Empresa("update clientes set clientecuenta='VT.CXC' where ruc=@p0", Ruc)
+        Entorno.Empresa("update clientes set clientecuenta='1.01.02.01' where ruc=@p0", Ruc)
         Dim dia = New Date(2031, 5, 5)
         v.Button4.PerformClick()
         v.dtfecha.Value = dia
@@ -1068,9 +1056,31 @@ Public Class VentasTests
         Assert.Equal(1L, hay("egresocab where refegreso=@p0 and cliente=@p1 and ttotal=22.4", numero, Ruc))
         Assert.Equal(1L, hay("egresodet where refegreso=@p0 and codigo=@p1 and cantidad=2", numero, Prod))
         Assert.Equal(1L, hay("clientecuenta where factura=@p0 and cliente=@p1 and debe=22.4", numero, Ruc))
-        Assert.Equal(1L, hay("transacciones where referencia=@p0 and cuenta=@p1 and valor=22.4", "CV-" & numero, "VT.CAJA"))
-        Assert.Equal(1L, hay("transacciones where referencia=@p0 and cuenta=@p1 and valor=-2.4", "CV-" & numero, "VT.IVA"))
+        Assert.Equal(1L, hay("transacciones where referencia=@p0 and cuenta=@p1 and valor=22.4", "CV-" & numero, "1.01.01.01"))
+        Assert.Equal(1L, hay("transacciones where referencia=@p0 and cuenta=@p1 and valor=-2.4", "CV-" & numero, "2.01.07.01.01"))
         Assert.Equal(CLng(Val(Mid(numero, 9))), CLng(Entorno.Empresa("select numeracion from puntoemision where tipo='FAC' and punto_de_venta='001-001-'")))
         SaveSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO", "BIEN")
+    End Sub
+
+    ' J30 + J31 on a nota de venta: saved from the sale screen, it loads again by its number
+    ' (Enter in the number box) and is voided: stock comes back and it is marked ELIMINADO.
+    <Fact>
+    Public Sub NotaDeVentaSeCargaPorSuNumeroYSeAnula()
+        Dim v = AbrirVenta()
+        v.cmbtipodoc.Text = "NVENTA"
+        v.Button4.PerformClick()
+        Dim nota = Vender(v, "3")
+        Assert.Equal(97.0, Stock())
+        v.Button4.PerformClick()
+        v.txtnumero.Text = nota
+        Using d As New Dialogos()
+            Tecla(v.txtnumero, Keys.Enter)
+        End Using
+        Assert.Equal({"Actualizar", Ruc, "3"}, {v.Button1.Text, v.txtruc.Text, v.g.get_TextMatrix(1, 3)})
+        Using d As New Dialogos(Clave, Dialogos.Boton(DialogResult.Yes))
+            v.Button3.PerformClick()
+        End Using
+        Assert.Equal("ELIMINADO", CStr(Entorno.Empresa("select estado from notaventacab where refegreso=@p0", nota)))
+        Assert.Equal(100.0, Stock())
     End Sub
 End Class
