@@ -1063,7 +1063,7 @@ Public Class VentasTests
     End Sub
 
     ' J30 + J31 on a nota de venta: saved from the sale screen, it loads again by its number
-    ' (Enter in the number box) and is voided: stock comes back and it is marked ELIMINADO.
+    ' (Enter in the number box, password, Yes) and is voided: stock comes back and it is marked ELIMINADO.
     <Fact>
     Public Sub NotaDeVentaSeCargaPorSuNumeroYSeAnula()
         Dim v = AbrirVenta()
@@ -1073,7 +1073,7 @@ Public Class VentasTests
         Assert.Equal(97.0, Stock())
         v.Button4.PerformClick()
         v.txtnumero.Text = nota
-        Using d As New Dialogos()
+        Using d As New Dialogos(Clave, Dialogos.Boton(DialogResult.Yes))
             Tecla(v.txtnumero, Keys.Enter)
         End Using
         Assert.Equal({"Actualizar", Ruc, "3"}, {v.Button1.Text, v.txtruc.Text, v.g.get_TextMatrix(1, 3)})
