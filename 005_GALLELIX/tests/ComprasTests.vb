@@ -1163,4 +1163,31 @@ Public Class ComprasTests
         Assert.Equal(#3/15/2024#, f.dtfecha.Value.Date)
         f.Close()
     End Sub
+
+    ' J151 paid by cheque: the credit goes to the bank's account and the cheque is filed in
+    ' impcheques (copied column by column from cheques) for printing.
+    <Fact>
+    Public Sub AnticipoPagadoConChequeDejaElChequeParaImprimir()
+        Dim m = Datos()
+        Entorno.Empresa("delete from bancos where codigo='BANCO ANT'")
+        Entorno.Empresa("insert into bancos(codigo,banco,cuenta) values('BANCO ANT','BANCO ANT','1.01.01.02')")
+        Entorno.Empresa("delete from bancos1 where banco='BANCO ANT'")
+        Entorno.Empresa("insert into bancos1(banco,numerocuenta,tipocuenta) values('BANCO ANT','3300','CORRIENTE')")
+        m.ToolStripMenuItem29.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmProvAnticipos
+        Using d As New Dialogos(Elegir(RucProveedor))
+            Tecla(f.txtruc, Keys.F1)
+        End Using
+        f.TXTvaloranticipo.Text = "40"
+        f.txtbanco.Text = "BANCO ANT"
+        f.txtnumcheque.Text = "789"
+        Dim numero = CLng(Val(f.txtnumero.Text))
+        Using d As New Dialogos(Responder("@"))
+            f.Button1.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("Registro Guardado"))
+        End Using
+        Assert.Equal(-40.0, CDbl(Entorno.Empresa("select valor from transacciones where referencia=@p0 and cuenta='1.01.01.02'", "ANTPROV-" & numero)))
+        Assert.Equal("BANCO ANT|3300|CORRIENTE|Anticipo prov|789|NO|SI", CStr(Entorno.Empresa("select concat(banco,'|',numerocuenta,'|',tipocuenta,'|',concepto,'|',chequenumero,'|',anulado,'|',emitido) from impcheques")))
+        f.Close()
+    End Sub
 End Class
