@@ -268,15 +268,8 @@ Public Class ComprasTests
     ' paid in cash: advance row, journal entry ANTPROV- (advance account against cash), printed.
     <Fact>
     Public Sub AnticipoDeProveedorSeRegistraYSeImprime()
-        Dim m = Datos()
-        Entorno.Empresa("delete from proveedoranticipos where proveedor=@p0", RucProveedor)
-        m.ToolStripMenuItem29.PerformClick()
-        Dim f = GALLELIX.My.MyProject.Forms.FrmProvAnticipos
-        Using d As New Dialogos(Elegir(RucProveedor))
-            Tecla(f.txtruc, Keys.F1)
-        End Using
+        Dim f = Anticipo("50")
         Assert.Equal("PROVEEDOR COMPRAS", f.txtnombre.Text)
-        f.TXTvaloranticipo.Text = "50"
         Dim numero = CLng(Val(f.txtnumero.Text))
         Entorno.Empresa("delete from transacciones where referencia=@p0", "ANTPROV-" & numero)
         Dim desde = Marca()
@@ -512,9 +505,9 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' Saves an advance of 20 for the supplier (Proveedores → Anticipos) and lists it by date
-    ' (Button5, Button10) with its row selected; numero is its number.
-    Private Shared Function AnticipoListado(ByRef numero As Long) As FrmProvAnticipos
+    ' Proveedores → Anticipos for the supplier (picked with F1, no advance of its own yet), the
+    ' advance's value typed.
+    Private Shared Function Anticipo(valor As String) As FrmProvAnticipos
         Dim m = Datos()
         Entorno.Empresa("delete from proveedoranticipos where proveedor=@p0", RucProveedor)
         m.ToolStripMenuItem29.PerformClick()
@@ -522,7 +515,14 @@ Public Class ComprasTests
         Using d As New Dialogos(Elegir(RucProveedor))
             Tecla(f.txtruc, Keys.F1)
         End Using
-        f.TXTvaloranticipo.Text = "20"
+        f.TXTvaloranticipo.Text = valor
+        Return f
+    End Function
+
+    ' Saves an advance of 20 for the supplier (Proveedores → Anticipos) and lists it by date
+    ' (Button5, Button10) with its row selected; numero is its number.
+    Private Shared Function AnticipoListado(ByRef numero As Long) As FrmProvAnticipos
+        Dim f = Anticipo("20")
         numero = CLng(Val(f.txtnumero.Text))
         Using d As New Dialogos(Responder("@", "IMPRIMIR"))
             f.Button1.PerformClick()
@@ -1168,17 +1168,11 @@ Public Class ComprasTests
     ' impcheques (copied column by column from cheques) for printing.
     <Fact>
     Public Sub AnticipoPagadoConChequeDejaElChequeParaImprimir()
-        Dim m = Datos()
+        Dim f = Anticipo("40")
         Entorno.Empresa("delete from bancos where codigo='BANCO ANT'")
         Entorno.Empresa("insert into bancos(codigo,banco,cuenta) values('BANCO ANT','BANCO ANT','1.01.01.02')")
         Entorno.Empresa("delete from bancos1 where banco='BANCO ANT'")
         Entorno.Empresa("insert into bancos1(banco,numerocuenta,tipocuenta) values('BANCO ANT','3300','CORRIENTE')")
-        m.ToolStripMenuItem29.PerformClick()
-        Dim f = GALLELIX.My.MyProject.Forms.FrmProvAnticipos
-        Using d As New Dialogos(Elegir(RucProveedor))
-            Tecla(f.txtruc, Keys.F1)
-        End Using
-        f.TXTvaloranticipo.Text = "40"
         f.txtbanco.Text = "BANCO ANT"
         f.txtnumcheque.Text = "789"
         Dim numero = CLng(Val(f.txtnumero.Text))

@@ -742,21 +742,18 @@ Public Class ContabilidadTests
         Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,referencia,periodo,valor,fechareferencia) values('1.01.04.01','ANTICIPOS A PROVEEDORES',99617,1,'CMP.DI.99617',5,5,'2024-05-02'),('9.6.49','SIN CUENTA',99617,2,'CMP.DI.99617',7,2,'2024-05-02')")
         Dim f As New aaFrmAnalizarcuentas
         f.Show()
-        Try
-            Using d As New Dialogos()
-                f.Button1.PerformClick()
-                Assert.Contains(d.Textos, Function(t) t.Contains("registros descuadrados"))
-            End Using
-            Dim filas = Renglones(f.grilla, 0, 2)
-            Assert.Contains("9.6.49|fecha no coincid con periodo|99617", filas)
-            Assert.Contains("9.6.49|no existe|99617", filas)
-            Assert.Contains("1.01.04|CUENTA 1.01.04 DEBE SER DE RESUMEN O TITULAR|", filas)
-            Assert.Contains(Renglones(f.grilla, 1, 5), Function(l) l.StartsWith("DESCUADRADO|99617 ") AndAlso l.EndsWith("|CMP.DI.99617|" & #5/2/2024# & "|7"))
-            f.Close()
-        Finally
+        Using d As New Dialogos()
+            f.Button1.PerformClick()
             Entorno.Empresa("update cuentas set tipo='R' where cuenta='1.01.04'")
-            Entorno.Empresa("delete from transacciones where diario=99617")
-        End Try
+            Assert.Contains(d.Textos, Function(t) t.Contains("registros descuadrados"))
+        End Using
+        Dim filas = Renglones(f.grilla, 0, 2)
+        Assert.Contains("9.6.49|fecha no coincid con periodo|99617", filas)
+        Assert.Contains("9.6.49|no existe|99617", filas)
+        Assert.Contains("1.01.04|CUENTA 1.01.04 DEBE SER DE RESUMEN O TITULAR|", filas)
+        Assert.Contains(Renglones(f.grilla, 1, 5), Function(l) l.StartsWith("DESCUADRADO|99617 ") AndAlso l.EndsWith("|CMP.DI.99617|" & #5/2/2024# & "|7"))
+        f.Close()
+        Entorno.Empresa("delete from transacciones where diario=99617")
     End Sub
 
     ' J233 (no caller): supplier credits and payments against the accounting: a credit purchase

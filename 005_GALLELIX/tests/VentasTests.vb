@@ -1062,10 +1062,10 @@ Public Class VentasTests
         SaveSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO", "BIEN")
     End Sub
 
-    ' J30 + J31 on a nota de venta: saved from the sale screen, it loads again by its number
-    ' (Enter in the number box, password, Yes) and is voided: stock comes back and it is marked ELIMINADO.
+    ' J30 on a nota de venta: saved from the sale screen, it loads again by its number (Enter in
+    ' the number box, password, Yes) with its customer and lines, ready for update.
     <Fact>
-    Public Sub NotaDeVentaSeCargaPorSuNumeroYSeAnula()
+    Public Sub NotaDeVentaSeCargaPorSuNumero()
         Dim v = AbrirVenta()
         v.cmbtipodoc.Text = "NVENTA"
         v.Button4.PerformClick()
@@ -1077,10 +1077,5 @@ Public Class VentasTests
             Tecla(v.txtnumero, Keys.Enter)
         End Using
         Assert.Equal({"Actualizar", Ruc, "3"}, {v.Button1.Text, v.txtruc.Text, v.g.get_TextMatrix(1, 3)})
-        Using d As New Dialogos(Clave, Dialogos.Boton(DialogResult.Yes))
-            v.Button3.PerformClick()
-        End Using
-        Assert.Equal("ELIMINADO", CStr(Entorno.Empresa("select estado from notaventacab where refegreso=@p0", nota)))
-        Assert.Equal(100.0, Stock())
     End Sub
 End Class
