@@ -3,8 +3,8 @@ Imports GALLELIX
 
 ' Purchases and suppliers (jobs.md sections 4 and 6) from the program's start: Entorno.Menu()
 ' logs in, the menu item opens the form, dialogs are answered with Dialogos. Rows of their own:
-' supplier 1790011674001, product CP1, withholding code C312, sustento code C01; also the
-' customer/settings/voucher tests that came with this file.
+' supplier 1790011674001, product CP1; accounts and SRI codes (withholding 312, sustento 01) are
+' the company schema's own; also the customer/settings/voucher tests that came with this file.
 Public Class ComprasTests
     Private Const Ruc As String = "1710034065"
     Private Const RucProveedor As String = "1790011674001"
@@ -37,21 +37,13 @@ Public Class ComprasTests
     ' SRI codes and the withholding emission point.
     Private Shared Function Datos() As mdimenu
         Dim m = Entorno.Menu()
-        For Each c In {"1.01.01|CAJA", "2.01.01|PROVEEDORES", "2.01.02|RETENCION RENTA", "2.01.03|RETENCION IVA", "1.01.05|IVA COMPRAS", "1.01.06|ANTICIPOS PROVEEDORES"}
-            Entorno.Empresa("delete from cuentas where cuenta=@p0", c.Split("|"c)(0))
-            Entorno.Empresa("insert into cuentas(cuenta,nombrecuenta,tipo) values(@p0,@p1,'M')", c.Split("|"c)(0), c.Split("|"c)(1))
-        Next
         Configurar()
         Entorno.Empresa("delete from proveedores where ruc=@p0", RucProveedor)
-        Entorno.Empresa("insert into proveedores(ruc,nombre,direccion,telefono,numeroautorizacion,codigoretencion,imprenta,impiva,tipoid,proveedorcuenta,fechacaduca,parterel) values(@p0,'PROVEEDOR COMPRAS','QUITO','022000000','1234567890','','0','0','RUC','2.01.01','12/2030','NO')", RucProveedor)
+        Entorno.Empresa("insert into proveedores(ruc,nombre,direccion,telefono,numeroautorizacion,codigoretencion,imprenta,impiva,tipoid,proveedorcuenta,fechacaduca,parterel) values(@p0,'PROVEEDOR COMPRAS','QUITO','022000000','1234567890','','0','0','RUC','2.01.03.01','12/2030','NO')", RucProveedor)
         SinNulos("proveedores", "ruc=@p0", RucProveedor)
         If CLng(Entorno.Empresa("select count(*) from bodegas where codigo='1'")) = 0 Then Entorno.Empresa("insert into bodegas(codigo,descripcion) values('1','MATRIZ')")
         Entorno.Empresa("delete from productos where codigo='CP1'")
         Entorno.Empresa("insert into productos(codigo,cbodega,descripcion,costo,precio,stock,minimo,conosiniva,eti1,unid1,estado_desactivado) values('CP1','1','PRODUCTO COMPRAS',5,10,100,0,'*','UNID',1,'no')")
-        Entorno.Empresa("delete from tablaretencionesrenta where codigo='C312'")
-        Entorno.Empresa("insert into tablaretencionesrenta(codigo,concepto,porcentaje) values('C312','COMPRAS PRUEBA',1)")
-        Entorno.Empresa("delete from tablacodigossustento where codigo='C01'")
-        Entorno.Empresa("insert into tablacodigossustento(codigo,concepto) values('C01','SUSTENTO PRUEBA')")
         Return m
     End Function
 
@@ -63,9 +55,9 @@ Public Class ComprasTests
     Private Shared Sub Configurar()
         If configurado Then Return
         Dim p = Entorno.Parametros()
-        p.txtctaiva.Text = "1.01.01" : p.txtctaiva0.Text = "1.01.01" : p.txtctacredito.Text = "2.01.01" : p.txtctavaliva.Text = "1.01.05"
-        p.txtctacontado.Text = "1.01.01" : p.txtanticipoprov.Text = "1.01.06" : p.txtctadevcompra.Text = "1.01.01"
-        p.txtivav.Text = "12" : p.txtctacontadov.Text = "1.01.01"
+        p.txtctaiva.Text = "5.01.04" : p.txtctaiva0.Text = "5.01.04" : p.txtctacredito.Text = "2.01.03.01" : p.txtctavaliva.Text = "1.01.05.01"
+        p.txtctacontado.Text = "1.01.01.01" : p.txtanticipoprov.Text = "1.01.04.01" : p.txtctadevcompra.Text = "5.01.06"
+        p.txtivav.Text = "12" : p.txtctacontadov.Text = "1.01.01.01"
         Using d As New Dialogos()
             Pulsar(p.Button1)
             Pulsar(p.Button3)
@@ -80,7 +72,7 @@ Public Class ComprasTests
                                                  Tecla(r.txtcuenta, Keys.F1)
                                                  r.Button1.PerformClick()
                                                  r.Close()
-                                             End Sub), Elegir("2.01.02"), Dialogos.Boton(DialogResult.OK), Elegir("2.01.03"))
+                                             End Sub), Elegir("2.01.07.01.02"), Dialogos.Boton(DialogResult.OK), Elegir("2.01.07.01.03"))
             Pulsar(p.Button5)
         End Using
         p.Close()
@@ -123,10 +115,10 @@ Public Class ComprasTests
         Dim f = AbrirCompra(0)
         Entorno.Empresa("delete from ingresocab where proveedor=@p0", RucProveedor)
         Entorno.Empresa("insert into ingresocab(refingreso,fecha,proveedor,estado,serieret) values(9999901,CURDATE(),@p0,'REGISTRO','001-001-')", RucProveedor)
-        Using d As New Dialogos(Elegir("C01"))
+        Using d As New Dialogos(Elegir("01"))
             Tecla(f.txtcodsust, Keys.F1)
         End Using
-        Using d As New Dialogos(Elegir("C312"))
+        Using d As New Dialogos(Elegir("312"))
             Tecla(f.txtcodret, Keys.F1)
         End Using
         f.txtnum1.Text = "001" : f.txtnum2.Text = "001" : f.txtnum3.Text = factura
@@ -142,14 +134,15 @@ Public Class ComprasTests
 
     ' J92 + J94: a FACTURA bought on credit; sustento and income-tax codes picked with F1 (the
     ' code brings its 1% and the number is the emission point's counter plus one) and 30% of the VAT
-    ' withheld; its line goes into warehouse 2, refused until Bodegas → Nueva bodega makes it; saved with header (state REGISTRO), payable, withholding voucher, balanced journal
-    ' entry with the VAT withholding's account; the withholding is printed.
+    ' withheld; its line goes into warehouse 2, refused until Bodegas → Nueva bodega makes it; saved
+    ' with header (state REGISTRO), payable, withholding voucher, balanced journal entry with the
+    ' VAT withholding's account; the withholding is printed.
     <Fact>
     Public Sub CompraConRetencionSeGuardaYSeImprimeLaRetencion()
         Dim siguiente = CLng(Entorno.Empresa("select max(numeracion) from puntoemision where tipo='RET' and punto_de_venta='001-001-'")) + 1
         Dim f = CompraConRetencion("000777")
         Dim numero = f.txtnumero.Text
-        Assert.Equal("C01", f.txtcodsust.Text)
+        Assert.Equal("01", f.txtcodsust.Text)
         Assert.Equal(1.0, Val(f.txtporcrenta.Text))
         Assert.Equal(siguiente, CLng(Val(f.txtnumret.Text)))
         Assert.Equal(11.2, Val(f.txttotal.Text))
@@ -172,7 +165,7 @@ Public Class ComprasTests
         Assert.Equal(0.1, CDbl(Entorno.Empresa("select sum(valor) from comprobanteretd where numerofactura='001-001-000777' and impuesto='RENTA'")), 2)
         Assert.Equal(0.36, CDbl(Entorno.Empresa("select sum(valor) from comprobanteretd where numerofactura='001-001-000777' and impuesto='IVA'")), 2)
         Assert.Equal(10.74, CDbl(Entorno.Empresa("select saldo from proveedorcuenta where ingreso=@p0", Val(numero))), 2)
-        Assert.Equal(0.36, Math.Abs(CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0 and cuenta='2.01.03'", "CC-" & Val(numero)))), 2)
+        Assert.Equal(0.36, Math.Abs(CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0 and cuenta='2.01.07.01.03'", "CC-" & Val(numero)))), 2)
         Assert.Equal(0.0, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0", "CC-" & Val(numero))), 2)
         Assert.Equal(siguiente, CLng(Entorno.Empresa("select numeracion from puntoemision where tipo='RET' and punto_de_venta='001-001-'")))
         Assert.True(EnRegistro(desde, "PrParametros.exe|/IMPRRET " & RucProveedor))
@@ -199,7 +192,7 @@ Public Class ComprasTests
         Assert.Equal("PROVEEDOR COMPRAS", f.txtnombre.Text)
         Assert.Equal("22.40", f.lbltotal.Text)
         For c = 0 To 10
-            f.g.set_TextMatrix(1, c, {"1", "CP1", "PRODUCTO COMPRAS", "1", "10", "", "2", "*", "UNID", "1", "1.01.01"}(c))
+            f.g.set_TextMatrix(1, c, {"1", "CP1", "PRODUCTO COMPRAS", "1", "10", "", "2", "*", "UNID", "1", "1.01.01.01"}(c))
         Next
         f.Totales()
         Assert.Equal(11.2, Val(f.txttotal.Text))
@@ -255,7 +248,7 @@ Public Class ComprasTests
         f.CMBTIPOID.Text = "RUC"
         f.txtnombre1.Text = "PROVEEDOR NUEVO"
         f.txtdireccion1.Text = "GUAYAQUIL"
-        f.txtcuentacontable1.Text = "2.01.01"
+        f.txtcuentacontable1.Text = "2.01.03.01"
         Using d As New Dialogos(Responder("@"))
             f.Button1.PerformClick()
             Assert.Contains(d.Textos, Function(t) t.Contains("Registro guardado"))
@@ -324,15 +317,8 @@ Public Class ComprasTests
     ' paid in cash: advance row, journal entry ANTPROV- (advance account against cash), printed.
     <Fact>
     Public Sub AnticipoDeProveedorSeRegistraYSeImprime()
-        Dim m = Datos()
-        Entorno.Empresa("delete from proveedoranticipos where proveedor=@p0", RucProveedor)
-        m.ToolStripMenuItem29.PerformClick()
-        Dim f = GALLELIX.My.MyProject.Forms.FrmProvAnticipos
-        Using d As New Dialogos(Elegir(RucProveedor))
-            Tecla(f.txtruc, Keys.F1)
-        End Using
+        Dim f = Anticipo("50")
         Assert.Equal("PROVEEDOR COMPRAS", f.txtnombre.Text)
-        f.TXTvaloranticipo.Text = "50"
         Dim numero = CLng(Val(f.txtnumero.Text))
         Entorno.Empresa("delete from transacciones where referencia=@p0", "ANTPROV-" & numero)
         Dim desde = Marca()
@@ -341,7 +327,7 @@ Public Class ComprasTests
             Assert.Contains(d.Textos, Function(t) t.Contains("Registro Guardado"))
         End Using
         Assert.Equal(50.0, CDbl(Entorno.Empresa("select valor from proveedoranticipos where numero=@p0 and proveedor=@p1", numero, RucProveedor)))
-        Assert.Equal(50.0, CDbl(Entorno.Empresa("select valor from transacciones where referencia=@p0 and cuenta='1.01.06'", "ANTPROV-" & numero)))
+        Assert.Equal(50.0, CDbl(Entorno.Empresa("select valor from transacciones where referencia=@p0 and cuenta='1.01.04.01'", "ANTPROV-" & numero)))
         Assert.Equal(0.0, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0", "ANTPROV-" & numero)))
         Assert.True(EnRegistro(desde, "PrParametros.exe|/IMPRANTPROV " & numero))
         Assert.Equal(numero + 1, CLng(Val(f.txtnumero.Text)))
@@ -397,10 +383,10 @@ Public Class ComprasTests
         Next
         Entorno.Empresa("delete from transacciones where referencia='CC-99702'")
         Entorno.Empresa("insert into ingresocab(refingreso,fecha,facturaproveedor,proveedor,estado,bodegac,ttotal,serieret,numeroretencion,fechacaduca,iva) values(99702,'2024-03-10','001-001-000702',@p0,'PROCESADO','1',11.2,'001-001-',0,'12/2030',12)", RucProveedor)
-        Entorno.Empresa("insert into ingresodet(refingreso,codigo,costo,cantidad,bodegas,eti,unid,conosiniva,cuentacontable) values(99702,'CP1',5,2,'1','UNID',1,'*','1.01.01')")
+        Entorno.Empresa("insert into ingresodet(refingreso,codigo,costo,cantidad,bodegas,eti,unid,conosiniva,cuentacontable) values(99702,'CP1',5,2,'1','UNID',1,'*','1.01.01.01')")
         SinNulos("ingresocab", "refingreso=99702")
         SinNulos("ingresodet", "refingreso=99702")
-        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,valor,fechareferencia,estado) values('1.01.01','CAJA',99702,1,'COMPRA','CC-99702',11.2,'2024-03-10','REGISTRO'),('2.01.01','PROVEEDORES',99702,2,'COMPRA','CC-99702',-11.2,'2024-03-10','REGISTRO')")
+        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,valor,fechareferencia,estado) values('1.01.01.01','CAJA',99702,1,'COMPRA','CC-99702',11.2,'2024-03-10','REGISTRO'),('2.01.03.01','PROVEEDORES',99702,2,'COMPRA','CC-99702',-11.2,'2024-03-10','REGISTRO')")
         f.Button5.PerformClick()
         f.dtdesde.Value = #3/10/2024# : f.dthasta.Value = #3/10/2024#
         Pulsar(f.Button10)
@@ -541,7 +527,7 @@ Public Class ComprasTests
         End Using
         Assert.Equal(RucProveedor, f.txtruc.Text)
         For c = 0 To 10
-            f.g.set_TextMatrix(1, c, {"1", "CP1", "PRODUCTO COMPRAS", "1", "10", "", "2", "*", "UNID", "1", "1.01.01"}(c))
+            f.g.set_TextMatrix(1, c, {"1", "CP1", "PRODUCTO COMPRAS", "1", "10", "", "2", "*", "UNID", "1", "1.01.01.01"}(c))
         Next
         f.Totales()
         f.txtcontado.Text = "0" : f.txtcredito.Text = f.txttotal.Text
@@ -563,14 +549,14 @@ Public Class ComprasTests
         End Using
         Dim numero = CLng(Entorno.Empresa("select refingreso from notadebitondcab where nfactura='99703'"))
         Assert.Equal(11.2, CDbl(Entorno.Empresa("select ttotal from notadebitondcab where nfactura='99703'")), 2)
-        Assert.Equal(-11.2, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0 and cuenta='2.01.01'", "CND1-" & numero)), 2)
+        Assert.Equal(-11.2, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0 and cuenta='2.01.03.01'", "CND1-" & numero)), 2)
         Assert.Equal(0.0, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0", "CND1-" & numero)), 2)
         f.Close()
     End Sub
 
-    ' Saves an advance of 20 for the supplier (Proveedores → Anticipos) and lists it by date
-    ' (Button5, Button10) with its row selected; numero is its number.
-    Private Shared Function AnticipoListado(ByRef numero As Long) As FrmProvAnticipos
+    ' Proveedores → Anticipos for the supplier (picked with F1, no advance of its own yet), the
+    ' advance's value typed.
+    Private Shared Function Anticipo(valor As String) As FrmProvAnticipos
         Dim m = Datos()
         Entorno.Empresa("delete from proveedoranticipos where proveedor=@p0", RucProveedor)
         m.ToolStripMenuItem29.PerformClick()
@@ -578,7 +564,14 @@ Public Class ComprasTests
         Using d As New Dialogos(Elegir(RucProveedor))
             Tecla(f.txtruc, Keys.F1)
         End Using
-        f.TXTvaloranticipo.Text = "20"
+        f.TXTvaloranticipo.Text = valor
+        Return f
+    End Function
+
+    ' Saves an advance of 20 for the supplier (Proveedores → Anticipos) and lists it by date
+    ' (Button5, Button10) with its row selected; numero is its number.
+    Private Shared Function AnticipoListado(ByRef numero As Long) As FrmProvAnticipos
+        Dim f = Anticipo("20")
         numero = CLng(Val(f.txtnumero.Text))
         Using d As New Dialogos(Responder("@", "IMPRIMIR"))
             f.Button1.PerformClick()
@@ -634,12 +627,12 @@ Public Class ComprasTests
             m.ParametrosDelSistemaToolStripMenuItem.PerformClick()
         End Using
         Dim f = GALLELIX.My.MyProject.Forms.FrmHerrParam
-        f.txtctaiva.Text = "2.01.01"
+        f.txtctaiva.Text = "2.01.03.01"
         Using d As New Dialogos()
             Pulsar(f.Button1)
             Assert.Contains(d.Textos, Function(t) t.Contains("Datos de Compras Actualizados"))
         End Using
-        Assert.Equal("2.01.01", GetSetting(NOMBREINFACO, "DATOSBASICOS", "CCOMPRASCUENTA", ""))
+        Assert.Equal("2.01.03.01", GetSetting(NOMBREINFACO, "DATOSBASICOS", "CCOMPRASCUENTA", ""))
         f.Close()
     End Sub
 
@@ -654,7 +647,7 @@ Public Class ComprasTests
             Entorno.Empresa("delete from ingresocab where proveedor=@p0", r)
             Entorno.Empresa("delete from proveedorcuenta where proveedor=@p0", r)
         Next
-        Entorno.Empresa("insert into proveedores(ruc,nombre,direccion,tipoid,proveedorcuenta) values(@p0,'PROVEEDOR RUC','QUITO','RUC','2.01.01')", Viejo)
+        Entorno.Empresa("insert into proveedores(ruc,nombre,direccion,tipoid,proveedorcuenta) values(@p0,'PROVEEDOR RUC','QUITO','RUC','2.01.03.01')", Viejo)
         Entorno.Empresa("update proveedores set fechacaduca='12/2030' where ruc=@p0", Viejo)
         SinNulos("proveedores", "ruc=@p0", Viejo)
         Entorno.Empresa("insert into ingresocab(refingreso,fecha,proveedor,estado,serieret) values(99705,CURDATE(),@p0,'REGISTRO','001-001-')", Viejo)
@@ -685,15 +678,15 @@ Public Class ComprasTests
     Public Sub CodigoDeRetencionYCuentaDelProveedorConF1()
         Datos().MantenimientoToolStripMenuItem2.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmProvNuevo
-        Using d As New Dialogos(Elegir("C312"))
+        Using d As New Dialogos(Elegir("312"))
             Tecla(f.txtcodret, Keys.F1)
         End Using
-        Assert.Equal("C312", f.txtcodret.Text)
+        Assert.Equal("312", f.txtcodret.Text)
         Assert.Equal(1.0, Val(f.txtRENTA.Text))
-        Using d As New Dialogos(Elegir("2.01.02"))
+        Using d As New Dialogos(Elegir("2.01.07.01.02"))
             Tecla(f.txtcuentacontable1, Keys.F1)
         End Using
-        Assert.Equal("2.01.02", f.txtcuentacontable1.Text)
+        Assert.Equal("2.01.07.01.02", f.txtcuentacontable1.Text)
         f.Close()
     End Sub
 
@@ -825,7 +818,7 @@ Public Class ComprasTests
         Entorno.Empresa("delete from notadebitonddet where refingreso=99706")
         Entorno.Empresa("insert into notadebitonddet(refingreso,codigo,descripcionp,costo,cantidad,bodegas,eti,unid,conosiniva) values(99706,'CP1','PRODUCTO COMPRAS',10,1,'1','UNID',1,'*')")
         SinNulos("notadebitonddet", "refingreso=99706")
-        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,valor,fechareferencia,estado) values('1.01.01','CAJA',99706,1,'ND','CND1-99706',11.2,CURDATE(),'REGISTRO'),('2.01.01','PROVEEDORES',99706,2,'ND','CND1-99706',-11.2,CURDATE(),'REGISTRO')")
+        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,valor,fechareferencia,estado) values('1.01.01.01','CAJA',99706,1,'ND','CND1-99706',11.2,CURDATE(),'REGISTRO'),('2.01.03.01','PROVEEDORES',99706,2,'ND','CND1-99706',-11.2,CURDATE(),'REGISTRO')")
         m.ToolStripMenuItem19.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmCompraND
         f.Button5.PerformClick()
@@ -978,23 +971,19 @@ Public Class ComprasTests
     Public Sub DatosDePagoConF1YReciboDeTarjeta()
         Dim f = AbrirCompra(0)
         Entorno.Empresa("delete from bancos where codigo='BC97'")
-        Entorno.Empresa("insert into bancos(codigo,banco,cuenta) values('BC97','BANCO J97','1.01.01')")
-        Entorno.Empresa("delete from tipoflujo where cuenta='F97'")
-        Entorno.Empresa("insert into tipoflujo(cuenta,descripcion,tipoie) values('F97','PAGO PROVEEDORES','E')")
-        Entorno.Empresa("delete from tipospagossri where codigo='S97'")
-        Entorno.Empresa("insert into tipospagossri(codigo,descripcion) values('S97','TARJETA')")
+        Entorno.Empresa("insert into bancos(codigo,banco,cuenta) values('BC97','BANCO J97','1.01.01.01')")
         Entorno.Empresa("delete from tarjetas where nombre='TARJETA J97'")
-        Entorno.Empresa("insert into tarjetas(nombre,ruc,cuenta) values('TARJETA J97',@p0,'1.01.01')", RucProveedor)
+        Entorno.Empresa("insert into tarjetas(nombre,ruc,cuenta) values('TARJETA J97',@p0,'1.01.01.01')", RucProveedor)
         Entorno.Empresa("delete from egresocab where numdiario=99797")
         Entorno.Empresa("insert into egresocab(numdiario,tarjetacred,fechacobrotarjeta,numdocumento,comtarjetadig,comivadig) values(99797,'TARJETA J97','2024-05-02','D97',3,0.36),(99797,'TARJETA J97','2024-05-02','D97',1,0)")
         Entorno.Empresa("delete from transacciones where referencia='CBTAR-000099797'")
-        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,valor,fechareferencia,estado) values('1.01.01','CAJA',99797,1,'TARJETA','CBTAR-000099797',0,CURDATE(),'REGISTRO')")
+        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,valor,fechareferencia,estado) values('1.01.01.01','CAJA',99797,1,'TARJETA','CBTAR-000099797',0,CURDATE(),'REGISTRO')")
         Entorno.Empresa("delete from ingresocab where refingreso=99797")
         f.cmbplazo.SelectedIndex = 2
         Assert.Equal("CREDITO", f.cmbtipopago.Text)
         f.cmbplazo.SelectedIndex = 0
         Assert.Equal("CONTADO", f.cmbtipopago.Text)
-        For Each c In {"BC97|txtbanco", "F97|txttipoflujo", "S97|txttipopagosri"}
+        For Each c In {"BC97|txtbanco", "95010201|txttipoflujo", "19|txttipopagosri"}
             Dim caja = DirectCast(Dialogos.Controles(f).Single(Function(x) x.Name = c.Split("|"c)(1)), TextBox)
             Using d As New Dialogos(Elegir(c.Split("|"c)(0)))
                 Tecla(caja, Keys.F1)
@@ -1031,7 +1020,7 @@ Public Class ComprasTests
         Entorno.Empresa("delete from proveedorcuentandnd where ingreso=99717")
         Entorno.Empresa("insert into proveedorcuentandnd(proveedor,fecha,ingreso,descripcion,debe,paga,saldo) values(@p0,CURDATE(),99717,'NOTA DEBITO',11.2,0,11.2)", RucProveedor)
         Entorno.Empresa("delete from transacciones where referencia='CND1-99717'")
-        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,valor,fechareferencia,estado) values('2.01.01','PROVEEDORES',99717,1,'ND','CND1-99717',-11.2,CURDATE(),'REGISTRO')")
+        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,valor,fechareferencia,estado) values('2.01.03.01','PROVEEDORES',99717,1,'ND','CND1-99717',-11.2,CURDATE(),'REGISTRO')")
         m.ToolStripMenuItem19.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmCompraND
         f.txtnumero.Text = "99717"
@@ -1058,7 +1047,7 @@ Public Class ComprasTests
     <Fact>
     Public Sub LineasDeNotaDeCreditoSeEditan()
         Dim m = Datos()
-        Entorno.Empresa("update productos set codigocuenta='1.01.05' where codigo='CP1'")
+        Entorno.Empresa("update productos set codigocuenta='1.01.03.01' where codigo='CP1'")
         Entorno.Empresa("delete from ingresocab where refingreso=99708")
         Entorno.Empresa("delete from ingresodet where refingreso=99708")
         Entorno.Empresa("insert into ingresocab(refingreso,fecha,facturaproveedor,proveedor,estado,bodegac,retencionimpuesto,retencioniva,ice,transporte,iva,ttotal,contado,credito,descuento,serieret) values(99708,CURDATE(),'001-001-000708',@p0,'PROCESADO','1',0,0,0,0,12,22.4,0,22.4,0,'001-001-')", RucProveedor)
@@ -1073,7 +1062,7 @@ Public Class ComprasTests
         Using d As New Dialogos(Elegir("CP1"))
             Tecla(f.g, Keys.F1)
         End Using
-        Assert.Equal({"PRODUCTO COMPRAS", "10", "2", "1.01.05"}, {f.g.get_TextMatrix(1, 2), f.g.get_TextMatrix(1, 4), f.g.get_TextMatrix(1, 6), f.g.get_TextMatrix(1, 10)})
+        Assert.Equal({"PRODUCTO COMPRAS", "10", "2", "1.01.03.01"}, {f.g.get_TextMatrix(1, 2), f.g.get_TextMatrix(1, 4), f.g.get_TextMatrix(1, 6), f.g.get_TextMatrix(1, 10)})
         Assert.Equal(3, f.g.Col)
         Dim pulso = GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic)
         f.g.set_TextMatrix(1, 3, "")
@@ -1089,18 +1078,18 @@ Public Class ComprasTests
         f.cmbtipopago.SelectedItem = "CREDITO"
         Assert.Equal(16.8, Val(f.txtcredito.Text))
         f.g.Col = 10
-        Using d As New Dialogos(Elegir("1.01.06"))
+        Using d As New Dialogos(Elegir("1.01.04.01"))
             Tecla(f.g, Keys.F1)
         End Using
-        Assert.Equal("1.01.06", f.g.get_TextMatrix(1, 10))
+        Assert.Equal("1.01.04.01", f.g.get_TextMatrix(1, 10))
         f.txtruc.Text = ""
         Using d As New Dialogos(Elegir(RucProveedor))
             Tecla(f.txtruc, Keys.F1)
         End Using
         Assert.Equal("PROVEEDOR COMPRAS", f.txtnombre.Text)
-        For Each c In {"1|C312", "2|"}
+        For Each c In {"1|312", "2|"}
             f.txtporcrenta.Text = c.Split("|"c)(0)
-            Using d As New Dialogos(Elegir("C312"), Dialogos.Boton(DialogResult.OK))
+            Using d As New Dialogos(Elegir("312"), Dialogos.Boton(DialogResult.OK))
                 Tecla(f.txtcodret, Keys.F1)
             End Using
             Assert.Equal(c.Split("|"c)(1), f.txtcodret.Text)
@@ -1121,7 +1110,7 @@ Public Class ComprasTests
     Public Sub LineasDeNotaDeDebitoSeEditan()
         Dim m = Datos()
         Entorno.Empresa("delete from bancos where codigo='BC16'")
-        Entorno.Empresa("insert into bancos(codigo,banco,cuenta) values('BC16','BANCO J116','1.01.01')")
+        Entorno.Empresa("insert into bancos(codigo,banco,cuenta) values('BC16','BANCO J116','1.01.01.01')")
         Entorno.Empresa("delete from ingresocab where refingreso=99719")
         Entorno.Empresa("delete from ingresodet where refingreso=99719")
         Entorno.Empresa("insert into ingresocab(refingreso,fecha,facturaproveedor,proveedor,estado,bodegac,retencionimpuesto,retencioniva,ice,transporte,iva,ttotal,contado,credito,descuento,serieret) values(99719,CURDATE(),'001-001-000719',@p0,'PROCESADO','1',0,0,0,0,12,22.4,0,22.4,0,'001-001-')", RucProveedor)
@@ -1259,5 +1248,26 @@ Public Class ComprasTests
         c2.Close()
         f.Close()
         Entorno.Empresa("delete from ingresocab where refingreso=9999901")
+    End Sub
+
+    ' J151 paid by cheque: the credit goes to the bank's account and the cheque is filed in
+    ' impcheques (copied column by column from cheques) for printing.
+    <Fact>
+    Public Sub AnticipoPagadoConChequeDejaElChequeParaImprimir()
+        Dim f = Anticipo("40")
+        Entorno.Empresa("delete from bancos where codigo='BANCO ANT'")
+        Entorno.Empresa("insert into bancos(codigo,banco,cuenta) values('BANCO ANT','BANCO ANT','1.01.01.02')")
+        Entorno.Empresa("delete from bancos1 where banco='BANCO ANT'")
+        Entorno.Empresa("insert into bancos1(banco,numerocuenta,tipocuenta) values('BANCO ANT','3300','CORRIENTE')")
+        f.txtbanco.Text = "BANCO ANT"
+        f.txtnumcheque.Text = "789"
+        Dim numero = CLng(Val(f.txtnumero.Text))
+        Using d As New Dialogos(Responder("@"))
+            f.Button1.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("Registro Guardado"))
+        End Using
+        Assert.Equal(-40.0, CDbl(Entorno.Empresa("select valor from transacciones where referencia=@p0 and cuenta='1.01.01.02'", "ANTPROV-" & numero)))
+        Assert.Equal("BANCO ANT|3300|CORRIENTE|Anticipo prov|789|NO|SI", CStr(Entorno.Empresa("select concat(banco,'|',numerocuenta,'|',tipocuenta,'|',concepto,'|',chequenumero,'|',anulado,'|',emitido) from impcheques")))
+        f.Close()
     End Sub
 End Class
