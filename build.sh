@@ -32,7 +32,7 @@ for p in $pruebas; do
   raiz=$(basename "$p" .vbproj)
   # one run per test class, each with its own time limit, so a hung window fails only its class
   for clase in $(grep -l '<Fact' "$(dirname "$p")"/*.vb | xargs grep -ho '^Public Class [A-Za-z0-9_]*Tests\b' | awk '{print $3}'); do
-    salida=$( cd "$(dirname "$dll")" && env $entorno timeout 900 mono "$consola" "$(basename "$dll")" -parallel none -noshadow -noappdomain -class "$raiz.$clase" 2>&1 )
+    salida=$( cd "$(dirname "$dll")" && env $entorno timeout -k 30 900 mono "$consola" "$(basename "$dll")" -parallel none -noshadow -noappdomain -class "$raiz.$clase" 2>&1 )
     rc=$?
     echo "$salida" | grep -vE '^\s+at |^\s*$'
     total=$(echo "$salida" | grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*' | tail -1)
