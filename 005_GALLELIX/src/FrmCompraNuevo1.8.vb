@@ -385,4 +385,79 @@ Partial Public Class FrmCompraNuevo1
     Private Sub txtnum3_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtnum3.Leave
         ValidarFacturaRepetida()
     End Sub
+
+    ''' <summary>
+    ''' Keys of the line grid, as the credit notes' grids take them: F1 in the code column picks a
+    ''' product of the current warehouse, and Enter after a code typed in looks it up; Enter goes on
+    ''' to quantity and cost, and after the cost to the code of the next row (a new one, in the
+    ''' current warehouse, after the last). Supr clears the cell, or removes the row when the cell is
+    ''' already empty. After a move the first key typed replaces the cell (g_KeyPressEvent).
+    ''' </summary>
+    Private Sub g_KeyDownEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyDownEvent) Handles g.KeyDownEvent
+        Dim fila As Long = g.Row, columna As Long = g.Col
+        If e.keyCode = Keys.F1 And g.Col = 1 Then
+            FrmListaGrillaProd.ShowDialog()
+            If CodigoSeleccionado <> "" Then
+                g.TextMatrix(g.Row, 1) = CodigoSeleccionado
+                CodigoSeleccionado = ""
+                DescripcionSeleccionado = ""
+                Call PresentarProd()
+            End If
+        End If
+        If e.keyCode = Keys.Delete And g.Col <> 6 And g.Col <> 7 Then
+            If Trim(g.Text) = "" And g.Rows > 2 Then
+                g.RemoveItem(g.Row)
+            Else
+                g.Text = ""
+            End If
+            Call Totales()
+            g.Focus()
+        End If
+        If e.keyCode = Keys.Enter Then
+            If g.Col = 1 And Trim(g.TextMatrix(g.Row, 1)) <> "" And Trim(g.TextMatrix(g.Row, 2)) = "" Then
+                Call PresentarProd()
+            ElseIf g.Col < 3 Then
+                g.Col = 3
+            ElseIf g.Col = 3 Then
+                g.Col = 4
+            ElseIf Trim(g.TextMatrix(g.Row, 3)) <> "" Then
+                If g.Row = g.Rows - 1 Then
+                    g.Rows = g.Rows + 1
+                    g.Row = g.Rows - 1
+                    g.TextMatrix(g.Row, 0) = CODIGOBODEGA
+                Else
+                    g.Row = g.Row + 1
+                End If
+                g.Col = 1
+            End If
+        End If
+        If g.Row <> fila Or g.Col <> columna Then cambio_de_columna = True
+    End Sub
+
+    ''' <summary>
+    ''' Fills the current row from the product of its code in the row's warehouse: description,
+    ''' cost, stock, VAT mark, first unit and its conversion, ledger account; then goes to the
+    ''' quantity. An unknown code leaves the row as it is.
+    ''' </summary>
+    Sub PresentarProd()
+        If Trim(g.TextMatrix(g.Row, 0)) = "" Then g.TextMatrix(g.Row, 0) = CODIGOBODEGA
+        Dim cn As New ADODB.Connection
+        cn.CursorLocation = ADODB.CursorLocationEnum.adUseClient
+        cn.Open(NombreCONEXION & NombreBD & contraseñabd)
+        Dim rs As New ADODB.Recordset
+        rs.Open(CrearConsultaParametrizada(cn, "select * from productos where codigo=? and cbodega=?", Trim(g.TextMatrix(g.Row, 1)), g.TextMatrix(g.Row, 0)), , ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
+        If rs.EOF = False Then
+            g.TextMatrix(g.Row, 1) = rs.Fields("codigo").Value & ""
+            g.TextMatrix(g.Row, 2) = rs.Fields("descripcion").Value & ""
+            g.TextMatrix(g.Row, 4) = Val(rs.Fields("costo").Value & "")
+            g.TextMatrix(g.Row, 6) = Val(rs.Fields("stock").Value & "")
+            g.TextMatrix(g.Row, 7) = Trim(rs.Fields("conosiniva").Value & "")
+            g.TextMatrix(g.Row, 8) = rs.Fields("eti1").Value & ""
+            g.TextMatrix(g.Row, 9) = Val(rs.Fields("unid1").Value & "")
+            g.TextMatrix(g.Row, 10) = rs.Fields("codigocuenta").Value & ""
+            g.Col = 3
+        End If
+        rs.Close()
+        cn.Close()
+    End Sub
 End Class

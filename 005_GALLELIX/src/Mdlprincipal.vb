@@ -289,7 +289,8 @@ Module Mdlprincipal
     ''' lines of the chosen document still open (work table productosFactura, built by
     ''' CargarProductosdeFactura) and fills the current row with warehouse, code, description, price,
     ''' open quantity, VAT flag, unit and conversion; Enter goes to the next row, adding one after a
-    ''' row with a quantity; Supr clears the cell. True when the form must recompute its totals.
+    ''' row with a quantity (in the current warehouse, as the sale grid); Supr clears the cell, or
+    ''' removes the row when the cell is already empty. True when the form must recompute its totals.
     ''' </summary>
     Public Function TeclaGrillaProductosFactura(ByVal g As AxMSFlexGridLib.AxMSFlexGrid, ByVal tecla As Integer) As Boolean
         If tecla = 112 Then
@@ -317,14 +318,19 @@ Module Mdlprincipal
                 TeclaGrillaProductosFactura = True
             End If
         End If
-        If tecla = 46 Then
-            g.Text = ""
+        If tecla = 46 And g.Col <> 6 And g.Col <> 7 Then
+            If Trim(g.Text) = "" And g.Rows > 2 Then
+                g.RemoveItem(g.Row)
+            Else
+                g.Text = ""
+            End If
             TeclaGrillaProductosFactura = True
         End If
         If tecla = 13 And g.TextMatrix(g.Row, 3) <> "" Then
             If g.Row = g.Rows - 1 Then g.Rows = g.Rows + 1
             g.Row = g.Row + 1
             g.Col = 1
+            If g.TextMatrix(g.Row, 0) = "" Then g.TextMatrix(g.Row, 0) = CODIGOBODEGA
         End If
     End Function
 
@@ -653,19 +659,10 @@ Module Mdlprincipal
         cn.Close()
     End Sub
 
-    ' Saldo corrido (debe - paga) de la cuenta del proveedor, por fecha.
+    ' Saldo de cada documento del proveedor (debe - paga), como lo dejan las demas escrituras de la cuenta.
     Public Sub ActualizarSaldoKardexProveedor(ByVal ruc As String)
         Dim cn As ADODB.Connection = ConectarMdl(NombreCONEXION & NombreBD & contraseñabd)
-        Dim rs As New ADODB.Recordset
-        rs.Open(ComandoConParametros(cn, "select * from proveedorcuenta where proveedor=? order by fecha,ingreso", ruc), , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
-        Dim saldo As Double = 0
-        While rs.EOF = False
-            saldo = Math.Round(saldo + NumeroMdl(rs.Fields("debe").Value) - NumeroMdl(rs.Fields("paga").Value), 2)
-            rs.Fields("saldo").Value = saldo
-            rs.Update()
-            rs.MoveNext()
-        End While
-        rs.Close()
+        ComandoConParametros(cn, "update proveedorcuenta set saldo=debe-paga where proveedor=?", ruc).Execute()
         cn.Close()
     End Sub
 

@@ -122,7 +122,6 @@ Public Class FrmProvKardex
         Dim DIAS As Long
         Dim rs, RS1, RS2 As ADODB.Recordset
         Dim FECHAPLAZO As Date
-        Dim RETENCION, RETENCIONIVA As Double
         Dim I As Long
         Dim CREDITO As Double
         Dim OPCION As String
@@ -148,16 +147,13 @@ Public Class FrmProvKardex
             RS1.Open("select cab.tsubtotalconiva,cab.tsubtotalsiniva,cab.tvaloriva,cab.retencionimpuesto,cab.retencioniva,CLI.NOMBRE,CAB.PLAZO,CTA.FECHA,CTA.PROVEEDOR,DEBE-PAGA AS CREDITO1,CAB.CREDITO from proveedores CLI,proveedorcuenta CTA,INGRESOCAB CAB where CLI.RUC=CAB.PROVEEDOR AND CTA.INGRESO=CAB.REFINGRESO AND CTA.descripcion='COMPRA' AND CTA.INGRESO='" & rs.Fields("INGRESO").Value & "'", cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If RS1.EOF = False Then
                 ' When the header has no CREDITO value, the balance of the COMPRA row (DEBE-PAGA)
-                ' is used, and no retention is deducted.
+                ' is used. The header's CREDITO is already net of the withholdings (the purchase is
+                ' saved only when contado, credito, cheque and anticipo add up to the total less
+                ' them), so it is taken as it is, as for the other document types below.
                 If IsDBNull(RS1.Fields("CREDITO").Value) = True Then
                     CREDITO = RS1.Fields("CREDITO1").Value
                 Else
-                    ' Retentions are taken off the credit for purchase invoices only. For example,
-                    ' subtotals of 100 and 50 at 1% give 1.50, and IVA of 12 at 30% gives 3.60. A
-                    ' credit of 162 then becomes 162 - 5.10 = 156.90.
-                    RETENCION = (RS1.Fields("tsubtotalconiva").Value + RS1.Fields("tsubtotalsiniva").Value) * (RS1.Fields("retencionimpuesto").Value / 100)
-                    RETENCIONIVA = RS1.Fields("tvaloriva").Value * (RS1.Fields("retencioniva").Value / 100)
-                    CREDITO = RS1.Fields("CREDITO").Value - Math.Round(RETENCIONIVA + RETENCION, 2)
+                    CREDITO = RS1.Fields("CREDITO").Value
                 End If
 
                 ' Only fully paid documents are listed. Both sides are rounded to cents before

@@ -357,20 +357,55 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' J161: the supplier kardex first recomputes the running balance of the supplier's payables
-    ' (debe - paga, in date order), then calls /REPPRVKAR with the period and document type.
+    ' J95 + J92 + J161: a purchase of two lines typed in the grid, one picked with F1 (its cost typed
+    ' over after Enter) and one by its code in letters, is paid in cash and saved with both lines;
+    ' the supplier kardex then leaves each document's balance as debe - paga (that purchase 0, an
+    ' older one still owed 100) and calls /REPPRVKAR with the period and document type.
     <Fact>
     Public Sub KardexDeProveedorRecalculaElSaldoAntesDelReporte()
-        Entorno.Menu()
+        Dim f = AbrirCompra(0)
         Entorno.Empresa("delete from proveedorcuenta where proveedor=@p0", RucProveedor)
-        Entorno.Empresa("insert into proveedorcuenta(proveedor,fecha,ingreso,descripcion,debe,paga,saldo) values(@p0,'2024-01-05',99801,'COMPRA',100,0,0),(@p0,'2024-01-09',99801,'ABONO',0,30,0)", RucProveedor)
-        Dim f = Kardex()
-        f.cmbtipodoc.Text = "FACTURA"
+        Entorno.Empresa("insert into proveedorcuenta(proveedor,fecha,ingreso,descripcion,debe,paga,saldo) values(@p0,'2024-01-05',99801,'COMPRA',100,0,100),(@p0,'2024-01-09',99801,'ABONO',30,30,0)", RucProveedor)
+        Entorno.Empresa("delete from productos where codigo='CP2'")
+        Entorno.Empresa("insert into productos(codigo,cbodega,descripcion,costo,precio,stock,minimo,conosiniva,eti1,unid1,estado_desactivado) values('CP2','1','OTRO PRODUCTO',2,4,50,0,' ','UNID',1,'no')")
+        Using d As New Dialogos(Elegir("C01"))
+            Tecla(f.txtcodsust, Keys.F1)
+        End Using
+        Using d As New Dialogos(Elegir("C312"))
+            Tecla(f.txtcodret, Keys.F1)
+        End Using
+        f.txtnum1.Text = "001" : f.txtnum2.Text = "001" : f.txtnum3.Text = "000779"
+        Dim teclear = Sub(texto As String)
+                          For Each c In texto
+                              GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.g, {New KeyPressEventArgs(c)})
+                          Next
+                      End Sub
+        f.g.Row = 1 : f.g.Col = 1
+        Using d As New Dialogos(Dialogos.Con(Sub(l)
+                                                 Dim caja = Dialogos.Controles(l).OfType(Of TextBox)().First(Function(t) t.Name = "text1")
+                                                 caja.Text = "PRODUCTO COMPRAS"
+                                                 Tecla(caja, Keys.Enter)
+                                             End Sub))
+            Tecla(f.g, Keys.F1)
+        End Using
+        teclear("2") : Tecla(f.g, Keys.Enter) : teclear("6") : Tecla(f.g, Keys.Enter)
+        Assert.Equal({"3", "1", "1"}, {CStr(f.g.Rows), f.g.get_TextMatrix(2, 0), CStr(f.g.Col)})
+        teclear("CP2") : Tecla(f.g, Keys.Enter) : teclear("3")
+        Assert.Equal("OTRO PRODUCTO", f.g.get_TextMatrix(2, 2))
+        Dim numero = CLng(Val(f.txtnumero.Text))
+        Using d As New Dialogos(Responder("Se generara", "Imprimir"))
+            Tecla(f, Keys.F12)
+        End Using
+        Assert.Equal("CP1 2 6|CP2 3 2", CStr(Entorno.Empresa("select group_concat(concat(codigo,' ',cantidad,' ',costo) order by codigo separator '|') from ingresodet where refingreso=@p0", numero)))
+        Dim k = Kardex()
+        k.cmbtipodoc.Text = "FACTURA"
         Dim desde = Marca()
-        f.Button1.PerformClick()
-        Assert.Equal(70.0, CDbl(Entorno.Empresa("select saldo from proveedorcuenta where proveedor=@p0 and descripcion='ABONO'", RucProveedor)))
+        k.Button1.PerformClick()
+        Assert.Equal(0.0, CDbl(Entorno.Empresa("select saldo from proveedorcuenta where ingreso=@p0", numero)))
+        Assert.Equal(100.0, CDbl(Entorno.Empresa("select saldo from proveedorcuenta where ingreso=99801 and descripcion='COMPRA'")))
         Assert.True(EnRegistro(desde, "/REPPRVKAR"))
         Assert.Contains(" FAC " & RucProveedor, File.ReadAllText(Bitacora).Substring(desde))
+        k.Close()
         f.Close()
     End Sub
 
@@ -912,14 +947,15 @@ Public Class ComprasTests
         f.Close()
     End Sub
     ' J165: paid invoices of the supplier in the period: days late against the term (one paid
-    ' late, one early), the share paid late.
+    ' late, one early), the share paid late. The one with a 1% withholding is paid in full by its
+    ' credit, which the save leaves net of the withholding.
     <Fact>
     Public Sub FacturasPagadasConDiasDeAtraso()
         Entorno.Menu()
         Entorno.Empresa("delete from proveedorcuenta where proveedor=@p0", RucProveedor)
         Entorno.Empresa("delete from ingresocab where refingreso in (99713,99714)")
-        Entorno.Empresa("insert into ingresocab(refingreso,fecha,proveedor,estado,plazo,credito,tsubtotalconiva,tsubtotalsiniva,tvaloriva,retencionimpuesto,retencioniva,serieret) values(99713,'2024-01-01',@p0,'PROCESADO',10,100,0,0,0,0,0,'001-001-'),(99714,'2024-01-02',@p0,'PROCESADO',30,40,0,0,0,0,0,'001-001-')", RucProveedor)
-        Entorno.Empresa("insert into proveedorcuenta(proveedor,fecha,ingreso,descripcion,debe,paga,saldo) values(@p0,'2024-01-01',99713,'COMPRA',100,0,100),(@p0,'2024-01-15',99713,'ABONO',0,100,0),(@p0,'2024-01-02',99714,'COMPRA',40,0,40),(@p0,'2024-01-06',99714,'ABONO',0,40,0)", RucProveedor)
+        Entorno.Empresa("insert into ingresocab(refingreso,fecha,proveedor,estado,plazo,credito,tsubtotalconiva,tsubtotalsiniva,tvaloriva,retencionimpuesto,retencioniva,serieret) values(99713,'2024-01-01',@p0,'PROCESADO',10,99,100,0,12,1,0,'001-001-'),(99714,'2024-01-02',@p0,'PROCESADO',30,40,0,0,0,0,0,'001-001-')", RucProveedor)
+        Entorno.Empresa("insert into proveedorcuenta(proveedor,fecha,ingreso,descripcion,debe,paga,saldo) values(@p0,'2024-01-01',99713,'COMPRA',99,0,99),(@p0,'2024-01-15',99713,'ABONO',99,99,0),(@p0,'2024-01-02',99714,'COMPRA',40,0,40),(@p0,'2024-01-06',99714,'ABONO',0,40,0)", RucProveedor)
         Dim f = Kardex()
         f.dtdesde.Value = #1/1/2024# : f.dthasta.Value = #1/31/2024#
         Pulsar(f.Button11)

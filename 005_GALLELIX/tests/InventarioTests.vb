@@ -4,6 +4,23 @@ Imports GALLELIX
 ' Inventario and Produccion jobs (jobs.md sections 7 and 8) from the program's start: login
 ' (Entorno.Menu), the menu item that opens the form, the form's own buttons; company DB GALLELIX001.
 Public Class InventarioTests
+    Private Declare Function XOpenDisplay Lib "libX11" (nombre As IntPtr) As IntPtr
+    Private Declare Function XDefaultRootWindow Lib "libX11" (pantalla As IntPtr) As IntPtr
+    Private Declare Function XTranslateCoordinates Lib "libX11" (pantalla As IntPtr, desde As IntPtr, hacia As IntPtr, x As Integer, y As Integer, ByRef x2 As Integer, ByRef y2 As Integer, ByRef hija As IntPtr) As Boolean
+    Private Declare Function XCloseDisplay Lib "libX11" (pantalla As IntPtr) As Integer
+
+    ' The window a click at the middle of the control reaches: going down from the screen, the
+    ' topmost window there at each level (what the X server hands the click to).
+    Private Shared Function VentanaEn(c As Control) As IntPtr
+        Dim p = c.PointToScreen(New Drawing.Point(c.Width \ 2, c.Height \ 2))
+        Dim pantalla = XOpenDisplay(IntPtr.Zero)
+        Dim raiz = XDefaultRootWindow(pantalla), ventana = raiz, hija As IntPtr, x, y As Integer
+        Do While XTranslateCoordinates(pantalla, raiz, ventana, p.X, p.Y, x, y, hija) AndAlso hija <> IntPtr.Zero
+            ventana = hija
+        Loop
+        XCloseDisplay(pantalla)
+        Return ventana
+    End Function
 
     ' The block programas.exe logged for a call whose first line starts with inicio.
     Private Shared Function Llamada(inicio As String) As String
@@ -476,6 +493,8 @@ Public Class InventarioTests
         Assert.Equal({"INVMP1", "20", "3"}, {2, 4, 5}.Select(Function(c) f.gmprima.get_TextMatrix(1, c)).ToArray())
         File.Delete("programas.log")
         f.Button5.PerformClick()
+        ' ReImpresion is the window a click there reaches, over the raw-material grid.
+        Assert.True(Dialogos.Esperar(Function() VentanaEn(f.Button14) = f.Button14.Handle, 3000))
         Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
             f.Button14.PerformClick()
         End Using

@@ -1194,4 +1194,51 @@ Public Class VentasTests
         End Using
         Assert.Equal({"Actualizar", Ruc, "3"}, {v.Button1.Text, v.txtruc.Text, v.g.get_TextMatrix(1, 3)})
     End Sub
+
+    ' J39: a code typed as letters into the grid stays there (no letter is taken as a shortcut of
+    ' the main window's menu) and Enter loads its product.
+    <Fact>
+    Public Sub CodigoEscritoEnLaGrillaCargaElProducto()
+        Dim v = AbrirVenta()
+        v.g.Row = 1 : v.g.Col = 1
+        ' Each key as the message loop hands it on: first offered to the window (dialog keys,
+        ' mnemonics of the form and its menu), then, unless taken there, to the grid.
+        For Each ch In "VT1" & vbCr
+            For Each m In {Message.Create(v.g.Handle, &H100, New IntPtr(AscW(ch)), IntPtr.Zero), Message.Create(v.g.Handle, &H102, New IntPtr(AscW(ch)), IntPtr.Zero)}
+                If v.g.PreProcessControlMessage(m) <> PreProcessControlState.MessageProcessed Then GetType(Control).GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(v.g, {m})
+            Next
+        Next
+        Assert.Equal({Prod, "PRODUCTO VENTAS"}, {v.g.get_TextMatrix(1, 1), v.g.get_TextMatrix(1, 2)})
+        SaveSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO", "BIEN")
+    End Sub
+
+    ' J54: a credit note of two lines entered with Enter (F1 and quantity on each, Enter after
+    ' it) is saved with both: each new row is in the current warehouse, as the sale grid makes it.
+    <Fact>
+    Public Sub NotaDeCreditoDeDosLineasIngresadasConEnterSeGuarda()
+        Dim v = AbrirVenta()
+        v.Button4.PerformClick()
+        Dim factura = Vender(v, "4")
+        Entorno.Menu().NotasDeCreditoAFacturaToolStripMenuItem.PerformClick()
+        Dim nc = GALLELIX.My.MyProject.Forms.FrmVentaNC
+        nc.Button4.PerformClick()
+        Dim numero = nc.txtnumero.Text
+        Using d As New Dialogos(ElegirEnLista(factura))
+            Tecla(nc.txtnumfactura, Keys.F1)
+        End Using
+        nc.g.Row = 1 : nc.g.Col = 1
+        For Each cantidad In {"1", "2"}
+            Using d As New Dialogos(Elegir("PRODUCTO VENTAS"))
+                Tecla(nc.g, Keys.F1)
+            End Using
+            Teclear(nc.g, cantidad)
+            Tecla(nc.g, Keys.Enter)
+        Next
+        Assert.Equal({"1", "1", "1"}, {nc.g.get_TextMatrix(1, 0), nc.g.get_TextMatrix(2, 0), nc.g.get_TextMatrix(3, 0)})
+        Using d As New Dialogos()
+            nc.Button1.PerformClick()
+        End Using
+        Assert.Equal("1|2", CStr(Entorno.Empresa("select group_concat(cantidad order by cantidad separator '|') from notacreditodet where refegreso=@p0", numero)))
+        Assert.Equal(99.0, Stock())
+    End Sub
 End Class

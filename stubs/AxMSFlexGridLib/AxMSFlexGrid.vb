@@ -381,6 +381,14 @@ Namespace AxMSFlexGridLib
             Return MyBase.IsInputKey(keyData)
         End Function
 
+        ''' <summary>
+        ''' Every character typed into the grid is its input (KeyPressEvent), as the ActiveX control
+        ''' takes them: a letter is not a mnemonic of the form or its menu.
+        ''' </summary>
+        Protected Overrides Function IsInputChar(ByVal charCode As Char) As Boolean
+            Return True
+        End Function
+
         ''' <summary>Raises KeyDownEvent, then moves the current cell for the navigation keys.</summary>
         Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
             MyBase.OnKeyDown(e)
@@ -439,6 +447,32 @@ Namespace AxMSFlexGridLib
                 Dim v = vBar.Value - Math.Sign(e.Delta) * 3
                 vBar.Value = Math.Max(vBar.Minimum, Math.Min(v, vBar.Maximum - vBar.LargeChange + 1))
             End If
+        End Sub
+
+        ''' <summary>
+        ''' Mono maps a control that is shown on top of its siblings and stacks it under the one
+        ''' before it in Controls, which may itself be out of place (an AutoSize label that had no
+        ''' text is mapped on top once it gets one). A grid shown again (the forms hide it while they
+        ''' fill it) would then cover controls added before it, such as a tab control over it. Once
+        ''' shown, the grid stacks its parent's children again in the order of Controls, the first on
+        ''' top, as Windows keeps them.
+        ''' </summary>
+        Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
+            MyBase.OnVisibleChanged(e)
+            If Visible AndAlso Parent IsNot Nothing AndAlso Parent.IsHandleCreated Then Parent.BeginInvoke(New MethodInvoker(AddressOf Restack))
+        End Sub
+
+        Private Sub Restack()
+            Dim xplat = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUI")
+            Dim setZOrder = If(xplat Is Nothing, Nothing, xplat.GetMethod("SetZOrder", Reflection.BindingFlags.Static Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic))
+            If setZOrder Is Nothing OrElse Parent Is Nothing Then Return
+            Dim above As Control = Nothing
+            For Each c As Control In Parent.Controls
+                If c.IsHandleCreated AndAlso c.Visible AndAlso c.Width > 0 AndAlso c.Height > 0 Then
+                    setZOrder.Invoke(Nothing, {c.Handle, If(above Is Nothing, IntPtr.Zero, above.Handle), above Is Nothing, False})
+                    above = c
+                End If
+            Next
         End Sub
 
         Protected Overrides Sub OnGotFocus(ByVal e As EventArgs)
