@@ -1287,7 +1287,8 @@ Public Class ComprasTests
     End Sub
 
     ' J151 paid by cheque: the credit goes to the bank's account and the cheque is filed in
-    ' impcheques (copied column by column from cheques) for printing.
+    ' impcheques (copied column by column from cheques) for printing. J155: «Presentar» of the
+    ' supplier tab (Button13) lists the advance.
     <Fact>
     Public Sub AnticipoPagadoConChequeDejaElChequeParaImprimir()
         Dim f = Anticipo("40")
@@ -1304,6 +1305,10 @@ Public Class ComprasTests
         End Using
         Assert.Equal(-40.0, CDbl(Entorno.Empresa("select valor from transacciones where referencia=@p0 and cuenta='1.01.01.02'", "ANTPROV-" & numero)))
         Assert.Equal("BANCO ANT|3300|CORRIENTE|Anticipo prov|789|NO|SI", CStr(Entorno.Empresa("select concat(banco,'|',numerocuenta,'|',tipocuenta,'|',concepto,'|',chequenumero,'|',anulado,'|',emitido) from impcheques")))
+        f.Button5.PerformClick()
+        f.txtproveedor.Text = RucProveedor
+        Pulsar(f.Button13)
+        Assert.Equal({numero}, f.DataGridView3.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CLng(r.Cells(0).Value)).ToArray())
         f.Close()
     End Sub
 End Class
