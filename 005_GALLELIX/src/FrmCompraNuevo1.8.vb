@@ -397,19 +397,10 @@ Partial Public Class FrmCompraNuevo1
         Dim fila As Long = g.Row, columna As Long = g.Col
         If e.keyCode = Keys.F1 And g.Col = 1 Then
             FrmListaGrillaProd.ShowDialog()
-            If CodigoSeleccionado <> "" Then
-                g.TextMatrix(g.Row, 1) = CodigoSeleccionado
-                CodigoSeleccionado = ""
-                DescripcionSeleccionado = ""
-                Call PresentarProd()
-            End If
+            If CodigoSeleccionado <> "" Then g.TextMatrix(g.Row, 1) = CodigoSeleccionado : Call PresentarProd()
+            CodigoSeleccionado = ""
         End If
-        If e.keyCode = Keys.Delete And g.Col <> 6 And g.Col <> 7 Then
-            If Trim(g.Text) = "" And g.Rows > 2 Then
-                g.RemoveItem(g.Row)
-            Else
-                g.Text = ""
-            End If
+        If e.keyCode = Keys.Delete AndAlso SuprimirEnGrilla(g) Then
             Call Totales()
             g.Focus()
         End If
@@ -447,15 +438,8 @@ Partial Public Class FrmCompraNuevo1
         Dim rs As New ADODB.Recordset
         rs.Open(CrearConsultaParametrizada(cn, "select * from productos where codigo=? and cbodega=?", Trim(g.TextMatrix(g.Row, 1)), g.TextMatrix(g.Row, 0)), , ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If rs.EOF = False Then
-            g.TextMatrix(g.Row, 1) = rs.Fields("codigo").Value & ""
-            g.TextMatrix(g.Row, 2) = rs.Fields("descripcion").Value & ""
-            g.TextMatrix(g.Row, 4) = Val(rs.Fields("costo").Value & "")
-            g.TextMatrix(g.Row, 6) = Val(rs.Fields("stock").Value & "")
-            g.TextMatrix(g.Row, 7) = Trim(rs.Fields("conosiniva").Value & "")
-            g.TextMatrix(g.Row, 8) = rs.Fields("eti1").Value & ""
-            g.TextMatrix(g.Row, 9) = Val(rs.Fields("unid1").Value & "")
+            LlenarFilaProducto(g, rs, "costo")
             g.TextMatrix(g.Row, 10) = rs.Fields("codigocuenta").Value & ""
-            g.Col = 3
         End If
         rs.Close()
         cn.Close()

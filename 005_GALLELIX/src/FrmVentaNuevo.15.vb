@@ -78,16 +78,9 @@ Partial Public Class FrmVentaNuevo
             End If
         End If
 
-        If e.keyCode = 46 Then
-            If g.Col <> 6 And g.Col <> 7 Then
-                If Trim(g.Text) = "" And g.Rows > 2 Then
-                    g.RemoveItem(g.Row)
-                Else
-                    g.Text = ""
-                End If
-                Call Totales()
-                g.Focus()
-            End If
+        If e.keyCode = 46 AndAlso SuprimirEnGrilla(g) Then
+            Call Totales()
+            g.Focus()
         End If
 
         If e.keyCode = 13 Then

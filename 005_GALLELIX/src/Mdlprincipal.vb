@@ -285,6 +285,37 @@ Module Mdlprincipal
     ' ==== procedimientos generales ====
 
     ''' <summary>
+    ''' Fills the current row of a line grid from a product row: code, description, the price or
+    ''' cost named by campoValor, stock, VAT mark, first unit and its conversion (1 when it has
+    ''' none); then the quantity column is current.
+    ''' </summary>
+    Public Sub LlenarFilaProducto(ByVal g As AxMSFlexGridLib.AxMSFlexGrid, ByVal rs As ADODB.Recordset, ByVal campoValor As String)
+        g.TextMatrix(g.Row, 1) = rs.Fields("codigo").Value & ""
+        g.TextMatrix(g.Row, 2) = Trim(rs.Fields("descripcion").Value & "")
+        g.TextMatrix(g.Row, 4) = Val(rs.Fields(campoValor).Value & "")
+        g.TextMatrix(g.Row, 6) = Val(rs.Fields("stock").Value & "")
+        g.TextMatrix(g.Row, 7) = Trim(rs.Fields("conosiniva").Value & "")
+        g.TextMatrix(g.Row, 8) = rs.Fields("eti1").Value & ""
+        g.TextMatrix(g.Row, 9) = IIf(Val(rs.Fields("unid1").Value & "") <= 0, 1, Val(rs.Fields("unid1").Value & ""))
+        g.Col = 3
+    End Sub
+
+    ''' <summary>
+    ''' Supr in a line grid (sale, purchase, notes): on an empty cell it removes the row while
+    ''' another one is left, otherwise it clears the cell; stock (6) and VAT mark (7) stay. True when
+    ''' the grid changed.
+    ''' </summary>
+    Public Function SuprimirEnGrilla(ByVal g As AxMSFlexGridLib.AxMSFlexGrid) As Boolean
+        If g.Col = 6 Or g.Col = 7 Then Return False
+        If Trim(g.Text) = "" And g.Rows > 2 Then
+            g.RemoveItem(g.Row)
+        Else
+            g.Text = ""
+        End If
+        Return True
+    End Function
+
+    ''' <summary>
     ''' Keys of the line grid of FrmVentaNC and FrmVentaND (their handler was missing): F1 lists the
     ''' lines of the chosen document still open (work table productosFactura, built by
     ''' CargarProductosdeFactura) and fills the current row with warehouse, code, description, price,
@@ -302,14 +333,7 @@ Module Mdlprincipal
                 Dim rs As ADODB.Recordset = ComandoConParametros(cn, "select * from productosFactura where codigo=?", CodigoSeleccionado).Execute()
                 If rs.EOF = False Then
                     g.TextMatrix(g.Row, 0) = rs.Fields("cbodega").Value & ""
-                    g.TextMatrix(g.Row, 1) = rs.Fields("codigo").Value & ""
-                    g.TextMatrix(g.Row, 2) = Trim(rs.Fields("descripcion").Value & "")
-                    g.TextMatrix(g.Row, 4) = Val(rs.Fields("precio").Value & "")
-                    g.TextMatrix(g.Row, 6) = Val(rs.Fields("stock").Value & "")
-                    g.TextMatrix(g.Row, 7) = Trim(rs.Fields("conosiniva").Value & "")
-                    g.TextMatrix(g.Row, 8) = rs.Fields("eti1").Value & ""
-                    g.TextMatrix(g.Row, 9) = IIf(Val(rs.Fields("unid1").Value & "") <= 0, 1, Val(rs.Fields("unid1").Value & ""))
-                    g.Col = 3
+                    LlenarFilaProducto(g, rs, "precio")
                 End If
                 rs.Close()
                 cn.Close()
@@ -318,14 +342,7 @@ Module Mdlprincipal
                 TeclaGrillaProductosFactura = True
             End If
         End If
-        If tecla = 46 And g.Col <> 6 And g.Col <> 7 Then
-            If Trim(g.Text) = "" And g.Rows > 2 Then
-                g.RemoveItem(g.Row)
-            Else
-                g.Text = ""
-            End If
-            TeclaGrillaProductosFactura = True
-        End If
+        If tecla = 46 AndAlso SuprimirEnGrilla(g) Then TeclaGrillaProductosFactura = True
         If tecla = 13 And g.TextMatrix(g.Row, 3) <> "" Then
             If g.Row = g.Rows - 1 Then g.Rows = g.Rows + 1
             g.Row = g.Row + 1

@@ -115,12 +115,7 @@ Public Class ComprasTests
         Dim f = AbrirCompra(0)
         Entorno.Empresa("delete from ingresocab where proveedor=@p0", RucProveedor)
         Entorno.Empresa("insert into ingresocab(refingreso,fecha,proveedor,estado,serieret) values(9999901,CURDATE(),@p0,'REGISTRO','001-001-')", RucProveedor)
-        Using d As New Dialogos(Elegir("01"))
-            Tecla(f.txtcodsust, Keys.F1)
-        End Using
-        Using d As New Dialogos(Elegir("312"))
-            Tecla(f.txtcodret, Keys.F1)
-        End Using
+        CodigosSRI(f)
         f.txtnum1.Text = "001" : f.txtnum2.Text = "001" : f.txtnum3.Text = factura
         For c = 0 To 9
             f.g.set_TextMatrix(1, c, {"1", "CP1", "PRODUCTO COMPRAS", "2", "5", "10", "100", "*", "UNID", "1"}(c))
@@ -131,6 +126,15 @@ Public Class ComprasTests
         f.txtcredito.Text = "10.74"
         Return f
     End Function
+
+    ' Sustento and income-tax codes of the purchase picked with F1.
+    Private Shared Sub CodigosSRI(f As FrmCompraNuevo1)
+        For Each codigo In {Tuple.Create("01", f.txtcodsust), Tuple.Create("312", f.txtcodret)}
+            Using d As New Dialogos(Elegir(codigo.Item1))
+                Tecla(codigo.Item2, Keys.F1)
+            End Using
+        Next
+    End Sub
 
     ' J92 + J94: a FACTURA bought on credit; sustento and income-tax codes picked with F1 (the
     ' code brings its 1% and the number is the emission point's counter plus one) and 30% of the VAT
@@ -368,12 +372,7 @@ Public Class ComprasTests
         Entorno.Empresa("insert into proveedorcuenta(proveedor,fecha,ingreso,descripcion,debe,paga,saldo) values(@p0,'2024-01-05',99801,'COMPRA',100,0,100),(@p0,'2024-01-09',99801,'ABONO',30,30,0)", RucProveedor)
         Entorno.Empresa("delete from productos where codigo='CP2'")
         Entorno.Empresa("insert into productos(codigo,cbodega,descripcion,costo,precio,stock,minimo,conosiniva,eti1,unid1,estado_desactivado) values('CP2','1','OTRO PRODUCTO',2,4,50,0,' ','UNID',1,'no')")
-        Using d As New Dialogos(Elegir("C01"))
-            Tecla(f.txtcodsust, Keys.F1)
-        End Using
-        Using d As New Dialogos(Elegir("C312"))
-            Tecla(f.txtcodret, Keys.F1)
-        End Using
+        CodigosSRI(f)
         f.txtnum1.Text = "001" : f.txtnum2.Text = "001" : f.txtnum3.Text = "000779"
         Dim teclear = Sub(texto As String)
                           For Each c In texto

@@ -175,9 +175,10 @@ Public Class VentasTests
         Assert.Equal(100.0, Stock())
     End Sub
 
-    ' J52 + J53 + J91: Ventas → Notas de credito; F1 on the invoice number lists the sales
-    ' (FrmListaGrillaNC), the chosen one loads its lines, Guardar writes the credit note and
-    ' returns the stock.
+    ' J52 + J53 + J91 + J54: Ventas → Notas de credito; F1 on the invoice number lists the sales
+    ' (FrmListaGrillaNC), the chosen one loads its lines; two lines are entered with Enter (F1 and
+    ' quantity on each, Enter after it: each new row is in the current warehouse, as the sale grid
+    ' makes it); Guardar writes the credit note with both and returns the stock.
     <Fact>
     Public Sub NotaDeCreditoConFacturaElegidaConF1SeGuarda()
         Dim v = AbrirVenta()
@@ -194,18 +195,21 @@ Public Class VentasTests
         Assert.Equal(factura, nc.txtnumfactura.Text)
         Assert.Equal(Ruc, nc.txtruc.Text)
         nc.g.Row = 1 : nc.g.Col = 1
-        Using d As New Dialogos(Elegir("PRODUCTO VENTAS"))
-            Tecla(nc.g, Keys.F1)
-        End Using
-        Assert.Equal(Prod, nc.g.get_TextMatrix(1, 1))
-        Assert.Equal("4", nc.g.get_TextMatrix(1, 6))
-        Teclear(nc.g, "3")
+        For Each cantidad In {"1", "2"}
+            Using d As New Dialogos(Elegir("PRODUCTO VENTAS"))
+                Tecla(nc.g, Keys.F1)
+            End Using
+            Teclear(nc.g, cantidad)
+            Tecla(nc.g, Keys.Enter)
+        Next
+        Assert.Equal({Prod, "4", "1", "1"}, {nc.g.get_TextMatrix(1, 1), nc.g.get_TextMatrix(1, 6), nc.g.get_TextMatrix(2, 0), nc.g.get_TextMatrix(3, 0)})
         Assert.Equal(33.6, Val(nc.txttotal.Text))
         Using d As New Dialogos()
             nc.Button1.PerformClick()
             Assert.DoesNotContain(d.Textos, Function(t) t.Contains("descuadrado"))
         End Using
         Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from notacreditocab where refegreso=@p0 and nfactura=@p1", numero, factura)))
+        Assert.Equal("1|2", CStr(Entorno.Empresa("select group_concat(cantidad order by cantidad separator '|') from notacreditodet where refegreso=@p0", numero)))
         Assert.Equal(99.0, Stock())
     End Sub
 
@@ -1210,35 +1214,5 @@ Public Class VentasTests
         Next
         Assert.Equal({Prod, "PRODUCTO VENTAS"}, {v.g.get_TextMatrix(1, 1), v.g.get_TextMatrix(1, 2)})
         SaveSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO", "BIEN")
-    End Sub
-
-    ' J54: a credit note of two lines entered with Enter (F1 and quantity on each, Enter after
-    ' it) is saved with both: each new row is in the current warehouse, as the sale grid makes it.
-    <Fact>
-    Public Sub NotaDeCreditoDeDosLineasIngresadasConEnterSeGuarda()
-        Dim v = AbrirVenta()
-        v.Button4.PerformClick()
-        Dim factura = Vender(v, "4")
-        Entorno.Menu().NotasDeCreditoAFacturaToolStripMenuItem.PerformClick()
-        Dim nc = GALLELIX.My.MyProject.Forms.FrmVentaNC
-        nc.Button4.PerformClick()
-        Dim numero = nc.txtnumero.Text
-        Using d As New Dialogos(ElegirEnLista(factura))
-            Tecla(nc.txtnumfactura, Keys.F1)
-        End Using
-        nc.g.Row = 1 : nc.g.Col = 1
-        For Each cantidad In {"1", "2"}
-            Using d As New Dialogos(Elegir("PRODUCTO VENTAS"))
-                Tecla(nc.g, Keys.F1)
-            End Using
-            Teclear(nc.g, cantidad)
-            Tecla(nc.g, Keys.Enter)
-        Next
-        Assert.Equal({"1", "1", "1"}, {nc.g.get_TextMatrix(1, 0), nc.g.get_TextMatrix(2, 0), nc.g.get_TextMatrix(3, 0)})
-        Using d As New Dialogos()
-            nc.Button1.PerformClick()
-        End Using
-        Assert.Equal("1|2", CStr(Entorno.Empresa("select group_concat(cantidad order by cantidad separator '|') from notacreditodet where refegreso=@p0", numero)))
-        Assert.Equal(99.0, Stock())
     End Sub
 End Class
