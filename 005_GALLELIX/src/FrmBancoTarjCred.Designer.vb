@@ -22,16 +22,205 @@ Partial Class FrmBancoTarjCred
     'No lo modifique con el editor de código.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.txtnombre = New System.Windows.Forms.TextBox
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.txtruc = New System.Windows.Forms.TextBox
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.txtcuenta = New System.Windows.Forms.TextBox
+        Me.Label4 = New System.Windows.Forms.Label
+        Me.txtcomision = New System.Windows.Forms.TextBox
+        Me.Label5 = New System.Windows.Forms.Label
+        Me.txtretiva = New System.Windows.Forms.TextBox
+        Me.Label6 = New System.Windows.Forms.Label
+        Me.txtretrenta = New System.Windows.Forms.TextBox
+        Me.Button1 = New System.Windows.Forms.Button
+        Me.Button4 = New System.Windows.Forms.Button
+        Me.Button3 = New System.Windows.Forms.Button
+        Me.Button2 = New System.Windows.Forms.Button
+        Me.grilla = New AxMSFlexGridLib.AxMSFlexGrid
+        CType(Me.grilla, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(12, 18)
+        Me.Label1.Name = "Label1"
+        Me.Label1.TabIndex = 0
+        Me.Label1.Text = "Tarjeta"
+        '
+        'txtnombre
+        '
+        Me.txtnombre.Location = New System.Drawing.Point(170, 15)
+        Me.txtnombre.Name = "txtnombre"
+        Me.txtnombre.Size = New System.Drawing.Size(250, 20)
+        Me.txtnombre.TabIndex = 1
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Location = New System.Drawing.Point(12, 44)
+        Me.Label2.Name = "Label2"
+        Me.Label2.TabIndex = 2
+        Me.Label2.Text = "RUC del emisor"
+        '
+        'txtruc
+        '
+        Me.txtruc.Location = New System.Drawing.Point(170, 41)
+        Me.txtruc.Name = "txtruc"
+        Me.txtruc.Size = New System.Drawing.Size(150, 20)
+        Me.txtruc.TabIndex = 3
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.Location = New System.Drawing.Point(12, 70)
+        Me.Label3.Name = "Label3"
+        Me.Label3.TabIndex = 4
+        Me.Label3.Text = "Cuenta contable (F1)"
+        '
+        'txtcuenta
+        '
+        Me.txtcuenta.Location = New System.Drawing.Point(170, 67)
+        Me.txtcuenta.Name = "txtcuenta"
+        Me.txtcuenta.Size = New System.Drawing.Size(150, 20)
+        Me.txtcuenta.TabIndex = 5
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.Location = New System.Drawing.Point(12, 96)
+        Me.Label4.Name = "Label4"
+        Me.Label4.TabIndex = 6
+        Me.Label4.Text = "% comision"
+        '
+        'txtcomision
+        '
+        Me.txtcomision.Location = New System.Drawing.Point(170, 93)
+        Me.txtcomision.Name = "txtcomision"
+        Me.txtcomision.Size = New System.Drawing.Size(80, 20)
+        Me.txtcomision.TabIndex = 7
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = True
+        Me.Label5.Location = New System.Drawing.Point(12, 122)
+        Me.Label5.Name = "Label5"
+        Me.Label5.TabIndex = 8
+        Me.Label5.Text = "% retencion IVA"
+        '
+        'txtretiva
+        '
+        Me.txtretiva.Location = New System.Drawing.Point(170, 119)
+        Me.txtretiva.Name = "txtretiva"
+        Me.txtretiva.Size = New System.Drawing.Size(80, 20)
+        Me.txtretiva.TabIndex = 9
+        '
+        'Label6
+        '
+        Me.Label6.AutoSize = True
+        Me.Label6.Location = New System.Drawing.Point(12, 148)
+        Me.Label6.Name = "Label6"
+        Me.Label6.TabIndex = 10
+        Me.Label6.Text = "% retencion renta"
+        '
+        'txtretrenta
+        '
+        Me.txtretrenta.Location = New System.Drawing.Point(170, 145)
+        Me.txtretrenta.Name = "txtretrenta"
+        Me.txtretrenta.Size = New System.Drawing.Size(80, 20)
+        Me.txtretrenta.TabIndex = 11
+        '
+        'Button1
+        '
+        Me.Button1.Location = New System.Drawing.Point(170, 176)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Size = New System.Drawing.Size(85, 24)
+        Me.Button1.TabIndex = 12
+        Me.Button1.Text = "Guardar"
+        Me.Button1.UseVisualStyleBackColor = True
+        '
+        'Button4
+        '
+        Me.Button4.Location = New System.Drawing.Point(261, 176)
+        Me.Button4.Name = "Button4"
+        Me.Button4.Size = New System.Drawing.Size(85, 24)
+        Me.Button4.TabIndex = 13
+        Me.Button4.Text = "Nuevo"
+        Me.Button4.UseVisualStyleBackColor = True
+        '
+        'Button3
+        '
+        Me.Button3.Location = New System.Drawing.Point(352, 176)
+        Me.Button3.Name = "Button3"
+        Me.Button3.Size = New System.Drawing.Size(85, 24)
+        Me.Button3.TabIndex = 14
+        Me.Button3.Text = "Eliminar"
+        Me.Button3.UseVisualStyleBackColor = True
+        '
+        'Button2
+        '
+        Me.Button2.Location = New System.Drawing.Point(443, 176)
+        Me.Button2.Name = "Button2"
+        Me.Button2.Size = New System.Drawing.Size(85, 24)
+        Me.Button2.TabIndex = 15
+        Me.Button2.Text = "Cerrar"
+        Me.Button2.UseVisualStyleBackColor = True
+        '
+        'grilla
+        '
+        Me.grilla.Location = New System.Drawing.Point(12, 212)
+        Me.grilla.Name = "grilla"
+        Me.grilla.Size = New System.Drawing.Size(576, 256)
+        Me.grilla.TabIndex = 16
         '
         'FrmBancoTarjCred
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(600, 400)
+        Me.ClientSize = New System.Drawing.Size(600, 480)
+        Me.Controls.Add(Me.grilla)
+        Me.Controls.Add(Me.Button2)
+        Me.Controls.Add(Me.Button3)
+        Me.Controls.Add(Me.Button4)
+        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.txtretrenta)
+        Me.Controls.Add(Me.Label6)
+        Me.Controls.Add(Me.txtretiva)
+        Me.Controls.Add(Me.Label5)
+        Me.Controls.Add(Me.txtcomision)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.txtcuenta)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.txtruc)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.txtnombre)
+        Me.Controls.Add(Me.Label1)
+        Me.MaximizeBox = False
         Me.Name = "FrmBancoTarjCred"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "Tarjetas de credito"
+        CType(Me.grilla, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
+        Me.PerformLayout()
 
     End Sub
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtnombre As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtruc As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtcuenta As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtcomision As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtretiva As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txtretrenta As System.Windows.Forms.TextBox
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents grilla As AxMSFlexGridLib.AxMSFlexGrid
 End Class

@@ -37,6 +37,8 @@ Partial Public Class FrmContaCompr
         txtnumcheque.Text = ""
         txtvalor.Text = ""
         GrillaCliProv.Clear()
+        picfoto.Image = picfotoresp.Image
+        lbl_archivo_relacionado.Text = "vacio"
         cmbtipocomp.Enabled = True
         lbleliminado.Visible = False
         Button1.Text = "Guardar"
@@ -140,6 +142,7 @@ Partial Public Class FrmContaCompr
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
             Exit Sub
         End Try
+        GuardarImagenComprobante(referencia)
         RegistrarIngEgrCaja()
         RegistrarAuditoria(CStr(numero), IIf(nuevo, "REGISTRO DE ", "MODIFICACION DE ") & cmbtipocomp.Text, "CONTABILIDAD", usuario)
         MsgBox(IIf(nuevo, "Registro guardado ", "Registro Actualizado") & referencia, MsgBoxStyle.Information, "Informacion")
@@ -174,6 +177,7 @@ Partial Public Class FrmContaCompr
         If Not IsDBNull(rs.Fields("fechacheque").Value) Then dtfechacheque.Value = rs.Fields("fechacheque").Value
         Dim estado As String = rs.Fields("estadocompr").Value & ""
         rs.Close()
+        PresentarImagenComprobante(prefijo & numero)
 
         g.Rows = 1
         rs = New ADODB.Recordset
@@ -206,6 +210,35 @@ Partial Public Class FrmContaCompr
             Button1.Enabled = True
             Button3.Enabled = True
         End If
+    End Sub
+
+    ''' <summary>
+    ''' The voucher's image, kept in the PATHRED/COMPROBANTES_FISICOS folder under its reference
+    ''' (type and number, e.g. CMP.IN.12.jpg); none without that folder.
+    ''' </summary>
+    Private Function ArchivoImagenComprobante(ByVal referencia As String) As String
+        Dim carpeta As String = GetSetting(NOMBREINFACO, "PATHRED", "COMPROBANTES_FISICOS")
+        If carpeta = "" Then Return ""
+        Return System.IO.Path.Combine(carpeta, referencia & ".jpg")
+    End Function
+
+    ''' <summary>Copies the image chosen in picfoto to the folder of the vouchers' images.</summary>
+    Private Sub GuardarImagenComprobante(ByVal referencia As String)
+        Dim archivo As String = ArchivoImagenComprobante(referencia)
+        If archivo = "" Or lbl_archivo_relacionado.Text = "vacio" Or lbl_archivo_relacionado.Text = archivo Then Exit Sub
+        System.IO.File.Copy(lbl_archivo_relacionado.Text, archivo, True)
+    End Sub
+
+    ''' <summary>Shows the voucher's image, or none, as picfoto_Click loads a chosen one.</summary>
+    Private Sub PresentarImagenComprobante(ByVal referencia As String)
+        Dim archivo As String = ArchivoImagenComprobante(referencia)
+        picfoto.Image = picfotoresp.Image
+        lbl_archivo_relacionado.Text = "vacio"
+        If archivo = "" OrElse Not System.IO.File.Exists(archivo) Then Exit Sub
+        Dim fs As New System.IO.FileStream(archivo, IO.FileMode.Open, IO.FileAccess.Read)
+        picfoto.Image = System.Drawing.Image.FromStream(fs)
+        fs.Close()
+        lbl_archivo_relacionado.Text = archivo
     End Sub
 
     ''' <summary>

@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class FrmSRICodRenta
-    Inherits System.Windows.Forms.Form
+    Inherits FrmCatalogo
 
     'Form reemplaza a Dispose para limpiar la lista de componentes.
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -26,9 +26,6 @@ Partial Class FrmSRICodRenta
         '
         'FrmSRICodRenta
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(600, 400)
         Me.Name = "FrmSRICodRenta"
         Me.Text = "Codigos de retencion impuesto renta"
         Me.ResumeLayout(False)

@@ -1,10 +1,13 @@
 ''' <summary>
 ''' What the table maintenance screens (vendedores, transportistas, anticipos de clientes,
-''' retenciones a factura, bodegas, formulas, ordenes, categorias, marcaciones y rol) share:
-''' their buttons, statements with the values as parameters on the company database or the
-''' payroll one (the same DSN on the SQL branch), their lists and pickers.
+''' retenciones a factura, bodegas, formulas, ordenes, categorias, marcaciones y rol; cuentas,
+''' codigos SRI, bancos, tarjetas, cheques y saldos bancarios) share: their buttons, statements
+''' with the values as parameters on the company database or the payroll one (the same DSN on the
+''' SQL branch), their lists, grids and pickers.
 ''' </summary>
 Module MdlMantenimiento
+    Public Const ListaCuentasMovimiento As String = "select cuenta,nombrecuenta from cuentas where tipo='M' order by cuenta"
+    Public Const ListaCuentasBancarias As String = "select banco,numerocuenta from bancos1 order by banco"
 
     Public Function BaseEmpresa() As String
         Return NombreCONEXION & NombreBD & contraseñabd
@@ -86,11 +89,42 @@ Module MdlMantenimiento
         lista.DataSource = TablaDe(base, sql, valores)
     End Sub
 
-    ' El codigo elegido con F1 en la lista (PresentarLista) queda en la caja; sin eleccion no cambia.
-    Public Sub ElegirEnLista(ByVal caja As TextBox, ByVal sql As String, ByVal encabezado As String, ByVal basedatos As String, ByVal clave As String)
+    ' El codigo elegido con F1 en la lista (PresentarLista) queda en la caja, y su descripcion en
+    ' detalle si se da; sin eleccion no cambian.
+    Public Sub ElegirEnLista(ByVal caja As TextBox, ByVal sql As String, ByVal encabezado As String, ByVal basedatos As String, ByVal clave As String, Optional ByVal detalle As Control = Nothing)
         PresentarLista(sql, encabezado, basedatos, clave)
         If CodigoSeleccionado <> "" Then caja.Text = CodigoSeleccionado
+        If CodigoSeleccionado <> "" And detalle IsNot Nothing Then detalle.Text = DescripcionSeleccionado
         CodigoSeleccionado = ""
         DescripcionSeleccionado = ""
+    End Sub
+
+    Public Function Conectar(ByVal base As String, ByVal clave As String) As ADODB.Connection
+        Dim cn As New ADODB.Connection
+        cn.CursorLocation = ADODB.CursorLocationEnum.adUseClient
+        cn.Open(NombreCONEXION & base & clave)
+        Return cn
+    End Function
+
+    ''' <summary>
+    ''' The grid stand-in: one row a record, one column a field (dates as yyyy/MM/dd); the header
+    ''' row stays.
+    ''' </summary>
+    Public Sub LlenarGrilla(ByVal grilla As AxMSFlexGridLib.AxMSFlexGrid, ByVal base As String, ByVal clave As String, ByVal sql As String, ByVal encabezado As String)
+        Dim cn As ADODB.Connection = Conectar(base, clave)
+        Dim rs As New ADODB.Recordset
+        rs.Open(sql, cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
+        grilla.FormatString = encabezado
+        grilla.Rows = 1
+        While Not rs.EOF
+            grilla.Rows = grilla.Rows + 1
+            For c As Integer = 0 To rs.Fields.Count - 1
+                Dim valor As Object = rs.Fields(c).Value
+                grilla.TextMatrix(grilla.Rows - 1, c) = If(TypeOf valor Is Date, Format(valor, "yyyy/MM/dd"), valor & "")
+            Next
+            rs.MoveNext()
+        End While
+        rs.Close()
+        cn.Close()
     End Sub
 End Module

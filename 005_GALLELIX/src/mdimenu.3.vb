@@ -208,8 +208,8 @@ Partial Public Class mdimenu
     End Sub
 
     Private Sub ToolStripMenuItem22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem22.Click
-        FrmCBResumenConciliacion.MdiParent = Me
-        FrmCBResumenConciliacion.Show()
+        FrmCBBancosConcilia.MdiParent = Me
+        FrmCBBancosConcilia.Show()
     End Sub
 
     Private Sub ToolStripMenuItem23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem23.Click
