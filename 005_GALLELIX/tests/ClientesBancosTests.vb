@@ -216,10 +216,38 @@ Public Class ClientesBancosTests
         End Try
     End Sub
     Private Shared Sub Bancos()
-        Entorno.Empresa("delete from bancos where codigo='ZZB'")
-        Entorno.Empresa("insert into bancos(codigo,banco,cuenta) values('ZZB','ZZBANCO','1.01.01.02')")
-        Entorno.Empresa("delete from bancos1 where banco in ('ZZB','ZZBANCO')")
-        Entorno.Empresa("insert into bancos1(banco,numerocuenta,tipocuenta) values('ZZB','999','CORRIENTE')")
+        BancoNuevo("ZZB", "ZZBANCO", "1.01.01.02", "999")
+    End Sub
+
+    ' Bancos › Bancos: a bank, the ledger account it posts to and one current account of it,
+    ' saved with Guardar.
+    Friend Shared Sub BancoNuevo(codigo As String, banco As String, cuenta As String, numero As String)
+        Entorno.Menu().BancosToolStripMenuItem1.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmCBBancoNuevo
+        f.txtcodigo.Text = codigo
+        f.txtbanco.Text = banco
+        f.txtcuenta.Text = cuenta
+        f.txtnumerocuenta.Text = numero
+        f.cmbtipocuenta.Text = "CORRIENTE"
+        Using d As New Dialogos()
+            f.Button1.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("Banco guardado " & codigo))
+        End Using
+        f.Close()
+    End Sub
+
+    ' Bancos › Tarjetas de credito: a card with its issuer's RUC and ledger account, no commission.
+    Friend Shared Sub TarjetaNueva(nombre As String, ruc As String, cuenta As String)
+        Entorno.Menu().ToolStripMenuItem20.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmBancoTarjCred
+        f.txtnombre.Text = nombre
+        f.txtruc.Text = ruc
+        f.txtcuenta.Text = cuenta
+        Using d As New Dialogos()
+            f.Button1.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("Tarjeta guardada " & nombre))
+        End Using
+        f.Close()
     End Sub
 
     ' J129, J130, J131, J133, J132, J134: a bounced cheque is registered with its receivable,
@@ -571,8 +599,8 @@ Public Class ClientesBancosTests
             f.Close()
         End Try
     End Sub
-    ' J244, J245, J246, J247: the reconciliation summary of a bank for a period (filled by its
-    ' caller) takes the outstanding cheques, is edited in the grid, recalculated, saved to the
+    ' J244, J245, J246, J247: the reconciliation summary of a bank account for a period (picked in
+    ' Conciliación with the statement balance) takes the outstanding cheques, is edited in the grid, recalculated, saved to the
     ' history when it balances and printed by the outside program.
     <Fact>
     Public Sub Conciliacion_se_recalcula_guarda_e_imprime()
@@ -580,10 +608,17 @@ Public Class ClientesBancosTests
         Bancos()
         Entorno.Empresa("delete from cheques where banco='ZZB'")
         Entorno.Empresa("insert into cheques(banco,numerocuenta,chequenumero,nombre,valor,fechaencheque,emitido,anulado,debitado,acreditado) values('ZZB','999','5','VIEJO',80,'2020-01-10','SI','NO','NO','NO'),('ZZB','999','6','NUEVO',200,'2020-02-10','SI','NO','NO','NO'),('ZZB','999','7','SIN EMITIR',15,'2020-02-11','NO','NO','NO','NO')")
-        Dim f = GALLELIX.My.MyProject.Forms.FrmCBResumenConciliacion
-        f.txtbanco.Text = "ZZB" : f.txtnumcuenta.Text = "999" : f.txtsaldofin.Text = "1000"
-        f.dtinicio.Value = #2/1/2020# : f.dtfin.Value = #2/29/2020#
         m.ToolStripMenuItem22.PerformClick()
+        Dim cuenta = GALLELIX.My.MyProject.Forms.FrmCBBancosConcilia
+        Using d As New Dialogos(Elegir("ZZB"))
+            Tecla(cuenta.txtbanco, Keys.F1)
+        End Using
+        Assert.Equal("999", cuenta.txtnumcuenta.Text)
+        cuenta.txtsaldofin.Text = "1000"
+        cuenta.dtinicio.Value = #2/1/2020# : cuenta.dtfin.Value = #2/29/2020#
+        cuenta.Button1.PerformClick()
+        cuenta.Close()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmCBResumenConciliacion
         Try
             Assert.Equal("1000", f.grilla1.TextMatrix(1, 1))
             Assert.Equal("15", f.grilla1.TextMatrix(6, 1))
@@ -752,6 +787,112 @@ Public Class ClientesBancosTests
             Assert.Contains(">50<", hoja)
             ' the customer is written "'" & code: Excel's text mark, not part of the cell
             Assert.Contains("<Data ss:Type=""String"">0912345678</Data>", hoja)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ' Issue 18 (3, 5, 6): a bank and its account made in Bancos › Bancos issue a cheque; the
+    ' reconciliation opened from Conciliación for that account and month counts it outstanding
+    ' until it is marked debited in Ingresar cheques debitados.
+    <Fact>
+    Public Sub Cheque_debitado_deja_de_estar_pendiente_en_la_conciliacion()
+        Dim m = Entorno.Menu()
+        m.BancosToolStripMenuItem1.PerformClick()
+        Dim b = GALLELIX.My.MyProject.Forms.FrmCBBancoNuevo
+        b.txtcodigo.Text = "ZB18" : b.txtbanco.Text = "BANCO DIECIOCHO" : b.txtnumerocuenta.Text = "1818" : b.cmbtipocuenta.Text = "CORRIENTE"
+        Using d As New Dialogos(Elegir("1.01.01.02"))
+            Tecla(b.txtcuenta, Keys.F1)
+        End Using
+        Using d As New Dialogos()
+            b.Button1.PerformClick()
+        End Using
+        Assert.Contains("ZB18|BANCO DIECIOCHO|1.01.01.02|1818|CORRIENTE", Enumerable.Range(1, b.grilla.Rows - 1).Select(Function(i) String.Join("|", Enumerable.Range(0, 5).Select(Function(k) b.grilla.get_TextMatrix(i, k)))))
+        b.Close()
+
+        m.EmisionDeChequesToolStripMenuItem.PerformClick()
+        Dim e = GALLELIX.My.MyProject.Forms.FrmCBChequeEmision
+        e.grilla2.Row = Enumerable.Range(1, e.grilla2.Rows - 1).First(Function(i) e.grilla2.get_TextMatrix(i, 0) = "ZB18")
+        Manejar(e, "grilla2_ClickEvent", e.grilla2, EventArgs.Empty)
+        e.grilla1.set_TextMatrix(1, 0, "PAGO 18") : e.grilla1.set_TextMatrix(1, 2, "JUAN") : e.grilla1.set_TextMatrix(1, 3, "80")
+        Using d As New Dialogos()
+            e.Button1.PerformClick()
+        End Using
+        e.Close()
+
+        m.ToolStripMenuItem22.PerformClick()
+        Dim c = GALLELIX.My.MyProject.Forms.FrmCBBancosConcilia
+        Using d As New Dialogos(Elegir("ZB18"))
+            Tecla(c.txtbanco, Keys.F1)
+        End Using
+        c.txtsaldofin.Text = "500"
+        c.Button1.PerformClick()
+        Assert.Equal({"500", "80"}, {GALLELIX.My.MyProject.Forms.FrmCBResumenConciliacion.grilla1.get_TextMatrix(1, 1), GALLELIX.My.MyProject.Forms.FrmCBResumenConciliacion.grilla1.get_TextMatrix(7, 1)})
+
+        m.IngresarChequesDebitadosToolStripMenuItem.PerformClick()
+        Dim d18 = GALLELIX.My.MyProject.Forms.FrmCBChequedebitado
+        d18.grilla.Row = Enumerable.Range(1, d18.grilla.Rows - 1).First(Function(i) d18.grilla.get_TextMatrix(i, 0) = "ZB18")
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            d18.Button1.PerformClick()
+        End Using
+        Assert.DoesNotContain("ZB18", Enumerable.Range(1, d18.grilla.Rows - 1).Select(Function(i) d18.grilla.get_TextMatrix(i, 0)))
+        d18.Close()
+
+        c.Button1.PerformClick()
+        Dim r = GALLELIX.My.MyProject.Forms.FrmCBResumenConciliacion
+        Assert.Equal("0", r.grilla1.get_TextMatrix(7, 1))
+        r.Close()
+        c.Close()
+    End Sub
+
+    ' Issue 18 (5): a cheque entered in Ingresar cheques recibidos and deposited in the bank's
+    ' account, and the balance of the auxiliary book registered for the day before, are what the
+    ' bank reports list for that bank.
+    <Fact>
+    Public Sub Cheque_recibido_depositado_y_saldo_del_libro_en_los_reportes()
+        Dim m = Entorno.Menu()
+        Bancos()
+        Entorno.Empresa("delete from chequesrecibidos where bancodestino='ZZB' or chequenumero='1818'")
+        Entorno.Empresa("delete from saldosbancarios where banco='ZZB'")
+        m.IngresarChequesRecibidosToolStripMenuItem.PerformClick()
+        Dim r = GALLELIX.My.MyProject.Forms.FrmCBChequerecibido
+        r.txtbanco.Text = "PICHINCHA" : r.txtnumerocuenta.Text = "77" : r.txtchequenumero.Text = "1818"
+        r.txtnombre.Text = "PEDRO" : r.txtconcepto.Text = "COBRO" : r.txtdocumento.Text = "F18" : r.txtvalor.Text = "45"
+        Using d As New Dialogos()
+            r.Button1.PerformClick()
+        End Using
+        r.Close()
+
+        m.ToolStripMenuItem21.PerformClick()
+        Dim p = GALLELIX.My.MyProject.Forms.FrmCBChequeDepositadoBanco
+        Using d As New Dialogos(Elegir("ZZB"))
+            Tecla(p.txtbanco, Keys.F1)
+        End Using
+        p.grilla.Row = Enumerable.Range(1, p.grilla.Rows - 1).First(Function(i) p.grilla.get_TextMatrix(i, 2) = "1818")
+        p.Button1.PerformClick()
+        Assert.DoesNotContain("1818", Enumerable.Range(1, p.grilla.Rows - 1).Select(Function(i) p.grilla.get_TextMatrix(i, 2)))
+        p.Close()
+
+        m.RegistrarSaldosSegunLibroAuxiliarToolStripMenuItem.PerformClick()
+        Dim s = GALLELIX.My.MyProject.Forms.FrmCBLibroAuxReg
+        Using d As New Dialogos(Elegir("ZZB"))
+            Tecla(s.txtbanco, Keys.F1)
+        End Using
+        s.dtfecha.Value = Date.Today.AddDays(-1)
+        s.txtsaldo.Text = "700"
+        Using d As New Dialogos()
+            s.Button1.PerformClick()
+        End Using
+        s.Close()
+
+        Dim f = Reportes()
+        Try
+            f.option2.Checked = True
+            f.Button3.PerformClick()
+            Assert.Equal("PEDRO", f.grilla1.TextMatrix(1, 5))
+            Assert.Equal("$ 45.00", f.Label4.Text)
+            Manejar(f, "grilla2_ClickEvent", f.grilla2, EventArgs.Empty)
+            Assert.Equal("700", f.GRILLASALDOS.TextMatrix(1, 1))
         Finally
             f.Close()
         End Try

@@ -763,8 +763,7 @@ Public Class ComprasTests
         Dim m = Datos()
         Entorno.Empresa("delete from proveedoranticipos where proveedor=@p0", RucProveedor)
         Entorno.Empresa("delete from cheques where tipodoc='ANTPROV' and numdoc='99902'")
-        Entorno.Empresa("delete from bancos1 where banco='BANCO COMPRAS'")
-        Entorno.Empresa("insert into bancos1(banco,numerocuenta,tipocuenta) values('BANCO COMPRAS','2200','CORRIENTE')")
+        ClientesBancosTests.BancoNuevo("BANCO COMPRAS", "BANCO COMPRAS", "1.01.01.02", "2200")
         Entorno.Empresa("insert into proveedoranticipos(numero,fecha,proveedor,tipo,tipodoc,numfactura,valor,banco,numcheque) values(99902,CURDATE(),@p0,'SOLO ANTICIPO','','',30,'BANCO COMPRAS',456)", RucProveedor)
         m.ToolStripMenuItem29.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmProvAnticipos
@@ -1005,10 +1004,8 @@ Public Class ComprasTests
     <Fact>
     Public Sub DatosDePagoConF1YReciboDeTarjeta()
         Dim f = AbrirCompra(0)
-        Entorno.Empresa("delete from bancos where codigo='BC97'")
-        Entorno.Empresa("insert into bancos(codigo,banco,cuenta) values('BC97','BANCO J97','1.01.01.01')")
-        Entorno.Empresa("delete from tarjetas where nombre='TARJETA J97'")
-        Entorno.Empresa("insert into tarjetas(nombre,ruc,cuenta) values('TARJETA J97',@p0,'1.01.01.01')", RucProveedor)
+        ClientesBancosTests.BancoNuevo("BC97", "BANCO J97", "1.01.01.01", "")
+        ClientesBancosTests.TarjetaNueva("TARJETA J97", RucProveedor, "1.01.01.01")
         Entorno.Empresa("delete from egresocab where numdiario=99797")
         Entorno.Empresa("insert into egresocab(numdiario,tarjetacred,fechacobrotarjeta,numdocumento,comtarjetadig,comivadig) values(99797,'TARJETA J97','2024-05-02','D97',3,0.36),(99797,'TARJETA J97','2024-05-02','D97',1,0)")
         Entorno.Empresa("delete from transacciones where referencia='CBTAR-000099797'")
@@ -1144,8 +1141,7 @@ Public Class ComprasTests
     <Fact>
     Public Sub LineasDeNotaDeDebitoSeEditan()
         Dim m = Datos()
-        Entorno.Empresa("delete from bancos where codigo='BC16'")
-        Entorno.Empresa("insert into bancos(codigo,banco,cuenta) values('BC16','BANCO J116','1.01.01.01')")
+        ClientesBancosTests.BancoNuevo("BC16", "BANCO J116", "1.01.01.01", "")
         Entorno.Empresa("delete from ingresocab where refingreso=99719")
         Entorno.Empresa("delete from ingresodet where refingreso=99719")
         Entorno.Empresa("insert into ingresocab(refingreso,fecha,facturaproveedor,proveedor,estado,bodegac,retencionimpuesto,retencioniva,ice,transporte,iva,ttotal,contado,credito,descuento,serieret) values(99719,CURDATE(),'001-001-000719',@p0,'PROCESADO','1',0,0,0,0,12,22.4,0,22.4,0,'001-001-')", RucProveedor)
@@ -1285,17 +1281,17 @@ Public Class ComprasTests
         Entorno.Empresa("delete from ingresocab where refingreso=9999901")
     End Sub
 
-    ' J151 paid by cheque: the credit goes to the bank's account and the cheque is filed in
-    ' impcheques (copied column by column from cheques) for printing. J155: «Presentar» of the
-    ' supplier tab (Button13) lists the advance.
+    ' J151 paid by cheque from a bank and account made in Bancos › Bancos and picked with F1:
+    ' the credit goes to the bank's account and the cheque is filed in impcheques (copied column
+    ' by column from cheques) for printing. J155: «Presentar» of the supplier tab (Button13) lists
+    ' the advance.
     <Fact>
     Public Sub AnticipoPagadoConChequeDejaElChequeParaImprimir()
         Dim f = Anticipo("40")
-        Entorno.Empresa("delete from bancos where codigo='BANCO ANT'")
-        Entorno.Empresa("insert into bancos(codigo,banco,cuenta) values('BANCO ANT','BANCO ANT','1.01.01.02')")
-        Entorno.Empresa("delete from bancos1 where banco='BANCO ANT'")
-        Entorno.Empresa("insert into bancos1(banco,numerocuenta,tipocuenta) values('BANCO ANT','3300','CORRIENTE')")
-        f.txtbanco.Text = "BANCO ANT"
+        ClientesBancosTests.BancoNuevo("BANCO ANT", "BANCO ANT", "1.01.01.02", "3300")
+        Using d As New Dialogos(Elegir("BANCO ANT"))
+            Tecla(f.txtbanco, Keys.F1)
+        End Using
         f.txtnumcheque.Text = "789"
         Dim numero = CLng(Val(f.txtnumero.Text))
         Using d As New Dialogos(Responder("@"))

@@ -414,9 +414,7 @@ Public Class ContabilidadTests
     ' picked and the deposit is recorded in documentos; the main fields are required.
     <Fact>
     Public Sub J206_registra_el_documento_bancario_del_comprobante()
-        Entorno.Menu()
-        Entorno.Empresa("delete from bancos1 where banco='BANCO 96'")
-        Entorno.Empresa("insert into bancos1(banco,numerocuenta,tipocuenta) values('BANCO 96','96001','CORRIENTE')")
+        ClientesBancosTests.BancoNuevo("BANCO 96", "BANCO 96", "1.01.01.02", "96001")
         Entorno.Empresa("delete from documentos where documentonumero='96CH1'")
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
         f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
@@ -449,10 +447,9 @@ Public Class ContabilidadTests
     Public Sub J207_pasa_el_cheque_del_egreso_a_la_emision_de_cheques()
         Entorno.Menu()
         Proveedor()
-        Entorno.Empresa("delete from bancos where codigo='B96'")
-        Entorno.Empresa("insert into bancos(banco,codigo,cuenta) values('BANCO 96','B96','1.01.01.02')")
-        Entorno.Empresa("delete from bancos1 where banco='BANCO 96'")
-        Entorno.Empresa("insert into bancos1(banco,numerocuenta,tipocuenta) values('BANCO 96','96001','CORRIENTE')")
+        ' The cheque screen finds the voucher's bank in bancos1 by the bank's name, which there is
+        ' its code: code and name are the same.
+        ClientesBancosTests.BancoNuevo("BANCO 96", "BANCO 96", "1.01.01.02", "96001")
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
         f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
         Using d As New Dialogos()
@@ -465,7 +462,7 @@ Public Class ContabilidadTests
         f.txtnombre.Text = "PROVEEDOR CONTA"
         f.txtcheque.Text = "70"
         f.txtnumcheque.Text = "123"
-        f.txtbanco.Text = "B96"
+        f.txtbanco.Text = "BANCO 96"
         Manejar(f, "Button16_Click", f.Button16, EventArgs.Empty)
         Dim cheque = GALLELIX.My.MyProject.Forms.FrmCBChequeEmision
         Assert.True(cheque.Visible)
@@ -821,5 +818,132 @@ Public Class ContabilidadTests
         Entorno.Empresa("delete from transacciones where diario=99619")
         Entorno.Empresa("delete from comprobanteingc where documento=99664")
         Entorno.Empresa("delete from clientecuenta where comprobante='C.ING. 99664'")
+    End Sub
+
+    ' Contabilidad › Registrar nueva cuenta: the account typed is saved with Guardar.
+    Friend Shared Sub CuentaNueva(cuenta As String, nombre As String, tipo As String, tipocuenta As String)
+        Dim f = Abrir(Of FrmCuentaNuevo)(Entorno.Menu().RegistrarNuevaCuentaToolStripMenuItem)
+        f.txtcuenta.Text = cuenta
+        Tecla(f.txtcuenta, Keys.Enter)
+        f.txtnombre.Text = nombre
+        f.cmbtipo.Text = tipo
+        f.cmbtipocuenta.Text = tipocuenta
+        Using d As New Dialogos()
+            f.Button1.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("Cuenta guardada " & cuenta))
+        End Using
+        f.Close()
+    End Sub
+
+    ' Issue 18 (1): a movement account whose summary account is missing is refused; one made under
+    ' a summary account of the shipped chart is found by the global search (pasted code + Enter
+    ' shows it), picked with F1 in a voucher's line, and Modificar cuenta changes its name and
+    ' opening balance.
+    <Fact>
+    Public Sub Cuenta_nueva_se_elige_con_F1_en_el_comprobante()
+        Dim m = Entorno.Menu()
+        Entorno.Empresa("delete from cuentas where cuenta='1.01.01.97'")
+        Dim f = Abrir(Of FrmCuentaNuevo)(m.RegistrarNuevaCuentaToolStripMenuItem)
+        f.txtcuenta.Text = "1.01.97.01" : f.txtnombre.Text = "CAJA NOVENTA Y SIETE" : f.cmbtipo.Text = "M" : f.cmbtipocuenta.Text = "ACTIVO"
+        Using d As New Dialogos()
+            f.Button1.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("No existe la cuenta de resumen 1.01.97"))
+        End Using
+        f.Close()
+        CuentaNueva("1.01.01.97", "CAJA NOVENTA Y SIETE", "M", "ACTIVO")
+        Assert.Equal("M|ACTIVO|4", CStr(Entorno.Empresa("select concat(tipo,'|',tipocuenta,'|',nivel) from cuentas where cuenta='1.01.01.97'")))
+
+        m.TextBox1.Text = "CAJA NOVENTA Y SIETE"
+        Manejar(m, "TextBox1_KeyDown", m.TextBox1, New KeyEventArgs(Keys.Enter))
+        Dim b = GALLELIX.My.MyProject.Forms.FrmBusquedaGlobal
+        b.grilla.Row = 1
+        Using d As New Dialogos()
+            Manejar(b, "grilla_DblClick", b.grilla, EventArgs.Empty)
+        End Using
+        Dim c = GALLELIX.My.MyProject.Forms.FrmCuentaNuevo
+        Assert.True(c.Visible)
+        c.txtcuenta.Text = Clipboard.GetText()
+        Tecla(c.txtcuenta, Keys.Enter)
+        Assert.Equal({"CAJA NOVENTA Y SIETE", "M", "Actualizar"}, {c.txtnombre.Text, c.cmbtipo.Text, c.Button1.Text})
+        c.Close()
+
+        Dim v = Abrir(Of FrmContaCompr)(m.ToolStripMenuItem1)
+        Dim plan = Dialogos.Con(Sub(p)
+                                    Dim lista = DirectCast(p, FrmListaGrillaPlanCuentas)
+                                    lista.text1.Text = "NOVENTA Y SIETE"
+                                    lista.g.Row = Enumerable.Range(1, lista.g.Rows - 1).First(Function(i) lista.g.get_TextMatrix(i, 0) = "1.01.01.97")
+                                    Tecla(lista.g, Keys.Enter)
+                                End Sub)
+        Using d As New Dialogos(plan)
+            v.g.Row = 1
+            v.g.Col = 0
+            Tecla(v.g, Keys.F1)
+        End Using
+        Assert.Equal("1.01.01.97|CAJA NOVENTA Y SIETE||", Fila(v, 1))
+        v.Close()
+
+        Using d As New Dialogos(Dialogos.Con(Sub(p) DirectCast(p, FrmUsuarioClave).Button1.PerformClick()))
+            m.ModificarCuentaToolStripMenuItem.PerformClick()
+        End Using
+        Dim s = GALLELIX.My.MyProject.Forms.FrmCuentaSaldos
+        Using d As New Dialogos(Elegir("CAJA NOVENTA Y SIETE"))
+            Tecla(s.txtcuenta, Keys.F1)
+        End Using
+        Assert.Equal("CAJA NOVENTA Y SIETE", s.txtnombre.Text)
+        s.txtnombre.Text = "CAJA CHICA 97"
+        s.txtsaldoinicial.Text = "150.5"
+        Using d As New Dialogos()
+            s.Button1.PerformClick()
+        End Using
+        Assert.Equal("CAJA CHICA 97|150.5", CStr(Entorno.Empresa("select concat(nombrecuenta,'|',saldoinicial) from cuentas where cuenta='1.01.01.97'")))
+        s.Close()
+    End Sub
+
+    ' Issue 18 (7): with the vouchers' image folder chosen (Red), a voucher saved with an image
+    ' keeps it there under its type and number, and shows it again when it is opened.
+    <Fact>
+    Public Sub Comprobante_guardado_con_imagen_la_muestra_al_abrirlo()
+        DatosCliente()
+        Dim carpeta = Path.Combine(Environment.CurrentDirectory, "comprobantes18")
+        Directory.CreateDirectory(carpeta)
+        Dim imagen = Path.Combine(Environment.CurrentDirectory, "comprobante18.jpg")
+        Using bmp As New Drawing.Bitmap(6, 6)
+            bmp.Save(imagen, Drawing.Imaging.ImageFormat.Jpeg)
+        End Using
+        Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
+        f.dir_comprobantes.SelectedPath = carpeta
+        Using d As New Dialogos(Dialogos.Con(Sub(p) Dialogos.Controles(p).OfType(Of Button)().First(Function(c) c.Text = "OK").PerformClick()))
+            Manejar(f, "btn_configurar_red_Click", f.btn_configurar_red, EventArgs.Empty)
+        End Using
+        Assert.Equal(carpeta, GetSetting("GALLELIX", "PATHRED", "COMPROBANTES_FISICOS"))
+        f.cmbtipocomp.Text = "COMPROBANTE DE DIARIO"
+        f.txtconcepto.Text = "DIARIO CON IMAGEN"
+        Asiento(f, "1.01.01.01|CAJA|12||", "1.01.02.01|CLIENTES||12|")
+        Using d As New Dialogos(Dialogos.Con(Sub(p)
+                                                 Dialogos.Controles(p).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = imagen
+                                                 Dialogos.Controles(p).OfType(Of Button)().First(Function(c) c.Text = "Open").PerformClick()
+                                             End Sub))
+            Manejar(f, "picfoto_Click", f.picfoto, EventArgs.Empty)
+        End Using
+        Dim numero = CLng(f.lblnumero.Text)
+        Using d As New Dialogos()
+            f.Button1.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("Registro guardado CMP.DI." & numero))
+        End Using
+        Dim guardada = Path.Combine(carpeta, "CMP.DI." & numero & ".jpg")
+        Assert.True(File.Exists(guardada))
+        Assert.Equal("vacio", f.lbl_archivo_relacionado.Text)
+        f.txtdesde.Text = CStr(numero)
+        Manejar(f, "Button12_Click", f.Button12, EventArgs.Empty)
+        f.DataGridView2.CurrentCell = f.DataGridView2.Rows(0).Cells(0)
+        Manejar(f, "DataGridView2_CellDoubleClick", f.DataGridView2, New DataGridViewCellEventArgs(0, 0))
+        Assert.Equal("DIARIO CON IMAGEN", f.txtconcepto.Text)
+        Assert.Equal(guardada, f.lbl_archivo_relacionado.Text)
+        Assert.Equal(New Drawing.Size(6, 6), f.picfoto.Image.Size)
+        Manejar(f, "btn_ver_comprobante_Click", f.btn_ver_comprobante, EventArgs.Empty)
+        Dim visor = GALLELIX.My.MyProject.Forms.frm_conta_ver_comprobante
+        Assert.Same(f.picfoto.Image, visor.picfoto.Image)
+        visor.Close()
+        f.Close()
     End Sub
 End Class

@@ -90,8 +90,7 @@ Public Class FormasTests
     <Fact>
     Public Sub ModificarDocumentoBancarioLoPasaALaPantallaDeIngresoYSeGuardaDeNuevo()
         Sesion()
-        Empresa("delete from bancos1 where banco='BANCO PRUEBA'")
-        Empresa("insert into bancos1(banco,numerocuenta,tipocuenta) values('BANCO PRUEBA','111','CORRIENTE')")
+        ClientesBancosTests.BancoNuevo("BANCO PRUEBA", "BANCO PRUEBA", "1.01.01.02", "111")
         Empresa("delete from documentos where banco='BANCO PRUEBA'")
         Empresa("insert into documentos(BANCO,numerocuenta,TIPOCUENTA,CONCEPTO,documentonumero,VALOR,fecha,hora,REFERENCIA,debitocredito) values('BANCO PRUEBA','111','CORRIENTE','Credito por intereses','77',12.5,CURDATE(),'10:00:00','REF','CREDITO')")
         Empresa("update documentos set docnum=-77 where banco='BANCO PRUEBA'")
@@ -120,8 +119,7 @@ Public Class FormasTests
     <Fact>
     Public Sub EmisionDeChequeProponeElSiguienteNumeroYLoRegistra()
         Sesion()
-        Empresa("delete from bancos1 where banco='BANCO CHEQUES'")
-        Empresa("insert into bancos1(banco,numerocuenta,tipocuenta) values('BANCO CHEQUES','222','CORRIENTE')")
+        ClientesBancosTests.BancoNuevo("BANCO CHEQUES", "BANCO CHEQUES", "1.01.01.02", "222")
         Empresa("delete from cheques where banco='BANCO CHEQUES'")
         Empresa("insert into cheques(banco,numerocuenta,chequenumero,valor,anulado,emitido,acreditado,debitado) values('BANCO CHEQUES','222',41,5,'NO','SI','NO','NO')")
         Dim f = GALLELIX.My.MyProject.Forms.FrmCBChequeEmision

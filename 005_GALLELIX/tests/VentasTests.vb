@@ -430,10 +430,8 @@ Public Class VentasTests
     Public Sub DatosDePagoSeEligenConF1YQuedanEnLaVenta()
         Dim v = AbrirVenta()
         Dim vendedor = NuevoVendedor("VENDEDOR PAGOS")
-        Entorno.Empresa("delete from bancos where codigo='VTB'")
-        Entorno.Empresa("insert into bancos(codigo,banco,cuenta) values('VTB','BANCO VENTAS','1.01.01.01')")
-        Entorno.Empresa("delete from tarjetas where nombre='TARJETA VENTAS'")
-        Entorno.Empresa("insert into tarjetas(nombre,cuenta,porcentajecomision,retencioniva,retencionrenta) values('TARJETA VENTAS','1.01.01.01',0,0,'0')")
+        ClientesBancosTests.BancoNuevo("VTB", "BANCO VENTAS", "1.01.01.01", "")
+        ClientesBancosTests.TarjetaNueva("TARJETA VENTAS", "", "1.01.01.01")
         ' A credit sale posts to the customer's own account.
         Entorno.Empresa("update clientes set clientecuenta='1.01.02.01' where ruc=@p0", Ruc)
         v.Button4.PerformClick()
@@ -1213,6 +1211,31 @@ Public Class VentasTests
             Next
         Next
         Assert.Equal({Prod, "PRODUCTO VENTAS"}, {v.g.get_TextMatrix(1, 1), v.g.get_TextMatrix(1, 2)})
+    End Sub
+
+    ' Issue 18 (4): a card made in Bancos › Tarjetas de credito, on an account made in Registrar
+    ' nueva cuenta, pays a COMBINADO sale, which saves with a balanced entry whose debit goes to
+    ' the card's account.
+    <Fact>
+    Public Sub VentaConTarjetaSeGuardaCuadrada()
+        Dim v = AbrirVenta()
+        Entorno.Empresa("delete from cuentas where cuenta='1.01.02.98'")
+        ContabilidadTests.CuentaNueva("1.01.02.98", "TARJETAS DE CREDITO POR COBRAR", "M", "ACTIVO")
+        ClientesBancosTests.TarjetaNueva("TARJETA CUADRE", "", "1.01.02.98")
+        v.Button4.PerformClick()
+        Dim numero = v.txtnumero.Text
+        Lineas(v, "1")
+        v.cmbtipopago.SelectedItem = "COMBINADO"
+        Using d As New Dialogos(Elegir("TARJETA CUADRE"))
+            Tecla(v.txtnombretarjeta, Keys.F1)
+        End Using
+        v.grillatipopagosri.set_TextMatrix(1, 2, v.txttotal.Text)
+        Using d As New Dialogos()
+            v.Button1.PerformClick()
+            Assert.DoesNotContain(d.Textos, Function(t) t.Contains("descuadrado"))
+        End Using
+        Assert.Equal(11.2, CDbl(Entorno.Empresa("select valor from transacciones where referencia=@p0 and cuenta='1.01.02.98'", "CV-" & numero)))
+        Assert.Equal(0.0, Math.Round(CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0", "CV-" & numero)), 2))
         SaveSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO", "BIEN")
     End Sub
 End Class
