@@ -12,7 +12,7 @@ Public Class FrmBancoTarjCred
     End Sub
 
     Private Sub CargarTarjetas()
-        LlenarGrilla(grilla, NombreBD, contraseñabd, "select nombre,ruc,cuenta,porcentajecomision,retencioniva,retencionrenta from tarjetas order by nombre", "TARJETA                     |RUC                     |CUENTA            |% COMISION  |% RET IVA  |% RET RENTA ")
+        LlenarGrilla(grilla, BaseEmpresa(), "select nombre,ruc,cuenta,porcentajecomision,retencioniva,retencionrenta from tarjetas order by nombre", "TARJETA                     |RUC                     |CUENTA            |% COMISION  |% RET IVA  |% RET RENTA ")
     End Sub
 
     Private Sub grilla_ClickEvent(ByVal sender As Object, ByVal e As System.EventArgs) Handles grilla.ClickEvent
@@ -32,21 +32,7 @@ Public Class FrmBancoTarjCred
             MsgBox("Ingrese la tarjeta y su cuenta contable", MsgBoxStyle.Information, "Tarjetas")
             Exit Sub
         End If
-        Dim cn As ADODB.Connection = Conectar(NombreBD, contraseñabd)
-        Dim rs As New ADODB.Recordset
-        rs.Open(ComandoConParametros(cn, "select * from tarjetas where nombre=?", Trim(txtnombre.Text)), , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
-        If rs.EOF Then
-            rs.AddNew()
-            rs.Fields("nombre").Value = Trim(txtnombre.Text)
-        End If
-        rs.Fields("ruc").Value = Trim(txtruc.Text)
-        rs.Fields("cuenta").Value = Trim(txtcuenta.Text)
-        rs.Fields("porcentajecomision").Value = Val(txtcomision.Text)
-        rs.Fields("retencioniva").Value = Val(txtretiva.Text)
-        rs.Fields("retencionrenta").Value = CStr(Val(txtretrenta.Text))
-        rs.Update()
-        rs.Close()
-        cn.Close()
+        Reemplazar(BaseEmpresa(), "tarjetas", "nombre", "ruc,cuenta,porcentajecomision,retencioniva,retencionrenta", Trim(txtnombre.Text), Trim(txtruc.Text), Trim(txtcuenta.Text), Val(txtcomision.Text), Val(txtretiva.Text), CStr(Val(txtretrenta.Text)))
         MsgBox("Tarjeta guardada " & txtnombre.Text, MsgBoxStyle.Information, "Tarjetas")
         CargarTarjetas()
     End Sub
@@ -54,9 +40,7 @@ Public Class FrmBancoTarjCred
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         If Trim(txtnombre.Text) = "" Then Exit Sub
         If MsgBox("Eliminar la tarjeta " & txtnombre.Text, MsgBoxStyle.YesNo, "Tarjetas") = MsgBoxResult.No Then Exit Sub
-        Dim cn As ADODB.Connection = Conectar(NombreBD, contraseñabd)
-        ComandoConParametros(cn, "delete from tarjetas where nombre=?", Trim(txtnombre.Text)).Execute()
-        cn.Close()
+        Borrar(BaseEmpresa(), "tarjetas", "nombre", Trim(txtnombre.Text))
         Limpiar_Textos(Me)
         CargarTarjetas()
     End Sub

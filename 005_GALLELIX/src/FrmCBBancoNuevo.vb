@@ -13,8 +13,8 @@ Public Class FrmCBBancoNuevo
     End Sub
 
     Private Sub CargarBancos()
-        Dim cn As ADODB.Connection = Conectar(NombreBD, contraseñabd)
-        Dim cnc As ADODB.Connection = Conectar(NombreBDCON, CONTRASEÑABDCON)
+        Dim cn As ADODB.Connection = Conectar(BaseEmpresa())
+        Dim cnc As ADODB.Connection = Conectar(BaseContable())
         Dim rs As New ADODB.Recordset
         Dim rsc As New ADODB.Recordset
         rs.Open("select codigo,banco,cuenta from bancos order by codigo", cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
@@ -63,30 +63,9 @@ Public Class FrmCBBancoNuevo
             MsgBox("Escoja el tipo de cuenta", MsgBoxStyle.Information, "Bancos")
             Exit Sub
         End If
-        Dim cn As ADODB.Connection = Conectar(NombreBD, contraseñabd)
-        Dim rs As New ADODB.Recordset
-        rs.Open(ComandoConParametros(cn, "select * from bancos where codigo=?", codigo), , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
-        If rs.EOF Then
-            rs.AddNew()
-            rs.Fields("codigo").Value = codigo
-        End If
-        rs.Fields("banco").Value = Trim(txtbanco.Text)
-        rs.Fields("cuenta").Value = Trim(txtcuenta.Text)
-        rs.Update()
-        rs.Close()
-        cn.Close()
+        Reemplazar(BaseEmpresa(), "bancos", "codigo", "banco,cuenta", codigo, Trim(txtbanco.Text), Trim(txtcuenta.Text))
         If Trim(txtnumerocuenta.Text) <> "" Then
-            cn = Conectar(NombreBDCON, CONTRASEÑABDCON)
-            rs.Open(ComandoConParametros(cn, "select * from bancos1 where banco=? and numerocuenta=?", codigo, Trim(txtnumerocuenta.Text)), , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
-            If rs.EOF Then
-                rs.AddNew()
-                rs.Fields("banco").Value = codigo
-                rs.Fields("numerocuenta").Value = Trim(txtnumerocuenta.Text)
-            End If
-            rs.Fields("tipocuenta").Value = cmbtipocuenta.Text
-            rs.Update()
-            rs.Close()
-            cn.Close()
+            Reemplazar(BaseContable(), "bancos1", "banco,numerocuenta", "tipocuenta", codigo, Trim(txtnumerocuenta.Text), cmbtipocuenta.Text)
         End If
         MsgBox("Banco guardado " & codigo, MsgBoxStyle.Information, "Bancos")
         CargarBancos()
@@ -97,18 +76,9 @@ Public Class FrmCBBancoNuevo
         Dim codigo As String = Trim(txtcodigo.Text)
         If codigo = "" Then Exit Sub
         If MsgBox("Eliminar " & codigo & " " & txtnumerocuenta.Text, MsgBoxStyle.YesNo, "Bancos") = MsgBoxResult.No Then Exit Sub
-        Dim cn As ADODB.Connection = Conectar(NombreBDCON, CONTRASEÑABDCON)
-        ComandoConParametros(cn, "delete from bancos1 where banco=? and numerocuenta=?", codigo, Trim(txtnumerocuenta.Text)).Execute()
-        Dim rs As New ADODB.Recordset
-        rs.Open(ComandoConParametros(cn, "select numerocuenta from bancos1 where banco=?", codigo))
-        Dim quedan As Boolean = Not rs.EOF
-        rs.Close()
-        cn.Close()
-        If Not quedan Then
-            cn = Conectar(NombreBD, contraseñabd)
-            ComandoConParametros(cn, "delete from bancos where codigo=?", codigo).Execute()
-            cn.Close()
-        End If
+        Dim cuentas As String = BaseContable()
+        Borrar(cuentas, "bancos1", "banco,numerocuenta", codigo, Trim(txtnumerocuenta.Text))
+        If FilaDe(cuentas, "select numerocuenta from bancos1 where banco=?", codigo) Is Nothing Then Borrar(BaseEmpresa(), "bancos", "codigo", codigo)
         Button4_Click(Nothing, Nothing)
         CargarBancos()
     End Sub

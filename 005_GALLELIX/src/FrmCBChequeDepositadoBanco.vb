@@ -13,7 +13,7 @@ Public Class FrmCBChequeDepositadoBanco
     End Sub
 
     Private Sub CargarCheques()
-        LlenarGrilla(grilla, NombreBDCON, CONTRASEÑABDCON, "select banco,numerocuenta,chequenumero,nombre,valor,fechaencheque from chequesrecibidos where bancodestino='' or bancodestino is null order by fechaencheque", "BANCO           |CUENTA        |CHEQUE    |GIRADOR                         |VALOR       |FECHA        ")
+        LlenarGrilla(grilla, BaseContable(), "select banco,numerocuenta,chequenumero,nombre,valor,fechaencheque from chequesrecibidos where bancodestino='' or bancodestino is null order by fechaencheque", "BANCO           |CUENTA        |CHEQUE    |GIRADOR                         |VALOR       |FECHA        ")
         If grilla.Rows > 1 Then grilla.Row = 1
     End Sub
 
@@ -27,9 +27,7 @@ Public Class FrmCBChequeDepositadoBanco
             Exit Sub
         End If
         If grilla.Row < 1 Or grilla.Row > grilla.Rows - 1 Then Exit Sub
-        Dim cn As ADODB.Connection = Conectar(NombreBDCON, CONTRASEÑABDCON)
-        ComandoConParametros(cn, "update chequesrecibidos set bancodestino=?,fechacobro=? where banco=? and numerocuenta=? and chequenumero=?", Trim(txtbanco.Text), dtfecha.Value.Date, grilla.TextMatrix(grilla.Row, 0), grilla.TextMatrix(grilla.Row, 1), grilla.TextMatrix(grilla.Row, 2)).Execute()
-        cn.Close()
+        EjecutarEn(BaseContable(), "update chequesrecibidos set bancodestino=?,fechacobro=? where banco=? and numerocuenta=? and chequenumero=?", Trim(txtbanco.Text), dtfecha.Value.Date, grilla.TextMatrix(grilla.Row, 0), grilla.TextMatrix(grilla.Row, 1), grilla.TextMatrix(grilla.Row, 2))
         CargarCheques()
     End Sub
 

@@ -24,7 +24,7 @@ Public MustInherit Class FrmCBChequeMarca
     End Sub
 
     Private Sub Cargar()
-        LlenarGrilla(grilla, NombreBDCON, CONTRASEÑABDCON, "select banco,numerocuenta,chequenumero,fechaencheque,nombre,valor from cheques where emitido='SI' and anulado='NO' and " & campo & "='NO' order by banco,numerocuenta,fechaencheque", "BANCO           |CUENTA          |CHEQUE     |FECHA         |NOMBRE                              |VALOR        ")
+        LlenarGrilla(grilla, BaseContable(), "select banco,numerocuenta,chequenumero,fechaencheque,nombre,valor from cheques where emitido='SI' and anulado='NO' and " & campo & "='NO' order by banco,numerocuenta,fechaencheque", "BANCO           |CUENTA          |CHEQUE     |FECHA         |NOMBRE                              |VALOR        ")
         If grilla.Rows > 1 Then grilla.Row = 1
     End Sub
 
@@ -35,9 +35,7 @@ Public MustInherit Class FrmCBChequeMarca
         End If
         Dim fila As Integer = grilla.Row
         If MsgBox(Button1.Text & " el cheque " & grilla.TextMatrix(fila, 2) & " de " & grilla.TextMatrix(fila, 0), MsgBoxStyle.YesNo, "Cheques") = MsgBoxResult.No Then Exit Sub
-        Dim cn As ADODB.Connection = Conectar(NombreBDCON, CONTRASEÑABDCON)
-        ComandoConParametros(cn, "update cheques set " & campo & "='SI' where banco=? and numerocuenta=? and chequenumero=?", grilla.TextMatrix(fila, 0), grilla.TextMatrix(fila, 1), grilla.TextMatrix(fila, 2)).Execute()
-        cn.Close()
+        EjecutarEn(BaseContable(), "update cheques set " & campo & "='SI' where banco=? and numerocuenta=? and chequenumero=?", grilla.TextMatrix(fila, 0), grilla.TextMatrix(fila, 1), grilla.TextMatrix(fila, 2))
         Cargar()
     End Sub
 End Class

@@ -12,7 +12,7 @@ Public Class FrmCBChequerecibido
     End Sub
 
     Private Sub CargarCheques()
-        LlenarGrilla(grilla, NombreBDCON, CONTRASEÑABDCON, "select banco,numerocuenta,chequenumero,nombre,concepto,documento,valor,fechaencheque,bancodestino from chequesrecibidos order by fechaencheque desc", "BANCO           |CUENTA        |CHEQUE    |GIRADOR                    |CONCEPTO                |DOCUMENTO   |VALOR       |FECHA        |DEPOSITADO EN ")
+        LlenarGrilla(grilla, BaseContable(), "select banco,numerocuenta,chequenumero,nombre,concepto,documento,valor,fechaencheque,bancodestino from chequesrecibidos order by fechaencheque desc", "BANCO           |CUENTA        |CHEQUE    |GIRADOR                    |CONCEPTO                |DOCUMENTO   |VALOR       |FECHA        |DEPOSITADO EN ")
     End Sub
 
     Private Sub grilla_ClickEvent(ByVal sender As Object, ByVal e As System.EventArgs) Handles grilla.ClickEvent
@@ -29,7 +29,7 @@ Public Class FrmCBChequerecibido
             MsgBox("Ingrese el banco, el numero y el valor del cheque", MsgBoxStyle.Information, "Cheques")
             Exit Sub
         End If
-        Dim cn As ADODB.Connection = Conectar(NombreBDCON, CONTRASEÑABDCON)
+        Dim cn As ADODB.Connection = Conectar(BaseContable())
         Dim rs As New ADODB.Recordset
         rs.Open(ComandoConParametros(cn, "select * from chequesrecibidos where banco=? and numerocuenta=? and chequenumero=?", Trim(txtbanco.Text), Trim(txtnumerocuenta.Text), Trim(txtchequenumero.Text)), , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         If rs.EOF Then
@@ -60,9 +60,7 @@ Public Class FrmCBChequerecibido
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         If Trim(txtchequenumero.Text) = "" Then Exit Sub
         If MsgBox("Eliminar el cheque " & txtchequenumero.Text & " de " & txtbanco.Text, MsgBoxStyle.YesNo, "Cheques") = MsgBoxResult.No Then Exit Sub
-        Dim cn As ADODB.Connection = Conectar(NombreBDCON, CONTRASEÑABDCON)
-        ComandoConParametros(cn, "delete from chequesrecibidos where banco=? and numerocuenta=? and chequenumero=?", Trim(txtbanco.Text), Trim(txtnumerocuenta.Text), Trim(txtchequenumero.Text)).Execute()
-        cn.Close()
+        Borrar(BaseContable(), "chequesrecibidos", "banco,numerocuenta,chequenumero", Trim(txtbanco.Text), Trim(txtnumerocuenta.Text), Trim(txtchequenumero.Text))
         Limpiar_Textos(Me)
         CargarCheques()
     End Sub

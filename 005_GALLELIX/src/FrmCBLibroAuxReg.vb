@@ -13,7 +13,7 @@ Public Class FrmCBLibroAuxReg
     End Sub
 
     Private Sub CargarSaldos()
-        LlenarGrilla(grilla, NombreBDCON, CONTRASEÑABDCON, "select banco,fechasaldo,saldo from saldosbancarios order by banco,fechasaldo desc", "BANCO              |FECHA          |SALDO              ")
+        LlenarGrilla(grilla, BaseContable(), "select banco,fechasaldo,saldo from saldosbancarios order by banco,fechasaldo desc", "BANCO              |FECHA          |SALDO              ")
     End Sub
 
     Private Sub grilla_ClickEvent(ByVal sender As Object, ByVal e As System.EventArgs) Handles grilla.ClickEvent
@@ -32,18 +32,7 @@ Public Class FrmCBLibroAuxReg
             MsgBox("Escoja el banco con F1 e ingrese el saldo", MsgBoxStyle.Information, "Saldos")
             Exit Sub
         End If
-        Dim cn As ADODB.Connection = Conectar(NombreBDCON, CONTRASEÑABDCON)
-        Dim rs As New ADODB.Recordset
-        rs.Open(ComandoConParametros(cn, "select * from saldosbancarios where banco=? and fechasaldo=?", Trim(txtbanco.Text), dtfecha.Value.Date), , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
-        If rs.EOF Then
-            rs.AddNew()
-            rs.Fields("banco").Value = Trim(txtbanco.Text)
-            rs.Fields("fechasaldo").Value = dtfecha.Value.Date
-        End If
-        rs.Fields("saldo").Value = Val(txtsaldo.Text)
-        rs.Update()
-        rs.Close()
-        cn.Close()
+        Reemplazar(BaseContable(), "saldosbancarios", "banco,fechasaldo", "saldo", Trim(txtbanco.Text), dtfecha.Value.Date, Val(txtsaldo.Text))
         MsgBox("Saldo guardado", MsgBoxStyle.Information, "Saldos")
         CargarSaldos()
     End Sub
@@ -51,9 +40,7 @@ Public Class FrmCBLibroAuxReg
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         If Trim(txtbanco.Text) = "" Then Exit Sub
         If MsgBox("Eliminar el saldo de " & txtbanco.Text & " del " & Format(dtfecha.Value, "yyyy/MM/dd"), MsgBoxStyle.YesNo, "Saldos") = MsgBoxResult.No Then Exit Sub
-        Dim cn As ADODB.Connection = Conectar(NombreBDCON, CONTRASEÑABDCON)
-        ComandoConParametros(cn, "delete from saldosbancarios where banco=? and fechasaldo=?", Trim(txtbanco.Text), dtfecha.Value.Date).Execute()
-        cn.Close()
+        Borrar(BaseContable(), "saldosbancarios", "banco,fechasaldo", Trim(txtbanco.Text), dtfecha.Value.Date)
         CargarSaldos()
     End Sub
 

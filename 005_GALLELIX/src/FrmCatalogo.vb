@@ -24,13 +24,7 @@ Public MustInherit Class FrmCatalogo
     End Sub
 
     Private Sub Cargar()
-        LlenarGrilla(GRILLA, NombreBD, contraseñabd, "select " & Join(columnas, ",") & " from " & tabla & " order by " & columnas(0), UCase(Join(columnas, "                              |")) & "                              ")
-    End Sub
-
-    Private Sub Ejecutar(ByVal sql As String, ByVal valores() As Object)
-        Dim cn As ADODB.Connection = Conectar(NombreBD, contraseñabd)
-        ComandoConParametros(cn, sql, valores).Execute()
-        cn.Close()
+        LlenarGrilla(GRILLA, BaseEmpresa(), "select " & Join(columnas, ",") & " from " & tabla & " order by " & columnas(0), UCase(Join(columnas, "                              |")) & "                              ")
     End Sub
 
     Private Sub GRILLA_KeyDownEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyDownEvent) Handles GRILLA.KeyDownEvent
@@ -41,7 +35,7 @@ Public MustInherit Class FrmCatalogo
                 valores(c) = InputBox("Ingrese " & columnas(c), Me.Text)
             Next
             If Trim(valores(0)) = "" Then Exit Sub
-            Ejecutar("insert into " & tabla & "(" & Join(columnas, ",") & ") values(?" & Replace(Space(columnas.Length - 1), " ", ",?") & ")", valores)
+            EjecutarEn(BaseEmpresa(), "insert into " & tabla & "(" & Join(columnas, ",") & ") values(?" & Replace(Space(columnas.Length - 1), " ", ",?") & ")", valores)
             Cargar()
         End If
         If GRILLA.Row < 1 Then Exit Sub
@@ -55,12 +49,12 @@ Public MustInherit Class FrmCatalogo
                 cambios = cambios & IIf(c > 1, ",", "") & columnas(c) & "=?"
             Next
             valores(columnas.Length - 1) = codigo
-            Ejecutar("update " & tabla & " set " & cambios & " where " & columnas(0) & "=?", valores)
+            EjecutarEn(BaseEmpresa(), "update " & tabla & " set " & cambios & " where " & columnas(0) & "=?", valores)
             Cargar()
         End If
         If e.keyCode = Keys.Delete Then
             If MsgBox("Borrar registro " & codigo, MsgBoxStyle.YesNo, "Informacion") = vbYes Then
-                Ejecutar("delete from " & tabla & " where " & columnas(0) & "=?", New Object() {codigo})
+                EjecutarEn(BaseEmpresa(), "delete from " & tabla & " where " & columnas(0) & "=?", New Object() {codigo})
                 Cargar()
             End If
         End If

@@ -13,7 +13,7 @@ Public Class FrmCuentaNuevo
     End Sub
 
     Private Sub CargarCuentas()
-        LlenarGrilla(grilla, NombreBDCON, CONTRASEÑABDCON, "select cuenta,nombrecuenta,tipo,tipocuenta,saldoinicial from cuentas order by cuenta", "CUENTA              |NOMBRE                                              |TIPO  |TIPO CUENTA    |SALDO INICIAL  ")
+        LlenarGrilla(grilla, BaseContable(), "select cuenta,nombrecuenta,tipo,tipocuenta,saldoinicial from cuentas order by cuenta", "CUENTA              |NOMBRE                                              |TIPO  |TIPO CUENTA    |SALDO INICIAL  ")
     End Sub
 
     Private Sub grilla_ClickEvent(ByVal sender As Object, ByVal e As System.EventArgs) Handles grilla.ClickEvent
@@ -27,7 +27,7 @@ Public Class FrmCuentaNuevo
     End Sub
 
     Private Sub PresentarCuenta()
-        Dim cn As ADODB.Connection = Conectar(NombreBDCON, CONTRASEÑABDCON)
+        Dim cn As ADODB.Connection = Conectar(BaseContable())
         Dim rs As New ADODB.Recordset
         rs.Open(ComandoConParametros(cn, "select nombrecuenta,tipo,tipocuenta,saldoinicial from cuentas where cuenta=?", Trim(txtcuenta.Text)))
         If Not rs.EOF Then
@@ -49,7 +49,7 @@ Public Class FrmCuentaNuevo
             MsgBox("Ingrese la cuenta, el nombre, el tipo y el tipo de cuenta", MsgBoxStyle.Information, "Cuentas")
             Exit Sub
         End If
-        Dim cn As ADODB.Connection = Conectar(NombreBDCON, CONTRASEÑABDCON)
+        Dim cn As ADODB.Connection = Conectar(BaseContable())
         Dim rs As New ADODB.Recordset
         If InStr(cuenta, ".") > 0 Then
             Dim padre As String = Mid(cuenta, 1, InStrRev(cuenta, ".") - 1)
@@ -83,9 +83,7 @@ Public Class FrmCuentaNuevo
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         If Trim(txtcuenta.Text) = "" Then Exit Sub
         If MsgBox("Eliminar la cuenta " & txtcuenta.Text, MsgBoxStyle.YesNo, "Cuentas") = MsgBoxResult.No Then Exit Sub
-        Dim cn As ADODB.Connection = Conectar(NombreBDCON, CONTRASEÑABDCON)
-        ComandoConParametros(cn, "delete from cuentas where cuenta=?", Trim(txtcuenta.Text)).Execute()
-        cn.Close()
+        Borrar(BaseContable(), "cuentas", "cuenta", Trim(txtcuenta.Text))
         Button4_Click(Nothing, Nothing)
         CargarCuentas()
     End Sub

@@ -12,7 +12,7 @@ Public Class FrmCuentaSaldos
     Private Sub txtcuenta_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtcuenta.KeyDown
         If e.KeyCode = Keys.F1 Then ElegirEnLista(txtcuenta, "select cuenta,nombrecuenta from cuentas order by cuenta", "CUENTA            |  NOMBRE DE CUENTA                                ", NombreBDCON, CONTRASEÑABDCON)
         If (e.KeyCode <> Keys.F1 And e.KeyCode <> Keys.Enter) Or Trim(txtcuenta.Text) = "" Then Exit Sub
-        Dim cn As ADODB.Connection = Conectar(NombreBDCON, CONTRASEÑABDCON)
+        Dim cn As ADODB.Connection = Conectar(BaseContable())
         Dim rs As New ADODB.Recordset
         rs.Open(ComandoConParametros(cn, "select nombrecuenta,saldoinicial from cuentas where cuenta=?", Trim(txtcuenta.Text)))
         If rs.EOF Then
@@ -30,9 +30,7 @@ Public Class FrmCuentaSaldos
             MsgBox("Escoja la cuenta con F1", MsgBoxStyle.Information, "Cuentas")
             Exit Sub
         End If
-        Dim cn As ADODB.Connection = Conectar(NombreBDCON, CONTRASEÑABDCON)
-        ComandoConParametros(cn, "update cuentas set nombrecuenta=?,saldoinicial=? where cuenta=?", Trim(txtnombre.Text), Val(txtsaldoinicial.Text), Trim(txtcuenta.Text)).Execute()
-        cn.Close()
+        EjecutarEn(BaseContable(), "update cuentas set nombrecuenta=?,saldoinicial=? where cuenta=?", Trim(txtnombre.Text), Val(txtsaldoinicial.Text), Trim(txtcuenta.Text))
         MsgBox("Cuenta actualizada " & txtcuenta.Text, MsgBoxStyle.Information, "Cuentas")
     End Sub
 

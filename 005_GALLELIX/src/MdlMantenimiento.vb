@@ -13,6 +13,10 @@ Module MdlMantenimiento
         Return NombreCONEXION & NombreBD & contraseñabd
     End Function
 
+    Public Function BaseContable() As String
+        Return NombreCONEXION & NombreBDCON & CONTRASEÑABDCON
+    End Function
+
     Public Function BaseRol() As String
         Return NombreCONEXION & NombreBDROL & CONTRASEÑABDROL
     End Function
@@ -99,10 +103,10 @@ Module MdlMantenimiento
         DescripcionSeleccionado = ""
     End Sub
 
-    Public Function Conectar(ByVal base As String, ByVal clave As String) As ADODB.Connection
+    Public Function Conectar(ByVal base As String) As ADODB.Connection
         Dim cn As New ADODB.Connection
         cn.CursorLocation = ADODB.CursorLocationEnum.adUseClient
-        cn.Open(NombreCONEXION & base & clave)
+        cn.Open(base)
         Return cn
     End Function
 
@@ -110,8 +114,8 @@ Module MdlMantenimiento
     ''' The grid stand-in: one row a record, one column a field (dates as yyyy/MM/dd); the header
     ''' row stays.
     ''' </summary>
-    Public Sub LlenarGrilla(ByVal grilla As AxMSFlexGridLib.AxMSFlexGrid, ByVal base As String, ByVal clave As String, ByVal sql As String, ByVal encabezado As String)
-        Dim cn As ADODB.Connection = Conectar(base, clave)
+    Public Sub LlenarGrilla(ByVal grilla As AxMSFlexGridLib.AxMSFlexGrid, ByVal base As String, ByVal sql As String, ByVal encabezado As String)
+        Dim cn As ADODB.Connection = Conectar(base)
         Dim rs As New ADODB.Recordset
         rs.Open(sql, cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         grilla.FormatString = encabezado
