@@ -13,8 +13,8 @@ Public Class FrmCBBancoNuevo
     End Sub
 
     Private Sub CargarBancos()
-        Dim cn As ADODB.Connection = Conectar(BaseEmpresa())
-        Dim cnc As ADODB.Connection = Conectar(BaseContable())
+        Dim cn As ADODB.Connection = ConectarMdl(BaseEmpresa())
+        Dim cnc As ADODB.Connection = ConectarMdl(BaseContable())
         Dim rs As New ADODB.Recordset
         Dim rsc As New ADODB.Recordset
         rs.Open("select codigo,banco,cuenta from bancos order by codigo", cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)

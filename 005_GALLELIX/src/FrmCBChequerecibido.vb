@@ -29,7 +29,7 @@ Public Class FrmCBChequerecibido
             MsgBox("Ingrese el banco, el numero y el valor del cheque", MsgBoxStyle.Information, "Cheques")
             Exit Sub
         End If
-        Dim cn As ADODB.Connection = Conectar(BaseContable())
+        Dim cn As ADODB.Connection = ConectarMdl(BaseContable())
         Dim rs As New ADODB.Recordset
         rs.Open(ComandoConParametros(cn, "select * from chequesrecibidos where banco=? and numerocuenta=? and chequenumero=?", Trim(txtbanco.Text), Trim(txtnumerocuenta.Text), Trim(txtchequenumero.Text)), , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         If rs.EOF Then

@@ -27,7 +27,7 @@ Public Class FrmCuentaNuevo
     End Sub
 
     Private Sub PresentarCuenta()
-        Dim cn As ADODB.Connection = Conectar(BaseContable())
+        Dim cn As ADODB.Connection = ConectarMdl(BaseContable())
         Dim rs As New ADODB.Recordset
         rs.Open(ComandoConParametros(cn, "select nombrecuenta,tipo,tipocuenta,saldoinicial from cuentas where cuenta=?", Trim(txtcuenta.Text)))
         If Not rs.EOF Then
@@ -49,7 +49,7 @@ Public Class FrmCuentaNuevo
             MsgBox("Ingrese la cuenta, el nombre, el tipo y el tipo de cuenta", MsgBoxStyle.Information, "Cuentas")
             Exit Sub
         End If
-        Dim cn As ADODB.Connection = Conectar(BaseContable())
+        Dim cn As ADODB.Connection = ConectarMdl(BaseContable())
         Dim rs As New ADODB.Recordset
         If InStr(cuenta, ".") > 0 Then
             Dim padre As String = Mid(cuenta, 1, InStrRev(cuenta, ".") - 1)

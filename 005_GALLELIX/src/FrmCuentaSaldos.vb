@@ -12,7 +12,7 @@ Public Class FrmCuentaSaldos
     Private Sub txtcuenta_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtcuenta.KeyDown
         If e.KeyCode = Keys.F1 Then ElegirEnLista(txtcuenta, "select cuenta,nombrecuenta from cuentas order by cuenta", "CUENTA            |  NOMBRE DE CUENTA                                ", NombreBDCON, CONTRASEÑABDCON)
         If (e.KeyCode <> Keys.F1 And e.KeyCode <> Keys.Enter) Or Trim(txtcuenta.Text) = "" Then Exit Sub
-        Dim cn As ADODB.Connection = Conectar(BaseContable())
+        Dim cn As ADODB.Connection = ConectarMdl(BaseContable())
         Dim rs As New ADODB.Recordset
         rs.Open(ComandoConParametros(cn, "select nombrecuenta,saldoinicial from cuentas where cuenta=?", Trim(txtcuenta.Text)))
         If rs.EOF Then

@@ -103,19 +103,12 @@ Module MdlMantenimiento
         DescripcionSeleccionado = ""
     End Sub
 
-    Public Function Conectar(ByVal base As String) As ADODB.Connection
-        Dim cn As New ADODB.Connection
-        cn.CursorLocation = ADODB.CursorLocationEnum.adUseClient
-        cn.Open(base)
-        Return cn
-    End Function
-
     ''' <summary>
     ''' The grid stand-in: one row a record, one column a field (dates as yyyy/MM/dd); the header
     ''' row stays.
     ''' </summary>
     Public Sub LlenarGrilla(ByVal grilla As AxMSFlexGridLib.AxMSFlexGrid, ByVal base As String, ByVal sql As String, ByVal encabezado As String)
-        Dim cn As ADODB.Connection = Conectar(base)
+        Dim cn As ADODB.Connection = ConectarMdl(base)
         Dim rs As New ADODB.Recordset
         rs.Open(sql, cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         grilla.FormatString = encabezado
