@@ -625,7 +625,7 @@ INSERT INTO cuentas (cuenta, nombrecuenta, tipo, tipocuenta, nivel) VALUES
 ('5.02.01.10','COMISIONES','M','GASTOS',4),
 ('5.02.01.11','GASTOS GENERALES','M','GASTOS',4),
 ('5.02.01.12','COMISIONES DE TARJETAS DE CREDITO','M','GASTOS',4),
-('5.02.01.13','FALTANTE DE INVENTARIO','M','GASTOS',4);;
+('5.02.01.13','FALTANTE DE INVENTARIO','M','GASTOS',4);
 CREATE TABLE `datosbasicosrol` (
   `clave` VARCHAR(100),
   `valor` VARCHAR(500)

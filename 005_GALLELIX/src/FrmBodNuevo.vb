@@ -29,7 +29,7 @@ Public Class FrmBodNuevo
     End Sub
 
     Private Sub txtctacontable_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtctacontable.KeyDown
-        If e.KeyCode = Keys.F1 Then ElegirEnLista(txtctacontable, "select cuenta,nombrecuenta from cuentas where tipo='M' order by cuenta", "CUENTA                     |  NOMBRE DE CUENTA                                  ", NombreBDCON, CONTRASEÑABDCON)
+        If e.KeyCode = Keys.F1 Then ElegirEnLista(txtctacontable, ListaCuentasMovimiento, "CUENTA                     |  NOMBRE DE CUENTA                                  ", NombreBDCON, CONTRASEÑABDCON)
     End Sub
 
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick

@@ -59,10 +59,6 @@ Public Class FrmCBBancoNuevo
             MsgBox("Ingrese el codigo, el banco y su cuenta contable", MsgBoxStyle.Information, "Bancos")
             Exit Sub
         End If
-        If Trim(txtnumerocuenta.Text) <> "" And cmbtipocuenta.Text = "" Then
-            MsgBox("Escoja el tipo de cuenta", MsgBoxStyle.Information, "Bancos")
-            Exit Sub
-        End If
         Reemplazar(BaseEmpresa(), "bancos", "codigo", "banco,cuenta", codigo, Trim(txtbanco.Text), Trim(txtcuenta.Text))
         If Trim(txtnumerocuenta.Text) <> "" Then
             Reemplazar(BaseContable(), "bancos1", "banco,numerocuenta", "tipocuenta", codigo, Trim(txtnumerocuenta.Text), cmbtipocuenta.Text)

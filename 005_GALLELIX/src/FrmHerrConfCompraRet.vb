@@ -55,9 +55,7 @@ Public Class FrmHerrConfCompraRet
     End Sub
 
     Private Sub txtcuenta_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtcuenta.KeyDown
-        If e.KeyCode <> Keys.F1 Then Exit Sub
-        PresentarLista("select CUENTA,NOMBRECUENTA from cuentas where tipo='M' order by cuenta", "CUENTA            |  NOMBRE DE CUENTA                                ", NombreBDCON, CONTRASEÑABDCON)
-        If CodigoSeleccionado <> "" Then txtcuenta.Text = CodigoSeleccionado : CodigoSeleccionado = ""
+        If e.KeyCode = Keys.F1 Then ElegirEnLista(txtcuenta, ListaCuentasMovimiento, "CUENTA            |  NOMBRE DE CUENTA                                ", NombreBDCON, CONTRASEÑABDCON)
     End Sub
 
     ' Guardar / Actualizar: one account per percentage, so the row of the typed percentage and the
