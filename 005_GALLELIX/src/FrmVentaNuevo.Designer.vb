@@ -862,7 +862,7 @@ Partial Class FrmVentaNuevo
         Me.Button30.Name = "Button30"
         Me.Button30.Size = New System.Drawing.Size(80, 23)
         Me.Button30.TabIndex = 72
-        Me.Button30.Text = "Button30"
+        Me.Button30.Text = ""
         Me.Button30.UseVisualStyleBackColor = True
         Me.Button30.Visible = False
         '
@@ -872,7 +872,7 @@ Partial Class FrmVentaNuevo
         Me.Button31.Name = "Button31"
         Me.Button31.Size = New System.Drawing.Size(80, 23)
         Me.Button31.TabIndex = 73
-        Me.Button31.Text = "Button31"
+        Me.Button31.Text = ""
         Me.Button31.UseVisualStyleBackColor = True
         Me.Button31.Visible = False
         '
