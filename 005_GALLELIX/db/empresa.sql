@@ -118,7 +118,7 @@ CREATE TABLE `cheques` (
   `tipocuenta` VARCHAR(100),
   `tipodoc` VARCHAR(100),
   `valor` DOUBLE DEFAULT 0,
-  `valorenletras` DOUBLE DEFAULT 0
+  `valorenletras` VARCHAR(500)
 );
 CREATE TABLE `chequesprotestados` (
   `banco` VARCHAR(100),
@@ -850,7 +850,7 @@ CREATE TABLE `guiaderemision` (
 );
 CREATE TABLE `impcheques` ( -- in the order of FrmProvAnticipos' insert ... select from cheques
   `banco` VARCHAR(100), `numerocuenta` VARCHAR(100), `tipocuenta` VARCHAR(100), `concepto` VARCHAR(500),
-  `documento` VARCHAR(100), `nombre` VARCHAR(100), `valor` DOUBLE DEFAULT 0, `valorenletras` DOUBLE DEFAULT 0,
+  `documento` VARCHAR(100), `nombre` VARCHAR(100), `valor` DOUBLE DEFAULT 0, `valorenletras` VARCHAR(500),
   `chequenumero` VARCHAR(100), `lugar` VARCHAR(100), `fechaelaboracion` DATETIME, `fechaencheque` DATETIME,
   `fechacobro` DATETIME, `anulado` VARCHAR(100), `emitido` VARCHAR(100), `acreditado` VARCHAR(100),
   `debitado` VARCHAR(100), `depositonumero` VARCHAR(100)
