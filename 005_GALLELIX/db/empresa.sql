@@ -637,7 +637,7 @@ CREATE TABLE `documentos` (
   `docnum` INT AUTO_INCREMENT PRIMARY KEY,
   `documentonumero` VARCHAR(100),
   `fecha` DATETIME,
-  `hora` DOUBLE DEFAULT 0,
+  `hora` VARCHAR(20),
   `numdoc` VARCHAR(100),
   `numerocuenta` VARCHAR(100),
   `referencia` VARCHAR(100),
