@@ -1,3 +1,58 @@
+''' <summary>
+''' Empresa › Crear: the companies (sucursales) of table empresas. The login lists them, the
+''' transfer to another branch (FrmProdTraspasoentrelocal) and the joint SRI data
+''' (FrmSRIunirempresas) need one other than the current one; they read nombre and directorio.
+''' A new company takes the next directory and gets its databases as the first one does: the
+''' template files (Access) or its DSN through PrParametros.exe /CREAROBDC (SQL, as the login).
+''' </summary>
 Public Class FrmHerrEmpCrear
 
+    Private Sub FrmHerrEmpCrear_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        PrepararMantenimiento(Me, AddressOf ActivarNuevo, AddressOf Guardar,
+                              Sub() Borrar(BaseEmpresas, "empresas", "directorio", Trim(txtdirectorio.Text)))
+    End Sub
+
+    ' Una empresa nueva toma el siguiente directorio (001, 002...).
+    Public Sub ActivarNuevo()
+        Listar(DataGridView1, BaseEmpresas, "select directorio as DIRECTORIO,nombre as NOMBRE from empresas order by directorio")
+        txtdirectorio.Text = Format(Val(TextoDe(BaseEmpresas, "select max(directorio) from empresas")) + 1, "000")
+        txtnombre.Text = ""
+        Me.ActiveControl = txtnombre
+    End Sub
+
+    Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
+        txtdirectorio.Text = DataGridView1.CurrentRow.Cells(0).Value & ""
+        txtnombre.Text = DataGridView1.CurrentRow.Cells(1).Value & ""
+    End Sub
+
+    Private Sub Guardar()
+        Dim directorio As String = Trim(txtdirectorio.Text)
+        If directorio = "" Or Trim(txtnombre.Text) = "" Then
+            MsgBox("Ingrese el nombre de la empresa", MsgBoxStyle.Information, "Empresas")
+            Exit Sub
+        End If
+        If TextoDe(BaseEmpresas, "select directorio from empresas where directorio=?", directorio) <> "" Then
+            EjecutarEn(BaseEmpresas, "update empresas set nombre=? where directorio=?", Trim(txtnombre.Text), directorio)
+            MsgBox("Empresa modificada", MsgBoxStyle.Information, "Empresas")
+            ActivarNuevo()
+            Exit Sub
+        End If
+        ' Los demas datos, como en la primera empresa; se completan en Parametros del sistema.
+        EjecutarEn(BaseEmpresas, "insert into empresas(nombre,direccion,ruc,estado,provincia,ciudad,telefono,responsable,directorio,fechacreacion,horacreacion,fax,email,nombrecomercial) values(?,' ',' ',' ',' ',' ',' ',' ',?,?,?,' ',' ',' ')",
+                   Mid(Trim(txtnombre.Text), 1, 100), directorio, Now.Date, CStr(Now.Hour))
+        If TipoBase = "ACCESS" Then
+            Dim raiz As String = UNIDADoRED & "\" & NOMBREINFACO & "\"
+            MkDir(raiz & directorio)
+            For Each par As String() In {New String() {"BDORIGINALINV.MDB", "BDINV.MDB"}, New String() {"BDORIGINALCON.MDB", "BDCON.MDB"}, New String() {"BDORIGINALKAR.MDB", "BDKAR.MDB"},
+                                         New String() {"BDORIGINALROL.MDB", "BDROL.MDB"}, New String() {"BDREPORTES.MDB", "BDREPORTES.MDB"}, New String() {"BDORIGINALINV.MDB", "bdrespaldon.mdb"},
+                                         New String() {"BDORIGINALINV.MDB", "bdhistorialn.mdb"}, New String() {"BDConfigura.MDB", "BDConfigura.mdb"}}
+                FileCopy(raiz & par(0), raiz & directorio & "\" & par(1))
+            Next
+        Else
+            SaveSetting(NOMBREINFACO, "EMPRESA", "NUMEMPRESA", directorio)
+            Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /CREAROBDC", AppWinStyle.NormalFocus)
+        End If
+        MsgBox("Empresa creada en el directorio " & directorio, MsgBoxStyle.Information, "Empresas")
+        ActivarNuevo()
+    End Sub
 End Class

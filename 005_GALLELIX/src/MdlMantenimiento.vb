@@ -21,6 +21,12 @@ Module MdlMantenimiento
         Return NombreCONEXION & NombreBDROL & CONTRASEÑABDROL
     End Function
 
+    ' La base de empresas y usuarios, como la abre el ingreso.
+    Public Function BaseEmpresas() As String
+        If TipoBase = "ACCESS" Then Return NombreCONEXION & UNIDADoRED & "\" & NOMBREINFACO & "\BDEMPRESAS.MDB;" & CONTRASEÑABDEMPRESA
+        Return "Provider=MSDataShape;DSN=" & NOMBREODBC & ";uid=" & ODBCUID & ";pwd=" & ODBCCLAVE
+    End Function
+
     ''' <summary>
     ''' The buttons by name, as in the other maintenance forms: Button1 Guardar, Button4 Nuevo,
     ''' Button3 Eliminar (after a confirmation, then Nuevo), Button2 Cerrar; a screen without Nuevo

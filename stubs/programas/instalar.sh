@@ -30,6 +30,10 @@ done
 # Process.Start("calc") shell-executes: Mono hands a managed file found on PATH to mono by its bare
 # name, which fails, so calc is a script that starts calc.exe.
 printf '#!/bin/sh\nexec mono "$(dirname "$0")/calc.exe" "$@"\n' > "$DIR/bin/calc"; chmod +x "$DIR/bin/calc"
-# /CREAROBDC does real work: the recorder hands it on to the schema's script.
-[ -f "$RAIZ/005_GALLELIX/db/prparametros.sh" ] && ln -sf "$RAIZ/005_GALLELIX/db/prparametros.sh" "$DIR/c:/GALLELIX/PrParametros.sh"
+# /CREAROBDC does real work: the recorder hands it on to the schema's script, found beside the copy
+# that runs (Shell starts the literally named DIR/c:\GALLELIX\PrParametros.exe, whose folder is DIR).
+if [ -f "$RAIZ/005_GALLELIX/db/prparametros.sh" ]; then
+  ln -sf "$RAIZ/005_GALLELIX/db/prparametros.sh" "$DIR/c:/GALLELIX/PrParametros.sh"
+  ln -sf "$RAIZ/005_GALLELIX/db/prparametros.sh" "$DIR/PrParametros.sh"
+fi
 echo "instalado en $DIR (PATH=$DIR/bin:\$PATH; PDF reader: $DIR/bin/lector-pdf.exe)"
