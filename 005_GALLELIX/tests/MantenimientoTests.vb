@@ -13,17 +13,19 @@ Public Class MantenimientoTests
         m.CrearToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmHerrEmpCrear
         Dim directorio = f.txtdirectorio.Text
-        Assert.Equal("002", directorio)
-        Entorno.Bash("mariadb --protocol=tcp -h 127.0.0.1 -P " & Entorno.Puerto & " -u root -e 'drop database if exists GALLELIX002'")
+        Assert.Equal(Format(Val(Entorno.Sql("GALLELIX", "select max(directorio) from empresas")) + 1, "000"), directorio)
+        Entorno.Bash("mariadb --protocol=tcp -h 127.0.0.1 -P " & Entorno.Puerto & " -u root -e 'drop database if exists GALLELIX" & directorio & "'")
         f.txtnombre.Text = "SUCURSAL NORTE"
         Using d As New Dialogos()
             f.Button1.PerformClick()
-            Assert.Contains(d.Textos, Function(t) t.Contains("Empresa creada en el directorio 002"))
+            Assert.Contains(d.Textos, Function(t) t.Contains("Empresa creada en el directorio " & directorio))
         End Using
         Try
-            Assert.True(Dialogos.Esperar(Function() Entorno.Sql("GALLELIX", "select count(*) from information_schema.tables where table_schema='GALLELIX002' and table_name='productos'") > 0, 60000), "no se creo la base GALLELIX002")
-            Assert.Equal("003", f.txtdirectorio.Text)
-            m.ToolStripMenuItem32.PerformClick()
+            Assert.True(Dialogos.Esperar(Function() Entorno.Sql("GALLELIX", "select count(*) from information_schema.tables where table_schema=@p0 and table_name='productos'", "gallelix" & directorio) > 0, 60000), "no se creo la base de la empresa")
+            Assert.Equal(Format(Val(directorio) + 1, "000"), f.txtdirectorio.Text)
+            Using d As New Dialogos()
+                m.ToolStripMenuItem32.PerformClick()
+            End Using
             Dim t = GALLELIX.My.MyProject.Forms.FrmProdTraspasoentrelocal
             Assert.True(t.Visible)
             t.cmblocal2.SelectedItem = "SUCURSAL NORTE"
