@@ -150,4 +150,53 @@ Public Module Entorno
                    Tecla(l, Keys.Enter)
                End Sub
     End Function
+    ' Herramientas › Parámetros, Ventas tab: VAT 12% and the sales accounts of the shipped chart
+    ' (cash, sales, VAT, 0% sales, discount, transport, returns, customer advances), Actualizar.
+    Public Sub CuentasDeVentas()
+        Dim p = Parametros()
+        p.txtivav.Text = "12" : p.txtctacontadov.Text = "1.01.01.01" : p.txtctaventas12.Text = "4.01.01" : p.txtctavaloriva.Text = "2.01.07.01.01"
+        p.txtctaventas0.Text = "4.01.02" : p.txtctadescuentov.Text = "4.01.10" : p.txttransportevtas.Text = "4.01.05" : p.txtctadevventa.Text = "4.01.11" : p.txtanticipo.Text = "2.01.10.01"
+        Using d As New Dialogos()
+            Pulsar(p.Button3)
+        End Using
+        p.Close()
+    End Sub
+
+    ' Clientes › Manteinimiento: the RUC/CI (Enter shows the customer when on file), the name and
+    ' the customers' account of the shipped chart, Guardar (Actualizar when on file).
+    Public Sub NuevoCliente(ruc As String, nombre As String)
+        Menu().ManteinimientoToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmCliNuevo
+        f.txtci.Text = ruc
+        Tecla(f.txtci, Keys.Enter)
+        f.txtnombre.Text = nombre
+        f.txtcuentacontable.Text = "1.01.02.01"
+        Using d As New Dialogos()
+            f.Button1.PerformClick()
+        End Using
+        f.Close()
+    End Sub
+
+    ' Productos › Mantenimiento: code, description, cost and price (VAT included), Guardar. The
+    ' stock is then counted in Toma física de inventarios, the code scanned unit by unit until the
+    ' count shows it, and registered (F12): the stock becomes the count.
+    Public Sub NuevoProducto(codigo As String, descripcion As String, costo As Double, precio As Double, stock As Integer)
+        Menu().MantenimientoToolStripMenuItem.PerformClick()
+        Dim p = GALLELIX.My.MyProject.Forms.FrmProdNuevo
+        p.txtcodigo.Text = codigo : p.txtdescripcion.Text = descripcion : p.txtcosto.Text = CStr(costo) : p.txtprecio.Text = CStr(precio)
+        Using d As New Dialogos()
+            p.Button1.PerformClick()
+        End Using
+        p.Close()
+        Menu().TomaFisicaDeInventariosToolStripMenuItem.PerformClick()
+        Dim t = GALLELIX.My.MyProject.Forms.FrmProdTomaFisica
+        Using d As New Dialogos()
+            Do
+                t.txtcodigo.Text = codigo
+                t.Button1.PerformClick()
+            Loop Until Val(t.g.get_TextMatrix(1, 6)) >= stock
+            Tecla(t, Keys.F12)
+        End Using
+        t.Close()
+    End Sub
 End Module

@@ -33,28 +33,23 @@ Public Class VentasTests
                End Sub
     End Function
 
-    Private Shared autorizado As Boolean
+    Private Shared preparado As Boolean
     Private Shared Sub Datos()
         Dim m = Entorno.Menu()
-        ' The SRI authorization of each document the sales issue, once (Cambiar Numeración de Documentos).
-        If Not autorizado Then Entorno.Autorizar("1234567890", "FAC", "NV", "NE", "PR", "NC", "NCNV", "NCNE", "NDCLI", "GUIAR")
-        autorizado = True
-        If CLng(Entorno.Empresa("select count(*) from bodegas where codigo='1'")) = 0 Then Entorno.Empresa("insert into bodegas(codigo,descripcion) values('1','MATRIZ')")
-        Entorno.Empresa("delete from productos where codigo=@p0", Prod)
-        Entorno.Empresa("insert into productos(codigo,cbodega,descripcion,costo,precio,preciom,precio3,stock,minimo,conosiniva,eti1,unid1,estado_desactivado) values(@p0,'1','PRODUCTO VENTAS',5,11.2,10,9,100,0,'*','UNID',1,'no')", Prod)
-        Entorno.Empresa("delete from clientes where ruc=@p0", Ruc)
-        Entorno.Empresa("insert into clientes(ruc,nombre,direccion,telefono,plazocliente,descuentoporc,imprenta,impiva,cupomaximocredito) values(@p0,'CLIENTE VENTAS','QUITO','022000000',0,0,0,0,0)", Ruc)
-        SaveSetting("GALLELIX", "DATOSBASICOS", "FIVA", "12")
-        ' Sales accounts of the chart as the configuration leaves them (cash, sales, VAT, 0% sales,
-        ' discount, transport, returns); no cost-of-sales account, so no cost entry.
-        For Each c In {"CAJA|1.01.01.01", "VENTAS|4.01.01", "IVA|2.01.07.01.01", "IVA0|4.01.02", "DSCTO|4.01.10", "TRANS|4.01.05", "DEVOLUCION|4.01.11"}
-            SaveSetting("GALLELIX", "DATOSBASICOS", "F" & c.Split("|"c)(0) & "CUENTA", c.Split("|"c)(1))
-        Next
+        ' Once: the SRI authorization of each document the sales issue (Cambiar Numeración de
+        ' Documentos), the sales settings (no cost-of-sales account, so no cost entry) and the customer.
+        If Not preparado Then
+            Entorno.Autorizar("1234567890", "FAC", "NV", "NE", "PR", "NC", "NCNV", "NCNE", "NDCLI", "GUIAR")
+            Entorno.CuentasDeVentas()
+            Entorno.NuevoCliente(Ruc, "CLIENTE VENTAS")
+            preparado = True
+        End If
+        ' Each test starts from 100 units counted.
+        Entorno.NuevoProducto(Prod, "PRODUCTO VENTAS", 5, 11.2, 100)
         ' No advance of the customer pending (J42 makes its own), so entering the RUC asks nothing.
         Entorno.Empresa("delete from clienteanticipos where cliente=@p0", Ruc)
         ' No recovery copy pending, so opening the sale screen asks nothing (J49 sets one itself).
         SaveSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO", "BIEN")
-        SaveSetting("GALLELIX", "DATOSBASICOS", "FCVTACUENTA", "")
     End Sub
 
     Private Shared Function Stock() As Double
@@ -432,8 +427,6 @@ Public Class VentasTests
         Dim vendedor = NuevoVendedor("VENDEDOR PAGOS")
         ClientesBancosTests.BancoNuevo("VTB", "BANCO VENTAS", "1.01.01.01", "")
         ClientesBancosTests.TarjetaNueva("TARJETA VENTAS", "", "1.01.01.01")
-        ' A credit sale posts to the customer's own account.
-        Entorno.Empresa("update clientes set clientecuenta='1.01.02.01' where ruc=@p0", Ruc)
         v.Button4.PerformClick()
         Dim numero = v.txtnumero.Text
         Lineas(v, "2")
@@ -488,7 +481,7 @@ Public Class VentasTests
         Using d As New Dialogos(Dialogos.Con(Sub(f)
                                                  Dim c = DirectCast(f, FrmCliNuevo)
                                                  Assert.Equal(Nuevo, c.txtci.Text)
-                                                 c.txtnombre.Text = "CLIENTE NUEVO VENTAS"
+                                                 c.txtnombre.Text = "NUEVO DESDE LA VENTA"
                                                  c.txtcuentacontable.Text = "1.01.02.01"
                                                  c.txtemail.Text = "nuevo@ventas.test"
                                                  c.Button1.PerformClick()
@@ -496,7 +489,7 @@ Public Class VentasTests
             Tecla(v.txtruc, Keys.Enter)
             Assert.Contains(d.Textos, Function(t) t.Contains("Registro guardado"))
         End Using
-        Assert.Equal("CLIENTE NUEVO VENTAS", v.txtnombre.Text)
+        Assert.Equal("NUEVO DESDE LA VENTA", v.txtnombre.Text)
         Assert.Equal("nuevo@ventas.test", CStr(Entorno.Empresa("select email from clientes where ruc=@p0", Nuevo)))
         Using d As New Dialogos()
             GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(v.Label68, {EventArgs.Empty})
@@ -582,7 +575,6 @@ Public Class VentasTests
             a.Button1.PerformClick()
         End Using
         a.Close()
-        SaveSetting("GALLELIX", "DATOSBASICOS", "FANTICIPOCLICUENTA", "2.01.10.01")
         v.Button4.PerformClick()
         Dim numero = v.txtnumero.Text
         v.txtruc.Text = Ruc
@@ -970,7 +962,6 @@ Public Class VentasTests
     <Fact>
     Public Sub ArchivoDinardapListaLaVentaACreditoConSuSaldo()
         Dim v = AbrirVenta()
-        Entorno.Empresa("update clientes set clientecuenta='1.01.02.01' where ruc=@p0", Ruc)
         Dim dia = New Date(2031, 5, 5)
         v.Button4.PerformClick()
         v.dtfecha.Value = dia
