@@ -176,29 +176,4 @@ Public Class SRITests
         f.Close()
         Entorno.Sql("GALLELIX", "delete from empresas where directorio in ('096','097')")
     End Sub
-
-    ' Issue 18 (2): SRI › Tipos de pago lists the payment forms; Ins adds one (an InputBox a
-    ' column), Enter changes its description, Supr deletes it after asking.
-    <Fact>
-    Public Sub Tipo_de_pago_sri_se_agrega_cambia_y_borra()
-        Entorno.Menu()
-        Entorno.Empresa("delete from tipospagossri where codigo='98'")
-        Entorno.Menu().ToolStripMenuItem26.PerformClick()
-        Dim f = GALLELIX.My.MyProject.Forms.FrmSRITipoPago
-        Using d As New Dialogos(Dialogos.Escribir("98"), Dialogos.Escribir("PAGO PRUEBA"))
-            Tecla(f.GRILLA, Keys.Insert)
-        End Using
-        f.GRILLA.Row = Enumerable.Range(1, f.GRILLA.Rows - 1).First(Function(i) f.GRILLA.get_TextMatrix(i, 0) = "98")
-        Assert.Equal("PAGO PRUEBA", f.GRILLA.get_TextMatrix(f.GRILLA.Row, 1))
-        Using d As New Dialogos(Dialogos.Escribir("PAGO CAMBIADO"))
-            Tecla(f.GRILLA, Keys.Enter)
-        End Using
-        Assert.Equal("PAGO CAMBIADO", CStr(Entorno.Empresa("select descripcion from tipospagossri where codigo='98'")))
-        f.GRILLA.Row = Enumerable.Range(1, f.GRILLA.Rows - 1).First(Function(i) f.GRILLA.get_TextMatrix(i, 0) = "98")
-        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
-            Tecla(f.GRILLA, Keys.Delete)
-        End Using
-        Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from tipospagossri where codigo='98'")))
-        f.Close()
-    End Sub
 End Class

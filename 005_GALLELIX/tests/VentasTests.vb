@@ -418,13 +418,45 @@ Public Class VentasTests
     End Sub
 
     ' J41: a 30-day term makes the sale CREDITO with the whole total on credit; the seller and the
-    ' SRI payment form come from their F1 lists (the seller made in Ventas → Vendedores) and a double-click puts the total in the SRI grid;
-    ' the invoice and the receivable are written so. On the next sale bank, cash-flow type and
-    ' card come from F1 too, and the card takes over the amount of a COMBINADO payment.
+    ' SRI payment form come from their F1 lists and a double-click puts the total in the SRI grid;
+    ' the invoice and the receivable are written so. The seller is made in Ventas → Vendedores and
+    ' changed there, opened by the menu's search on it (code on the clipboard, pasted, Enter); the
+    ' payment form is added in SRI › Tipos de pago (Ins: code, description) and its description
+    ' changed (Enter): the sale's lists offer both as changed; then Eliminar and Supr remove them.
+    ' On the next sale bank, cash-flow type and card come from F1 too, and the card takes over the
+    ' amount of a COMBINADO payment.
     <Fact>
     Public Sub DatosDePagoSeEligenConF1YQuedanEnLaVenta()
         Dim v = AbrirVenta()
         Dim vendedor = NuevoVendedor("VENDEDOR PAGOS")
+        Dim m = Entorno.Menu()
+        m.TextBox1.Text = "VENDEDOR PAGOS"
+        Manejar(m, "TextBox1_KeyDown", m.TextBox1, New KeyEventArgs(Keys.Enter))
+        Dim b = GALLELIX.My.MyProject.Forms.FrmBusquedaGlobal
+        Assert.Equal("VENDEDORES", b.grilla.get_TextMatrix(1, 0))
+        b.grilla.Row = 1
+        Using d As New Dialogos()
+            Manejar(b, "grilla_DblClick", b.grilla, EventArgs.Empty)
+        End Using
+        Dim f = GALLELIX.My.MyProject.Forms.FrmVendNuevo
+        f.txtcodigo.Text = Clipboard.GetText()
+        Tecla(f.txtcodigo, Keys.Enter)
+        Assert.Equal("VENDEDOR PAGOS", f.txtnombre.Text)
+        f.txtnombre.Text = "VENDEDOR COBROS"
+        Using d As New Dialogos()
+            f.Button1.PerformClick()
+        End Using
+        Entorno.Empresa("delete from tipospagossri where codigo='98'")
+        m.ToolStripMenuItem26.PerformClick()
+        Dim t = GALLELIX.My.MyProject.Forms.FrmSRITipoPago
+        Dim fila98 = Function() Enumerable.Range(1, t.GRILLA.Rows - 1).First(Function(i) t.GRILLA.get_TextMatrix(i, 0) = "98")
+        Using d As New Dialogos(Dialogos.Escribir("98"), Dialogos.Escribir("PAGO PRUEBA"))
+            Tecla(t.GRILLA, Keys.Insert)
+        End Using
+        t.GRILLA.Row = fila98()
+        Using d As New Dialogos(Dialogos.Escribir("PAGO CAMBIADO"))
+            Tecla(t.GRILLA, Keys.Enter)
+        End Using
         ClientesBancosTests.BancoNuevo("VTB", "BANCO VENTAS", "1.01.01.01", "")
         ClientesBancosTests.TarjetaNueva("TARJETA VENTAS", "", "1.01.01.01")
         v.Button4.PerformClick()
@@ -433,21 +465,33 @@ Public Class VentasTests
         v.cmbplazo.SelectedItem = "30"
         Assert.Equal("CREDITO", v.cmbtipopago.Text)
         Assert.Equal(22.4, Val(v.txtcredito.Text))
-        Using d As New Dialogos(Elegir("VENDEDOR PAGOS"))
+        Using d As New Dialogos(Elegir("VENDEDOR COBROS"))
             Tecla(v.txtvendedor, Keys.F1)
         End Using
         Assert.Equal(vendedor, v.txtvendedor.Text)
-        Using d As New Dialogos(Elegir("SIN UTILIZACION"))
+        Using d As New Dialogos(Elegir("PAGO CAMBIADO"))
             Tecla(v.txttipopagosri, Keys.F1)
         End Using
-        Assert.Equal("01", v.txttipopagosri.Text)
+        Assert.Equal("98", v.txttipopagosri.Text)
         v.grillatipopagosri.Row = 1
         DobleClic(v.grillatipopagosri)
         Assert.Equal(22.4, Val(v.grillatipopagosri.get_TextMatrix(1, 2)))
         Using d As New Dialogos()
             v.Button1.PerformClick()
         End Using
-        Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from egresocab where refegreso=@p0 and pago='CREDITO' and plazo='30' and vendedor=@p1 and credito=22.4 and tipopagosri='01'", numero, vendedor)))
+        Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from egresocab where refegreso=@p0 and pago='CREDITO' and plazo='30' and vendedor=@p1 and credito=22.4 and tipopagosri='98'", numero, vendedor)))
+        f.txtcodigo.Text = vendedor
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            f.Button3.PerformClick()
+        End Using
+        Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from vendedores where codigo=@p0", vendedor)))
+        f.Close()
+        t.GRILLA.Row = fila98()
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            Tecla(t.GRILLA, Keys.Delete)
+        End Using
+        Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from tipospagossri where codigo='98'")))
+        t.Close()
         Assert.Equal(22.4, CDbl(Entorno.Empresa("select credito from clientecuenta where factura=@p0 and cliente=@p1", numero, Ruc)))
         Lineas(v, "1")
         Using d As New Dialogos(Elegir("BANCO VENTAS"))
@@ -1074,39 +1118,6 @@ Public Class VentasTests
         Assert.Equal(1L, hay("transacciones where referencia=@p0 and cuenta=@p1 and valor=-2.4", "CV-" & numero, "2.01.07.01.01"))
         Assert.Equal(CLng(Val(Mid(numero, 9))), CLng(Entorno.Empresa("select numeracion from puntoemision where tipo='FAC' and punto_de_venta='001-001-'")))
         SaveSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO", "BIEN")
-    End Sub
-
-    ' Ventas → Vendedores: a change keeps the seller's code and Eliminar removes it; the menu's
-    ' search opens the screen on a seller hit with the code on the clipboard, which pasted with
-    ' Enter shows that seller.
-    <Fact>
-    Public Sub VendedorSeBuscaCambiaYEliminaEnSuPantalla()
-        Dim codigo = NuevoVendedor("VENDEDOR BUSQUEDA ZQV")
-        Dim m = Entorno.Menu()
-        m.TextBox1.Text = "BUSQUEDA ZQV"
-        Manejar(m, "TextBox1_KeyDown", m.TextBox1, New KeyEventArgs(Keys.Enter))
-        Dim b = GALLELIX.My.MyProject.Forms.FrmBusquedaGlobal
-        Assert.Equal("VENDEDORES", b.grilla.get_TextMatrix(1, 0))
-        b.grilla.Row = 1
-        Using d As New Dialogos()
-            Manejar(b, "grilla_DblClick", b.grilla, EventArgs.Empty)
-        End Using
-        Dim f = GALLELIX.My.MyProject.Forms.FrmVendNuevo
-        Assert.True(f.Visible)
-        f.txtcodigo.Text = Clipboard.GetText()
-        Tecla(f.txtcodigo, Keys.Enter)
-        Assert.Equal("VENDEDOR BUSQUEDA ZQV", f.txtnombre.Text)
-        f.txtnombre.Text = "VENDEDOR CAMBIADO ZQV"
-        Using d As New Dialogos()
-            f.Button1.PerformClick()
-        End Using
-        Assert.Equal("VENDEDOR CAMBIADO ZQV", CStr(Entorno.Empresa("select group_concat(nombre) from vendedores where codigo=@p0", codigo)))
-        f.txtcodigo.Text = codigo
-        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
-            f.Button3.PerformClick()
-        End Using
-        Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from vendedores where codigo=@p0", codigo)))
-        f.Close()
     End Sub
 
     ' J30: a withholding registered on an issued invoice in Ventas → Retencion a factura (the
