@@ -10,10 +10,8 @@ Public Class ClientesBancosTests
 
     Private Shared Sub Clientes()
         Entorno.Empresa("delete from clientes where ruc in (@p0,@p1,'1707070726')", Ruc, Ruc2)
-        Entorno.Empresa("delete from egresocab where refegreso='ZZ-1'")
-        Entorno.Empresa("insert into clientes(ruc,nombre,direccion,telefono,notas,fax,tipocliente,clientecuenta,estado,provincia,ciudad,email,tipoid,cupomaximocredito,descuentoporc,imprenta,impiva,parterel,plazocliente,codcanton,codprovincia,codparroquia,sexo,estadocivil) values(@p0,'ZZCLI UNO','QUITO','022','','','','1.01.02.01','','','','a@b.ec','CEDULA',0,0,0,0,'NO',0,'','','','','')", Ruc)
-        Entorno.Empresa("insert into clientes(ruc,nombre,direccion,telefono,notas,fax,tipocliente,clientecuenta,estado,provincia,ciudad,email,tipoid,cupomaximocredito,descuentoporc,imprenta,impiva,parterel,plazocliente,codcanton,codprovincia,codparroquia,sexo,estadocivil) values(@p0,'ZZCLI DOS','QUITO','022','','','','1.01.02.01','','','','a@b.ec','CEDULA',0,0,0,0,'NO',0,'','','','','')", Ruc2)
-        Entorno.Empresa("insert into egresocab(refegreso,fecha,cliente,estado) values('ZZ-1',CURDATE(),@p0,'REGISTRO')", Ruc2)
+        Entorno.NuevoCliente(Ruc, "ZZCLI UNO")
+        Entorno.NuevoCliente(Ruc2, "ZZCLI DOS")
     End Sub
 
     ' J121, J122, J123
@@ -22,6 +20,7 @@ Public Class ClientesBancosTests
         Dim m = Entorno.Menu()
         TIPOUSUARIO = "ADMINISTRADOR"
         Clientes()
+        VentasTests.FacturaA(Ruc2)
         m.ManteinimientoToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmCliNuevo
         Try
@@ -126,7 +125,9 @@ Public Class ClientesBancosTests
         Dim m = Entorno.Menu()
         TIPOUSUARIO = "ADMINISTRADOR"
         Clientes()
+        Dim venta = VentasTests.FacturaA(Ruc2)
         Entorno.Empresa("delete from comprobanteventac where cliente in (@p0,'1707070726')", Ruc2)
+        ' No screen of the program writes comprobanteventac.
         Entorno.Empresa("insert into comprobanteventac(cliente) values(@p0)", Ruc2)
         m.ManteinimientoToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmCliNuevo
@@ -139,7 +140,7 @@ Public Class ClientesBancosTests
             End Using
             Assert.Equal("ZZCLI DOS", Entorno.Empresa("select nombre from clientes where ruc='1707070726'"))
             Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from clientes where ruc=@p0", Ruc2)))
-            Assert.Equal("1707070726", Entorno.Empresa("select cliente from egresocab where refegreso='ZZ-1'"))
+            Assert.Equal("1707070726", Entorno.Empresa("select cliente from egresocab where refegreso=@p0", venta))
             Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from comprobanteventac where cliente='1707070726'")))
             Assert.Equal("1707070726", f.txtci.Text)
         Finally
@@ -153,6 +154,7 @@ Public Class ClientesBancosTests
     Public Sub Ayudas_de_ingreso_del_cliente()
         Dim m = Entorno.Menu()
         Clientes()
+        Entorno.NuevoCliente("1707070734001", "ZZCLI RUC")
         m.ManteinimientoToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmCliNuevo
         Try
@@ -162,8 +164,6 @@ Public Class ClientesBancosTests
                 GetType(Control).GetMethod("OnLostFocus", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.txtci, {EventArgs.Empty})
                 Assert.Contains(d.Textos, Function(t) t.Contains("registrado con Cedula"))
             End Using
-            Entorno.Empresa("delete from clientes where ruc='1707070734001'")
-            Entorno.Empresa("insert into clientes(ruc,nombre) values('1707070734001','ZZCLI RUC')")
             f.txtci.Text = "1707070734"
             Assert.Equal("CEDULA", f.CMBTIPOID.Text)
             Using d As New Dialogos()
@@ -369,7 +369,7 @@ Public Class ClientesBancosTests
                 Tecla(f.txtruc, Keys.F1)
             End Using
             Assert.Equal("ZZCLI UNO", f.txtnombre.Text)
-            Assert.Equal("QUITO", f.txtdir.Text)
+            Assert.Equal(".", f.txtdir.Text)
             Using d As New Dialogos(Elegir("1.01.01.02"))
                 Tecla(f.txtcuenta, Keys.F1)
             End Using

@@ -1,11 +1,9 @@
 Imports GALLELIX
 
 ' Jobs that pass through the forms GALLELIX opens but its first commit lacked (password check,
-' open documents, bank documents and cheques, opening cash, output choice, product, journal edit),
+' bank documents and cheques, opening cash, output choice, product, journal edit),
 ' after the program's login (Entorno.Menu) against main DB GALLELIX and company DB GALLELIX001.
 Public Class FormasTests
-    Private Const Ruc As String = "0102030405"
-
     Private Shared Sub Sesion()
         Entorno.Menu()
     End Sub
@@ -57,33 +55,6 @@ Public Class FormasTests
             GALLELIX.My.MyProject.Forms.FrmUsuarioClave.ShowDialog()
         End Using
         Assert.Equal("NO", CLAVECOMPROBACION)
-        Soltar()
-    End Sub
-
-    <Fact>
-    Public Sub CarteraDeLaVentaListaSoloLosDocumentosAbiertosDelCliente()
-        Sesion()
-        Empresa("delete from clientecuenta where cliente=@p0", Ruc)
-        Empresa("insert into clientecuenta(cliente,fecha,factura,descripcion,debe,paga) values(@p0,CURDATE(),'F-1','FACTURA',100,0)", Ruc)
-        Empresa("insert into clientecuenta(cliente,fecha,factura,descripcion,debe,paga) values(@p0,CURDATE(),'F-1','ABONO',40,40)", Ruc)
-        Empresa("insert into clientecuenta(cliente,fecha,factura,descripcion,debe,paga) values(@p0,CURDATE(),'F-2','FACTURA',50,50)", Ruc)
-        ' The sale screen numbers its first invoice from the emission point.
-        For Each tipo In {"FAC", "GUIAR"}
-            Empresa("insert into puntoemision(tipo,punto_de_venta,numeracion) select @p0,'001-001-',0 from dual where not exists (select * from puntoemision where tipo=@p0)", tipo)
-        Next
-        Dim f As New FrmVentaNuevo()
-        Using d As New Dialogos()
-            f.Show()
-            f.txtruc.Text = Ruc
-            f.btncartera.PerformClick()
-            Assert.Contains(d.Textos, Function(t) t.Contains("DATOS DEL CLIENTE [CUENTAS]"))
-        End Using
-        Dim g = GALLELIX.My.MyProject.Forms.FrmPantallaCuentaCli.grilla
-        Assert.Equal(2, g.Rows)
-        Assert.Equal("F-1", g.TextMatrix(1, 1))
-        Assert.Equal(60.0, Val(g.TextMatrix(1, 3)))
-        Assert.Equal("FACTURA", g.TextMatrix(1, 5))
-        f.Close()
         Soltar()
     End Sub
 

@@ -22,8 +22,7 @@ Public Class FueraTests
     Private Shared Sub Sesion()
         Entorno.Menu()
         desde = If(File.Exists("programas.log"), New FileInfo("programas.log").Length, 0)
-        Entorno.Empresa("delete from clientes where ruc=@p0", Ruc)
-        Entorno.Empresa("insert into clientes(ruc,nombre) values(@p0,'CLIENTE FUERA')", Ruc)
+        Entorno.NuevoCliente(Ruc, "CLIENTE FUERA")
     End Sub
 
     ' The block programas.exe logged since Sesion for a call whose first line starts with inicio.

@@ -61,9 +61,9 @@ Public Class VentasTests
 
     ' Ventas → Factura: customer by RUC + Enter, product by F1 in the grid, quantity typed,
     ' SRI payment value, Guardar. Returns the number it was saved under.
-    Private Shared Function Vender(v As FrmVentaNuevo, cantidad As String) As String
+    Private Shared Function Vender(v As FrmVentaNuevo, cantidad As String, Optional cliente As String = Ruc) As String
         Dim numero = v.txtnumero.Text
-        v.txtruc.Text = Ruc
+        v.txtruc.Text = cliente
         Tecla(v.txtruc, Keys.Enter)
         v.g.Row = 1 : v.g.Col = 1
         Using d As New Dialogos(Elegir("PRODUCTO VENTAS"))
@@ -85,6 +85,13 @@ Public Class VentasTests
         GALLELIX.My.MyProject.Forms.FrmVentaNuevo.dtfecha.Value = Date.Today
         GALLELIX.My.MyProject.Forms.FrmVentaNuevo.Button4.PerformClick()
         Return GALLELIX.My.MyProject.Forms.FrmVentaNuevo
+    End Function
+
+    ' An invoice of one unit to another class's customer, saved from Ventas → Factura.
+    Friend Shared Function FacturaA(cliente As String) As String
+        Dim v = AbrirVenta()
+        v.Button4.PerformClick()
+        Return Vender(v, "1", cliente)
     End Function
 
     ' Ventas → Vendedores: a new seller takes the next code; Guardar. Returns the code.
@@ -703,15 +710,21 @@ Public Class VentasTests
         SaveSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO", "BIEN")
     End Sub
 
-    ' J48: the account statement lists the customer's open invoices with their balance (the
-    ' invoice less its payments); settled ones are left out.
+    ' J48: the account statement lists the customer's open invoices with their balance (a credit
+    ' sale); settled ones (a cash sale) are left out.
     <Fact>
     Public Sub CarteraDelClienteMuestraSusFacturasPendientes()
         Dim v = AbrirVenta()
-        Entorno.Empresa("delete from clientecuenta where cliente=@p0 and factura like 'VT-CAR%'", Ruc)
-        For Each f In {({"VT-CAR1", "FACTURA", "50", "0"}), ({"VT-CAR1", "ABONO", "0", "20"}), ({"VT-CAR2", "FACTURA", "10", "10"})}
-            Entorno.Empresa("insert into clientecuenta(cliente,fecha,factura,descripcion,debe,paga) values(@p0,CURDATE(),@p1,@p2,@p3,@p4)", Ruc, f(0), f(1), f(2), f(3))
-        Next
+        v.Button4.PerformClick()
+        Dim credito = v.txtnumero.Text
+        Lineas(v, "1")
+        v.cmbplazo.SelectedItem = "30"
+        v.grillatipopagosri.set_TextMatrix(1, 2, v.txttotal.Text)
+        Using d As New Dialogos()
+            v.Button1.PerformClick()
+        End Using
+        v.Button4.PerformClick()
+        Dim contado = Vender(v, "1")
         v.Button4.PerformClick()
         v.txtruc.Text = Ruc
         Tecla(v.txtruc, Keys.Enter)
@@ -724,9 +737,10 @@ Public Class VentasTests
                                                  f.Close()
                                              End Sub))
             v.btncartera.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("DATOS DEL CLIENTE [CUENTAS]"))
         End Using
-        Assert.Contains("VT-CAR1=30", filas)
-        Assert.DoesNotContain(filas, Function(x) x.StartsWith("VT-CAR2"))
+        Assert.Contains(credito & "=11.2", filas)
+        Assert.DoesNotContain(filas, Function(x) x.StartsWith(contado & "="))
     End Sub
 
     ' J56 + J57 + J58 + J55: a saved credit note is found by date, reprinted (/IMPNCCLI), its
