@@ -40,10 +40,8 @@ Public Class SRITests
     <Fact>
     Public Sub J248_presenta_las_compras_del_mes_y_las_ventas_por_cliente()
         Compra()
-        Entorno.Empresa("delete from clientes where ruc='0999600004'")
-        Entorno.Empresa("insert into clientes(ruc,nombre,tipoid) values('0999600004','CLIENTE SRI','CEDULA')")
-        Entorno.Empresa("delete from egresocab where refegreso='001-001-0096902'")
-        Entorno.Empresa("insert into egresocab(refegreso,cliente,fecha,tsubtotalconiva,tsubtotalsiniva,tvaloriva,estado) values('001-001-0096902','0999600004','2024-07-06',100,5,12,'REGISTRO')")
+        Entorno.NuevoCliente("0999600004", "CLIENTE SRI")
+        Dim venta = VentasTests.FacturaA("0999600004", #7/6/2024#)
         Dim f = Cargar()
         Assert.Equal(2, f.G.Rows)
         Assert.StartsWith("96901|001-001-0000969|", Fila(f, 1))
@@ -53,10 +51,10 @@ Public Class SRITests
         f.chkventas.Checked = True
         f.Button1.PerformClick()
         Dim ventas = Enumerable.Range(1, f.G.Rows - 1).Select(Function(i) Fila(f, i)).ToList()
-        Assert.Contains("0999600004|CLIENTE SRI|CEDULA|100|5|12|CEDULA/RUC  INCORRECTO", ventas)
+        Assert.Contains("0999600004|CLIENTE SRI|CEDULA|10|0|1.2|CEDULA/RUC  INCORRECTO", ventas)
         Assert.False(f.Button2.Enabled)
         f.Close()
-        Entorno.Empresa("delete from egresocab where refegreso='001-001-0096902'")
+        Entorno.Empresa("delete from egresocab where refegreso=@p0", venta)
     End Sub
 
     ' J249: editing the SRI cells: double click types a value, F4 pastes the value the cell had,

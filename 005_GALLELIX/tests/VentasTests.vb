@@ -87,10 +87,11 @@ Public Class VentasTests
         Return GALLELIX.My.MyProject.Forms.FrmVentaNuevo
     End Function
 
-    ' An invoice of one unit to another class's customer, saved from Ventas → Factura.
-    Friend Shared Function FacturaA(cliente As String) As String
+    ' An invoice of one unit (10 + VAT 1.20) to another class's customer, saved from Ventas → Factura.
+    Friend Shared Function FacturaA(cliente As String, Optional fecha As Date = Nothing) As String
         Dim v = AbrirVenta()
         v.Button4.PerformClick()
+        If fecha <> Nothing Then v.dtfecha.Value = fecha
         Return Vender(v, "1", cliente)
     End Function
 
@@ -743,17 +744,13 @@ Public Class VentasTests
         Assert.DoesNotContain(filas, Function(x) x.StartsWith(contado & "="))
     End Sub
 
-    ' J56 + J57 + J58 + J55: a saved credit note is found by date, reprinted (/IMPNCCLI), its
-    ' journal entry shown (/REPDIARIOUNO); double-clicked it loads, and voiding it with the
-    ' password marks it ELIMINADO and takes the returned stock out again.
-    <Fact>
-    Public Sub NotaDeCreditoSeBuscaReimprimeMuestraAsientoYSeAnula()
-        Dim v = AbrirVenta()
-        v.Button4.PerformClick()
-        Dim factura = Vender(v, "4")
+    ' Ventas → Notas de credito: Nuevo, the invoice picked with F1, the product (F1) and the
+    ' quantity on one line, Guardar. Returns its number.
+    Private Shared Function NotaDeCredito(factura As String, cantidad As String, Optional fecha As Date = Nothing) As String
         Entorno.Menu().NotasDeCreditoAFacturaToolStripMenuItem.PerformClick()
         Dim nc = GALLELIX.My.MyProject.Forms.FrmVentaNC
         nc.Button4.PerformClick()
+        If fecha <> Nothing Then nc.dtfecha.Value = fecha
         Dim numero = nc.txtnumero.Text
         Using d As New Dialogos(ElegirEnLista(factura))
             Tecla(nc.txtnumfactura, Keys.F1)
@@ -762,10 +759,23 @@ Public Class VentasTests
         Using d As New Dialogos(Elegir("PRODUCTO VENTAS"))
             Tecla(nc.g, Keys.F1)
         End Using
-        Teclear(nc.g, "3")
+        Teclear(nc.g, cantidad)
         Using d As New Dialogos()
             nc.Button1.PerformClick()
         End Using
+        Return numero
+    End Function
+
+    ' J56 + J57 + J58 + J55: a saved credit note is found by date, reprinted (/IMPNCCLI), its
+    ' journal entry shown (/REPDIARIOUNO); double-clicked it loads, and voiding it with the
+    ' password marks it ELIMINADO and takes the returned stock out again.
+    <Fact>
+    Public Sub NotaDeCreditoSeBuscaReimprimeMuestraAsientoYSeAnula()
+        Dim v = AbrirVenta()
+        v.Button4.PerformClick()
+        Dim factura = Vender(v, "4")
+        Dim numero = NotaDeCredito(factura, "3")
+        Dim nc = GALLELIX.My.MyProject.Forms.FrmVentaNC
         Assert.Equal(99.0, Stock())
         nc.dtdesde.Value = Date.Today : nc.dthasta.Value = Date.Today
         nc.Button5.PerformClick()
@@ -985,11 +995,7 @@ Public Class VentasTests
         Dim dia = New Date(2031, 4, 4)
         v.Button4.PerformClick()
         v.dtfecha.Value = dia
-        Vender(v, "3")
-        Entorno.Empresa("delete from notacreditodet where refegreso='VT-NC71'")
-        Entorno.Empresa("delete from notacreditocab where refegreso='VT-NC71'")
-        Entorno.Empresa("insert into notacreditocab(refegreso,fecha,cliente,estado) values('VT-NC71',@p0,@p1,'REGISTRO')", dia, Ruc)
-        Entorno.Empresa("insert into notacreditodet(refegreso,codigo,cantidad) values('VT-NC71',@p0,1)", Prod)
+        NotaDeCredito(Vender(v, "3"), "1", dia)
         Entorno.Menu().ToolStripMenuItem3.PerformClick()
         Dim r = GALLELIX.My.MyProject.Forms.FrmVentaRep
         r.dtdesde.Value = dia : r.dthasta.Value = dia
@@ -1005,8 +1011,9 @@ Public Class VentasTests
         End Using
         Assert.Equal("PrParametros.exe|/REPPRODMASVEND 1", Llamada(antes, "PrParametros.exe|/REPPRODMASVEND").Split({vbLf}, StringSplitOptions.None)(0).Trim())
         Dim vendidas = CDbl(Entorno.Empresa("select sum(d.cantidad) from egresodet d join egresocab c on c.refegreso=d.refegreso where d.codigo=@p0 and c.fecha=@p1 and c.estado in ('REGISTRO','MODIFICADO')", Prod, dia))
-        Assert.True(vendidas >= 3)
-        Assert.Equal(vendidas - 1, CDbl(Entorno.Empresa("select unid from REPRODMASVENDIDOS where codigo=@p0", Prod)))
+        Dim devueltas = CDbl(Entorno.Empresa("select sum(d.cantidad) from notacreditodet d join notacreditocab c on c.refegreso=d.refegreso where d.codigo=@p0 and c.fecha=@p1", Prod, dia))
+        Assert.True(vendidas >= 3 And devueltas >= 1)
+        Assert.Equal(vendidas - devueltas, CDbl(Entorno.Empresa("select unid from REPRODMASVENDIDOS where codigo=@p0", Prod)))
     End Sub
 
     ' The rows of a sheet the Excel stand-in saved: each row as column number → text.
