@@ -250,6 +250,74 @@ Public Class ClientesBancosTests
         f.Close()
     End Sub
 
+    ' Bancos › Emisión de cheques: the bank's account clicked, the cheque's date, concept, name and
+    ' value in the grid, Registrar. Returns the number it took.
+    Friend Shared Function ChequeEmitido(banco As String, nombre As String, valor As String, fecha As Date) As String
+        Entorno.Menu().EmisionDeChequesToolStripMenuItem.PerformClick()
+        Dim e = GALLELIX.My.MyProject.Forms.FrmCBChequeEmision
+        e.grilla2.Row = Enumerable.Range(1, e.grilla2.Rows - 1).First(Function(i) e.grilla2.get_TextMatrix(i, 0) = banco)
+        Manejar(e, "grilla2_ClickEvent", e.grilla2, EventArgs.Empty)
+        Dim numero = e.txtnumcheque.Text
+        e.dtfecha.Value = fecha
+        e.grilla1.set_TextMatrix(1, 0, "PAGO") : e.grilla1.set_TextMatrix(1, 2, nombre) : e.grilla1.set_TextMatrix(1, 3, valor)
+        Using d As New Dialogos()
+            e.Button1.PerformClick()
+        End Using
+        e.Close()
+        Return numero
+    End Function
+
+    ' Bancos › Ingresar documentos débito/crédito: bank, account, number, concept, value, date,
+    ' credit or debit, Ingresar.
+    Friend Shared Sub DocumentoBancario(banco As String, cuenta As String, numero As String, concepto As String, valor As String, credito As Boolean, fecha As Date)
+        Entorno.Menu().IngresarDocumentosDebitocreditoToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmCBDocumento
+        f.txtbanco.Text = banco : f.txtnumerocuenta.Text = cuenta : f.txttipocuenta.Text = "CORRIENTE" : f.txtdocumentonumero.Text = numero
+        f.cmbconcepto.Text = concepto : f.txtvalor.Text = valor : f.dtfecha.Value = fecha : f.txtreferencia.Text = "R"
+        f.option1.Checked = credito : f.option2.Checked = Not credito
+        Using d As New Dialogos()
+            f.Button1.PerformClick()
+        End Using
+        f.Close()
+    End Sub
+
+    ' Ingresar cheques recibidos (PEDRO's cheque 1818 of PICHINCHA), then Cheques depositados:
+    ' deposited in the bank's account.
+    Private Shared Sub ChequeDepositado(banco As String, valor As String)
+        Entorno.Menu().IngresarChequesRecibidosToolStripMenuItem.PerformClick()
+        Dim r = GALLELIX.My.MyProject.Forms.FrmCBChequerecibido
+        r.txtbanco.Text = "PICHINCHA" : r.txtnumerocuenta.Text = "77" : r.txtchequenumero.Text = "1818"
+        r.txtnombre.Text = "PEDRO" : r.txtconcepto.Text = "COBRO" : r.txtdocumento.Text = "F18" : r.txtvalor.Text = valor
+        Using d As New Dialogos()
+            r.Button1.PerformClick()
+        End Using
+        r.Close()
+        Entorno.Menu().ToolStripMenuItem21.PerformClick()
+        Dim p = GALLELIX.My.MyProject.Forms.FrmCBChequeDepositadoBanco
+        Using d As New Dialogos(Elegir(banco))
+            Tecla(p.txtbanco, Keys.F1)
+        End Using
+        p.grilla.Row = Enumerable.Range(1, p.grilla.Rows - 1).First(Function(i) p.grilla.get_TextMatrix(i, 2) = "1818")
+        p.Button1.PerformClick()
+        Assert.DoesNotContain("1818", Enumerable.Range(1, p.grilla.Rows - 1).Select(Function(i) p.grilla.get_TextMatrix(i, 2)))
+        p.Close()
+    End Sub
+
+    ' Registrar saldos según libro auxiliar: the bank's balance on a day.
+    Private Shared Sub SaldoDelLibro(banco As String, fecha As Date, saldo As String)
+        Entorno.Menu().RegistrarSaldosSegunLibroAuxiliarToolStripMenuItem.PerformClick()
+        Dim s = GALLELIX.My.MyProject.Forms.FrmCBLibroAuxReg
+        Using d As New Dialogos(Elegir(banco))
+            Tecla(s.txtbanco, Keys.F1)
+        End Using
+        s.dtfecha.Value = fecha
+        s.txtsaldo.Text = saldo
+        Using d As New Dialogos()
+            s.Button1.PerformClick()
+        End Using
+        s.Close()
+    End Sub
+
     ' J129, J130, J131, J133, J132, J134: a bounced cheque is registered with its receivable,
     ' bank debit and balanced journal entry, listed, opened, its entry shown, then voided.
     <Fact>
@@ -474,8 +542,8 @@ Public Class ClientesBancosTests
         Dim m = Entorno.Menu()
         Bancos()
         Entorno.Empresa("delete from documentos where banco='ZZB'")
-        ' Written as the program writes them: docnum is the server's number.
-        Entorno.Empresa("insert into documentos(banco,numerocuenta,tipocuenta,concepto,documentonumero,valor,fecha,hora,referencia,debitocredito) values('ZZB','999','CORRIENTE','VIEJO','1',10,'2020-01-05',9,'R1','DEBITO'),('ZZB','999','CORRIENTE','NUEVO','2',20,'2020-02-05',9,'R2','CREDITO')")
+        DocumentoBancario("ZZB", "999", "1", "VIEJO", "10", False, #1/5/2020#)
+        DocumentoBancario("ZZB", "999", "2", "NUEVO", "20", True, #2/5/2020#)
         m.MantenimientoDocumentosDebitocreditoToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmCBDocumentosMant
         Try
@@ -516,19 +584,27 @@ Public Class ClientesBancosTests
 
     ' J240, J243: issued cheques, received cheques and documents of the bank between the dates
     ' with their total (documents: credits add, debits subtract), cheques sent to Excel; a click
-    ' on the bank lists its recorded balances.
+    ' on the bank lists its recorded balances. Each made in its screen: cheques issued in Emisión
+    ' de cheques, a cheque entered in Ingresar cheques recibidos and deposited in the bank's
+    ' account, documents in Ingresar documentos, balances of the auxiliary book registered.
     <Fact>
     Public Sub Reporte_entre_fechas_de_cheques_y_documentos_del_banco()
+        Entorno.Menu()
+        Bancos()
+        Entorno.Empresa("delete from cheques where banco='ZZB'")
+        Entorno.Empresa("delete from chequesrecibidos where bancodestino='ZZB' or chequenumero='1818'")
+        Entorno.Empresa("delete from documentos where banco='ZZB'")
+        Entorno.Empresa("delete from saldosbancarios where banco='ZZB'")
+        ChequeEmitido("ZZB", "JUAN", "10", Date.Today)
+        ChequeEmitido("ZZB", "ANA", "20.5", Date.Today)
+        ChequeEmitido("ZZB", "OTRO", "99", #1/1/2001#)
+        ChequeDepositado("ZZB", "7")
+        DocumentoBancario("ZZB", "999", "1", "INT", "50", True, Date.Today)
+        DocumentoBancario("ZZB", "999", "2", "COM", "20", False, Date.Today)
+        SaldoDelLibro("ZZB", #3/1/2020#, "500")
+        SaldoDelLibro("ZZB", #4/1/2020#, "650")
         Dim f = Reportes()
         Try
-            Entorno.Empresa("delete from cheques where banco='ZZB'")
-            Entorno.Empresa("delete from chequesrecibidos where bancodestino='ZZB'")
-            Entorno.Empresa("delete from documentos where banco='ZZB'")
-            Entorno.Empresa("delete from saldosbancarios where banco='ZZB'")
-            Entorno.Empresa("insert into cheques(banco,numerocuenta,tipocuenta,concepto,documento,nombre,valor,chequenumero,fechaelaboracion,fechaencheque,debitado,emitido,anulado) values('ZZB','999','CORRIENTE','PAGO','D','JUAN',10,'7',CURDATE(),CURDATE(),'NO','SI','NO'),('ZZB','999','CORRIENTE','PAGO','D','ANA',20.5,'8',CURDATE(),CURDATE(),'NO','SI','NO'),('ZZB','999','CORRIENTE','PAGO','D','OTRO',99,'9',CURDATE(),'2001-01-01','NO','SI','NO')")
-            Entorno.Empresa("insert into chequesrecibidos(banco,bancodestino,numerocuenta,tipocuenta,concepto,documento,nombre,valor,chequenumero,fechaelaboracion,fechaencheque,debitado,emitido) values('PICHINCHA','ZZB','1','AHORROS','COBRO','F1','PEDRO',7,'31',CURDATE(),CURDATE(),'NO','NO')")
-            Entorno.Empresa("insert into documentos(banco,numerocuenta,tipocuenta,concepto,documentonumero,valor,fecha,hora,referencia,debitocredito) values('ZZB','999','CORRIENTE','INT','1',50,CURDATE(),9,'R','CREDITO'),('ZZB','999','CORRIENTE','COM','2',20,CURDATE(),9,'R','DEBITO')")
-            Entorno.Empresa("insert into saldosbancarios(banco,fechasaldo,saldo) values('ZZB','2020-03-01',500),('ZZB','2020-04-01',650)")
             File.Delete("C:\GALLELIX\DOCUMENTO_B.XLS")
             f.option1.Checked = True
             f.CHKEXCEL.Checked = True
@@ -563,9 +639,18 @@ Public Class ClientesBancosTests
             Entorno.Empresa("delete from chequesrecibidos where bancodestino='ZZB'")
             Entorno.Empresa("delete from documentos where banco='ZZB'")
             Entorno.Empresa("delete from saldosbancarios where banco='ZZB'")
-            Entorno.Empresa("insert into saldosbancarios(banco,fechasaldo,saldo) values('ZZB',CURDATE() - INTERVAL 1 DAY,1000)")
-            Entorno.Empresa("insert into cheques(banco,numerocuenta,tipocuenta,concepto,documento,nombre,valor,chequenumero,fechaelaboracion,fechaencheque,debitado,emitido,anulado,tipodoc,numdoc) values('ZZB','999','CORRIENTE','PAGO','D','JUAN',200,'7',CURDATE(),CURDATE(),'NO','SI','NO','CE','1'),('ZZB','999','CORRIENTE','PAGO','D','ANULADO',300,'8',CURDATE(),CURDATE(),'NO','SI','SI','CE','2')")
-            Entorno.Empresa("insert into documentos(banco,numerocuenta,tipocuenta,concepto,documentonumero,valor,fecha,hora,referencia,debitocredito,tipodoc,numdoc) values('ZZB','999','CORRIENTE','INT','1',50,CURDATE(),9,'R','CREDITO','ND','3')")
+            SaldoDelLibro("ZZB", Date.Today.AddDays(-1), "1000")
+            ChequeEmitido("ZZB", "JUAN", "200", Date.Today)
+            Dim anulado = ChequeEmitido("ZZB", "ANULADO", "300", Date.Today)
+            ' Bancos › Anular cheques emitidos.
+            Entorno.Menu().AnularChequesEmitidosToolStripMenuItem.PerformClick()
+            Dim a = GALLELIX.My.MyProject.Forms.FrmCBChequeAnula
+            a.grilla.Row = Enumerable.Range(1, a.grilla.Rows - 1).First(Function(i) a.grilla.get_TextMatrix(i, 0) = "ZZB" AndAlso a.grilla.get_TextMatrix(i, 2) = anulado)
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+                a.Button1.PerformClick()
+            End Using
+            a.Close()
+            DocumentoBancario("ZZB", "999", "1", "INT", "50", True, Date.Today)
             File.Delete("C:\GALLELIX\TODOS.XLS")
             f.Button6.PerformClick()
             Dim hoja = File.ReadAllText("C:\GALLELIX\TODOS.XLS")
@@ -607,7 +692,10 @@ Public Class ClientesBancosTests
         Dim m = Entorno.Menu()
         Bancos()
         Entorno.Empresa("delete from cheques where banco='ZZB'")
-        Entorno.Empresa("insert into cheques(banco,numerocuenta,chequenumero,nombre,valor,fechaencheque,emitido,anulado,debitado,acreditado) values('ZZB','999','5','VIEJO',80,'2020-01-10','SI','NO','NO','NO'),('ZZB','999','6','NUEVO',200,'2020-02-10','SI','NO','NO','NO'),('ZZB','999','7','SIN EMITIR',15,'2020-02-11','NO','NO','NO','NO')")
+        ChequeEmitido("ZZB", "VIEJO", "80", #1/10/2020#)
+        ChequeEmitido("ZZB", "NUEVO", "200", #2/10/2020#)
+        ' No screen of the program writes a cheque not issued.
+        Entorno.Empresa("insert into cheques(banco,numerocuenta,chequenumero,nombre,valor,fechaencheque,emitido,anulado,debitado,acreditado) values('ZZB','999','7','SIN EMITIR',15,'2020-02-11','NO','NO','NO','NO')")
         m.ToolStripMenuItem22.PerformClick()
         Dim cuenta = GALLELIX.My.MyProject.Forms.FrmCBBancosConcilia
         Using d As New Dialogos(Elegir("ZZB"))
@@ -810,15 +898,7 @@ Public Class ClientesBancosTests
         Assert.Contains("ZB18|BANCO DIECIOCHO|1.01.01.02|1818|CORRIENTE", Enumerable.Range(1, b.grilla.Rows - 1).Select(Function(i) String.Join("|", Enumerable.Range(0, 5).Select(Function(k) b.grilla.get_TextMatrix(i, k)))))
         b.Close()
 
-        m.EmisionDeChequesToolStripMenuItem.PerformClick()
-        Dim e = GALLELIX.My.MyProject.Forms.FrmCBChequeEmision
-        e.grilla2.Row = Enumerable.Range(1, e.grilla2.Rows - 1).First(Function(i) e.grilla2.get_TextMatrix(i, 0) = "ZB18")
-        Manejar(e, "grilla2_ClickEvent", e.grilla2, EventArgs.Empty)
-        e.grilla1.set_TextMatrix(1, 0, "PAGO 18") : e.grilla1.set_TextMatrix(1, 2, "JUAN") : e.grilla1.set_TextMatrix(1, 3, "80")
-        Using d As New Dialogos()
-            e.Button1.PerformClick()
-        End Using
-        e.Close()
+        ChequeEmitido("ZB18", "JUAN", "80", Date.Today)
 
         m.ToolStripMenuItem22.PerformClick()
         Dim c = GALLELIX.My.MyProject.Forms.FrmCBBancosConcilia
@@ -843,58 +923,5 @@ Public Class ClientesBancosTests
         Assert.Equal("0", r.grilla1.get_TextMatrix(7, 1))
         r.Close()
         c.Close()
-    End Sub
-
-    ' Issue 18 (5): a cheque entered in Ingresar cheques recibidos and deposited in the bank's
-    ' account, and the balance of the auxiliary book registered for the day before, are what the
-    ' bank reports list for that bank.
-    <Fact>
-    Public Sub Cheque_recibido_depositado_y_saldo_del_libro_en_los_reportes()
-        Dim m = Entorno.Menu()
-        Bancos()
-        Entorno.Empresa("delete from chequesrecibidos where bancodestino='ZZB' or chequenumero='1818'")
-        Entorno.Empresa("delete from saldosbancarios where banco='ZZB'")
-        m.IngresarChequesRecibidosToolStripMenuItem.PerformClick()
-        Dim r = GALLELIX.My.MyProject.Forms.FrmCBChequerecibido
-        r.txtbanco.Text = "PICHINCHA" : r.txtnumerocuenta.Text = "77" : r.txtchequenumero.Text = "1818"
-        r.txtnombre.Text = "PEDRO" : r.txtconcepto.Text = "COBRO" : r.txtdocumento.Text = "F18" : r.txtvalor.Text = "45"
-        Using d As New Dialogos()
-            r.Button1.PerformClick()
-        End Using
-        r.Close()
-
-        m.ToolStripMenuItem21.PerformClick()
-        Dim p = GALLELIX.My.MyProject.Forms.FrmCBChequeDepositadoBanco
-        Using d As New Dialogos(Elegir("ZZB"))
-            Tecla(p.txtbanco, Keys.F1)
-        End Using
-        p.grilla.Row = Enumerable.Range(1, p.grilla.Rows - 1).First(Function(i) p.grilla.get_TextMatrix(i, 2) = "1818")
-        p.Button1.PerformClick()
-        Assert.DoesNotContain("1818", Enumerable.Range(1, p.grilla.Rows - 1).Select(Function(i) p.grilla.get_TextMatrix(i, 2)))
-        p.Close()
-
-        m.RegistrarSaldosSegunLibroAuxiliarToolStripMenuItem.PerformClick()
-        Dim s = GALLELIX.My.MyProject.Forms.FrmCBLibroAuxReg
-        Using d As New Dialogos(Elegir("ZZB"))
-            Tecla(s.txtbanco, Keys.F1)
-        End Using
-        s.dtfecha.Value = Date.Today.AddDays(-1)
-        s.txtsaldo.Text = "700"
-        Using d As New Dialogos()
-            s.Button1.PerformClick()
-        End Using
-        s.Close()
-
-        Dim f = Reportes()
-        Try
-            f.option2.Checked = True
-            f.Button3.PerformClick()
-            Assert.Equal("PEDRO", f.grilla1.TextMatrix(1, 5))
-            Assert.Equal("$ 45.00", f.Label4.Text)
-            Manejar(f, "grilla2_ClickEvent", f.grilla2, EventArgs.Empty)
-            Assert.Equal("700", f.GRILLASALDOS.TextMatrix(1, 1))
-        Finally
-            f.Close()
-        End Try
     End Sub
 End Class

@@ -63,8 +63,7 @@ Public Class FormasTests
         Sesion()
         ClientesBancosTests.BancoNuevo("BANCO PRUEBA", "BANCO PRUEBA", "1.01.01.02", "111")
         Empresa("delete from documentos where banco='BANCO PRUEBA'")
-        Empresa("insert into documentos(BANCO,numerocuenta,TIPOCUENTA,CONCEPTO,documentonumero,VALOR,fecha,hora,REFERENCIA,debitocredito) values('BANCO PRUEBA','111','CORRIENTE','Credito por intereses','77',12.5,CURDATE(),'10:00:00','REF','CREDITO')")
-        Empresa("update documentos set docnum=-77 where banco='BANCO PRUEBA'")
+        ClientesBancosTests.DocumentoBancario("BANCO PRUEBA", "111", "77", "Credito por intereses", "12.5", True, Date.Today)
         Dim m As New FrmCBDocumentosMant()
         m.Show()
         Dim fila = Enumerable.Range(1, m.grilla2.Rows - 1).First(Function(i) m.grilla2.TextMatrix(i, 0) = "BANCO PRUEBA")
@@ -92,14 +91,14 @@ Public Class FormasTests
         Sesion()
         ClientesBancosTests.BancoNuevo("BANCO CHEQUES", "BANCO CHEQUES", "1.01.01.02", "222")
         Empresa("delete from cheques where banco='BANCO CHEQUES'")
-        Empresa("insert into cheques(banco,numerocuenta,chequenumero,valor,anulado,emitido,acreditado,debitado) values('BANCO CHEQUES','222',41,5,'NO','SI','NO','NO')")
+        Dim primero = Val(ClientesBancosTests.ChequeEmitido("BANCO CHEQUES", "PROVEEDOR CERO", "5", Date.Today))
         Dim f = GALLELIX.My.MyProject.Forms.FrmCBChequeEmision
         f.CargarBancos()
         For i = 1 To f.grilla2.Rows - 1
             If f.grilla2.TextMatrix(i, 0) = "BANCO CHEQUES" Then f.grilla2.Row = i
         Next
         f.clickbanco()
-        Assert.Equal("42", f.txtnumcheque.Text)
+        Assert.Equal(CStr(primero + 1), f.txtnumcheque.Text)
         f.grilla1.TextMatrix(1, 0) = "PAGO"
         f.grilla1.TextMatrix(1, 2) = "PROVEEDOR UNO"
         f.grilla1.TextMatrix(1, 3) = "120.5"
@@ -107,8 +106,8 @@ Public Class FormasTests
         Using d As New Dialogos()
             f.Button1.PerformClick()
         End Using
-        Assert.Equal(120.5, CDbl(Empresa("select valor from cheques where banco='BANCO CHEQUES' and chequenumero=42 and nombre='PROVEEDOR UNO' and emitido='SI'")))
-        Assert.Equal("43", f.txtnumcheque.Text)
+        Assert.Equal(120.5, CDbl(Empresa("select valor from cheques where banco='BANCO CHEQUES' and chequenumero=@p0 and nombre='PROVEEDOR UNO' and emitido='SI'", primero + 1)))
+        Assert.Equal(CStr(primero + 2), f.txtnumcheque.Text)
         f.Close()
     End Sub
 
