@@ -17,31 +17,6 @@ Public Class FormasTests
         GALLELIX.My.MyProject.Forms.FrmPantallaCuentaCli = Nothing
     End Sub
 
-    ' Runs the check as user CAJERO, whose password is Secreto1, then gives the session back.
-    Private Shared Sub ComoCajero(prueba As Action)
-        Sesion()
-        Sql("GALLELIX", "delete from usuarios where usuario='CAJERO'")
-        Sql("GALLELIX", "insert into usuarios(usuario,clave,tipo) values('CAJERO',@p0,'ADMINISTRADOR')", EncriptarClave("Secreto1"))
-        Dim antes = usuario
-        usuario = "CAJERO"
-        Try
-            prueba()
-        Finally
-            usuario = antes
-            Sql("GALLELIX", "delete from usuarios where usuario='CAJERO'")
-            Soltar()
-        End Try
-    End Sub
-
-    Private Shared Function Clave(texto As String) As Action(Of Form)
-        Return Sub(f)
-                   Dim c = DirectCast(f, FrmUsuarioClave)
-                   c.txtclave.Text = texto
-                   ' Clicked after the answering tick, so the message it may show gets answered too.
-                   c.BeginInvoke(New Action(Sub() c.Button1.PerformClick()))
-               End Sub
-    End Function
-
     <Fact>
     Public Sub CancelarOCerrarLaClaveDejaNO()
         Sesion()
@@ -168,20 +143,20 @@ Public Class FormasTests
     <Fact>
     Public Sub ModificarDiarioReescribeSusLineas()
         Sesion()
-        Empresa("delete from transacciones where diario=9001")
-        Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado) values('1.1','CAJA',9001,1,'A','R','ING',1,10,CURDATE(),'REGISTRO')")
-        Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado) values('4.1','VENTAS',9001,2,'A','R','ING',1,-10,CURDATE(),'REGISTRO')")
+        Dim venta = VentasTests.FacturaA()
         Dim f = GALLELIX.My.MyProject.Forms.FrmContaAsientoModifica
-        f.numerodiario = 9001
+        f.numerodiario = CLng(Empresa("select max(diario) from transacciones where referencia=@p0", "CV-" & venta))
         f.Show()
-        Assert.Equal(2, f.g.Rows.Count)
-        f.g.Rows(0).Cells(3).Value = "12"
-        f.g.Rows(1).Cells(3).Value = "-12"
+        ' The sale's entry: cash 11.20 against sales 10.00 and VAT 1.20.
+        Assert.Equal(3, f.g.Rows.Count)
+        Dim linea = Function(cuenta As String) f.g.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(0).Value) = cuenta)
+        linea("1.01.01.01").Cells(3).Value = "12"
+        linea("4.01.01").Cells(3).Value = "-10.8"
         Using d As New Dialogos()
             f.Button1.PerformClick()
         End Using
-        Assert.Equal(12.0, CDbl(Empresa("select valor from transacciones where diario=9001 and cuenta='1.1' and referencia='R'")))
-        Assert.Equal(2L, CLng(Empresa("select count(*) from transacciones where diario=9001")))
+        Assert.Equal(12.0, CDbl(Empresa("select valor from transacciones where diario=@p0 and cuenta='1.01.01.01'", f.numerodiario)))
+        Assert.Equal(3L, CLng(Empresa("select count(*) from transacciones where diario=@p0", f.numerodiario)))
         f.Close()
     End Sub
 

@@ -87,8 +87,8 @@ Public Class VentasTests
         Return GALLELIX.My.MyProject.Forms.FrmVentaNuevo
     End Function
 
-    ' An invoice of one unit (10 + VAT 1.20) to another class's customer, saved from Ventas → Factura.
-    Friend Shared Function FacturaA(cliente As String, Optional fecha As Date = Nothing) As String
+    ' An invoice of one unit (10 + VAT 1.20) for other classes, saved from Ventas → Factura.
+    Friend Shared Function FacturaA(Optional cliente As String = Ruc, Optional fecha As Date = Nothing) As String
         Dim v = AbrirVenta()
         v.Button4.PerformClick()
         If fecha <> Nothing Then v.dtfecha.Value = fecha
