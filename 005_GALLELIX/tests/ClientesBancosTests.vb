@@ -836,6 +836,7 @@ Public Class ClientesBancosTests
         Try
             Entorno.Empresa("delete from egresocab where fecha='2001-01-18'")
             Entorno.Empresa("delete from caja where fecha='2001-01-18'")
+            ' Sales whose cash row is missing, which no screen leaves.
             Entorno.Empresa("insert into egresocab(refegreso,fecha,cliente,estado,contado,usuario) values('ZZ-CJ1','2001-01-18','ZZCAJA','REGISTRO',12,'ZZU'),('ZZ-CJ2','2001-01-18','ZZCAJA','REGISTRO',8,'ZZU'),('ZZ-CJ3','2001-01-18','ZZCAJA','ELIMINADO',9,'ZZU')")
             Entorno.Empresa("insert into caja(directorio,usuario,fecha,referencia,tipo,ingreso,egreso,estado) values('001','ZZU','2001-01-18','ZZ-CJ2','VENTA',8,0,'REGISTRO')")
             f.dtfecha.Value = #1/18/2001#
@@ -865,6 +866,7 @@ Public Class ClientesBancosTests
                 f.Button3.PerformClick()
                 Assert.Contains(d.Textos, Function(t) t.Contains("no esta cerrado"))
             End Using
+            ' A day closed: the closing ends the program (its child test above), so its rows stand in.
             Entorno.Empresa("insert into cierredia(pc,usuario,fecha,directorio,totalingresos,totalegresos,totalcontadodinero) values('PC1','USUARIO','2001-01-19','001',60,10,49)")
             Entorno.Empresa("insert into egresocab(refegreso,fecha,cliente,estado,contado,credito) values('ZZ-RC1','2001-01-19','0912345678','REGISTRO',60,0)")
             Entorno.Empresa("insert into caja(directorio,usuario,fecha,hora,referencia,tipo,ingreso,egreso,estado) values('001','USUARIO','2001-01-19','9','ZZ-RC1','VENTA',60,0,'CERRADO')")

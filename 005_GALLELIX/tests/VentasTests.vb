@@ -1077,6 +1077,8 @@ Public Class VentasTests
         GALLELIX.My.MyProject.Forms.FrmVentaTouch.Close()
         SaveSetting("GALLELIX", "SEI", "INGRESOS", "0")
         Entorno.Empresa("delete from sei where seleccion=9771")
+        ' The catalog reaches a product through its category, which no product screen sets: the
+        ' selection the catalog would export stands in.
         Entorno.Empresa("insert into sei(seleccion,codigo,cantidad) values(9771,@p0,4)", Prod)
         Using d As New Dialogos(Dialogos.Escribir("9771"), Dialogos.Boton(DialogResult.Yes))
             v.btn_SEI_seleccion.PerformClick()
