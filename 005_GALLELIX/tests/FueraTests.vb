@@ -12,12 +12,6 @@ Public Class FueraTests
     Private Const Ruc As String = "1790000001001"
     Private Shared desde As Long
 
-    Private Shared Sub Sql(ParamArray sentencias() As String)
-        For Each t In sentencias
-            Entorno.Empresa(t)
-        Next
-    End Sub
-
     ' The session the login leaves (Entorno.Menu) and the customer the exports show.
     Private Shared Sub Sesion()
         Entorno.Menu()
@@ -57,26 +51,23 @@ Public Class FueraTests
     <Fact>
     Public Sub Nota_de_entrega_en_PDF_lleva_las_lineas_y_se_abre_en_el_visor()
         Sesion()
-        Sql("delete from notaentregacab where refegreso='0000042'", "delete from notaentregadet where refegreso='0000042'",
-            "insert into notaentregadet(refegreso,codigo,descripcionp,cantidad,precio) values('0000042','P7','PRODUCTO SIETE',3,4.5)",
-            "insert into notaentregadet(refegreso,codigo,descripcionp,cantidad,precio) values('0000042','P8','PRODUCTO OCHO',1,13.5)")
-        Entorno.Empresa("insert into notaentregacab(refegreso,fecha,cliente,descripcion,apagar) values('0000042',CURDATE(),@p0,'ENTREGA',27)", Ruc)
+        Dim nota = CStr(Val(VentasTests.FacturaA(Ruc, tipo:="NENTREGA", cantidad:="3")))
         SaveSetting("GALLELIX", "DATOSBASICOS", "ACROBATREADER", Path.GetFullPath("bin/lector-pdf.exe"))
-        File.Delete("C:\GALLELIX\comprobantes\42.pdf")
+        Dim pdf = "C:\GALLELIX\comprobantes\" & nota & ".pdf"
+        File.Delete(pdf)
         Dim f As New frm_reporte_nentrega()
-        f.lbl_nota_entrega.Text = "42"
+        f.lbl_nota_entrega.Text = nota
         f.Show()
         f.btn_imprimir.PerformClick()
         Dim texto As String
-        Using p = Process.Start(New ProcessStartInfo("pdftotext", "-layout ""C:\GALLELIX\comprobantes\42.pdf"" -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Using p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
             texto = p.StandardOutput.ReadToEnd()
         End Using
-        Assert.Contains("NOTA DE ENTREGA #: 42", texto)
+        Assert.Contains("NOTA DE ENTREGA #: " & nota, texto)
         Assert.Contains("CLIENTE FUERA", texto)
-        Assert.Matches("3\s+P7\s+PRODUCTO SIETE\s+4\.50\s+13\.50", texto)
-        Assert.Matches("1\s+P8\s+PRODUCTO OCHO\s+13\.50\s+13\.50", texto)
-        Assert.Matches("Total:\s+27\.00", texto)
-        Llamada("lector-pdf.exe|C:\GALLELIX\comprobantes\42.pdf")
+        Assert.Matches("3\s+VT1\s+PRODUCTO VENTAS\s+10\.00\s+30\.00", texto)
+        Assert.Matches("Total:\s+33\.60", texto)
+        Llamada("lector-pdf.exe|" & pdf)
     End Sub
 
     <Fact>

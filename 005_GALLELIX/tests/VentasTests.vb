@@ -87,12 +87,14 @@ Public Class VentasTests
         Return GALLELIX.My.MyProject.Forms.FrmVentaNuevo
     End Function
 
-    ' An invoice of one unit (10 + VAT 1.20) for other classes, saved from Ventas → Factura.
-    Friend Shared Function FacturaA(Optional cliente As String = Ruc, Optional fecha As Date = Nothing) As String
+    ' A sale for other classes, saved from Ventas → Factura: an invoice (or the document type
+    ' given) of one unit (10 + VAT 1.20) or the quantity given.
+    Friend Shared Function FacturaA(Optional cliente As String = Ruc, Optional fecha As Date = Nothing, Optional tipo As String = "FACTURA", Optional cantidad As String = "1") As String
         Dim v = AbrirVenta()
+        v.cmbtipodoc.Text = tipo
         v.Button4.PerformClick()
         If fecha <> Nothing Then v.dtfecha.Value = fecha
-        Return Vender(v, "1", cliente)
+        Return Vender(v, cantidad, cliente)
     End Function
 
     ' Ventas → Vendedores: a new seller takes the next code; Guardar. Returns the code.
