@@ -52,7 +52,13 @@ Public Class FueraTests
     Public Sub Nota_de_entrega_en_PDF_lleva_las_lineas_y_se_abre_en_el_visor()
         Sesion()
         Dim nota = CStr(Val(VentasTests.FacturaA(Ruc, tipo:="NENTREGA", cantidad:="3")))
-        SaveSetting("GALLELIX", "DATOSBASICOS", "ACROBATREADER", Path.GetFullPath("bin/lector-pdf.exe"))
+        ' The PDF viewer, in Parámetros (Actualizar of the electronic-invoicing tab).
+        Dim par = Entorno.Parametros()
+        par.txtacrobatreader.Text = Path.GetFullPath("bin/lector-pdf.exe")
+        Using d As New Dialogos()
+            Pulsar(par.Button13)
+        End Using
+        par.Close()
         Dim pdf = "C:\GALLELIX\comprobantes\" & nota & ".pdf"
         File.Delete(pdf)
         Dim f As New frm_reporte_nentrega()
@@ -122,11 +128,17 @@ Public Class FueraTests
     <EnProcesoHijo>
     Public Sub Salida()
         Sesion()
-        SaveSetting("GALLELIX", "DATOSBASICOS", "HOST", "127.0.0.1")
-        SaveSetting("GALLELIX", "DATOSBASICOS", "PUERTO", Environment.GetEnvironmentVariable("FUERA_SMTP"))
-        SaveSetting("GALLELIX", "DATOSBASICOS", "EMAIL", "gerencia@empresa.example")
-        SaveSetting("GALLELIX", "DATOSBASICOS", "CLAVE", "clave")
-        SaveSetting("GALLELIX", "DATOSBASICOS", "INFORME GERENCIAL ENVIAR", "1")
+        ' Parámetros: the mail server and its password (Actualizar of the electronic-invoicing tab),
+        ' the company's e-mail (Empresa) and the management report sent on exit, not sent now.
+        Dim p = Entorno.Parametros()
+        p.txthost.Text = "127.0.0.1" : p.txtpuerto.Text = Environment.GetEnvironmentVariable("FUERA_SMTP") : p.txtclave.Text = "clave"
+        p.txtemail.Text = "gerencia@empresa.example" : p.chkinformegerencial.Checked = True
+        Using d As New Dialogos()
+            Pulsar(p.Button13)
+            Pulsar(p.Button4)
+            Pulsar(p.Button25)
+        End Using
+        p.Close()
         SaveSetting("GALLELIX", "CONTROLAR FECHAS", Now.Date, "")
         Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
             Entorno.Menu().ToolStripLabel3.PerformClick()

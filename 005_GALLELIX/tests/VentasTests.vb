@@ -863,7 +863,13 @@ Public Class VentasTests
     <Fact>
     Public Sub NotaDeEntregaListadaAbreSuPantallaYGuardaElVisor()
         Dim v = AbrirVenta()
-        SaveSetting("GALLELIX", "DATOSBASICOS", "ACROBATREADER", "visor-anterior.exe")
+        ' The PDF viewer, in Parámetros (Actualizar of the electronic-invoicing tab).
+        Dim par = Entorno.Parametros()
+        par.txtacrobatreader.Text = "visor-anterior.exe"
+        Using d As New Dialogos()
+            Pulsar(par.Button13)
+        End Using
+        par.Close()
         v.cmbtipodoc.Text = "NENTREGA"
         v.Button4.PerformClick()
         Dim nota = Vender(v, "1")
