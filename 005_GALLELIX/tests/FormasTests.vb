@@ -89,6 +89,7 @@ Public Class FormasTests
     <Fact>
     Public Sub IngresoDeCajaDelDiaSePideUnaSolaVez()
         Sesion()
+        ' Parámetros › Inicio saves this only to end the program (End): the setting stands in.
         SaveSetting("GALLELIX", "DATOSBASICOS", "INGRESARVALORDIACAJA", "1")
         Empresa("delete from caja where tipo='INGDIA' and usuario=@p0", usuario)
         Using d As New Dialogos(Dialogos.Con(Sub(f)

@@ -403,6 +403,7 @@ Public Class VentasTests
         Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from information_schema.tables where table_schema='gallelix001' and table_name='sei'")))
         Assert.Contains(Dialogos.Controles(touch), Function(c) c.Name.StartsWith("boton"))
         touch.Close()
+        ' The trial's hundred openings stand in.
         SaveSetting("GALLELIX", "SEI", "INGRESOS", "100")
         Using d As New Dialogos()
             v.btn_SEI.PerformClick()
