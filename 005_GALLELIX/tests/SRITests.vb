@@ -126,6 +126,7 @@ Public Class SRITests
     Public Sub J251_copia_las_autorizaciones_de_retenciones_electronicas()
         Compra()
         Entorno.Empresa("delete from generados where factura='969001'")
+        ' generados is written by the outside electronic-invoicing program, no screen of this one.
         Entorno.Empresa("insert into generados(factura,numeroautoriza,tipodoc) values('969001','AUT969001','RETENCION')")
         Dim f = Abrir()
         f.DTFECHA.Value = #7/15/2024#
@@ -146,6 +147,7 @@ Public Class SRITests
             Entorno.Bash("bash 005_GALLELIX/db/crear.sh --empresa " & b & " >/dev/null")
         Next
         Entorno.Sql("GALLELIX", "delete from empresas where directorio in ('096','097')")
+        ' The two branches and their sales and customers, made in sessions of their own, stand in.
         Entorno.Sql("GALLELIX", "insert into empresas(nombre,directorio) values('SUCURSAL 96','096'),('SUCURSAL 97','097')")
         For Each b In {"GALLELIX096", "GALLELIX097"}
             Entorno.Sql(b, "delete from clientes")

@@ -61,15 +61,10 @@ Public Class VentasTests
 
     ' Ventas → Factura: customer by RUC + Enter, product by F1 in the grid, quantity typed,
     ' SRI payment value, Guardar. Returns the number it was saved under.
-    Private Shared Function Vender(v As FrmVentaNuevo, cantidad As String, Optional cliente As String = Ruc) As String
+    Private Shared Function Vender(v As FrmVentaNuevo, cantidad As String, Optional cliente As String = Ruc, Optional plazo As String = Nothing) As String
         Dim numero = v.txtnumero.Text
-        v.txtruc.Text = cliente
-        Tecla(v.txtruc, Keys.Enter)
-        v.g.Row = 1 : v.g.Col = 1
-        Using d As New Dialogos(Elegir("PRODUCTO VENTAS"))
-            Tecla(v.g, Keys.F1)
-        End Using
-        Teclear(v.g, cantidad)
+        Lineas(v, cantidad, cliente)
+        If plazo IsNot Nothing Then v.cmbplazo.SelectedItem = plazo
         v.grillatipopagosri.set_TextMatrix(1, 2, v.txttotal.Text)
         Using d As New Dialogos()
             v.Button1.PerformClick()
@@ -418,8 +413,8 @@ Public Class VentasTests
     End Sub
 
     ' Customer by RUC, product by F1 in the grid, the quantity typed (a sale not yet saved).
-    Private Shared Sub Lineas(v As FrmVentaNuevo, cantidad As String)
-        v.txtruc.Text = Ruc
+    Private Shared Sub Lineas(v As FrmVentaNuevo, cantidad As String, Optional cliente As String = Ruc)
+        v.txtruc.Text = cliente
         Tecla(v.txtruc, Keys.Enter)
         v.g.Row = 1 : v.g.Col = 1
         Using d As New Dialogos(Elegir("PRODUCTO VENTAS"))
@@ -454,14 +449,13 @@ Public Class VentasTests
         Tecla(f.txtcodigo, Keys.Enter)
         Assert.Equal("VENDEDOR PAGOS", f.txtnombre.Text)
         f.txtnombre.Text = "VENDEDOR COBROS"
-        Using d As New Dialogos()
-            f.Button1.PerformClick()
-        End Using
         Entorno.Empresa("delete from tipospagossri where codigo='98'")
-        m.ToolStripMenuItem26.PerformClick()
         Dim t = GALLELIX.My.MyProject.Forms.FrmSRITipoPago
         Dim fila98 = Function() Enumerable.Range(1, t.GRILLA.Rows - 1).First(Function(i) t.GRILLA.get_TextMatrix(i, 0) = "98")
-        Using d As New Dialogos(Dialogos.Escribir("98"), Dialogos.Escribir("PAGO PRUEBA"))
+        ' The seller's Guardar says so; the payment form's Ins asks code and description.
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.OK), Dialogos.Escribir("98"), Dialogos.Escribir("PAGO PRUEBA"))
+            f.Button1.PerformClick()
+            m.ToolStripMenuItem26.PerformClick()
             Tecla(t.GRILLA, Keys.Insert)
         End Using
         t.GRILLA.Row = fila98()
@@ -720,13 +714,7 @@ Public Class VentasTests
     Public Sub CarteraDelClienteMuestraSusFacturasPendientes()
         Dim v = AbrirVenta()
         v.Button4.PerformClick()
-        Dim credito = v.txtnumero.Text
-        Lineas(v, "1")
-        v.cmbplazo.SelectedItem = "30"
-        v.grillatipopagosri.set_TextMatrix(1, 2, v.txttotal.Text)
-        Using d As New Dialogos()
-            v.Button1.PerformClick()
-        End Using
+        Dim credito = Vender(v, "1", plazo:="30")
         v.Button4.PerformClick()
         Dim contado = Vender(v, "1")
         v.Button4.PerformClick()
@@ -1039,13 +1027,7 @@ Public Class VentasTests
         Dim dia = New Date(2031, 5, 5)
         v.Button4.PerformClick()
         v.dtfecha.Value = dia
-        Dim numero = v.txtnumero.Text
-        Lineas(v, "2")
-        v.cmbplazo.SelectedItem = "30"
-        v.grillatipopagosri.set_TextMatrix(1, 2, v.txttotal.Text)
-        Using d As New Dialogos()
-            v.Button1.PerformClick()
-        End Using
+        Dim numero = Vender(v, "2", plazo:="30")
         Entorno.Menu().ToolStripMenuItem3.PerformClick()
         Dim r = GALLELIX.My.MyProject.Forms.FrmVentaRep
         r.dtdesde.Value = dia : r.dthasta.Value = dia
