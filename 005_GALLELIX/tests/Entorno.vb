@@ -177,9 +177,9 @@ Public Module Entorno
         f.Close()
     End Sub
 
-    ' Productos › Mantenimiento: code, description, cost and price (VAT included), Guardar. The
-    ' stock is then counted in Toma física de inventarios, the code scanned unit by unit until the
-    ' count shows it, and registered (F12): the stock becomes the count.
+    ' Productos › Mantenimiento: code, description, cost and price (VAT included), Guardar. A stock
+    ' is then counted in Toma física de inventarios, the code scanned unit by unit until the count
+    ' shows it, and registered (F12): the stock becomes the count.
     Public Sub NuevoProducto(codigo As String, descripcion As String, costo As Double, precio As Double, stock As Integer)
         Menu().MantenimientoToolStripMenuItem.PerformClick()
         Dim p = GALLELIX.My.MyProject.Forms.FrmProdNuevo
@@ -188,6 +188,7 @@ Public Module Entorno
             p.Button1.PerformClick()
         End Using
         p.Close()
+        If stock <= 0 Then Return
         Menu().TomaFisicaDeInventariosToolStripMenuItem.PerformClick()
         Dim t = GALLELIX.My.MyProject.Forms.FrmProdTomaFisica
         Using d As New Dialogos()
