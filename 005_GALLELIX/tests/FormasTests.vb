@@ -1,11 +1,9 @@
 Imports GALLELIX
 
 ' Jobs that pass through the forms GALLELIX opens but its first commit lacked (password check,
-' open documents, bank documents and cheques, opening cash, output choice, product, journal edit),
+' bank documents and cheques, opening cash, output choice, product, journal edit),
 ' after the program's login (Entorno.Menu) against main DB GALLELIX and company DB GALLELIX001.
 Public Class FormasTests
-    Private Const Ruc As String = "0102030405"
-
     Private Shared Sub Sesion()
         Entorno.Menu()
     End Sub
@@ -18,31 +16,6 @@ Public Class FormasTests
         GALLELIX.My.MyProject.Forms.FrmVentaPantallaVuelto = Nothing
         GALLELIX.My.MyProject.Forms.FrmPantallaCuentaCli = Nothing
     End Sub
-
-    ' Runs the check as user CAJERO, whose password is Secreto1, then gives the session back.
-    Private Shared Sub ComoCajero(prueba As Action)
-        Sesion()
-        Sql("GALLELIX", "delete from usuarios where usuario='CAJERO'")
-        Sql("GALLELIX", "insert into usuarios(usuario,clave,tipo) values('CAJERO',@p0,'ADMINISTRADOR')", EncriptarClave("Secreto1"))
-        Dim antes = usuario
-        usuario = "CAJERO"
-        Try
-            prueba()
-        Finally
-            usuario = antes
-            Sql("GALLELIX", "delete from usuarios where usuario='CAJERO'")
-            Soltar()
-        End Try
-    End Sub
-
-    Private Shared Function Clave(texto As String) As Action(Of Form)
-        Return Sub(f)
-                   Dim c = DirectCast(f, FrmUsuarioClave)
-                   c.txtclave.Text = texto
-                   ' Clicked after the answering tick, so the message it may show gets answered too.
-                   c.BeginInvoke(New Action(Sub() c.Button1.PerformClick()))
-               End Sub
-    End Function
 
     <Fact>
     Public Sub CancelarOCerrarLaClaveDejaNO()
@@ -61,39 +34,11 @@ Public Class FormasTests
     End Sub
 
     <Fact>
-    Public Sub CarteraDeLaVentaListaSoloLosDocumentosAbiertosDelCliente()
-        Sesion()
-        Empresa("delete from clientecuenta where cliente=@p0", Ruc)
-        Empresa("insert into clientecuenta(cliente,fecha,factura,descripcion,debe,paga) values(@p0,CURDATE(),'F-1','FACTURA',100,0)", Ruc)
-        Empresa("insert into clientecuenta(cliente,fecha,factura,descripcion,debe,paga) values(@p0,CURDATE(),'F-1','ABONO',40,40)", Ruc)
-        Empresa("insert into clientecuenta(cliente,fecha,factura,descripcion,debe,paga) values(@p0,CURDATE(),'F-2','FACTURA',50,50)", Ruc)
-        ' The sale screen numbers its first invoice from the emission point.
-        For Each tipo In {"FAC", "GUIAR"}
-            Empresa("insert into puntoemision(tipo,punto_de_venta,numeracion) select @p0,'001-001-',0 from dual where not exists (select * from puntoemision where tipo=@p0)", tipo)
-        Next
-        Dim f As New FrmVentaNuevo()
-        Using d As New Dialogos()
-            f.Show()
-            f.txtruc.Text = Ruc
-            f.btncartera.PerformClick()
-            Assert.Contains(d.Textos, Function(t) t.Contains("DATOS DEL CLIENTE [CUENTAS]"))
-        End Using
-        Dim g = GALLELIX.My.MyProject.Forms.FrmPantallaCuentaCli.grilla
-        Assert.Equal(2, g.Rows)
-        Assert.Equal("F-1", g.TextMatrix(1, 1))
-        Assert.Equal(60.0, Val(g.TextMatrix(1, 3)))
-        Assert.Equal("FACTURA", g.TextMatrix(1, 5))
-        f.Close()
-        Soltar()
-    End Sub
-
-    <Fact>
     Public Sub ModificarDocumentoBancarioLoPasaALaPantallaDeIngresoYSeGuardaDeNuevo()
         Sesion()
         ClientesBancosTests.BancoNuevo("BANCO PRUEBA", "BANCO PRUEBA", "1.01.01.02", "111")
         Empresa("delete from documentos where banco='BANCO PRUEBA'")
-        Empresa("insert into documentos(BANCO,numerocuenta,TIPOCUENTA,CONCEPTO,documentonumero,VALOR,fecha,hora,REFERENCIA,debitocredito) values('BANCO PRUEBA','111','CORRIENTE','Credito por intereses','77',12.5,CURDATE(),'10:00:00','REF','CREDITO')")
-        Empresa("update documentos set docnum=-77 where banco='BANCO PRUEBA'")
+        ClientesBancosTests.DocumentoBancario("BANCO PRUEBA", "111", "77", "Credito por intereses", "12.5", True, Date.Today)
         Dim m As New FrmCBDocumentosMant()
         m.Show()
         Dim fila = Enumerable.Range(1, m.grilla2.Rows - 1).First(Function(i) m.grilla2.TextMatrix(i, 0) = "BANCO PRUEBA")
@@ -121,14 +66,14 @@ Public Class FormasTests
         Sesion()
         ClientesBancosTests.BancoNuevo("BANCO CHEQUES", "BANCO CHEQUES", "1.01.01.02", "222")
         Empresa("delete from cheques where banco='BANCO CHEQUES'")
-        Empresa("insert into cheques(banco,numerocuenta,chequenumero,valor,anulado,emitido,acreditado,debitado) values('BANCO CHEQUES','222',41,5,'NO','SI','NO','NO')")
+        Dim primero = Val(ClientesBancosTests.ChequeEmitido("BANCO CHEQUES", "PROVEEDOR CERO", "5", Date.Today))
         Dim f = GALLELIX.My.MyProject.Forms.FrmCBChequeEmision
         f.CargarBancos()
         For i = 1 To f.grilla2.Rows - 1
             If f.grilla2.TextMatrix(i, 0) = "BANCO CHEQUES" Then f.grilla2.Row = i
         Next
         f.clickbanco()
-        Assert.Equal("42", f.txtnumcheque.Text)
+        Assert.Equal(CStr(primero + 1), f.txtnumcheque.Text)
         f.grilla1.TextMatrix(1, 0) = "PAGO"
         f.grilla1.TextMatrix(1, 2) = "PROVEEDOR UNO"
         f.grilla1.TextMatrix(1, 3) = "120.5"
@@ -136,14 +81,15 @@ Public Class FormasTests
         Using d As New Dialogos()
             f.Button1.PerformClick()
         End Using
-        Assert.Equal(120.5, CDbl(Empresa("select valor from cheques where banco='BANCO CHEQUES' and chequenumero=42 and nombre='PROVEEDOR UNO' and emitido='SI'")))
-        Assert.Equal("43", f.txtnumcheque.Text)
+        Assert.Equal(120.5, CDbl(Empresa("select valor from cheques where banco='BANCO CHEQUES' and chequenumero=@p0 and nombre='PROVEEDOR UNO' and emitido='SI'", primero + 1)))
+        Assert.Equal(CStr(primero + 2), f.txtnumcheque.Text)
         f.Close()
     End Sub
 
     <Fact>
     Public Sub IngresoDeCajaDelDiaSePideUnaSolaVez()
         Sesion()
+        ' Parámetros › Inicio saves this only to end the program (End): the setting stands in.
         SaveSetting("GALLELIX", "DATOSBASICOS", "INGRESARVALORDIACAJA", "1")
         Empresa("delete from caja where tipo='INGDIA' and usuario=@p0", usuario)
         Using d As New Dialogos(Dialogos.Con(Sub(f)
@@ -198,20 +144,20 @@ Public Class FormasTests
     <Fact>
     Public Sub ModificarDiarioReescribeSusLineas()
         Sesion()
-        Empresa("delete from transacciones where diario=9001")
-        Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado) values('1.1','CAJA',9001,1,'A','R','ING',1,10,CURDATE(),'REGISTRO')")
-        Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado) values('4.1','VENTAS',9001,2,'A','R','ING',1,-10,CURDATE(),'REGISTRO')")
+        Dim venta = VentasTests.FacturaA()
         Dim f = GALLELIX.My.MyProject.Forms.FrmContaAsientoModifica
-        f.numerodiario = 9001
+        f.numerodiario = CLng(Empresa("select max(diario) from transacciones where referencia=@p0", "CV-" & venta))
         f.Show()
-        Assert.Equal(2, f.g.Rows.Count)
-        f.g.Rows(0).Cells(3).Value = "12"
-        f.g.Rows(1).Cells(3).Value = "-12"
+        ' The sale's entry: cash 11.20 against sales 10.00 and VAT 1.20.
+        Assert.Equal(3, f.g.Rows.Count)
+        Dim linea = Function(cuenta As String) f.g.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(0).Value) = cuenta)
+        linea("1.01.01.01").Cells(3).Value = "12"
+        linea("4.01.01").Cells(3).Value = "-10.8"
         Using d As New Dialogos()
             f.Button1.PerformClick()
         End Using
-        Assert.Equal(12.0, CDbl(Empresa("select valor from transacciones where diario=9001 and cuenta='1.1' and referencia='R'")))
-        Assert.Equal(2L, CLng(Empresa("select count(*) from transacciones where diario=9001")))
+        Assert.Equal(12.0, CDbl(Empresa("select valor from transacciones where diario=@p0 and cuenta='1.01.01.01'", f.numerodiario)))
+        Assert.Equal(3L, CLng(Empresa("select count(*) from transacciones where diario=@p0", f.numerodiario)))
         f.Close()
     End Sub
 

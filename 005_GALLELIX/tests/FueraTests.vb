@@ -12,18 +12,11 @@ Public Class FueraTests
     Private Const Ruc As String = "1790000001001"
     Private Shared desde As Long
 
-    Private Shared Sub Sql(ParamArray sentencias() As String)
-        For Each t In sentencias
-            Entorno.Empresa(t)
-        Next
-    End Sub
-
     ' The session the login leaves (Entorno.Menu) and the customer the exports show.
     Private Shared Sub Sesion()
         Entorno.Menu()
         desde = If(File.Exists("programas.log"), New FileInfo("programas.log").Length, 0)
-        Entorno.Empresa("delete from clientes where ruc=@p0", Ruc)
-        Entorno.Empresa("insert into clientes(ruc,nombre) values(@p0,'CLIENTE FUERA')", Ruc)
+        Entorno.NuevoCliente(Ruc, "CLIENTE FUERA")
     End Sub
 
     ' The block programas.exe logged since Sesion for a call whose first line starts with inicio.
@@ -58,26 +51,29 @@ Public Class FueraTests
     <Fact>
     Public Sub Nota_de_entrega_en_PDF_lleva_las_lineas_y_se_abre_en_el_visor()
         Sesion()
-        Sql("delete from notaentregacab where refegreso='0000042'", "delete from notaentregadet where refegreso='0000042'",
-            "insert into notaentregadet(refegreso,codigo,descripcionp,cantidad,precio) values('0000042','P7','PRODUCTO SIETE',3,4.5)",
-            "insert into notaentregadet(refegreso,codigo,descripcionp,cantidad,precio) values('0000042','P8','PRODUCTO OCHO',1,13.5)")
-        Entorno.Empresa("insert into notaentregacab(refegreso,fecha,cliente,descripcion,apagar) values('0000042',CURDATE(),@p0,'ENTREGA',27)", Ruc)
-        SaveSetting("GALLELIX", "DATOSBASICOS", "ACROBATREADER", Path.GetFullPath("bin/lector-pdf.exe"))
-        File.Delete("C:\GALLELIX\comprobantes\42.pdf")
+        Dim nota = CStr(Val(VentasTests.FacturaA(Ruc, tipo:="NENTREGA", cantidad:="3")))
+        ' The PDF viewer, in Parámetros (Actualizar of the electronic-invoicing tab).
+        Dim par = Entorno.Parametros()
+        par.txtacrobatreader.Text = Path.GetFullPath("bin/lector-pdf.exe")
+        Using d As New Dialogos()
+            Pulsar(par.Button13)
+        End Using
+        par.Close()
+        Dim pdf = "C:\GALLELIX\comprobantes\" & nota & ".pdf"
+        File.Delete(pdf)
         Dim f As New frm_reporte_nentrega()
-        f.lbl_nota_entrega.Text = "42"
+        f.lbl_nota_entrega.Text = nota
         f.Show()
         f.btn_imprimir.PerformClick()
         Dim texto As String
-        Using p = Process.Start(New ProcessStartInfo("pdftotext", "-layout ""C:\GALLELIX\comprobantes\42.pdf"" -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Using p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
             texto = p.StandardOutput.ReadToEnd()
         End Using
-        Assert.Contains("NOTA DE ENTREGA #: 42", texto)
+        Assert.Contains("NOTA DE ENTREGA #: " & nota, texto)
         Assert.Contains("CLIENTE FUERA", texto)
-        Assert.Matches("3\s+P7\s+PRODUCTO SIETE\s+4\.50\s+13\.50", texto)
-        Assert.Matches("1\s+P8\s+PRODUCTO OCHO\s+13\.50\s+13\.50", texto)
-        Assert.Matches("Total:\s+27\.00", texto)
-        Llamada("lector-pdf.exe|C:\GALLELIX\comprobantes\42.pdf")
+        Assert.Matches("3\s+VT1\s+PRODUCTO VENTAS\s+10\.00\s+30\.00", texto)
+        Assert.Matches("Total:\s+33\.60", texto)
+        Llamada("lector-pdf.exe|" & pdf)
     End Sub
 
     <Fact>
@@ -132,11 +128,17 @@ Public Class FueraTests
     <EnProcesoHijo>
     Public Sub Salida()
         Sesion()
-        SaveSetting("GALLELIX", "DATOSBASICOS", "HOST", "127.0.0.1")
-        SaveSetting("GALLELIX", "DATOSBASICOS", "PUERTO", Environment.GetEnvironmentVariable("FUERA_SMTP"))
-        SaveSetting("GALLELIX", "DATOSBASICOS", "EMAIL", "gerencia@empresa.example")
-        SaveSetting("GALLELIX", "DATOSBASICOS", "CLAVE", "clave")
-        SaveSetting("GALLELIX", "DATOSBASICOS", "INFORME GERENCIAL ENVIAR", "1")
+        ' Parámetros: the mail server and its password (Actualizar of the electronic-invoicing tab),
+        ' the company's e-mail (Empresa) and the management report sent on exit, not sent now.
+        Dim p = Entorno.Parametros()
+        p.txthost.Text = "127.0.0.1" : p.txtpuerto.Text = Environment.GetEnvironmentVariable("FUERA_SMTP") : p.txtclave.Text = "clave"
+        p.txtemail.Text = "gerencia@empresa.example" : p.chkinformegerencial.Checked = True
+        Using d As New Dialogos()
+            Pulsar(p.Button13)
+            Pulsar(p.Button4)
+            Pulsar(p.Button25)
+        End Using
+        p.Close()
         SaveSetting("GALLELIX", "CONTROLAR FECHAS", Now.Date, "")
         Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
             Entorno.Menu().ToolStripLabel3.PerformClick()

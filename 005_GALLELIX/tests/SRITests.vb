@@ -40,10 +40,8 @@ Public Class SRITests
     <Fact>
     Public Sub J248_presenta_las_compras_del_mes_y_las_ventas_por_cliente()
         Compra()
-        Entorno.Empresa("delete from clientes where ruc='0999600004'")
-        Entorno.Empresa("insert into clientes(ruc,nombre,tipoid) values('0999600004','CLIENTE SRI','CEDULA')")
-        Entorno.Empresa("delete from egresocab where refegreso='001-001-0096902'")
-        Entorno.Empresa("insert into egresocab(refegreso,cliente,fecha,tsubtotalconiva,tsubtotalsiniva,tvaloriva,estado) values('001-001-0096902','0999600004','2024-07-06',100,5,12,'REGISTRO')")
+        Entorno.NuevoCliente("0999600004", "CLIENTE SRI")
+        Dim venta = VentasTests.FacturaA("0999600004", #7/6/2024#)
         Dim f = Cargar()
         Assert.Equal(2, f.G.Rows)
         Assert.StartsWith("96901|001-001-0000969|", Fila(f, 1))
@@ -53,10 +51,10 @@ Public Class SRITests
         f.chkventas.Checked = True
         f.Button1.PerformClick()
         Dim ventas = Enumerable.Range(1, f.G.Rows - 1).Select(Function(i) Fila(f, i)).ToList()
-        Assert.Contains("0999600004|CLIENTE SRI|CEDULA|100|5|12|CEDULA/RUC  INCORRECTO", ventas)
+        Assert.Contains("0999600004|CLIENTE SRI|CEDULA|10|0|1.2|CEDULA/RUC  INCORRECTO", ventas)
         Assert.False(f.Button2.Enabled)
         f.Close()
-        Entorno.Empresa("delete from egresocab where refegreso='001-001-0096902'")
+        Entorno.Empresa("delete from egresocab where refegreso=@p0", venta)
     End Sub
 
     ' J249: editing the SRI cells: double click types a value, F4 pastes the value the cell had,
@@ -128,6 +126,7 @@ Public Class SRITests
     Public Sub J251_copia_las_autorizaciones_de_retenciones_electronicas()
         Compra()
         Entorno.Empresa("delete from generados where factura='969001'")
+        ' generados is written by the outside electronic-invoicing program, no screen of this one.
         Entorno.Empresa("insert into generados(factura,numeroautoriza,tipodoc) values('969001','AUT969001','RETENCION')")
         Dim f = Abrir()
         f.DTFECHA.Value = #7/15/2024#
@@ -148,6 +147,7 @@ Public Class SRITests
             Entorno.Bash("bash 005_GALLELIX/db/crear.sh --empresa " & b & " >/dev/null")
         Next
         Entorno.Sql("GALLELIX", "delete from empresas where directorio in ('096','097')")
+        ' The two branches and their sales and customers, made in sessions of their own, stand in.
         Entorno.Sql("GALLELIX", "insert into empresas(nombre,directorio) values('SUCURSAL 96','096'),('SUCURSAL 97','097')")
         For Each b In {"GALLELIX096", "GALLELIX097"}
             Entorno.Sql(b, "delete from clientes")
@@ -175,30 +175,5 @@ Public Class SRITests
         Assert.Equal("001-001-0000001,001-001-00000010", CStr(Entorno.Sql("GALLELIX99", "select group_concat(refegreso order by refegreso) from egresocab")))
         f.Close()
         Entorno.Sql("GALLELIX", "delete from empresas where directorio in ('096','097')")
-    End Sub
-
-    ' Issue 18 (2): SRI › Tipos de pago lists the payment forms; Ins adds one (an InputBox a
-    ' column), Enter changes its description, Supr deletes it after asking.
-    <Fact>
-    Public Sub Tipo_de_pago_sri_se_agrega_cambia_y_borra()
-        Entorno.Menu()
-        Entorno.Empresa("delete from tipospagossri where codigo='98'")
-        Entorno.Menu().ToolStripMenuItem26.PerformClick()
-        Dim f = GALLELIX.My.MyProject.Forms.FrmSRITipoPago
-        Using d As New Dialogos(Dialogos.Escribir("98"), Dialogos.Escribir("PAGO PRUEBA"))
-            Tecla(f.GRILLA, Keys.Insert)
-        End Using
-        f.GRILLA.Row = Enumerable.Range(1, f.GRILLA.Rows - 1).First(Function(i) f.GRILLA.get_TextMatrix(i, 0) = "98")
-        Assert.Equal("PAGO PRUEBA", f.GRILLA.get_TextMatrix(f.GRILLA.Row, 1))
-        Using d As New Dialogos(Dialogos.Escribir("PAGO CAMBIADO"))
-            Tecla(f.GRILLA, Keys.Enter)
-        End Using
-        Assert.Equal("PAGO CAMBIADO", CStr(Entorno.Empresa("select descripcion from tipospagossri where codigo='98'")))
-        f.GRILLA.Row = Enumerable.Range(1, f.GRILLA.Rows - 1).First(Function(i) f.GRILLA.get_TextMatrix(i, 0) = "98")
-        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
-            Tecla(f.GRILLA, Keys.Delete)
-        End Using
-        Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from tipospagossri where codigo='98'")))
-        f.Close()
     End Sub
 End Class

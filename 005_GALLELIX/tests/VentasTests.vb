@@ -33,28 +33,23 @@ Public Class VentasTests
                End Sub
     End Function
 
-    Private Shared autorizado As Boolean
+    Private Shared preparado As Boolean
     Private Shared Sub Datos()
         Dim m = Entorno.Menu()
-        ' The SRI authorization of each document the sales issue, once (Cambiar Numeración de Documentos).
-        If Not autorizado Then Entorno.Autorizar("1234567890", "FAC", "NV", "NE", "PR", "NC", "NCNV", "NCNE", "NDCLI", "GUIAR")
-        autorizado = True
-        If CLng(Entorno.Empresa("select count(*) from bodegas where codigo='1'")) = 0 Then Entorno.Empresa("insert into bodegas(codigo,descripcion) values('1','MATRIZ')")
-        Entorno.Empresa("delete from productos where codigo=@p0", Prod)
-        Entorno.Empresa("insert into productos(codigo,cbodega,descripcion,costo,precio,preciom,precio3,stock,minimo,conosiniva,eti1,unid1,estado_desactivado) values(@p0,'1','PRODUCTO VENTAS',5,11.2,10,9,100,0,'*','UNID',1,'no')", Prod)
-        Entorno.Empresa("delete from clientes where ruc=@p0", Ruc)
-        Entorno.Empresa("insert into clientes(ruc,nombre,direccion,telefono,plazocliente,descuentoporc,imprenta,impiva,cupomaximocredito) values(@p0,'CLIENTE VENTAS','QUITO','022000000',0,0,0,0,0)", Ruc)
-        SaveSetting("GALLELIX", "DATOSBASICOS", "FIVA", "12")
-        ' Sales accounts of the chart as the configuration leaves them (cash, sales, VAT, 0% sales,
-        ' discount, transport, returns); no cost-of-sales account, so no cost entry.
-        For Each c In {"CAJA|1.01.01.01", "VENTAS|4.01.01", "IVA|2.01.07.01.01", "IVA0|4.01.02", "DSCTO|4.01.10", "TRANS|4.01.05", "DEVOLUCION|4.01.11"}
-            SaveSetting("GALLELIX", "DATOSBASICOS", "F" & c.Split("|"c)(0) & "CUENTA", c.Split("|"c)(1))
-        Next
+        ' Once: the SRI authorization of each document the sales issue (Cambiar Numeración de
+        ' Documentos), the sales settings (no cost-of-sales account, so no cost entry) and the customer.
+        If Not preparado Then
+            Entorno.Autorizar("1234567890", "FAC", "NV", "NE", "PR", "NC", "NCNV", "NCNE", "NDCLI", "GUIAR")
+            Entorno.CuentasDeVentas()
+            Entorno.NuevoCliente(Ruc, "CLIENTE VENTAS")
+            preparado = True
+        End If
+        ' Each test starts from 100 units counted.
+        Entorno.NuevoProducto(Prod, "PRODUCTO VENTAS", 5, 11.2, 100)
         ' No advance of the customer pending (J42 makes its own), so entering the RUC asks nothing.
         Entorno.Empresa("delete from clienteanticipos where cliente=@p0", Ruc)
         ' No recovery copy pending, so opening the sale screen asks nothing (J49 sets one itself).
         SaveSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO", "BIEN")
-        SaveSetting("GALLELIX", "DATOSBASICOS", "FCVTACUENTA", "")
     End Sub
 
     Private Shared Function Stock() As Double
@@ -66,15 +61,10 @@ Public Class VentasTests
 
     ' Ventas → Factura: customer by RUC + Enter, product by F1 in the grid, quantity typed,
     ' SRI payment value, Guardar. Returns the number it was saved under.
-    Private Shared Function Vender(v As FrmVentaNuevo, cantidad As String) As String
+    Private Shared Function Vender(v As FrmVentaNuevo, cantidad As String, Optional cliente As String = Ruc, Optional plazo As String = Nothing) As String
         Dim numero = v.txtnumero.Text
-        v.txtruc.Text = Ruc
-        Tecla(v.txtruc, Keys.Enter)
-        v.g.Row = 1 : v.g.Col = 1
-        Using d As New Dialogos(Elegir("PRODUCTO VENTAS"))
-            Tecla(v.g, Keys.F1)
-        End Using
-        Teclear(v.g, cantidad)
+        Lineas(v, cantidad, cliente)
+        If plazo IsNot Nothing Then v.cmbplazo.SelectedItem = plazo
         v.grillatipopagosri.set_TextMatrix(1, 2, v.txttotal.Text)
         Using d As New Dialogos()
             v.Button1.PerformClick()
@@ -90,6 +80,16 @@ Public Class VentasTests
         GALLELIX.My.MyProject.Forms.FrmVentaNuevo.dtfecha.Value = Date.Today
         GALLELIX.My.MyProject.Forms.FrmVentaNuevo.Button4.PerformClick()
         Return GALLELIX.My.MyProject.Forms.FrmVentaNuevo
+    End Function
+
+    ' A sale for other classes, saved from Ventas → Factura: an invoice (or the document type
+    ' given) of one unit (10 + VAT 1.20) or the quantity given.
+    Friend Shared Function FacturaA(Optional cliente As String = Ruc, Optional fecha As Date = Nothing, Optional tipo As String = "FACTURA", Optional cantidad As String = "1") As String
+        Dim v = AbrirVenta()
+        v.cmbtipodoc.Text = tipo
+        v.Button4.PerformClick()
+        If fecha <> Nothing Then v.dtfecha.Value = fecha
+        Return Vender(v, cantidad, cliente)
     End Function
 
     ' Ventas → Vendedores: a new seller takes the next code; Guardar. Returns the code.
@@ -398,6 +398,7 @@ Public Class VentasTests
         Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from information_schema.tables where table_schema='gallelix001' and table_name='sei'")))
         Assert.Contains(Dialogos.Controles(touch), Function(c) c.Name.StartsWith("boton"))
         touch.Close()
+        ' The trial's hundred openings stand in.
         SaveSetting("GALLELIX", "SEI", "INGRESOS", "100")
         Using d As New Dialogos()
             v.btn_SEI.PerformClick()
@@ -412,8 +413,8 @@ Public Class VentasTests
     End Sub
 
     ' Customer by RUC, product by F1 in the grid, the quantity typed (a sale not yet saved).
-    Private Shared Sub Lineas(v As FrmVentaNuevo, cantidad As String)
-        v.txtruc.Text = Ruc
+    Private Shared Sub Lineas(v As FrmVentaNuevo, cantidad As String, Optional cliente As String = Ruc)
+        v.txtruc.Text = cliente
         Tecla(v.txtruc, Keys.Enter)
         v.g.Row = 1 : v.g.Col = 1
         Using d As New Dialogos(Elegir("PRODUCTO VENTAS"))
@@ -423,38 +424,79 @@ Public Class VentasTests
     End Sub
 
     ' J41: a 30-day term makes the sale CREDITO with the whole total on credit; the seller and the
-    ' SRI payment form come from their F1 lists (the seller made in Ventas → Vendedores) and a double-click puts the total in the SRI grid;
-    ' the invoice and the receivable are written so. On the next sale bank, cash-flow type and
-    ' card come from F1 too, and the card takes over the amount of a COMBINADO payment.
+    ' SRI payment form come from their F1 lists and a double-click puts the total in the SRI grid;
+    ' the invoice and the receivable are written so. The seller is made in Ventas → Vendedores and
+    ' changed there, opened by the menu's search on it (code on the clipboard, pasted, Enter); the
+    ' payment form is added in SRI › Tipos de pago (Ins: code, description) and its description
+    ' changed (Enter): the sale's lists offer both as changed; then Eliminar and Supr remove them.
+    ' On the next sale bank, cash-flow type and card come from F1 too, and the card takes over the
+    ' amount of a COMBINADO payment.
     <Fact>
     Public Sub DatosDePagoSeEligenConF1YQuedanEnLaVenta()
         Dim v = AbrirVenta()
         Dim vendedor = NuevoVendedor("VENDEDOR PAGOS")
+        Dim m = Entorno.Menu()
+        m.TextBox1.Text = "VENDEDOR PAGOS"
+        Manejar(m, "TextBox1_KeyDown", m.TextBox1, New KeyEventArgs(Keys.Enter))
+        Dim b = GALLELIX.My.MyProject.Forms.FrmBusquedaGlobal
+        Assert.Equal("VENDEDORES", b.grilla.get_TextMatrix(1, 0))
+        b.grilla.Row = 1
+        Using d As New Dialogos()
+            Manejar(b, "grilla_DblClick", b.grilla, EventArgs.Empty)
+        End Using
+        Dim f = GALLELIX.My.MyProject.Forms.FrmVendNuevo
+        f.txtcodigo.Text = Clipboard.GetText()
+        Tecla(f.txtcodigo, Keys.Enter)
+        Assert.Equal("VENDEDOR PAGOS", f.txtnombre.Text)
+        f.txtnombre.Text = "VENDEDOR COBROS"
+        Entorno.Empresa("delete from tipospagossri where codigo='98'")
+        Dim t = GALLELIX.My.MyProject.Forms.FrmSRITipoPago
+        Dim fila98 = Function() Enumerable.Range(1, t.GRILLA.Rows - 1).First(Function(i) t.GRILLA.get_TextMatrix(i, 0) = "98")
+        ' The seller's Guardar says so; the payment form's Ins asks code and description.
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.OK), Dialogos.Escribir("98"), Dialogos.Escribir("PAGO PRUEBA"))
+            f.Button1.PerformClick()
+            m.ToolStripMenuItem26.PerformClick()
+            Tecla(t.GRILLA, Keys.Insert)
+        End Using
+        t.GRILLA.Row = fila98()
+        Using d As New Dialogos(Dialogos.Escribir("PAGO CAMBIADO"))
+            Tecla(t.GRILLA, Keys.Enter)
+        End Using
         ClientesBancosTests.BancoNuevo("VTB", "BANCO VENTAS", "1.01.01.01", "")
         ClientesBancosTests.TarjetaNueva("TARJETA VENTAS", "", "1.01.01.01")
-        ' A credit sale posts to the customer's own account.
-        Entorno.Empresa("update clientes set clientecuenta='1.01.02.01' where ruc=@p0", Ruc)
         v.Button4.PerformClick()
         Dim numero = v.txtnumero.Text
         Lineas(v, "2")
         v.cmbplazo.SelectedItem = "30"
         Assert.Equal("CREDITO", v.cmbtipopago.Text)
         Assert.Equal(22.4, Val(v.txtcredito.Text))
-        Using d As New Dialogos(Elegir("VENDEDOR PAGOS"))
+        Using d As New Dialogos(Elegir("VENDEDOR COBROS"))
             Tecla(v.txtvendedor, Keys.F1)
         End Using
         Assert.Equal(vendedor, v.txtvendedor.Text)
-        Using d As New Dialogos(Elegir("SIN UTILIZACION"))
+        Using d As New Dialogos(Elegir("PAGO CAMBIADO"))
             Tecla(v.txttipopagosri, Keys.F1)
         End Using
-        Assert.Equal("01", v.txttipopagosri.Text)
+        Assert.Equal("98", v.txttipopagosri.Text)
         v.grillatipopagosri.Row = 1
         DobleClic(v.grillatipopagosri)
         Assert.Equal(22.4, Val(v.grillatipopagosri.get_TextMatrix(1, 2)))
         Using d As New Dialogos()
             v.Button1.PerformClick()
         End Using
-        Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from egresocab where refegreso=@p0 and pago='CREDITO' and plazo='30' and vendedor=@p1 and credito=22.4 and tipopagosri='01'", numero, vendedor)))
+        Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from egresocab where refegreso=@p0 and pago='CREDITO' and plazo='30' and vendedor=@p1 and credito=22.4 and tipopagosri='98'", numero, vendedor)))
+        f.txtcodigo.Text = vendedor
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            f.Button3.PerformClick()
+        End Using
+        Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from vendedores where codigo=@p0", vendedor)))
+        f.Close()
+        t.GRILLA.Row = fila98()
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            Tecla(t.GRILLA, Keys.Delete)
+        End Using
+        Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from tipospagossri where codigo='98'")))
+        t.Close()
         Assert.Equal(22.4, CDbl(Entorno.Empresa("select credito from clientecuenta where factura=@p0 and cliente=@p1", numero, Ruc)))
         Lineas(v, "1")
         Using d As New Dialogos(Elegir("BANCO VENTAS"))
@@ -488,7 +530,7 @@ Public Class VentasTests
         Using d As New Dialogos(Dialogos.Con(Sub(f)
                                                  Dim c = DirectCast(f, FrmCliNuevo)
                                                  Assert.Equal(Nuevo, c.txtci.Text)
-                                                 c.txtnombre.Text = "CLIENTE NUEVO VENTAS"
+                                                 c.txtnombre.Text = "NUEVO DESDE LA VENTA"
                                                  c.txtcuentacontable.Text = "1.01.02.01"
                                                  c.txtemail.Text = "nuevo@ventas.test"
                                                  c.Button1.PerformClick()
@@ -496,7 +538,7 @@ Public Class VentasTests
             Tecla(v.txtruc, Keys.Enter)
             Assert.Contains(d.Textos, Function(t) t.Contains("Registro guardado"))
         End Using
-        Assert.Equal("CLIENTE NUEVO VENTAS", v.txtnombre.Text)
+        Assert.Equal("NUEVO DESDE LA VENTA", v.txtnombre.Text)
         Assert.Equal("nuevo@ventas.test", CStr(Entorno.Empresa("select email from clientes where ruc=@p0", Nuevo)))
         Using d As New Dialogos()
             GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(v.Label68, {EventArgs.Empty})
@@ -582,7 +624,6 @@ Public Class VentasTests
             a.Button1.PerformClick()
         End Using
         a.Close()
-        SaveSetting("GALLELIX", "DATOSBASICOS", "FANTICIPOCLICUENTA", "2.01.10.01")
         v.Button4.PerformClick()
         Dim numero = v.txtnumero.Text
         v.txtruc.Text = Ruc
@@ -667,15 +708,15 @@ Public Class VentasTests
         SaveSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO", "BIEN")
     End Sub
 
-    ' J48: the account statement lists the customer's open invoices with their balance (the
-    ' invoice less its payments); settled ones are left out.
+    ' J48: the account statement lists the customer's open invoices with their balance (a credit
+    ' sale); settled ones (a cash sale) are left out.
     <Fact>
     Public Sub CarteraDelClienteMuestraSusFacturasPendientes()
         Dim v = AbrirVenta()
-        Entorno.Empresa("delete from clientecuenta where cliente=@p0 and factura like 'VT-CAR%'", Ruc)
-        For Each f In {({"VT-CAR1", "FACTURA", "50", "0"}), ({"VT-CAR1", "ABONO", "0", "20"}), ({"VT-CAR2", "FACTURA", "10", "10"})}
-            Entorno.Empresa("insert into clientecuenta(cliente,fecha,factura,descripcion,debe,paga) values(@p0,CURDATE(),@p1,@p2,@p3,@p4)", Ruc, f(0), f(1), f(2), f(3))
-        Next
+        v.Button4.PerformClick()
+        Dim credito = Vender(v, "1", plazo:="30")
+        v.Button4.PerformClick()
+        Dim contado = Vender(v, "1")
         v.Button4.PerformClick()
         v.txtruc.Text = Ruc
         Tecla(v.txtruc, Keys.Enter)
@@ -688,10 +729,33 @@ Public Class VentasTests
                                                  f.Close()
                                              End Sub))
             v.btncartera.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("DATOS DEL CLIENTE [CUENTAS]"))
         End Using
-        Assert.Contains("VT-CAR1=30", filas)
-        Assert.DoesNotContain(filas, Function(x) x.StartsWith("VT-CAR2"))
+        Assert.Contains(credito & "=11.2", filas)
+        Assert.DoesNotContain(filas, Function(x) x.StartsWith(contado & "="))
     End Sub
+
+    ' Ventas → Notas de credito: Nuevo, the invoice picked with F1, the product (F1) and the
+    ' quantity on one line, Guardar. Returns its number.
+    Private Shared Function NotaDeCredito(factura As String, cantidad As String, Optional fecha As Date = Nothing) As String
+        Entorno.Menu().NotasDeCreditoAFacturaToolStripMenuItem.PerformClick()
+        Dim nc = GALLELIX.My.MyProject.Forms.FrmVentaNC
+        nc.Button4.PerformClick()
+        If fecha <> Nothing Then nc.dtfecha.Value = fecha
+        Dim numero = nc.txtnumero.Text
+        Using d As New Dialogos(ElegirEnLista(factura))
+            Tecla(nc.txtnumfactura, Keys.F1)
+        End Using
+        nc.g.Row = 1 : nc.g.Col = 1
+        Using d As New Dialogos(Elegir("PRODUCTO VENTAS"))
+            Tecla(nc.g, Keys.F1)
+        End Using
+        Teclear(nc.g, cantidad)
+        Using d As New Dialogos()
+            nc.Button1.PerformClick()
+        End Using
+        Return numero
+    End Function
 
     ' J56 + J57 + J58 + J55: a saved credit note is found by date, reprinted (/IMPNCCLI), its
     ' journal entry shown (/REPDIARIOUNO); double-clicked it loads, and voiding it with the
@@ -701,21 +765,8 @@ Public Class VentasTests
         Dim v = AbrirVenta()
         v.Button4.PerformClick()
         Dim factura = Vender(v, "4")
-        Entorno.Menu().NotasDeCreditoAFacturaToolStripMenuItem.PerformClick()
+        Dim numero = NotaDeCredito(factura, "3")
         Dim nc = GALLELIX.My.MyProject.Forms.FrmVentaNC
-        nc.Button4.PerformClick()
-        Dim numero = nc.txtnumero.Text
-        Using d As New Dialogos(ElegirEnLista(factura))
-            Tecla(nc.txtnumfactura, Keys.F1)
-        End Using
-        nc.g.Row = 1 : nc.g.Col = 1
-        Using d As New Dialogos(Elegir("PRODUCTO VENTAS"))
-            Tecla(nc.g, Keys.F1)
-        End Using
-        Teclear(nc.g, "3")
-        Using d As New Dialogos()
-            nc.Button1.PerformClick()
-        End Using
         Assert.Equal(99.0, Stock())
         nc.dtdesde.Value = Date.Today : nc.dthasta.Value = Date.Today
         nc.Button5.PerformClick()
@@ -801,7 +852,13 @@ Public Class VentasTests
     <Fact>
     Public Sub NotaDeEntregaListadaAbreSuPantallaYGuardaElVisor()
         Dim v = AbrirVenta()
-        SaveSetting("GALLELIX", "DATOSBASICOS", "ACROBATREADER", "visor-anterior.exe")
+        ' The PDF viewer, in Parámetros (Actualizar of the electronic-invoicing tab).
+        Dim par = Entorno.Parametros()
+        par.txtacrobatreader.Text = "visor-anterior.exe"
+        Using d As New Dialogos()
+            Pulsar(par.Button13)
+        End Using
+        par.Close()
         v.cmbtipodoc.Text = "NENTREGA"
         v.Button4.PerformClick()
         Dim nota = Vender(v, "1")
@@ -935,11 +992,7 @@ Public Class VentasTests
         Dim dia = New Date(2031, 4, 4)
         v.Button4.PerformClick()
         v.dtfecha.Value = dia
-        Vender(v, "3")
-        Entorno.Empresa("delete from notacreditodet where refegreso='VT-NC71'")
-        Entorno.Empresa("delete from notacreditocab where refegreso='VT-NC71'")
-        Entorno.Empresa("insert into notacreditocab(refegreso,fecha,cliente,estado) values('VT-NC71',@p0,@p1,'REGISTRO')", dia, Ruc)
-        Entorno.Empresa("insert into notacreditodet(refegreso,codigo,cantidad) values('VT-NC71',@p0,1)", Prod)
+        NotaDeCredito(Vender(v, "3"), "1", dia)
         Entorno.Menu().ToolStripMenuItem3.PerformClick()
         Dim r = GALLELIX.My.MyProject.Forms.FrmVentaRep
         r.dtdesde.Value = dia : r.dthasta.Value = dia
@@ -955,8 +1008,9 @@ Public Class VentasTests
         End Using
         Assert.Equal("PrParametros.exe|/REPPRODMASVEND 1", Llamada(antes, "PrParametros.exe|/REPPRODMASVEND").Split({vbLf}, StringSplitOptions.None)(0).Trim())
         Dim vendidas = CDbl(Entorno.Empresa("select sum(d.cantidad) from egresodet d join egresocab c on c.refegreso=d.refegreso where d.codigo=@p0 and c.fecha=@p1 and c.estado in ('REGISTRO','MODIFICADO')", Prod, dia))
-        Assert.True(vendidas >= 3)
-        Assert.Equal(vendidas - 1, CDbl(Entorno.Empresa("select unid from REPRODMASVENDIDOS where codigo=@p0", Prod)))
+        Dim devueltas = CDbl(Entorno.Empresa("select sum(d.cantidad) from notacreditodet d join notacreditocab c on c.refegreso=d.refegreso where d.codigo=@p0 and c.fecha=@p1", Prod, dia))
+        Assert.True(vendidas >= 3 And devueltas >= 1)
+        Assert.Equal(vendidas - devueltas, CDbl(Entorno.Empresa("select unid from REPRODMASVENDIDOS where codigo=@p0", Prod)))
     End Sub
 
     ' The rows of a sheet the Excel stand-in saved: each row as column number → text.
@@ -970,17 +1024,10 @@ Public Class VentasTests
     <Fact>
     Public Sub ArchivoDinardapListaLaVentaACreditoConSuSaldo()
         Dim v = AbrirVenta()
-        Entorno.Empresa("update clientes set clientecuenta='1.01.02.01' where ruc=@p0", Ruc)
         Dim dia = New Date(2031, 5, 5)
         v.Button4.PerformClick()
         v.dtfecha.Value = dia
-        Dim numero = v.txtnumero.Text
-        Lineas(v, "2")
-        v.cmbplazo.SelectedItem = "30"
-        v.grillatipopagosri.set_TextMatrix(1, 2, v.txttotal.Text)
-        Using d As New Dialogos()
-            v.Button1.PerformClick()
-        End Using
+        Dim numero = Vender(v, "2", plazo:="30")
         Entorno.Menu().ToolStripMenuItem3.PerformClick()
         Dim r = GALLELIX.My.MyProject.Forms.FrmVentaRep
         r.dtdesde.Value = dia : r.dthasta.Value = dia
@@ -1021,6 +1068,8 @@ Public Class VentasTests
         GALLELIX.My.MyProject.Forms.FrmVentaTouch.Close()
         SaveSetting("GALLELIX", "SEI", "INGRESOS", "0")
         Entorno.Empresa("delete from sei where seleccion=9771")
+        ' The catalog reaches a product through its category, which no product screen sets: the
+        ' selection the catalog would export stands in.
         Entorno.Empresa("insert into sei(seleccion,codigo,cantidad) values(9771,@p0,4)", Prod)
         Using d As New Dialogos(Dialogos.Escribir("9771"), Dialogos.Boton(DialogResult.Yes))
             v.btn_SEI_seleccion.PerformClick()
@@ -1083,39 +1132,6 @@ Public Class VentasTests
         Assert.Equal(1L, hay("transacciones where referencia=@p0 and cuenta=@p1 and valor=-2.4", "CV-" & numero, "2.01.07.01.01"))
         Assert.Equal(CLng(Val(Mid(numero, 9))), CLng(Entorno.Empresa("select numeracion from puntoemision where tipo='FAC' and punto_de_venta='001-001-'")))
         SaveSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO", "BIEN")
-    End Sub
-
-    ' Ventas → Vendedores: a change keeps the seller's code and Eliminar removes it; the menu's
-    ' search opens the screen on a seller hit with the code on the clipboard, which pasted with
-    ' Enter shows that seller.
-    <Fact>
-    Public Sub VendedorSeBuscaCambiaYEliminaEnSuPantalla()
-        Dim codigo = NuevoVendedor("VENDEDOR BUSQUEDA ZQV")
-        Dim m = Entorno.Menu()
-        m.TextBox1.Text = "BUSQUEDA ZQV"
-        Manejar(m, "TextBox1_KeyDown", m.TextBox1, New KeyEventArgs(Keys.Enter))
-        Dim b = GALLELIX.My.MyProject.Forms.FrmBusquedaGlobal
-        Assert.Equal("VENDEDORES", b.grilla.get_TextMatrix(1, 0))
-        b.grilla.Row = 1
-        Using d As New Dialogos()
-            Manejar(b, "grilla_DblClick", b.grilla, EventArgs.Empty)
-        End Using
-        Dim f = GALLELIX.My.MyProject.Forms.FrmVendNuevo
-        Assert.True(f.Visible)
-        f.txtcodigo.Text = Clipboard.GetText()
-        Tecla(f.txtcodigo, Keys.Enter)
-        Assert.Equal("VENDEDOR BUSQUEDA ZQV", f.txtnombre.Text)
-        f.txtnombre.Text = "VENDEDOR CAMBIADO ZQV"
-        Using d As New Dialogos()
-            f.Button1.PerformClick()
-        End Using
-        Assert.Equal("VENDEDOR CAMBIADO ZQV", CStr(Entorno.Empresa("select group_concat(nombre) from vendedores where codigo=@p0", codigo)))
-        f.txtcodigo.Text = codigo
-        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
-            f.Button3.PerformClick()
-        End Using
-        Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from vendedores where codigo=@p0", codigo)))
-        f.Close()
     End Sub
 
     ' J30: a withholding registered on an issued invoice in Ventas → Retencion a factura (the
