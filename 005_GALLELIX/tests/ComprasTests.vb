@@ -38,10 +38,8 @@ Public Class ComprasTests
     Private Shared Function Datos() As mdimenu
         Dim m = Entorno.Menu()
         Configurar()
-        Entorno.Empresa("delete from proveedores where ruc=@p0", RucProveedor)
-        Entorno.Empresa("insert into proveedores(ruc,nombre,direccion,telefono,numeroautorizacion,codigoretencion,imprenta,impiva,tipoid,proveedorcuenta,fechacaduca,parterel) values(@p0,'PROVEEDOR COMPRAS','QUITO','022000000','1234567890','','0','0','RUC','2.01.03.01','12/2030','NO')", RucProveedor)
-        SinNulos("proveedores", "ruc=@p0", RucProveedor)
-        If CLng(Entorno.Empresa("select count(*) from bodegas where codigo='1'")) = 0 Then Entorno.Empresa("insert into bodegas(codigo,descripcion) values('1','MATRIZ')")
+        If CLng(Entorno.Empresa("select count(*) from proveedores where ruc=@p0", RucProveedor)) = 0 Then NuevoProveedor(RucProveedor, "PROVEEDOR COMPRAS")
+        If CLng(Entorno.Empresa("select count(*) from bodegas where codigo='1'")) = 0 Then NuevaBodega("1", "MATRIZ", "1.01.01")
         Entorno.Empresa("delete from productos where codigo='CP1'")
         Entorno.Empresa("insert into productos(codigo,cbodega,descripcion,costo,precio,stock,minimo,conosiniva,eti1,unid1,estado_desactivado) values('CP1','1','PRODUCTO COMPRAS',5,10,100,0,'*','UNID',1,'no')")
         Return m
@@ -80,8 +78,9 @@ Public Class ComprasTests
         configurado = True
     End Sub
 
-    ' Opens the purchase screen from Compras → Factura and loads the supplier with Enter; the
-    ' supplier has no advance, or unapplied advance 99901 when anticipo is given.
+    ' Opens the purchase screen from Compras → Factura, loads the supplier with Enter and types
+    ' the invoice's authorization; the supplier has no advance, or unapplied advance 99901 when
+    ' anticipo is given.
     Private Shared Function AbrirCompra(anticipo As Double, ParamArray respuestas() As Action(Of Form)) As FrmCompraNuevo1
         Dim m = Datos()
         Entorno.Empresa("delete from proveedoranticipos where proveedor=@p0", RucProveedor)
@@ -93,6 +92,7 @@ Public Class ComprasTests
             Tecla(f.txtruc, Keys.Enter)
         End Using
         Assert.Equal("PROVEEDOR COMPRAS", f.txtnombre.Text)
+        f.txtautoriza.Text = "1234567890"
         Return f
     End Function
 
@@ -108,13 +108,9 @@ Public Class ComprasTests
 
     ' A FACTURA of supplier invoice 001-001-factura filled in the purchase screen: sustento C01
     ' and income-tax code C312 (1%) picked with F1, two units of CP1 at 5 (11.20 with VAT), 30% of
-    ' the VAT withheld, the rest on credit. The save compares the withholding series with the
-    ' newest header's: other tests leave headers without one, so the newest is a header 9999901 of
-    ' this supplier's own, removed after.
+    ' the VAT withheld, the rest on credit.
     Private Shared Function CompraConRetencion(factura As String) As FrmCompraNuevo1
         Dim f = AbrirCompra(0)
-        Entorno.Empresa("delete from ingresocab where proveedor=@p0", RucProveedor)
-        Entorno.Empresa("insert into ingresocab(refingreso,fecha,proveedor,estado,serieret) values(9999901,CURDATE(),@p0,'REGISTRO','001-001-')", RucProveedor)
         CodigosSRI(f)
         f.txtnum1.Text = "001" : f.txtnum2.Text = "001" : f.txtnum3.Text = factura
         For c = 0 To 9
@@ -163,7 +159,6 @@ Public Class ComprasTests
         Using d As New Dialogos(Responder("Imprimir Retencion", "Imprimir Compra"))
             f.Button1.PerformClick()
         End Using
-        Entorno.Empresa("delete from ingresocab where refingreso=9999901")
         Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from ingresocab where refingreso=@p0 and proveedor=@p1 and facturaproveedor='001-001-000777'", Val(numero), RucProveedor)))
         Assert.Equal("2", CStr(Entorno.Empresa("select bodegas from ingresodet where refingreso=@p0 and codigo='CP1'", Val(numero))))
         Assert.Equal(0.1, CDbl(Entorno.Empresa("select sum(valor) from comprobanteretd where numerofactura='001-001-000777' and impuesto='RENTA'")), 2)
@@ -944,23 +939,70 @@ Public Class ComprasTests
         Entorno.Empresa("delete from ingresocab where refingreso in (99711,99712)")
         f.Close()
     End Sub
+    ' A purchase of CompraConRetencion dated fecha with a term of plazo days, saved; its number.
+    Private Shared Function CompraGuardada(factura As String, fecha As Date, plazo As Integer) As Long
+        Dim f = CompraConRetencion(factura)
+        f.dtfecha.Value = fecha : f.cmbplazo.Text = CStr(plazo)
+        Dim numero = CLng(Val(f.txtnumero.Text))
+        Using d As New Dialogos(Responder("@", "Imprimir"))
+            f.Button1.PerformClick()
+        End Using
+        f.Close()
+        Return numero
+    End Function
+
+    ' Contabilidad → Comprobantes: a COMPROBANTE DE EGRESO of fecha pays in cash the whole balance
+    ' of the supplier's purchase numero, picked with F1 in Facturas; entry: supplier account
+    ' against cash.
+    Private Shared Sub Pagar(numero As Long, fecha As Date)
+        Entorno.Menu().ToolStripMenuItem1.PerformClick()
+        Dim v = Application.OpenForms.OfType(Of FrmContaCompr)().First()
+        v.cmbtipocomp.Text = "COMPROBANTE DE EGRESO"
+        v.dtfecha.Value = fecha
+        v.txtruc.Text = RucProveedor
+        v.PresentarDatosProveedor()
+        v.txtconcepto.Text = "PAGO COMPRA " & numero
+        Using d As New Dialogos(Dialogos.Con(Sub(p)
+                                                 Dim g = DirectCast(p, FrmPantallaCuentaCli).grilla
+                                                 For r = 1 To g.Rows - 1
+                                                     If g.get_TextMatrix(r, 1) = CStr(numero) Then g.Row = r
+                                                 Next
+                                                 g.GetType().GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(g, {EventArgs.Empty})
+                                                 p.DialogResult = DialogResult.Cancel
+                                             End Sub))
+            Manejar(v, "txtfacturas_KeyDown", v.txtfacturas, New KeyEventArgs(Keys.F1))
+        End Using
+        Dim valor = v.txtvalorfactura.Text
+        v.g.Rows = 3
+        For c = 0 To 3
+            v.g.set_TextMatrix(1, c, {"2.01.03.01", "PROVEEDORES LOCALES", valor, ""}(c))
+            v.g.set_TextMatrix(2, c, {"1.01.01.01", "CAJA", "", valor}(c))
+        Next
+        v.txtcontado.Text = valor
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            v.Button1.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("Registro guardado CMP.EG."))
+        End Using
+        v.Close()
+    End Sub
+
     ' J165: paid invoices of the supplier in the period: days late against the term (one paid
-    ' late, one early), the share paid late. The one with a 1% withholding is paid in full by its
-    ' credit, which the save leaves net of the withholding.
+    ' late, one early), the share paid late. Both are bought on credit with 1% income tax and
+    ' 30% of the VAT withheld (credit 10.74 of 11.20) and paid in full by payment vouchers.
     <Fact>
     Public Sub FacturasPagadasConDiasDeAtraso()
-        Entorno.Menu()
+        Datos()
         Entorno.Empresa("delete from proveedorcuenta where proveedor=@p0", RucProveedor)
-        Entorno.Empresa("delete from ingresocab where refingreso in (99713,99714)")
-        Entorno.Empresa("insert into ingresocab(refingreso,fecha,proveedor,estado,plazo,credito,tsubtotalconiva,tsubtotalsiniva,tvaloriva,retencionimpuesto,retencioniva,serieret) values(99713,'2024-01-01',@p0,'PROCESADO',10,99,100,0,12,1,0,'001-001-'),(99714,'2024-01-02',@p0,'PROCESADO',30,40,0,0,0,0,0,'001-001-')", RucProveedor)
-        Entorno.Empresa("insert into proveedorcuenta(proveedor,fecha,ingreso,descripcion,debe,paga,saldo) values(@p0,'2024-01-01',99713,'COMPRA',99,0,99),(@p0,'2024-01-15',99713,'ABONO',99,99,0),(@p0,'2024-01-02',99714,'COMPRA',40,0,40),(@p0,'2024-01-06',99714,'ABONO',0,40,0)", RucProveedor)
+        Dim tarde = CompraGuardada("000713", #1/1/2024#, 10)
+        Dim antes = CompraGuardada("000714", #1/2/2024#, 30)
+        Pagar(tarde, #1/15/2024#)
+        Pagar(antes, #1/6/2024#)
         Dim f = Kardex()
         f.dtdesde.Value = #1/1/2024# : f.dthasta.Value = #1/31/2024#
         Pulsar(f.Button11)
-        Dim filas = Enumerable.Range(1, f.GRILLA.Rows - 1).Select(Function(r) f.GRILLA.get_TextMatrix(r, 0) & "|" & f.GRILLA.get_TextMatrix(r, 8) & "|" & f.GRILLA.get_TextMatrix(r, 9).Trim()).ToArray()
-        Assert.Equal({"FAC-99714|-26|FACTURA CANCELADA ANTES DE TIEMPO", "FAC-99713|4|FACTURA ATRASADA NO CANCELADA A TIEMPO"}, filas)
+        Dim filas = Enumerable.Range(1, f.GRILLA.Rows - 1).Select(Function(r) String.Join("|", {0, 4, 8, 9}.Select(Function(c) f.GRILLA.get_TextMatrix(r, c).Trim()))).ToArray()
+        Assert.Equal({"FAC-" & antes & "|10.74|-26|FACTURA CANCELADA ANTES DE TIEMPO", "FAC-" & tarde & "|10.74|4|FACTURA ATRASADA NO CANCELADA A TIEMPO"}, filas)
         Assert.Equal("50", f.LBLPORCENTAJEATRASO.Text)
-        Entorno.Empresa("delete from ingresocab where refingreso in (99713,99714)")
         f.Close()
     End Sub
     ' J95: quantity typed in the grid warns over the product's maximum; totals take the discount %
@@ -1278,7 +1320,6 @@ Public Class ComprasTests
         Assert.Empty(c2.lstanios.Items)
         c2.Close()
         f.Close()
-        Entorno.Empresa("delete from ingresocab where refingreso=9999901")
     End Sub
 
     ' J151 paid by cheque from a bank and account made in Bancos › Bancos and picked with F1:

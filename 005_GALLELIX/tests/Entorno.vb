@@ -200,4 +200,20 @@ Public Module Entorno
         End Using
         t.Close()
     End Sub
+
+    ' Proveedores → Mantenimiento: a new supplier with RUC (13 digits) or cédula and name, the
+    ' address QUITO and the default supplier account the screen proposes, else 2.01.03.01; Guardar,
+    ' its questions answered Yes.
+    Public Sub NuevoProveedor(ruc As String, nombre As String)
+        Menu().MantenimientoToolStripMenuItem2.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmProvNuevo
+        f.Button4.PerformClick()
+        f.txtci1.Text = ruc : f.CMBTIPOID.Text = If(ruc.Length = 13, "RUC", "CEDULA")
+        f.txtnombre1.Text = nombre : f.txtdireccion1.Text = "QUITO"
+        If f.txtcuentacontable1.Text = "" Then f.txtcuentacontable1.Text = "2.01.03.01"
+        Using d As New Dialogos(Enumerable.Repeat(Dialogos.Boton(DialogResult.Yes), 6).ToArray())
+            f.Button1.PerformClick()
+        End Using
+        f.Close()
+    End Sub
 End Module
