@@ -82,8 +82,9 @@ Public Class FrmProdNuevo
         If existe Then
             cmd.CommandText = "update productos set descripcion=?,costo=?,precio=?,conosiniva=? where codigo=? and cbodega=?"
         Else
-            ' The other columns start as a product moved in from another branch does.
-            cmd.CommandText = "insert into productos(descripcion,costo,precio,conosiniva,codigo,cbodega,categoria,preciom,stock,minimo,maximo,fechacreacion,stockinicial,eti1,eti2,unid1,unid2,precio3,porc3,FOTO,porcpvp,porcmay,etiqueta,codigocuenta,estado_desactivado) values(?,?,?,?,?,?,' ',?,0,0,0,?,0,'UNID',' ',1,0,?,0,'OpenFileDialog1',0,0,' ',' ','NO')"
+            ' The other columns start as a product moved in from another branch does; no ledger account
+            ' of its own, so a purchase takes the document type's expense account.
+            cmd.CommandText = "insert into productos(descripcion,costo,precio,conosiniva,codigo,cbodega,categoria,preciom,stock,minimo,maximo,fechacreacion,stockinicial,eti1,eti2,unid1,unid2,precio3,porc3,FOTO,porcpvp,porcmay,etiqueta,codigocuenta,estado_desactivado) values(?,?,?,?,?,?,' ',?,0,0,0,?,0,'UNID',' ',1,0,?,0,'OpenFileDialog1',0,0,' ','','NO')"
         End If
         cmd.Parameters.Append(cmd.CreateParameter("descripcion", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 255, Trim(txtdescripcion.Text)))
         cmd.Parameters.Append(cmd.CreateParameter("costo", ADODB.DataTypeEnum.adDouble, ADODB.ParameterDirectionEnum.adParamInput, , Val(txtcosto.Text)))

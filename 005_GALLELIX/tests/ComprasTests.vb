@@ -45,6 +45,28 @@ Public Class ComprasTests
         Return m
     End Function
 
+    ' Private copy of r16's Entorno.NuevoProducto until it is on main: Productos › Mantenimiento
+    ' (code, description, cost, price, Guardar), then the stock counted in Toma física (F12).
+    Private Shared Sub NuevoProducto(codigo As String, descripcion As String, costo As Double, precio As Double, stock As Integer)
+        Entorno.Menu().MantenimientoToolStripMenuItem.PerformClick()
+        Dim p = GALLELIX.My.MyProject.Forms.FrmProdNuevo
+        p.txtcodigo.Text = codigo : p.txtdescripcion.Text = descripcion : p.txtcosto.Text = CStr(costo) : p.txtprecio.Text = CStr(precio)
+        Using d As New Dialogos()
+            p.Button1.PerformClick()
+        End Using
+        p.Close()
+        Entorno.Menu().TomaFisicaDeInventariosToolStripMenuItem.PerformClick()
+        Dim t = GALLELIX.My.MyProject.Forms.FrmProdTomaFisica
+        Using d As New Dialogos()
+            Do
+                t.txtcodigo.Text = codigo
+                t.Button1.PerformClick()
+            Loop Until Val(t.g.get_TextMatrix(1, 6)) >= stock
+            Tecla(t, Keys.F12)
+        End Using
+        t.Close()
+    End Sub
+
     ' The settings the purchase jobs read, made once through Herramientas › Parámetros: the
     ' accounts of the Compras and Ventas tabs (Actualizar), the accounts of the 1% income-tax and
     ' 30% VAT withholdings (Establecer % Renta/IVA, accounts picked with F1) and the withholding's
@@ -359,14 +381,14 @@ Public Class ComprasTests
     ' J95 + J92 + J161: a purchase of two lines typed in the grid, one picked with F1 (its cost typed
     ' over after Enter) and one by its code in letters, is paid in cash and saved with both lines;
     ' the supplier kardex then leaves each document's balance as debe - paga (that purchase 0, an
-    ' older one still owed 100) and calls /REPPRVKAR with the period and document type.
+    ' older one on credit still owed 10.74) and calls /REPPRVKAR with the period and document type.
     <Fact>
     Public Sub KardexDeProveedorRecalculaElSaldoAntesDelReporte()
-        Dim f = AbrirCompra(0)
+        Datos()
         Entorno.Empresa("delete from proveedorcuenta where proveedor=@p0", RucProveedor)
-        Entorno.Empresa("insert into proveedorcuenta(proveedor,fecha,ingreso,descripcion,debe,paga,saldo) values(@p0,'2024-01-05',99801,'COMPRA',100,0,100),(@p0,'2024-01-09',99801,'ABONO',30,30,0)", RucProveedor)
-        Entorno.Empresa("delete from productos where codigo='CP2'")
-        Entorno.Empresa("insert into productos(codigo,cbodega,descripcion,costo,precio,stock,minimo,conosiniva,eti1,unid1,estado_desactivado) values('CP2','1','OTRO PRODUCTO',2,4,50,0,' ','UNID',1,'no')")
+        Dim vieja = CompraGuardada("000778", #1/5/2024#, 30)
+        If CLng(Entorno.Empresa("select count(*) from productos where codigo='CP2'")) = 0 Then NuevoProducto("CP2", "OTRO PRODUCTO", 2, 4, 50)
+        Dim f = AbrirCompra(0)
         CodigosSRI(f)
         f.txtnum1.Text = "001" : f.txtnum2.Text = "001" : f.txtnum3.Text = "000779"
         Dim teclear = Sub(texto As String)
@@ -396,7 +418,7 @@ Public Class ComprasTests
         Dim desde = Marca()
         k.Button1.PerformClick()
         Assert.Equal(0.0, CDbl(Entorno.Empresa("select saldo from proveedorcuenta where ingreso=@p0", numero)))
-        Assert.Equal(100.0, CDbl(Entorno.Empresa("select saldo from proveedorcuenta where ingreso=99801 and descripcion='COMPRA'")))
+        Assert.Equal(10.74, CDbl(Entorno.Empresa("select saldo from proveedorcuenta where ingreso=@p0", vieja)))
         Assert.True(EnRegistro(desde, "/REPPRVKAR"))
         Assert.Contains(" FAC " & RucProveedor, File.ReadAllText(Bitacora).Substring(desde))
         k.Close()

@@ -12,8 +12,6 @@ Public Class HerramientasTests
         Next
     End Sub
 
-
-    ' The settings screen as the menu opens it, after its warning.
     ' Rol de pagos → Categoria empleados: name and salary, Guardar.
     Private Shared Sub Categoria(descripcion As String, sueldo As String)
         Entorno.Menu().CategoriaEmpleadosToolStripMenuItem.PerformClick()
@@ -23,6 +21,21 @@ Public Class HerramientasTests
             c.Button1.PerformClick()
         End Using
         c.Close()
+    End Sub
+
+    ' Rol de pagos → Mantenimiento de empleados: the demo employee (Button7) under code codigo, of
+    ' the category given (its salary) or else the demo's, Guardar.
+    Private Shared Sub Empleado(codigo As String, Optional categoria As String = Nothing, Optional acumulaxiii As Boolean = False)
+        Entorno.Menu().MantenimientoDeEmpleadosToolStripMenuItem.PerformClick()
+        Dim e = GALLELIX.My.MyProject.Forms.FrmRolEmpNuevo
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            e.Button7.PerformClick()
+            e.txtcodigo.Text = codigo
+            If categoria IsNot Nothing Then e.cmbcategoria.SelectedItem = categoria
+            e.chkacumulaxiii.Checked = acumulaxiii
+            e.Button1.PerformClick()
+        End Using
+        e.Close()
     End Sub
 
     ' Rol de pagos → Generar rol for the month of mes (again if it exists); with eliminar, the
@@ -141,7 +154,7 @@ Public Class HerramientasTests
     Public Sub Horas_trabajadas_suman_los_pares_entrada_salida_y_llenan_rephoras()
         Dim m = Entorno.Menu()
         Entorno.Empresa("delete from personal where codigo='905'")
-        Entorno.Empresa("insert into personal(codigo,nombre) values('905','EMPLEADO HORAS')")
+        Empleado("905")
         Entorno.Empresa("delete from personalregistroes where empleado='905'")
         ' Rol de pagos → Marcacion de personal: employee, day, time and kind of each mark
         m.MarcacionDePersonlToolStripMenuItem.PerformClick()
@@ -284,7 +297,8 @@ Public Class HerramientasTests
     <Fact>
     Public Sub Parametros_cargan_y_bloquean_las_cuentas_de_rol_hasta_la_clave()
         Entorno.Empresa("delete from personal where codigo='9HERR'")
-        Entorno.Empresa("insert into personal(codigo,nombre,sueldo) values('9HERR','EMPLEADO HERR',400)")
+        Categoria("CATEG HERR", "400")
+        Empleado("9HERR", "CATEG HERR")
         Rol(#2/1/2031#)
         SaveSetting("GALLELIX", "DATOSBASICOS", "ROLSUELDOS", "5.01.02.09")
         Dim f = Parametros()
@@ -889,16 +903,7 @@ Public Class HerramientasTests
         Dim m = Entorno.Menu()
         Entorno.Empresa("delete from personal where codigo='906'")
         Categoria("CATEG ANUAL", "480")
-        m.MantenimientoDeEmpleadosToolStripMenuItem.PerformClick()
-        Dim e = GALLELIX.My.MyProject.Forms.FrmRolEmpNuevo
-        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
-            e.Button7.PerformClick()
-            e.txtcodigo.Text = "906"
-            e.cmbcategoria.SelectedItem = "CATEG ANUAL"
-            e.chkacumulaxiii.Checked = True
-            e.Button1.PerformClick()
-        End Using
-        e.Close()
+        Empleado("906", "CATEG ANUAL", True)
         For Each mes In {#3/1/2011#, #4/1/2011#, #1/1/2012#}
             Rol(mes)
         Next
