@@ -101,12 +101,10 @@ Public Class ComprasTests
     End Sub
 
     ' Opens the purchase screen from Compras → Factura, loads the supplier with Enter and types
-    ' the invoice's authorization; the supplier has no advance, or unapplied advance 99901 when
-    ' anticipo is given.
-    Private Shared Function AbrirCompra(anticipo As Double, ParamArray respuestas() As Action(Of Form)) As FrmCompraNuevo1
+    ' the invoice's authorization; the supplier's advances are removed first unless conAnticipos.
+    Private Shared Function AbrirCompra(conAnticipos As Boolean, ParamArray respuestas() As Action(Of Form)) As FrmCompraNuevo1
         Dim m = Datos()
-        Entorno.Empresa("delete from proveedoranticipos where proveedor=@p0", RucProveedor)
-        If anticipo <> 0 Then Entorno.Empresa("insert into proveedoranticipos(numero,fecha,proveedor,tipo,tipodoc,numfactura,valor) values(99901,CURDATE(),@p0,'SOLO ANTICIPO','','',@p1)", RucProveedor, anticipo)
+        If Not conAnticipos Then Entorno.Empresa("delete from proveedoranticipos where proveedor=@p0", RucProveedor)
         m.FacturaToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmCompraNuevo1
         f.txtruc.Text = RucProveedor
@@ -122,8 +120,10 @@ Public Class ComprasTests
     ' whether to apply it; the advance then counts as payment of the purchase.
     <Fact>
     Public Sub AnticipoPendienteSeOfreceAlCargarElProveedor()
-        Dim f = AbrirCompra(5, Dialogos.Escribir("99901"), Dialogos.Boton(DialogResult.Yes))
-        Assert.Equal("99901", f.TXTANTICIPONUMERO.Text)
+        Dim numero As Long
+        AnticipoGuardado("5", numero).Close()
+        Dim f = AbrirCompra(True, Dialogos.Escribir(CStr(numero)), Dialogos.Boton(DialogResult.Yes))
+        Assert.Equal(CStr(numero), f.TXTANTICIPONUMERO.Text)
         Assert.Equal(5.0, Val(f.txtanticipo.Text))
         f.Close()
     End Sub
@@ -132,7 +132,7 @@ Public Class ComprasTests
     ' and income-tax code C312 (1%) picked with F1, two units of CP1 at 5 (11.20 with VAT), 30% of
     ' the VAT withheld, the rest on credit.
     Private Shared Function CompraConRetencion(factura As String) As FrmCompraNuevo1
-        Dim f = AbrirCompra(0)
+        Dim f = AbrirCompra(False)
         CodigosSRI(f)
         f.txtnum1.Text = "001" : f.txtnum2.Text = "001" : f.txtnum3.Text = factura
         For c = 0 To 9
@@ -386,9 +386,9 @@ Public Class ComprasTests
     Public Sub KardexDeProveedorRecalculaElSaldoAntesDelReporte()
         Datos()
         Entorno.Empresa("delete from proveedorcuenta where proveedor=@p0", RucProveedor)
-        Dim vieja = CompraGuardada("000778", #1/5/2024#, 30)
+        Dim vieja = CompraGuardada("000780", #1/5/2024#, 30)
         If CLng(Entorno.Empresa("select count(*) from productos where codigo='CP2'")) = 0 Then NuevoProducto("CP2", "OTRO PRODUCTO", 2, 4, 50)
-        Dim f = AbrirCompra(0)
+        Dim f = AbrirCompra(False)
         CodigosSRI(f)
         f.txtnum1.Text = "001" : f.txtnum2.Text = "001" : f.txtnum3.Text = "000779"
         Dim teclear = Sub(texto As String)
@@ -428,7 +428,7 @@ Public Class ComprasTests
     ' A PROCESADO purchase 99702 of 10 March 2024 (2 × CP1) with its journal entry CC-99702,
     ' listed by date in the purchase screen's search tab (Button5, Button10).
     Private Shared Function CompraListada() As FrmCompraNuevo1
-        Dim f = AbrirCompra(0)
+        Dim f = AbrirCompra(False)
         For Each t In {"ingresocab", "ingresodet"}
             Entorno.Empresa("delete from " & t & " where refingreso=99702")
         Next
@@ -609,6 +609,7 @@ Public Class ComprasTests
     ' advance's value typed.
     Private Shared Function Anticipo(valor As String) As FrmProvAnticipos
         Dim m = Datos()
+        Entorno.Empresa("delete from transacciones where referencia in (select concat('ANTPROV-',numero) from proveedoranticipos where proveedor=@p0)", RucProveedor)
         Entorno.Empresa("delete from proveedoranticipos where proveedor=@p0", RucProveedor)
         m.ToolStripMenuItem29.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmProvAnticipos
@@ -619,14 +620,22 @@ Public Class ComprasTests
         Return f
     End Function
 
-    ' Saves an advance of 20 for the supplier (Proveedores → Anticipos) and lists it by date
-    ' (Button5, Button10) with its row selected; numero is its number.
-    Private Shared Function AnticipoListado(ByRef numero As Long) As FrmProvAnticipos
-        Dim f = Anticipo("20")
+    ' Anticipo(valor), paid through banco with cheque when given, saved (not printed); numero is
+    ' its number.
+    Private Shared Function AnticipoGuardado(valor As String, ByRef numero As Long, Optional banco As String = "", Optional cheque As String = "") As FrmProvAnticipos
+        Dim f = Anticipo(valor)
+        f.txtbanco.Text = banco : f.txtnumcheque.Text = cheque
         numero = CLng(Val(f.txtnumero.Text))
         Using d As New Dialogos(Responder("@", "IMPRIMIR"))
             f.Button1.PerformClick()
         End Using
+        Return f
+    End Function
+
+    ' Saves an advance of 20 for the supplier and lists it by date (Button5, Button10) with its
+    ' row selected; numero is its number.
+    Private Shared Function AnticipoListado(ByRef numero As Long) As FrmProvAnticipos
+        Dim f = AnticipoGuardado("20", numero)
         f.Button5.PerformClick()
         Pulsar(f.Button10)
         Dim n = numero
@@ -774,16 +783,15 @@ Public Class ComprasTests
         f.Close()
     End Sub
     ' J153 + J156: «Nuevo» clears the advance and takes the next number; the bank diagnostic
-    ' (Button13_Click, which nothing calls) files the cheque of an advance paid through a bank once.
+    ' (Button13_Click, which nothing calls) files once the cheque of an advance paid through a
+    ' bank whose cheque row was lost.
     <Fact>
     Public Sub NuevoAnticipoYChequesDeAnticiposPorBanco()
-        Dim m = Datos()
-        Entorno.Empresa("delete from proveedoranticipos where proveedor=@p0", RucProveedor)
-        Entorno.Empresa("delete from cheques where tipodoc='ANTPROV' and numdoc='99902'")
+        Datos()
         ClientesBancosTests.BancoNuevo("BANCO COMPRAS", "BANCO COMPRAS", "1.01.01.02", "2200")
-        Entorno.Empresa("insert into proveedoranticipos(numero,fecha,proveedor,tipo,tipodoc,numfactura,valor,banco,numcheque) values(99902,CURDATE(),@p0,'SOLO ANTICIPO','','',30,'BANCO COMPRAS',456)", RucProveedor)
-        m.ToolStripMenuItem29.PerformClick()
-        Dim f = GALLELIX.My.MyProject.Forms.FrmProvAnticipos
+        Dim numero As Long
+        Dim f = AnticipoGuardado("30", numero, "BANCO COMPRAS", "456")
+        Entorno.Empresa("delete from cheques where tipodoc='ANTPROV' and numdoc=@p0", CStr(numero))
         f.TXTvaloranticipo.Text = "15"
         f.txtnumero.Text = "5"
         f.Button4.PerformClick()
@@ -798,8 +806,7 @@ Public Class ComprasTests
                 Assert.Contains(d.Textos, Function(t) t.Contains("Anticipos registrados en banco"))
             End Using
         Next
-        Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from cheques where tipodoc='ANTPROV' and numdoc='99902' and numerocuenta='2200' and chequenumero=456 and valor=30")))
-        Entorno.Empresa("delete from proveedoranticipos where numero=99902")
+        Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from cheques where tipodoc='ANTPROV' and numdoc=@p0 and numerocuenta='2200' and chequenumero=456 and valor=30", CStr(numero))))
         f.Close()
     End Sub
     ' J112: the note saved on purchase 99701 is listed by product (Button13) and its journal
@@ -894,7 +901,7 @@ Public Class ComprasTests
     ' cleared); digits only, a double click steps the series, the authorization is composed.
     <Fact>
     Public Sub NumeroDeFacturaDelProveedorNoSeRepite()
-        Dim f = AbrirCompra(0)
+        Dim f = AbrirCompra(False)
         Entorno.Empresa("delete from ingresocab where refingreso=99709")
         Entorno.Empresa("insert into ingresocab(refingreso,fecha,facturaproveedor,proveedor,estado,serieret) values(99709,CURDATE(),'001-001-000709',@p0,'PROCESADO','001-001-')", RucProveedor)
         Dim salir = GetType(Control).GetMethod("OnLeave", BindingFlags.Instance Or BindingFlags.NonPublic)
@@ -940,7 +947,7 @@ Public Class ComprasTests
     ' supplier's open purchases with their balance (debe less paid); settled ones are left out.
     <Fact>
     Public Sub CarteraDelProveedorDesdeLaCompra()
-        Dim f = AbrirCompra(0)
+        Dim f = AbrirCompra(False)
         For Each t In {"proveedorcuenta", "proveedorcuentanv", "proveedorcuentane", "proveedorcuentalc", "proveedorcuentanotadebito"}
             Entorno.Empresa("delete from " & t & " where proveedor=@p0", RucProveedor)
         Next
@@ -1031,7 +1038,7 @@ Public Class ComprasTests
     ' (or an amount through «D»), ICE into the VAT base; an unknown code is reported.
     <Fact>
     Public Sub LineasDeCompraAvisanSobreStockYCalculanTotales()
-        Dim f = AbrirCompra(0)
+        Dim f = AbrirCompra(False)
         Entorno.Empresa("update productos set maximo=50 where codigo='CP1'")
         For c = 0 To 9
             f.g.set_TextMatrix(1, c, {"1", "CP1", "PRODUCTO COMPRAS", "", "5", "", "45", "*", "UNID", "1"}(c))
@@ -1067,7 +1074,7 @@ Public Class ComprasTests
     ' commissions; a receipt already used by a purchase is refused.
     <Fact>
     Public Sub DatosDePagoConF1YReciboDeTarjeta()
-        Dim f = AbrirCompra(0)
+        Dim f = AbrirCompra(False)
         ClientesBancosTests.BancoNuevo("BC97", "BANCO J97", "1.01.01.01", "")
         ClientesBancosTests.TarjetaNueva("TARJETA J97", RucProveedor, "1.01.01.01")
         Entorno.Empresa("delete from egresocab where numdiario=99797")
