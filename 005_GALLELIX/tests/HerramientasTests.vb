@@ -253,12 +253,13 @@ Public Class HerramientasTests
             End Using
             Assert.Equal("SUPERUSUARIO", Entorno.Sql("GALLELIX", "select tipo from usuarios where usuario='HERRUSR1'"))
             Assert.Equal(EncriptarClave("abc"), Entorno.Sql("GALLELIX", "select clave from usuarios where usuario='HERRUSR1'"))
-            Entorno.Sql("GALLELIX", "insert into usuarios(usuario,clave,tipo) values('HERRUSR2',' ','USUARIO')")
+            NuevoUsuario(f, "HERRUSR2")
             ' listing
             f.TabControl1.SelectedIndex = 1
             Assert.Contains("HERRUSR2", Enumerable.Range(1, f.G.Rows - 1).Select(Function(r) f.G.get_TextMatrix(r, 0)))
             f.TabControl1.SelectedIndex = 0
-            ' F1 picks a user and shows it
+            ' F1 picks a user and shows it; its Ventas permission taken away as Button5 leaves it
+            ' (Button5 ends the program: RestriccionesHijo runs it)
             Entorno.Sql("GALLELIX", "update usuarios set ventas=0 where usuario='HERRUSR1'")
             Using d As New Dialogos(Elegir("HERRUSR1"))
                 Tecla(f.txtusuario, Keys.F1)
@@ -804,7 +805,7 @@ Public Class HerramientasTests
     Public Sub Busqueda_global_copia_el_codigo_y_abre_la_pantalla_del_registro()
         Dim m = Entorno.Menu()
         Entorno.Empresa("delete from proveedores where ruc='1790099999001'")
-        Entorno.Empresa("insert into proveedores(ruc,nombre) values('1790099999001','PROVEEDOR BUSQUEDA ZQX')")
+        NuevoProveedor("1790099999001", "PROVEEDOR BUSQUEDA ZQX")
         m.TextBox1.Text = "BUSQUEDA ZQX"
         Manejar(m, "TextBox1_KeyDown", m.TextBox1, New KeyEventArgs(Keys.Enter))
         Dim f = GALLELIX.My.MyProject.Forms.FrmBusquedaGlobal
@@ -875,10 +876,17 @@ Public Class HerramientasTests
     <Fact>
     Public Sub Restricciones_de_modulo_se_guardan_y_el_sistema_se_cierra()
         Entorno.Sql("GALLELIX", "delete from usuarios where usuario='HERRUSR3'")
-        Entorno.Sql("GALLELIX", "insert into usuarios(usuario,clave,tipo,ventas,compras) values('HERRUSR3',' ','USUARIO',1,1)")
         EnHijo(NameOf(RestriccionesHijo))
         Assert.Equal(0, CInt(Entorno.Sql("GALLELIX", "select ventas from usuarios where usuario='HERRUSR3'")))
         Assert.Equal(-1, CInt(Entorno.Sql("GALLELIX", "select compras from usuarios where usuario='HERRUSR3'")))
+    End Sub
+
+    ' Gestión de usuarios (open as f): a new user with password abc, Guardar.
+    Private Shared Sub NuevoUsuario(f As FrmHerrUsrNuevo, nombre As String)
+        f.txtusuario.Text = nombre : f.txtclave.Text = "abc" : f.txtconfirmaclave.Text = "abc"
+        Using d As New Dialogos()
+            f.Button1.PerformClick()
+        End Using
     End Sub
 
     <HerrHijo>
@@ -886,6 +894,7 @@ Public Class HerramientasTests
         Entorno.Menu().GestionToolStripMenuItem.PerformClick()
         TIPOUSUARIO = "ADMINISTRADOR"
         Dim f = GALLELIX.My.MyProject.Forms.FrmHerrUsrNuevo
+        NuevoUsuario(f, "HERRUSR3")
         f.txtusuario.Text = "HERRUSR3"
         f.PresentarUsr()
         f.chkventas.Checked = False
