@@ -100,18 +100,19 @@ Public Class ComprasTests
         configurado = True
     End Sub
 
-    ' Opens the purchase screen from Compras → Factura, loads the supplier with Enter and types
-    ' the invoice's authorization; the supplier's advances are removed first unless conAnticipos.
-    Private Shared Function AbrirCompra(conAnticipos As Boolean, ParamArray respuestas() As Action(Of Form)) As FrmCompraNuevo1
+    ' Opens the purchase screen from Compras → Factura, loads the supplier (this file's unless ruc
+    ' is given) with Enter and types the invoice's authorization; the supplier's advances are
+    ' removed first unless conAnticipos.
+    Private Shared Function AbrirCompra(conAnticipos As Boolean, Optional respuestas() As Action(Of Form) = Nothing, Optional ruc As String = RucProveedor) As FrmCompraNuevo1
         Dim m = Datos()
-        If Not conAnticipos Then Entorno.Empresa("delete from proveedoranticipos where proveedor=@p0", RucProveedor)
+        If Not conAnticipos Then Entorno.Empresa("delete from proveedoranticipos where proveedor=@p0", ruc)
         m.FacturaToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmCompraNuevo1
-        f.txtruc.Text = RucProveedor
-        Using d As New Dialogos(respuestas)
+        f.txtruc.Text = ruc
+        Using d As New Dialogos(If(respuestas, New Action(Of Form)() {}))
             Tecla(f.txtruc, Keys.Enter)
         End Using
-        Assert.Equal("PROVEEDOR COMPRAS", f.txtnombre.Text)
+        Assert.Equal(CStr(Entorno.Empresa("select nombre from proveedores where ruc=@p0", ruc)), f.txtnombre.Text)
         f.txtautoriza.Text = "1234567890"
         Return f
     End Function
@@ -122,7 +123,7 @@ Public Class ComprasTests
     Public Sub AnticipoPendienteSeOfreceAlCargarElProveedor()
         Dim numero As Long
         AnticipoGuardado("5", numero).Close()
-        Dim f = AbrirCompra(True, Dialogos.Escribir(CStr(numero)), Dialogos.Boton(DialogResult.Yes))
+        Dim f = AbrirCompra(True, {Dialogos.Escribir(CStr(numero)), Dialogos.Boton(DialogResult.Yes)})
         Assert.Equal(CStr(numero), f.TXTANTICIPONUMERO.Text)
         Assert.Equal(5.0, Val(f.txtanticipo.Text))
         f.Close()
@@ -131,8 +132,8 @@ Public Class ComprasTests
     ' A FACTURA of supplier invoice 001-001-factura filled in the purchase screen: sustento C01
     ' and income-tax code C312 (1%) picked with F1, two units of CP1 at 5 (11.20 with VAT), 30% of
     ' the VAT withheld, the rest on credit.
-    Private Shared Function CompraConRetencion(factura As String) As FrmCompraNuevo1
-        Dim f = AbrirCompra(False)
+    Private Shared Function CompraConRetencion(factura As String, Optional ruc As String = RucProveedor) As FrmCompraNuevo1
+        Dim f = AbrirCompra(False, ruc:=ruc)
         CodigosSRI(f)
         f.txtnum1.Text = "001" : f.txtnum2.Text = "001" : f.txtnum3.Text = factura
         For c = 0 To 9
@@ -707,11 +708,8 @@ Public Class ComprasTests
             Entorno.Empresa("delete from ingresocab where proveedor=@p0", r)
             Entorno.Empresa("delete from proveedorcuenta where proveedor=@p0", r)
         Next
-        Entorno.Empresa("insert into proveedores(ruc,nombre,direccion,tipoid,proveedorcuenta) values(@p0,'PROVEEDOR RUC','QUITO','RUC','2.01.03.01')", Viejo)
-        Entorno.Empresa("update proveedores set fechacaduca='12/2030' where ruc=@p0", Viejo)
-        SinNulos("proveedores", "ruc=@p0", Viejo)
-        Entorno.Empresa("insert into ingresocab(refingreso,fecha,proveedor,estado,serieret) values(99705,CURDATE(),@p0,'REGISTRO','001-001-')", Viejo)
-        Entorno.Empresa("insert into proveedorcuenta(proveedor,fecha,ingreso,descripcion,debe,paga,saldo) values(@p0,CURDATE(),99705,'COMPRA',10,0,10)", Viejo)
+        NuevoProveedor(Viejo, "PROVEEDOR RUC")
+        Dim compra = CompraGuardada("000705", Now.Date, 30, Viejo)
         m.MantenimientoToolStripMenuItem2.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmProvNuevo
         f.txtci1.Text = Viejo
@@ -726,10 +724,10 @@ Public Class ComprasTests
             Assert.Contains(d.Textos, Function(t) t.Contains("RUC/CI actualizado"))
         End Using
         Assert.Equal("PROVEEDOR RUC", CStr(Entorno.Empresa("select nombre from proveedores where ruc=@p0", Nuevo)))
-        Assert.Equal(Nuevo, CStr(Entorno.Empresa("select proveedor from ingresocab where refingreso=99705")))
+        Assert.Equal(Nuevo, CStr(Entorno.Empresa("select proveedor from ingresocab where refingreso=@p0", compra)))
         Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from proveedorcuenta where proveedor=@p0", Nuevo)))
         Assert.Equal(Nuevo, f.txtci1.Text)
-        Entorno.Empresa("delete from ingresocab where refingreso=99705")
+        Entorno.Empresa("delete from ingresocab where refingreso=@p0", compra)
         f.Close()
     End Sub
 
@@ -944,16 +942,18 @@ Public Class ComprasTests
     End Sub
 
     ' J105: «Cartera» (a button the form keeps hidden, so its handler is called) shows the
-    ' supplier's open purchases with their balance (debe less paid); settled ones are left out.
+    ' supplier's open purchases with their balance (debe less paid: 5 of 10.74 paid by a voucher);
+    ' one paid in full is left out.
     <Fact>
     Public Sub CarteraDelProveedorDesdeLaCompra()
-        Dim f = AbrirCompra(False)
+        Datos()
         For Each t In {"proveedorcuenta", "proveedorcuentanv", "proveedorcuentane", "proveedorcuentalc", "proveedorcuentanotadebito"}
             Entorno.Empresa("delete from " & t & " where proveedor=@p0", RucProveedor)
         Next
-        Entorno.Empresa("delete from ingresocab where refingreso in (99711,99712)")
-        Entorno.Empresa("insert into ingresocab(refingreso,fecha,facturaproveedor,proveedor,estado,serieret) values(99711,CURDATE(),'001-001-000711',@p0,'PROCESADO','001-001-'),(99712,CURDATE(),'001-001-000712',@p0,'PROCESADO','001-001-')", RucProveedor)
-        Entorno.Empresa("insert into proveedorcuenta(proveedor,fecha,ingreso,descripcion,debe,paga,saldo,documento) values(@p0,CURDATE(),99711,'COMPRA',50,0,50,'FACTURA'),(@p0,CURDATE(),99711,'ABONO',20,20,30,'FACTURA'),(@p0,CURDATE(),99712,'COMPRA',10,0,10,'FACTURA'),(@p0,CURDATE(),99712,'ABONO',10,10,0,'FACTURA')", RucProveedor)
+        Dim abierta = CompraGuardada("000711", Now.Date, 30), pagada = CompraGuardada("000712", Now.Date, 30)
+        Pagar(abierta, Now.Date, "5")
+        Pagar(pagada, Now.Date)
+        Dim f = AbrirCompra(False)
         Dim filas As New List(Of String)
         Using d As New Dialogos(Dialogos.Con(Sub(p)
                                                  Dim g = DirectCast(p, FrmPantallaCuentaCli).grilla
@@ -964,13 +964,12 @@ Public Class ComprasTests
                                              End Sub))
             GetType(FrmCompraNuevo1).GetMethod("btncartera_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {Nothing, EventArgs.Empty})
         End Using
-        Assert.Equal({"99711|30"}, filas.ToArray())
-        Entorno.Empresa("delete from ingresocab where refingreso in (99711,99712)")
+        Assert.Equal({abierta & "|5.74"}, filas.ToArray())
         f.Close()
     End Sub
     ' A purchase of CompraConRetencion dated fecha with a term of plazo days, saved; its number.
-    Private Shared Function CompraGuardada(factura As String, fecha As Date, plazo As Integer) As Long
-        Dim f = CompraConRetencion(factura)
+    Friend Shared Function CompraGuardada(factura As String, fecha As Date, plazo As Integer, Optional ruc As String = RucProveedor) As Long
+        Dim f = CompraConRetencion(factura, ruc)
         f.dtfecha.Value = fecha : f.cmbplazo.Text = CStr(plazo)
         Dim numero = CLng(Val(f.txtnumero.Text))
         Using d As New Dialogos(Responder("@", "Imprimir"))
@@ -980,15 +979,15 @@ Public Class ComprasTests
         Return numero
     End Function
 
-    ' Contabilidad → Comprobantes: a COMPROBANTE DE EGRESO of fecha pays in cash the whole balance
-    ' of the supplier's purchase numero, picked with F1 in Facturas; entry: supplier account
-    ' against cash.
-    Private Shared Sub Pagar(numero As Long, fecha As Date)
+    ' Contabilidad → Comprobantes: a COMPROBANTE DE EGRESO of fecha pays in cash the supplier's
+    ' purchase numero, picked with F1 in Facturas: the valor typed there, else its whole balance;
+    ' entry: supplier account against cash.
+    Friend Shared Sub Pagar(numero As Long, fecha As Date, Optional valor As String = "", Optional ruc As String = RucProveedor)
         Entorno.Menu().ToolStripMenuItem1.PerformClick()
         Dim v = Application.OpenForms.OfType(Of FrmContaCompr)().First()
         v.cmbtipocomp.Text = "COMPROBANTE DE EGRESO"
         v.dtfecha.Value = fecha
-        v.txtruc.Text = RucProveedor
+        v.txtruc.Text = ruc
         v.PresentarDatosProveedor()
         v.txtconcepto.Text = "PAGO COMPRA " & numero
         Using d As New Dialogos(Dialogos.Con(Sub(p)
@@ -996,12 +995,15 @@ Public Class ComprasTests
                                                  For r = 1 To g.Rows - 1
                                                      If g.get_TextMatrix(r, 1) = CStr(numero) Then g.Row = r
                                                  Next
+                                                 For Each c In valor
+                                                     g.GetType().GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(g, {New KeyPressEventArgs(c)})
+                                                 Next
                                                  g.GetType().GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(g, {EventArgs.Empty})
                                                  p.DialogResult = DialogResult.Cancel
                                              End Sub))
             Manejar(v, "txtfacturas_KeyDown", v.txtfacturas, New KeyEventArgs(Keys.F1))
         End Using
-        Dim valor = v.txtvalorfactura.Text
+        valor = v.txtvalorfactura.Text
         v.g.Rows = 3
         For c = 0 To 3
             v.g.set_TextMatrix(1, c, {"2.01.03.01", "PROVEEDORES LOCALES", valor, ""}(c))
