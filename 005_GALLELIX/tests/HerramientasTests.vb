@@ -539,9 +539,10 @@ Public Class HerramientasTests
     Public Sub Exportar_saldos_de_proveedores_resta_los_abonos_de_cada_compra()
         Const Ruc = "1790099999001"
         Entorno.Empresa("delete from proveedores where ruc=@p0", Ruc)
-        Entorno.Empresa("insert into proveedores(ruc,nombre) values(@p0,'PROVEEDOR HERR')", Ruc)
         Entorno.Empresa("delete from proveedorcuenta where proveedor=@p0", Ruc)
-        Entorno.Empresa("insert into proveedorcuenta(proveedor,ingreso,documento,fecha,descripcion,debe,paga) values(@p0,9901,'001-001-9901','2025-03-04','COMPRA',100,0),(@p0,9901,'001-001-9901','2025-03-04','COMPRA',20,0),(@p0,9901,'001-001-9901','2025-03-05','ABONO',0,30.5)", Ruc)
+        Entorno.Empresa("delete from ingresocab where proveedor=@p0", Ruc)
+        NuevoProveedor(Ruc, "PROVEEDOR HERR")
+        ComprasTests.Pagar(ComprasTests.CompraGuardada("009901", #3/4/2025#, 30, Ruc), #3/5/2025#, "5", Ruc)
         File.Delete("C:\GALLELIX\SALDOSPROVEEDORESEXPORTA.XLS")
         Entorno.Menu().ToolStripMenuItem31.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmHerrExpDatos
@@ -554,9 +555,10 @@ Public Class HerramientasTests
         Dim filas = Xml.Linq.XDocument.Load("C:\GALLELIX\SALDOSPROVEEDORESEXPORTA.XLS").Descendants(ss + "Row").
             Where(Function(r) r.Elements(ss + "Cell").Any(Function(c) c.Value = Ruc)).
             Select(Function(r) r.Elements(ss + "Cell").ToDictionary(Function(c) CInt(c.Attribute(ss + "Index")), Function(c) c.Value)).ToList()
-        ' one row for the purchase (120 - 30.5), one zero row each for the empty NV and LC ledgers
+        ' one row for the purchase (credit 10.74 - 5 paid), one zero row each for the empty NV and LC
+        ' ledgers
         Assert.Equal(3, filas.Count)
-        Assert.Equal({"001-001-9901", "89.5"}, {filas(0)(9), filas(0)(10)})
+        Assert.Equal({"001-001-009901", "5.74"}, {filas(0)(9), filas(0)(10)})
         Assert.Equal({"00", "0"}, {filas(1)(9), filas(1)(10)})
     End Sub
 
