@@ -317,14 +317,14 @@ Public Class ComprasTests
     Public Sub ProveedorConComprasNoSeElimina()
         Dim m = Datos()
         Entorno.Empresa("delete from ingresocab where proveedor=@p0", RucProveedor)
-        Entorno.Empresa("insert into ingresocab(refingreso,fecha,proveedor,estado,serieret) values(99704,CURDATE(),@p0,'REGISTRO','001-001-')", RucProveedor)
+        Dim compra = CompraGuardada("000704", Now.Date, 30)
         m.MantenimientoToolStripMenuItem2.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmProvNuevo
         f.txtci1.Text = RucProveedor
         Tecla(f.txtci1, Keys.Enter)
         Assert.Equal("PROVEEDOR COMPRAS", f.txtnombre1.Text)
         Assert.False(f.Button3.Enabled)
-        Entorno.Empresa("delete from ingresocab where refingreso=99704")
+        Entorno.Empresa("delete from ingresocab where refingreso=@p0", compra)
         Tecla(f.txtci1, Keys.Enter)
         Assert.True(f.Button3.Enabled)
         Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
@@ -426,23 +426,19 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' A PROCESADO purchase 99702 of 10 March 2024 (2 × CP1) with its journal entry CC-99702,
-    ' listed by date in the purchase screen's search tab (Button5, Button10).
-    Private Shared Function CompraListada() As FrmCompraNuevo1
+    ' A purchase of 10 March 2024 (CompraGuardada, 2 × CP1), PROCESADO, listed by date in the
+    ' purchase screen's search tab (Button5, Button10); numero is its number.
+    Private Shared Function CompraListada(ByRef numero As Long) As FrmCompraNuevo1
+        Entorno.Empresa("delete from ingresocab where facturaproveedor='001-001-000702'")
+        numero = CompraGuardada("000702", #3/10/2024#, 30)
+        ' No handler of the program processes a purchase («Procesar Documento» has none).
+        Entorno.Empresa("update ingresocab set estado='PROCESADO' where refingreso=@p0", numero)
         Dim f = AbrirCompra(False)
-        For Each t In {"ingresocab", "ingresodet"}
-            Entorno.Empresa("delete from " & t & " where refingreso=99702")
-        Next
-        Entorno.Empresa("delete from transacciones where referencia='CC-99702'")
-        Entorno.Empresa("insert into ingresocab(refingreso,fecha,facturaproveedor,proveedor,estado,bodegac,ttotal,serieret,numeroretencion,fechacaduca,iva) values(99702,'2024-03-10','001-001-000702',@p0,'PROCESADO','1',11.2,'001-001-',0,'12/2030',12)", RucProveedor)
-        Entorno.Empresa("insert into ingresodet(refingreso,codigo,costo,cantidad,bodegas,eti,unid,conosiniva,cuentacontable) values(99702,'CP1',5,2,'1','UNID',1,'*','1.01.01.01')")
-        SinNulos("ingresocab", "refingreso=99702")
-        SinNulos("ingresodet", "refingreso=99702")
-        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,valor,fechareferencia,estado) values('1.01.01.01','CAJA',99702,1,'COMPRA','CC-99702',11.2,'2024-03-10','REGISTRO'),('2.01.03.01','PROVEEDORES',99702,2,'COMPRA','CC-99702',-11.2,'2024-03-10','REGISTRO')")
         f.Button5.PerformClick()
         f.dtdesde.Value = #3/10/2024# : f.dthasta.Value = #3/10/2024#
         Pulsar(f.Button10)
-        Dim fila = f.DataGridView1.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(0).Value) = "99702")
+        Dim n = CStr(numero)
+        Dim fila = f.DataGridView1.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(0).Value) = n)
         Assert.Equal(RucProveedor, CStr(fila.Cells(5).Value))
         f.DataGridView1.CurrentCell = fila.Cells(0)
         Return f
@@ -452,17 +448,18 @@ Public Class ComprasTests
     ' the report program.
     <Fact>
     Public Sub ComprasPorFechaYSuAsiento()
-        Dim f = CompraListada()
+        Dim numero As Long
+        Dim f = CompraListada(numero)
         Dim desde = Marca()
         Pulsar(f.Button22)
-        Assert.True(EnRegistro(desde, "PrParametros.exe|/REPDIARIOUNO 99702"))
+        Assert.True(EnRegistro(desde, "PrParametros.exe|/REPDIARIOUNO " & CLng(Entorno.Empresa("select max(diario) from transacciones where referencia=@p0", "CC-" & numero))))
         f.Close()
     End Sub
 
     ' J102: the withholding of the listed purchase is reprinted with its supplier and number.
     <Fact>
     Public Sub RetencionDeCompraListadaSeReimprime()
-        Dim f = CompraListada()
+        Dim f = CompraListada(0)
         Dim desde = Marca()
         Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
             Pulsar(f.Button26)
@@ -476,11 +473,12 @@ Public Class ComprasTests
     ' out of stock again; a second try is refused.
     <Fact>
     Public Sub CompraProcesadaVuelveARegistro()
-        Dim f = CompraListada()
+        Dim numero As Long
+        Dim f = CompraListada(numero)
         Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
             Pulsar(f.Button31)
         End Using
-        Assert.Equal("REGISTRO", CStr(Entorno.Empresa("select estado from ingresocab where refingreso=99702")))
+        Assert.Equal("REGISTRO", CStr(Entorno.Empresa("select estado from ingresocab where refingreso=@p0", numero)))
         Assert.Equal(98.0, CDbl(Entorno.Empresa("select stock from productos where codigo='CP1'")))
         Using d As New Dialogos()
             Pulsar(f.Button31)
@@ -502,8 +500,9 @@ Public Class ComprasTests
     ' PROCESADO one is shown read-only with its state.
     <Fact>
     Public Sub CompraSeCargaPorNumeroConClave()
-        Dim f = CompraListada()
-        f.txtnumero.Text = "99702"
+        Dim numero As Long
+        Dim f = CompraListada(numero)
+        f.txtnumero.Text = CStr(numero)
         Using d As New Dialogos(Clave(""), Dialogos.Boton(DialogResult.Yes))
             Tecla(f.txtnumero, Keys.Enter)
         End Using
@@ -899,14 +898,13 @@ Public Class ComprasTests
     ' cleared); digits only, a double click steps the series, the authorization is composed.
     <Fact>
     Public Sub NumeroDeFacturaDelProveedorNoSeRepite()
+        Dim previa = CompraGuardada("000709", Now.Date, 30)
         Dim f = AbrirCompra(False)
-        Entorno.Empresa("delete from ingresocab where refingreso=99709")
-        Entorno.Empresa("insert into ingresocab(refingreso,fecha,facturaproveedor,proveedor,estado,serieret) values(99709,CURDATE(),'001-001-000709',@p0,'PROCESADO','001-001-')", RucProveedor)
         Dim salir = GetType(Control).GetMethod("OnLeave", BindingFlags.Instance Or BindingFlags.NonPublic)
         f.txtnum1.Text = "001" : f.txtnum2.Text = "001" : f.txtnum3.Text = "000709"
         Using d As New Dialogos()
             salir.Invoke(f.txtnum3, {EventArgs.Empty})
-            Assert.Contains(d.Textos, Function(t) t.Contains("Ya se ha ingresado la Factura-> 001-001-000709 en el registro Nro. 99709"))
+            Assert.Contains(d.Textos, Function(t) t.Contains("Ya se ha ingresado la Factura-> 001-001-000709 en el registro Nro. " & previa))
         End Using
         Assert.Equal("", f.txtnum3.Text)
         f.txtnum3.Text = "000710"
@@ -925,18 +923,19 @@ Public Class ComprasTests
         f.dtfecha.Value = #3/10/2024#
         GetType(Control).GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.txtautoriza, {EventArgs.Empty})
         Assert.Equal("1003202401" & RucProveedor & "2001002000710ABCDEFGHIJ", f.txtautoriza.Text)
-        Entorno.Empresa("delete from ingresocab where refingreso=99709")
+        Entorno.Empresa("delete from ingresocab where refingreso=@p0", previa)
         f.Close()
     End Sub
 
     ' J101: the search tab lists the purchases of the supplier typed in (Button11).
     <Fact>
     Public Sub ComprasDeUnProveedor()
-        Dim f = CompraListada()
+        Dim numero As Long
+        Dim f = CompraListada(numero)
         f.txtproveedor.Text = RucProveedor
         Pulsar(f.Button11)
         Dim filas = f.DataGridView2.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).ToList()
-        Assert.Contains(filas, Function(r) CStr(r.Cells(0).Value) = "99702" AndAlso CStr(r.Cells(4).Value) = "001-001-000702")
+        Assert.Contains(filas, Function(r) CStr(r.Cells(0).Value) = CStr(numero) AndAlso CStr(r.Cells(4).Value) = "001-001-000702")
         Assert.All(filas, Sub(r) Assert.Equal(RucProveedor, CStr(r.Cells(5).Value)))
         f.Close()
     End Sub
