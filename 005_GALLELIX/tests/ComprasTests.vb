@@ -130,19 +130,19 @@ Public Class ComprasTests
     End Sub
 
     ' A FACTURA of supplier invoice 001-001-factura filled in the purchase screen: sustento C01
-    ' and income-tax code C312 (1%) picked with F1, two units of CP1 at 5 (11.20 with VAT), 30% of
-    ' the VAT withheld, the rest on credit.
-    Private Shared Function CompraConRetencion(factura As String, Optional ruc As String = RucProveedor) As FrmCompraNuevo1
+    ' and income-tax code C312 (1%) picked with F1, two units of CP1 at costo (5: 11.20 with VAT),
+    ' 30% of the VAT withheld, the rest on credit.
+    Private Shared Function CompraConRetencion(factura As String, Optional ruc As String = RucProveedor, Optional costo As String = "5") As FrmCompraNuevo1
         Dim f = AbrirCompra(False, ruc:=ruc)
         CodigosSRI(f)
         f.txtnum1.Text = "001" : f.txtnum2.Text = "001" : f.txtnum3.Text = factura
         For c = 0 To 9
-            f.g.set_TextMatrix(1, c, {"1", "CP1", "PRODUCTO COMPRAS", "2", "5", "10", "100", "*", "UNID", "1"}(c))
+            f.g.set_TextMatrix(1, c, {"1", "CP1", "PRODUCTO COMPRAS", "2", costo, "10", "100", "*", "UNID", "1"}(c))
         Next
         f.cmbtipopago.Text = "CREDITO"
         f.txtporciva.Text = "30"
         f.Totales()
-        f.txtcredito.Text = "10.74"
+        f.txtcredito.Text = CStr(Val(f.txttotal.Text) - Val(f.txtvalorretrenta.Text) - Val(f.txtvalorretiva.Text))
         Return f
     End Function
 
@@ -195,19 +195,14 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' Compras → Notas de crédito: F1 in the purchase number lists the processed purchase 99701
-    ' and loads its supplier and returnable lines; one unit goes back on credit (Guardar).
-    ' Returns the form and the note's number.
+    ' Compras → Notas de crédito: F1 in the purchase number lists the processed purchase
+    ' (CompraProcesada, 22.40) and loads its supplier and returnable lines; one unit goes back on
+    ' credit (Guardar). Returns the form and the note's number.
     Private Shared Function NotaDeCredito(ByRef numero As Long) As FrmCompraNC
-        Dim m = Datos()
-        Entorno.Empresa("delete from ingresocab where refingreso=99701")
-        Entorno.Empresa("delete from ingresodet where refingreso=99701")
-        Entorno.Empresa("delete from notadebitocab where nfactura='99701'")
-        Entorno.Empresa("insert into ingresocab(refingreso,fecha,facturaproveedor,proveedor,estado,bodegac,retencionimpuesto,retencioniva,ice,transporte,iva,ttotal,contado,credito,descuento,serieret) values(99701,CURDATE(),'001-001-000701',@p0,'PROCESADO','1',0,0,0,0,12,22.4,0,22.4,0,'001-001-')", RucProveedor)
-        Entorno.Empresa("insert into ingresodet(refingreso,codigo,costo,cantidad,bodegas,eti,unid) values(99701,'CP1',10,2,'1','UNID',1)")
-        m.NotasDeCreditoAFacturasToolStripMenuItem.PerformClick()
+        Dim compra = CompraProcesada("000701")
+        Datos().NotasDeCreditoAFacturasToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmCompraNC
-        Using d As New Dialogos(Elegir("99701"))
+        Using d As New Dialogos(Elegir(CStr(compra)))
             Tecla(f.txtnumfactura, Keys.F1)
         End Using
         Assert.Equal(RucProveedor, f.txtruc.Text)
@@ -231,8 +226,8 @@ Public Class ComprasTests
     Public Sub NotaDeCreditoDeCompraSeGuardaSobreLaCompraProcesada()
         Dim numero As Long
         Dim f = NotaDeCredito(numero)
-        Assert.Equal(11.2, CDbl(Entorno.Empresa("select ttotal from notadebitocab where nfactura='99701'")), 2)
-        Assert.Equal(1.0, CDbl(Entorno.Empresa("select sum(cantidad) from notadebitodet d join notadebitocab c on c.refingreso=d.refingreso where c.nfactura='99701'")))
+        Assert.Equal(11.2, CDbl(Entorno.Empresa("select ttotal from notadebitocab where refingreso=@p0", numero)), 2)
+        Assert.Equal(1.0, CDbl(Entorno.Empresa("select sum(cantidad) from notadebitodet where refingreso=@p0", numero)))
         Assert.Equal(0.0, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0", "CND-" & numero)), 2)
         f.Close()
     End Sub
@@ -426,13 +421,20 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' A purchase of 10 March 2024 (CompraGuardada, 2 × CP1), PROCESADO, listed by date in the
-    ' purchase screen's search tab (Button5, Button10); numero is its number.
-    Private Shared Function CompraListada(ByRef numero As Long) As FrmCompraNuevo1
-        Entorno.Empresa("delete from ingresocab where facturaproveedor='001-001-000702'")
-        numero = CompraGuardada("000702", #3/10/2024#, 30)
+    ' A purchase of CompraGuardada (supplier invoice 001-001-factura, two units of CP1 at costo) of
+    ' fecha, PROCESADO; its number. The one of an earlier test with that invoice is removed first.
+    Private Shared Function CompraProcesada(factura As String, Optional fecha As Date = Nothing, Optional costo As String = "10") As Long
+        Entorno.Empresa("delete from ingresocab where facturaproveedor=@p0", "001-001-" & factura)
+        Dim numero = CompraGuardada(factura, If(fecha = Nothing, Now.Date, fecha), 30, costo:=costo)
         ' No handler of the program processes a purchase («Procesar Documento» has none).
         Entorno.Empresa("update ingresocab set estado='PROCESADO' where refingreso=@p0", numero)
+        Return numero
+    End Function
+
+    ' A purchase of 10 March 2024 (CompraProcesada, 2 × CP1 at 5), PROCESADO, listed by date in the
+    ' purchase screen's search tab (Button5, Button10); numero is its number.
+    Private Shared Function CompraListada(ByRef numero As Long) As FrmCompraNuevo1
+        numero = CompraProcesada("000702", #3/10/2024#, "5")
         Dim f = AbrirCompra(False)
         f.Button5.PerformClick()
         f.dtdesde.Value = #3/10/2024# : f.dthasta.Value = #3/10/2024#
@@ -558,22 +560,15 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' J115 + J114: Compras → Nota de débito; F1 loads the purchase 99703 with its supplier; the
+    ' J115 + J114: Compras → Nota de débito; F1 loads a processed purchase with its supplier; the
     ' save refuses a missing authorization and a document number out of format 000-000-0000000,
     ' then writes the debit note with its journal entry CND1-.
     <Fact>
     Public Sub NotaDeDebitoDeCompraExigeAutorizacionYFormato()
-        Dim m = Datos()
-        For Each t In {"ingresocab", "ingresodet"}
-            Entorno.Empresa("delete from " & t & " where refingreso=99703")
-        Next
-        Entorno.Empresa("delete from transacciones where referencia in (select concat('CND1-',refingreso) from notadebitondcab where nfactura='99703')")
-        Entorno.Empresa("delete from notadebitondcab where nfactura='99703'")
-        Entorno.Empresa("insert into ingresocab(refingreso,fecha,facturaproveedor,proveedor,estado,bodegac,retencionimpuesto,retencioniva,ice,transporte,iva,ttotal,contado,credito,descuento,serieret) values(99703,CURDATE(),'001-001-000703',@p0,'PROCESADO','1',0,0,0,0,12,22.4,0,22.4,0,'001-001-')", RucProveedor)
-        Entorno.Empresa("insert into ingresodet(refingreso,codigo,costo,cantidad,bodegas,eti,unid) values(99703,'CP1',10,2,'1','UNID',1)")
-        m.ToolStripMenuItem19.PerformClick()
+        Dim compra = CompraProcesada("000703")
+        Datos().ToolStripMenuItem19.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmCompraND
-        Using d As New Dialogos(Elegir("99703"))
+        Using d As New Dialogos(Elegir(CStr(compra)))
             Tecla(f.txtnumfactura, Keys.F1)
         End Using
         Assert.Equal(RucProveedor, f.txtruc.Text)
@@ -598,8 +593,8 @@ Public Class ComprasTests
         Using d As New Dialogos(Responder("@", "Imprimir"))
             f.Button1.PerformClick()
         End Using
-        Dim numero = CLng(Entorno.Empresa("select refingreso from notadebitondcab where nfactura='99703'"))
-        Assert.Equal(11.2, CDbl(Entorno.Empresa("select ttotal from notadebitondcab where nfactura='99703'")), 2)
+        Dim numero = CLng(Entorno.Empresa("select refingreso from notadebitondcab where nfactura=@p0", CStr(compra)))
+        Assert.Equal(11.2, CDbl(Entorno.Empresa("select ttotal from notadebitondcab where refingreso=@p0", numero)), 2)
         Assert.Equal(-11.2, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0 and cuenta='2.01.03.01'", "CND1-" & numero)), 2)
         Assert.Equal(0.0, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0", "CND1-" & numero)), 2)
         f.Close()
@@ -806,7 +801,7 @@ Public Class ComprasTests
         Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from cheques where tipodoc='ANTPROV' and numdoc=@p0 and numerocuenta='2200' and chequenumero=456 and valor=30", CStr(numero))))
         f.Close()
     End Sub
-    ' J112: the note saved on purchase 99701 is listed by product (Button13) and its journal
+    ' J112: the note saved on the processed purchase is listed by product (Button13) and its journal
     ' entry CND- shown by the report program.
     <Fact>
     Public Sub NotaDeCreditoListadaMuestraSuAsiento()
@@ -967,8 +962,8 @@ Public Class ComprasTests
         f.Close()
     End Sub
     ' A purchase of CompraConRetencion dated fecha with a term of plazo days, saved; its number.
-    Friend Shared Function CompraGuardada(factura As String, fecha As Date, plazo As Integer, Optional ruc As String = RucProveedor) As Long
-        Dim f = CompraConRetencion(factura, ruc)
+    Friend Shared Function CompraGuardada(factura As String, fecha As Date, plazo As Integer, Optional ruc As String = RucProveedor, Optional costo As String = "5") As Long
+        Dim f = CompraConRetencion(factura, ruc, costo)
         f.dtfecha.Value = fecha : f.cmbplazo.Text = CStr(plazo)
         Dim numero = CLng(Val(f.txtnumero.Text))
         Using d As New Dialogos(Responder("@", "Imprimir"))
@@ -1144,21 +1139,19 @@ Public Class ComprasTests
         Assert.Equal("ELIMINADO", f.lbleliminado.Text)
         f.Close()
     End Sub
-    ' J108: on the credit note of purchase 99708, F1 in the code column lists its returnable
+    ' J108: on the credit note of a processed purchase, F1 in the code column lists its returnable
     ' products and fills the line (cost, stock, ledger account); more than bought is refused; F1 in
     ' the account column; ICE and payment type recompute; supplier and withholding code with F1
     ' (a code whose % differs is refused); Enter adds a line, Delete on an empty cell drops it.
     <Fact>
     Public Sub LineasDeNotaDeCreditoSeEditan()
+        Dim compra = CompraProcesada("000708")
         Dim m = Datos()
+        ' No screen of the program gives a product its ledger account (Productos has no such field).
         Entorno.Empresa("update productos set codigocuenta='1.01.03.01' where codigo='CP1'")
-        Entorno.Empresa("delete from ingresocab where refingreso=99708")
-        Entorno.Empresa("delete from ingresodet where refingreso=99708")
-        Entorno.Empresa("insert into ingresocab(refingreso,fecha,facturaproveedor,proveedor,estado,bodegac,retencionimpuesto,retencioniva,ice,transporte,iva,ttotal,contado,credito,descuento,serieret) values(99708,CURDATE(),'001-001-000708',@p0,'PROCESADO','1',0,0,0,0,12,22.4,0,22.4,0,'001-001-')", RucProveedor)
-        Entorno.Empresa("insert into ingresodet(refingreso,codigo,costo,cantidad,bodegas,eti,unid) values(99708,'CP1',10,2,'1','UNID',1)")
         m.NotasDeCreditoAFacturasToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmCompraNC
-        Using d As New Dialogos(Elegir("99708"))
+        Using d As New Dialogos(Elegir(CStr(compra)))
             Tecla(f.txtnumfactura, Keys.F1)
         End Using
         f.g.set_TextMatrix(1, 0, "1")
@@ -1207,20 +1200,17 @@ Public Class ComprasTests
         Assert.Equal(filas, f.g.Rows)
         f.Close()
     End Sub
-    ' J116: on the debit note of purchase 99719, F5 takes the product's first unit and cost; the
+    ' J116: on the debit note of a processed purchase, F5 takes the product's first unit and cost; the
     ' quantity is capped at the purchased one unless «Con valores» (check1) is ticked, which also
     ' sets the first line to UNID 1; bank with F1; CREDITO carries the total; Delete clears a cell.
     <Fact>
     Public Sub LineasDeNotaDeDebitoSeEditan()
+        Dim compra = CompraProcesada("000719")
         Dim m = Datos()
         ClientesBancosTests.BancoNuevo("BC16", "BANCO J116", "1.01.01.01", "")
-        Entorno.Empresa("delete from ingresocab where refingreso=99719")
-        Entorno.Empresa("delete from ingresodet where refingreso=99719")
-        Entorno.Empresa("insert into ingresocab(refingreso,fecha,facturaproveedor,proveedor,estado,bodegac,retencionimpuesto,retencioniva,ice,transporte,iva,ttotal,contado,credito,descuento,serieret) values(99719,CURDATE(),'001-001-000719',@p0,'PROCESADO','1',0,0,0,0,12,22.4,0,22.4,0,'001-001-')", RucProveedor)
-        Entorno.Empresa("insert into ingresodet(refingreso,codigo,costo,cantidad,bodegas,eti,unid) values(99719,'CP1',10,2,'1','UNID',1)")
         m.ToolStripMenuItem19.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmCompraND
-        Using d As New Dialogos(Elegir("99719"))
+        Using d As New Dialogos(Elegir(CStr(compra)))
             Tecla(f.txtnumfactura, Keys.F1)
         End Using
         For c = 0 To 7
@@ -1289,18 +1279,15 @@ Public Class ComprasTests
         Assert.Equal("", f.txtruc.Text)
         f.Close()
     End Sub
-    ' J109: on the credit note of purchase 99729, «XML» fills authorization, document number and
-    ' date; the invoice the XML modifies is checked against the loaded purchase (warns otherwise).
+    ' J109: on the credit note of a processed purchase (invoice 000729), «XML» fills authorization,
+    ' document number and date; the invoice the XML modifies is checked against the loaded purchase
+    ' (warns otherwise).
     <Fact>
     Public Sub NotaDeCreditoSeLlenaDesdeElXml()
-        Dim m = Datos()
-        Entorno.Empresa("delete from ingresocab where refingreso=99729")
-        Entorno.Empresa("delete from ingresodet where refingreso=99729")
-        Entorno.Empresa("insert into ingresocab(refingreso,fecha,facturaproveedor,proveedor,estado,bodegac,retencionimpuesto,retencioniva,ice,transporte,iva,ttotal,contado,credito,descuento,serieret) values(99729,CURDATE(),'001-001-000729',@p0,'PROCESADO','1',0,0,0,0,12,22.4,0,22.4,0,'001-001-')", RucProveedor)
-        Entorno.Empresa("insert into ingresodet(refingreso,codigo,costo,cantidad,bodegas,eti,unid) values(99729,'CP1',10,2,'1','UNID',1)")
-        m.NotasDeCreditoAFacturasToolStripMenuItem.PerformClick()
+        Dim compra = CompraProcesada("000729")
+        Datos().NotasDeCreditoAFacturasToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmCompraNC
-        Using d As New Dialogos(Elegir("99729"))
+        Using d As New Dialogos(Elegir(CStr(compra)))
             Tecla(f.txtnumfactura, Keys.F1)
         End Using
         Dim xml = Path.Combine(Environment.CurrentDirectory, "nc109.xml")
