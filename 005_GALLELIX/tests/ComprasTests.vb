@@ -560,12 +560,11 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' J115 + J114: Compras → Nota de débito; F1 loads a processed purchase with its supplier; the
-    ' save refuses a missing authorization and a document number out of format 000-000-0000000,
-    ' then writes the debit note with its journal entry CND1-.
-    <Fact>
-    Public Sub NotaDeDebitoDeCompraExigeAutorizacionYFormato()
-        Dim compra = CompraProcesada("000703")
+    ' Compras → Nota de débito: F1 loads the processed purchase of invoice factura (CompraProcesada)
+    ' with its supplier; one unit of CP1 at 10 on credit, authorization and the supplier's document
+    ' 001-001-0factura typed: ready to save.
+    Private Shared Function NotaDeDebito(factura As String) As FrmCompraND
+        Dim compra = CompraProcesada(factura)
         Datos().ToolStripMenuItem19.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmCompraND
         Using d As New Dialogos(Elegir(CStr(compra)))
@@ -577,8 +576,17 @@ Public Class ComprasTests
         Next
         f.Totales()
         f.txtcontado.Text = "0" : f.txtcredito.Text = f.txttotal.Text
+        f.txtautoriza.Text = "1234567890"
+        f.txtconcepto.Text = "001-001-0" & factura
+        Return f
+    End Function
+
+    ' J115 + J114: the debit note's save refuses a missing authorization and a document number out
+    ' of format 000-000-0000000, then writes the note with its journal entry CND1-.
+    <Fact>
+    Public Sub NotaDeDebitoDeCompraExigeAutorizacionYFormato()
+        Dim f = NotaDeDebito("000703")
         f.txtautoriza.Text = ""
-        f.txtconcepto.Text = "001-001-0000555"
         Using d As New Dialogos()
             f.Button1.PerformClick()
             Assert.Contains(d.Textos, Function(t) t.Contains("Ingrese numero de autorizacion"))
@@ -590,10 +598,10 @@ Public Class ComprasTests
             Assert.Contains(d.Textos, Function(t) t.Contains("formato 000-000-0000000"))
         End Using
         f.txtconcepto.Text = "001-001-0000555"
+        Dim numero = CLng(Val(f.txtnumero.Text))
         Using d As New Dialogos(Responder("@", "Imprimir"))
             f.Button1.PerformClick()
         End Using
-        Dim numero = CLng(Entorno.Empresa("select refingreso from notadebitondcab where nfactura=@p0", CStr(compra)))
         Assert.Equal(11.2, CDbl(Entorno.Empresa("select ttotal from notadebitondcab where refingreso=@p0", numero)), 2)
         Assert.Equal(-11.2, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0 and cuenta='2.01.03.01'", "CND1-" & numero)), 2)
         Assert.Equal(0.0, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0", "CND1-" & numero)), 2)
@@ -859,27 +867,22 @@ Public Class ComprasTests
     ' starts over in the NOTA DE DEBITO1 series (FACTURA only).
     <Fact>
     Public Sub NotaDeDebitoSeBuscaSeAbreYMuestraSuAsiento()
-        Dim m = Datos()
-        Entorno.Empresa("delete from notadebitondcab where refingreso=99706")
-        Entorno.Empresa("delete from transacciones where referencia='CND1-99706'")
-        Entorno.Empresa("insert into notadebitondcab(refingreso,fecha,fechacaduca,nfactura,facturaproveedor,proveedor,estado,bodegac,iva,ttotal,descripcion) values(99706,CURDATE(),CURDATE(),'99703','001-001-0000556',@p0,'PROCESADO','1',12,11.2,'ND PRUEBA')", RucProveedor)
-        SinNulos("notadebitondcab", "refingreso=99706")
-        Entorno.Empresa("delete from notadebitonddet where refingreso=99706")
-        Entorno.Empresa("insert into notadebitonddet(refingreso,codigo,descripcionp,costo,cantidad,bodegas,eti,unid,conosiniva) values(99706,'CP1','PRODUCTO COMPRAS',10,1,'1','UNID',1,'*')")
-        SinNulos("notadebitonddet", "refingreso=99706")
-        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,valor,fechareferencia,estado) values('1.01.01.01','CAJA',99706,1,'ND','CND1-99706',11.2,CURDATE(),'REGISTRO'),('2.01.03.01','PROVEEDORES',99706,2,'ND','CND1-99706',-11.2,CURDATE(),'REGISTRO')")
-        m.ToolStripMenuItem19.PerformClick()
-        Dim f = GALLELIX.My.MyProject.Forms.FrmCompraND
+        Dim f = NotaDeDebito("000706")
+        Dim numero = CStr(Val(f.txtnumero.Text))
+        Using d As New Dialogos(Responder("@", "Imprimir"))
+            f.Button1.PerformClick()
+        End Using
+        Dim diario = CLng(Entorno.Empresa("select max(diario) from transacciones where referencia=@p0", "CND1-" & numero))
         f.Button5.PerformClick()
         f.txtproveedor.Text = RucProveedor
         Pulsar(f.Button11)
         For r = 1 To f.g2.Rows - 1
-            If f.g2.get_TextMatrix(r, 0) = "99706" Then f.g2.Row = r
+            If f.g2.get_TextMatrix(r, 0) = numero Then f.g2.Row = r
         Next
-        Assert.Equal("99706", f.g2.get_TextMatrix(f.g2.Row, 0))
+        Assert.Equal(numero, f.g2.get_TextMatrix(f.g2.Row, 0))
         Dim desde = Marca()
         Pulsar(f.Button15)
-        Assert.True(EnRegistro(desde, "PrParametros.exe|/REPDIARIOUNO 99706"))
+        Assert.True(EnRegistro(desde, "PrParametros.exe|/REPDIARIOUNO " & diario))
         f.g2.GetType().GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.g2, {EventArgs.Empty})
         Assert.Equal(RucProveedor, f.txtruc.Text)
         Assert.Equal("CP1", f.g.get_TextMatrix(1, 1))
