@@ -1108,35 +1108,30 @@ Public Class ComprasTests
         Entorno.Empresa("delete from ingresocab where refingreso=99797")
         f.Close()
     End Sub
-    ' J117: a PROCESADO debit note on purchase 99716 is voided (password, confirmation): its
-    ' payable and journal entry go, the purchase's debt drops by the note's credit, state ELIMINADO;
-    ' opened again it can't be voided.
+    ' J117: a debit note saved (PROCESADO) is voided (password, confirmation): its payable and
+    ' journal entry go, the purchase's debt drops by the note's credit, state ELIMINADO; opened
+    ' again it can't be voided.
     <Fact>
     Public Sub NotaDeDebitoDeCompraSeAnula()
-        Dim m = Datos()
-        Entorno.Empresa("delete from notadebitondcab where refingreso=99717")
-        Entorno.Empresa("insert into notadebitondcab(refingreso,fecha,fechacaduca,nfactura,proveedor,estado,bodegac,contado,credito,cheque,ttotal) values(99717,CURDATE(),CURDATE(),'99716',@p0,'PROCESADO','1',0,11.2,0,11.2)", RucProveedor)
-        SinNulos("notadebitondcab", "refingreso=99717")
-        Entorno.Empresa("delete from proveedorcuenta where proveedor=@p0 and ingreso=99716", RucProveedor)
-        Entorno.Empresa("insert into proveedorcuenta(proveedor,fecha,ingreso,descripcion,debe,paga,saldo,contado) values(@p0,CURDATE(),99716,'COMPRA',30,0,30,0)", RucProveedor)
-        Entorno.Empresa("delete from proveedorcuentandnd where ingreso=99717")
-        Entorno.Empresa("insert into proveedorcuentandnd(proveedor,fecha,ingreso,descripcion,debe,paga,saldo) values(@p0,CURDATE(),99717,'NOTA DEBITO',11.2,0,11.2)", RucProveedor)
-        Entorno.Empresa("delete from transacciones where referencia='CND1-99717'")
-        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,valor,fechareferencia,estado) values('2.01.03.01','PROVEEDORES',99717,1,'ND','CND1-99717',-11.2,CURDATE(),'REGISTRO')")
-        m.ToolStripMenuItem19.PerformClick()
-        Dim f = GALLELIX.My.MyProject.Forms.FrmCompraND
-        f.txtnumero.Text = "99717"
+        Dim f = NotaDeDebito("000716")
+        Dim numero = CStr(Val(f.txtnumero.Text))
+        Using d As New Dialogos(Responder("@", "Imprimir"))
+            f.Button1.PerformClick()
+        End Using
+        Dim deuda = "select saldo from proveedorcuenta where proveedor=@p0 and ingreso=(select nfactura from notadebitondcab where refingreso=@p1)"
+        Dim antes = CDbl(Entorno.Empresa(deuda, RucProveedor, numero))
+        f.txtnumero.Text = numero
         Tecla(f.txtnumero, Keys.Enter)
         Assert.Equal(RucProveedor, f.txtruc.Text)
         Using d As New Dialogos(Clave(""), Dialogos.Boton(DialogResult.Yes))
             Pulsar(f.Button3)
-            Assert.Contains(d.Textos, Function(t) t.Contains("Documento 99717 eliminado"))
+            Assert.Contains(d.Textos, Function(t) t.Contains("Documento " & numero & " eliminado"))
         End Using
-        Assert.Equal("ELIMINADO", CStr(Entorno.Empresa("select estado from notadebitondcab where refingreso=99717")))
-        Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from proveedorcuentandnd where ingreso=99717")))
-        Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from transacciones where referencia='CND1-99717'")))
-        Assert.Equal(18.8, CDbl(Entorno.Empresa("select saldo from proveedorcuenta where proveedor=@p0 and ingreso=99716", RucProveedor)), 2)
-        f.txtnumero.Text = "99717"
+        Assert.Equal("ELIMINADO", CStr(Entorno.Empresa("select estado from notadebitondcab where refingreso=@p0", numero)))
+        Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from proveedorcuentandnd where ingreso=@p0", numero)))
+        Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from transacciones where referencia=@p0", "CND1-" & numero)))
+        Assert.Equal(antes - 11.2, CDbl(Entorno.Empresa(deuda, RucProveedor, numero)), 2)
+        f.txtnumero.Text = numero
         Tecla(f.txtnumero, Keys.Enter)
         Assert.False(f.Button3.Enabled)
         Assert.Equal("ELIMINADO", f.lbleliminado.Text)
