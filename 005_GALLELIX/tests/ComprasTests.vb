@@ -27,21 +27,14 @@ Public Class ComprasTests
         Return Dialogos.Esperar(Function() File.Exists(Bitacora) AndAlso File.ReadAllText(Bitacora).Substring(desde).Contains(texto))
     End Function
 
-    ' The rest of a row as a save leaves it: no NULLs (0, today or empty text).
-    Private Shared Sub SinNulos(tabla As String, condicion As String, ParamArray valores() As Object)
-        Dim fijar = CStr(Entorno.Empresa("select group_concat(concat(column_name,'=coalesce(',column_name,',',if(data_type='double','0',if(data_type='datetime','CURDATE()','QQ')),')')) from information_schema.columns where table_schema='GALLELIX001' and table_name=@p0", tabla))
-        Entorno.Empresa("update " & tabla & " set " & fijar.Replace("QQ", "''") & " where " & condicion, valores)
-    End Sub
-
-    ' Logs in and leaves the rows the purchase jobs read: accounts, settings, supplier, product,
-    ' SRI codes and the withholding emission point.
+    ' Logs in and makes, once, through their screens what the purchase jobs read: the settings
+    ' (Configurar), the supplier, warehouse 1 and product CP1.
     Private Shared Function Datos() As mdimenu
         Dim m = Entorno.Menu()
         Configurar()
         If CLng(Entorno.Empresa("select count(*) from proveedores where ruc=@p0", RucProveedor)) = 0 Then NuevoProveedor(RucProveedor, "PROVEEDOR COMPRAS")
         If CLng(Entorno.Empresa("select count(*) from bodegas where codigo='1'")) = 0 Then NuevaBodega("1", "MATRIZ", "1.01.01")
-        Entorno.Empresa("delete from productos where codigo='CP1'")
-        Entorno.Empresa("insert into productos(codigo,cbodega,descripcion,costo,precio,stock,minimo,conosiniva,eti1,unid1,estado_desactivado) values('CP1','1','PRODUCTO COMPRAS',5,10,100,0,'*','UNID',1,'no')")
+        If CLng(Entorno.Empresa("select count(*) from productos where codigo='CP1'")) = 0 Then NuevoProducto("CP1", "PRODUCTO COMPRAS", 5, 10, 100)
         Return m
     End Function
 
@@ -477,16 +470,17 @@ Public Class ComprasTests
     Public Sub CompraProcesadaVuelveARegistro()
         Dim numero As Long
         Dim f = CompraListada(numero)
+        Dim stock = CDbl(Entorno.Empresa("select stock from productos where codigo='CP1'"))
         Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
             Pulsar(f.Button31)
         End Using
         Assert.Equal("REGISTRO", CStr(Entorno.Empresa("select estado from ingresocab where refingreso=@p0", numero)))
-        Assert.Equal(98.0, CDbl(Entorno.Empresa("select stock from productos where codigo='CP1'")))
+        Assert.Equal(stock - 2, CDbl(Entorno.Empresa("select stock from productos where codigo='CP1'")))
         Using d As New Dialogos()
             Pulsar(f.Button31)
             Assert.Contains(d.Textos, Function(t) t.Contains("NO ES LA ADECUADA"))
         End Using
-        Assert.Equal(98.0, CDbl(Entorno.Empresa("select stock from productos where codigo='CP1'")))
+        Assert.Equal(stock - 2, CDbl(Entorno.Empresa("select stock from productos where codigo='CP1'")))
         f.Close()
     End Sub
 
