@@ -127,6 +127,10 @@ Public Class ComprasTests
     ' 30% of the VAT withheld, the rest on credit.
     Private Shared Function CompraConRetencion(factura As String, Optional ruc As String = RucProveedor, Optional costo As String = "5") As FrmCompraNuevo1
         Dim f = AbrirCompra(False, ruc:=ruc)
+        Llenar(f, factura, costo)
+        Return f
+    End Function
+    Private Shared Sub Llenar(f As FrmCompraNuevo1, factura As String, costo As String)
         CodigosSRI(f)
         f.txtnum1.Text = "001" : f.txtnum2.Text = "001" : f.txtnum3.Text = factura
         For c = 0 To 9
@@ -136,8 +140,7 @@ Public Class ComprasTests
         f.txtporciva.Text = "30"
         f.Totales()
         f.txtcredito.Text = CStr(Val(f.txttotal.Text) - Val(f.txtvalorretrenta.Text) - Val(f.txtvalorretiva.Text))
-        Return f
-    End Function
+    End Sub
 
     ' Sustento and income-tax codes of the purchase picked with F1.
     Private Shared Sub CodigosSRI(f As FrmCompraNuevo1)
@@ -1032,6 +1035,7 @@ Public Class ComprasTests
     <Fact>
     Public Sub LineasDeCompraAvisanSobreStockYCalculanTotales()
         Dim f = AbrirCompra(False)
+        ' No screen of the program sets a product's maximum (Productos has no such field).
         Entorno.Empresa("update productos set maximo=50 where codigo='CP1'")
         For c = 0 To 9
             f.g.set_TextMatrix(1, c, {"1", "CP1", "PRODUCTO COMPRAS", "", "5", "", "45", "*", "UNID", "1"}(c))
@@ -1070,11 +1074,12 @@ Public Class ComprasTests
         Dim f = AbrirCompra(False)
         ClientesBancosTests.BancoNuevo("BC97", "BANCO J97", "1.01.01.01", "")
         ClientesBancosTests.TarjetaNueva("TARJETA J97", RucProveedor, "1.01.01.01")
+        ' No screen of the program writes card collections (egresocab's card columns, CBTAR- entries).
         Entorno.Empresa("delete from egresocab where numdiario=99797")
         Entorno.Empresa("insert into egresocab(numdiario,tarjetacred,fechacobrotarjeta,numdocumento,comtarjetadig,comivadig) values(99797,'TARJETA J97','2024-05-02','D97',3,0.36),(99797,'TARJETA J97','2024-05-02','D97',1,0)")
         Entorno.Empresa("delete from transacciones where referencia='CBTAR-000099797'")
         Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,valor,fechareferencia,estado) values('1.01.01.01','CAJA',99797,1,'TARJETA','CBTAR-000099797',0,CURDATE(),'REGISTRO')")
-        Entorno.Empresa("delete from ingresocab where refingreso=99797")
+        Entorno.Empresa("delete from ingresocab where numrecibotarjeta='CBTAR-000099797'")
         f.cmbplazo.SelectedIndex = 2
         Assert.Equal("CREDITO", f.cmbtipopago.Text)
         f.cmbplazo.SelectedIndex = 0
@@ -1093,13 +1098,20 @@ Public Class ComprasTests
         End Using
         Assert.Equal(RucProveedor, f.txtruc.Text)
         Assert.Equal("COMISION CON IVA: 3 SIN IVA: 1 IVA: 0.36", f.txtconcepto.Text)
-        Entorno.Empresa("insert into ingresocab(refingreso,fecha,proveedor,estado,numrecibotarjeta,serieret) values(99797,CURDATE(),@p0,'PROCESADO','CBTAR-000099797','001-001-')", RucProveedor)
+        ' the purchase is saved with the receipt; a new one can't take it again
+        Llenar(f, "000797", "5")
+        Dim numero = f.txtnumero.Text
+        Using d As New Dialogos(Responder("@", "Imprimir"))
+            f.Button1.PerformClick()
+        End Using
+        f.Close()
+        f = AbrirCompra(False)
         Using d As New Dialogos(Elegir("CBTAR-000099797"), Dialogos.Boton(DialogResult.OK))
             Tecla(f.TXTNUMRECIBOTARJETA, Keys.F1)
-            Assert.Contains(d.Textos, Function(t) t.Contains("ocupado en la compra 99797"))
+            Assert.Contains(d.Textos, Function(t) t.Contains("ocupado en la compra " & numero))
         End Using
         Assert.Equal("", f.TXTNUMRECIBOTARJETA.Text)
-        Entorno.Empresa("delete from ingresocab where refingreso=99797")
+        Entorno.Empresa("delete from ingresocab where refingreso=@p0", numero)
         f.Close()
     End Sub
     ' J117: a debit note saved (PROCESADO) is voided (password, confirmation): its payable and
