@@ -195,7 +195,7 @@ Public Class HerramientasTests
         SaveSetting("GALLELIX", "DATOSBASICOS", "CARPETARESPALDOADICIONAL", adicional)
         SaveSetting("GALLELIX", "SQL", "BASEDATOS", "GALLELIX")
         Entorno.Empresa("delete from bodegas where codigo='HR1'")
-        Entorno.Empresa("insert into bodegas(codigo,descripcion) values('HR1','BODEGA RESPALDADA')")
+        NuevaBodega("HR1", "BODEGA RESPALDADA", "1.01.01")
         Using d As New Dialogos()
             m.InformacionToolStripMenuItem.PerformClick()
         End Using
@@ -566,11 +566,12 @@ Public Class HerramientasTests
     Public Sub Vision_rapida_cuenta_el_inventario_y_compara_compras_con_ventas_del_mes()
         Entorno.Empresa("delete from productos where codigo='HERR-NEG'")
         Entorno.Empresa("insert into productos(codigo,cbodega,descripcion,costo,precio,preciom,precio3,stock,minimo,maximo,conosiniva) values('HERR-NEG','1','NEGATIVO HERR',5,4,4,4,-2,0,10,'*')")
-        For Each t In {"egresocab", "ingresocab", "lcompracab"}
+        For Each t In {"egresocab", "lcompracab"}
             Entorno.Empresa("delete from " & t & " where descripcion='HERR VISION'")
         Next
+        Entorno.Empresa("delete from ingresocab where facturaproveedor='001-001-000931'")
+        Dim compra = ComprasTests.CompraGuardada("000931", #3/12/2031#, 30)
         Entorno.Empresa("insert into egresocab(refegreso,fecha,descripcion,estado,ttotal) values('HV-1','2031-03-10','HERR VISION','REGISTRO',100),('HV-2','2031-03-11','HERR VISION','ELIMINADO',900)")
-        Entorno.Empresa("insert into ingresocab(fecha,descripcion,estado,ttotal) values('2031-03-12','HERR VISION','REGISTRO',40)")
         Entorno.Empresa("insert into lcompracab(fecha,descripcion,estado,ttotal) values('2031-03-13','HERR VISION','REGISTRO',10)")
         Entorno.Menu().ToolStripMenuItem35.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmVisionRapidaEmpresa
@@ -582,12 +583,13 @@ Public Class HerramientasTests
             Assert.Equal(Format(CDbl(Entorno.Empresa("select sum(stock*costo) from productos where conosiniva='*' and cbodega<>'99'")), "0.00"), f.lbl_costo_inventario.Text)
             f.Button2.PerformClick()
             f.DateTimePicker1.Value = #3/15/2031#
-            Assert.Equal({"100.00", "40.00", "60.00", "10.00", "50.00"}, {f.lbl_ventas_facturas.Text, f.lbl_compras_facturas.Text, f.lbl_diferencia_facturas.Text, f.lbl_lc_compras.Text, f.lbl_total_compras.Text})
+            Assert.Equal({"100.00", "11.20", "88.80", "10.00", "21.20"}, {f.lbl_ventas_facturas.Text, f.lbl_compras_facturas.Text, f.lbl_diferencia_facturas.Text, f.lbl_lc_compras.Text, f.lbl_total_compras.Text})
         Finally
             f.Close()
-            For Each t In {"egresocab", "ingresocab", "lcompracab"}
+            For Each t In {"egresocab", "lcompracab"}
                 Entorno.Empresa("delete from " & t & " where descripcion='HERR VISION'")
             Next
+            Entorno.Empresa("delete from ingresocab where refingreso=@p0", compra)
             Entorno.Empresa("delete from productos where codigo='HERR-NEG'")
         End Try
     End Sub
@@ -595,11 +597,13 @@ Public Class HerramientasTests
     <Fact>
     Public Sub Provincias_se_agregan_con_Insert_y_se_borran_con_Supr()
         Entorno.Empresa("delete from provincias where codigo in ('H98','H99')")
-        ' a grid keeps its last row (MSFlexGrid refuses to remove it): one more province stays
-        Entorno.Empresa("insert into provincias(codigo,nombre) values('H98','OTRA HERR')")
         Entorno.Menu().ProvinciasToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmProvincias
         Try
+            ' a grid keeps its last row (MSFlexGrid refuses to remove it): one more province stays
+            Using d As New Dialogos(Dialogos.Escribir("H98"), Dialogos.Escribir("OTRA HERR"))
+                Tecla(f.GRILLA, Keys.Insert)
+            End Using
             Using d As New Dialogos(Dialogos.Escribir("H99"), Dialogos.Escribir("PROVINCIA HERR"))
                 Tecla(f.GRILLA, Keys.Insert)
                 Assert.Contains(d.Textos, Function(t) t.Contains("Registro Ingresado"))
@@ -727,6 +731,7 @@ Public Class HerramientasTests
     Public Sub Chat_envia_a_otra_pc_y_recibe_lo_que_le_escriben()
         Entorno.Menu()
         Entorno.Sql("GALLELIX", "delete from pcsenred where pc='PC-HERR'")
+        ' Another PC on the network and what it writes: no screen of this one writes them.
         Entorno.Sql("GALLELIX", "insert into pcsenred(pc,usuario) values('PC-HERR','USUARIO')")
         Entorno.Sql("GALLELIX", "delete from mensajes where destino in ('PC-HERR',@p0)", My.Computer.Name)
         Dim f As New FrmChat()
@@ -1008,6 +1013,7 @@ Public Class HerramientasTests
     <Fact>
     Public Sub Analisis_de_desfase_envia_a_soporte_solo_los_diarios_descuadrados()
         Entorno.Empresa("delete from transacciones where diario in (990901,990902)")
+        ' An unbalanced entry (990902), which no screen of the program saves, beside a balanced one.
         Entorno.Empresa("insert into transacciones(diario,valor) values(990901,100),(990901,-100),(990902,50),(990902,-20.5)")
         Dim f = Parametros()
         Try
