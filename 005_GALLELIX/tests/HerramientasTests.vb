@@ -295,14 +295,28 @@ Public Class HerramientasTests
         End Try
     End Sub
 
+    ' The Roles tab's accounts unlocked (Button33) with the user's own password.
+    Private Shared Sub Desbloquear(f As FrmHerrParam)
+        Using d As New Dialogos(Dialogos.Con(Sub(c) DirectCast(c, FrmUsuarioClave).Button1.PerformClick()))
+            Pulsar(f.Button33)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Parametros_cargan_y_bloquean_las_cuentas_de_rol_hasta_la_clave()
         Entorno.Empresa("delete from personal where codigo='9HERR'")
         Categoria("CATEG HERR", "400")
         Empleado("9HERR", "CATEG HERR")
         Rol(#2/1/2031#)
-        SaveSetting("GALLELIX", "DATOSBASICOS", "ROLSUELDOS", "5.01.02.09")
+        ' the salaries account saved in the Roles tab, unlocked with the user's password
         Dim f = Parametros()
+        Desbloquear(f)
+        f.txtctasueldo.Text = "5.01.02.09"
+        Using d As New Dialogos()
+            Pulsar(f.Button14)
+        End Using
+        f.Close()
+        f = Parametros()
         Try
             Assert.Equal("5.01.02.09", f.txtctasueldo.Text)
             Assert.Contains("APORTE PATRONAL IESS", Enumerable.Range(1, f.g.Rows - 1).Select(Function(r) f.g.get_TextMatrix(r, 0)))
@@ -318,9 +332,7 @@ Public Class HerramientasTests
                 Assert.Contains(d.Textos, Function(t) t.Contains("Clave incorrecta"))
             End Using
             Assert.False(f.txtctasueldo.Enabled)
-            Using d As New Dialogos(Dialogos.Con(Sub(c) DirectCast(c, FrmUsuarioClave).Button1.PerformClick()))
-                Pulsar(f.Button33)
-            End Using
+            Desbloquear(f)
             Assert.True(f.txtctasueldo.Enabled)
             Assert.True(f.cmbmespagoxiii.Enabled)
         Finally
