@@ -192,7 +192,7 @@ Public Class HerramientasTests
         Dim carpeta = Path.Combine(Path.GetTempPath(), "herr-respaldo-" & Guid.NewGuid().ToString("N"))
         Dim adicional = carpeta & "-adicional"
         Directory.CreateDirectory(carpeta) : Directory.CreateDirectory(adicional)
-        SaveSetting("GALLELIX", "DATOSBASICOS", "CARPETARESPALDOADICIONAL", adicional)
+        ' The main database's name: no screen of the program writes this setting.
         SaveSetting("GALLELIX", "SQL", "BASEDATOS", "GALLELIX")
         Entorno.Empresa("delete from bodegas where codigo='HR1'")
         NuevaBodega("HR1", "BODEGA RESPALDADA", "1.01.01")
@@ -209,6 +209,7 @@ Public Class HerramientasTests
                 f.Button37.PerformClick()
             End Using
             Assert.Equal(carpeta, f.txtcarpetarespaldo.Text)
+            f.txtcarpetaadicional.Text = adicional
             Dim antes = Largo()
             Using d As New Dialogos()
                 f.Button1.PerformClick()
