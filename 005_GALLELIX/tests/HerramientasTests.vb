@@ -389,8 +389,12 @@ Public Class HerramientasTests
     Public Sub Parametros_de_inventario_cambian_el_metodo_de_costeo_solo_si_se_confirma()
         Dim f = Parametros()
         Try
+            ' the method in force, PRECIOPROMEDIO, saved in this tab first
             Entorno.Empresa("delete from metodoinventario")
-            Entorno.Empresa("insert into metodoinventario(tipo) values('PRECIOPROMEDIO')")
+            f.OptPrePro.Checked = True
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+                Pulsar(f.Button11)
+            End Using
             f.txtctasobrantemerc.Text = "4.03.01"
             f.OptUltPre.Checked = True
             Using d As New Dialogos(Dialogos.Boton(DialogResult.No))
