@@ -378,7 +378,7 @@ Public Class ComprasTests
     Public Sub KardexDeProveedorRecalculaElSaldoAntesDelReporte()
         Datos()
         Entorno.Empresa("delete from proveedorcuenta where proveedor=@p0", RucProveedor)
-        Dim vieja = CompraGuardada("000780", #1/5/2024#, 30)
+        Dim vieja = CompraGuardada("000780", #1/5/2032#, 30)
         If CLng(Entorno.Empresa("select count(*) from productos where codigo='CP2'")) = 0 Then NuevoProducto("CP2", "OTRO PRODUCTO", 2, 4, 50)
         Dim f = AbrirCompra(False)
         CodigosSRI(f)
@@ -427,13 +427,14 @@ Public Class ComprasTests
         Return numero
     End Function
 
-    ' A purchase of 10 March 2024 (CompraProcesada, 2 × CP1 at 5), PROCESADO, listed by date in the
-    ' purchase screen's search tab (Button5, Button10); numero is its number.
+    ' A purchase of 10 March 2032 (CompraProcesada, 2 × CP1 at 5), PROCESADO, listed by date in the
+    ' purchase screen's search tab (Button5, Button10); numero is its number. Dated purchases of
+    ' these tests fall in 2032, a year no other test's accounting report reads.
     Private Shared Function CompraListada(ByRef numero As Long) As FrmCompraNuevo1
-        numero = CompraProcesada("000702", #3/10/2024#, "5")
+        numero = CompraProcesada("000702", #3/10/2032#, "5")
         Dim f = AbrirCompra(False)
         f.Button5.PerformClick()
-        f.dtdesde.Value = #3/10/2024# : f.dthasta.Value = #3/10/2024#
+        f.dtdesde.Value = #3/10/2032# : f.dthasta.Value = #3/10/2032#
         Pulsar(f.Button10)
         Dim n = CStr(numero)
         Dim fila = f.DataGridView1.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(0).Value) = n)
@@ -1018,12 +1019,12 @@ Public Class ComprasTests
     Public Sub FacturasPagadasConDiasDeAtraso()
         Datos()
         Entorno.Empresa("delete from proveedorcuenta where proveedor=@p0", RucProveedor)
-        Dim tarde = CompraGuardada("000713", #1/1/2024#, 10)
-        Dim antes = CompraGuardada("000714", #1/2/2024#, 30)
-        Pagar(tarde, #1/15/2024#)
-        Pagar(antes, #1/6/2024#)
+        Dim tarde = CompraGuardada("000713", #1/1/2032#, 10)
+        Dim antes = CompraGuardada("000714", #1/2/2032#, 30)
+        Pagar(tarde, #1/15/2032#)
+        Pagar(antes, #1/6/2032#)
         Dim f = Kardex()
-        f.dtdesde.Value = #1/1/2024# : f.dthasta.Value = #1/31/2024#
+        f.dtdesde.Value = #1/1/2032# : f.dthasta.Value = #1/31/2032#
         Pulsar(f.Button11)
         Dim filas = Enumerable.Range(1, f.GRILLA.Rows - 1).Select(Function(r) String.Join("|", {0, 4, 8, 9}.Select(Function(c) f.GRILLA.get_TextMatrix(r, c).Trim()))).ToArray()
         Assert.Equal({"FAC-" & antes & "|10.74|-26|FACTURA CANCELADA ANTES DE TIEMPO", "FAC-" & tarde & "|10.74|4|FACTURA ATRASADA NO CANCELADA A TIEMPO"}, filas)

@@ -559,7 +559,7 @@ Public Class HerramientasTests
         Entorno.Empresa("delete from proveedorcuenta where proveedor=@p0", Ruc)
         Entorno.Empresa("delete from ingresocab where proveedor=@p0", Ruc)
         NuevoProveedor(Ruc, "PROVEEDOR HERR")
-        ComprasTests.Pagar(ComprasTests.CompraGuardada("009901", #3/4/2025#, 30, Ruc), #3/5/2025#, "5", Ruc)
+        ComprasTests.Pagar(ComprasTests.CompraGuardada("009901", #3/4/2032#, 30, Ruc), #3/5/2032#, "5", Ruc)
         File.Delete("C:\GALLELIX\SALDOSPROVEEDORESEXPORTA.XLS")
         Entorno.Menu().ToolStripMenuItem31.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmHerrExpDatos
