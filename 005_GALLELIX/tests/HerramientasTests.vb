@@ -459,8 +459,8 @@ Public Class HerramientasTests
 
     <Fact>
     Public Sub Facturacion_electronica_avisa_al_desactivarla_con_documentos_emitidos()
-        Entorno.Empresa("delete from documentos_electronicos where numero_documento='HERR-1'")
         Dim f = Parametros()
+        Dim compra As Long
         Try
             f.CMBFACTELECTRONICA.Text = "SI"
             f.txtfechavencimientocertificado.Text = "31/12/2030"
@@ -469,7 +469,10 @@ Public Class HerramientasTests
                 Pulsar(f.Button13)
             End Using
             Assert.Equal(1, CInt(Entorno.Empresa("select numero from numeracion where documento='FACELECTRO'")))
-            Entorno.Empresa("insert into documentos_electronicos(numero_documento) values('HERR-1')")
+            ' a purchase with withholding saved meanwhile queues the withholding's e-document
+            f.Close()
+            compra = ComprasTests.CompraGuardada("000455", #2/2/2032#, 30)
+            f = Parametros()
             f.CMBFACTELECTRONICA.Text = "NO"
             Using d As New Dialogos(Dialogos.Boton(DialogResult.No))
                 Pulsar(f.Button13)
@@ -483,7 +486,7 @@ Public Class HerramientasTests
             Assert.Equal(0, FACELETRONICA)
         Finally
             Entorno.Empresa("update numeracion set numero=0 where documento='FACELECTRO'")
-            Entorno.Empresa("delete from documentos_electronicos where numero_documento='HERR-1'")
+            Entorno.Empresa("delete from documentos_electronicos where tipo_documento='RETENCION' and numero_documento=(select numeroretencion from ingresocab where refingreso=@p0)", compra)
             f.Close()
         End Try
     End Sub
