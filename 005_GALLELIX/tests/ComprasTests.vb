@@ -68,7 +68,8 @@ Public Class ComprasTests
     Private Shared Sub Configurar()
         If configurado Then Return
         Dim p = Entorno.Parametros()
-        p.txtctaiva.Text = "5.01.04" : p.txtctaiva0.Text = "5.01.04" : p.txtctacredito.Text = "2.01.03.01" : p.txtctavaliva.Text = "1.01.05.01"
+        p.txtctaiva.Text = "5.01.04" : p.txtctaiva0.Text = "5.01.04" : p.txtctacompralc.Text = "5.01.04"
+        p.txtctacredito.Text = "2.01.03.01" : p.txtctavaliva.Text = "1.01.05.01"
         p.txtctacontado.Text = "1.01.01.01" : p.txtanticipoprov.Text = "1.01.04.01" : p.txtctadevcompra.Text = "5.01.06"
         p.txtivav.Text = "12" : p.txtctacontadov.Text = "1.01.01.01"
         Using d As New Dialogos()
@@ -962,10 +963,11 @@ Public Class ComprasTests
         Assert.Equal({abierta & "|5.74"}, filas.ToArray())
         f.Close()
     End Sub
-    ' A purchase of CompraConRetencion dated fecha with a term of plazo days, saved; its number.
-    Friend Shared Function CompraGuardada(factura As String, fecha As Date, plazo As Integer, Optional ruc As String = RucProveedor, Optional costo As String = "5") As Long
+    ' A purchase of CompraConRetencion (a document of type tipodoc) dated fecha with a term of
+    ' plazo days, saved; its number.
+    Friend Shared Function CompraGuardada(factura As String, fecha As Date, plazo As Integer, Optional ruc As String = RucProveedor, Optional costo As String = "5", Optional tipodoc As String = "FACTURA") As Long
         Dim f = CompraConRetencion(factura, ruc, costo)
-        f.dtfecha.Value = fecha : f.cmbplazo.Text = CStr(plazo)
+        f.dtfecha.Value = fecha : f.cmbplazo.Text = CStr(plazo) : f.cmbtipodoc.Text = tipodoc
         Dim numero = CLng(Val(f.txtnumero.Text))
         Using d As New Dialogos(Responder("@", "Imprimir"))
             f.Button1.PerformClick()

@@ -586,13 +586,13 @@ Public Class HerramientasTests
     Public Sub Vision_rapida_cuenta_el_inventario_y_compara_compras_con_ventas_del_mes()
         Entorno.Empresa("delete from productos where codigo='HERR-NEG'")
         Entorno.Empresa("insert into productos(codigo,cbodega,descripcion,costo,precio,preciom,precio3,stock,minimo,maximo,conosiniva) values('HERR-NEG','1','NEGATIVO HERR',5,4,4,4,-2,0,10,'*')")
-        For Each t In {"egresocab", "lcompracab"}
-            Entorno.Empresa("delete from " & t & " where descripcion='HERR VISION'")
-        Next
+        Entorno.Empresa("delete from egresocab where descripcion='HERR VISION'")
         Entorno.Empresa("delete from ingresocab where facturaproveedor='001-001-000931'")
+        Entorno.Empresa("delete from lcompracab where facturaproveedor='001-001-000932'")
         Dim compra = ComprasTests.CompraGuardada("000931", #3/12/2031#, 30)
+        If CLng(Entorno.Empresa("select count(*) from proveedores where ruc='1710034065'")) = 0 Then NuevoProveedor("1710034065", "PROVEEDOR LIQUIDACION")
+        Dim liquidacion = ComprasTests.CompraGuardada("000932", #3/13/2031#, 30, "1710034065", tipodoc:="LCOMPRA")
         Entorno.Empresa("insert into egresocab(refegreso,fecha,descripcion,estado,ttotal) values('HV-1','2031-03-10','HERR VISION','REGISTRO',100),('HV-2','2031-03-11','HERR VISION','ELIMINADO',900)")
-        Entorno.Empresa("insert into lcompracab(fecha,descripcion,estado,ttotal) values('2031-03-13','HERR VISION','REGISTRO',10)")
         Entorno.Menu().ToolStripMenuItem35.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmVisionRapidaEmpresa
         Try
@@ -603,13 +603,12 @@ Public Class HerramientasTests
             Assert.Equal(Format(CDbl(Entorno.Empresa("select sum(stock*costo) from productos where conosiniva='*' and cbodega<>'99'")), "0.00"), f.lbl_costo_inventario.Text)
             f.Button2.PerformClick()
             f.DateTimePicker1.Value = #3/15/2031#
-            Assert.Equal({"100.00", "11.20", "88.80", "10.00", "21.20"}, {f.lbl_ventas_facturas.Text, f.lbl_compras_facturas.Text, f.lbl_diferencia_facturas.Text, f.lbl_lc_compras.Text, f.lbl_total_compras.Text})
+            Assert.Equal({"100.00", "11.20", "88.80", "11.20", "22.40"}, {f.lbl_ventas_facturas.Text, f.lbl_compras_facturas.Text, f.lbl_diferencia_facturas.Text, f.lbl_lc_compras.Text, f.lbl_total_compras.Text})
         Finally
             f.Close()
-            For Each t In {"egresocab", "lcompracab"}
-                Entorno.Empresa("delete from " & t & " where descripcion='HERR VISION'")
-            Next
+            Entorno.Empresa("delete from egresocab where descripcion='HERR VISION'")
             Entorno.Empresa("delete from ingresocab where refingreso=@p0", compra)
+            Entorno.Empresa("delete from lcompracab where refingreso=@p0", liquidacion)
             Entorno.Empresa("delete from productos where codigo='HERR-NEG'")
         End Try
     End Sub
