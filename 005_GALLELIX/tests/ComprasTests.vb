@@ -38,28 +38,6 @@ Public Class ComprasTests
         Return m
     End Function
 
-    ' Private copy of r16's Entorno.NuevoProducto until it is on main: Productos › Mantenimiento
-    ' (code, description, cost, price, Guardar), then the stock counted in Toma física (F12).
-    Private Shared Sub NuevoProducto(codigo As String, descripcion As String, costo As Double, precio As Double, stock As Integer)
-        Entorno.Menu().MantenimientoToolStripMenuItem.PerformClick()
-        Dim p = GALLELIX.My.MyProject.Forms.FrmProdNuevo
-        p.txtcodigo.Text = codigo : p.txtdescripcion.Text = descripcion : p.txtcosto.Text = CStr(costo) : p.txtprecio.Text = CStr(precio)
-        Using d As New Dialogos()
-            p.Button1.PerformClick()
-        End Using
-        p.Close()
-        Entorno.Menu().TomaFisicaDeInventariosToolStripMenuItem.PerformClick()
-        Dim t = GALLELIX.My.MyProject.Forms.FrmProdTomaFisica
-        Using d As New Dialogos()
-            Do
-                t.txtcodigo.Text = codigo
-                t.Button1.PerformClick()
-            Loop Until Val(t.g.get_TextMatrix(1, 6)) >= stock
-            Tecla(t, Keys.F12)
-        End Using
-        t.Close()
-    End Sub
-
     ' The settings the purchase jobs read, made once through Herramientas › Parámetros: the
     ' accounts of the Compras and Ventas tabs (Actualizar), the accounts of the 1% income-tax and
     ' 30% VAT withholdings (Establecer % Renta/IVA, accounts picked with F1) and the withholding's
