@@ -1325,7 +1325,7 @@ Public Class ComprasTests
     End Sub
 
     ' J151 paid by cheque from a bank and account made in Bancos › Bancos and picked with F1:
-    ' the credit goes to the bank's account and the cheque is filed in impcheques (copied column
+    ' the credit goes to the bank's account and the cheque, with its amount in words, is filed in impcheques (copied column
     ' by column from cheques) for printing. J155: «Presentar» of the supplier tab (Button13) lists
     ' the advance.
     <Fact>
@@ -1342,7 +1342,7 @@ Public Class ComprasTests
             Assert.Contains(d.Textos, Function(t) t.Contains("Registro Guardado"))
         End Using
         Assert.Equal(-40.0, CDbl(Entorno.Empresa("select valor from transacciones where referencia=@p0 and cuenta='1.01.01.02'", "ANTPROV-" & numero)))
-        Assert.Equal("BANCO ANT|3300|CORRIENTE|Anticipo prov|789|NO|SI", CStr(Entorno.Empresa("select concat(banco,'|',numerocuenta,'|',tipocuenta,'|',concepto,'|',chequenumero,'|',anulado,'|',emitido) from impcheques")))
+        Assert.Equal("BANCO ANT|3300|CORRIENTE|Anticipo prov|789|NO|SI|CUARENTA CON 00/100 DOLARES", CStr(Entorno.Empresa("select concat(banco,'|',numerocuenta,'|',tipocuenta,'|',concepto,'|',chequenumero,'|',anulado,'|',emitido,'|',valorenletras) from impcheques")))
         f.Button5.PerformClick()
         f.txtproveedor.Text = RucProveedor
         Pulsar(f.Button13)
