@@ -57,7 +57,7 @@ Public Class VentasTests
     End Function
 
     ' The user's own password (USUARIO has none) in FrmUsuarioClave, then Aceptar.
-    Private Shared ReadOnly Clave As Action(Of Form) = Sub(d) Dialogos.Controles(d).OfType(Of Button)().First(Function(b) b.Name = "Button1").PerformClick()
+    Friend Shared ReadOnly Clave As Action(Of Form) = Sub(d) Dialogos.Controles(d).OfType(Of Button)().First(Function(b) b.Name = "Button1").PerformClick()
 
     ' Ventas → Factura: customer by RUC + Enter, product by F1 in the grid, quantity typed,
     ' SRI payment value, Guardar. Returns the number it was saved under.
@@ -72,7 +72,7 @@ Public Class VentasTests
         Return numero
     End Function
 
-    Private Shared Function AbrirVenta() As FrmVentaNuevo
+    Friend Shared Function AbrirVenta() As FrmVentaNuevo
         Datos()
         Entorno.Menu().OptionsToolStripMenuItem.PerformClick()
         ' The screen stays open between tests: a new invoice of today, as it opens.
@@ -413,7 +413,7 @@ Public Class VentasTests
     End Sub
 
     ' Customer by RUC, product by F1 in the grid, the quantity typed (a sale not yet saved).
-    Private Shared Sub Lineas(v As FrmVentaNuevo, cantidad As String, Optional cliente As String = Ruc)
+    Friend Shared Sub Lineas(v As FrmVentaNuevo, cantidad As String, Optional cliente As String = Ruc)
         v.txtruc.Text = cliente
         Tecla(v.txtruc, Keys.Enter)
         v.g.Row = 1 : v.g.Col = 1
