@@ -179,7 +179,7 @@ Partial Class FrmClixCobrarTarj
         '
         Me.Column7.HeaderText = "IVA comision"
         Me.Column7.Name = "Column7"
-        Me.Column7.Width = 70
+        Me.Column7.Width = 80
         '
         'Column8
         '

@@ -15,7 +15,7 @@ Public Class FrmClixCobrarTarj
 
     Private Sub txttarjeta_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txttarjeta.KeyDown
         If e.KeyCode <> Keys.F1 Then Exit Sub
-        ElegirEnLista(txttarjeta, "select nombre,cuenta from tarjetas order by nombre", "TARJETA                     |CUENTA            ", NombreBD, contraseñabd)
+        ElegirEnLista(txttarjeta, "select nombre,nombre as tarjeta from tarjetas order by nombre", "TARJETA                     |TARJETA                     ", NombreBD, contraseñabd)
         CargarVentas()
     End Sub
 
