@@ -34,14 +34,6 @@ Partial Class FrmClixCobrarTarj
         Me.txtcuentabanco = New System.Windows.Forms.TextBox
         Me.g = New System.Windows.Forms.DataGridView
         Me.Column1 = New System.Windows.Forms.DataGridViewCheckBoxColumn
-        Me.Column2 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.Column3 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.Column4 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.Column5 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.Column6 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.Column7 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.Column8 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.Column9 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.Button1 = New System.Windows.Forms.Button
         Me.Button2 = New System.Windows.Forms.Button
         CType(Me.g, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -127,8 +119,9 @@ Partial Class FrmClixCobrarTarj
         '
         Me.g.AllowUserToAddRows = False
         Me.g.AllowUserToDeleteRows = False
+        Me.g.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.g.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.g.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column1, Me.Column2, Me.Column3, Me.Column4, Me.Column5, Me.Column6, Me.Column7, Me.Column8, Me.Column9})
+        Me.g.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column1})
         Me.g.Location = New System.Drawing.Point(12, 123)
         Me.g.Name = "g"
         Me.g.RowHeadersVisible = False
@@ -140,58 +133,6 @@ Partial Class FrmClixCobrarTarj
         Me.Column1.HeaderText = "Cobrar"
         Me.Column1.Name = "Column1"
         Me.Column1.Width = 50
-        '
-        'Column2
-        '
-        Me.Column2.HeaderText = "Factura"
-        Me.Column2.Name = "Column2"
-        Me.Column2.Width = 130
-        Me.Column2.ReadOnly = True
-        '
-        'Column3
-        '
-        Me.Column3.HeaderText = "Fecha"
-        Me.Column3.Name = "Column3"
-        Me.Column3.Width = 80
-        Me.Column3.ReadOnly = True
-        '
-        'Column4
-        '
-        Me.Column4.HeaderText = "Cliente"
-        Me.Column4.Name = "Column4"
-        Me.Column4.Width = 100
-        Me.Column4.ReadOnly = True
-        '
-        'Column5
-        '
-        Me.Column5.HeaderText = "Valor"
-        Me.Column5.Name = "Column5"
-        Me.Column5.Width = 70
-        Me.Column5.ReadOnly = True
-        '
-        'Column6
-        '
-        Me.Column6.HeaderText = "Comision"
-        Me.Column6.Name = "Column6"
-        Me.Column6.Width = 70
-        '
-        'Column7
-        '
-        Me.Column7.HeaderText = "IVA comision"
-        Me.Column7.Name = "Column7"
-        Me.Column7.Width = 80
-        '
-        'Column8
-        '
-        Me.Column8.HeaderText = "Ret. renta"
-        Me.Column8.Name = "Column8"
-        Me.Column8.Width = 70
-        '
-        'Column9
-        '
-        Me.Column9.HeaderText = "Ret. IVA"
-        Me.Column9.Name = "Column9"
-        Me.Column9.Width = 70
         '
         'Button1
         '
@@ -250,14 +191,6 @@ Partial Class FrmClixCobrarTarj
     Friend WithEvents txtcuentabanco As System.Windows.Forms.TextBox
     Friend WithEvents g As System.Windows.Forms.DataGridView
     Friend WithEvents Column1 As System.Windows.Forms.DataGridViewCheckBoxColumn
-    Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Column3 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Column4 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Column5 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Column6 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Column7 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Column8 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Column9 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents Button2 As System.Windows.Forms.Button
 End Class

@@ -11,6 +11,11 @@ Public Class FrmClixCobrarTarj
         Me.Top = 1
         Me.Left = 1
         dtfecha.Value = Date.Today
+        ' After Cobrar the sale's columns, read only, then what the bank keeps of it, editable.
+        For Each titulo As String In {"Factura", "Fecha", "Cliente", "Valor", "Comision", "IVA comision", "Ret. renta", "Ret. IVA"}
+            Dim columna As Integer = g.Columns.Add(titulo, titulo)
+            g.Columns(columna).ReadOnly = columna <= 4
+        Next
     End Sub
 
     Private Sub txttarjeta_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txttarjeta.KeyDown

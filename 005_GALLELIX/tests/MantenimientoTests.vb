@@ -71,18 +71,8 @@ Public Class MantenimientoTests
         End Using
         p.Close()
 
-        v.Button4.PerformClick()
         Dim numero = v.txtnumero.Text
-        VentasTests.Lineas(v, "1")
-        v.cmbtipopago.SelectedItem = "COMBINADO"
-        Using d As New Dialogos(Elegir("TARJETA COBRO"))
-            Tecla(v.txtnombretarjeta, Keys.F1)
-        End Using
-        v.grillatipopagosri.set_TextMatrix(1, 2, v.txttotal.Text)
-        Using d As New Dialogos()
-            v.Button1.PerformClick()
-        End Using
-        SaveSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO", "BIEN")
+        VentasTests.VentaConTarjeta(v, "TARJETA COBRO")
 
         m.ToolStripMenuItem10.PerformClick()
         Dim c = GALLELIX.My.MyProject.Forms.FrmClixCobrarTarj

@@ -413,7 +413,7 @@ Public Class VentasTests
     End Sub
 
     ' Customer by RUC, product by F1 in the grid, the quantity typed (a sale not yet saved).
-    Friend Shared Sub Lineas(v As FrmVentaNuevo, cantidad As String, Optional cliente As String = Ruc)
+    Private Shared Sub Lineas(v As FrmVentaNuevo, cantidad As String, Optional cliente As String = Ruc)
         v.txtruc.Text = cliente
         Tecla(v.txtruc, Keys.Enter)
         v.g.Row = 1 : v.g.Col = 1
@@ -1238,20 +1238,25 @@ Public Class VentasTests
         Entorno.Empresa("delete from cuentas where cuenta='1.01.02.98'")
         ContabilidadTests.CuentaNueva("1.01.02.98", "TARJETAS DE CREDITO POR COBRAR", "M", "ACTIVO")
         ClientesBancosTests.TarjetaNueva("TARJETA CUADRE", "", "1.01.02.98")
-        v.Button4.PerformClick()
         Dim numero = v.txtnumero.Text
+        Assert.DoesNotContain(VentaConTarjeta(v, "TARJETA CUADRE"), Function(t) t.Contains("descuadrado"))
+        Assert.Equal(11.2, CDbl(Entorno.Empresa("select valor from transacciones where referencia=@p0 and cuenta='1.01.02.98'", "CV-" & numero)))
+        Assert.Equal(0.0, Math.Round(CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0", "CV-" & numero)), 2))
+    End Sub
+
+    ' A new COMBINADO sale of one unit (11.20) paid with the card chosen with F1, saved; returns
+    ' the texts of the dialogs the save showed.
+    Friend Shared Function VentaConTarjeta(v As FrmVentaNuevo, tarjeta As String) As List(Of String)
         Lineas(v, "1")
         v.cmbtipopago.SelectedItem = "COMBINADO"
-        Using d As New Dialogos(Elegir("TARJETA CUADRE"))
+        Using d As New Dialogos(Elegir(tarjeta))
             Tecla(v.txtnombretarjeta, Keys.F1)
         End Using
         v.grillatipopagosri.set_TextMatrix(1, 2, v.txttotal.Text)
         Using d As New Dialogos()
             v.Button1.PerformClick()
-            Assert.DoesNotContain(d.Textos, Function(t) t.Contains("descuadrado"))
+            SaveSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO", "BIEN")
+            Return d.Textos
         End Using
-        Assert.Equal(11.2, CDbl(Entorno.Empresa("select valor from transacciones where referencia=@p0 and cuenta='1.01.02.98'", "CV-" & numero)))
-        Assert.Equal(0.0, Math.Round(CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0", "CV-" & numero)), 2))
-        SaveSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO", "BIEN")
-    End Sub
+    End Function
 End Class
