@@ -119,7 +119,6 @@ Partial Class FrmClixCobrarTarj
         '
         Me.g.AllowUserToAddRows = False
         Me.g.AllowUserToDeleteRows = False
-        Me.g.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.g.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.g.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column1})
         Me.g.Location = New System.Drawing.Point(12, 123)

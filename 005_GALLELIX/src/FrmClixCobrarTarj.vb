@@ -15,6 +15,7 @@ Public Class FrmClixCobrarTarj
         For Each titulo As String In {"Factura", "Fecha", "Cliente", "Valor", "Comision", "IVA comision", "Ret. renta", "Ret. IVA"}
             Dim columna As Integer = g.Columns.Add(titulo, titulo)
             g.Columns(columna).ReadOnly = columna <= 4
+            g.Columns(columna).Width = If(columna <= 3, 110, 75)
         Next
     End Sub
 
