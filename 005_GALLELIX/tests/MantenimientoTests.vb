@@ -45,7 +45,7 @@ Public Class MantenimientoTests
     End Sub
 
     ' J97 and the sale's lock: a COMBINADO sale paid with a card (5% commission, 1% income tax
-    ' withheld) is collected in Clientes › Cobros › Tarjetas into a bank: one balanced entry
+    ' withheld) is collected in Ventas › Clientes › Cobros con tarjeta into a bank: one balanced entry
     ' CBTAR-<diario> (bank the net, commission and its VAT, the withholding, against the card's
     ' account); the sale reloaded says it is accredited and stays locked, and the purchase's F1 on
     ' the card receipt takes the card's RUC and the commission.
