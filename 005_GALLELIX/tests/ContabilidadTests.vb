@@ -206,17 +206,54 @@ Public Class ContabilidadTests
         Assert.Same(Entorno.Menu(), c.MdiParent)
         c.Close()
     End Sub
-    ' Opening balance, January and February of account 2.01.07.03.02, as the year's postings
-    ' leave them.
-    Private Shared Sub Meses(inicial As Double, enero As Double, febrero As Double)
-        Entorno.Empresa("update cuentas set saldoinicial=@p0,enero=@p1,febrero=@p2,marzo=0 where cuenta='2.01.07.03.02'", inicial, enero, febrero)
+    ' Contabilidad › Modificar cuenta, after the user's password.
+    Private Shared Function ModificarCuenta() As FrmCuentaSaldos
+        Using d As New Dialogos(Dialogos.Con(Sub(p) DirectCast(p, FrmUsuarioClave).Button1.PerformClick()))
+            Entorno.Menu().ModificarCuentaToolStripMenuItem.PerformClick()
+        End Using
+        Return GALLELIX.My.MyProject.Forms.FrmCuentaSaldos
+    End Function
+    ' There the account typed (Enter shows it) gets the opening balance, Guardar.
+    Private Shared Sub SaldoInicial(cuenta As String, saldo As String)
+        Dim s = ModificarCuenta()
+        s.txtcuenta.Text = cuenta
+        Tecla(s.txtcuenta, Keys.Enter)
+        s.txtsaldoinicial.Text = saldo
+        Using d As New Dialogos()
+            s.Button1.PerformClick()
+        End Using
+        s.Close()
     End Sub
-    ' J229: each month's balance with the opening balance, on answering Yes.
+    ' Contabilidad › Comprobantes: a journal voucher of the date with the lines given, Guardar;
+    ' returns its reference.
+    Private Shared Function Diario(fecha As Date, ParamArray lineas() As String) As String
+        Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
+        f.cmbtipocomp.Text = "COMPROBANTE DE DIARIO"
+        f.dtfecha.Value = fecha
+        f.txtconcepto.Text = "DIARIO " & fecha.ToString("MMMM")
+        Asiento(f, lineas)
+        Dim referencia = "CMP.DI." & f.lblnumero.Text
+        Using d As New Dialogos()
+            f.Button1.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("Registro guardado " & referencia))
+        End Using
+        f.Close()
+        Return referencia
+    End Function
+    ' J229: each month's balance with the opening balance, on answering Yes. Account
+    ' 2.01.07.03.02 gets opening balance 10 and journal vouchers of 5 in January and 2 in
+    ' February 2024; the cumulative vertical analysis of March brings the months up to date.
     <Fact>
     Public Sub J229_movimientos_de_cuentas_por_mes_acumulados()
         Entorno.Menu()
-        Meses(10, 5, 2)
+        SaldoInicial("2.01.07.03.02", "10")
+        Dim referencias = {Diario(#1/15/2024#, "2.01.07.03.02|APORTE PATRONAL IESS POR PAGAR|5||", "1.01.01.01|CAJA||5|"),
+                           Diario(#2/15/2024#, "2.01.07.03.02|APORTE PATRONAL IESS POR PAGAR|2||", "1.01.01.01|CAJA||2|")}
         Try
+            Dim av = Abrir(Of FrmContaRepAV)(Entorno.Menu().AnalisisVerticalToolStripMenuItem)
+            av.dtfecha.Value = #3/15/2024# : av.chkacumulado.Checked = True : av.ComboBox1.Text = "PASIVO"
+            av.Button1.PerformClick()
+            av.Close()
             Dim f As FrmCuentasPorMes
             Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
                 f = Abrir(Of FrmCuentasPorMes)(Entorno.Menu().MovimientosDeCuentasPorMesToolStripMenuItem)
@@ -225,7 +262,10 @@ Public Class ContabilidadTests
             Assert.Equal({"10.00", "15.00", "17.00", "17.00"}, Enumerable.Range(5, 4).Select(Function(c) CStr(fila.Cells(c).Value)))
             f.Close()
         Finally
-            Meses(0, 0, 0)
+            SaldoInicial("2.01.07.03.02", "0")
+            For Each r In referencias
+                Entorno.Empresa("delete from transacciones where referencia=@p0", r)
+            Next
         End Try
     End Sub
     ' ---- Vouchers (FrmContaCompr): type, party, entry, bank, cheque, search, reprint, image ----
@@ -311,38 +351,43 @@ Public Class ContabilidadTests
     <Fact>
     Public Sub J204_genera_el_asiento_en_pantalla_desde_contado_y_cliente()
         DatosCliente()
-        Dim anterior = GetSetting("GALLELIX", "DATOSBASICOS", "FCAJACUENTA", "")
-        SaveSetting("GALLELIX", "DATOSBASICOS", "FCAJACUENTA", "1.01.01.01")
-        Try
-            Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
-            f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
-            Using d As New Dialogos()
-                Manejar(f, "Button9_Click", f.Button9, EventArgs.Empty)
-                Assert.Contains(d.Textos, Function(t) t.Contains("Primero ingrese un cliente"))
-            End Using
-            f.txtruc.Text = Ruc
-            f.txtvalorfactura.Text = "30"
-            Manejar(f, "txtcontado_DoubleClick", f.txtcontado, EventArgs.Empty)
-            Assert.Equal("30", f.txtcontado.Text)
-            Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
-                Manejar(f, "Button9_Click", f.Button9, EventArgs.Empty)
-            End Using
-            Assert.Equal(3, f.g.Rows)
-            Assert.Equal("1.01.01.01|CAJA|30|", Fila(f, 1))
-            Assert.Equal("1.01.02.01|CLIENTES||30", Fila(f, 2))
-            Assert.Equal("0.00", f.txtdif.Text)
-            ' A payment by cheque needs the bank whose account is credited.
-            f.cmbtipocomp.Text = "COMPROBANTE DE EGRESO"
-            f.txtruc.Text = RucProv
-            f.txtcheque.Text = "20"
-            Using d As New Dialogos()
-                Manejar(f, "Button9_Click", f.Button9, EventArgs.Empty)
-                Assert.Contains(d.Textos, Function(t) t.Contains("Ingrese un banco"))
-            End Using
-            f.Close()
-        Finally
-            SaveSetting("GALLELIX", "DATOSBASICOS", "FCAJACUENTA", anterior)
-        End Try
+        CuentasDeVentas()
+        Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
+        f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
+        Using d As New Dialogos()
+            Manejar(f, "Button9_Click", f.Button9, EventArgs.Empty)
+            Assert.Contains(d.Textos, Function(t) t.Contains("Primero ingrese un cliente"))
+        End Using
+        f.txtruc.Text = Ruc
+        f.txtvalorfactura.Text = "30"
+        Manejar(f, "txtcontado_DoubleClick", f.txtcontado, EventArgs.Empty)
+        Assert.Equal("30", f.txtcontado.Text)
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            Manejar(f, "Button9_Click", f.Button9, EventArgs.Empty)
+        End Using
+        Assert.Equal(3, f.g.Rows)
+        Assert.Equal("1.01.01.01|CAJA|30|", Fila(f, 1))
+        Assert.Equal("1.01.02.01|CLIENTES||30", Fila(f, 2))
+        Assert.Equal("0.00", f.txtdif.Text)
+        ' A payment by cheque needs the bank whose account is credited.
+        f.cmbtipocomp.Text = "COMPROBANTE DE EGRESO"
+        f.txtruc.Text = RucProv
+        f.txtcheque.Text = "20"
+        Using d As New Dialogos()
+            Manejar(f, "Button9_Click", f.Button9, EventArgs.Empty)
+            Assert.Contains(d.Textos, Function(t) t.Contains("Ingrese un banco"))
+        End Using
+        f.Close()
+    End Sub
+    ' Stand-in for Entorno.CuentasDeVentas (helper r16), dropped once that is on main: the cash
+    ' account on the Ventas tab of Parámetros, Actualizar.
+    Private Shared Sub CuentasDeVentas()
+        Dim p = Entorno.Parametros()
+        p.txtctacontadov.Text = "1.01.01.01"
+        Using d As New Dialogos()
+            Pulsar(p.Button3)
+        End Using
+        p.Close()
     End Sub
 
     ' J205 + J231: F1 on an account cell opens the chart picker (typing filters to movement
@@ -728,27 +773,32 @@ Public Class ContabilidadTests
 
     ' J232 (no caller: opened directly): the analysis lists postings to a missing account, a
     ' date outside its period, a movement account under a movement account (summary account
-    ' 1.01.04 made a movement one for the run), and the unbalanced entry with its amount.
+    ' 1.01.04 made a movement one in Registrar nueva cuenta for the run), and the unbalanced
+    ' entry with its amount.
     <Fact>
     Public Sub J232_analiza_niveles_de_cuentas_y_asientos_descuadrados()
         Entorno.Menu()
-        Entorno.Empresa("update cuentas set tipo='M' where cuenta='1.01.04'")
-        Entorno.Empresa("delete from transacciones where diario=99617")
-        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,referencia,periodo,valor,fechareferencia) values('1.01.04.01','ANTICIPOS A PROVEEDORES',99617,1,'CMP.DI.99617',5,5,'2024-05-02'),('9.6.49','SIN CUENTA',99617,2,'CMP.DI.99617',7,2,'2024-05-02')")
-        Dim f As New aaFrmAnalizarcuentas
-        f.Show()
-        Using d As New Dialogos()
-            f.Button1.PerformClick()
-            Entorno.Empresa("update cuentas set tipo='R' where cuenta='1.01.04'")
-            Assert.Contains(d.Textos, Function(t) t.Contains("registros descuadrados"))
-        End Using
-        Dim filas = Renglones(f.grilla, 0, 2)
-        Assert.Contains("9.6.49|fecha no coincid con periodo|99617", filas)
-        Assert.Contains("9.6.49|no existe|99617", filas)
-        Assert.Contains("1.01.04|CUENTA 1.01.04 DEBE SER DE RESUMEN O TITULAR|", filas)
-        Assert.Contains(Renglones(f.grilla, 1, 5), Function(l) l.StartsWith("DESCUADRADO|99617 ") AndAlso l.EndsWith("|CMP.DI.99617|" & #5/2/2024# & "|7"))
-        f.Close()
-        Entorno.Empresa("delete from transacciones where diario=99617")
+        CuentaNueva("1.01.04", "PAGOS ANTICIPADOS", "M", "ACTIVO")
+        Try
+            ' Broken postings no screen writes: a missing account, a period that is not the date's month.
+            Entorno.Empresa("delete from transacciones where diario=99617")
+            Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,referencia,periodo,valor,fechareferencia) values('1.01.04.01','ANTICIPOS A PROVEEDORES',99617,1,'CMP.DI.99617',5,5,'2024-05-02'),('9.6.49','SIN CUENTA',99617,2,'CMP.DI.99617',7,2,'2024-05-02')")
+            Dim f As New aaFrmAnalizarcuentas
+            f.Show()
+            Using d As New Dialogos()
+                f.Button1.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("registros descuadrados"))
+            End Using
+            Dim filas = Renglones(f.grilla, 0, 2)
+            Assert.Contains("9.6.49|fecha no coincid con periodo|99617", filas)
+            Assert.Contains("9.6.49|no existe|99617", filas)
+            Assert.Contains("1.01.04|CUENTA 1.01.04 DEBE SER DE RESUMEN O TITULAR|", filas)
+            Assert.Contains(Renglones(f.grilla, 1, 5), Function(l) l.StartsWith("DESCUADRADO|99617 ") AndAlso l.EndsWith("|CMP.DI.99617|" & #5/2/2024# & "|7"))
+            f.Close()
+        Finally
+            CuentaNueva("1.01.04", "PAGOS ANTICIPADOS", "R", "ACTIVO")
+            Entorno.Empresa("delete from transacciones where diario=99617")
+        End Try
     End Sub
 
     ' J233 (no caller): supplier credits and payments against the accounting: a credit purchase
@@ -882,10 +932,7 @@ Public Class ContabilidadTests
         Assert.Equal("1.01.01.97|CAJA NOVENTA Y SIETE||", Fila(v, 1))
         v.Close()
 
-        Using d As New Dialogos(Dialogos.Con(Sub(p) DirectCast(p, FrmUsuarioClave).Button1.PerformClick()))
-            m.ModificarCuentaToolStripMenuItem.PerformClick()
-        End Using
-        Dim s = GALLELIX.My.MyProject.Forms.FrmCuentaSaldos
+        Dim s = ModificarCuenta()
         Using d As New Dialogos(Elegir("CAJA NOVENTA Y SIETE"))
             Tecla(s.txtcuenta, Keys.F1)
         End Using

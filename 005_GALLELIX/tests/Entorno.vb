@@ -216,4 +216,17 @@ Public Module Entorno
         End Using
         f.Close()
     End Sub
+
+    ' Herramientas › Parámetros, Inventario tab: the inventory and production accounts of the
+    ' shipped chart (merchandise, work in process, labour and indirect costs), Actualizar keeping
+    ' the costing method.
+    Public Sub CuentasDeInventario()
+        Dim p = Parametros()
+        p.txtctainvmerc.Text = "1.01.03.01" : p.txtctaproductosenproceso.Text = "1.01.03.02"
+        p.txtctacostomanoobra.Text = "5.01.02.01" : p.txtctacostosindirectos.Text = "5.01.03"
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            Pulsar(p.Button11)
+        End Using
+        p.Close()
+    End Sub
 End Module

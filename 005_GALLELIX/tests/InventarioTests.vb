@@ -157,7 +157,7 @@ Public Class InventarioTests
             Producto("INVTR1", 20, 2)
             Entorno.Sql("GALLELIX091", "delete from productos where codigo='INVTR1'")
             Entorno.Empresa("delete from transferencialocal where codigo='INVTR1'")
-            SaveSetting("GALLELIX", "DATOSBASICOS", "FINVMERCUENTA", "1.01.03.01")
+            Entorno.CuentasDeInventario()
             m.ToolStripMenuItem32.PerformClick()
             Dim f = GALLELIX.My.MyProject.Forms.FrmProdTraspasoentrelocal
             f.cmblocal2.SelectedItem = "INV SUCURSAL"
@@ -391,7 +391,7 @@ Public Class InventarioTests
     ' Finished product INVPT1 (warehouse 1) made of 2 INVMP1 (warehouse INV3, cost 3) per unit,
     ' labour (1.5 unless given) and indirect 0.5 per unit, entered in Produccion → Formulacion;
     ' warehouse INV3 with its raw-material account made in Bodegas; the cost accounts the
-    ' production settings name.
+    ' Inventario tab of Parámetros names.
     Private Shared Sub Formula(Optional manoDeObra As String = "1.5")
         Producto("INVPT1", 0, 0)
         Entorno.Empresa("delete from productos where codigo='INVMP1'")
@@ -407,9 +407,7 @@ Public Class InventarioTests
             f.Button1.PerformClick()
         End Using
         f.Close()
-        SaveSetting("GALLELIX", "DATOSBASICOS", "CTACOSTOMOBRA", "5.01.02.01")
-        SaveSetting("GALLELIX", "DATOSBASICOS", "CTACOSTOSINDIRECTOS", "5.01.03")
-        SaveSetting("GALLELIX", "DATOSBASICOS", "CTAPRODUCTOSENPROCESO", "1.01.03.02")
+        Entorno.CuentasDeInventario()
     End Sub
 
     <Fact>
