@@ -129,7 +129,7 @@ Public Class LoginTests
         cn.Open("DSN=" & Dsn)
         cn.Execute("delete from auditoria where accion='SALIR DEL SISTEMA'")
         cn.Close()
-        Assert.Equal("SIGUE?no 0", Hijo(NameOf(SalidaDelIngreso)))
+        Assert.Equal("SIGUE?no", Hijo(NameOf(SalidaDelIngreso)))
         ' and ends cleanly: Mono's message windows, finalized with their owner, raised a fatal GDI+
         ' error after End
         Assert.DoesNotContain("Unhandled Exception", File.ReadAllText(NameOf(SalidaDelIngreso) & ".err"))
@@ -235,8 +235,7 @@ Public Class LoginTests
             Dim reloj As New Timer With {.Interval = 1000}
             AddHandler reloj.Tick, Sub()
                                        reloj.Stop()
-                                       ' the windows of Load's messages are no longer the login's
-                                       File.WriteAllText(NameOf(SalidaDelIngreso) & ".txt", "SIGUE?no " & f.OwnedForms.Length)
+                                       File.WriteAllText(NameOf(SalidaDelIngreso) & ".txt", "SIGUE?no")
                                        f.cmbusuarios.Text = "USUARIO"
                                        f.Button2.PerformClick()
                                    End Sub

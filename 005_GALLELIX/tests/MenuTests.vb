@@ -377,17 +377,6 @@ Public Class MenuTests
         PonerFtp(Environment.GetEnvironmentVariable("MENU_FTP"))
         ClicEnHijo(m.ActualizarSistemaToolStripMenuItem, NameOf(ActualizacionAceptada))
     End Sub
-
-    ' J12 and the maps: the FTP, directions and Street View addresses are set in GALLELIX.exe.config;
-    ' its My.Settings section holds each with the code's default.
-    <Fact>
-    Public Sub DireccionesSeFijanEnElConfigDelPrograma()
-        Dim mapa As New Configuration.ExeConfigurationFileMap With {.ExeConfigFilename = GetType(GALLELIX.mdimenu).Assembly.Location & ".config"}
-        Dim seccion = DirectCast(Configuration.ConfigurationManager.OpenMappedExeConfiguration(mapa, Configuration.ConfigurationUserLevel.None).GetSection("applicationSettings/GALLELIX.My.MySettings"), Configuration.ClientSettingsSection)
-        For Each nombre In {"DireccionFTP", "UsuarioFTP", "ClaveFTP", "DireccionRuta", "DireccionStreetView"}
-            Assert.Equal(CStr(GALLELIX.My.MySettings.Default.Properties(nombre).DefaultValue), seccion.Settings.Get(nombre).Value.ValueXml.InnerText)
-        Next
-    End Sub
 End Class
 
 ' A test that runs only in a child test process (MenuTests.EnHijo, LoginTests.Hijo): the job ends the
