@@ -410,20 +410,26 @@ Public Class InventarioTests
         Entorno.CuentasDeInventario()
     End Sub
 
-    <Fact>
-    Public Sub J192_J194_Orden_de_produccion_explota_la_formula_se_guarda_con_su_asiento_e_imprime()
-        Dim m = Entorno.Menu()
-        Assert.Equal("1", CODIGOBODEGA)
-        Formula()
-        m.OrdenesToolStripMenuItem.PerformClick()
+    ' Produccion → Ordenes: INVPT1 picked with F1 in the first line, its quantity typed.
+    Private Shared Function NuevaOrden(cantidad As String) As FrmProduccOrden
+        Entorno.Menu().OrdenesToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmProduccOrden
-        Dim numero = f.txtnumero.Text
-        Assert.Equal(CStr(Val(Entorno.Empresa("select coalesce(max(numeroord),0) from ordenprodcab")) + 1), numero)
         f.grilla.Row = 1 : f.grilla.Col = 1
         Using d As New Dialogos(Elegir("INVPT1"))
             Tecla(f.grilla, Keys.F1)
         End Using
-        Teclear(f.grilla, "10")
+        Teclear(f.grilla, cantidad)
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub J192_J194_Orden_de_produccion_explota_la_formula_se_guarda_con_su_asiento_e_imprime()
+        Entorno.Menu()
+        Assert.Equal("1", CODIGOBODEGA)
+        Formula()
+        Dim f = NuevaOrden("10")
+        Dim numero = f.txtnumero.Text
+        Assert.Equal(CStr(Val(Entorno.Empresa("select coalesce(max(numeroord),0) from ordenprodcab")) + 1), numero)
         Assert.Equal({"INVPT1", "10", "6", "60.00000", "15.00", "5.00", "8.00"}, {1, 3, 4, 5, 8, 9, 10}.Select(Function(c) f.grilla.get_TextMatrix(1, c)).ToArray())
         Assert.Equal({"INVPT1", "INV3", "INVMP1", "20", "3", "60", "100"}, {0, 1, 2, 4, 5, 6, 7}.Select(Function(c) f.gmprima.get_TextMatrix(1, c)).ToArray())
         f.txtresponsable.Text = "JEFE PLANTA"
@@ -465,28 +471,23 @@ Public Class InventarioTests
         f.Close()
     End Sub
 
-    ' An order of its own (99050, today): 10 INVPT1 from 20 INVMP1 at 3, with one journal line.
+    ' An order saved today in Ordenes: 10 INVPT1 from 20 INVMP1 at 3, responsible JEFE.
     <Fact>
     Public Sub J195_J197_Ordenes_se_listan_abren_reimprimen_y_anulan()
-        Dim m = Entorno.Menu()
         Formula()
-        For Each t In {"ordenprodcab", "ordenproddet", "ordenproddetmp"}
-            Entorno.Empresa("delete from " & t & " where numeroord=99050")
-        Next
-        Entorno.Empresa("delete from transacciones where referencia='OPr.99050'")
-        Entorno.Empresa("insert into ordenprodcab(numeroord,estado,fecha,responsable,usuario,hora) values(99050,'REGISTRO',CURDATE(),'JEFE','USUARIO','10:00:00')")
-        Entorno.Empresa("insert into ordenproddet(numeroord,bodegapt,codigopt,cantidadpt,costopt,costosmobra,costosindirectos) values(99050,1,'INVPT1',10,6,1.5,0.5)")
-        Entorno.Empresa("insert into ordenproddetmp(numeroord,bodegapt,codigopt,bodegamp,codigomp,cantidadmp,costomp,cantidadpt) values(99050,1,'INVPT1','INV3','INVMP1',20,3,10)")
-        Entorno.Empresa("insert into transacciones(diario,cuenta,referencia,valor) values(0,'1.01.03.02','OPr.99050',80)")
-        m.OrdenesToolStripMenuItem.PerformClick()
-        Dim f = GALLELIX.My.MyProject.Forms.FrmProduccOrden
+        Dim f = NuevaOrden("10")
+        Dim numero = f.txtnumero.Text
+        f.txtresponsable.Text = "JEFE"
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.OK), Dialogos.Boton(DialogResult.No))
+            f.Button1.PerformClick()
+        End Using
         f.Button5.PerformClick()
         f.dtdesde.Value = Today : f.dthasta.Value = Today
         f.Button10.PerformClick()
-        Dim fila = f.DataGridView1.Rows.Cast(Of DataGridViewRow).Single(Function(r) Val(r.Cells(0).Value) = 99050)
+        Dim fila = f.DataGridView1.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = numero)
         f.DataGridView1.CurrentCell = fila.Cells(0)
         GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.DataGridView1, {New DataGridViewCellEventArgs(0, fila.Index)})
-        Assert.Equal({"Actualizar", "99050", "JEFE"}, {f.Button1.Text, f.txtnumero.Text, f.txtresponsable.Text})
+        Assert.Equal({"Actualizar", numero, "JEFE"}, {f.Button1.Text, f.txtnumero.Text, f.txtresponsable.Text})
         Assert.Equal({"INVPT1", "10", "6", "60.00000"}, {1, 3, 4, 5}.Select(Function(c) f.grilla.get_TextMatrix(1, c)).ToArray())
         Assert.Equal({"INVMP1", "20", "3"}, {2, 4, 5}.Select(Function(c) f.gmprima.get_TextMatrix(1, c)).ToArray())
         File.Delete("programas.log")
@@ -496,16 +497,16 @@ Public Class InventarioTests
         Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
             f.Button14.PerformClick()
         End Using
-        Llamada("PrParametros.exe|/IMPORDE 99050")
+        Llamada("PrParametros.exe|/IMPORDE " & numero)
         Using d As New Dialogos(Dialogos.Con(Sub(c)
                                                  DirectCast(c, FrmUsuarioClave).txtclave.Text = ""
                                                  DirectCast(c, FrmUsuarioClave).Button1.PerformClick()
                                              End Sub), Dialogos.Boton(DialogResult.Yes))
             f.Button3.PerformClick()
-            Assert.Contains(d.Textos, Function(t) t.Contains("Documento 99050 eliminado"))
+            Assert.Contains(d.Textos, Function(t) t.Contains("Documento " & numero & " eliminado"))
         End Using
-        Assert.Equal("ELIMINADO", Entorno.Empresa("select estado from ordenprodcab where numeroord=99050"))
-        Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from transacciones where referencia='OPr.99050'")))
+        Assert.Equal("ELIMINADO", Entorno.Empresa("select estado from ordenprodcab where numeroord=@p0", numero))
+        Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from transacciones where referencia=@p0", "OPr." & numero)))
         f.Close()
     End Sub
 
@@ -599,16 +600,10 @@ Public Class InventarioTests
 
     <Fact>
     Public Sub J192_Falta_de_materia_prima_pregunta_y_No_no_guarda()
-        Dim m = Entorno.Menu()
+        Entorno.Menu()
         Formula()
         Entorno.Empresa("update productos set stock=5 where codigo='INVMP1'")
-        m.OrdenesToolStripMenuItem.PerformClick()
-        Dim f = GALLELIX.My.MyProject.Forms.FrmProduccOrden
-        f.grilla.Row = 1
-        Using d As New Dialogos(Elegir("INVPT1"))
-            Tecla(f.grilla, Keys.F1)
-        End Using
-        Teclear(f.grilla, "10")
+        Dim f = NuevaOrden("10")
         Dim antes = Entorno.Empresa("select count(*) from ordenprodcab")
         Using d As New Dialogos(Dialogos.Boton(DialogResult.No))
             f.Button1.PerformClick()
@@ -663,14 +658,8 @@ Public Class InventarioTests
     Public Sub Orden_guardada_se_finaliza_y_ya_no_se_modifica()
         Dim m = Entorno.Menu()
         Formula()
-        m.OrdenesToolStripMenuItem.PerformClick()
-        Dim o = GALLELIX.My.MyProject.Forms.FrmProduccOrden
+        Dim o = NuevaOrden("1")
         Dim numero = o.txtnumero.Text
-        o.grilla.Row = 1 : o.grilla.Col = 1
-        Using d As New Dialogos(Elegir("INVPT1"))
-            Tecla(o.grilla, Keys.F1)
-        End Using
-        Teclear(o.grilla, "1")
         Using d As New Dialogos(Dialogos.Boton(DialogResult.OK), Dialogos.Boton(DialogResult.No))
             o.Button1.PerformClick()
         End Using
