@@ -40,24 +40,21 @@ Public Class ContabilidadTests
         Next
     End Sub
 
-    ' J200 + J203: F1 in Facturas lists the open invoice; 40 of it is paid from a receipt
-    ' voucher; saving writes header, lines, journal entry, cash record and the ABONO row, and the
-    ' invoice is then listed with 60 left.
-    <Fact>
-    Public Sub J200_J203_comprobante_de_ingreso_abona_la_factura_del_cliente()
-        DatosCliente()
+    ' Comprobantes, a receipt of the date from the customer: F1 in Facturas lists the open invoices
+    ' (each "number=balance" added to listados) and the value is typed on the first to pay it;
+    ' cash debited, the customer's account credited.
+    Private Shared Function Cobro(fecha As Date, valor As String, concepto As String, listados As List(Of String)) As FrmContaCompr
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
         f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
-        f.dtfecha.Value = #2/1/2024#
+        f.dtfecha.Value = fecha
         f.txtruc.Text = Ruc
         f.PresentarDatosCliente()
-        f.txtconcepto.Text = "ABONO PRUEBA"
-        Dim listados As New List(Of String)
+        f.txtconcepto.Text = concepto
         Dim elegir = Dialogos.Con(Sub(p)
                                       Dim pantalla = DirectCast(p, FrmPantallaCuentaCli)
                                       listados.Add(pantalla.grilla.get_TextMatrix(1, 1) & "=" & pantalla.grilla.get_TextMatrix(1, 3))
                                       pantalla.grilla.Row = 1
-                                      For Each letra In "40"
+                                      For Each letra In valor
                                           pantalla.grilla.GetType().GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(pantalla.grilla, {New KeyPressEventArgs(letra)})
                                       Next
                                       pantalla.grilla.GetType().GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(pantalla.grilla, {EventArgs.Empty})
@@ -66,11 +63,22 @@ Public Class ContabilidadTests
         Using d As New Dialogos(elegir)
             Manejar(f, "txtfacturas_KeyDown", f.txtfacturas, New KeyEventArgs(Keys.F1))
         End Using
+        Asiento(f, "1.01.01.01|CAJA|" & valor & "||", "1.01.02.01|CLIENTES||" & valor & "|")
+        f.txtcontado.Text = valor
+        Return f
+    End Function
+
+    ' J200 + J203: F1 in Facturas lists the open invoice; 40 of it is paid from a receipt
+    ' voucher; saving writes header, lines, journal entry, cash record and the ABONO row, and the
+    ' invoice is then listed with 60 left.
+    <Fact>
+    Public Sub J200_J203_comprobante_de_ingreso_abona_la_factura_del_cliente()
+        DatosCliente()
+        Dim listados As New List(Of String)
+        Dim f = Cobro(#2/1/2024#, "40", "ABONO PRUEBA", listados)
         Assert.Equal({"001-001-0096001=100"}, listados)
         Assert.Equal("40", f.GrillaCliProv.get_TextMatrix(1, 2))
         Assert.Equal("40.00", f.txtvalorfactura.Text)
-        Asiento(f, "1.01.01.01|CAJA|40||", "1.01.02.01|CLIENTES||40|")
-        f.txtcontado.Text = "40"
         Dim numero = CLng(f.lblnumero.Text)
         Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
             f.Button1.PerformClick()
@@ -240,6 +248,12 @@ Public Class ContabilidadTests
         f.Close()
         Return referencia
     End Function
+    ' A test's own journal entries removed (its leftovers).
+    Private Shared Sub Borrar(ParamArray referencias() As String)
+        For Each r In referencias
+            Entorno.Empresa("delete from transacciones where referencia=@p0", r)
+        Next
+    End Sub
     ' J229: each month's balance with the opening balance, on answering Yes. Account
     ' 2.01.07.03.02 gets opening balance 10 and journal vouchers of 5 in January and 2 in
     ' February 2024; the cumulative vertical analysis of March brings the months up to date.
@@ -263,9 +277,7 @@ Public Class ContabilidadTests
             f.Close()
         Finally
             SaldoInicial("2.01.07.03.02", "0")
-            For Each r In referencias
-                Entorno.Empresa("delete from transacciones where referencia=@p0", r)
-            Next
+            Borrar(referencias)
         End Try
     End Sub
     ' ---- Vouchers (FrmContaCompr): type, party, entry, bank, cheque, search, reprint, image ----
@@ -443,14 +455,18 @@ Public Class ContabilidadTests
         Assert.Equal("0.00", f.txtdif.Text)
         f.Close()
     End Sub
-    ' A receipt voucher of its own (99660, customer Ruc, February 2024) with two account lines.
-    Private Shared Sub Comprobante96()
+    ' A receipt of its own from the customer (10 February 2024, 12 of the invoice paid), saved;
+    ' its number.
+    Private Shared Function Comprobante96() As String
         DatosCliente()
-        Entorno.Empresa("delete from comprobanteingc where documento=99660")
-        Entorno.Empresa("delete from comprobanteingd where documento=99660")
-        Entorno.Empresa("insert into comprobanteingc(documento,fecha,concepto,cliente,estadocompr,contado) values(99660,'2024-02-10','BUSCAR 96',@p0,'REGISTRO',12)", Ruc)
-        Entorno.Empresa("insert into comprobanteingd(documento,codigo,descripcion,debe,haber) values(99660,'1.01.01.01','CAJA',12,0),(99660,'1.01.02.01','CLIENTES',0,12)")
-    End Sub
+        Dim f = Cobro(#2/10/2024#, "12", "BUSCAR 96", New List(Of String))
+        Dim numero = f.lblnumero.Text
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            f.Button1.PerformClick()
+        End Using
+        f.Close()
+        Return numero
+    End Function
     Private Shared Function Documentos(g As DataGridView) As String
         Return String.Join(" ", DirectCast(g.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("DOCUMENTO")) & "=" & CStr(r("TOTAL"))))
     End Function
@@ -521,26 +537,26 @@ Public Class ContabilidadTests
     ' shows it for update; the month presets the dates.
     <Fact>
     Public Sub J208_busca_comprobantes_y_presenta_el_elegido()
-        Comprobante96()
+        Dim numero = Comprobante96()
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
         f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
         f.dtdesde.Value = #2/1/2024#
         f.dthasta.Value = #2/29/2024#
         Manejar(f, "Button10_Click", f.Button10, EventArgs.Empty)
-        Assert.Contains("99660=12", Documentos(f.DataGridView1))
-        f.txtdesde.Text = "99660"
+        Assert.Contains(numero & "=12", Documentos(f.DataGridView1))
+        f.txtdesde.Text = numero
         Manejar(f, "Button12_Click", f.Button12, EventArgs.Empty)
-        Assert.Equal("99660=12", Documentos(f.DataGridView2))
+        Assert.Equal(numero & "=12", Documentos(f.DataGridView2))
         ' By account the total is that account's debit on the voucher.
         f.txtcodigo.Text = "1.01.01.01"
         Manejar(f, "Button13_Click", f.Button13, EventArgs.Empty)
-        Assert.Contains("99660=12", Documentos(f.DataGridView3))
+        Assert.Contains(numero & "=12", Documentos(f.DataGridView3))
         f.txtcodigo.Text = "1.01.02.01"
         Manejar(f, "Button13_Click", f.Button13, EventArgs.Empty)
-        Assert.Contains("99660=0", Documentos(f.DataGridView3))
+        Assert.Contains(numero & "=0", Documentos(f.DataGridView3))
         f.txtproveedor.Text = Ruc
         Manejar(f, "Button20_Click", f.Button20, EventArgs.Empty)
-        Assert.Contains("99660=12", Documentos(f.DataGridView4))
+        Assert.Contains(numero & "=12", Documentos(f.DataGridView4))
         f.DataGridView2.CurrentCell = f.DataGridView2.Rows(0).Cells(0)
         Manejar(f, "DataGridView2_CellDoubleClick", f.DataGridView2, New DataGridViewCellEventArgs(0, 0))
         Assert.Equal({"BUSCAR 96", Ruc, "CLIENTE CONTA", "Actualizar"}, {f.txtconcepto.Text, f.txtruc.Text, f.txtnombre.Text, f.Button1.Text})
@@ -550,14 +566,12 @@ Public Class ContabilidadTests
         Assert.Equal(New Date(Now.Year, 2, 1), f.dtdesde.Value.Date)
         Assert.Equal(New Date(Now.Year, 3, 1).AddDays(-1), f.dthasta.Value.Date)
         f.Close()
-        Entorno.Empresa("delete from comprobanteingc where documento=99660")
-        Entorno.Empresa("delete from comprobanteingd where documento=99660")
     End Sub
 
     ' J209: each search tab reprints its selected voucher through PrParametros /REPCOMP.
     <Fact>
     Public Sub J209_reimprime_el_comprobante_de_cada_busqueda()
-        Comprobante96()
+        Dim numero = Comprobante96()
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
         f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
         f.dtdesde.Value = #2/10/2024# : f.dthasta.Value = #2/10/2024#
@@ -566,18 +580,16 @@ Public Class ContabilidadTests
         Manejar(f, "Button20_Click", f.Button20, EventArgs.Empty)
         f.cmbtipocomp.Text = "COMPROBANTE DE EGRESO"
         Dim desde = Marca()
-        f.DataGridView1.CurrentCell = f.DataGridView1.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = "99660").Cells(0)
+        f.DataGridView1.CurrentCell = f.DataGridView1.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = numero).Cells(0)
         Manejar(f, "Button14_Click", f.Button14, EventArgs.Empty)
-        Assert.True(EnLog(desde, "/REPCOMP CE 99660"))
+        Assert.True(EnLog(desde, "/REPCOMP CE " & numero))
         f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
-        f.DataGridView4.CurrentCell = f.DataGridView4.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = "99660").Cells(0)
+        f.DataGridView4.CurrentCell = f.DataGridView4.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = numero).Cells(0)
         desde = Marca()
         Manejar(f, "Button18_Click", f.Button18, EventArgs.Empty)
-        Assert.True(EnLog(desde, "/REPCOMP CI 99660"))
+        Assert.True(EnLog(desde, "/REPCOMP CI " & numero))
         Assert.Equal("001", GetSetting("GALLELIX", "EMPRESA", "DIRECTACTUAL"))
         f.Close()
-        Entorno.Empresa("delete from comprobanteingc where documento=99660")
-        Entorno.Empresa("delete from comprobanteingd where documento=99660")
     End Sub
 
     ' J210: the scanned voucher is attached from a file and shown in the viewer; without one the
@@ -676,17 +688,17 @@ Public Class ContabilidadTests
         Assert.Contains("Clave: ", linea)
         f.Close()
     End Sub
-    ' April 2024 movements of 30 and 10 on two movement accounts of one group of the chart.
-    Private Shared Sub Grupo96(uno As String, dos As String)
+    ' A journal voucher of April 2024: 30 and 10 on two movement accounts of one group of the
+    ' chart, against cash. Returns its reference.
+    Private Shared Function Grupo96(uno As String, dos As String) As String
         Entorno.Menu()
-        Entorno.Empresa("delete from transacciones where diario=99614")
-        Entorno.Empresa("insert into transacciones(cuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado) values(@p0,99614,1,'GASTO','CMP.DI.99614','CON',4,30,'2024-04-10','REGISTRO'),(@p1,99614,2,'GASTO','CMP.DI.99614','CON',4,10,'2024-04-10','REGISTRO')", uno, dos)
-    End Sub
+        Return Diario(#4/10/2024#, uno & "||30||", dos & "||10||", "1.01.01.01|CAJA||40|")
+    End Function
 
     ' J225: vertical analysis: each movement account's share of its group's level-1 total.
     <Fact>
     Public Sub J225_analisis_vertical_del_grupo_por_mes()
-        Grupo96("5.01.02.01", "5.02.01.10")
+        Dim referencias = {Grupo96("5.01.02.01", "5.02.01.10"), ""}
         Dim f = Abrir(Of FrmContaRepAV)(Entorno.Menu().AnalisisVerticalToolStripMenuItem)
         f.dtfecha.Value = #4/15/2024#
         f.chkacumulado.Checked = False
@@ -699,20 +711,20 @@ Public Class ContabilidadTests
         Assert.Equal("10|25", CStr(Entorno.Empresa("select concat(meses,'|',porcentaje) from rindices1 where cuenta='5.02.01.10'")))
         ' Cumulative: every month up to April is recomputed from the journal (a March movement
         ' made since counts), plus the opening balance.
-        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,valor,fechareferencia) values('5.02.01.10','COMISIONES',99614,3,10,'2024-03-10')")
+        referencias(1) = Diario(#3/10/2024#, "5.02.01.10|COMISIONES|10||", "1.01.01.01|CAJA||10|")
         f.chkacumulado.Checked = True
         f.Button1.PerformClick()
         Assert.Equal("30|60", CStr(Entorno.Empresa("select concat(meses,'|',porcentaje) from rindices1 where cuenta='5.01.02.01'")))
         Assert.Equal("20|40", CStr(Entorno.Empresa("select concat(meses,'|',porcentaje) from rindices1 where cuenta='5.02.01.10'")))
         f.Close()
-        Entorno.Empresa("delete from transacciones where diario=99614")
+        Borrar(referencias)
     End Sub
 
     ' J226: the ratio picked with F1 is computed from its formula over the accounts named in its
     ' table, and listed in repindices for the report.
     <Fact>
     Public Sub J226_indice_financiero_desde_su_formula()
-        Grupo96("1.01.02.02", "1.01.03.02")
+        Dim referencia = Grupo96("1.01.02.02", "1.01.03.02")
         Entorno.Empresa("delete from formulaindices where nombre='LIQ96'")
         Entorno.Empresa("insert into formulaindices(nombre,concepto,formula,tabla) values('LIQ96','LIQUIDEZ NOVENTA Y SEIS','UNO / DOS','if96')")
         Entorno.Empresa("drop table if exists if96")
@@ -733,18 +745,15 @@ Public Class ContabilidadTests
         f.Close()
         Entorno.Empresa("delete from formulaindices where nombre='LIQ96'")
         Entorno.Empresa("drop table if exists if96")
-        Entorno.Empresa("delete from transacciones where diario=99614")
+        Borrar(referencia)
     End Sub
 
     ' J228: a double click types the new code; "Actualizar Codigos" renames the account in the
-    ' chart, the journal and the voucher lines.
+    ' chart, the journal and the voucher lines (of a journal voucher saved on it).
     <Fact>
     Public Sub J228_cambia_el_codigo_de_la_cuenta_en_todas_las_tablas()
         Entorno.Menu()
-        Entorno.Empresa("delete from transacciones where diario=99616")
-        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,valor,fechareferencia) values('4.02.01','SOBRANTE DE INVENTARIO',99616,1,5,'2024-05-01')")
-        Entorno.Empresa("delete from comprobanteegrd where documento=99616")
-        Entorno.Empresa("insert into comprobanteegrd(documento,codigo,descripcion,debe) values(99616,'4.02.01','SOBRANTE DE INVENTARIO',5)")
+        Dim referencia = Diario(#5/1/2024#, "4.02.01|SOBRANTE DE INVENTARIO|5||", "1.01.01.01|CAJA||5|")
         Try
             Dim f = Abrir(Of FrmCuentaactualizacodigo)(Entorno.Menu().ToolStripMenuItem41)
             f.g.Row = Enumerable.Range(1, f.g.Rows - 1).First(Function(i) f.g.get_TextMatrix(i, 0) = "4.02.01")
@@ -758,13 +767,12 @@ Public Class ContabilidadTests
             End Using
             Assert.Equal("4.02.09|", f.g.get_TextMatrix(f.g.Row, 0) & "|" & f.g.get_TextMatrix(f.g.Row, 3))
             Assert.Equal("SOBRANTE DE INVENTARIO", CStr(Entorno.Empresa("select nombrecuenta from cuentas where cuenta='4.02.09'")))
-            Assert.Equal("4.02.09", CStr(Entorno.Empresa("select cuenta from transacciones where diario=99616")))
-            Assert.Equal("4.02.09", CStr(Entorno.Empresa("select codigo from comprobanteegrd where documento=99616")))
+            Assert.Equal("4.02.09", CStr(Entorno.Empresa("select cuenta from transacciones where referencia=@p0 and valor>0", referencia)))
+            Assert.Equal("4.02.09", CStr(Entorno.Empresa("select codigo from comprobantediariod where documento=@p0 and debe>0", referencia.Substring(7))))
             f.Close()
         Finally
             Entorno.Empresa("update cuentas set cuenta='4.02.01' where cuenta='4.02.09'")
-            Entorno.Empresa("delete from transacciones where diario=99616")
-            Entorno.Empresa("delete from comprobanteegrd where documento=99616")
+            Borrar(referencia)
         End Try
     End Sub
     Private Shared Function Renglones(g As AxMSFlexGridLib.AxMSFlexGrid, desde As Integer, hasta As Integer) As List(Of String)
