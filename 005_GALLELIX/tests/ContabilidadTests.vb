@@ -31,13 +31,7 @@ Public Class ContabilidadTests
     End Sub
 
     Private Shared Sub Asiento(f As FrmContaCompr, ParamArray lineas() As String)
-        f.g.Rows = lineas.Length + 1
-        For i = 0 To lineas.Length - 1
-            Dim c = lineas(i).Split("|"c)
-            For j = 0 To c.Length - 1
-                f.g.set_TextMatrix(i + 1, j, c(j))
-            Next
-        Next
+        Llenar(f.g, lineas)
     End Sub
 
     ' Comprobantes, a receipt of the date from the customer: F1 in Facturas lists the open invoices
@@ -310,8 +304,8 @@ Public Class ContabilidadTests
     <Fact>
     Public Sub J201_el_tipo_de_comprobante_adapta_la_pantalla_y_el_numero()
         Entorno.Menu()
-        Entorno.Empresa("delete from comprobantecajac where documento in (9,10)")
-        Entorno.Empresa("insert into comprobantecajac(documento,fecha,concepto,estadocompr) values(9,'2024-01-01','NUEVE','REGISTRO'),(10,'2024-01-01','DIEZ','REGISTRO')")
+        ' A journal voucher saved first: its type has a number to follow.
+        Borrar(Diario(#1/2/2024#, "5.02.01.10|COMISIONES|3||", "1.01.01.01|CAJA||3|"))
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
         f.cmbtipocomp.Text = "COMPROBANTE DE EGRESO"
         Assert.True(f.txtbanco.Visible)
@@ -320,14 +314,14 @@ Public Class ContabilidadTests
         f.cmbtipocomp.Text = "COMPROBANTE DE EGRESO DE CAJA"
         Assert.False(f.txtcheque.Visible)
         Assert.False(f.chkdebitocreditobanc.Visible)
-        Assert.Equal(CStr(CLng(Entorno.Empresa("select max(documento)+1 from comprobantecajac"))), f.lblnumero.Text)
+        Assert.Equal(CStr(CLng(Entorno.Empresa("select coalesce(max(documento),0)+1 from comprobantecajac"))), f.lblnumero.Text)
         f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
         Assert.False(f.txtbanco.Visible)
         Assert.DoesNotContain("LCOMPRA", f.cmbtipodoc.Items.Cast(Of String)())
         f.cmbtipocomp.Text = "COMPROBANTE DE DIARIO"
         Assert.False(f.Button9.Visible)
         Assert.Equal("N.Doc", f.Label13.Text)
-        Entorno.Empresa("delete from comprobantecajac where documento in (9,10)")
+        Assert.Equal(CStr(CLng(Entorno.Empresa("select max(documento)+1 from comprobantediarioc"))), f.lblnumero.Text)
         f.Close()
     End Sub
 
@@ -408,8 +402,7 @@ Public Class ContabilidadTests
     <Fact>
     Public Sub J205_J231_edita_el_asiento_con_plan_de_cuentas_flujo_y_plantilla()
         DatosCliente()
-        Entorno.Empresa("delete from plantilla where nombre='PLANTILLA 96'")
-        Entorno.Empresa("insert into plantilla(nombre,concepto,cuenta,debe,haber) values('PLANTILLA 96','PAGO PLANTILLA','1.01.01.01',15,0),('PLANTILLA 96','PAGO PLANTILLA','1.01.02.01',0,15)")
+        Entorno.PlantillaContable("PLANTILLA 96", "PAGO PLANTILLA", "1.01.01.01|CAJA|15|", "1.01.02.01|CLIENTES||15")
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
         f.cmbtipocomp.Text = "COMPROBANTE DE DIARIO"
         Dim listado As New List(Of String)

@@ -229,4 +229,27 @@ Public Module Entorno
         End Using
         p.Close()
     End Sub
+
+    ' Its "Definicion de Plantillas Contables" tab: an entry template of the name and concept with
+    ' the lines "cuenta|nombre|debe|haber" in its grid, Registrar.
+    Public Sub PlantillaContable(nombre As String, concepto As String, ParamArray lineas() As String)
+        Dim p = Parametros()
+        p.txtnombreplantilla.Text = nombre : p.txtconceptoplantilla.Text = concepto
+        Llenar(p.gplantilla, lineas)
+        Using d As New Dialogos()
+            Pulsar(p.btregistra)
+        End Using
+        p.Close()
+    End Sub
+
+    ' A grid's rows typed from lines of cells separated by "|".
+    Public Sub Llenar(g As AxMSFlexGridLib.AxMSFlexGrid, lineas() As String)
+        g.Rows = lineas.Length + 1
+        For i = 0 To lineas.Length - 1
+            Dim c = lineas(i).Split("|"c)
+            For j = 0 To c.Length - 1
+                g.set_TextMatrix(i + 1, j, c(j))
+            Next
+        Next
+    End Sub
 End Module
