@@ -385,11 +385,12 @@ Public Class ContabilidadTests
         End Using
         f.Close()
     End Sub
-    ' Stand-in for Entorno.CuentasDeVentas (helper r16), dropped once that is on main: the cash
-    ' account on the Ventas tab of Parámetros, Actualizar.
+    ' Stand-in for Entorno.CuentasDeVentas (helper r16), dropped once that is on main: VAT 12% and
+    ' the sales accounts of the shipped chart on the Ventas tab of Parámetros, Actualizar.
     Private Shared Sub CuentasDeVentas()
         Dim p = Entorno.Parametros()
-        p.txtctacontadov.Text = "1.01.01.01"
+        p.txtivav.Text = "12" : p.txtctacontadov.Text = "1.01.01.01" : p.txtctaventas12.Text = "4.01.01" : p.txtctavaloriva.Text = "2.01.07.01.01"
+        p.txtctaventas0.Text = "4.01.02" : p.txtctadescuentov.Text = "4.01.10" : p.txttransportevtas.Text = "4.01.05" : p.txtctadevventa.Text = "4.01.11" : p.txtanticipo.Text = "2.01.10.01"
         Using d As New Dialogos()
             Pulsar(p.Button3)
         End Using

@@ -254,14 +254,29 @@ Public Class MenuTests
     End Sub
 
     ' J24, J25: a user sees only the modules of his usuarios row, and only the items he has a
-    ' restricciones_por_usuario row for; USUARIO is never restricted.
+    ' restricciones_por_usuario row for; USUARIO is never restricted. User MENULIM is made in
+    ' Herramientas › Gestión (Guardar), "Notas de credito a factura" ticked in its submenu list
+    ' (Aplicar), and Inventario and Contabilidad unticked in a child process (that button ends it).
     <Fact>
     Public Sub UsuarioVeSoloSusModulosYSusItems()
-        Entorno.Menu()
+        Entorno.Menu().GestionToolStripMenuItem.PerformClick()
         Entorno.Sql("GALLELIX", "delete from usuarios where usuario='MENULIM'")
         Entorno.Sql("GALLELIX", "delete from restricciones_por_usuario where usuario='MENULIM'")
-        Entorno.Sql("GALLELIX", "insert into usuarios(usuario,clave,tipo,ventas,moduloinv,compras) values('MENULIM','','USUARIO',1,0,1)")
-        Entorno.Sql("GALLELIX", "insert into restricciones_por_usuario(usuario,menu) values('MENULIM','MENU VENTAS SUBMENU Notas de credito a factura')")
+        Dim g = GALLELIX.My.MyProject.Forms.FrmHerrUsrNuevo
+        g.txtusuario.Text = "MENULIM" : g.txtclave.Text = "abc" : g.txtconfirmaclave.Text = "abc" : g.OptUsr.Checked = True
+        Using d As New Dialogos()
+            g.Button1.PerformClick()
+        End Using
+        Using d As New Dialogos(Elegir("MENULIM"))
+            Tecla(g.txtusuario, Keys.F1)
+        End Using
+        Using d As New Dialogos()
+            g.Button6.PerformClick()
+            g.chk_list_menus.SetItemChecked(g.chk_list_menus.Items.IndexOf("MENU VENTAS SUBMENU Notas de credito a factura"), True)
+            g.Button7.PerformClick()
+        End Using
+        g.Close()
+        EnHijo(NameOf(ModulosDeUsuario))
         Dim anterior = Mdlprincipal.usuario
         Dim m As New mdimenu
         Try
@@ -283,6 +298,19 @@ Public Class MenuTests
             Entorno.Sql("GALLELIX", "delete from restricciones_por_usuario where usuario='MENULIM'")
         End Try
         Assert.True(Entorno.Menu().ToolStripMenuItem18.Enabled)
+    End Sub
+
+    <HijoDelMenu>
+    Public Sub ModulosDeUsuario()
+        Entorno.Menu().GestionToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmHerrUsrNuevo
+        Using d As New Dialogos(Elegir("MENULIM"))
+            Tecla(f.txtusuario, Keys.F1)
+        End Using
+        f.chkinventarios.Checked = False : f.chkcontabilidad.Checked = False
+        Using d As New Dialogos()
+            f.Button5.PerformClick()
+        End Using
     End Sub
 
     ' J26, J27 on a company database of their own: an empty bodegas gets 1 and 99 and the first is
