@@ -626,6 +626,7 @@ Public Class ContabilidadTests
     Public Sub J218_cuadra_el_centavo_del_asiento_de_venta()
         Diarios(#3/5/2024#)
         Entorno.Empresa("delete from transacciones where diario=99613")
+        ' A sale's entry a cent off, which no screen saves.
         Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado) values('1.01.05.03','ANTICIPO DE IMPUESTO A LA RENTA',99613,1,'VENTA','CV-001-001-0099613','EGR',3,10,'2024-03-05','REGISTRO'),('3.01.01','CAPITAL SUSCRITO',99613,2,'VENTA','CV-001-001-0099613','EGR',3,-6,'2024-03-05','REGISTRO'),('3.01.01','CAPITAL SUSCRITO',99613,3,'IVA','CV-001-001-0099613','EGR',3,-3.99,'2024-03-05','REGISTRO')")
         Dim f = Abrir(Of FrmContaDiarios)(Entorno.Menu().LibroDiarioToolStripMenuItem)
         f.txtdesde.Text = "99613"
@@ -720,6 +721,7 @@ Public Class ContabilidadTests
     Public Sub J226_indice_financiero_desde_su_formula()
         Dim referencia = Grupo96("1.01.02.02", "1.01.03.02")
         Entorno.Empresa("delete from formulaindices where nombre='LIQ96'")
+        ' The ratio and its table: no screen of the program writes them.
         Entorno.Empresa("insert into formulaindices(nombre,concepto,formula,tabla) values('LIQ96','LIQUIDEZ NOVENTA Y SEIS','UNO / DOS','if96')")
         Entorno.Empresa("drop table if exists if96")
         Entorno.Empresa("create table if96(formula VARCHAR(200), total DOUBLE, `ANTICIPOS A EMPLEADOS` DOUBLE, `PRODUCTOS EN PROCESO` DOUBLE)")
@@ -809,6 +811,7 @@ Public Class ContabilidadTests
     <Fact>
     Public Sub J233_compara_credito_de_proveedores_con_la_contabilidad()
         Entorno.Menu()
+        ' Documents and postings that disagree, which no screen leaves so.
         Entorno.Empresa("delete from ingresocab where refingreso in ('96801','96802')")
         Entorno.Empresa("insert into ingresocab(refingreso,fecha,credito,estado) values('96801','2024-06-01',40,'REGISTRO'),('96802','2024-06-01',15,'REGISTRO')")
         Entorno.Empresa("delete from notadebitocab where refingreso='96803'")
@@ -847,6 +850,7 @@ Public Class ContabilidadTests
     <Fact>
     Public Sub J234_compara_credito_de_clientes_con_la_contabilidad()
         Entorno.Menu()
+        ' Documents and postings that disagree, which no screen leaves so.
         Entorno.Empresa("delete from egresocab where refegreso='001-001-0096701'")
         Entorno.Empresa("insert into egresocab(refegreso,fecha,credito,estado) values('001-001-0096701','2024-06-01',50,'REGISTRO')")
         Entorno.Empresa("delete from transacciones where diario=99619")

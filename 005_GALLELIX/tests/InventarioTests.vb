@@ -113,6 +113,7 @@ Public Class InventarioTests
             Producto("INVII2", 0, 3)
             Entorno.Empresa("update productos set categoria='INVCAT', stockinicial=0 where codigo in ('INVII1','INVII2')")
             Entorno.Empresa("update productos set stockinicial=4 where codigo='INVII2'")
+            ' Categories are kept by the outside PrParametros (/CAT), not by a screen of the program.
             Entorno.Empresa("delete from categorias where categoria='INVCAT'")
             Entorno.Empresa("insert into categorias(categoria) values('INVCAT')")
             Dim f As New FrmProdInvInicial With {.MdiParent = Entorno.Menu()}
@@ -141,8 +142,8 @@ Public Class InventarioTests
         End Try
     End Sub
 
-    ' A second branch (company 091, DB GALLELIX091) while a test runs; the main DB's row is
-    ' removed afterwards so other logins keep seeing one company.
+    ' A second branch (company 091, DB GALLELIX091) while a test runs (no screen of the program adds
+    ' a company); the main DB's row is removed afterwards so other logins keep seeing one company.
     Private Shared Sub Sucursal()
         Entorno.Bash("bash 005_GALLELIX/db/crear.sh --empresa GALLELIX091 >/dev/null")
         Entorno.Sql("GALLELIX", "delete from empresas where directorio='091'")
@@ -329,7 +330,8 @@ Public Class InventarioTests
     End Sub
 
     ' Documents of their own for product INVKA1: stock 10 at start, a sale of 3 and a transfer of 2
-    ' with their kardex rows, a purchase of 6 without one.
+    ' with their kardex rows, a purchase of 6 without one (documents and kardex that disagree,
+    ' which no screen leaves so).
     Private Shared Sub Movimientos()
         Producto("INVKA1", 5, 1)
         Entorno.Empresa("update productos set stockinicial=10 where codigo='INVKA1'")
@@ -568,13 +570,21 @@ Public Class InventarioTests
         f.Close()
     End Sub
 
+    ' Herramientas › Bloquear mes: January 2020 locked (Bloquear) or unlocked (Desbloquear).
+    Private Shared Sub Enero2020(bloquear As Boolean)
+        Entorno.Menu().BloquearMesToolStripMenuItem.PerformClick()
+        Dim b = GALLELIX.My.MyProject.Forms.FrmHerrBloquearMes
+        b.cmbmes.SelectedIndex = 0 : b.txtanio.Text = "2020"
+        If bloquear Then b.Button1.PerformClick() Else b.Button3.PerformClick()
+        b.Close()
+    End Sub
+
     <Fact>
     Public Sub J173_Transferencia_en_mes_bloqueado_o_con_cantidad_cero_no_se_registra()
         Dim m = Entorno.Menu()
         Sucursal()
+        Enero2020(True)
         Try
-            Entorno.Empresa("delete from bloqueomes where anio='2020' and mes=1")
-            Entorno.Empresa("insert into bloqueomes(anio,mes) values('2020',1)")
             m.ToolStripMenuItem32.PerformClick()
             Dim f = GALLELIX.My.MyProject.Forms.FrmProdTraspasoentrelocal
             f.txtcuentaegreso.Text = "5.01.01" : f.txtcuentaingreso.Text = "2.01.03.01"
@@ -594,7 +604,7 @@ Public Class InventarioTests
             f.Close()
         Finally
             Entorno.Sql("GALLELIX", "delete from empresas where directorio='091'")
-            Entorno.Empresa("delete from bloqueomes where anio='2020' and mes=1")
+            Enero2020(False)
         End Try
     End Sub
 

@@ -173,14 +173,14 @@ Public Class LoginTests
         File.WriteAllText(NameOf(CincoIntentos) & ".txt", "SIGUE?si")
     End Sub
 
-    ' J4: a user whose cash register is already closed today cannot enter: the program ends.
+    ' J4: a user whose cash register is already closed today cannot enter: the program ends. The
+    ' day is closed first in Ventas › Cierre de caja, 1 counted and the difference accepted (which
+    ' ends the program too).
     <Fact>
     Public Sub CajaCerradaHoyNoDejaIngresar()
         Preparar()
         Dim cn As New ADODB.Connection
-        cn.Open("DSN=" & Dsn & "001")
-        Mdlprincipal.ComandoConParametros(cn, "insert into cierredia(usuario,fecha,directorio) values(?,?,?)", "USUARIO", Now.Date, "001").Execute()
-        cn.Close()
+        Assert.Equal("SIGUE?no", Hijo(NameOf(CierreDelDia)))
         Try
             Assert.Contains("Ya se ha cerrado la caja en esta fecha", Hijo(NameOf(IngresoConCajaCerrada)))
         Finally
@@ -190,8 +190,8 @@ Public Class LoginTests
         End Try
     End Sub
 
-    <HijoDelMenu>
-    Public Sub IngresoConCajaCerrada()
+    ' The login with company NUEVA EMPRESA and user USUARIO chosen, no password.
+    Private Shared Function Elegidos() As GALLELIX.MdlEmpresaSelecc
         Dim f As GALLELIX.MdlEmpresaSelecc
         Using d As New Dialogos()
             f = AbrirLogin(d)
@@ -199,6 +199,26 @@ Public Class LoginTests
         f.lstempresas.SelectedItem = "NUEVA EMPRESA"
         f.cmbusuarios.Text = "USUARIO"
         f.txtclave.Text = ""
+        Return f
+    End Function
+
+    <HijoDelMenu>
+    Public Sub CierreDelDia()
+        Using d As New Dialogos()
+            Elegidos().Button1.PerformClick()
+        End Using
+        GALLELIX.My.MyProject.Forms.mdimenu.CierreDeCajaToolStripMenuItem.PerformClick()
+        Dim c = GALLELIX.My.MyProject.Forms.FrmCajaCierre
+        c.txtvalor.Text = "1"
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes), Dialogos.Boton(DialogResult.Yes))
+            c.Button1.PerformClick()
+        End Using
+        File.WriteAllText(NameOf(CierreDelDia) & ".txt", "SIGUE?si")
+    End Sub
+
+    <HijoDelMenu>
+    Public Sub IngresoConCajaCerrada()
+        Dim f = Elegidos()
         Using d As New Dialogos(Dialogos.Con(Sub(m)
                                                  File.WriteAllText(NameOf(IngresoConCajaCerrada) & ".txt", Dialogos.TextoDe(m))
                                                  m.DialogResult = DialogResult.OK

@@ -226,7 +226,7 @@ Public Class MenuTests
     End Sub
 
     ' J23 on a main database of its own: the transfer between branches needs another company; with
-    ' one it opens and lists it.
+    ' one it opens and lists it. The companies are inserted: no screen of the program adds one.
     <Fact>
     Public Sub TraspasoEntreLocalesNecesitaOtraEmpresa()
         Dim m = Entorno.Menu()
