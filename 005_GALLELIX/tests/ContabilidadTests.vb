@@ -352,6 +352,14 @@ Public Class ContabilidadTests
         f.Close()
     End Sub
 
+    ' A button of the voucher screen pressed, and the message it answers with.
+    Private Shared Sub Mensaje(boton As Button, texto As String)
+        Using d As New Dialogos()
+            Manejar(boton.FindForm(), boton.Name & "_Click", boton, EventArgs.Empty)
+            Assert.Contains(d.Textos, Function(t) t.Contains(texto))
+        End Using
+    End Sub
+
     ' J204: the receipt's entry on screen: cash account debit, customer account credit; without a
     ' customer it is refused.
     <Fact>
@@ -360,10 +368,7 @@ Public Class ContabilidadTests
         CuentasDeVentas()
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
         f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
-        Using d As New Dialogos()
-            Manejar(f, "Button9_Click", f.Button9, EventArgs.Empty)
-            Assert.Contains(d.Textos, Function(t) t.Contains("Primero ingrese un cliente"))
-        End Using
+        Mensaje(f.Button9, "Primero ingrese un cliente")
         f.txtruc.Text = Ruc
         f.txtvalorfactura.Text = "30"
         Manejar(f, "txtcontado_DoubleClick", f.txtcontado, EventArgs.Empty)
@@ -379,10 +384,7 @@ Public Class ContabilidadTests
         f.cmbtipocomp.Text = "COMPROBANTE DE EGRESO"
         f.txtruc.Text = RucProv
         f.txtcheque.Text = "20"
-        Using d As New Dialogos()
-            Manejar(f, "Button9_Click", f.Button9, EventArgs.Empty)
-            Assert.Contains(d.Textos, Function(t) t.Contains("Ingrese un banco"))
-        End Using
+        Mensaje(f.Button9, "Ingrese un banco")
         f.Close()
     End Sub
     ' Stand-in for Entorno.CuentasDeVentas (helper r16), dropped once that is on main: VAT 12% and
@@ -479,18 +481,12 @@ Public Class ContabilidadTests
         f.txtcheque.Text = "50"
         f.CheckBox1.Checked = True
         Assert.True(f.TabControl1.Visible)
-        Using d As New Dialogos()
-            Manejar(f, "Button17_Click", f.Button17, EventArgs.Empty)
-            Assert.Contains(d.Textos, Function(t) t.Contains("Ingrese los valores"))
-        End Using
+        Mensaje(f.Button17, "Ingrese los valores")
         f.grilla2.Row = Enumerable.Range(1, f.grilla2.Rows - 1).First(Function(i) f.grilla2.get_TextMatrix(i, 0) = "BANCO 96")
         Manejar(f, "grilla2_ClickEvent", f.grilla2, EventArgs.Empty)
         Assert.Equal({"96001", "96CH1", "50"}, {f.txtnumerocuenta1.Text, f.txtDocumentoNumero1.Text, f.txtvalor1.Text})
         f.cmbconcepto1.Text = "Deposito en efectivo"
-        Using d As New Dialogos()
-            Manejar(f, "Button17_Click", f.Button17, EventArgs.Empty)
-            Assert.Contains(d.Textos, Function(t) t.Contains("Se ingreso el documento numero: 96CH1"))
-        End Using
+        Mensaje(f.Button17, "Se ingreso el documento numero: 96CH1")
         Assert.Equal("BANCO 96|CORRIENTE|50|CREDITO|DEPOSITO 96", CStr(Entorno.Empresa("select concat(banco,'|',tipocuenta,'|',valor,'|',debitocredito,'|',referencia) from documentos where documentonumero='96CH1'")))
         Assert.Equal("Registrado en conciliacion", f.lblregistrado.Text)
         f.Close()
@@ -507,10 +503,7 @@ Public Class ContabilidadTests
         ClientesBancosTests.BancoNuevo("BANCO 96", "BANCO 96", "1.01.01.02", "96001")
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
         f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
-        Using d As New Dialogos()
-            Manejar(f, "Button16_Click", f.Button16, EventArgs.Empty)
-            Assert.Contains(d.Textos, Function(t) t.Contains("Seleccione un comprobante de egreso"))
-        End Using
+        Mensaje(f.Button16, "Seleccione un comprobante de egreso")
         f.cmbtipocomp.Text = "COMPROBANTE DE EGRESO"
         f.txtconcepto.Text = "PAGO CHEQUE 96"
         f.txtruc.Text = RucProv
@@ -775,6 +768,14 @@ Public Class ContabilidadTests
         Return Enumerable.Range(1, g.Rows - 1).Select(Function(i) String.Join("|", Enumerable.Range(desde, hasta - desde + 1).Select(Function(c) g.get_TextMatrix(i, c)))).ToList()
     End Function
 
+    ' An analysis screen's button pressed, and the message it ends with.
+    Private Shared Sub Analizar(boton As Button, mensaje As String)
+        Using d As New Dialogos()
+            boton.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains(mensaje))
+        End Using
+    End Sub
+
     ' J232 (no caller: opened directly): the analysis lists postings to a missing account, a
     ' date outside its period, a movement account under a movement account (summary account
     ' 1.01.04 made a movement one in Registrar nueva cuenta for the run), and the unbalanced
@@ -789,10 +790,7 @@ Public Class ContabilidadTests
             Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,referencia,periodo,valor,fechareferencia) values('1.01.04.01','ANTICIPOS A PROVEEDORES',99617,1,'CMP.DI.99617',5,5,'2024-05-02'),('9.6.49','SIN CUENTA',99617,2,'CMP.DI.99617',7,2,'2024-05-02')")
             Dim f As New aaFrmAnalizarcuentas
             f.Show()
-            Using d As New Dialogos()
-                f.Button1.PerformClick()
-                Assert.Contains(d.Textos, Function(t) t.Contains("registros descuadrados"))
-            End Using
+            Analizar(f.Button1, "registros descuadrados")
             Dim filas = Renglones(f.grilla, 0, 2)
             Assert.Contains("9.6.49|fecha no coincid con periodo|99617", filas)
             Assert.Contains("9.6.49|no existe|99617", filas)
@@ -827,10 +825,7 @@ Public Class ContabilidadTests
         Dim f As New FrmComparaCreditoProvvsConta
         f.Show()
         f.txtcuenta.Text = "2.01.03.01"
-        Using d As New Dialogos()
-            f.Button1.PerformClick()
-            Assert.Contains(d.Textos, Function(t) t.Contains("listo"))
-        End Using
+        Analizar(f.Button1, "listo")
         Dim filas = Renglones(f.grilla, 1, 8)
         Assert.Contains("96802|15||no existe|||15|", filas)
         Assert.Contains("96803|8||no existe||96||8", filas)
