@@ -365,7 +365,7 @@ Public Class ContabilidadTests
     <Fact>
     Public Sub J204_genera_el_asiento_en_pantalla_desde_contado_y_cliente()
         DatosCliente()
-        CuentasDeVentas()
+        Entorno.CuentasDeVentas()
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
         f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
         Mensaje(f.Button9, "Primero ingrese un cliente")
@@ -387,18 +387,6 @@ Public Class ContabilidadTests
         Mensaje(f.Button9, "Ingrese un banco")
         f.Close()
     End Sub
-    ' Stand-in for Entorno.CuentasDeVentas (helper r16), dropped once that is on main: VAT 12% and
-    ' the sales accounts of the shipped chart on the Ventas tab of Parámetros, Actualizar.
-    Private Shared Sub CuentasDeVentas()
-        Dim p = Entorno.Parametros()
-        p.txtivav.Text = "12" : p.txtctacontadov.Text = "1.01.01.01" : p.txtctaventas12.Text = "4.01.01" : p.txtctavaloriva.Text = "2.01.07.01.01"
-        p.txtctaventas0.Text = "4.01.02" : p.txtctadescuentov.Text = "4.01.10" : p.txttransportevtas.Text = "4.01.05" : p.txtctadevventa.Text = "4.01.11" : p.txtanticipo.Text = "2.01.10.01"
-        Using d As New Dialogos()
-            Pulsar(p.Button3)
-        End Using
-        p.Close()
-    End Sub
-
     ' J205 + J231: F1 on an account cell opens the chart picker (typing filters to movement
     ' accounts and their summary parent, which can't be taken); typed amounts total; one line
     ' can't carry debit and credit; F1 on the flow column, F5 loads a template.

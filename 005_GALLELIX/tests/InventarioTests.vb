@@ -551,7 +551,7 @@ Public Class InventarioTests
         Entorno.Empresa("delete from egresodet where refegreso like 'INVES-%'")
         Entorno.Empresa("insert into egresocab(refegreso,fecha,estado) values('INVES-1',CURDATE(),'PROCESADO'),('INVES-2',CURDATE(),'PROCESADO'),('INVES-3',CURDATE(),'ELIMINADO'),('INVES-4',DATE_SUB(CURDATE(),INTERVAL 1 DAY),'PROCESADO')")
         Entorno.Empresa("insert into egresodet(refegreso,codigo,descripcionp,cantidad,precio) values('INVES-1','INVES1','PRODUCTO INVES1',2,10),('INVES-2','INVES1','PRODUCTO INVES1',3,20),('INVES-3','INVES1','PRODUCTO INVES1',7,5),('INVES-4','INVES1','PRODUCTO INVES1',1,50)")
-        SaveSetting("GALLELIX", "DATOSBASICOS", "FIVA", "12")
+        Entorno.CuentasDeVentas()
         m.EstadisticasDeVentasPorProductoEntreFechasToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.Frm_estadisticas_ventas_producto
         Assert.Contains("INVCATE", f.cmb_categoria.Items.Cast(Of Object).Select(Function(x) x.ToString()))
