@@ -241,16 +241,17 @@ Public Class InventarioTests
     <Fact>
     Public Sub J172_Ajuste_pasado_se_reimprime()
         Dim m = Entorno.Menu()
-        Entorno.Empresa("delete from ajusteinventario where numero=9042")
-        Entorno.Empresa("insert into ajusteinventario(numero,fecha,codigo,cantidad,accion,codigobodega) values(9042,CURDATE(),'INVTF9',1,'Añadir',@p0)", CODIGOBODEGA)
+        ' A product whose stock is counted in Toma física: the adjustment to reprint.
+        Entorno.NuevoProducto("INVTF9", "PRODUCTO INVTF9", 1, 2, 1)
         m.TomaFisicaDeInventariosToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmProdTomaFisica
-        f.cmbajustes.SelectedItem = f.cmbajustes.Items.Cast(Of Object).First(Function(x) Val(x) = 9042)
+        Dim numero = Val(f.txtnumero.Text) - 1
+        f.cmbajustes.SelectedItem = f.cmbajustes.Items.Cast(Of Object).First(Function(x) Val(x) = numero)
         File.Delete("programas.log")
         Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
             f.Button6.PerformClick()
         End Using
-        Assert.Contains("EMPRESA/DIRECTACTUAL=001", Llamada("PrParametros.exe|/PRODAJINV 09042 " & CODIGOBODEGA), StringComparison.OrdinalIgnoreCase)
+        Assert.Contains("EMPRESA/DIRECTACTUAL=001", Llamada("PrParametros.exe|/PRODAJINV " & Format(numero, "00000") & " " & CODIGOBODEGA), StringComparison.OrdinalIgnoreCase)
         f.Close()
     End Sub
 

@@ -212,7 +212,8 @@ Public Class MenuTests
     Public Sub InventarioInicialSeNiegaConMovimientosEnElKardex()
         Dim m = Entorno.Menu()
         Entorno.Empresa("delete from kardex where codigo='MENU-J22'")
-        Entorno.Empresa("insert into kardex(codigo,concepto,fecha) values('MENU-J22','Venta',CURDATE())")
+        ' A product whose stock is counted in Toma física: the count is a kardex movement.
+        Entorno.NuevoProducto("MENU-J22", "PRODUCTO MENU J22", 1, 2, 1)
         Try
             Dim antes = Visibles()
             Using d As New Dialogos()
@@ -222,6 +223,7 @@ Public Class MenuTests
             Assert.Empty(Visibles().Except(antes))
         Finally
             Entorno.Empresa("delete from kardex where codigo='MENU-J22'")
+            Entorno.Empresa("delete from productos where codigo='MENU-J22'")
         End Try
     End Sub
 
