@@ -295,10 +295,6 @@ Public Class ContabilidadTests
     Private Shared Function Fila(f As FrmContaCompr, i As Integer) As String
         Return String.Join("|", Enumerable.Range(0, 4).Select(Function(c) f.g.get_TextMatrix(i, c)))
     End Function
-    Private Shared Sub Proveedor()
-        Entorno.Empresa("delete from proveedores where ruc=@p0", RucProv)
-        Entorno.Empresa("insert into proveedores(ruc,nombre,direccion,proveedorcuenta) values(@p0,'PROVEEDOR CONTA','AV 2','2.01.03.01')", RucProv)
-    End Sub
 
     ' J201: each voucher type shows its own cheque/bank controls and proposes its next number.
     <Fact>
@@ -329,14 +325,14 @@ Public Class ContabilidadTests
     <Fact>
     Public Sub J202_F1_elige_el_proveedor_o_el_cliente()
         DatosCliente()
-        Proveedor()
+        Entorno.NuevoProveedor(RucProv, "PROVEEDOR CONTA")
         Entorno.Empresa("update clientes set razon='RAZON CONTA' where ruc=@p0", Ruc)
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
         f.cmbtipocomp.Text = "COMPROBANTE DE EGRESO"
         Using d As New Dialogos(Elegir("PROVEEDOR CONTA"))
             Manejar(f, "txtruc_KeyDown", f.txtruc, New KeyEventArgs(Keys.F1))
         End Using
-        Assert.Equal({RucProv, "PROVEEDOR CONTA", "AV 2"}, {f.txtruc.Text, f.txtnombre.Text, f.txtdireccion.Text})
+        Assert.Equal({RucProv, "PROVEEDOR CONTA", "QUITO"}, {f.txtruc.Text, f.txtnombre.Text, f.txtdireccion.Text.Trim()})
         f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
         Using d As New Dialogos(Dialogos.Con(Sub(p)
                                                  Dim lista = DirectCast(p, FrmListaGrillaCli)
@@ -485,7 +481,7 @@ Public Class ContabilidadTests
     <Fact>
     Public Sub J207_pasa_el_cheque_del_egreso_a_la_emision_de_cheques()
         Entorno.Menu()
-        Proveedor()
+        Entorno.NuevoProveedor(RucProv, "PROVEEDOR CONTA")
         ' The cheque screen finds the voucher's bank in bancos1 by the bank's name, which there is
         ' its code: code and name are the same.
         ClientesBancosTests.BancoNuevo("BANCO 96", "BANCO 96", "1.01.01.02", "96001")
