@@ -142,8 +142,8 @@ Public Class InventarioTests
         End Try
     End Sub
 
-    ' A second branch (company 091, DB GALLELIX091) while a test runs (no screen of the program adds
-    ' a company); the main DB's row is removed afterwards so other logins keep seeing one company.
+    ' A second branch (company 091, DB GALLELIX091) while a test runs; the main DB's row is
+    ' removed afterwards so other logins keep seeing one company.
     Private Shared Sub Sucursal()
         Entorno.Bash("bash 005_GALLELIX/db/crear.sh --empresa GALLELIX091 >/dev/null")
         Entorno.Sql("GALLELIX", "delete from empresas where directorio='091'")

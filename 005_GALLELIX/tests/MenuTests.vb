@@ -228,7 +228,7 @@ Public Class MenuTests
     End Sub
 
     ' J23 on a main database of its own: the transfer between branches needs another company; with
-    ' one it opens and lists it. The companies are inserted: no screen of the program adds one.
+    ' one it opens and lists it.
     <Fact>
     Public Sub TraspasoEntreLocalesNecesitaOtraEmpresa()
         Dim m = Entorno.Menu()
