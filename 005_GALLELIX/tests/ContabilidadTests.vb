@@ -31,33 +31,24 @@ Public Class ContabilidadTests
     End Sub
 
     Private Shared Sub Asiento(f As FrmContaCompr, ParamArray lineas() As String)
-        f.g.Rows = lineas.Length + 1
-        For i = 0 To lineas.Length - 1
-            Dim c = lineas(i).Split("|"c)
-            For j = 0 To c.Length - 1
-                f.g.set_TextMatrix(i + 1, j, c(j))
-            Next
-        Next
+        Llenar(f.g, lineas)
     End Sub
 
-    ' J200 + J203: F1 in Facturas lists the open invoice; 40 of it is paid from a receipt
-    ' voucher; saving writes header, lines, journal entry, cash record and the ABONO row, and the
-    ' invoice is then listed with 60 left.
-    <Fact>
-    Public Sub J200_J203_comprobante_de_ingreso_abona_la_factura_del_cliente()
-        DatosCliente()
+    ' Comprobantes, a receipt of the date from the customer: F1 in Facturas lists the open invoices
+    ' (each "number=balance" added to listados) and the value is typed on the first to pay it;
+    ' cash debited, the customer's account credited.
+    Private Shared Function Cobro(fecha As Date, valor As String, concepto As String, listados As List(Of String)) As FrmContaCompr
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
         f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
-        f.dtfecha.Value = #2/1/2024#
+        f.dtfecha.Value = fecha
         f.txtruc.Text = Ruc
         f.PresentarDatosCliente()
-        f.txtconcepto.Text = "ABONO PRUEBA"
-        Dim listados As New List(Of String)
+        f.txtconcepto.Text = concepto
         Dim elegir = Dialogos.Con(Sub(p)
                                       Dim pantalla = DirectCast(p, FrmPantallaCuentaCli)
                                       listados.Add(pantalla.grilla.get_TextMatrix(1, 1) & "=" & pantalla.grilla.get_TextMatrix(1, 3))
                                       pantalla.grilla.Row = 1
-                                      For Each letra In "40"
+                                      For Each letra In valor
                                           pantalla.grilla.GetType().GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(pantalla.grilla, {New KeyPressEventArgs(letra)})
                                       Next
                                       pantalla.grilla.GetType().GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(pantalla.grilla, {EventArgs.Empty})
@@ -66,11 +57,22 @@ Public Class ContabilidadTests
         Using d As New Dialogos(elegir)
             Manejar(f, "txtfacturas_KeyDown", f.txtfacturas, New KeyEventArgs(Keys.F1))
         End Using
+        Asiento(f, "1.01.01.01|CAJA|" & valor & "||", "1.01.02.01|CLIENTES||" & valor & "|")
+        f.txtcontado.Text = valor
+        Return f
+    End Function
+
+    ' J200 + J203: F1 in Facturas lists the open invoice; 40 of it is paid from a receipt
+    ' voucher; saving writes header, lines, journal entry, cash record and the ABONO row, and the
+    ' invoice is then listed with 60 left.
+    <Fact>
+    Public Sub J200_J203_comprobante_de_ingreso_abona_la_factura_del_cliente()
+        DatosCliente()
+        Dim listados As New List(Of String)
+        Dim f = Cobro(#2/1/2024#, "40", "ABONO PRUEBA", listados)
         Assert.Equal({"001-001-0096001=100"}, listados)
         Assert.Equal("40", f.GrillaCliProv.get_TextMatrix(1, 2))
         Assert.Equal("40.00", f.txtvalorfactura.Text)
-        Asiento(f, "1.01.01.01|CAJA|40||", "1.01.02.01|CLIENTES||40|")
-        f.txtcontado.Text = "40"
         Dim numero = CLng(f.lblnumero.Text)
         Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
             f.Button1.PerformClick()
@@ -206,17 +208,60 @@ Public Class ContabilidadTests
         Assert.Same(Entorno.Menu(), c.MdiParent)
         c.Close()
     End Sub
-    ' Opening balance, January and February of account 2.01.07.03.02, as the year's postings
-    ' leave them.
-    Private Shared Sub Meses(inicial As Double, enero As Double, febrero As Double)
-        Entorno.Empresa("update cuentas set saldoinicial=@p0,enero=@p1,febrero=@p2,marzo=0 where cuenta='2.01.07.03.02'", inicial, enero, febrero)
+    ' Contabilidad › Modificar cuenta, after the user's password.
+    Private Shared Function ModificarCuenta() As FrmCuentaSaldos
+        Using d As New Dialogos(Dialogos.Con(Sub(p) DirectCast(p, FrmUsuarioClave).Button1.PerformClick()))
+            Entorno.Menu().ModificarCuentaToolStripMenuItem.PerformClick()
+        End Using
+        Return GALLELIX.My.MyProject.Forms.FrmCuentaSaldos
+    End Function
+    ' There the account typed (Enter shows it) gets the opening balance, Guardar.
+    Private Shared Sub SaldoInicial(cuenta As String, saldo As String)
+        Dim s = ModificarCuenta()
+        s.txtcuenta.Text = cuenta
+        Tecla(s.txtcuenta, Keys.Enter)
+        s.txtsaldoinicial.Text = saldo
+        Using d As New Dialogos()
+            s.Button1.PerformClick()
+        End Using
+        s.Close()
     End Sub
-    ' J229: each month's balance with the opening balance, on answering Yes.
+    ' Contabilidad › Comprobantes: a journal voucher of the date with the lines given, Guardar;
+    ' returns its reference.
+    Private Shared Function Diario(fecha As Date, ParamArray lineas() As String) As String
+        Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
+        f.cmbtipocomp.Text = "COMPROBANTE DE DIARIO"
+        f.dtfecha.Value = fecha
+        f.txtconcepto.Text = "DIARIO " & fecha.ToString("MMMM")
+        Asiento(f, lineas)
+        Dim referencia = "CMP.DI." & f.lblnumero.Text
+        Using d As New Dialogos()
+            f.Button1.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("Registro guardado " & referencia))
+        End Using
+        f.Close()
+        Return referencia
+    End Function
+    ' A test's own journal entries removed (its leftovers).
+    Private Shared Sub Borrar(ParamArray referencias() As String)
+        For Each r In referencias
+            Entorno.Empresa("delete from transacciones where referencia=@p0", r)
+        Next
+    End Sub
+    ' J229: each month's balance with the opening balance, on answering Yes. Account
+    ' 2.01.07.03.02 gets opening balance 10 and journal vouchers of 5 in January and 2 in
+    ' February 2024; the cumulative vertical analysis of March brings the months up to date.
     <Fact>
     Public Sub J229_movimientos_de_cuentas_por_mes_acumulados()
         Entorno.Menu()
-        Meses(10, 5, 2)
+        SaldoInicial("2.01.07.03.02", "10")
+        Dim referencias = {Diario(#1/15/2024#, "2.01.07.03.02|APORTE PATRONAL IESS POR PAGAR|5||", "1.01.01.01|CAJA||5|"),
+                           Diario(#2/15/2024#, "2.01.07.03.02|APORTE PATRONAL IESS POR PAGAR|2||", "1.01.01.01|CAJA||2|")}
         Try
+            Dim av = Abrir(Of FrmContaRepAV)(Entorno.Menu().AnalisisVerticalToolStripMenuItem)
+            av.dtfecha.Value = #3/15/2024# : av.chkacumulado.Checked = True : av.ComboBox1.Text = "PASIVO"
+            av.Button1.PerformClick()
+            av.Close()
             Dim f As FrmCuentasPorMes
             Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
                 f = Abrir(Of FrmCuentasPorMes)(Entorno.Menu().MovimientosDeCuentasPorMesToolStripMenuItem)
@@ -225,7 +270,8 @@ Public Class ContabilidadTests
             Assert.Equal({"10.00", "15.00", "17.00", "17.00"}, Enumerable.Range(5, 4).Select(Function(c) CStr(fila.Cells(c).Value)))
             f.Close()
         Finally
-            Meses(0, 0, 0)
+            SaldoInicial("2.01.07.03.02", "0")
+            Borrar(referencias)
         End Try
     End Sub
     ' ---- Vouchers (FrmContaCompr): type, party, entry, bank, cheque, search, reprint, image ----
@@ -249,17 +295,13 @@ Public Class ContabilidadTests
     Private Shared Function Fila(f As FrmContaCompr, i As Integer) As String
         Return String.Join("|", Enumerable.Range(0, 4).Select(Function(c) f.g.get_TextMatrix(i, c)))
     End Function
-    Private Shared Sub Proveedor()
-        Entorno.Empresa("delete from proveedores where ruc=@p0", RucProv)
-        Entorno.Empresa("insert into proveedores(ruc,nombre,direccion,proveedorcuenta) values(@p0,'PROVEEDOR CONTA','AV 2','2.01.03.01')", RucProv)
-    End Sub
 
     ' J201: each voucher type shows its own cheque/bank controls and proposes its next number.
     <Fact>
     Public Sub J201_el_tipo_de_comprobante_adapta_la_pantalla_y_el_numero()
         Entorno.Menu()
-        Entorno.Empresa("delete from comprobantecajac where documento in (9,10)")
-        Entorno.Empresa("insert into comprobantecajac(documento,fecha,concepto,estadocompr) values(9,'2024-01-01','NUEVE','REGISTRO'),(10,'2024-01-01','DIEZ','REGISTRO')")
+        ' A journal voucher saved first: its type has a number to follow.
+        Borrar(Diario(#1/2/2024#, "5.02.01.10|COMISIONES|3||", "1.01.01.01|CAJA||3|"))
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
         f.cmbtipocomp.Text = "COMPROBANTE DE EGRESO"
         Assert.True(f.txtbanco.Visible)
@@ -268,14 +310,14 @@ Public Class ContabilidadTests
         f.cmbtipocomp.Text = "COMPROBANTE DE EGRESO DE CAJA"
         Assert.False(f.txtcheque.Visible)
         Assert.False(f.chkdebitocreditobanc.Visible)
-        Assert.Equal(CStr(CLng(Entorno.Empresa("select max(documento)+1 from comprobantecajac"))), f.lblnumero.Text)
+        Assert.Equal(CStr(CLng(Entorno.Empresa("select coalesce(max(documento),0)+1 from comprobantecajac"))), f.lblnumero.Text)
         f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
         Assert.False(f.txtbanco.Visible)
         Assert.DoesNotContain("LCOMPRA", f.cmbtipodoc.Items.Cast(Of String)())
         f.cmbtipocomp.Text = "COMPROBANTE DE DIARIO"
         Assert.False(f.Button9.Visible)
         Assert.Equal("N.Doc", f.Label13.Text)
-        Entorno.Empresa("delete from comprobantecajac where documento in (9,10)")
+        Assert.Equal(CStr(CLng(Entorno.Empresa("select max(documento)+1 from comprobantediarioc"))), f.lblnumero.Text)
         f.Close()
     End Sub
 
@@ -283,14 +325,14 @@ Public Class ContabilidadTests
     <Fact>
     Public Sub J202_F1_elige_el_proveedor_o_el_cliente()
         DatosCliente()
-        Proveedor()
+        Entorno.NuevoProveedor(RucProv, "PROVEEDOR CONTA")
         Entorno.Empresa("update clientes set razon='RAZON CONTA' where ruc=@p0", Ruc)
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
         f.cmbtipocomp.Text = "COMPROBANTE DE EGRESO"
         Using d As New Dialogos(Elegir("PROVEEDOR CONTA"))
             Manejar(f, "txtruc_KeyDown", f.txtruc, New KeyEventArgs(Keys.F1))
         End Using
-        Assert.Equal({RucProv, "PROVEEDOR CONTA", "AV 2"}, {f.txtruc.Text, f.txtnombre.Text, f.txtdireccion.Text})
+        Assert.Equal({RucProv, "PROVEEDOR CONTA", "QUITO"}, {f.txtruc.Text, f.txtnombre.Text, f.txtdireccion.Text.Trim()})
         f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
         Using d As New Dialogos(Dialogos.Con(Sub(p)
                                                  Dim lista = DirectCast(p, FrmListaGrillaCli)
@@ -306,53 +348,48 @@ Public Class ContabilidadTests
         f.Close()
     End Sub
 
+    ' A button of the voucher screen pressed, and the message it answers with.
+    Private Shared Sub Mensaje(boton As Button, texto As String)
+        Using d As New Dialogos()
+            Manejar(boton.FindForm(), boton.Name & "_Click", boton, EventArgs.Empty)
+            Assert.Contains(d.Textos, Function(t) t.Contains(texto))
+        End Using
+    End Sub
+
     ' J204: the receipt's entry on screen: cash account debit, customer account credit; without a
     ' customer it is refused.
     <Fact>
     Public Sub J204_genera_el_asiento_en_pantalla_desde_contado_y_cliente()
         DatosCliente()
-        Dim anterior = GetSetting("GALLELIX", "DATOSBASICOS", "FCAJACUENTA", "")
-        SaveSetting("GALLELIX", "DATOSBASICOS", "FCAJACUENTA", "1.01.01.01")
-        Try
-            Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
-            f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
-            Using d As New Dialogos()
-                Manejar(f, "Button9_Click", f.Button9, EventArgs.Empty)
-                Assert.Contains(d.Textos, Function(t) t.Contains("Primero ingrese un cliente"))
-            End Using
-            f.txtruc.Text = Ruc
-            f.txtvalorfactura.Text = "30"
-            Manejar(f, "txtcontado_DoubleClick", f.txtcontado, EventArgs.Empty)
-            Assert.Equal("30", f.txtcontado.Text)
-            Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
-                Manejar(f, "Button9_Click", f.Button9, EventArgs.Empty)
-            End Using
-            Assert.Equal(3, f.g.Rows)
-            Assert.Equal("1.01.01.01|CAJA|30|", Fila(f, 1))
-            Assert.Equal("1.01.02.01|CLIENTES||30", Fila(f, 2))
-            Assert.Equal("0.00", f.txtdif.Text)
-            ' A payment by cheque needs the bank whose account is credited.
-            f.cmbtipocomp.Text = "COMPROBANTE DE EGRESO"
-            f.txtruc.Text = RucProv
-            f.txtcheque.Text = "20"
-            Using d As New Dialogos()
-                Manejar(f, "Button9_Click", f.Button9, EventArgs.Empty)
-                Assert.Contains(d.Textos, Function(t) t.Contains("Ingrese un banco"))
-            End Using
-            f.Close()
-        Finally
-            SaveSetting("GALLELIX", "DATOSBASICOS", "FCAJACUENTA", anterior)
-        End Try
+        Entorno.CuentasDeVentas()
+        Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
+        f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
+        Mensaje(f.Button9, "Primero ingrese un cliente")
+        f.txtruc.Text = Ruc
+        f.txtvalorfactura.Text = "30"
+        Manejar(f, "txtcontado_DoubleClick", f.txtcontado, EventArgs.Empty)
+        Assert.Equal("30", f.txtcontado.Text)
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            Manejar(f, "Button9_Click", f.Button9, EventArgs.Empty)
+        End Using
+        Assert.Equal(3, f.g.Rows)
+        Assert.Equal("1.01.01.01|CAJA|30|", Fila(f, 1))
+        Assert.Equal("1.01.02.01|CLIENTES||30", Fila(f, 2))
+        Assert.Equal("0.00", f.txtdif.Text)
+        ' A payment by cheque needs the bank whose account is credited.
+        f.cmbtipocomp.Text = "COMPROBANTE DE EGRESO"
+        f.txtruc.Text = RucProv
+        f.txtcheque.Text = "20"
+        Mensaje(f.Button9, "Ingrese un banco")
+        f.Close()
     End Sub
-
     ' J205 + J231: F1 on an account cell opens the chart picker (typing filters to movement
     ' accounts and their summary parent, which can't be taken); typed amounts total; one line
     ' can't carry debit and credit; F1 on the flow column, F5 loads a template.
     <Fact>
     Public Sub J205_J231_edita_el_asiento_con_plan_de_cuentas_flujo_y_plantilla()
         DatosCliente()
-        Entorno.Empresa("delete from plantilla where nombre='PLANTILLA 96'")
-        Entorno.Empresa("insert into plantilla(nombre,concepto,cuenta,debe,haber) values('PLANTILLA 96','PAGO PLANTILLA','1.01.01.01',15,0),('PLANTILLA 96','PAGO PLANTILLA','1.01.02.01',0,15)")
+        Entorno.PlantillaContable("PLANTILLA 96", "PAGO PLANTILLA", "1.01.01.01|CAJA|15|", "1.01.02.01|CLIENTES||15")
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
         f.cmbtipocomp.Text = "COMPROBANTE DE DIARIO"
         Dim listado As New List(Of String)
@@ -398,14 +435,18 @@ Public Class ContabilidadTests
         Assert.Equal("0.00", f.txtdif.Text)
         f.Close()
     End Sub
-    ' A receipt voucher of its own (99660, customer Ruc, February 2024) with two account lines.
-    Private Shared Sub Comprobante96()
+    ' A receipt of its own from the customer (10 February 2024, 12 of the invoice paid), saved;
+    ' its number.
+    Private Shared Function Comprobante96() As String
         DatosCliente()
-        Entorno.Empresa("delete from comprobanteingc where documento=99660")
-        Entorno.Empresa("delete from comprobanteingd where documento=99660")
-        Entorno.Empresa("insert into comprobanteingc(documento,fecha,concepto,cliente,estadocompr,contado) values(99660,'2024-02-10','BUSCAR 96',@p0,'REGISTRO',12)", Ruc)
-        Entorno.Empresa("insert into comprobanteingd(documento,codigo,descripcion,debe,haber) values(99660,'1.01.01.01','CAJA',12,0),(99660,'1.01.02.01','CLIENTES',0,12)")
-    End Sub
+        Dim f = Cobro(#2/10/2024#, "12", "BUSCAR 96", New List(Of String))
+        Dim numero = f.lblnumero.Text
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            f.Button1.PerformClick()
+        End Using
+        f.Close()
+        Return numero
+    End Function
     Private Shared Function Documentos(g As DataGridView) As String
         Return String.Join(" ", DirectCast(g.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("DOCUMENTO")) & "=" & CStr(r("TOTAL"))))
     End Function
@@ -424,18 +465,12 @@ Public Class ContabilidadTests
         f.txtcheque.Text = "50"
         f.CheckBox1.Checked = True
         Assert.True(f.TabControl1.Visible)
-        Using d As New Dialogos()
-            Manejar(f, "Button17_Click", f.Button17, EventArgs.Empty)
-            Assert.Contains(d.Textos, Function(t) t.Contains("Ingrese los valores"))
-        End Using
+        Mensaje(f.Button17, "Ingrese los valores")
         f.grilla2.Row = Enumerable.Range(1, f.grilla2.Rows - 1).First(Function(i) f.grilla2.get_TextMatrix(i, 0) = "BANCO 96")
         Manejar(f, "grilla2_ClickEvent", f.grilla2, EventArgs.Empty)
         Assert.Equal({"96001", "96CH1", "50"}, {f.txtnumerocuenta1.Text, f.txtDocumentoNumero1.Text, f.txtvalor1.Text})
         f.cmbconcepto1.Text = "Deposito en efectivo"
-        Using d As New Dialogos()
-            Manejar(f, "Button17_Click", f.Button17, EventArgs.Empty)
-            Assert.Contains(d.Textos, Function(t) t.Contains("Se ingreso el documento numero: 96CH1"))
-        End Using
+        Mensaje(f.Button17, "Se ingreso el documento numero: 96CH1")
         Assert.Equal("BANCO 96|CORRIENTE|50|CREDITO|DEPOSITO 96", CStr(Entorno.Empresa("select concat(banco,'|',tipocuenta,'|',valor,'|',debitocredito,'|',referencia) from documentos where documentonumero='96CH1'")))
         Assert.Equal("Registrado en conciliacion", f.lblregistrado.Text)
         f.Close()
@@ -446,16 +481,13 @@ Public Class ContabilidadTests
     <Fact>
     Public Sub J207_pasa_el_cheque_del_egreso_a_la_emision_de_cheques()
         Entorno.Menu()
-        Proveedor()
+        Entorno.NuevoProveedor(RucProv, "PROVEEDOR CONTA")
         ' The cheque screen finds the voucher's bank in bancos1 by the bank's name, which there is
         ' its code: code and name are the same.
         ClientesBancosTests.BancoNuevo("BANCO 96", "BANCO 96", "1.01.01.02", "96001")
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
         f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
-        Using d As New Dialogos()
-            Manejar(f, "Button16_Click", f.Button16, EventArgs.Empty)
-            Assert.Contains(d.Textos, Function(t) t.Contains("Seleccione un comprobante de egreso"))
-        End Using
+        Mensaje(f.Button16, "Seleccione un comprobante de egreso")
         f.cmbtipocomp.Text = "COMPROBANTE DE EGRESO"
         f.txtconcepto.Text = "PAGO CHEQUE 96"
         f.txtruc.Text = RucProv
@@ -476,26 +508,26 @@ Public Class ContabilidadTests
     ' shows it for update; the month presets the dates.
     <Fact>
     Public Sub J208_busca_comprobantes_y_presenta_el_elegido()
-        Comprobante96()
+        Dim numero = Comprobante96()
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
         f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
         f.dtdesde.Value = #2/1/2024#
         f.dthasta.Value = #2/29/2024#
         Manejar(f, "Button10_Click", f.Button10, EventArgs.Empty)
-        Assert.Contains("99660=12", Documentos(f.DataGridView1))
-        f.txtdesde.Text = "99660"
+        Assert.Contains(numero & "=12", Documentos(f.DataGridView1))
+        f.txtdesde.Text = numero
         Manejar(f, "Button12_Click", f.Button12, EventArgs.Empty)
-        Assert.Equal("99660=12", Documentos(f.DataGridView2))
+        Assert.Equal(numero & "=12", Documentos(f.DataGridView2))
         ' By account the total is that account's debit on the voucher.
         f.txtcodigo.Text = "1.01.01.01"
         Manejar(f, "Button13_Click", f.Button13, EventArgs.Empty)
-        Assert.Contains("99660=12", Documentos(f.DataGridView3))
+        Assert.Contains(numero & "=12", Documentos(f.DataGridView3))
         f.txtcodigo.Text = "1.01.02.01"
         Manejar(f, "Button13_Click", f.Button13, EventArgs.Empty)
-        Assert.Contains("99660=0", Documentos(f.DataGridView3))
+        Assert.Contains(numero & "=0", Documentos(f.DataGridView3))
         f.txtproveedor.Text = Ruc
         Manejar(f, "Button20_Click", f.Button20, EventArgs.Empty)
-        Assert.Contains("99660=12", Documentos(f.DataGridView4))
+        Assert.Contains(numero & "=12", Documentos(f.DataGridView4))
         f.DataGridView2.CurrentCell = f.DataGridView2.Rows(0).Cells(0)
         Manejar(f, "DataGridView2_CellDoubleClick", f.DataGridView2, New DataGridViewCellEventArgs(0, 0))
         Assert.Equal({"BUSCAR 96", Ruc, "CLIENTE CONTA", "Actualizar"}, {f.txtconcepto.Text, f.txtruc.Text, f.txtnombre.Text, f.Button1.Text})
@@ -505,14 +537,12 @@ Public Class ContabilidadTests
         Assert.Equal(New Date(Now.Year, 2, 1), f.dtdesde.Value.Date)
         Assert.Equal(New Date(Now.Year, 3, 1).AddDays(-1), f.dthasta.Value.Date)
         f.Close()
-        Entorno.Empresa("delete from comprobanteingc where documento=99660")
-        Entorno.Empresa("delete from comprobanteingd where documento=99660")
     End Sub
 
     ' J209: each search tab reprints its selected voucher through PrParametros /REPCOMP.
     <Fact>
     Public Sub J209_reimprime_el_comprobante_de_cada_busqueda()
-        Comprobante96()
+        Dim numero = Comprobante96()
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
         f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
         f.dtdesde.Value = #2/10/2024# : f.dthasta.Value = #2/10/2024#
@@ -521,18 +551,16 @@ Public Class ContabilidadTests
         Manejar(f, "Button20_Click", f.Button20, EventArgs.Empty)
         f.cmbtipocomp.Text = "COMPROBANTE DE EGRESO"
         Dim desde = Marca()
-        f.DataGridView1.CurrentCell = f.DataGridView1.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = "99660").Cells(0)
+        f.DataGridView1.CurrentCell = f.DataGridView1.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = numero).Cells(0)
         Manejar(f, "Button14_Click", f.Button14, EventArgs.Empty)
-        Assert.True(EnLog(desde, "/REPCOMP CE 99660"))
+        Assert.True(EnLog(desde, "/REPCOMP CE " & numero))
         f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
-        f.DataGridView4.CurrentCell = f.DataGridView4.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = "99660").Cells(0)
+        f.DataGridView4.CurrentCell = f.DataGridView4.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = numero).Cells(0)
         desde = Marca()
         Manejar(f, "Button18_Click", f.Button18, EventArgs.Empty)
-        Assert.True(EnLog(desde, "/REPCOMP CI 99660"))
+        Assert.True(EnLog(desde, "/REPCOMP CI " & numero))
         Assert.Equal("001", GetSetting("GALLELIX", "EMPRESA", "DIRECTACTUAL"))
         f.Close()
-        Entorno.Empresa("delete from comprobanteingc where documento=99660")
-        Entorno.Empresa("delete from comprobanteingd where documento=99660")
     End Sub
 
     ' J210: the scanned voucher is attached from a file and shown in the viewer; without one the
@@ -575,6 +603,7 @@ Public Class ContabilidadTests
     Public Sub J218_cuadra_el_centavo_del_asiento_de_venta()
         Diarios(#3/5/2024#)
         Entorno.Empresa("delete from transacciones where diario=99613")
+        ' A sale's entry a cent off, which no screen saves.
         Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado) values('1.01.05.03','ANTICIPO DE IMPUESTO A LA RENTA',99613,1,'VENTA','CV-001-001-0099613','EGR',3,10,'2024-03-05','REGISTRO'),('3.01.01','CAPITAL SUSCRITO',99613,2,'VENTA','CV-001-001-0099613','EGR',3,-6,'2024-03-05','REGISTRO'),('3.01.01','CAPITAL SUSCRITO',99613,3,'IVA','CV-001-001-0099613','EGR',3,-3.99,'2024-03-05','REGISTRO')")
         Dim f = Abrir(Of FrmContaDiarios)(Entorno.Menu().LibroDiarioToolStripMenuItem)
         f.txtdesde.Text = "99613"
@@ -604,7 +633,8 @@ Public Class ContabilidadTests
         f.Button5.PerformClick()
         Dim mayor = Enumerable.Range(0, f.g1.Rows.Count).Select(Function(i) String.Join("|", Enumerable.Range(0, 5).Select(Function(c) f.g1.Rows(i).Cells(c).Value & ""))).ToList()
         Dim inicio = mayor.FindIndex(Function(l) l.StartsWith("1.01.05.03|ANTICIPO DE IMPUESTO A LA RENTA Saldo Inicial:0.00"))
-        Assert.Equal({"99611|COBRO|CMP.IN.99611|CON|25.00", "99612|VENTA|CV-001-001-0099612|EGR|10.00", "|||Saldo Periodo:|35.00"}, mayor.Skip(inicio + 1).Take(3))
+        ' (ordered by date only: the two entries of one day come in either order)
+        Assert.Equal({"99611|COBRO|CMP.IN.99611|CON|25.00", "99612|VENTA|CV-001-001-0099612|EGR|10.00", "|||Saldo Periodo:|35.00"}, mayor.Skip(inicio + 1).Take(2).OrderBy(Function(l) l).Concat(mayor.Skip(inicio + 3).Take(1)))
         Using d As New Dialogos()
             f.Button2.PerformClick()
             Assert.Contains("1.01.05.03" & vbTab & "ANTICIPO DE IMPUESTO A LA RENTA" & vbTab & "0.00" & vbTab & "35.00", Clipboard.GetText())
@@ -631,17 +661,17 @@ Public Class ContabilidadTests
         Assert.Contains("Clave: ", linea)
         f.Close()
     End Sub
-    ' April 2024 movements of 30 and 10 on two movement accounts of one group of the chart.
-    Private Shared Sub Grupo96(uno As String, dos As String)
+    ' A journal voucher of April 2024: 30 and 10 on two movement accounts of one group of the
+    ' chart, against cash. Returns its reference.
+    Private Shared Function Grupo96(uno As String, dos As String) As String
         Entorno.Menu()
-        Entorno.Empresa("delete from transacciones where diario=99614")
-        Entorno.Empresa("insert into transacciones(cuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado) values(@p0,99614,1,'GASTO','CMP.DI.99614','CON',4,30,'2024-04-10','REGISTRO'),(@p1,99614,2,'GASTO','CMP.DI.99614','CON',4,10,'2024-04-10','REGISTRO')", uno, dos)
-    End Sub
+        Return Diario(#4/10/2024#, uno & "||30||", dos & "||10||", "1.01.01.01|CAJA||40|")
+    End Function
 
     ' J225: vertical analysis: each movement account's share of its group's level-1 total.
     <Fact>
     Public Sub J225_analisis_vertical_del_grupo_por_mes()
-        Grupo96("5.01.02.01", "5.02.01.10")
+        Dim referencias = {Grupo96("5.01.02.01", "5.02.01.10"), ""}
         Dim f = Abrir(Of FrmContaRepAV)(Entorno.Menu().AnalisisVerticalToolStripMenuItem)
         f.dtfecha.Value = #4/15/2024#
         f.chkacumulado.Checked = False
@@ -654,21 +684,22 @@ Public Class ContabilidadTests
         Assert.Equal("10|25", CStr(Entorno.Empresa("select concat(meses,'|',porcentaje) from rindices1 where cuenta='5.02.01.10'")))
         ' Cumulative: every month up to April is recomputed from the journal (a March movement
         ' made since counts), plus the opening balance.
-        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,valor,fechareferencia) values('5.02.01.10','COMISIONES',99614,3,10,'2024-03-10')")
+        referencias(1) = Diario(#3/10/2024#, "5.02.01.10|COMISIONES|10||", "1.01.01.01|CAJA||10|")
         f.chkacumulado.Checked = True
         f.Button1.PerformClick()
         Assert.Equal("30|60", CStr(Entorno.Empresa("select concat(meses,'|',porcentaje) from rindices1 where cuenta='5.01.02.01'")))
         Assert.Equal("20|40", CStr(Entorno.Empresa("select concat(meses,'|',porcentaje) from rindices1 where cuenta='5.02.01.10'")))
         f.Close()
-        Entorno.Empresa("delete from transacciones where diario=99614")
+        Borrar(referencias)
     End Sub
 
     ' J226: the ratio picked with F1 is computed from its formula over the accounts named in its
     ' table, and listed in repindices for the report.
     <Fact>
     Public Sub J226_indice_financiero_desde_su_formula()
-        Grupo96("1.01.02.02", "1.01.03.02")
+        Dim referencia = Grupo96("1.01.02.02", "1.01.03.02")
         Entorno.Empresa("delete from formulaindices where nombre='LIQ96'")
+        ' The ratio and its table: no screen of the program writes them.
         Entorno.Empresa("insert into formulaindices(nombre,concepto,formula,tabla) values('LIQ96','LIQUIDEZ NOVENTA Y SEIS','UNO / DOS','if96')")
         Entorno.Empresa("drop table if exists if96")
         Entorno.Empresa("create table if96(formula VARCHAR(200), total DOUBLE, `ANTICIPOS A EMPLEADOS` DOUBLE, `PRODUCTOS EN PROCESO` DOUBLE)")
@@ -688,18 +719,15 @@ Public Class ContabilidadTests
         f.Close()
         Entorno.Empresa("delete from formulaindices where nombre='LIQ96'")
         Entorno.Empresa("drop table if exists if96")
-        Entorno.Empresa("delete from transacciones where diario=99614")
+        Borrar(referencia)
     End Sub
 
     ' J228: a double click types the new code; "Actualizar Codigos" renames the account in the
-    ' chart, the journal and the voucher lines.
+    ' chart, the journal and the voucher lines (of a journal voucher saved on it).
     <Fact>
     Public Sub J228_cambia_el_codigo_de_la_cuenta_en_todas_las_tablas()
         Entorno.Menu()
-        Entorno.Empresa("delete from transacciones where diario=99616")
-        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,valor,fechareferencia) values('4.02.01','SOBRANTE DE INVENTARIO',99616,1,5,'2024-05-01')")
-        Entorno.Empresa("delete from comprobanteegrd where documento=99616")
-        Entorno.Empresa("insert into comprobanteegrd(documento,codigo,descripcion,debe) values(99616,'4.02.01','SOBRANTE DE INVENTARIO',5)")
+        Dim referencia = Diario(#5/1/2024#, "4.02.01|SOBRANTE DE INVENTARIO|5||", "1.01.01.01|CAJA||5|")
         Try
             Dim f = Abrir(Of FrmCuentaactualizacodigo)(Entorno.Menu().ToolStripMenuItem41)
             f.g.Row = Enumerable.Range(1, f.g.Rows - 1).First(Function(i) f.g.get_TextMatrix(i, 0) = "4.02.01")
@@ -713,42 +741,51 @@ Public Class ContabilidadTests
             End Using
             Assert.Equal("4.02.09|", f.g.get_TextMatrix(f.g.Row, 0) & "|" & f.g.get_TextMatrix(f.g.Row, 3))
             Assert.Equal("SOBRANTE DE INVENTARIO", CStr(Entorno.Empresa("select nombrecuenta from cuentas where cuenta='4.02.09'")))
-            Assert.Equal("4.02.09", CStr(Entorno.Empresa("select cuenta from transacciones where diario=99616")))
-            Assert.Equal("4.02.09", CStr(Entorno.Empresa("select codigo from comprobanteegrd where documento=99616")))
+            Assert.Equal("4.02.09", CStr(Entorno.Empresa("select cuenta from transacciones where referencia=@p0 and valor>0", referencia)))
+            Assert.Equal("4.02.09", CStr(Entorno.Empresa("select codigo from comprobantediariod where documento=@p0 and debe>0", referencia.Substring(7))))
             f.Close()
         Finally
             Entorno.Empresa("update cuentas set cuenta='4.02.01' where cuenta='4.02.09'")
-            Entorno.Empresa("delete from transacciones where diario=99616")
-            Entorno.Empresa("delete from comprobanteegrd where documento=99616")
+            Borrar(referencia)
         End Try
     End Sub
     Private Shared Function Renglones(g As AxMSFlexGridLib.AxMSFlexGrid, desde As Integer, hasta As Integer) As List(Of String)
         Return Enumerable.Range(1, g.Rows - 1).Select(Function(i) String.Join("|", Enumerable.Range(desde, hasta - desde + 1).Select(Function(c) g.get_TextMatrix(i, c)))).ToList()
     End Function
 
+    ' An analysis screen's button pressed, and the message it ends with.
+    Private Shared Sub Analizar(boton As Button, mensaje As String)
+        Using d As New Dialogos()
+            boton.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains(mensaje))
+        End Using
+    End Sub
+
     ' J232 (no caller: opened directly): the analysis lists postings to a missing account, a
     ' date outside its period, a movement account under a movement account (summary account
-    ' 1.01.04 made a movement one for the run), and the unbalanced entry with its amount.
+    ' 1.01.04 made a movement one in Registrar nueva cuenta for the run), and the unbalanced
+    ' entry with its amount.
     <Fact>
     Public Sub J232_analiza_niveles_de_cuentas_y_asientos_descuadrados()
         Entorno.Menu()
-        Entorno.Empresa("update cuentas set tipo='M' where cuenta='1.01.04'")
-        Entorno.Empresa("delete from transacciones where diario=99617")
-        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,referencia,periodo,valor,fechareferencia) values('1.01.04.01','ANTICIPOS A PROVEEDORES',99617,1,'CMP.DI.99617',5,5,'2024-05-02'),('9.6.49','SIN CUENTA',99617,2,'CMP.DI.99617',7,2,'2024-05-02')")
-        Dim f As New aaFrmAnalizarcuentas
-        f.Show()
-        Using d As New Dialogos()
-            f.Button1.PerformClick()
-            Entorno.Empresa("update cuentas set tipo='R' where cuenta='1.01.04'")
-            Assert.Contains(d.Textos, Function(t) t.Contains("registros descuadrados"))
-        End Using
-        Dim filas = Renglones(f.grilla, 0, 2)
-        Assert.Contains("9.6.49|fecha no coincid con periodo|99617", filas)
-        Assert.Contains("9.6.49|no existe|99617", filas)
-        Assert.Contains("1.01.04|CUENTA 1.01.04 DEBE SER DE RESUMEN O TITULAR|", filas)
-        Assert.Contains(Renglones(f.grilla, 1, 5), Function(l) l.StartsWith("DESCUADRADO|99617 ") AndAlso l.EndsWith("|CMP.DI.99617|" & #5/2/2024# & "|7"))
-        f.Close()
-        Entorno.Empresa("delete from transacciones where diario=99617")
+        CuentaNueva("1.01.04", "PAGOS ANTICIPADOS", "M", "ACTIVO")
+        Try
+            ' Broken postings no screen writes: a missing account, a period that is not the date's month.
+            Entorno.Empresa("delete from transacciones where diario=99617")
+            Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,referencia,periodo,valor,fechareferencia) values('1.01.04.01','ANTICIPOS A PROVEEDORES',99617,1,'CMP.DI.99617',5,5,'2024-05-02'),('9.6.49','SIN CUENTA',99617,2,'CMP.DI.99617',7,2,'2024-05-02')")
+            Dim f As New aaFrmAnalizarcuentas
+            f.Show()
+            Analizar(f.Button1, "registros descuadrados")
+            Dim filas = Renglones(f.grilla, 0, 2)
+            Assert.Contains("9.6.49|fecha no coincid con periodo|99617", filas)
+            Assert.Contains("9.6.49|no existe|99617", filas)
+            Assert.Contains("1.01.04|CUENTA 1.01.04 DEBE SER DE RESUMEN O TITULAR|", filas)
+            Assert.Contains(Renglones(f.grilla, 1, 5), Function(l) l.StartsWith("DESCUADRADO|99617 ") AndAlso l.EndsWith("|CMP.DI.99617|" & #5/2/2024# & "|7"))
+            f.Close()
+        Finally
+            CuentaNueva("1.01.04", "PAGOS ANTICIPADOS", "R", "ACTIVO")
+            Entorno.Empresa("delete from transacciones where diario=99617")
+        End Try
     End Sub
 
     ' J233 (no caller): supplier credits and payments against the accounting: a credit purchase
@@ -757,6 +794,7 @@ Public Class ContabilidadTests
     <Fact>
     Public Sub J233_compara_credito_de_proveedores_con_la_contabilidad()
         Entorno.Menu()
+        ' Documents and postings that disagree, which no screen leaves so.
         Entorno.Empresa("delete from ingresocab where refingreso in ('96801','96802')")
         Entorno.Empresa("insert into ingresocab(refingreso,fecha,credito,estado) values('96801','2024-06-01',40,'REGISTRO'),('96802','2024-06-01',15,'REGISTRO')")
         Entorno.Empresa("delete from notadebitocab where refingreso='96803'")
@@ -772,10 +810,7 @@ Public Class ContabilidadTests
         Dim f As New FrmComparaCreditoProvvsConta
         f.Show()
         f.txtcuenta.Text = "2.01.03.01"
-        Using d As New Dialogos()
-            f.Button1.PerformClick()
-            Assert.Contains(d.Textos, Function(t) t.Contains("listo"))
-        End Using
+        Analizar(f.Button1, "listo")
         Dim filas = Renglones(f.grilla, 1, 8)
         Assert.Contains("96802|15||no existe|||15|", filas)
         Assert.Contains("96803|8||no existe||96||8", filas)
@@ -795,6 +830,7 @@ Public Class ContabilidadTests
     <Fact>
     Public Sub J234_compara_credito_de_clientes_con_la_contabilidad()
         Entorno.Menu()
+        ' Documents and postings that disagree, which no screen leaves so.
         Entorno.Empresa("delete from egresocab where refegreso='001-001-0096701'")
         Entorno.Empresa("insert into egresocab(refegreso,fecha,credito,estado) values('001-001-0096701','2024-06-01',50,'REGISTRO')")
         Entorno.Empresa("delete from transacciones where diario=99619")
@@ -882,10 +918,7 @@ Public Class ContabilidadTests
         Assert.Equal("1.01.01.97|CAJA NOVENTA Y SIETE||", Fila(v, 1))
         v.Close()
 
-        Using d As New Dialogos(Dialogos.Con(Sub(p) DirectCast(p, FrmUsuarioClave).Button1.PerformClick()))
-            m.ModificarCuentaToolStripMenuItem.PerformClick()
-        End Using
-        Dim s = GALLELIX.My.MyProject.Forms.FrmCuentaSaldos
+        Dim s = ModificarCuenta()
         Using d As New Dialogos(Elegir("CAJA NOVENTA Y SIETE"))
             Tecla(s.txtcuenta, Keys.F1)
         End Using

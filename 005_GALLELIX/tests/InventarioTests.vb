@@ -113,6 +113,7 @@ Public Class InventarioTests
             Producto("INVII2", 0, 3)
             Entorno.Empresa("update productos set categoria='INVCAT', stockinicial=0 where codigo in ('INVII1','INVII2')")
             Entorno.Empresa("update productos set stockinicial=4 where codigo='INVII2'")
+            ' Categories are kept by the outside PrParametros (/CAT), not by a screen of the program.
             Entorno.Empresa("delete from categorias where categoria='INVCAT'")
             Entorno.Empresa("insert into categorias(categoria) values('INVCAT')")
             Dim f As New FrmProdInvInicial With {.MdiParent = Entorno.Menu()}
@@ -157,7 +158,7 @@ Public Class InventarioTests
             Producto("INVTR1", 20, 2)
             Entorno.Sql("GALLELIX091", "delete from productos where codigo='INVTR1'")
             Entorno.Empresa("delete from transferencialocal where codigo='INVTR1'")
-            SaveSetting("GALLELIX", "DATOSBASICOS", "FINVMERCUENTA", "1.01.03.01")
+            Entorno.CuentasDeInventario()
             m.ToolStripMenuItem32.PerformClick()
             Dim f = GALLELIX.My.MyProject.Forms.FrmProdTraspasoentrelocal
             f.cmblocal2.SelectedItem = "INV SUCURSAL"
@@ -240,16 +241,17 @@ Public Class InventarioTests
     <Fact>
     Public Sub J172_Ajuste_pasado_se_reimprime()
         Dim m = Entorno.Menu()
-        Entorno.Empresa("delete from ajusteinventario where numero=9042")
-        Entorno.Empresa("insert into ajusteinventario(numero,fecha,codigo,cantidad,accion,codigobodega) values(9042,CURDATE(),'INVTF9',1,'Añadir',@p0)", CODIGOBODEGA)
+        ' A product whose stock is counted in Toma física: the adjustment to reprint.
+        Entorno.NuevoProducto("INVTF9", "PRODUCTO INVTF9", 1, 2, 1)
         m.TomaFisicaDeInventariosToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmProdTomaFisica
-        f.cmbajustes.SelectedItem = f.cmbajustes.Items.Cast(Of Object).First(Function(x) Val(x) = 9042)
+        Dim numero = Val(f.txtnumero.Text) - 1
+        f.cmbajustes.SelectedItem = f.cmbajustes.Items.Cast(Of Object).First(Function(x) Val(x) = numero)
         File.Delete("programas.log")
         Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
             f.Button6.PerformClick()
         End Using
-        Assert.Contains("EMPRESA/DIRECTACTUAL=001", Llamada("PrParametros.exe|/PRODAJINV 09042 " & CODIGOBODEGA), StringComparison.OrdinalIgnoreCase)
+        Assert.Contains("EMPRESA/DIRECTACTUAL=001", Llamada("PrParametros.exe|/PRODAJINV " & Format(numero, "00000") & " " & CODIGOBODEGA), StringComparison.OrdinalIgnoreCase)
         f.Close()
     End Sub
 
@@ -329,7 +331,8 @@ Public Class InventarioTests
     End Sub
 
     ' Documents of their own for product INVKA1: stock 10 at start, a sale of 3 and a transfer of 2
-    ' with their kardex rows, a purchase of 6 without one.
+    ' with their kardex rows, a purchase of 6 without one (documents and kardex that disagree,
+    ' which no screen leaves so).
     Private Shared Sub Movimientos()
         Producto("INVKA1", 5, 1)
         Entorno.Empresa("update productos set stockinicial=10 where codigo='INVKA1'")
@@ -391,7 +394,7 @@ Public Class InventarioTests
     ' Finished product INVPT1 (warehouse 1) made of 2 INVMP1 (warehouse INV3, cost 3) per unit,
     ' labour (1.5 unless given) and indirect 0.5 per unit, entered in Produccion → Formulacion;
     ' warehouse INV3 with its raw-material account made in Bodegas; the cost accounts the
-    ' production settings name.
+    ' Inventario tab of Parámetros names.
     Private Shared Sub Formula(Optional manoDeObra As String = "1.5")
         Producto("INVPT1", 0, 0)
         Entorno.Empresa("delete from productos where codigo='INVMP1'")
@@ -407,25 +410,29 @@ Public Class InventarioTests
             f.Button1.PerformClick()
         End Using
         f.Close()
-        SaveSetting("GALLELIX", "DATOSBASICOS", "CTACOSTOMOBRA", "5.01.02.01")
-        SaveSetting("GALLELIX", "DATOSBASICOS", "CTACOSTOSINDIRECTOS", "5.01.03")
-        SaveSetting("GALLELIX", "DATOSBASICOS", "CTAPRODUCTOSENPROCESO", "1.01.03.02")
+        Entorno.CuentasDeInventario()
     End Sub
 
-    <Fact>
-    Public Sub J192_J194_Orden_de_produccion_explota_la_formula_se_guarda_con_su_asiento_e_imprime()
-        Dim m = Entorno.Menu()
-        Assert.Equal("1", CODIGOBODEGA)
-        Formula()
-        m.OrdenesToolStripMenuItem.PerformClick()
+    ' Produccion → Ordenes: INVPT1 picked with F1 in the first line, its quantity typed.
+    Private Shared Function NuevaOrden(cantidad As String) As FrmProduccOrden
+        Entorno.Menu().OrdenesToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmProduccOrden
-        Dim numero = f.txtnumero.Text
-        Assert.Equal(CStr(Val(Entorno.Empresa("select coalesce(max(numeroord),0) from ordenprodcab")) + 1), numero)
         f.grilla.Row = 1 : f.grilla.Col = 1
         Using d As New Dialogos(Elegir("INVPT1"))
             Tecla(f.grilla, Keys.F1)
         End Using
-        Teclear(f.grilla, "10")
+        Teclear(f.grilla, cantidad)
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub J192_J194_Orden_de_produccion_explota_la_formula_se_guarda_con_su_asiento_e_imprime()
+        Entorno.Menu()
+        Assert.Equal("1", CODIGOBODEGA)
+        Formula()
+        Dim f = NuevaOrden("10")
+        Dim numero = f.txtnumero.Text
+        Assert.Equal(CStr(Val(Entorno.Empresa("select coalesce(max(numeroord),0) from ordenprodcab")) + 1), numero)
         Assert.Equal({"INVPT1", "10", "6", "60.00000", "15.00", "5.00", "8.00"}, {1, 3, 4, 5, 8, 9, 10}.Select(Function(c) f.grilla.get_TextMatrix(1, c)).ToArray())
         Assert.Equal({"INVPT1", "INV3", "INVMP1", "20", "3", "60", "100"}, {0, 1, 2, 4, 5, 6, 7}.Select(Function(c) f.gmprima.get_TextMatrix(1, c)).ToArray())
         f.txtresponsable.Text = "JEFE PLANTA"
@@ -467,28 +474,23 @@ Public Class InventarioTests
         f.Close()
     End Sub
 
-    ' An order of its own (99050, today): 10 INVPT1 from 20 INVMP1 at 3, with one journal line.
+    ' An order saved today in Ordenes: 10 INVPT1 from 20 INVMP1 at 3, responsible JEFE.
     <Fact>
     Public Sub J195_J197_Ordenes_se_listan_abren_reimprimen_y_anulan()
-        Dim m = Entorno.Menu()
         Formula()
-        For Each t In {"ordenprodcab", "ordenproddet", "ordenproddetmp"}
-            Entorno.Empresa("delete from " & t & " where numeroord=99050")
-        Next
-        Entorno.Empresa("delete from transacciones where referencia='OPr.99050'")
-        Entorno.Empresa("insert into ordenprodcab(numeroord,estado,fecha,responsable,usuario,hora) values(99050,'REGISTRO',CURDATE(),'JEFE','USUARIO','10:00:00')")
-        Entorno.Empresa("insert into ordenproddet(numeroord,bodegapt,codigopt,cantidadpt,costopt,costosmobra,costosindirectos) values(99050,1,'INVPT1',10,6,1.5,0.5)")
-        Entorno.Empresa("insert into ordenproddetmp(numeroord,bodegapt,codigopt,bodegamp,codigomp,cantidadmp,costomp,cantidadpt) values(99050,1,'INVPT1','INV3','INVMP1',20,3,10)")
-        Entorno.Empresa("insert into transacciones(diario,cuenta,referencia,valor) values(0,'1.01.03.02','OPr.99050',80)")
-        m.OrdenesToolStripMenuItem.PerformClick()
-        Dim f = GALLELIX.My.MyProject.Forms.FrmProduccOrden
+        Dim f = NuevaOrden("10")
+        Dim numero = f.txtnumero.Text
+        f.txtresponsable.Text = "JEFE"
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.OK), Dialogos.Boton(DialogResult.No))
+            f.Button1.PerformClick()
+        End Using
         f.Button5.PerformClick()
         f.dtdesde.Value = Today : f.dthasta.Value = Today
         f.Button10.PerformClick()
-        Dim fila = f.DataGridView1.Rows.Cast(Of DataGridViewRow).Single(Function(r) Val(r.Cells(0).Value) = 99050)
+        Dim fila = f.DataGridView1.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = numero)
         f.DataGridView1.CurrentCell = fila.Cells(0)
         GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.DataGridView1, {New DataGridViewCellEventArgs(0, fila.Index)})
-        Assert.Equal({"Actualizar", "99050", "JEFE"}, {f.Button1.Text, f.txtnumero.Text, f.txtresponsable.Text})
+        Assert.Equal({"Actualizar", numero, "JEFE"}, {f.Button1.Text, f.txtnumero.Text, f.txtresponsable.Text})
         Assert.Equal({"INVPT1", "10", "6", "60.00000"}, {1, 3, 4, 5}.Select(Function(c) f.grilla.get_TextMatrix(1, c)).ToArray())
         Assert.Equal({"INVMP1", "20", "3"}, {2, 4, 5}.Select(Function(c) f.gmprima.get_TextMatrix(1, c)).ToArray())
         File.Delete("programas.log")
@@ -498,16 +500,16 @@ Public Class InventarioTests
         Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
             f.Button14.PerformClick()
         End Using
-        Llamada("PrParametros.exe|/IMPORDE 99050")
+        Llamada("PrParametros.exe|/IMPORDE " & numero)
         Using d As New Dialogos(Dialogos.Con(Sub(c)
                                                  DirectCast(c, FrmUsuarioClave).txtclave.Text = ""
                                                  DirectCast(c, FrmUsuarioClave).Button1.PerformClick()
                                              End Sub), Dialogos.Boton(DialogResult.Yes))
             f.Button3.PerformClick()
-            Assert.Contains(d.Textos, Function(t) t.Contains("Documento 99050 eliminado"))
+            Assert.Contains(d.Textos, Function(t) t.Contains("Documento " & numero & " eliminado"))
         End Using
-        Assert.Equal("ELIMINADO", Entorno.Empresa("select estado from ordenprodcab where numeroord=99050"))
-        Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from transacciones where referencia='OPr.99050'")))
+        Assert.Equal("ELIMINADO", Entorno.Empresa("select estado from ordenprodcab where numeroord=@p0", numero))
+        Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from transacciones where referencia=@p0", "OPr." & numero)))
         f.Close()
     End Sub
 
@@ -550,7 +552,7 @@ Public Class InventarioTests
         Entorno.Empresa("delete from egresodet where refegreso like 'INVES-%'")
         Entorno.Empresa("insert into egresocab(refegreso,fecha,estado) values('INVES-1',CURDATE(),'PROCESADO'),('INVES-2',CURDATE(),'PROCESADO'),('INVES-3',CURDATE(),'ELIMINADO'),('INVES-4',DATE_SUB(CURDATE(),INTERVAL 1 DAY),'PROCESADO')")
         Entorno.Empresa("insert into egresodet(refegreso,codigo,descripcionp,cantidad,precio) values('INVES-1','INVES1','PRODUCTO INVES1',2,10),('INVES-2','INVES1','PRODUCTO INVES1',3,20),('INVES-3','INVES1','PRODUCTO INVES1',7,5),('INVES-4','INVES1','PRODUCTO INVES1',1,50)")
-        SaveSetting("GALLELIX", "DATOSBASICOS", "FIVA", "12")
+        Entorno.CuentasDeVentas()
         m.EstadisticasDeVentasPorProductoEntreFechasToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.Frm_estadisticas_ventas_producto
         Assert.Contains("INVCATE", f.cmb_categoria.Items.Cast(Of Object).Select(Function(x) x.ToString()))
@@ -569,13 +571,21 @@ Public Class InventarioTests
         f.Close()
     End Sub
 
+    ' Herramientas › Bloquear mes: January 2020 locked (Bloquear) or unlocked (Desbloquear).
+    Private Shared Sub Enero2020(bloquear As Boolean)
+        Entorno.Menu().BloquearMesToolStripMenuItem.PerformClick()
+        Dim b = GALLELIX.My.MyProject.Forms.FrmHerrBloquearMes
+        b.cmbmes.SelectedIndex = 0 : b.txtanio.Text = "2020"
+        If bloquear Then b.Button1.PerformClick() Else b.Button3.PerformClick()
+        b.Close()
+    End Sub
+
     <Fact>
     Public Sub J173_Transferencia_en_mes_bloqueado_o_con_cantidad_cero_no_se_registra()
         Dim m = Entorno.Menu()
         Sucursal()
+        Enero2020(True)
         Try
-            Entorno.Empresa("delete from bloqueomes where anio='2020' and mes=1")
-            Entorno.Empresa("insert into bloqueomes(anio,mes) values('2020',1)")
             m.ToolStripMenuItem32.PerformClick()
             Dim f = GALLELIX.My.MyProject.Forms.FrmProdTraspasoentrelocal
             f.txtcuentaegreso.Text = "5.01.01" : f.txtcuentaingreso.Text = "2.01.03.01"
@@ -595,22 +605,16 @@ Public Class InventarioTests
             f.Close()
         Finally
             Entorno.Sql("GALLELIX", "delete from empresas where directorio='091'")
-            Entorno.Empresa("delete from bloqueomes where anio='2020' and mes=1")
+            Enero2020(False)
         End Try
     End Sub
 
     <Fact>
     Public Sub J192_Falta_de_materia_prima_pregunta_y_No_no_guarda()
-        Dim m = Entorno.Menu()
+        Entorno.Menu()
         Formula()
         Entorno.Empresa("update productos set stock=5 where codigo='INVMP1'")
-        m.OrdenesToolStripMenuItem.PerformClick()
-        Dim f = GALLELIX.My.MyProject.Forms.FrmProduccOrden
-        f.grilla.Row = 1
-        Using d As New Dialogos(Elegir("INVPT1"))
-            Tecla(f.grilla, Keys.F1)
-        End Using
-        Teclear(f.grilla, "10")
+        Dim f = NuevaOrden("10")
         Dim antes = Entorno.Empresa("select count(*) from ordenprodcab")
         Using d As New Dialogos(Dialogos.Boton(DialogResult.No))
             f.Button1.PerformClick()
@@ -665,14 +669,8 @@ Public Class InventarioTests
     Public Sub Orden_guardada_se_finaliza_y_ya_no_se_modifica()
         Dim m = Entorno.Menu()
         Formula()
-        m.OrdenesToolStripMenuItem.PerformClick()
-        Dim o = GALLELIX.My.MyProject.Forms.FrmProduccOrden
+        Dim o = NuevaOrden("1")
         Dim numero = o.txtnumero.Text
-        o.grilla.Row = 1 : o.grilla.Col = 1
-        Using d As New Dialogos(Elegir("INVPT1"))
-            Tecla(o.grilla, Keys.F1)
-        End Using
-        Teclear(o.grilla, "1")
         Using d As New Dialogos(Dialogos.Boton(DialogResult.OK), Dialogos.Boton(DialogResult.No))
             o.Button1.PerformClick()
         End Using

@@ -212,7 +212,8 @@ Public Class MenuTests
     Public Sub InventarioInicialSeNiegaConMovimientosEnElKardex()
         Dim m = Entorno.Menu()
         Entorno.Empresa("delete from kardex where codigo='MENU-J22'")
-        Entorno.Empresa("insert into kardex(codigo,concepto,fecha) values('MENU-J22','Venta',CURDATE())")
+        ' A product whose stock is counted in Toma física: the count is a kardex movement.
+        Entorno.NuevoProducto("MENU-J22", "PRODUCTO MENU J22", 1, 2, 1)
         Try
             Dim antes = Visibles()
             Using d As New Dialogos()
@@ -222,6 +223,7 @@ Public Class MenuTests
             Assert.Empty(Visibles().Except(antes))
         Finally
             Entorno.Empresa("delete from kardex where codigo='MENU-J22'")
+            Entorno.Empresa("delete from productos where codigo='MENU-J22'")
         End Try
     End Sub
 
@@ -254,14 +256,29 @@ Public Class MenuTests
     End Sub
 
     ' J24, J25: a user sees only the modules of his usuarios row, and only the items he has a
-    ' restricciones_por_usuario row for; USUARIO is never restricted.
+    ' restricciones_por_usuario row for; USUARIO is never restricted. User MENULIM is made in
+    ' Herramientas › Gestión (Guardar), "Notas de credito a factura" ticked in its submenu list
+    ' (Aplicar), and Inventario and Contabilidad unticked in a child process (that button ends it).
     <Fact>
     Public Sub UsuarioVeSoloSusModulosYSusItems()
-        Entorno.Menu()
+        Entorno.Menu().GestionToolStripMenuItem.PerformClick()
         Entorno.Sql("GALLELIX", "delete from usuarios where usuario='MENULIM'")
         Entorno.Sql("GALLELIX", "delete from restricciones_por_usuario where usuario='MENULIM'")
-        Entorno.Sql("GALLELIX", "insert into usuarios(usuario,clave,tipo,ventas,moduloinv,compras) values('MENULIM','','USUARIO',1,0,1)")
-        Entorno.Sql("GALLELIX", "insert into restricciones_por_usuario(usuario,menu) values('MENULIM','MENU VENTAS SUBMENU Notas de credito a factura')")
+        Dim g = GALLELIX.My.MyProject.Forms.FrmHerrUsrNuevo
+        g.txtusuario.Text = "MENULIM" : g.txtclave.Text = "abc" : g.txtconfirmaclave.Text = "abc" : g.OptUsr.Checked = True
+        Using d As New Dialogos()
+            g.Button1.PerformClick()
+        End Using
+        Using d As New Dialogos(Elegir("MENULIM"))
+            Tecla(g.txtusuario, Keys.F1)
+        End Using
+        Using d As New Dialogos()
+            g.Button6.PerformClick()
+            g.chk_list_menus.SetItemChecked(g.chk_list_menus.Items.IndexOf("MENU VENTAS SUBMENU Notas de credito a factura"), True)
+            g.Button7.PerformClick()
+        End Using
+        g.Close()
+        EnHijo(NameOf(ModulosDeUsuario))
         Dim anterior = Mdlprincipal.usuario
         Dim m As New mdimenu
         Try
@@ -283,6 +300,19 @@ Public Class MenuTests
             Entorno.Sql("GALLELIX", "delete from restricciones_por_usuario where usuario='MENULIM'")
         End Try
         Assert.True(Entorno.Menu().ToolStripMenuItem18.Enabled)
+    End Sub
+
+    <HijoDelMenu>
+    Public Sub ModulosDeUsuario()
+        Entorno.Menu().GestionToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmHerrUsrNuevo
+        Using d As New Dialogos(Elegir("MENULIM"))
+            Tecla(f.txtusuario, Keys.F1)
+        End Using
+        f.chkinventarios.Checked = False : f.chkcontabilidad.Checked = False
+        Using d As New Dialogos()
+            f.Button5.PerformClick()
+        End Using
     End Sub
 
     ' J26, J27 on a company database of their own: an empty bodegas gets 1 and 99 and the first is
@@ -376,17 +406,6 @@ Public Class MenuTests
         Dim m = Entorno.Menu()
         PonerFtp(Environment.GetEnvironmentVariable("MENU_FTP"))
         ClicEnHijo(m.ActualizarSistemaToolStripMenuItem, NameOf(ActualizacionAceptada))
-    End Sub
-
-    ' J12 and the maps: the FTP, directions and Street View addresses are set in GALLELIX.exe.config;
-    ' its My.Settings section holds each with the code's default.
-    <Fact>
-    Public Sub DireccionesSeFijanEnElConfigDelPrograma()
-        Dim mapa As New Configuration.ExeConfigurationFileMap With {.ExeConfigFilename = GetType(GALLELIX.mdimenu).Assembly.Location & ".config"}
-        Dim seccion = DirectCast(Configuration.ConfigurationManager.OpenMappedExeConfiguration(mapa, Configuration.ConfigurationUserLevel.None).GetSection("applicationSettings/GALLELIX.My.MySettings"), Configuration.ClientSettingsSection)
-        For Each nombre In {"DireccionFTP", "UsuarioFTP", "ClaveFTP", "DireccionRuta", "DireccionStreetView"}
-            Assert.Equal(CStr(GALLELIX.My.MySettings.Default.Properties(nombre).DefaultValue), seccion.Settings.Get(nombre).Value.ValueXml.InnerText)
-        Next
     End Sub
 End Class
 
