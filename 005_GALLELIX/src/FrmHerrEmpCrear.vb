@@ -2,8 +2,8 @@
 ''' Empresa › Crear: the companies (sucursales) of table empresas. The login lists them, the
 ''' transfer to another branch (FrmProdTraspasoentrelocal) and the joint SRI data
 ''' (FrmSRIunirempresas) need one other than the current one; they read nombre and directorio.
-''' A new company takes the next directory and gets its databases as the first one does: the
-''' template files (Access) or its DSN through PrParametros.exe /CREAROBDC (SQL, as the login).
+''' A new company takes the next directory and gets its database as the login makes the first
+''' one's: through PrParametros.exe /CREAROBDC.
 ''' </summary>
 Public Class FrmHerrEmpCrear
 
@@ -40,18 +40,8 @@ Public Class FrmHerrEmpCrear
         ' Los demas datos, como en la primera empresa; se completan en Parametros del sistema.
         EjecutarEn(BaseEmpresas, "insert into empresas(nombre,direccion,ruc,estado,provincia,ciudad,telefono,responsable,directorio,fechacreacion,horacreacion,fax,email,nombrecomercial) values(?,' ',' ',' ',' ',' ',' ',' ',?,?,?,' ',' ',' ')",
                    Mid(Trim(txtnombre.Text), 1, 100), directorio, Now.Date, CStr(Now.Hour))
-        If TipoBase = "ACCESS" Then
-            Dim raiz As String = UNIDADoRED & "\" & NOMBREINFACO & "\"
-            MkDir(raiz & directorio)
-            For Each par As String() In {New String() {"BDORIGINALINV.MDB", "BDINV.MDB"}, New String() {"BDORIGINALCON.MDB", "BDCON.MDB"}, New String() {"BDORIGINALKAR.MDB", "BDKAR.MDB"},
-                                         New String() {"BDORIGINALROL.MDB", "BDROL.MDB"}, New String() {"BDREPORTES.MDB", "BDREPORTES.MDB"}, New String() {"BDORIGINALINV.MDB", "bdrespaldon.mdb"},
-                                         New String() {"BDORIGINALINV.MDB", "bdhistorialn.mdb"}, New String() {"BDConfigura.MDB", "BDConfigura.mdb"}}
-                FileCopy(raiz & par(0), raiz & directorio & "\" & par(1))
-            Next
-        Else
-            SaveSetting(NOMBREINFACO, "EMPRESA", "NUMEMPRESA", directorio)
-            Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /CREAROBDC", AppWinStyle.NormalFocus)
-        End If
+        SaveSetting(NOMBREINFACO, "EMPRESA", "NUMEMPRESA", directorio)
+        Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /CREAROBDC", AppWinStyle.NormalFocus)
         MsgBox("Empresa creada en el directorio " & directorio, MsgBoxStyle.Information, "Empresas")
         ActivarNuevo()
     End Sub

@@ -23,7 +23,6 @@ Module MdlMantenimiento
 
     ' La base de empresas y usuarios, como la abre el ingreso.
     Public Function BaseEmpresas() As String
-        If TipoBase = "ACCESS" Then Return NombreCONEXION & UNIDADoRED & "\" & NOMBREINFACO & "\BDEMPRESAS.MDB;" & CONTRASEÑABDEMPRESA
         Return "Provider=MSDataShape;DSN=" & NOMBREODBC & ";uid=" & ODBCUID & ";pwd=" & ODBCCLAVE
     End Function
 
