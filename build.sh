@@ -32,10 +32,18 @@ for p in $pruebas; do
   raiz=$(basename "$p" .vbproj)
   # one run per test class, each with its own time limit, so a hung window fails only its class
   for clase in $(grep -l '<Fact' "$(dirname "$p")"/*.vb | xargs grep -ho '^Public Class [A-Za-z0-9_]*Tests\b' | awk '{print $3}'); do
-    salida=$( cd "$(dirname "$dll")" && env $entorno timeout -k 30 900 mono "$consola" "$(basename "$dll")" -parallel none -noshadow -noappdomain -class "$raiz.$clase" 2>&1 )
-    rc=$?
-    echo "$salida" | grep -vE '^\s+at |^\s*$'
-    total=$(echo "$salida" | grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*' | tail -1)
+    # Mono may crash natively (libgdiplus freeing a font on the finalizer thread: "double free",
+    # a mono_crash.* file in the test folder); a class that failed in a run where that happened
+    # runs once more.
+    for vez in 1 2; do
+      crashes=$(ls "$(dirname "$dll")" | grep -c '^mono_crash\.')
+      salida=$( cd "$(dirname "$dll")" && env $entorno timeout -k 30 900 mono "$consola" "$(basename "$dll")" -parallel none -noshadow -noappdomain -class "$raiz.$clase" 2>&1 )
+      rc=$?
+      echo "$salida" | grep -vE '^\s+at |^\s*$'
+      total=$(echo "$salida" | grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*' | tail -1)
+      [ "$total" != "${total%Errors: 0, Failed: 0}" ] || [ "$(ls "$(dirname "$dll")" | grep -c '^mono_crash\.')" = "$crashes" ] && break
+      [ $vez = 1 ] && echo "!! $clase: Mono crashed natively, run once more"
+    done
     # judged by the summary: Mono may still crash tearing down windows after it is written
     [ -z "$total" ] && { echo "!! $clase: no result (rc=$rc)"; falla=1; fallaron=$((fallaron+1)); continue; }
     t=$(echo "$total" | sed 's/Total: \([0-9]*\).*/\1/'); f=$(echo "$total" | sed 's/.*Failed: \([0-9]*\)/\1/')
