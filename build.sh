@@ -19,7 +19,8 @@ pruebas="002_FichaRespaldo/tests/FichaRespaldo.Tests.vbproj 004_espacio/tests/es
 [ -z "${DISPLAY:-}" ] && { Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 & export DISPLAY=:99; sleep 2; }
 [ -f stubs/db/start.sh ] && { bash stubs/db/start.sh || falla=1; }
 # the tests begin on fresh GALLELIX databases and settings, also where an earlier run left them
-rm -rf ~/.mono/registry/CurrentUser/software/"vb and vba program settings"/{fichapjv,gallelix,gallelixsocio,infaco}
+# (Mono's mwf_config keeps the file dialogs' last folder, which a new clone may not have yet)
+rm -rf ~/.mono/registry/CurrentUser/software/"vb and vba program settings"/{fichapjv,gallelix,gallelixsocio,infaco} ~/.mono/mwf_config
 sql() { mariadb --protocol=tcp -h 127.0.0.1 -P "${DB_PORT:-3307}" -u "${DB_USER:-root}" ${DB_PASSWORD:+-p"$DB_PASSWORD"} "$@"; }
 for b in $(sql -N -e "show databases like 'gallelix%'" 2>/dev/null); do sql -e "drop database \`$b\`"; done
 consola=~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
@@ -32,16 +33,18 @@ for p in $pruebas; do
   raiz=$(basename "$p" .vbproj)
   # one run per test class, each with its own time limit, so a hung window fails only its class
   for clase in $(grep -l '<Fact' "$(dirname "$p")"/*.vb | xargs grep -ho '^Public Class [A-Za-z0-9_]*Tests\b' | awk '{print $3}'); do
-    # Mono may crash natively (libgdiplus freeing a font on the finalizer thread: "double free",
-    # a mono_crash.* file in the test folder); a class that failed in a run where that happened
-    # runs once more.
+    # Mono may crash natively (libgdiplus double-freeing a font on the finalizer thread): a class
+    # that failed in a run where that happened (its report in the output, or in the output of a
+    # child process the run wrote to the test folder) runs once more.
     for vez in 1 2; do
-      crashes=$(ls "$(dirname "$dll")" | grep -c '^mono_crash\.')
+      marca=$(mktemp)
       salida=$( cd "$(dirname "$dll")" && env $entorno timeout -k 30 900 mono "$consola" "$(basename "$dll")" -parallel none -noshadow -noappdomain -class "$raiz.$clase" 2>&1 )
       rc=$?
       echo "$salida" | grep -vE '^\s+at |^\s*$'
       total=$(echo "$salida" | grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*' | tail -1)
-      [ "$total" != "${total%Errors: 0, Failed: 0}" ] || [ "$(ls "$(dirname "$dll")" | grep -c '^mono_crash\.')" = "$crashes" ] && break
+      caida=$( { echo "$salida"; find "$(dirname "$dll")" -maxdepth 1 -type f -newer "$marca" -size -2M -exec cat {} + 2>/dev/null; } | grep -ac 'Native Crash Reporting' )
+      rm -f "$marca"
+      [ "$total" != "${total%Errors: 0, Failed: 0}" ] || [ "$caida" = 0 ] && break
       [ $vez = 1 ] && echo "!! $clase: Mono crashed natively, run once more"
     done
     # judged by the summary: Mono may still crash tearing down windows after it is written

@@ -122,7 +122,9 @@ Public Module Entorno
         Dialogos.Esperar(Function()
                              If Not File.Exists("programas.log") Then Return False
                              Dim texto = File.ReadAllText("programas.log")
-                             bloque = texto.Substring(CInt(Math.Min(antes, texto.Length))).Split({vbLf & vbLf}, StringSplitOptions.None).FirstOrDefault(Function(b) b.TrimStart().StartsWith(inicio))
+                             ' The last piece may be a call still being written: only ended blocks count.
+                             Dim bloques = texto.Substring(CInt(Math.Min(antes, texto.Length))).Split({vbLf & vbLf}, StringSplitOptions.None)
+                             bloque = bloques.Take(bloques.Length - 1).FirstOrDefault(Function(b) b.TrimStart().StartsWith(inicio))
                              Return bloque IsNot Nothing
                          End Function, 20000)
         Assert.True(bloque IsNot Nothing, "no se llamo " & inicio)
