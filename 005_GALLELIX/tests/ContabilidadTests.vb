@@ -21,23 +21,42 @@ Public Class ContabilidadTests
         Return Dialogos.Esperar(Function() File.Exists(Bitacora) AndAlso File.ReadAllText(Bitacora).Substring(desde).Contains("PrParametros.exe|" & orden))
     End Function
 
-    ' Customer with its receivable account and one open invoice of 100.
+    ' The customer, made in Clientes › Manteinimiento and there given its company name, address and a 30-day
+    ' term (its sales are on credit), Actualizar.
+    Private Shared cliente As Boolean
     Private Shared Sub DatosCliente()
-        Entorno.Menu()
-        Entorno.Empresa("delete from clientes where ruc=@p0", Ruc)
-        Entorno.Empresa("insert into clientes(ruc,nombre,direccion,clientecuenta) values(@p0,'CLIENTE CONTA','CALLE 1','1.01.02.01')", Ruc)
-        Entorno.Empresa("delete from clientecuenta where cliente=@p0", Ruc)
-        Entorno.Empresa("insert into clientecuenta(cliente,fecha,factura,tipopago,descripcion,documento,debe,paga,saldo) values(@p0,'2024-01-10','001-001-0096001','CREDITO','FACTURA','001-001-0096001',100,0,100)", Ruc)
+        If cliente Then Return
+        Entorno.NuevoCliente(Ruc, "CLIENTE CONTA")
+        Entorno.Menu().ManteinimientoToolStripMenuItem.PerformClick()
+        Dim c = GALLELIX.My.MyProject.Forms.FrmCliNuevo
+        c.txtci.Text = Ruc
+        Tecla(c.txtci, Keys.Enter)
+        c.txtrazonsocial.Text = "RAZON CONTA" : c.txtdireccion.Text = "CALLE 1" : c.txtplazo.Text = "30"
+        Using d As New Dialogos()
+            c.Button1.PerformClick()
+        End Using
+        c.Close()
+        cliente = True
     End Sub
+    ' An invoice of 112 (ten units) on credit to the customer, from Ventas › Factura; its number.
+    Private Shared Function FacturaACredito() As String
+        DatosCliente()
+        Return VentasTests.FacturaA(Ruc, #1/10/2024#, cantidad:="10")
+    End Function
+    ' The row of an invoice in the customer's open invoices (FrmPantallaCuentaCli).
+    Private Shared Function Renglon(p As Form, factura As String) As Integer
+        Dim g = DirectCast(p, FrmPantallaCuentaCli).grilla
+        Return Enumerable.Range(1, g.Rows - 1).First(Function(i) g.get_TextMatrix(i, 1) = factura)
+    End Function
 
     Private Shared Sub Asiento(f As FrmContaCompr, ParamArray lineas() As String)
         Llenar(f.g, lineas)
     End Sub
 
     ' Comprobantes, a receipt of the date from the customer: F1 in Facturas lists the open invoices
-    ' (each "number=balance" added to listados) and the value is typed on the first to pay it;
-    ' cash debited, the customer's account credited.
-    Private Shared Function Cobro(fecha As Date, valor As String, concepto As String, listados As List(Of String)) As FrmContaCompr
+    ' (the invoice's "number=balance" added to listados) and the value is typed on the invoice to
+    ' pay it; cash debited, the customer's account credited.
+    Private Shared Function Cobro(fecha As Date, factura As String, valor As String, concepto As String, listados As List(Of String)) As FrmContaCompr
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
         f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
         f.dtfecha.Value = fecha
@@ -46,8 +65,8 @@ Public Class ContabilidadTests
         f.txtconcepto.Text = concepto
         Dim elegir = Dialogos.Con(Sub(p)
                                       Dim pantalla = DirectCast(p, FrmPantallaCuentaCli)
-                                      listados.Add(pantalla.grilla.get_TextMatrix(1, 1) & "=" & pantalla.grilla.get_TextMatrix(1, 3))
-                                      pantalla.grilla.Row = 1
+                                      pantalla.grilla.Row = Renglon(p, factura)
+                                      listados.Add(factura & "=" & pantalla.grilla.get_TextMatrix(pantalla.grilla.Row, 3))
                                       For Each letra In valor
                                           pantalla.grilla.GetType().GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(pantalla.grilla, {New KeyPressEventArgs(letra)})
                                       Next
@@ -64,13 +83,13 @@ Public Class ContabilidadTests
 
     ' J200 + J203: F1 in Facturas lists the open invoice; 40 of it is paid from a receipt
     ' voucher; saving writes header, lines, journal entry, cash record and the ABONO row, and the
-    ' invoice is then listed with 60 left.
+    ' invoice is then listed with 72 left.
     <Fact>
     Public Sub J200_J203_comprobante_de_ingreso_abona_la_factura_del_cliente()
-        DatosCliente()
+        Dim factura = FacturaACredito()
         Dim listados As New List(Of String)
-        Dim f = Cobro(#2/1/2024#, "40", "ABONO PRUEBA", listados)
-        Assert.Equal({"001-001-0096001=100"}, listados)
+        Dim f = Cobro(#2/1/2024#, factura, "40", "ABONO PRUEBA", listados)
+        Assert.Equal({factura & "=112"}, listados)
         Assert.Equal("40", f.GrillaCliProv.get_TextMatrix(1, 2))
         Assert.Equal("40.00", f.txtvalorfactura.Text)
         Dim numero = CLng(f.lblnumero.Text)
@@ -89,12 +108,12 @@ Public Class ContabilidadTests
         ' The invoice is still open with the rest.
         f.txtruc.Text = Ruc
         Using d As New Dialogos(Dialogos.Con(Sub(p)
-                                                 listados.Add(DirectCast(p, FrmPantallaCuentaCli).grilla.get_TextMatrix(1, 3))
+                                                 listados.Add(DirectCast(p, FrmPantallaCuentaCli).grilla.get_TextMatrix(Renglon(p, factura), 3))
                                                  p.DialogResult = DialogResult.Cancel
                                              End Sub))
             Manejar(f, "txtfacturas_KeyDown", f.txtfacturas, New KeyEventArgs(Keys.F1))
         End Using
-        Assert.Equal("60", listados.Last())
+        Assert.Equal("72", listados.Last())
         f.Close()
     End Sub
     ' Two balanced entries of their own: a receipt voucher's (CMP.IN.) and a sale's (CV-).
@@ -228,7 +247,7 @@ Public Class ContabilidadTests
     End Sub
     ' Contabilidad › Comprobantes: a journal voucher of the date with the lines given, Guardar;
     ' returns its reference.
-    Private Shared Function Diario(fecha As Date, ParamArray lineas() As String) As String
+    Friend Shared Function Diario(fecha As Date, ParamArray lineas() As String) As String
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
         f.cmbtipocomp.Text = "COMPROBANTE DE DIARIO"
         f.dtfecha.Value = fecha
@@ -243,7 +262,7 @@ Public Class ContabilidadTests
         Return referencia
     End Function
     ' A test's own journal entries removed (its leftovers).
-    Private Shared Sub Borrar(ParamArray referencias() As String)
+    Friend Shared Sub Borrar(ParamArray referencias() As String)
         For Each r In referencias
             Entorno.Empresa("delete from transacciones where referencia=@p0", r)
         Next
@@ -326,7 +345,6 @@ Public Class ContabilidadTests
     Public Sub J202_F1_elige_el_proveedor_o_el_cliente()
         DatosCliente()
         Entorno.NuevoProveedor(RucProv, "PROVEEDOR CONTA")
-        Entorno.Empresa("update clientes set razon='RAZON CONTA' where ruc=@p0", Ruc)
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
         f.cmbtipocomp.Text = "COMPROBANTE DE EGRESO"
         Using d As New Dialogos(Elegir("PROVEEDOR CONTA"))
@@ -438,8 +456,7 @@ Public Class ContabilidadTests
     ' A receipt of its own from the customer (10 February 2024, 12 of the invoice paid), saved;
     ' its number.
     Private Shared Function Comprobante96() As String
-        DatosCliente()
-        Dim f = Cobro(#2/10/2024#, "12", "BUSCAR 96", New List(Of String))
+        Dim f = Cobro(#2/10/2024#, FacturaACredito(), "12", "BUSCAR 96", New List(Of String))
         Dim numero = f.lblnumero.Text
         Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
             f.Button1.PerformClick()

@@ -68,35 +68,35 @@ Public Class ModuloTests
         Assert.Equal("", CStr(G("CodigoSeleccionado")))
     End Sub
 
-    ' A sale's journal (CV- + number) is found, and a balanced one reads 0 in VerAsientoCuadre.
+    ' A sale's journal (CV- + number, saved from Ventas → Factura) is found, and being balanced
+    ' reads 0 in VerAsientoCuadre.
     <Fact>
     Public Sub VerAsientoCompraVenta_encuentra_el_diario_y_VerAsientoCuadre_su_descuadre()
+        Dim numero = VentasTests.FacturaA()
+        Dim diario = CLng(Entorno.Empresa("select max(diario) from transacciones where referencia=@p0", "CV-" & numero))
         Dim cn = Empresa()
-            cn.Execute("delete from transacciones where diario in (99001,99002)")
-            Dim insertar = "insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values("
-            cn.Execute(insertar & "'1.1.01','CAJA',99001,1,'VENTA','CV-001-001-0099001','EGR',1,112,'2024-01-15','REGISTRO',1,1,'PRUEBA')")
-            cn.Execute(insertar & "'4.1.01','VENTAS',99001,1,'VENTA','CV-001-001-0099001','EGR',1,-112,'2024-01-15','REGISTRO',1,1,'PRUEBA')")
-            cn.Execute(insertar & "'1.1.01','CAJA',99002,1,'COMPRA','CC-99002','ING',1,-50.25,'2024-01-15','REGISTRO',1,1,'PRUEBA')")
+            cn.Execute("delete from transacciones where diario=99002")
+            ' An unbalanced purchase entry, which no screen saves.
+            cn.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('1.1.01','CAJA',99002,1,'COMPRA','CC-99002','ING',1,-50.25,'2024-01-15','REGISTRO',1,1,'PRUEBA')")
         cn.Close()
-        Assert.Equal(99001L, CLng(M("VerAsientoCompraVenta", "CV-", "001-001-0099001")))
-        Assert.Equal(0L, CLng(M("VerAsientoCompraVenta", "CVNV-", "001-001-0099001")))
-        Assert.Equal(0.0, CDbl(M("VerAsientoCuadre", 99001L)))
+        Assert.Equal(diario, CLng(M("VerAsientoCompraVenta", "CV-", numero)))
+        Assert.Equal(0L, CLng(M("VerAsientoCompraVenta", "CVNV-", numero)))
+        Assert.Equal(0.0, CDbl(M("VerAsientoCuadre", diario)))
         Assert.Equal(-50.25, CDbl(M("VerAsientoCuadre", M("VerAsientoCompraVenta", "CC-", "99002"))))
     End Sub
 
-    ' The month of each movement account is its journal sum, rolled up into the summary accounts.
+    ' The month of each movement account is its journal sum, rolled up into the summary accounts:
+    ' journal vouchers of March 2023 (40 and -15.5 on one account, 7 on another) and March 2022.
     <Fact>
     Public Sub ActualizarLaContabilidad_suma_el_mes_y_lo_pasa_al_nivel_superior()
-        Dim cn = Empresa()
-            cn.Execute("delete from transacciones where diario between 99101 and 99104")
-            Dim insertar = "insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values("
-            cn.Execute(insertar & "'2.01.07.04.01','UNO',99101,1,'X','PRUEBA-1','ING',3,40,'2023-03-10','REGISTRO',1,1,'PRUEBA')")
-            cn.Execute(insertar & "'2.01.07.04.01','UNO',99102,1,'X','PRUEBA-2','ING',3,-15.5,'2023-03-20','REGISTRO',1,1,'PRUEBA')")
-            cn.Execute(insertar & "'2.01.07.04.02','DOS',99103,1,'X','PRUEBA-3','ING',3,7,'2023-03-21','REGISTRO',1,1,'PRUEBA')")
-            cn.Execute(insertar & "'2.01.07.04.02','DOS',99104,1,'X','PRUEBA-4','ING',3,1000,'2022-03-21','REGISTRO',1,1,'PRUEBA')")
-        cn.Close()
-        M("ActualizarLaContabilidad", 2023, 3)
-        cn = Empresa()
+        Entorno.Menu()
+        Dim referencias = {ContabilidadTests.Diario(#3/10/2023#, "2.01.07.04.01|DECIMO TERCER SUELDO POR PAGAR|40||", "1.01.01.01|CAJA||40|"),
+                           ContabilidadTests.Diario(#3/20/2023#, "1.01.01.01|CAJA|15.5||", "2.01.07.04.01|DECIMO TERCER SUELDO POR PAGAR||15.5|"),
+                           ContabilidadTests.Diario(#3/21/2023#, "2.01.07.04.02|DECIMO CUARTO SUELDO POR PAGAR|7||", "1.01.01.01|CAJA||7|"),
+                           ContabilidadTests.Diario(#3/21/2022#, "2.01.07.04.02|DECIMO CUARTO SUELDO POR PAGAR|1000||", "1.01.01.01|CAJA||1000|")}
+        Try
+            M("ActualizarLaContabilidad", 2023, 3)
+            Dim cn = Empresa()
             Dim rs As New ADODB.Recordset
             rs.Open("select cuenta,marzo,saldosfinal from cuentas where cuenta in ('2.01.07.04','2.01.07.04.01','2.01.07.04.02') order by cuenta", cn)
             Assert.Equal(31.5, CDbl(rs.Fields("marzo").Value))
@@ -106,7 +106,10 @@ Public Class ModuloTests
             rs.MoveNext()
             Assert.Equal(7.0, CDbl(rs.Fields("marzo").Value))
             rs.Close()
-        cn.Close()
+            cn.Close()
+        Finally
+            ContabilidadTests.Borrar(referencias)
+        End Try
     End Sub
 
     ' A modified cash entry replaces the earlier one: only the latest counts in the day's total.
