@@ -810,20 +810,15 @@ Public Class ContabilidadTests
     ' are; a payment voucher paid in full and posted to the account is not.
     <Fact>
     Public Sub J233_compara_credito_de_proveedores_con_la_contabilidad()
-        Entorno.Menu()
-        ' Documents and postings that disagree, which no screen leaves so.
-        Entorno.Empresa("delete from ingresocab where refingreso in ('96801','96802')")
-        Entorno.Empresa("insert into ingresocab(refingreso,fecha,credito,estado) values('96801','2024-06-01',40,'REGISTRO'),('96802','2024-06-01',15,'REGISTRO')")
+        Dim compra = ComprasTests.CompraGuardada("96801", #6/1/2024#, 30)
+        ComprasTests.Pagar(compra, #6/2/2024#)
+        Dim pago = CLng(Entorno.Empresa("select max(documento) from comprobanteegrc"))
+        Dim credito = CDbl(Entorno.Empresa("select credito from ingresocab where refingreso=@p0", CStr(compra)))
+        ' Documents without their postings, which no screen leaves so.
+        Entorno.Empresa("delete from ingresocab where refingreso='96802'")
+        Entorno.Empresa("insert into ingresocab(refingreso,fecha,credito,estado) values('96802','2024-06-01',15,'REGISTRO')")
         Entorno.Empresa("delete from notadebitocab where refingreso='96803'")
         Entorno.Empresa("insert into notadebitocab(refingreso,fecha,credito,estado,nfactura) values('96803','2024-06-01',8,'REGISTRO','96')")
-        Entorno.Empresa("delete from transacciones where diario=99618")
-        Entorno.Empresa("insert into transacciones(cuenta,diario,orden,referencia,valor,fechareferencia) values('2.01.03.01',99618,1,'CC-96801',-40,'2024-06-01')")
-        Entorno.Empresa("delete from comprobanteegrc where documento=99663")
-        Entorno.Empresa("delete from comprobanteegrd where documento=99663")
-        Entorno.Empresa("insert into comprobanteegrc(documento,fecha,valor,estadocompr) values(99663,'2024-06-02',20,'REGISTRO')")
-        Entorno.Empresa("insert into comprobanteegrd(documento,codigo,debe) values(99663,'2.01.03.01',20)")
-        Entorno.Empresa("delete from proveedorcuenta where comprobante='C.EGR. 99663'")
-        Entorno.Empresa("insert into proveedorcuenta(descripcion,comprobante,paga,fecha) values('ABONO','C.EGR. 99663',20,'2024-06-02')")
         Dim f As New FrmComparaCreditoProvvsConta
         f.Show()
         f.txtcuenta.Text = "2.01.03.01"
@@ -831,14 +826,10 @@ Public Class ContabilidadTests
         Dim filas = Renglones(f.grilla, 1, 8)
         Assert.Contains("96802|15||no existe|||15|", filas)
         Assert.Contains("96803|8||no existe||96||8", filas)
-        Assert.DoesNotContain(filas, Function(l) l.StartsWith("96801|") OrElse l.StartsWith("99663|"))
+        Assert.DoesNotContain(filas, Function(l) l.StartsWith(compra & "|" & credito & "|") OrElse l.StartsWith(pago & "|" & credito & "|"))
         f.Close()
-        Entorno.Empresa("delete from ingresocab where refingreso in ('96801','96802')")
+        Entorno.Empresa("delete from ingresocab where refingreso='96802'")
         Entorno.Empresa("delete from notadebitocab where refingreso='96803'")
-        Entorno.Empresa("delete from transacciones where diario=99618")
-        Entorno.Empresa("delete from comprobanteegrc where documento=99663")
-        Entorno.Empresa("delete from comprobanteegrd where documento=99663")
-        Entorno.Empresa("delete from proveedorcuenta where comprobante='C.EGR. 99663'")
     End Sub
 
     ' J234 (no caller): customer credits and receipts against the accounting: a sale posted with
