@@ -116,41 +116,57 @@ Public Class ContabilidadTests
         Assert.Equal("72", listados.Last())
         f.Close()
     End Sub
-    ' Two balanced entries of their own: a receipt voucher's (CMP.IN.) and a sale's (CV-).
-    Private Shared Sub Diarios(fecha As Date)
-        Entorno.Menu()
-        Entorno.Empresa("delete from transacciones where diario in (99611,99612)")
-        Dim insertar = "insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado) values"
-        Entorno.Empresa(insertar & "('1.01.05.03','ANTICIPO DE IMPUESTO A LA RENTA',99611,1,'COBRO','CMP.IN.99611','CON',@p1,25,@p0,'REGISTRO'),('3.01.01','CAPITAL SUSCRITO',99611,2,'COBRO','CMP.IN.99611','CON',@p1,-25,@p0,'REGISTRO')", fecha, fecha.Month)
-        Entorno.Empresa(insertar & "('1.01.05.03','ANTICIPO DE IMPUESTO A LA RENTA',99612,1,'VENTA','CV-001-001-0099612','EGR',@p1,10,@p0,'REGISTRO'),('3.01.01','CAPITAL SUSCRITO',99612,2,'VENTA','CV-001-001-0099612','EGR',@p1,-10,@p0,'REGISTRO')", fecha, fecha.Month)
-    End Sub
+    ' Two entries of the date debiting an account no other test leaves entries on (1.01.05.03), made once a
+    ' date from Comprobantes: a receipt voucher's of 25 (paying part of a credit invoice, the
+    ' customer's account credited) and a journal voucher's of 10 (3.01.01 credited). Returns their
+    ' references.
+    Private Shared ReadOnly hechos As New Dictionary(Of Date, String())
+    Private Shared Function Diarios(fecha As Date) As String()
+        If Not hechos.ContainsKey(fecha) Then
+            Dim f = Cobro(fecha, FacturaACredito(), "25", "COBRO", New List(Of String))
+            Asiento(f, "1.01.05.03|ANTICIPO DE IMPUESTO A LA RENTA|25||", "1.01.02.01|CLIENTES||25|")
+            Dim ingreso = "CMP.IN." & f.lblnumero.Text
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+                f.Button1.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("Registro guardado " & ingreso))
+            End Using
+            f.Close()
+            hechos(fecha) = {ingreso, Diario(fecha, "1.01.05.03|ANTICIPO DE IMPUESTO A LA RENTA|10||", "3.01.01|CAPITAL SUSCRITO||10|")}
+        End If
+        Return hechos(fecha)
+    End Function
+    ' The journal number of an entry.
+    Private Shared Function Numero(referencia As String) As Long
+        Return CLng(Entorno.Empresa("select max(diario) from transacciones where referencia=@p0", referencia))
+    End Function
 
-    Private Shared Function Listados(g As DataGridView) As String
-        Return String.Join(" ", g.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow AndAlso r.Cells(0).Value IsNot Nothing).Select(Function(r) CStr(r.Cells(0).Value) & "=" & CDbl(r.Cells(4).Value)))
+    Private Shared Function Listados(g As DataGridView) As List(Of String)
+        Return g.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow AndAlso r.Cells(0).Value IsNot Nothing).Select(Function(r) CStr(r.Cells(0).Value) & "=" & CDbl(r.Cells(4).Value)).ToList()
     End Function
 
     ' J211-J217: the journal by dates and origin type, by number and by account, and its reports.
     <Fact>
     Public Sub J211_J217_libro_diario_filtra_y_manda_sus_reportes()
-        Diarios(#3/5/2024#)
+        Dim n = Diarios(#3/5/2024#).Select(AddressOf Numero).ToArray()
         Dim f = Abrir(Of FrmContaDiarios)(Entorno.Menu().LibroDiarioToolStripMenuItem)
         f.dtdesde.Value = #3/1/2024#
         f.dthasta.Value = #3/31/2024#
         f.cmbtipodoc.Text = "COMPROBANTE INGRESO"
         f.Button4.PerformClick()
-        Assert.Contains("99611=25", Listados(f.DataGridView1))
-        Assert.DoesNotContain("99612=", Listados(f.DataGridView1))
+        Assert.Contains(n(0) & "=25", Listados(f.DataGridView1))
+        Assert.DoesNotContain(n(1) & "=10", Listados(f.DataGridView1))
         f.cmbtipodoc.Text = "TODOS"
         f.Button4.PerformClick()
-        Assert.Contains("99612=10", Listados(f.DataGridView1))
-        f.txtdesde.Text = "99612"
+        Assert.Contains(n(1) & "=10", Listados(f.DataGridView1))
+        f.txtdesde.Text = CStr(n(1))
         Manejar(f, "Button12_Click", f.Button12, EventArgs.Empty)
-        Assert.Equal("99612=10", Listados(f.DataGridView1))
-        f.txtcodigo.Text = "3.01.01"
+        Assert.Equal({n(1) & "=10"}, Listados(f.DataGridView1))
+        ' By account, newest first (entries of other dates on it too).
+        f.txtcodigo.Text = "1.01.05.03"
         Manejar(f, "Button13_Click", f.Button13, EventArgs.Empty)
-        Assert.Equal("99612=10 99611=25", Listados(f.DataGridView1))
+        Assert.Equal({n(1) & "=10", n(0) & "=25"}, Listados(f.DataGridView1).Where(Function(l) l.StartsWith(n(0) & "=") OrElse l.StartsWith(n(1) & "=")))
 
-        f.DataGridView1.CurrentCell = f.DataGridView1.Rows(1).Cells(0)
+        f.DataGridView1.CurrentCell = f.DataGridView1.Rows.Cast(Of DataGridViewRow)().First(Function(r) CLng(r.Cells(0).Value) = n(0)).Cells(0)
         Dim desde = Marca()
         f.Button1.PerformClick()
         f.Button2.PerformClick()
@@ -159,7 +175,7 @@ Public Class ContabilidadTests
         f.CheckBox1.Checked = True
         f.Button5.PerformClick()
         f.Button6.PerformClick()
-        For Each orden In {"/REPDIARIOUNO 99611", "/REPDIARIOMES 2024 03", "/REPDIARIOPER 01/03/2024 31/03/2024", "/REPDIARIOEFE", "/REPNOTASAC"}
+        For Each orden In {"/REPDIARIOUNO " & n(0), "/REPDIARIOMES 2024 03", "/REPDIARIOPER 01/03/2024 31/03/2024", "/REPDIARIOEFE", "/REPNOTASAC"}
             Assert.True(EnLog(desde, orden), orden)
         Next
         Assert.Equal("2024-03-31", CDate(GetSetting("GALLELIX", "DIARIOS", "FECHAHASTA")).ToString("yyyy-MM-dd"))
@@ -183,9 +199,9 @@ Public Class ContabilidadTests
         f.txtcuenta.Text = "3.01.01"
         f.Button3.PerformClick()
         Assert.Equal("0.00", f.txtdebe.Text)
-        Assert.Equal("35.00", f.txthaber.Text)
+        Assert.Equal("10.00", f.txthaber.Text)
         Manejar(f, "Button5_Click", f.Button5, EventArgs.Empty)
-        Assert.Equal(-35.0, CDbl(Entorno.Empresa("select saldoactual from saldoscuentasgeneral where cuenta='3.01.01'")))
+        Assert.Equal(-10.0, CDbl(Entorno.Empresa("select saldoactual from saldoscuentasgeneral where cuenta='3.01.01'")))
         Dim desde = Marca()
         f.Button1.PerformClick()
         Manejar(f, "Button4_Click", f.Button4, EventArgs.Empty)
@@ -618,7 +634,7 @@ Public Class ContabilidadTests
     ' J218: a sale's entry off by one cent is squared by moving the cent onto its smallest credit.
     <Fact>
     Public Sub J218_cuadra_el_centavo_del_asiento_de_venta()
-        Diarios(#3/5/2024#)
+        Entorno.Menu()
         Entorno.Empresa("delete from transacciones where diario=99613")
         ' A sale's entry a cent off, which no screen saves.
         Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado) values('1.01.05.03','ANTICIPO DE IMPUESTO A LA RENTA',99613,1,'VENTA','CV-001-001-0099613','EGR',3,10,'2024-03-05','REGISTRO'),('3.01.01','CAPITAL SUSCRITO',99613,2,'VENTA','CV-001-001-0099613','EGR',3,-6,'2024-03-05','REGISTRO'),('3.01.01','CAPITAL SUSCRITO',99613,3,'IVA','CV-001-001-0099613','EGR',3,-3.99,'2024-03-05','REGISTRO')")
@@ -637,7 +653,8 @@ Public Class ContabilidadTests
     ' then each account's movements and period balance; both lists go to the clipboard.
     <Fact>
     Public Sub J219_J220_libro_mayor_y_copia_para_excel()
-        Diarios(#3/5/2024#)
+        Dim r = Diarios(#3/5/2024#)
+        Dim n = r.Select(AddressOf Numero).ToArray()
         Dim f = Abrir(Of FrmContaLibroMayorTotal)(Entorno.Menu().LibroMayorToolStripMenuItem)
         f.dtdesde.Value = #3/1/2024#
         f.dthasta.Value = #3/31/2024#
@@ -651,12 +668,13 @@ Public Class ContabilidadTests
         Dim mayor = Enumerable.Range(0, f.g1.Rows.Count).Select(Function(i) String.Join("|", Enumerable.Range(0, 5).Select(Function(c) f.g1.Rows(i).Cells(c).Value & ""))).ToList()
         Dim inicio = mayor.FindIndex(Function(l) l.StartsWith("1.01.05.03|ANTICIPO DE IMPUESTO A LA RENTA Saldo Inicial:0.00"))
         ' (ordered by date only: the two entries of one day come in either order)
-        Assert.Equal({"99611|COBRO|CMP.IN.99611|CON|25.00", "99612|VENTA|CV-001-001-0099612|EGR|10.00", "|||Saldo Periodo:|35.00"}, mayor.Skip(inicio + 1).Take(2).OrderBy(Function(l) l).Concat(mayor.Skip(inicio + 3).Take(1)))
+        Dim movimientos = {n(0) & "|COBRO   CLIENTE CONTA|" & r(0) & "|CON|25.00", n(1) & "|DIARIO " & #3/5/2024#.ToString("MMMM") & "   |" & r(1) & "|CON|10.00", "|||Saldo Periodo:|35.00"}
+        Assert.Equal(movimientos, mayor.Skip(inicio + 1).Take(2).OrderBy(Function(l) Val(l)).Concat(mayor.Skip(inicio + 3).Take(1)))
         Using d As New Dialogos()
             f.Button2.PerformClick()
             Assert.Contains("1.01.05.03" & vbTab & "ANTICIPO DE IMPUESTO A LA RENTA" & vbTab & "0.00" & vbTab & "35.00", Clipboard.GetText())
             f.Button4.PerformClick()
-            Assert.Contains("99611" & vbTab & "COBRO" & vbTab & "CMP.IN.99611", Clipboard.GetText())
+            Assert.Contains(n(0) & vbTab & "COBRO   CLIENTE CONTA" & vbTab & r(0), Clipboard.GetText())
             Assert.Equal(2, d.Textos.Where(Function(t) t.Contains("Copiado a portapapeles")).Count())
         End Using
         f.Close()
