@@ -21,23 +21,42 @@ Public Class ContabilidadTests
         Return Dialogos.Esperar(Function() File.Exists(Bitacora) AndAlso File.ReadAllText(Bitacora).Substring(desde).Contains("PrParametros.exe|" & orden))
     End Function
 
-    ' Customer with its receivable account and one open invoice of 100.
+    ' The customer, made in Clientes › Manteinimiento and there given its company name, address and a 30-day
+    ' term (its sales are on credit), Actualizar.
+    Private Shared cliente As Boolean
     Private Shared Sub DatosCliente()
-        Entorno.Menu()
-        Entorno.Empresa("delete from clientes where ruc=@p0", Ruc)
-        Entorno.Empresa("insert into clientes(ruc,nombre,direccion,clientecuenta) values(@p0,'CLIENTE CONTA','CALLE 1','1.01.02.01')", Ruc)
-        Entorno.Empresa("delete from clientecuenta where cliente=@p0", Ruc)
-        Entorno.Empresa("insert into clientecuenta(cliente,fecha,factura,tipopago,descripcion,documento,debe,paga,saldo) values(@p0,'2024-01-10','001-001-0096001','CREDITO','FACTURA','001-001-0096001',100,0,100)", Ruc)
+        If cliente Then Return
+        Entorno.NuevoCliente(Ruc, "CLIENTE CONTA")
+        Entorno.Menu().ManteinimientoToolStripMenuItem.PerformClick()
+        Dim c = GALLELIX.My.MyProject.Forms.FrmCliNuevo
+        c.txtci.Text = Ruc
+        Tecla(c.txtci, Keys.Enter)
+        c.txtrazonsocial.Text = "RAZON CONTA" : c.txtdireccion.Text = "CALLE 1" : c.txtplazo.Text = "30"
+        Using d As New Dialogos()
+            c.Button1.PerformClick()
+        End Using
+        c.Close()
+        cliente = True
     End Sub
+    ' An invoice of 112 (ten units) on credit to the customer, from Ventas › Factura; its number.
+    Private Shared Function FacturaACredito() As String
+        DatosCliente()
+        Return VentasTests.FacturaA(Ruc, #1/10/2024#, cantidad:="10")
+    End Function
+    ' The row of an invoice in the customer's open invoices (FrmPantallaCuentaCli).
+    Private Shared Function Renglon(p As Form, factura As String) As Integer
+        Dim g = DirectCast(p, FrmPantallaCuentaCli).grilla
+        Return Enumerable.Range(1, g.Rows - 1).First(Function(i) g.get_TextMatrix(i, 1) = factura)
+    End Function
 
     Private Shared Sub Asiento(f As FrmContaCompr, ParamArray lineas() As String)
         Llenar(f.g, lineas)
     End Sub
 
     ' Comprobantes, a receipt of the date from the customer: F1 in Facturas lists the open invoices
-    ' (each "number=balance" added to listados) and the value is typed on the first to pay it;
-    ' cash debited, the customer's account credited.
-    Private Shared Function Cobro(fecha As Date, valor As String, concepto As String, listados As List(Of String)) As FrmContaCompr
+    ' (the invoice's "number=balance" added to listados) and the value is typed on the invoice to
+    ' pay it; cash debited, the customer's account credited.
+    Private Shared Function Cobro(fecha As Date, factura As String, valor As String, concepto As String, listados As List(Of String)) As FrmContaCompr
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
         f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
         f.dtfecha.Value = fecha
@@ -46,8 +65,8 @@ Public Class ContabilidadTests
         f.txtconcepto.Text = concepto
         Dim elegir = Dialogos.Con(Sub(p)
                                       Dim pantalla = DirectCast(p, FrmPantallaCuentaCli)
-                                      listados.Add(pantalla.grilla.get_TextMatrix(1, 1) & "=" & pantalla.grilla.get_TextMatrix(1, 3))
-                                      pantalla.grilla.Row = 1
+                                      pantalla.grilla.Row = Renglon(p, factura)
+                                      listados.Add(factura & "=" & pantalla.grilla.get_TextMatrix(pantalla.grilla.Row, 3))
                                       For Each letra In valor
                                           pantalla.grilla.GetType().GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(pantalla.grilla, {New KeyPressEventArgs(letra)})
                                       Next
@@ -64,13 +83,13 @@ Public Class ContabilidadTests
 
     ' J200 + J203: F1 in Facturas lists the open invoice; 40 of it is paid from a receipt
     ' voucher; saving writes header, lines, journal entry, cash record and the ABONO row, and the
-    ' invoice is then listed with 60 left.
+    ' invoice is then listed with 72 left.
     <Fact>
     Public Sub J200_J203_comprobante_de_ingreso_abona_la_factura_del_cliente()
-        DatosCliente()
+        Dim factura = FacturaACredito()
         Dim listados As New List(Of String)
-        Dim f = Cobro(#2/1/2024#, "40", "ABONO PRUEBA", listados)
-        Assert.Equal({"001-001-0096001=100"}, listados)
+        Dim f = Cobro(#2/1/2024#, factura, "40", "ABONO PRUEBA", listados)
+        Assert.Equal({factura & "=112"}, listados)
         Assert.Equal("40", f.GrillaCliProv.get_TextMatrix(1, 2))
         Assert.Equal("40.00", f.txtvalorfactura.Text)
         Dim numero = CLng(f.lblnumero.Text)
@@ -89,49 +108,65 @@ Public Class ContabilidadTests
         ' The invoice is still open with the rest.
         f.txtruc.Text = Ruc
         Using d As New Dialogos(Dialogos.Con(Sub(p)
-                                                 listados.Add(DirectCast(p, FrmPantallaCuentaCli).grilla.get_TextMatrix(1, 3))
+                                                 listados.Add(DirectCast(p, FrmPantallaCuentaCli).grilla.get_TextMatrix(Renglon(p, factura), 3))
                                                  p.DialogResult = DialogResult.Cancel
                                              End Sub))
             Manejar(f, "txtfacturas_KeyDown", f.txtfacturas, New KeyEventArgs(Keys.F1))
         End Using
-        Assert.Equal("60", listados.Last())
+        Assert.Equal("72", listados.Last())
         f.Close()
     End Sub
-    ' Two balanced entries of their own: a receipt voucher's (CMP.IN.) and a sale's (CV-).
-    Private Shared Sub Diarios(fecha As Date)
-        Entorno.Menu()
-        Entorno.Empresa("delete from transacciones where diario in (99611,99612)")
-        Dim insertar = "insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado) values"
-        Entorno.Empresa(insertar & "('1.01.05.03','ANTICIPO DE IMPUESTO A LA RENTA',99611,1,'COBRO','CMP.IN.99611','CON',@p1,25,@p0,'REGISTRO'),('3.01.01','CAPITAL SUSCRITO',99611,2,'COBRO','CMP.IN.99611','CON',@p1,-25,@p0,'REGISTRO')", fecha, fecha.Month)
-        Entorno.Empresa(insertar & "('1.01.05.03','ANTICIPO DE IMPUESTO A LA RENTA',99612,1,'VENTA','CV-001-001-0099612','EGR',@p1,10,@p0,'REGISTRO'),('3.01.01','CAPITAL SUSCRITO',99612,2,'VENTA','CV-001-001-0099612','EGR',@p1,-10,@p0,'REGISTRO')", fecha, fecha.Month)
-    End Sub
+    ' Two entries of the date debiting an account no other test leaves entries on (1.01.05.03), made once a
+    ' date from Comprobantes: a receipt voucher's of 25 (paying part of a credit invoice, the
+    ' customer's account credited) and a journal voucher's of 10 (3.01.01 credited). Returns their
+    ' references.
+    Private Shared ReadOnly hechos As New Dictionary(Of Date, String())
+    Private Shared Function Diarios(fecha As Date) As String()
+        If Not hechos.ContainsKey(fecha) Then
+            Dim f = Cobro(fecha, FacturaACredito(), "25", "COBRO", New List(Of String))
+            Asiento(f, "1.01.05.03|ANTICIPO DE IMPUESTO A LA RENTA|25||", "1.01.02.01|CLIENTES||25|")
+            Dim ingreso = "CMP.IN." & f.lblnumero.Text
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+                f.Button1.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("Registro guardado " & ingreso))
+            End Using
+            f.Close()
+            hechos(fecha) = {ingreso, Diario(fecha, "1.01.05.03|ANTICIPO DE IMPUESTO A LA RENTA|10||", "3.01.01|CAPITAL SUSCRITO||10|")}
+        End If
+        Return hechos(fecha)
+    End Function
+    ' The journal number of an entry.
+    Private Shared Function Numero(referencia As String) As Long
+        Return CLng(Entorno.Empresa("select max(diario) from transacciones where referencia=@p0", referencia))
+    End Function
 
-    Private Shared Function Listados(g As DataGridView) As String
-        Return String.Join(" ", g.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow AndAlso r.Cells(0).Value IsNot Nothing).Select(Function(r) CStr(r.Cells(0).Value) & "=" & CDbl(r.Cells(4).Value)))
+    Private Shared Function Listados(g As DataGridView) As List(Of String)
+        Return g.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow AndAlso r.Cells(0).Value IsNot Nothing).Select(Function(r) CStr(r.Cells(0).Value) & "=" & CDbl(r.Cells(4).Value)).ToList()
     End Function
 
     ' J211-J217: the journal by dates and origin type, by number and by account, and its reports.
     <Fact>
     Public Sub J211_J217_libro_diario_filtra_y_manda_sus_reportes()
-        Diarios(#3/5/2024#)
+        Dim n = Diarios(#3/5/2024#).Select(AddressOf Numero).ToArray()
         Dim f = Abrir(Of FrmContaDiarios)(Entorno.Menu().LibroDiarioToolStripMenuItem)
         f.dtdesde.Value = #3/1/2024#
         f.dthasta.Value = #3/31/2024#
         f.cmbtipodoc.Text = "COMPROBANTE INGRESO"
         f.Button4.PerformClick()
-        Assert.Contains("99611=25", Listados(f.DataGridView1))
-        Assert.DoesNotContain("99612=", Listados(f.DataGridView1))
+        Assert.Contains(n(0) & "=25", Listados(f.DataGridView1))
+        Assert.DoesNotContain(n(1) & "=10", Listados(f.DataGridView1))
         f.cmbtipodoc.Text = "TODOS"
         f.Button4.PerformClick()
-        Assert.Contains("99612=10", Listados(f.DataGridView1))
-        f.txtdesde.Text = "99612"
+        Assert.Contains(n(1) & "=10", Listados(f.DataGridView1))
+        f.txtdesde.Text = CStr(n(1))
         Manejar(f, "Button12_Click", f.Button12, EventArgs.Empty)
-        Assert.Equal("99612=10", Listados(f.DataGridView1))
-        f.txtcodigo.Text = "3.01.01"
+        Assert.Equal({n(1) & "=10"}, Listados(f.DataGridView1))
+        ' By account, newest first (entries of other dates on it too).
+        f.txtcodigo.Text = "1.01.05.03"
         Manejar(f, "Button13_Click", f.Button13, EventArgs.Empty)
-        Assert.Equal("99612=10 99611=25", Listados(f.DataGridView1))
+        Assert.Equal({n(1) & "=10", n(0) & "=25"}, Listados(f.DataGridView1).Where(Function(l) l.StartsWith(n(0) & "=") OrElse l.StartsWith(n(1) & "=")))
 
-        f.DataGridView1.CurrentCell = f.DataGridView1.Rows(1).Cells(0)
+        f.DataGridView1.CurrentCell = f.DataGridView1.Rows.Cast(Of DataGridViewRow)().First(Function(r) CLng(r.Cells(0).Value) = n(0)).Cells(0)
         Dim desde = Marca()
         f.Button1.PerformClick()
         f.Button2.PerformClick()
@@ -140,7 +175,7 @@ Public Class ContabilidadTests
         f.CheckBox1.Checked = True
         f.Button5.PerformClick()
         f.Button6.PerformClick()
-        For Each orden In {"/REPDIARIOUNO 99611", "/REPDIARIOMES 2024 03", "/REPDIARIOPER 01/03/2024 31/03/2024", "/REPDIARIOEFE", "/REPNOTASAC"}
+        For Each orden In {"/REPDIARIOUNO " & n(0), "/REPDIARIOMES 2024 03", "/REPDIARIOPER 01/03/2024 31/03/2024", "/REPDIARIOEFE", "/REPNOTASAC"}
             Assert.True(EnLog(desde, orden), orden)
         Next
         Assert.Equal("2024-03-31", CDate(GetSetting("GALLELIX", "DIARIOS", "FECHAHASTA")).ToString("yyyy-MM-dd"))
@@ -164,9 +199,9 @@ Public Class ContabilidadTests
         f.txtcuenta.Text = "3.01.01"
         f.Button3.PerformClick()
         Assert.Equal("0.00", f.txtdebe.Text)
-        Assert.Equal("35.00", f.txthaber.Text)
+        Assert.Equal("10.00", f.txthaber.Text)
         Manejar(f, "Button5_Click", f.Button5, EventArgs.Empty)
-        Assert.Equal(-35.0, CDbl(Entorno.Empresa("select saldoactual from saldoscuentasgeneral where cuenta='3.01.01'")))
+        Assert.Equal(-10.0, CDbl(Entorno.Empresa("select saldoactual from saldoscuentasgeneral where cuenta='3.01.01'")))
         Dim desde = Marca()
         f.Button1.PerformClick()
         Manejar(f, "Button4_Click", f.Button4, EventArgs.Empty)
@@ -228,7 +263,7 @@ Public Class ContabilidadTests
     End Sub
     ' Contabilidad › Comprobantes: a journal voucher of the date with the lines given, Guardar;
     ' returns its reference.
-    Private Shared Function Diario(fecha As Date, ParamArray lineas() As String) As String
+    Friend Shared Function Diario(fecha As Date, ParamArray lineas() As String) As String
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
         f.cmbtipocomp.Text = "COMPROBANTE DE DIARIO"
         f.dtfecha.Value = fecha
@@ -243,7 +278,7 @@ Public Class ContabilidadTests
         Return referencia
     End Function
     ' A test's own journal entries removed (its leftovers).
-    Private Shared Sub Borrar(ParamArray referencias() As String)
+    Friend Shared Sub Borrar(ParamArray referencias() As String)
         For Each r In referencias
             Entorno.Empresa("delete from transacciones where referencia=@p0", r)
         Next
@@ -326,7 +361,6 @@ Public Class ContabilidadTests
     Public Sub J202_F1_elige_el_proveedor_o_el_cliente()
         DatosCliente()
         Entorno.NuevoProveedor(RucProv, "PROVEEDOR CONTA")
-        Entorno.Empresa("update clientes set razon='RAZON CONTA' where ruc=@p0", Ruc)
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
         f.cmbtipocomp.Text = "COMPROBANTE DE EGRESO"
         Using d As New Dialogos(Elegir("PROVEEDOR CONTA"))
@@ -438,8 +472,7 @@ Public Class ContabilidadTests
     ' A receipt of its own from the customer (10 February 2024, 12 of the invoice paid), saved;
     ' its number.
     Private Shared Function Comprobante96() As String
-        DatosCliente()
-        Dim f = Cobro(#2/10/2024#, "12", "BUSCAR 96", New List(Of String))
+        Dim f = Cobro(#2/10/2024#, FacturaACredito(), "12", "BUSCAR 96", New List(Of String))
         Dim numero = f.lblnumero.Text
         Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
             f.Button1.PerformClick()
@@ -601,7 +634,7 @@ Public Class ContabilidadTests
     ' J218: a sale's entry off by one cent is squared by moving the cent onto its smallest credit.
     <Fact>
     Public Sub J218_cuadra_el_centavo_del_asiento_de_venta()
-        Diarios(#3/5/2024#)
+        Entorno.Menu()
         Entorno.Empresa("delete from transacciones where diario=99613")
         ' A sale's entry a cent off, which no screen saves.
         Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado) values('1.01.05.03','ANTICIPO DE IMPUESTO A LA RENTA',99613,1,'VENTA','CV-001-001-0099613','EGR',3,10,'2024-03-05','REGISTRO'),('3.01.01','CAPITAL SUSCRITO',99613,2,'VENTA','CV-001-001-0099613','EGR',3,-6,'2024-03-05','REGISTRO'),('3.01.01','CAPITAL SUSCRITO',99613,3,'IVA','CV-001-001-0099613','EGR',3,-3.99,'2024-03-05','REGISTRO')")
@@ -620,7 +653,8 @@ Public Class ContabilidadTests
     ' then each account's movements and period balance; both lists go to the clipboard.
     <Fact>
     Public Sub J219_J220_libro_mayor_y_copia_para_excel()
-        Diarios(#3/5/2024#)
+        Dim r = Diarios(#3/5/2024#)
+        Dim n = r.Select(AddressOf Numero).ToArray()
         Dim f = Abrir(Of FrmContaLibroMayorTotal)(Entorno.Menu().LibroMayorToolStripMenuItem)
         f.dtdesde.Value = #3/1/2024#
         f.dthasta.Value = #3/31/2024#
@@ -634,12 +668,13 @@ Public Class ContabilidadTests
         Dim mayor = Enumerable.Range(0, f.g1.Rows.Count).Select(Function(i) String.Join("|", Enumerable.Range(0, 5).Select(Function(c) f.g1.Rows(i).Cells(c).Value & ""))).ToList()
         Dim inicio = mayor.FindIndex(Function(l) l.StartsWith("1.01.05.03|ANTICIPO DE IMPUESTO A LA RENTA Saldo Inicial:0.00"))
         ' (ordered by date only: the two entries of one day come in either order)
-        Assert.Equal({"99611|COBRO|CMP.IN.99611|CON|25.00", "99612|VENTA|CV-001-001-0099612|EGR|10.00", "|||Saldo Periodo:|35.00"}, mayor.Skip(inicio + 1).Take(2).OrderBy(Function(l) l).Concat(mayor.Skip(inicio + 3).Take(1)))
+        Dim movimientos = {n(0) & "|COBRO   CLIENTE CONTA|" & r(0) & "|CON|25.00", n(1) & "|DIARIO " & #3/5/2024#.ToString("MMMM") & "   |" & r(1) & "|CON|10.00", "|||Saldo Periodo:|35.00"}
+        Assert.Equal(movimientos, mayor.Skip(inicio + 1).Take(2).OrderBy(Function(l) Val(l)).Concat(mayor.Skip(inicio + 3).Take(1)))
         Using d As New Dialogos()
             f.Button2.PerformClick()
             Assert.Contains("1.01.05.03" & vbTab & "ANTICIPO DE IMPUESTO A LA RENTA" & vbTab & "0.00" & vbTab & "35.00", Clipboard.GetText())
             f.Button4.PerformClick()
-            Assert.Contains("99611" & vbTab & "COBRO" & vbTab & "CMP.IN.99611", Clipboard.GetText())
+            Assert.Contains(n(0) & vbTab & "COBRO   CLIENTE CONTA" & vbTab & r(0), Clipboard.GetText())
             Assert.Equal(2, d.Textos.Where(Function(t) t.Contains("Copiado a portapapeles")).Count())
         End Using
         f.Close()
@@ -793,20 +828,15 @@ Public Class ContabilidadTests
     ' are; a payment voucher paid in full and posted to the account is not.
     <Fact>
     Public Sub J233_compara_credito_de_proveedores_con_la_contabilidad()
-        Entorno.Menu()
-        ' Documents and postings that disagree, which no screen leaves so.
-        Entorno.Empresa("delete from ingresocab where refingreso in ('96801','96802')")
-        Entorno.Empresa("insert into ingresocab(refingreso,fecha,credito,estado) values('96801','2024-06-01',40,'REGISTRO'),('96802','2024-06-01',15,'REGISTRO')")
+        Dim compra = ComprasTests.CompraGuardada("96801", #6/1/2024#, 30)
+        ComprasTests.Pagar(compra, #6/2/2024#)
+        Dim pago = CLng(Entorno.Empresa("select max(documento) from comprobanteegrc"))
+        Dim credito = CDbl(Entorno.Empresa("select credito from ingresocab where refingreso=@p0", CStr(compra)))
+        ' Documents without their postings, which no screen leaves so.
+        Entorno.Empresa("delete from ingresocab where refingreso='96802'")
+        Entorno.Empresa("insert into ingresocab(refingreso,fecha,credito,estado) values('96802','2024-06-01',15,'REGISTRO')")
         Entorno.Empresa("delete from notadebitocab where refingreso='96803'")
         Entorno.Empresa("insert into notadebitocab(refingreso,fecha,credito,estado,nfactura) values('96803','2024-06-01',8,'REGISTRO','96')")
-        Entorno.Empresa("delete from transacciones where diario=99618")
-        Entorno.Empresa("insert into transacciones(cuenta,diario,orden,referencia,valor,fechareferencia) values('2.01.03.01',99618,1,'CC-96801',-40,'2024-06-01')")
-        Entorno.Empresa("delete from comprobanteegrc where documento=99663")
-        Entorno.Empresa("delete from comprobanteegrd where documento=99663")
-        Entorno.Empresa("insert into comprobanteegrc(documento,fecha,valor,estadocompr) values(99663,'2024-06-02',20,'REGISTRO')")
-        Entorno.Empresa("insert into comprobanteegrd(documento,codigo,debe) values(99663,'2.01.03.01',20)")
-        Entorno.Empresa("delete from proveedorcuenta where comprobante='C.EGR. 99663'")
-        Entorno.Empresa("insert into proveedorcuenta(descripcion,comprobante,paga,fecha) values('ABONO','C.EGR. 99663',20,'2024-06-02')")
         Dim f As New FrmComparaCreditoProvvsConta
         f.Show()
         f.txtcuenta.Text = "2.01.03.01"
@@ -814,14 +844,10 @@ Public Class ContabilidadTests
         Dim filas = Renglones(f.grilla, 1, 8)
         Assert.Contains("96802|15||no existe|||15|", filas)
         Assert.Contains("96803|8||no existe||96||8", filas)
-        Assert.DoesNotContain(filas, Function(l) l.StartsWith("96801|") OrElse l.StartsWith("99663|"))
+        Assert.DoesNotContain(filas, Function(l) l.StartsWith(compra & "|" & credito & "|") OrElse l.StartsWith(pago & "|" & credito & "|"))
         f.Close()
-        Entorno.Empresa("delete from ingresocab where refingreso in ('96801','96802')")
+        Entorno.Empresa("delete from ingresocab where refingreso='96802'")
         Entorno.Empresa("delete from notadebitocab where refingreso='96803'")
-        Entorno.Empresa("delete from transacciones where diario=99618")
-        Entorno.Empresa("delete from comprobanteegrc where documento=99663")
-        Entorno.Empresa("delete from comprobanteegrd where documento=99663")
-        Entorno.Empresa("delete from proveedorcuenta where comprobante='C.EGR. 99663'")
     End Sub
 
     ' J234 (no caller): customer credits and receipts against the accounting: a sale posted with
