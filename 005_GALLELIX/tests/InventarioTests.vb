@@ -61,11 +61,12 @@ Public Class InventarioTests
         f.Close()
     End Sub
 
-    ' A product of the current warehouse with its own code, made afresh with the columns FrmProdNuevo fills.
-    Private Shared Sub Producto(codigo As String, stock As Double, costo As Double)
+    ' A product of the current warehouse with its own code, made afresh in Productos › Mantenimiento
+    ' (price twice the cost) and its stock counted in Toma física (Entorno.NuevoProducto).
+    Private Shared Sub Producto(codigo As String, stock As Integer, costo As Double)
         Entorno.Empresa("delete from productos where codigo=@p0", codigo)
         Entorno.Empresa("delete from kardex where codigo=@p0", codigo)
-        Entorno.Empresa("insert into productos(codigo,cbodega,descripcion,costo,precio,stock,minimo,estado_desactivado,categoria,etiqueta,codigocuenta,conosiniva,eti1,unid1) values(@p0,@p1,@p2,@p3,@p3*2,@p4,0,'NO',' ',' ',' ',' ','UNID',1)", codigo, CODIGOBODEGA, "PRODUCTO " & codigo, costo, stock)
+        Entorno.NuevoProducto(codigo, "PRODUCTO " & codigo, costo, costo * 2, stock)
     End Sub
 
     <Fact>
@@ -89,7 +90,7 @@ Public Class InventarioTests
         Llamada("PrParametros.exe|/PRODAJINV " & Format(Val(numero), "00000") & " " & CODIGOBODEGA)
         Assert.Equal(3.0, CDbl(Entorno.Empresa("select stock from productos where codigo='INVTF1'")))
         Assert.Equal("Eliminar", Entorno.Empresa("select accion from ajusteinventario where codigo='INVTF1' and numero=@p0", Val(numero)))
-        Assert.Equal("AJUSTEEGRESO 7 3", Entorno.Empresa("select concat(compraoventa,' ',egreso,' ',saldo) from kardex where codigo='INVTF1'"))
+        Assert.Equal("AJUSTEEGRESO 7 3", Entorno.Empresa("select concat(compraoventa,' ',egreso,' ',saldo) from kardex where codigo='INVTF1' and compraoventa='AJUSTEEGRESO'"))
         f.Close()
     End Sub
 
@@ -142,21 +143,35 @@ Public Class InventarioTests
         End Try
     End Sub
 
-    ' A second branch (company 091, DB GALLELIX091) while a test runs; the main DB's row is
-    ' removed afterwards so other logins keep seeing one company.
-    Private Shared Sub Sucursal()
-        Entorno.Bash("bash 005_GALLELIX/db/crear.sh --empresa GALLELIX091 >/dev/null")
-        Entorno.Sql("GALLELIX", "delete from empresas where directorio='091'")
-        Entorno.Sql("GALLELIX", "insert into empresas(nombre,directorio) values('INV SUCURSAL','091')")
-    End Sub
+    ' Herramientas › Empresa › Crear: a company of that name, Guardar; its directorio, once the
+    ' database /CREAROBDC makes for it is there.
+    Private Shared Function NuevaEmpresa(nombre As String) As String
+        Entorno.Menu().CrearToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmHerrEmpCrear
+        Dim directorio = f.txtdirectorio.Text
+        f.txtnombre.Text = nombre
+        Using d As New Dialogos()
+            f.Button1.PerformClick()
+        End Using
+        f.Close()
+        Assert.True(Dialogos.Esperar(Function() CLng(Entorno.Sql("GALLELIX", "select count(*) from information_schema.tables where table_schema=@p0 and table_name='productos'", "gallelix" & directorio)) > 0, 60000))
+        Return directorio
+    End Function
+
+    ' A second branch INV SUCURSAL made in Empresa › Crear while a test runs; its database. The main
+    ' DB's row is removed afterwards so other logins keep seeing one company.
+    Private Shared Function Sucursal() As String
+        Entorno.Sql("GALLELIX", "delete from empresas where nombre='INV SUCURSAL'")
+        Return "GALLELIX" & NuevaEmpresa("INV SUCURSAL")
+    End Function
 
     <Fact>
     Public Sub J173_J177_Transferencia_a_otro_local_se_registra_en_ambas_empresas_y_se_ve_y_reimprime()
         Dim m = Entorno.Menu()
-        Sucursal()
+        Dim baseSucursal = Sucursal()
         Try
             Producto("INVTR1", 20, 2)
-            Entorno.Sql("GALLELIX091", "delete from productos where codigo='INVTR1'")
+            Entorno.Sql(baseSucursal, "delete from productos where codigo='INVTR1'")
             Entorno.Empresa("delete from transferencialocal where codigo='INVTR1'")
             Entorno.CuentasDeInventario()
             m.ToolStripMenuItem32.PerformClick()
@@ -181,11 +196,11 @@ Public Class InventarioTests
             End Using
             Llamada("PrParametros.exe|/IMPTRANSF " & numero)
             Assert.Equal(15.0, CDbl(Entorno.Empresa("select stock from productos where codigo='INVTR1'")))
-            Assert.Equal(5.0, CDbl(Entorno.Sql("GALLELIX091", "select stock from productos where codigo='INVTR1' and cbodega=@p0", CODIGOBODEGA)))
-            Assert.Equal("TRANSFERENCIA 5 15", Entorno.Empresa("select concat(compraoventa,' ',egreso,' ',saldo) from kardex where codigo='INVTR1'"))
-            Assert.Equal("TRANSFERENCIA 5", Entorno.Sql("GALLELIX091", "select concat(compraoventa,' ',ingreso) from kardex where codigo='INVTR1' and compraoventa='TRANSFERENCIA'"))
+            Assert.Equal(5.0, CDbl(Entorno.Sql(baseSucursal, "select stock from productos where codigo='INVTR1' and cbodega=@p0", CODIGOBODEGA)))
+            Assert.Equal("TRANSFERENCIA 5 15", Entorno.Empresa("select concat(compraoventa,' ',egreso,' ',saldo) from kardex where codigo='INVTR1' and compraoventa='TRANSFERENCIA'"))
+            Assert.Equal("TRANSFERENCIA 5", Entorno.Sql(baseSucursal, "select concat(compraoventa,' ',ingreso) from kardex where codigo='INVTR1' and compraoventa='TRANSFERENCIA'"))
             Assert.Equal(-10.0, CDbl(Entorno.Empresa("select sum(valor) from transacciones where cuenta='1.01.03.01' and referencia=@p0", "TRASPL-" & numero)))
-            Assert.Equal(10.0, CDbl(Entorno.Sql("GALLELIX091", "select sum(valor) from transacciones where cuenta='1.01.03.01' and referencia=@p0", "TRASPL-" & numero)))
+            Assert.Equal(10.0, CDbl(Entorno.Sql(baseSucursal, "select sum(valor) from transacciones where cuenta='1.01.03.01' and referencia=@p0", "TRASPL-" & numero)))
 
             Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
                 f.cmbtransferencias.SelectedItem = f.cmbtransferencias.Items.Cast(Of Object).First(Function(x) Val(x) = Val(numero))
@@ -199,7 +214,7 @@ Public Class InventarioTests
             Llamada("PrParametros.exe|/IMPTRANSF " & numero)
             f.Close()
         Finally
-            Entorno.Sql("GALLELIX", "delete from empresas where directorio='091'")
+            Entorno.Sql("GALLELIX", "delete from empresas where nombre='INV SUCURSAL'")
         End Try
     End Sub
 
@@ -208,7 +223,9 @@ Public Class InventarioTests
     Public Sub J169_Listar_para_toma_fisica_parte_de_cero_en_cada_producto_activo()
         Dim m = Entorno.Menu()
         Producto("INVTF2", 12, 1)
-        Producto("INVTF3", -2, 1)
+        Producto("INVTF3", 0, 1)
+        ' A stock below zero is left by a sale only with the stock control of Parámetros off.
+        Entorno.Empresa("update productos set stock=-2 where codigo='INVTF3'")
         m.TomaFisicaDeInventariosToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmProdTomaFisica
         f.Button4.PerformClick()
@@ -331,11 +348,11 @@ Public Class InventarioTests
     End Sub
 
     ' Documents of their own for product INVKA1: stock 10 at start, a sale of 3 and a transfer of 2
-    ' with their kardex rows, a purchase of 6 without one (documents and kardex that disagree,
-    ' which no screen leaves so).
+    ' with their kardex rows, a purchase of 6 without one, stock 5 (documents, kardex and stock that
+    ' disagree, which no screen leaves so).
     Private Shared Sub Movimientos()
-        Producto("INVKA1", 5, 1)
-        Entorno.Empresa("update productos set stockinicial=10 where codigo='INVKA1'")
+        Producto("INVKA1", 0, 1)
+        Entorno.Empresa("update productos set stockinicial=10, stock=5 where codigo='INVKA1'")
         Entorno.Empresa("delete from egresocab where refegreso='INVKA-E'")
         Entorno.Empresa("delete from egresodet where refegreso='INVKA-E'")
         Entorno.Empresa("delete from transferencialocal where codigo='INVKA1'")
@@ -391,15 +408,20 @@ Public Class InventarioTests
         f.Close()
     End Sub
 
-    ' Finished product INVPT1 (warehouse 1) made of 2 INVMP1 (warehouse INV3, cost 3) per unit,
+    ' Finished product INVPT1 (warehouse 1) made of 2 INVMP1 (warehouse INV3, cost 3, 100 counted) per unit,
     ' labour (1.5 unless given) and indirect 0.5 per unit, entered in Produccion → Formulacion;
     ' warehouse INV3 with its raw-material account made in Bodegas; the cost accounts the
     ' Inventario tab of Parámetros names.
     Private Shared Sub Formula(Optional manoDeObra As String = "1.5")
         Producto("INVPT1", 0, 0)
-        Entorno.Empresa("delete from productos where codigo='INVMP1'")
-        Entorno.Empresa("insert into productos(codigo,cbodega,descripcion,costo,stock,eti1,estado_desactivado) values('INVMP1','INV3','MATERIA INVMP1',3,100,'PERCHA 1','NO')")
         NuevaBodega("INV3", "MATERIA PRIMA", "1.01.03.01")
+        Dim bodega = CODIGOBODEGA
+        CODIGOBODEGA = "INV3"
+        Try
+            Producto("INVMP1", 100, 3)
+        Finally
+            CODIGOBODEGA = bodega
+        End Try
         Entorno.Menu().FormulacionToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmProduccFormulacion
         f.txtcodigopt.Text = "INVPT1"
@@ -604,7 +626,7 @@ Public Class InventarioTests
             Assert.Equal(antes, Entorno.Empresa("select count(*) from transferencialocal"))
             f.Close()
         Finally
-            Entorno.Sql("GALLELIX", "delete from empresas where directorio='091'")
+            Entorno.Sql("GALLELIX", "delete from empresas where nombre='INV SUCURSAL'")
             Enero2020(False)
         End Try
     End Sub
