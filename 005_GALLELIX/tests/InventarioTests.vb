@@ -408,15 +408,15 @@ Public Class InventarioTests
         f.Close()
     End Sub
 
-    ' Finished product INVPT1 (warehouse 1) made of 2 INVMP1 (warehouse INV3, cost 3, 100 counted) per unit,
+    ' Finished product INVPT1 (warehouse 1) made of 2 INVMP1 (warehouse 3, cost 3, 100 counted) per unit,
     ' labour (1.5 unless given) and indirect 0.5 per unit, entered in Produccion → Formulacion;
-    ' warehouse INV3 with its raw-material account made in Bodegas; the cost accounts the
+    ' warehouse 3 with its raw-material account made in Bodegas; the cost accounts the
     ' Inventario tab of Parámetros names.
     Private Shared Sub Formula(Optional manoDeObra As String = "1.5")
         Producto("INVPT1", 0, 0)
-        NuevaBodega("INV3", "MATERIA PRIMA", "1.01.03.01")
+        NuevaBodega("3", "MATERIA PRIMA", "1.01.03.01")
         Dim bodega = CODIGOBODEGA
-        CODIGOBODEGA = "INV3"
+        CODIGOBODEGA = "3"
         Try
             Producto("INVMP1", 100, 3)
         Finally
@@ -427,7 +427,7 @@ Public Class InventarioTests
         f.txtcodigopt.Text = "INVPT1"
         Tecla(f.txtcodigopt, Keys.Enter)
         f.txtmobra.Text = manoDeObra : f.txtindirectos.Text = "0.5"
-        f.txtbodegamp.Text = "INV3" : f.txtcodigomp.Text = "INVMP1" : f.txtcantidadmp.Text = "2"
+        f.txtbodegamp.Text = "3" : f.txtcodigomp.Text = "INVMP1" : f.txtcantidadmp.Text = "2"
         Using d As New Dialogos()
             f.Button1.PerformClick()
         End Using
@@ -456,7 +456,7 @@ Public Class InventarioTests
         Dim numero = f.txtnumero.Text
         Assert.Equal(CStr(Val(Entorno.Empresa("select coalesce(max(numeroord),0) from ordenprodcab")) + 1), numero)
         Assert.Equal({"INVPT1", "10", "6", "60.00000", "15.00", "5.00", "8.00"}, {1, 3, 4, 5, 8, 9, 10}.Select(Function(c) f.grilla.get_TextMatrix(1, c)).ToArray())
-        Assert.Equal({"INVPT1", "INV3", "INVMP1", "20", "3", "60", "100"}, {0, 1, 2, 4, 5, 6, 7}.Select(Function(c) f.gmprima.get_TextMatrix(1, c)).ToArray())
+        Assert.Equal({"INVPT1", "3", "INVMP1", "20", "3", "60", "100"}, {0, 1, 2, 4, 5, 6, 7}.Select(Function(c) f.gmprima.get_TextMatrix(1, c)).ToArray())
         f.txtresponsable.Text = "JEFE PLANTA"
         File.Delete("programas.log")
         Using d As New Dialogos(Dialogos.Boton(DialogResult.OK), Dialogos.Boton(DialogResult.Yes))
@@ -535,33 +535,50 @@ Public Class InventarioTests
         f.Close()
     End Sub
 
-    ' Frmkardexvsproducc has no caller in the checkout: opened directly. Order 99101's material has
-    ' no kardex exit, order 99102's has one.
+    ' Produccion → Finalizar orden: the saved order numero, double-clicked in the list, Finalizar (Yes).
+    Private Shared Sub Finalizar(numero As String)
+        Entorno.Menu().FinalizarOrdenToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmProduccFinaliza
+        Dim fila = f.DataGridView1.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(0).Value) = numero)
+        f.DataGridView1.CurrentCell = fila.Cells(0)
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.DataGridView1, {New DataGridViewCellEventArgs(0, fila.Index)})
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            f.Button1.PerformClick()
+        End Using
+        f.Close()
+    End Sub
+
+    ' Frmkardexvsproducc has no caller in the checkout: opened directly. An order of 5 March 2026
+    ' saved in Ordenes (4 INVMP1 at 3 from warehouse 3) and finished in Finalizar orden has no kardex
+    ' exit of its material: listed DIF, Button2 writes it as of the order's date; the next listing
+    ' finds it and keeps it.
     <Fact>
     Public Sub J198_J199_Produccion_finalizada_contra_kardex_lista_y_genera_las_salidas_que_faltan()
-        Entorno.Menu()
-        For Each t In {"ordenprodcab", "ordenproddetmp"}
-            Entorno.Empresa("delete from " & t & " where numeroord in (99101,99102)")
+        Formula()
+        Dim o = NuevaOrden("2")
+        Dim numero = o.txtnumero.Text
+        o.dtfecha.Value = #3/5/2026#
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.OK), Dialogos.Boton(DialogResult.No))
+            o.Button1.PerformClick()
+        End Using
+        o.Close()
+        Finalizar(numero)
+        For Each generar In {True, False}
+            Dim f As New Frmkardexvsproducc
+            f.Show()
+            Using d As New Dialogos()
+                f.Button1.PerformClick()
+                If generar Then Assert.Contains(d.Textos, Function(t) t.Contains(numero))
+            End Using
+            Dim fila = Enumerable.Range(1, f.grilla.Rows - 1).Single(Function(r) f.grilla.get_TextMatrix(r, 0) = numero)
+            Assert.Equal({"INVMP1", "4", If(generar, "", "4"), If(generar, "DIF", "")}, {1, 2, 6, 9}.Select(Function(c) f.grilla.get_TextMatrix(fila, c)).ToArray())
+            If Not generar Then f.Close() : Exit For
+            Using d As New Dialogos()
+                f.Button2.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("listo"))
+            End Using
         Next
-        Entorno.Empresa("delete from kardex where referencia in ('99101','99102') and compraoventa='ORDPROD'")
-        Entorno.Empresa("insert into ordenprodcab(numeroord,estado,fecha) values(99101,'FINALIZADO','2026-03-05'),(99102,'FINALIZADO','2026-03-06')")
-        Entorno.Empresa("insert into ordenproddetmp(numeroord,bodegamp,codigomp,cantidadmp,costomp) values(99101,'3','INVMP2',4,2.5),(99102,'3','INVMP3',6,1)")
-        Entorno.Empresa("insert into kardex(numero,fecha,referencia,codigo,bodega,egreso,costo,compraoventa) values(0,'2026-03-06','99102','INVMP3','3','6',1,'ORDPROD')")
-        Dim f As New Frmkardexvsproducc
-        f.Show()
-        Dim fila = Function(n As String) Enumerable.Range(1, f.grilla.Rows - 1).Single(Function(r) f.grilla.get_TextMatrix(r, 0) = n)
-        Using d As New Dialogos()
-            f.Button1.PerformClick()
-            Assert.Contains(d.Textos, Function(t) t.Contains("99101"))
-        End Using
-        Assert.Equal({"INVMP2", "", "DIF"}, {1, 5, 9}.Select(Function(c) f.grilla.get_TextMatrix(fila("99101"), c)).ToArray())
-        Assert.Equal({"INVMP3", "6", ""}, {5, 6, 9}.Select(Function(c) f.grilla.get_TextMatrix(fila("99102"), c)).ToArray())
-        Using d As New Dialogos()
-            f.Button2.PerformClick()
-            Assert.Contains(d.Textos, Function(t) t.Contains("listo"))
-        End Using
-        Assert.Equal("2026-03-05 4 2.5 3", Entorno.Empresa("select concat(date(fecha),' ',egreso,' ',costo,' ',bodega) from kardex where referencia='99101' and compraoventa='ORDPROD' and codigo='INVMP2'"))
-        Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from kardex where referencia='99102' and compraoventa='ORDPROD'")))
+        Assert.Equal("2026-03-05 4 3 3", Entorno.Empresa("select concat(date(fecha),' ',egreso,' ',costo,' ',bodega) from kardex where referencia=@p0 and compraoventa='ORDPROD' and codigo='INVMP1'", numero))
     End Sub
 
     ' J89/J90 (jobs.md 3.6) use this group's products; the brief puts the form in this group.
@@ -689,27 +706,18 @@ Public Class InventarioTests
     ' number and Finalizar makes it FINALIZADO, after which the order screen opens it read-only.
     <Fact>
     Public Sub Orden_guardada_se_finaliza_y_ya_no_se_modifica()
-        Dim m = Entorno.Menu()
         Formula()
         Dim o = NuevaOrden("1")
         Dim numero = o.txtnumero.Text
         Using d As New Dialogos(Dialogos.Boton(DialogResult.OK), Dialogos.Boton(DialogResult.No))
             o.Button1.PerformClick()
         End Using
-        m.FinalizarOrdenToolStripMenuItem.PerformClick()
-        Dim f = GALLELIX.My.MyProject.Forms.FrmProduccFinaliza
-        Dim fila = f.DataGridView1.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(0).Value) = numero)
-        f.DataGridView1.CurrentCell = fila.Cells(0)
-        GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.DataGridView1, {New DataGridViewCellEventArgs(0, fila.Index)})
-        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
-            f.Button1.PerformClick()
-        End Using
-        f.Close()
+        Finalizar(numero)
         Assert.Equal("FINALIZADO", Entorno.Empresa("select estado from ordenprodcab where numeroord=@p0", numero))
         o.Button5.PerformClick()
         o.dtdesde.Value = Today : o.dthasta.Value = Today
         o.Button10.PerformClick()
-        fila = o.DataGridView1.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(0).Value) = numero)
+        Dim fila = o.DataGridView1.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(0).Value) = numero)
         o.DataGridView1.CurrentCell = fila.Cells(0)
         GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(o.DataGridView1, {New DataGridViewCellEventArgs(0, fila.Index)})
         Assert.False(o.Button1.Enabled Or o.Button3.Enabled)
