@@ -254,4 +254,21 @@ Public Module Entorno
             Next
         Next
     End Sub
+
+    ' Herramientas › Empresa › Crear: a new company of the name in the next directory (its
+    ' database made through PrParametros /CREAROBDC, waited for to its last view). Returns its directorio.
+    Public Function NuevaEmpresa(nombre As String) As String
+        Menu().CrearToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmHerrEmpCrear
+        Dim directorio = f.txtdirectorio.Text
+        Bash("mariadb --protocol=tcp -h 127.0.0.1 -P " & Puerto & " -u root -e 'drop database if exists GALLELIX" & directorio & "'")
+        f.txtnombre.Text = nombre
+        Using d As New Dialogos()
+            f.Button1.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("Empresa creada en el directorio " & directorio))
+        End Using
+        f.Close()
+        Assert.True(Dialogos.Esperar(Function() Sql("GALLELIX", "select count(*) from information_schema.tables where table_schema=@p0 and table_name='sysobjects'", "gallelix" & directorio) > 0, 60000), "no se creo la base de la empresa")
+        Return directorio
+    End Function
 End Module
