@@ -143,26 +143,11 @@ Public Class InventarioTests
         End Try
     End Sub
 
-    ' Herramientas › Empresa › Crear: a company of that name, Guardar; its directorio, once the
-    ' database /CREAROBDC makes for it is there.
-    Private Shared Function NuevaEmpresa(nombre As String) As String
-        Entorno.Menu().CrearToolStripMenuItem.PerformClick()
-        Dim f = GALLELIX.My.MyProject.Forms.FrmHerrEmpCrear
-        Dim directorio = f.txtdirectorio.Text
-        f.txtnombre.Text = nombre
-        Using d As New Dialogos()
-            f.Button1.PerformClick()
-        End Using
-        f.Close()
-        Assert.True(Dialogos.Esperar(Function() CLng(Entorno.Sql("GALLELIX", "select count(*) from information_schema.tables where table_schema=@p0 and table_name='productos'", "gallelix" & directorio)) > 0, 60000))
-        Return directorio
-    End Function
-
     ' A second branch INV SUCURSAL made in Empresa › Crear while a test runs; its database. The main
     ' DB's row is removed afterwards so other logins keep seeing one company.
     Private Shared Function Sucursal() As String
         Entorno.Sql("GALLELIX", "delete from empresas where nombre='INV SUCURSAL'")
-        Return "GALLELIX" & NuevaEmpresa("INV SUCURSAL")
+        Return "GALLELIX" & Entorno.NuevaEmpresa("INV SUCURSAL")
     End Function
 
     <Fact>
@@ -171,7 +156,6 @@ Public Class InventarioTests
         Dim baseSucursal = Sucursal()
         Try
             Producto("INVTR1", 20, 2)
-            Entorno.Sql(baseSucursal, "delete from productos where codigo='INVTR1'")
             Entorno.Empresa("delete from transferencialocal where codigo='INVTR1'")
             Entorno.CuentasDeInventario()
             m.ToolStripMenuItem32.PerformClick()
@@ -316,20 +300,46 @@ Public Class InventarioTests
         f.Close()
     End Sub
 
+    ' Ventas → Factura (or the document type given) of fecha for the customer VentasTests.Datos makes:
+    ' the product picked with F1 by its description, the quantity, the SRI payment, Guardar. The sale
+    ' screen stays open; returns the number.
+    Private Shared Function Vender(codigo As String, cantidad As String, fecha As Date, Optional tipo As String = "FACTURA") As String
+        Dim v = VentasTests.AbrirVenta()
+        v.cmbtipodoc.Text = tipo
+        v.Button4.PerformClick()
+        v.dtfecha.Value = fecha
+        Dim numero = v.txtnumero.Text
+        v.txtruc.Text = "1715551238"
+        Tecla(v.txtruc, Keys.Enter)
+        v.g.Row = 1 : v.g.Col = 1
+        Using d As New Dialogos(Sub(l)
+                                    Dim caja = Dialogos.Controles(l).OfType(Of TextBox)().First(Function(t) t.Name = "text1")
+                                    caja.Text = "PRODUCTO " & codigo
+                                    Tecla(caja, Keys.Enter)
+                                End Sub)
+            Tecla(v.g, Keys.F1)
+        End Using
+        Teclear(v.g, cantidad)
+        v.grillatipopagosri.set_TextMatrix(1, 2, v.txttotal.Text)
+        Using d As New Dialogos()
+            v.Button1.PerformClick()
+        End Using
+        Return numero
+    End Function
+
+    ' INVAN1: 7 counted, an invoice of 1 forty days ago and a sales note (NVENTA) of 1 sixty days ago.
     <Fact>
     Public Sub J186_J187_Antiguedad_sin_venta_da_dias_desde_la_ultima_venta_y_compra_y_se_copia()
         Dim m = Entorno.Menu()
-        Producto("INVAN1", 5, 2)
+        Producto("INVAN1", 7, 2)
         Producto("INVAN2", 3, 1)
-        For Each t In {"egresocab", "egresodet", "notaventacab", "notaventadet"}
-            Entorno.Empresa("delete from " & t & " where refegreso in ('INVAN-E','INVAN-N')")
+        For Each t In {"egresodet", "notaventadet", "ingresodet"}
+            Entorno.Empresa("delete from " & t & " where codigo in ('INVAN1','INVAN2')")
         Next
+        Vender("INVAN1", "1", Today.AddDays(-40))
+        Vender("INVAN1", "1", Today.AddDays(-60), "NVENTA")
+        ' A purchase of 6 ninety days ago: ComprasTests' purchase helpers buy its product CP1 only.
         Entorno.Empresa("delete from ingresocab where refingreso=99042")
-        Entorno.Empresa("delete from ingresodet where refingreso=99042")
-        Entorno.Empresa("insert into egresocab(refegreso,fecha) values('INVAN-E',DATE_SUB(CURDATE(),INTERVAL 40 DAY))")
-        Entorno.Empresa("insert into egresodet(refegreso,codigo,cantidad) values('INVAN-E','INVAN1',1)")
-        Entorno.Empresa("insert into notaventacab(refegreso,fecha) values('INVAN-N',DATE_SUB(CURDATE(),INTERVAL 60 DAY))")
-        Entorno.Empresa("insert into notaventadet(refegreso,codigo,cantidad) values('INVAN-N','INVAN1',1)")
         Entorno.Empresa("insert into ingresocab(refingreso,fecha) values(99042,DATE_SUB(CURDATE(),INTERVAL 90 DAY))")
         Entorno.Empresa("insert into ingresodet(refingreso,codigo,cantidad) values(99042,'INVAN1',6)")
         m.AntiguedadDelInventarioSinRotaciónToolStripMenuItem.PerformClick()
@@ -585,28 +595,41 @@ Public Class InventarioTests
     <Fact>
     Public Sub J89_J90_Estadisticas_de_ventas_por_producto_filtran_por_categoria_y_fecha_y_se_copian()
         Dim m = Entorno.Menu()
-        Producto("INVES1", 9, 1)
+        Producto("INVES1", 20, 5)
+        ' A product's category is kept by the outside PrParametros (/CAT), not by a screen of the program.
         Entorno.Empresa("update productos set categoria='INVCATE' where codigo='INVES1'")
-        Entorno.Empresa("delete from egresocab where refegreso like 'INVES-%'")
-        Entorno.Empresa("delete from egresodet where refegreso like 'INVES-%'")
-        Entorno.Empresa("insert into egresocab(refegreso,fecha,estado) values('INVES-1',CURDATE(),'PROCESADO'),('INVES-2',CURDATE(),'PROCESADO'),('INVES-3',CURDATE(),'ELIMINADO'),('INVES-4',DATE_SUB(CURDATE(),INTERVAL 1 DAY),'PROCESADO')")
-        Entorno.Empresa("insert into egresodet(refegreso,codigo,descripcionp,cantidad,precio) values('INVES-1','INVES1','PRODUCTO INVES1',2,10),('INVES-2','INVES1','PRODUCTO INVES1',3,20),('INVES-3','INVES1','PRODUCTO INVES1',7,5),('INVES-4','INVES1','PRODUCTO INVES1',1,50)")
-        Entorno.CuentasDeVentas()
+        Entorno.Empresa("delete from egresodet where codigo='INVES1'")
+        ' Invoices of 2 and 3 today, one of 7 today voided (found by date, loaded, Eliminar), one of 1 yesterday.
+        Vender("INVES1", "2", Today) : Vender("INVES1", "3", Today) : Vender("INVES1", "1", Today.AddDays(-1))
+        Dim anulada = Vender("INVES1", "7", Today)
+        Dim v = GALLELIX.My.MyProject.Forms.FrmVentaNuevo
+        v.Button5.PerformClick()
+        v.TabControl.SelectedTab = CType(v.DataGridView1.Parent, TabPage)
+        v.Button10.PerformClick()
+        Dim venta = v.DataGridView1.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = anulada)
+        v.DataGridView1.CurrentCell = venta.Cells(0)
+        Using d As New Dialogos(VentasTests.Clave, Dialogos.Boton(DialogResult.Yes))
+            GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(v.DataGridView1, {New DataGridViewCellEventArgs(0, venta.Index)})
+        End Using
+        Using d As New Dialogos(VentasTests.Clave, Dialogos.Boton(DialogResult.Yes))
+            v.Button3.PerformClick()
+        End Using
+        Assert.Equal("ELIMINADO", CStr(Entorno.Empresa("select estado from egresocab where refegreso=@p0", anulada)))
         m.EstadisticasDeVentasPorProductoEntreFechasToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.Frm_estadisticas_ventas_producto
         Assert.Contains("INVCATE", f.cmb_categoria.Items.Cast(Of Object).Select(Function(x) x.ToString()))
         f.cmb_categoria.Text = "INVCATE"
         f.btn_hoy.PerformClick()
         Assert.Equal(1, f.Dgv_listado.Rows.Count)
-        Assert.Equal({"INVES1", "INVCATE", "5", "17.92", "89.60"}, {0, 1, 3, 4, 5}.Select(Function(c) CStr(f.Dgv_listado.Rows(0).Cells(c).Value)).ToArray())
-        Assert.Equal({"5", "89.60"}, {f.lbl_suma_veces.Text, f.lbl_suma_valor.Text})
+        Assert.Equal({"INVES1", "INVCATE", "5", "10.00", "50.00"}, {0, 1, 3, 4, 5}.Select(Function(c) CStr(f.Dgv_listado.Rows(0).Cells(c).Value)).ToArray())
+        Assert.Equal({"5", "50.00"}, {f.lbl_suma_veces.Text, f.lbl_suma_valor.Text})
         f.btn_ayer.PerformClick()
-        Assert.Equal({"1", "56.00"}, {f.lbl_suma_veces.Text, f.lbl_suma_valor.Text})
+        Assert.Equal({"1", "10.00"}, {f.lbl_suma_veces.Text, f.lbl_suma_valor.Text})
         Using d As New Dialogos()
             f.btn_exportar_xls.PerformClick()
             Assert.Contains(d.Textos, Function(t) t.Contains("Copiado a portapapeles"))
         End Using
-        Assert.Equal("INVES1" & vbTab & "INVCATE" & vbTab & "PRODUCTO INVES1" & vbTab & "1" & vbTab & "56.00" & vbTab & "56.00" & vbTab & vbCrLf, Clipboard.GetText())
+        Assert.Equal("INVES1" & vbTab & "INVCATE" & vbTab & "PRODUCTO INVES1" & vbTab & "1" & vbTab & "10.00" & vbTab & "10.00" & vbTab & vbCrLf, Clipboard.GetText())
         f.Close()
     End Sub
 
