@@ -357,24 +357,43 @@ Public Class InventarioTests
         f.Close()
     End Sub
 
-    ' Documents of their own for product INVKA1: stock 10 at start, a sale of 3 and a transfer of 2
-    ' with their kardex rows, a purchase of 6 without one, stock 5 (documents, kardex and stock that
-    ' disagree, which no screen leaves so).
-    Private Shared Sub Movimientos()
+    ' Documents of their own for product INVKA1, of today: 10 at start (an opening kardex row of kind
+    ' INICIAL, which no screen of the program writes), an invoice of 3 (Ventas › Factura), a transfer
+    ' of 2 to a branch (Transferencia a otro local) and a purchase of 6 without its kardex row
+    ' (documents and kardex that disagree, which no screen leaves so). Returns the invoice's number.
+    Private Shared Function Movimientos() As String
         Producto("INVKA1", 0, 1)
-        Entorno.Empresa("update productos set stockinicial=10, stock=5 where codigo='INVKA1'")
-        Entorno.Empresa("delete from egresocab where refegreso='INVKA-E'")
-        Entorno.Empresa("delete from egresodet where refegreso='INVKA-E'")
-        Entorno.Empresa("delete from transferencialocal where codigo='INVKA1'")
+        Entorno.Empresa("update productos set stockinicial=10, stock=10 where codigo='INVKA1'")
+        Entorno.Empresa("insert into kardex(numero,fecha,referencia,codigo,bodega,ingreso,egreso,compraoventa) values(0,CURDATE(),'0','INVKA1',@p0,'10','0','INICIAL')", CODIGOBODEGA)
+        For Each t In {"egresodet", "transferencialocal"}
+            Entorno.Empresa("delete from " & t & " where codigo='INVKA1'")
+        Next
+        Dim venta = Vender("INVKA1", "3", Today)
+        Sucursal()
+        Try
+            Entorno.CuentasDeInventario()
+            Entorno.Menu().ToolStripMenuItem32.PerformClick()
+            Dim t = GALLELIX.My.MyProject.Forms.FrmProdTraspasoentrelocal
+            t.cmblocal2.SelectedItem = "INV SUCURSAL"
+            t.txtcuentaegreso.Text = "5.01.01" : t.txtcuentaingreso.Text = "2.01.03.01"
+            t.GRILLA.Row = 1 : t.GRILLA.Col = 0
+            Using d As New Dialogos(Elegir("INVKA1"))
+                Tecla(t.GRILLA, Keys.F1)
+            End Using
+            Teclear(t.GRILLA, "2")
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes), Dialogos.Boton(DialogResult.OK), Dialogos.Boton(DialogResult.Yes), Dialogos.Boton(DialogResult.No))
+                t.Button2.PerformClick()
+            End Using
+            t.Close()
+        Finally
+            Entorno.Sql("GALLELIX", "delete from empresas where nombre='INV SUCURSAL'")
+        End Try
         Entorno.Empresa("delete from ingresocab where refingreso=99043")
         Entorno.Empresa("delete from ingresodet where refingreso=99043")
-        Entorno.Empresa("insert into egresocab(refegreso,fecha,estado) values('INVKA-E',CURDATE(),'PROCESADO')")
-        Entorno.Empresa("insert into egresodet(refegreso,codigo,cantidad,bodegas) values('INVKA-E','INVKA1',3,@p0)", CODIGOBODEGA)
-        Entorno.Empresa("insert into transferencialocal(numero,fecha,codigo,cantidad) values(99043,CURDATE(),'INVKA1',2)")
         Entorno.Empresa("insert into ingresocab(refingreso,fecha,estado) values(99043,CURDATE(),'PROCESADO')")
         Entorno.Empresa("insert into ingresodet(refingreso,codigo,cantidad,bodegas) values(99043,'INVKA1',6,@p0)", CODIGOBODEGA)
-        Entorno.Empresa("insert into kardex(numero,fecha,referencia,codigo,bodega,ingreso,egreso,compraoventa) values(0,CURDATE(),'0','INVKA1',@p0,'10','0','INICIAL'),(0,CURDATE(),'INVKA-E','INVKA1',@p0,'0','3','VENTA'),(0,CURDATE(),'99043','INVKA1',@p0,'0','2','TRANSFERENCIA')", CODIGOBODEGA)
-    End Sub
+        Return venta
+    End Function
 
     ' Neither analysis form has a caller in the checkout: they are opened directly.
     <Fact>
@@ -404,7 +423,7 @@ Public Class InventarioTests
     <Fact>
     Public Sub J190_Kardex_contra_documentos_marca_la_compra_sin_kardex()
         Entorno.Menu()
-        Movimientos()
+        Dim factura = Movimientos()
         Dim f As New FrmAnalisisKardexvsdocumentosInv
         f.Show()
         Using d As New Dialogos(Elegir("INVKA1"))
@@ -413,7 +432,7 @@ Public Class InventarioTests
         f.Button1.PerformClick()
         Dim compra = Enumerable.Range(1, f.grilla.Rows - 1).Single(Function(r) f.grilla.get_TextMatrix(r, 1) = "99043")
         Assert.Equal({"COMPRAS FAC", "6", "NE", "6"}, {0, 2, 3, 4}.Select(Function(c) f.grilla.get_TextMatrix(compra, c)).ToArray())
-        Dim venta = Enumerable.Range(1, f.grilla.Rows - 1).Single(Function(r) f.grilla.get_TextMatrix(r, 1) = "INVKA-E")
+        Dim venta = Enumerable.Range(1, f.grilla.Rows - 1).Single(Function(r) f.grilla.get_TextMatrix(r, 1) = factura)
         Assert.Equal({"3", "3", "0"}, {2, 3, 4}.Select(Function(c) f.grilla.get_TextMatrix(venta, c)).ToArray())
         f.Close()
     End Sub
