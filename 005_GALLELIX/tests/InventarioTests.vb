@@ -286,8 +286,8 @@ Public Class InventarioTests
         Using b As New Drawing.Bitmap(4, 4)
             b.Save("invim1.png", Drawing.Imaging.ImageFormat.Png)
         End Using
+        ' No screen of the program sets a product's photo; Mantenimiento leaves INVIM2's placeholder.
         Entorno.Empresa("update productos set foto=@p0 where codigo='INVIM1'", Path.GetFullPath("invim1.png"))
-        Entorno.Empresa("update productos set foto='OpenFileDialog1' where codigo='INVIM2'")
         m.ToolStripMenuItem13.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmProdListImagenes
         f.Button1.PerformClick()
@@ -437,17 +437,17 @@ Public Class InventarioTests
         f.Close()
     End Sub
 
-    ' Finished product INVPT1 (warehouse 1) made of 2 INVMP1 (warehouse 3, cost 3, 100 counted) per unit,
+    ' Finished product INVPT1 (warehouse 1) made of 2 INVMP1 (warehouse 3, cost 3, 100 counted unless given) per unit,
     ' labour (1.5 unless given) and indirect 0.5 per unit, entered in Produccion → Formulacion;
     ' warehouse 3 with its raw-material account made in Bodegas; the cost accounts the
     ' Inventario tab of Parámetros names.
-    Private Shared Sub Formula(Optional manoDeObra As String = "1.5")
+    Private Shared Sub Formula(Optional manoDeObra As String = "1.5", Optional materia As Integer = 100)
         Producto("INVPT1", 0, 0)
         NuevaBodega("3", "MATERIA PRIMA", "1.01.03.01")
         Dim bodega = CODIGOBODEGA
         CODIGOBODEGA = "3"
         Try
-            Producto("INVMP1", 100, 3)
+            Producto("INVMP1", materia, 3)
         Finally
             CODIGOBODEGA = bodega
         End Try
@@ -693,8 +693,7 @@ Public Class InventarioTests
     <Fact>
     Public Sub J192_Falta_de_materia_prima_pregunta_y_No_no_guarda()
         Entorno.Menu()
-        Formula()
-        Entorno.Empresa("update productos set stock=5 where codigo='INVMP1'")
+        Formula(materia:=5)
         Dim f = NuevaOrden("10")
         Dim antes = Entorno.Empresa("select count(*) from ordenprodcab")
         Using d As New Dialogos(Dialogos.Boton(DialogResult.No))
