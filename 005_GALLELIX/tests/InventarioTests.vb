@@ -208,8 +208,16 @@ Public Class InventarioTests
         Dim m = Entorno.Menu()
         Producto("INVTF2", 12, 1)
         Producto("INVTF3", 0, 1)
-        ' A stock below zero is left by a sale only with the stock control of Parámetros off.
-        Entorno.Empresa("update productos set stock=-2 where codigo='INVTF3'")
+        ' A stock below zero: 2 sold with the stock control of Parámetros' Ventas tab off, then on again.
+        For Each activo In {False, True}
+            Dim p = Entorno.Parametros()
+            p.chkstock.Checked = activo
+            Using d As New Dialogos()
+                Pulsar(p.Button3)
+            End Using
+            p.Close()
+            If Not activo Then Vender("INVTF3", "2", Today)
+        Next
         m.TomaFisicaDeInventariosToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmProdTomaFisica
         f.Button4.PerformClick()
