@@ -328,8 +328,8 @@ Public Class InventarioTests
             Tecla(v.g, Keys.F1)
         End Using
         Teclear(v.g, cantidad)
-        v.grillatipopagosri.set_TextMatrix(1, 2, v.txttotal.Text)
         Using d As New Dialogos()
+            v.grillatipopagosri.set_TextMatrix(1, 2, v.txttotal.Text)
             v.Button1.PerformClick()
         End Using
         Return numero
