@@ -623,7 +623,7 @@ Public Class InventarioTests
     Public Sub J89_J90_Estadisticas_de_ventas_por_producto_filtran_por_categoria_y_fecha_y_se_copian()
         Dim m = Entorno.Menu()
         Producto("INVES1", 20, 5)
-        ' A product's category is kept by the outside PrParametros (/CAT), not by a screen of the program.
+        ' No screen of the program sets a product's category (categories are the outside PrParametros' /CAT).
         Entorno.Empresa("update productos set categoria='INVCATE' where codigo='INVES1'")
         Entorno.Empresa("delete from egresodet where codigo='INVES1'")
         ' Invoices of 2 and 3 today, one of 7 today voided (found by date, loaded, Eliminar), one of 1 yesterday.
