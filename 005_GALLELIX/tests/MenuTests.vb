@@ -227,31 +227,27 @@ Public Class MenuTests
         End Try
     End Sub
 
-    ' J23 on a main database of its own: the transfer between branches needs another company; with
-    ' one it opens and lists it.
+    ' J23: the transfer between branches needs another company; with one more, made in Empresa ›
+    ' Crear, it opens and lists that one alone.
     <Fact>
     Public Sub TraspasoEntreLocalesNecesitaOtraEmpresa()
         Dim m = Entorno.Menu()
-        BasesPropias()
-        Entorno.Sql("GXMENU", "delete from empresas")
-        Entorno.Sql("GXMENU", "insert into empresas(nombre,directorio) values(@p0,'001')", Mdlprincipal.EMPRESAACTUAL)
-        Dim odbc = Mdlprincipal.NOMBREODBC
+        Entorno.Sql("GALLELIX", "delete from empresas where nombre<>@p0", Mdlprincipal.EMPRESAACTUAL)
+        Dim antes = Visibles()
+        Using d As New Dialogos()
+            m.ToolStripMenuItem32.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("No existe otra empresa para hacer la transferencia"))
+        End Using
+        Assert.Empty(Visibles().Except(antes))
+        Dim directorio = Entorno.NuevaEmpresa("LOCAL MENU")
         Try
-            Mdlprincipal.NOMBREODBC = "GXMENU"
-            Dim antes = Visibles()
-            Using d As New Dialogos()
-                m.ToolStripMenuItem32.PerformClick()
-                Assert.Contains(d.Textos, Function(t) t.Contains("No existe otra empresa para hacer la transferencia"))
-            End Using
-            Assert.Empty(Visibles().Except(antes))
-            Entorno.Sql("GXMENU", "insert into empresas(nombre,directorio) values('LOCAL MENU','002')")
             m.ToolStripMenuItem32.PerformClick()
             Dim f = GALLELIX.My.MyProject.Forms.FrmProdTraspasoentrelocal
             Assert.True(f.Visible)
             Assert.Equal({"LOCAL MENU"}, f.cmblocal2.Items.Cast(Of Object).Select(Function(x) CStr(x)).ToArray())
             f.Close()
         Finally
-            Mdlprincipal.NOMBREODBC = odbc
+            Entorno.Sql("GALLELIX", "delete from empresas where directorio=@p0", directorio)
         End Try
     End Sub
 
