@@ -1,7 +1,7 @@
 Imports GALLELIX
 
 ' SRI jobs (ATS review and correction, branch merge), from the menu of a real login
-' (Entorno.Menu). Rows of their own: supplier 0999600003, purchase 96901 of July 2024.
+' (Entorno.Menu). Rows of their own: supplier 0999600003 and its purchase of July 2024.
 Public Class SRITests
     Private Const Ruc As String = "0999600003"
 
@@ -10,14 +10,15 @@ Public Class SRITests
         Return Application.OpenForms.OfType(Of FrmCompraModificaSRI)().First()
     End Function
 
-    ' A credit purchase of July 2024 with its SRI data.
-    Private Shared Sub Compra()
+    ' A credit purchase of July 2024 with its SRI data, made in Compras › Factura as ComprasTests
+    ' does (invoice 001-001-0000969, authorization 1234567890, sustento 01, withholding 312 at 1%,
+    ' 30% of the VAT withheld); the supplier's earlier ones are removed first. Its number.
+    Private Shared Function Compra() As Long
         Entorno.Menu()
-        Entorno.Empresa("delete from proveedores where ruc=@p0", Ruc)
-        Entorno.Empresa("insert into proveedores(ruc,nombre,direccion) values(@p0,'PROVEEDOR SRI','AV 3')", Ruc)
-        Entorno.Empresa("delete from ingresocab where refingreso=96901")
-        Entorno.Empresa("insert into ingresocab(refingreso,proveedor,fecha,facturaproveedor,tsubtotalsiniva,tsubtotalconiva,retencionimpuesto,retencioniva,numeroautorizacion,codigoretencion,fechacaduca,numeroretencion,codigosustento,bienoservicio,codret2,tipopagosri,estado,descripcion) values(96901,@p0,'2024-07-05','001-001-0000969','10','20',1,0,'1234567890','312','2025-12-31','969001','01','B','','01','REGISTRO','COMPRA')", Ruc)
-    End Sub
+        If CLng(Entorno.Empresa("select count(*) from proveedores where ruc=@p0", Ruc)) = 0 Then Entorno.NuevoProveedor(Ruc, "PROVEEDOR SRI")
+        Entorno.Empresa("delete from ingresocab where proveedor=@p0", Ruc)
+        Return ComprasTests.CompraGuardada("0000969", #7/5/2024#, 30, Ruc)
+    End Function
 
     Private Shared Function Cargar() As FrmCompraModificaSRI
         Dim f = Abrir()
@@ -39,14 +40,14 @@ Public Class SRITests
     ' lists the month's totals per customer and marks a wrong RUC.
     <Fact>
     Public Sub J248_presenta_las_compras_del_mes_y_las_ventas_por_cliente()
-        Compra()
+        Dim numero = Compra()
         Entorno.NuevoCliente("0999600004", "CLIENTE SRI")
         Dim venta = VentasTests.FacturaA("0999600004", #7/6/2024#)
         Dim f = Cargar()
         Assert.Equal(2, f.G.Rows)
-        Assert.StartsWith("96901|001-001-0000969|", Fila(f, 1))
-        Assert.EndsWith("|" & Ruc & "|PROVEEDOR SRI|30|1|0|1234567890|312|", Fila(f, 1).Substring(0, Fila(f, 1).IndexOf("|312|") + 5))
-        Assert.EndsWith("|969001|01||B||01", Fila(f, 1))
+        Assert.StartsWith(numero & "|001-001-0000969|", Fila(f, 1))
+        Assert.EndsWith("|" & Ruc & "|PROVEEDOR SRI|10|1|30|1234567890|312|", Fila(f, 1).Substring(0, Fila(f, 1).IndexOf("|312|") + 5))
+        Assert.EndsWith("|01|1234567890|B||", Fila(f, 1))
         f.txtproveedor.Text = ""
         f.chkventas.Checked = True
         f.Button1.PerformClick()
@@ -69,19 +70,19 @@ Public Class SRITests
             Manejar(f, "G_DblClick", f.G, EventArgs.Empty)
         End Using
         Assert.Equal("1111111111", f.G.get_TextMatrix(1, 8))
-        f.G.Col = 13
+        f.G.Col = 15
         Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
             Tecla(f.G, Keys.F4)
             Assert.Contains(d.Textos, Function(t) t.Contains("Pegar contenido 1234567890"))
         End Using
-        Assert.Equal("1234567890", f.G.get_TextMatrix(1, 13))
+        Assert.Equal("1234567890", f.G.get_TextMatrix(1, 15))
         f.G.Col = 1
         Tecla(f.G, Keys.Delete)
         ContabilidadTests.Teclear(f.G, "001-002-0000970")
         Assert.Equal("001-002-0000970", f.G.get_TextMatrix(1, 1))
         f.G.Col = 5
         ContabilidadTests.Teclear(f.G, "9")
-        Assert.Equal("30", f.G.get_TextMatrix(1, 5))
+        Assert.Equal("10", f.G.get_TextMatrix(1, 5))
         f.G.Col = 9
         Using d As New Dialogos(ContabilidadTests.Elegir("PREDOMINA LA MANO DE OBRA"))
             Tecla(f.G, Keys.F1)
@@ -99,7 +100,7 @@ Public Class SRITests
     ' 000-000-0000000 format stops the save before anything is written.
     <Fact>
     Public Sub J250_guarda_los_datos_sri_corregidos()
-        Compra()
+        Dim numero = Compra()
         Dim f = Cargar()
         f.G.set_TextMatrix(1, 1, "0010020000970")
         f.G.set_TextMatrix(1, 8, "2222222222")
@@ -107,7 +108,7 @@ Public Class SRITests
             f.Button2.PerformClick()
             Assert.Contains(d.Textos, Function(t) t.Contains("El formato de Factura es 000-000-0000000"))
         End Using
-        Assert.Equal("1234567890", CStr(Entorno.Empresa("select numeroautorizacion from ingresocab where refingreso=96901")))
+        Assert.Equal("1234567890", CStr(Entorno.Empresa("select numeroautorizacion from ingresocab where refingreso=@p0", numero)))
         f.G.set_TextMatrix(1, 1, "001-002-0000970")
         f.G.set_TextMatrix(1, 9, "307")
         f.G.set_TextMatrix(1, 12, "06")
@@ -116,7 +117,7 @@ Public Class SRITests
             f.Button2.PerformClick()
             Assert.Contains(d.Textos, Function(t) t.Contains("Cambios guardados con exito"))
         End Using
-        Assert.Equal("001-002-0000970|2222222222|307|06|S", CStr(Entorno.Empresa("select concat(facturaproveedor,'|',numeroautorizacion,'|',codigoretencion,'|',codigosustento,'|',bienoservicio) from ingresocab where refingreso=96901")))
+        Assert.Equal("001-002-0000970|2222222222|307|06|S", CStr(Entorno.Empresa("select concat(facturaproveedor,'|',numeroautorizacion,'|',codigoretencion,'|',codigosustento,'|',bienoservicio) from ingresocab where refingreso=@p0", numero)))
         f.Close()
     End Sub
 
@@ -124,18 +125,19 @@ Public Class SRITests
     ' with the same withholding number.
     <Fact>
     Public Sub J251_copia_las_autorizaciones_de_retenciones_electronicas()
-        Compra()
-        Entorno.Empresa("delete from generados where factura='969001'")
+        Dim numero = Compra()
+        Dim retencion = CStr(Entorno.Empresa("select numeroretencion from ingresocab where refingreso=@p0", numero))
+        Entorno.Empresa("delete from generados where factura=@p0", retencion)
         ' generados is written by the outside electronic-invoicing program, no screen of this one.
-        Entorno.Empresa("insert into generados(factura,numeroautoriza,tipodoc) values('969001','AUT969001','RETENCION')")
+        Entorno.Empresa("insert into generados(factura,numeroautoriza,tipodoc) values(@p0,'AUT969001','RETENCION')", retencion)
         Dim f = Abrir()
         f.DTFECHA.Value = #7/15/2024#
         Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
             Manejar(f, "Button3_Click", f.Button3, EventArgs.Empty)
         End Using
-        Assert.Equal("AUT969001", CStr(Entorno.Empresa("select numeroautorizacionretencion from ingresocab where refingreso=96901")))
+        Assert.Equal("AUT969001", CStr(Entorno.Empresa("select numeroautorizacionretencion from ingresocab where refingreso=@p0", numero)))
         f.Close()
-        Entorno.Empresa("delete from generados where factura='969001'")
+        Entorno.Empresa("delete from generados where factura=@p0", retencion)
     End Sub
     ' J252: two branches' sales and customers are merged into the joint company (directory 99):
     ' the second branch's sales keep their number with a trailing 0, a customer of both is kept
