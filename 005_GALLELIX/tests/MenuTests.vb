@@ -41,13 +41,13 @@ Public Class MenuTests
         propias = True
     End Sub
 
-    ' Runs one method of this class in a child test process (End ends that process) and returns
-    ' what it wrote to its file.
-    Private Shared Function EnHijo(metodo As String, Optional entorno As Dictionary(Of String, String) = Nothing) As String
+    ' Runs one method of this class (or "Clase.metodo" of another) in a child test process (End ends
+    ' that process) and returns what it wrote to its file.
+    Friend Shared Function EnHijo(metodo As String, Optional entorno As Dictionary(Of String, String) = Nothing) As String
         Dim archivo = metodo & ".txt"
         File.Delete(archivo)
         Dim consola = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), ".nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe")
-        Dim hijo As New ProcessStartInfo("mono", $"""{consola}"" ""{New Uri(GetType(MenuTests).Assembly.CodeBase).LocalPath}"" -method GALLELIX.Tests.MenuTests.{metodo} -parallel none -noshadow") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Dim hijo As New ProcessStartInfo("mono", $"""{consola}"" ""{New Uri(GetType(MenuTests).Assembly.CodeBase).LocalPath}"" -method GALLELIX.Tests.{If(metodo.Contains("."), "", "MenuTests.")}{metodo} -parallel none -noshadow") With {.UseShellExecute = False, .RedirectStandardOutput = True}
         hijo.EnvironmentVariables("MENU_HIJO") = metodo
         If entorno IsNot Nothing Then
             For Each par In entorno

@@ -141,23 +141,18 @@ Public Class SRITests
     End Sub
     ' J252: two branches' sales and customers are merged into the joint company (directory 99):
     ' the second branch's sales keep their number with a trailing 0, a customer of both is kept
-    ' once; the same branch twice is refused.
+    ' once; the same branch twice is refused. The branches are made in Empresa › Crear and their
+    ' sales and customers in a session of each (VentaEnSucursal).
     <Fact>
     Public Sub J252_une_los_datos_de_dos_sucursales_para_el_sri()
         Entorno.Menu()
-        For Each b In {"GALLELIX096", "GALLELIX097", "GALLELIX99"}
-            Entorno.Bash("bash 005_GALLELIX/db/crear.sh --empresa " & b & " >/dev/null")
+        Entorno.Bash("bash 005_GALLELIX/db/crear.sh --empresa GALLELIX99 >/dev/null")
+        Entorno.Sql("GALLELIX", "delete from empresas where nombre in ('SUCURSAL 96','SUCURSAL 97')")
+        Dim directorios As New List(Of String), ventas As New List(Of String)
+        For Each b In {"SUCURSAL 96", "SUCURSAL 97"}
+            directorios.Add(Entorno.NuevaEmpresa(b))
+            ventas.Add(MenuTests.EnHijo("SRITests." & NameOf(VentaEnSucursal), New Dictionary(Of String, String) From {{"SRI_SUCURSAL", b}}))
         Next
-        Entorno.Sql("GALLELIX", "delete from empresas where directorio in ('096','097')")
-        ' The two branches and their sales and customers, made in sessions of their own, stand in.
-        Entorno.Sql("GALLELIX", "insert into empresas(nombre,directorio) values('SUCURSAL 96','096'),('SUCURSAL 97','097')")
-        For Each b In {"GALLELIX096", "GALLELIX097"}
-            Entorno.Sql(b, "delete from clientes")
-            Entorno.Sql(b, "delete from egresocab")
-            Entorno.Sql(b, "insert into clientes(ruc,nombre,direccion,telefono,tipoid,parterel) values('0999600005','CLIENTE COMUN','C','1','CEDULA','NO')")
-            Entorno.Sql(b, "insert into egresocab(descripcion,refegreso,fecha,cliente,estado,tsubtotalconiva,tsubtotalsiniva,tvaloriva,transporte) values('VENTA','001-001-0000001','2024-08-01','0999600005','REGISTRO','100','0','12','0')")
-        Next
-        Entorno.Sql("GALLELIX097", "insert into clientes(ruc,nombre,direccion,telefono,tipoid,parterel) values('0999600006','CLIENTE DOS','D','2','CEDULA','NO')")
         Entorno.Menu().ToolStripMenuItem25.PerformClick()
         Dim f = Application.OpenForms.OfType(Of FrmSRIunirempresas)().First()
         Assert.Contains("SUCURSAL 97", f.cmblocal2.Items.Cast(Of String)())
@@ -173,9 +168,27 @@ Public Class SRITests
             f.Button1.PerformClick()
             Assert.Contains(d.Textos, Function(t) t.Contains("Datos Unidos de sri"))
         End Using
-        Assert.Equal("0999600005,0999600006", CStr(Entorno.Sql("GALLELIX99", "select group_concat(ruc order by ruc) from clientes")))
-        Assert.Equal("001-001-0000001,001-001-00000010", CStr(Entorno.Sql("GALLELIX99", "select group_concat(refegreso order by refegreso) from egresocab")))
+        Assert.Equal("0999600006,1715551238", CStr(Entorno.Sql("GALLELIX99", "select group_concat(ruc order by ruc) from clientes")))
+        Assert.Equal(ventas(0) & "," & ventas(1) & "0", CStr(Entorno.Sql("GALLELIX99", "select group_concat(refegreso order by refegreso) from egresocab")))
         f.Close()
-        Entorno.Sql("GALLELIX", "delete from empresas where directorio in ('096','097')")
+        Entorno.Sql("GALLELIX", "delete from empresas where directorio in (@p0,@p1)", directorios(0), directorios(1))
+    End Sub
+
+    ' In a child process (J252): logs in to the branch SRI_SUCURSAL as the user does and sells
+    ' there one invoice to the sales tests' customer (VentasTests.FacturaA); SUCURSAL 97 also gets
+    ' customer 0999600006. Writes the invoice's number to its file.
+    <HijoDelMenu>
+    Public Sub VentaEnSucursal()
+        Dim sucursal = Environment.GetEnvironmentVariable("SRI_SUCURSAL")
+        Entorno.Preparar()
+        Using d As New Dialogos()
+            Dim login As New MdlEmpresaSelecc
+            login.Show()
+            login.lstempresas.SelectedItem = sucursal
+            login.cmbusuarios.Text = "USUARIO"
+            login.Button1.PerformClick()
+        End Using
+        If sucursal = "SUCURSAL 97" Then Entorno.NuevoCliente("0999600006", "CLIENTE DOS")
+        File.WriteAllText("SRITests." & NameOf(VentaEnSucursal) & ".txt", VentasTests.FacturaA(fecha:=#8/1/2024#))
     End Sub
 End Class
