@@ -129,8 +129,15 @@ Public Class MenuTests
         End Using
         Assert.True(m.Visible)
         Entorno.Sql("GALLELIX", "delete from auditoria where accion='SALIR DEL SISTEMA' and usuario='USUARIO'")
+        ' Today not yet marked: a state no screen sets back.
         SaveSetting("GALLELIX", "CONTROLAR FECHAS", CStr(Now.Date), "")
-        SaveSetting("GALLELIX", "DATOSBASICOS", "INFORME GERENCIAL ENVIAR", "0")
+        ' No management report at exit: unticked in Parámetros (its question answered No).
+        Dim p = Entorno.Parametros()
+        p.chkinformegerencial.Checked = False
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.No))
+            Pulsar(p.Button25)
+        End Using
+        p.Close()
         Dim visto = EnHijo(NameOf(SalidaPorElMenu))
         Assert.Contains("Realmente desea salir?", visto)
         Assert.DoesNotContain("SIGUE", visto)
@@ -151,7 +158,13 @@ Public Class MenuTests
         Dim desde = Largo()
         m.CalculadoraToolStripMenuItem.PerformClick()
         Llamada(desde, "calc.exe|")
-        SaveSetting("GALLELIX", "DATOSBASICOS", "ACROBATREADER", Path.GetFullPath("bin/lector-pdf.exe"))
+        ' The PDF reader, in Parámetros (Actualizar of the electronic-invoicing tab).
+        Dim p = Entorno.Parametros()
+        p.txtacrobatreader.Text = Path.GetFullPath("bin/lector-pdf.exe")
+        Using d As New Dialogos()
+            Pulsar(p.Button13)
+        End Using
+        p.Close()
         m.ToolStripLabel4.PerformClick()
         Llamada(desde, "lector-pdf.exe|c:\GALLELIX\MANUALINFACO.pdf")
         m.ReportesToolStripMenuItem5.PerformClick()
