@@ -338,6 +338,7 @@ Public Class MenuTests
         Try
             Mdlprincipal.NombreCONEXION = "Provider=MSDataShape;DSN=GXMENU001;uid=;pwd="
             Mdlprincipal.EMPRESAACTUAL = "EMPRESA MENU"
+            ' No warehouse saved yet for this company: a state no screen sets back.
             SaveSetting("GALLELIX", "BODEGAEMPRESA MENU", "CODIGO", "")
             m.CrearBodega()
             Assert.Equal("BODEGA PRINCIPAL|GASTOS", CStr(Entorno.Sql("GXMENU001", "select group_concat(descripcion order by codigo+0 separator '|') from bodegas where codigo in ('1','99')")))

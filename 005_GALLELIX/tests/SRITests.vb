@@ -146,6 +146,7 @@ Public Class SRITests
     <Fact>
     Public Sub J252_une_los_datos_de_dos_sucursales_para_el_sri()
         Entorno.Menu()
+        ' The joint company's database: no screen makes directory 99 (Empresa › Crear takes the next one).
         Entorno.Bash("bash 005_GALLELIX/db/crear.sh --empresa GALLELIX99 >/dev/null")
         Entorno.Sql("GALLELIX", "delete from empresas where nombre in ('SUCURSAL 96','SUCURSAL 97')")
         Dim directorios As New List(Of String), ventas As New List(Of String)
