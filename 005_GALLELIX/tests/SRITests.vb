@@ -17,6 +17,9 @@ Public Class SRITests
         Entorno.Menu()
         If CLng(Entorno.Empresa("select count(*) from proveedores where ruc=@p0", Ruc)) = 0 Then Entorno.NuevoProveedor(Ruc, "PROVEEDOR SRI")
         Entorno.Empresa("delete from ingresocab where proveedor=@p0", Ruc)
+        ' Purchases that other classes insert without an emission point (no screen saves one so)
+        ' would stop Guardar, which compares the newest purchase's with its own.
+        Entorno.Empresa("delete from ingresocab where serieret is null")
         Return ComprasTests.CompraGuardada("0000969", #7/5/2024#, 30, Ruc)
     End Function
 
