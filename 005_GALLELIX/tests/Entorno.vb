@@ -267,8 +267,8 @@ Public Module Entorno
             f.Button1.PerformClick()
             Assert.Contains(d.Textos, Function(t) t.Contains("Empresa creada en el directorio " & directorio))
         End Using
-        f.Close()
         Assert.True(Dialogos.Esperar(Function() Sql("GALLELIX", "select count(*) from information_schema.tables where table_schema=@p0 and table_name='sysobjects'", "gallelix" & directorio) > 0, 60000), "no se creo la base de la empresa")
+        f.Close()
         Return directorio
     End Function
 End Module
