@@ -158,13 +158,7 @@ Public Class MenuTests
         Dim desde = Largo()
         m.CalculadoraToolStripMenuItem.PerformClick()
         Llamada(desde, "calc.exe|")
-        ' The PDF reader, in Parámetros (Actualizar of the electronic-invoicing tab).
-        Dim p = Entorno.Parametros()
-        p.txtacrobatreader.Text = Path.GetFullPath("bin/lector-pdf.exe")
-        Using d As New Dialogos()
-            Pulsar(p.Button13)
-        End Using
-        p.Close()
+        SaveSetting("GALLELIX", "DATOSBASICOS", "ACROBATREADER", Path.GetFullPath("bin/lector-pdf.exe"))
         m.ToolStripLabel4.PerformClick()
         Llamada(desde, "lector-pdf.exe|c:\GALLELIX\MANUALINFACO.pdf")
         m.ReportesToolStripMenuItem5.PerformClick()
@@ -246,14 +240,15 @@ Public Class MenuTests
     Public Sub TraspasoEntreLocalesNecesitaOtraEmpresa()
         Dim m = Entorno.Menu()
         Entorno.Sql("GALLELIX", "delete from empresas where nombre<>@p0", Mdlprincipal.EMPRESAACTUAL)
-        Dim antes = Visibles()
-        Using d As New Dialogos()
-            m.ToolStripMenuItem32.PerformClick()
-            Assert.Contains(d.Textos, Function(t) t.Contains("No existe otra empresa para hacer la transferencia"))
-        End Using
-        Assert.Empty(Visibles().Except(antes))
-        Dim directorio = Entorno.NuevaEmpresa("LOCAL MENU")
+        Dim directorio = ""
         Try
+            Dim antes = Visibles()
+            Using d As New Dialogos()
+                m.ToolStripMenuItem32.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("No existe otra empresa para hacer la transferencia"))
+            End Using
+            Assert.Empty(Visibles().Except(antes))
+            directorio = Entorno.NuevaEmpresa("LOCAL MENU")
             m.ToolStripMenuItem32.PerformClick()
             Dim f = GALLELIX.My.MyProject.Forms.FrmProdTraspasoentrelocal
             Assert.True(f.Visible)
