@@ -238,7 +238,7 @@ Public Class LoginTests
         inicio.EnvironmentVariables("LOGIN_DSN") = Dsn
         Using p = Process.Start(inicio)
             Dim errores = p.StandardError.ReadToEndAsync()
-            p.StandardOutput.ReadToEnd()
+            File.WriteAllText(metodo & ".out", p.StandardOutput.ReadToEnd())
             p.WaitForExit()
             File.WriteAllText(metodo & ".err", errores.Result)
         End Using
