@@ -187,12 +187,17 @@ Public Class ClientesBancosTests
         End Try
     End Sub
 
-    ' J127, J128: F1 picks the province code from the list; the demo button fills a customer.
+    ' J127, J128: F1 picks the province code (one added in SRI › Provincias) from the list; the demo
+    ' button fills a customer.
     <Fact>
     Public Sub Provincia_se_elige_con_F1_y_datos_de_ejemplo()
         Dim m = Entorno.Menu()
         Entorno.Empresa("delete from provincias where codigo='ZZ'")
-        Entorno.Empresa("insert into provincias(codigo,nombre) values('ZZ','ZZPROVINCIA')")
+        m.ProvinciasToolStripMenuItem.PerformClick()
+        Using d As New Dialogos(Dialogos.Escribir("ZZ"), Dialogos.Escribir("ZZPROVINCIA"))
+            Tecla(GALLELIX.My.MyProject.Forms.FrmProvincias.GRILLA, Keys.Insert)
+        End Using
+        GALLELIX.My.MyProject.Forms.FrmProvincias.Close()
         m.ManteinimientoToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmCliNuevo
         Try

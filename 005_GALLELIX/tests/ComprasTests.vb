@@ -1048,19 +1048,46 @@ Public Class ComprasTests
         f.Close()
     End Sub
     ' J97: the term sets cash or credit; bank, cash-flow type and SRI payment form picked with F1;
-    ' F1 in the card receipt lists the paid card receipts CBTAR-, loads the card's supplier and the
-    ' commissions; a receipt already used by a purchase is refused.
+    ' F1 in the card receipt lists the paid card receipts CBTAR- (two card sales collected in Cobros
+    ' con tarjeta, the commission typed with VAT on one and without on the other), loads the card's
+    ' supplier and the commissions; a receipt already used by a purchase is refused.
     <Fact>
     Public Sub DatosDePagoConF1YReciboDeTarjeta()
-        Dim f = AbrirCompra(False)
+        Datos()
         ClientesBancosTests.BancoNuevo("BC97", "BANCO J97", "1.01.01.01", "")
         ClientesBancosTests.TarjetaNueva("TARJETA J97", RucProveedor, "1.01.01.01")
-        ' No screen of the program writes card collections (egresocab's card columns, CBTAR- entries).
-        Entorno.Empresa("delete from egresocab where numdiario=99797")
-        Entorno.Empresa("insert into egresocab(numdiario,tarjetacred,fechacobrotarjeta,numdocumento,comtarjetadig,comivadig) values(99797,'TARJETA J97','2024-05-02','D97',3,0.36),(99797,'TARJETA J97','2024-05-02','D97',1,0)")
-        Entorno.Empresa("delete from transacciones where referencia='CBTAR-000099797'")
-        Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,valor,fechareferencia,estado) values('1.01.01.01','CAJA',99797,1,'TARJETA','CBTAR-000099797',0,CURDATE(),'REGISTRO')")
-        Entorno.Empresa("delete from ingresocab where numrecibotarjeta='CBTAR-000099797'")
+        Dim ventas As New List(Of String)
+        For i = 1 To 2
+            Dim v = VentasTests.AbrirVenta()
+            ventas.Add(v.txtnumero.Text)
+            VentasTests.VentaConTarjeta(v, "TARJETA J97")
+        Next
+        Dim p = Entorno.Parametros()
+        p.txtcomisiontarjeta.Text = "5.02.01.12"
+        Using d As New Dialogos()
+            Pulsar(p.Button3)
+        End Using
+        p.Close()
+        Entorno.Menu().ToolStripMenuItem10.PerformClick()
+        Dim cobro = GALLELIX.My.MyProject.Forms.FrmClixCobrarTarj
+        Using d As New Dialogos(Elegir("TARJETA J97"))
+            Tecla(cobro.txttarjeta, Keys.F1)
+        End Using
+        For Each r In cobro.g.Rows.Cast(Of DataGridViewRow)().Where(Function(x) ventas.Contains(CStr(x.Cells(1).Value)))
+            r.Cells(0).Value = True
+            r.Cells(5).Value = If(CStr(r.Cells(1).Value) = ventas(0), 3, 1) : r.Cells(6).Value = If(CStr(r.Cells(1).Value) = ventas(0), 0.36, 0)
+        Next
+        Using d As New Dialogos(Elegir("BC97"))
+            Tecla(cobro.txtbanco, Keys.F1)
+        End Using
+        cobro.txtdocumento.Text = "D97"
+        Dim recibo As String
+        Using d As New Dialogos()
+            cobro.Button1.PerformClick()
+            recibo = d.Textos.Select(Function(x) Text.RegularExpressions.Regex.Match(x, "CBTAR-\d{9}").Value).Single(Function(x) x <> "")
+        End Using
+        cobro.Close()
+        Dim f = AbrirCompra(False)
         f.cmbplazo.SelectedIndex = 2
         Assert.Equal("CREDITO", f.cmbtipopago.Text)
         f.cmbplazo.SelectedIndex = 0
@@ -1073,7 +1100,7 @@ Public Class ComprasTests
             Assert.Equal(c.Split("|"c)(0), caja.Text)
         Next
         f.txtruc.Text = ""
-        Using d As New Dialogos(Elegir("CBTAR-000099797"), Dialogos.Boton(DialogResult.OK))
+        Using d As New Dialogos(Elegir(recibo), Dialogos.Boton(DialogResult.OK))
             Tecla(f.TXTNUMRECIBOTARJETA, Keys.F1)
             Assert.Contains(d.Textos, Function(t) t.Contains("Num Documento: D97"))
         End Using
@@ -1087,7 +1114,7 @@ Public Class ComprasTests
         End Using
         f.Close()
         f = AbrirCompra(False)
-        Using d As New Dialogos(Elegir("CBTAR-000099797"), Dialogos.Boton(DialogResult.OK))
+        Using d As New Dialogos(Elegir(recibo), Dialogos.Boton(DialogResult.OK))
             Tecla(f.TXTNUMRECIBOTARJETA, Keys.F1)
             Assert.Contains(d.Textos, Function(t) t.Contains("ocupado en la compra " & numero))
         End Using

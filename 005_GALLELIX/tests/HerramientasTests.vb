@@ -582,20 +582,35 @@ Public Class HerramientasTests
         Assert.Equal({"00", "0"}, {filas(1)(9), filas(1)(10)})
     End Sub
 
+    ' The month's sales: one voided, and one of 102 units of the 100 counted, saved with Control
+    ' de stock off (Parámetros, Ventas tab), which leaves the product's stock negative.
     <Fact>
     Public Sub Vision_rapida_cuenta_el_inventario_y_compara_compras_con_ventas_del_mes()
-        Entorno.Empresa("delete from productos where codigo='HERR-NEG'")
-        Entorno.Empresa("insert into productos(codigo,cbodega,descripcion,costo,precio,preciom,precio3,stock,minimo,maximo,conosiniva) values('HERR-NEG','1','NEGATIVO HERR',5,4,4,4,-2,0,10,'*')")
-        Entorno.Empresa("delete from egresocab where descripcion='HERR VISION'")
+        Entorno.Empresa("delete from egresocab where year(fecha)=2031 and month(fecha)=3")
         Entorno.Empresa("delete from ingresocab where facturaproveedor='001-001-000931'")
         Entorno.Empresa("delete from lcompracab where facturaproveedor='001-001-000932'")
         Dim compra = ComprasTests.CompraGuardada("000931", #3/12/2031#, 30)
         If CLng(Entorno.Empresa("select count(*) from proveedores where ruc='1710034065'")) = 0 Then NuevoProveedor("1710034065", "PROVEEDOR LIQUIDACION")
         Dim liquidacion = ComprasTests.CompraGuardada("000932", #3/13/2031#, 30, "1710034065", tipodoc:="LCOMPRA")
-        Entorno.Empresa("insert into egresocab(refegreso,fecha,descripcion,estado,ttotal) values('HV-1','2031-03-10','HERR VISION','REGISTRO',100),('HV-2','2031-03-11','HERR VISION','ELIMINADO',900)")
-        Entorno.Menu().ToolStripMenuItem35.PerformClick()
+        Dim anulada = VentasTests.FacturaA(fecha:=#3/11/2031#)
+        Dim v = GALLELIX.My.MyProject.Forms.FrmVentaNuevo
+        v.txtnumero.Text = anulada
+        Using d As New Dialogos(VentasTests.Clave)
+            Tecla(v.txtnumero, Keys.Enter)
+        End Using
+        Using d As New Dialogos(VentasTests.Clave, Dialogos.Boton(DialogResult.Yes))
+            v.Button3.PerformClick()
+        End Using
+        Dim p = Parametros()
+        p.chkstock.Checked = False
+        Using d As New Dialogos()
+            Pulsar(p.Button3)
+        End Using
+        p.Close()
         Dim f = GALLELIX.My.MyProject.Forms.FrmVisionRapidaEmpresa
         Try
+            VentasTests.FacturaA(fecha:=#3/10/2031#, cantidad:="102")
+            Entorno.Menu().ToolStripMenuItem35.PerformClick()
             f.Button1.PerformClick()
             Assert.Equal(CStr(Entorno.Empresa("select count(*) from productos where stock<0 and cbodega<>'99'")), f.lbl_items_stock_negativo.Text)
             Assert.Equal("Existe items con stock negativo.", f.lbl_items_stock_negativo_ayuda.Text)
@@ -603,13 +618,17 @@ Public Class HerramientasTests
             Assert.Equal(Format(CDbl(Entorno.Empresa("select sum(stock*costo) from productos where conosiniva='*' and cbodega<>'99'")), "0.00"), f.lbl_costo_inventario.Text)
             f.Button2.PerformClick()
             f.DateTimePicker1.Value = #3/15/2031#
-            Assert.Equal({"100.00", "11.20", "88.80", "11.20", "22.40"}, {f.lbl_ventas_facturas.Text, f.lbl_compras_facturas.Text, f.lbl_diferencia_facturas.Text, f.lbl_lc_compras.Text, f.lbl_total_compras.Text})
+            Assert.Equal({"1142.40", "11.20", "1131.20", "11.20", "22.40"}, {f.lbl_ventas_facturas.Text, f.lbl_compras_facturas.Text, f.lbl_diferencia_facturas.Text, f.lbl_lc_compras.Text, f.lbl_total_compras.Text})
         Finally
             f.Close()
-            Entorno.Empresa("delete from egresocab where descripcion='HERR VISION'")
+            p = Parametros()
+            p.chkstock.Checked = True
+            Using d As New Dialogos()
+                Pulsar(p.Button3)
+            End Using
+            p.Close()
             Entorno.Empresa("delete from ingresocab where refingreso=@p0", compra)
             Entorno.Empresa("delete from lcompracab where refingreso=@p0", liquidacion)
-            Entorno.Empresa("delete from productos where codigo='HERR-NEG'")
         End Try
     End Sub
 
@@ -776,20 +795,18 @@ Public Class HerramientasTests
     ' The menu handler that would open FrmHerrReporteCrear is not wired: opened directly.
     <Fact>
     Public Sub Consulta_de_prueba_llena_la_grilla()
-        Entorno.Menu()
-        Entorno.Empresa("delete from egresocab where descripcion='HERR CONSULTA'")
-        Entorno.Empresa("insert into egresocab(refegreso,fecha,descripcion,estado,cliente,ttotal) values('HC-1','2031-04-01','HERR CONSULTA','REGISTRO','1790000001001',12.5),('HC-2','2031-04-02','HERR CONSULTA','REGISTRO','1790000001001',7)")
+        Dim primera = VentasTests.FacturaA()
+        Dim segunda = VentasTests.FacturaA(cantidad:="2")
         Dim f As New FrmHerrReporteCrear()
         f.Show()
         Try
-            f.txtselect.Text = "select refegreso,fecha,estado,cliente,descripcion,ttotal from egresocab where descripcion='HERR CONSULTA' order by refegreso"
+            f.txtselect.Text = "select refegreso,fecha,estado,cliente,descripcion,ttotal from egresocab where refegreso in ('" & primera & "','" & segunda & "') order by refegreso"
             f.Button1.PerformClick()
-            Assert.Equal("HC-2", CStr(f.MyDataGridView.Rows(1).Cells(0).Value))
+            Assert.Equal(segunda, CStr(f.MyDataGridView.Rows(1).Cells(0).Value))
             Assert.Equal("TOTAL", f.MyDataGridView.Columns(5).HeaderText)
             ' preview and print need an installed printer (Mono asks CUPS): none on this machine
         Finally
             f.Close()
-            Entorno.Empresa("delete from egresocab where descripcion='HERR CONSULTA'")
         End Try
     End Sub
 
