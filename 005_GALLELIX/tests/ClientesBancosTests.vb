@@ -396,28 +396,58 @@ Public Class ClientesBancosTests
         End Try
     End Sub
 
-    ' J133: a bounced cheque with a payment says so when it is opened.
+    ' J133: a bounced cheque paid by a receipt voucher (Comprobantes, F1 in Facturas, its whole
+    ' balance) says so when it is opened.
     <Fact>
     Public Sub Cheque_protestado_abonado_avisa_al_abrirse()
         Dim m = Entorno.Menu()
         TIPOUSUARIO = "ADMINISTRADOR"
         Clientes()
-        Entorno.Empresa("delete from chequesprotestados where numero='PR9000001'")
-        Entorno.Empresa("delete from clientecuentane where factura='PR9000001'")
-        Entorno.Empresa("insert into chequesprotestados(numero,concepto,fecha,fechacheque,cliente,documento,valor,banco,estado,valorprotesto,bancodestino) values('PR9000001','X',CURDATE(),CURDATE(),@p0,'D1',10,'B','REGISTRO',0,'ZZB')", Ruc)
-        Entorno.Empresa("insert into clientecuentane(cliente,factura,descripcion,paga) values(@p0,'PR9000001','ABONO',10)", Ruc)
+        Bancos()
         m.ChuequesProtestadosToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmCliChequeProtestado
+        Dim numero = f.txtnumero.Text
+        f.txtruc.Text = Ruc
+        Tecla(f.txtruc, Keys.Enter)
+        Using d As New Dialogos(Elegir("ZZB"))
+            Tecla(f.TXTBANCODESTINO, Keys.F1)
+        End Using
+        f.txtvalor.Text = "10" : f.txtdocumento.Text = "D1" : f.txtconcepto.Text = "X" : f.txtbanco.Text = "B"
+        Using d As New Dialogos()
+            f.Button1.PerformClick()
+        End Using
+        f.Close()
+        m.ToolStripMenuItem1.PerformClick()
+        Dim c = Application.OpenForms.OfType(Of FrmContaCompr)().First()
+        c.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
+        c.txtruc.Text = Ruc
+        c.PresentarDatosCliente()
+        c.txtconcepto.Text = "ABONO CHEQUE"
+        Using d As New Dialogos(Dialogos.Con(Sub(p)
+                                                 Dim g = DirectCast(p, FrmPantallaCuentaCli).grilla
+                                                 g.Row = Enumerable.Range(1, g.Rows - 1).First(Function(r) g.get_TextMatrix(r, 1) = numero)
+                                                 g.GetType().GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(g, {EventArgs.Empty})
+                                                 p.DialogResult = DialogResult.Cancel
+                                             End Sub))
+            Manejar(c, "txtfacturas_KeyDown", c.txtfacturas, New KeyEventArgs(Keys.F1))
+        End Using
+        Llenar(c.g, {"1.01.01.01|CAJA|10|", "1.01.02.01|CLIENTES||10"})
+        c.txtcontado.Text = "10"
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            c.Button1.PerformClick()
+        End Using
+        c.Close()
+        m.ChuequesProtestadosToolStripMenuItem.PerformClick()
+        f = GALLELIX.My.MyProject.Forms.FrmCliChequeProtestado
         Try
             Using d As New Dialogos()
-                f.PresentarCHEQUEPROTESTADO("PR9000001")
+                f.PresentarCHEQUEPROTESTADO(numero)
                 Assert.Contains(d.Textos, Function(t) t.Contains("Abonado"))
             End Using
             Assert.Equal("X", f.txtconcepto.Text)
             Assert.False(f.Button1.Enabled)
         Finally
             f.Close()
-            Entorno.Empresa("delete from chequesprotestados where numero='PR9000001'")
         End Try
     End Sub
     ' J136, J137, J135, J139, J140, J138 (FrmNDCliente has no caller in the program: opened as
