@@ -784,16 +784,20 @@ Public Class ClientesBancosTests
         Return GALLELIX.My.MyProject.Forms.FrmCajaCierre
     End Function
 
-    ' J254 (refusals): no amount, a day already closed and a negative balance close nothing; an
-    ' unbalanced count is closed only if the user goes on.
+    ' J254 (refusals): no amount, a day already closed and a negative balance (a sale of 11.20, a
+    ' purchase's 42.96 paid in cash by a voucher) close nothing; an unbalanced count (a sale of
+    ' 44.80 more) is closed only if the user goes on.
     <Fact>
     Public Sub Cierre_de_caja_se_rechaza_sin_valor_ya_cerrado_o_en_negativo()
         Dim f = Cierre()
         Try
             Entorno.Empresa("delete from cierredia where fecha between '2001-01-16' and '2001-01-17'")
             Entorno.Empresa("delete from caja where fecha between '2001-01-16' and '2001-01-17'")
+            ' A day closed: the closing ends the program (its child test below), so its row stands in.
             Entorno.Empresa("insert into cierredia(usuario,fecha,directorio) values(@p0,'2001-01-16','001')", usuario)
-            Entorno.Empresa("insert into caja(directorio,usuario,fecha,tipo,ingreso,egreso,estado) values('001',@p0,'2001-01-17','VENTA',10,0,'REGISTRO'),('001',@p0,'2001-01-17','C.EGR.',0,25,'REGISTRO')", usuario)
+            VentasTests.FacturaA(fecha:=#1/17/2001#)
+            Entorno.Empresa("delete from ingresocab where facturaproveedor='001-001-002541'")
+            ComprasTests.Pagar(ComprasTests.CompraGuardada("002541", #1/17/2001#, 30, costo:="20"), #1/17/2001#)
             f.txtvalor.Text = ""
             Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
                 f.Button1.PerformClick()
@@ -810,7 +814,7 @@ Public Class ClientesBancosTests
                 f.Button1.PerformClick()
                 Assert.Contains(d.Textos, Function(t) t.Contains("Saldo Negativo"))
             End Using
-            Entorno.Empresa("update caja set egreso=4 where fecha='2001-01-17' and tipo='C.EGR.'")
+            VentasTests.FacturaA(fecha:=#1/17/2001#, cantidad:="4")
             Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes), Dialogos.Boton(DialogResult.No))
                 f.Button1.PerformClick()
                 Assert.Contains(d.Textos, Function(t) t.Contains("No cuadra"))
@@ -823,13 +827,18 @@ Public Class ClientesBancosTests
     End Sub
 
     ' J254: closing the cash ends the program (End), so it runs in a process of its own: the child
-    ' half below, started through the test runner with GALLELIX_CIERRE_HIJO set.
+    ' half below, started through the test runner with GALLELIX_CIERRE_HIJO set. The day's cash:
+    ' a sale of 100.80 and a purchase's 42.96 paid in cash by a voucher.
     <Fact>
     Public Sub Cierre_de_caja_cierra_el_dia_imprime_dos_copias_y_termina()
-        Entorno.Preparar()
         Entorno.Empresa("delete from cierredia where fecha='2001-01-15'")
         Entorno.Empresa("delete from caja where fecha='2001-01-15'")
-        Entorno.Empresa("insert into caja(directorio,usuario,fecha,tipo,ingreso,egreso,estado) values('001','USUARIO','2001-01-15','VENTA',100,0,'REGISTRO'),('001','USUARIO','2001-01-15','C.EGR.',0,30,'REGISTRO'),('001','USUARIO','2001-01-15','VENTA',500,0,'ELIMINADO')")
+        VentasTests.FacturaA(fecha:=#1/15/2001#, cantidad:="9")
+        Entorno.Empresa("delete from ingresocab where facturaproveedor='001-001-002540'")
+        ComprasTests.Pagar(ComprasTests.CompraGuardada("002540", #1/15/2001#, 30, costo:="20"), #1/15/2001#)
+        ' A cash row voided with its value, which no screen leaves (a voided sale keeps its row
+        ' and adds one of 0 on the day of the voiding).
+        Entorno.Empresa("insert into caja(directorio,usuario,fecha,tipo,ingreso,egreso,estado) values('001','USUARIO','2001-01-15','VENTA',500,0,'ELIMINADO')")
         Dim antes = Largo()
         Dim runner = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), ".nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe")
         Dim psi As New ProcessStartInfo("mono", "'" & runner & "' GALLELIX.Tests.dll -parallel none -method GALLELIX.Tests.ClientesBancosTests.Cierre_de_caja_hijo") With {.UseShellExecute = False, .WorkingDirectory = Environment.CurrentDirectory, .RedirectStandardOutput = True}
@@ -839,9 +848,9 @@ Public Class ClientesBancosTests
             p.WaitForExit()
             Assert.True(p.ExitCode = 0 AndAlso Not salida.Contains("Total: 1"), salida)
         End Using
-        Assert.Equal(70.0, CDbl(Entorno.Empresa("select totalingresos-totalegresos from cierredia where fecha='2001-01-15' and usuario='USUARIO' and directorio='001'")))
-        Assert.Equal(70.0, CDbl(Entorno.Empresa("select totalcontadodinero from cierredia where fecha='2001-01-15'")))
-        Assert.Equal(2L, CLng(Entorno.Empresa("select count(*) from caja where fecha='2001-01-15' and estado='CERRADO'")))
+        Assert.Equal(57.84, Math.Round(CDbl(Entorno.Empresa("select totalingresos-totalegresos from cierredia where fecha='2001-01-15' and usuario='USUARIO' and directorio='001'")), 2))
+        Assert.Equal(57.84, Math.Round(CDbl(Entorno.Empresa("select totalcontadodinero from cierredia where fecha='2001-01-15'")), 2))
+        Assert.Equal(3L, CLng(Entorno.Empresa("select count(*) from caja where fecha='2001-01-15' and estado='CERRADO'")))
         Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from caja where fecha='2001-01-15' and estado='ELIMINADO'")))
         Dim copias = 0
         Dialogos.Esperar(Function()
@@ -857,7 +866,7 @@ Public Class ClientesBancosTests
         If Environment.GetEnvironmentVariable("GALLELIX_CIERRE_HIJO") Is Nothing Then Return
         Dim f = Cierre()
         f.dtfecha.Value = #1/15/2001#
-        f.txtvalor.Text = "70"
+        f.txtvalor.Text = "57.84"
         Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
             f.Button1.PerformClick()
         End Using
