@@ -828,7 +828,7 @@ Public Class ClientesBancosTests
 
     ' J254: closing the cash ends the program (End), so it runs in a process of its own: the child
     ' half below, started through the test runner with GALLELIX_CIERRE_HIJO set. The day's cash:
-    ' a sale of 100.80 and a purchase's 42.96 paid in cash by a voucher.
+    ' a sale of 100.80, a purchase's 42.96 paid in cash by a voucher and a voided sale.
     <Fact>
     Public Sub Cierre_de_caja_cierra_el_dia_imprime_dos_copias_y_termina()
         Entorno.Empresa("delete from cierredia where fecha='2001-01-15'")
@@ -836,9 +836,7 @@ Public Class ClientesBancosTests
         VentasTests.FacturaA(fecha:=#1/15/2001#, cantidad:="9")
         Entorno.Empresa("delete from ingresocab where facturaproveedor='001-001-002540'")
         ComprasTests.Pagar(ComprasTests.CompraGuardada("002540", #1/15/2001#, 30, costo:="20"), #1/15/2001#)
-        ' A cash row voided with its value, which no screen leaves (a voided sale keeps its row
-        ' and adds one of 0 on the day of the voiding).
-        Entorno.Empresa("insert into caja(directorio,usuario,fecha,tipo,ingreso,egreso,estado) values('001','USUARIO','2001-01-15','VENTA',500,0,'ELIMINADO')")
+        VentasTests.Anular(VentasTests.FacturaA(fecha:=#1/15/2001#))
         Dim antes = Largo()
         Dim runner = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), ".nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe")
         Dim psi As New ProcessStartInfo("mono", "'" & runner & "' GALLELIX.Tests.dll -parallel none -method GALLELIX.Tests.ClientesBancosTests.Cierre_de_caja_hijo") With {.UseShellExecute = False, .WorkingDirectory = Environment.CurrentDirectory, .RedirectStandardOutput = True}
@@ -873,23 +871,24 @@ Public Class ClientesBancosTests
         Assert.True(False, "el cierre no termino el programa")
     End Sub
 
-    ' J255: «Rev.» adds to the cash the sales of the day that have no cash row, once.
+    ' J255: «Rev.» adds to the cash, once, the sales of the day that have no cash row (one saved
+    ' «Para facturar», which registers none); not a sale with its row, nor a voided one.
     <Fact>
     Public Sub Revision_agrega_a_la_caja_las_ventas_que_faltan()
+        Entorno.Empresa("delete from egresocab where fecha='2001-01-18'")
+        Entorno.Empresa("delete from caja where fecha='2001-01-18'")
+        Dim falta = VentasTests.FacturaA(fecha:=#1/18/2001#, paraFacturar:=True)
+        VentasTests.FacturaA(fecha:=#1/18/2001#)
+        VentasTests.Anular(VentasTests.FacturaA(fecha:=#1/18/2001#, paraFacturar:=True))
         Dim f = Cierre()
         Try
-            Entorno.Empresa("delete from egresocab where fecha='2001-01-18'")
-            Entorno.Empresa("delete from caja where fecha='2001-01-18'")
-            ' Sales whose cash row is missing, which no screen leaves.
-            Entorno.Empresa("insert into egresocab(refegreso,fecha,cliente,estado,contado,usuario) values('ZZ-CJ1','2001-01-18','ZZCAJA','REGISTRO',12,'ZZU'),('ZZ-CJ2','2001-01-18','ZZCAJA','REGISTRO',8,'ZZU'),('ZZ-CJ3','2001-01-18','ZZCAJA','ELIMINADO',9,'ZZU')")
-            Entorno.Empresa("insert into caja(directorio,usuario,fecha,referencia,tipo,ingreso,egreso,estado) values('001','ZZU','2001-01-18','ZZ-CJ2','VENTA',8,0,'REGISTRO')")
             f.dtfecha.Value = #1/18/2001#
             Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
                 f.Button3.PerformClick()
-                Assert.Contains(d.Textos, Function(t) t.Contains("venta ZZ-CJ1 con valor 12"))
+                Assert.Contains(d.Textos, Function(t) t.Contains("venta " & falta & " con valor 11.2"))
                 Assert.Contains(d.Textos, Function(t) t.Contains("Listo"))
             End Using
-            Assert.Equal(12.0, CDbl(Entorno.Empresa("select ingreso from caja where referencia='ZZ-CJ1' and tipo='VENTA' and usuario='ZZU' and directorio='001'")))
+            Assert.Equal(11.2, Math.Round(CDbl(Entorno.Empresa("select ingreso from caja where referencia=@p0 and tipo='VENTA' and usuario=@p1 and directorio='001'", falta, usuario)), 2))
             Assert.Equal(2L, CLng(Entorno.Empresa("select count(*) from caja where fecha='2001-01-18'")))
         Finally
             f.Close()
@@ -910,17 +909,17 @@ Public Class ClientesBancosTests
                 f.Button3.PerformClick()
                 Assert.Contains(d.Textos, Function(t) t.Contains("no esta cerrado"))
             End Using
-            ' A day closed: the closing ends the program (its child test above), so its rows stand in.
+            ' A day with a sale, closed: the closing ends the program (its child test above), so its
+            ' row stands in.
+            Dim venta = VentasTests.FacturaA(fecha:=#1/19/2001#)
             Entorno.Empresa("insert into cierredia(pc,usuario,fecha,directorio,totalingresos,totalegresos,totalcontadodinero) values('PC1','USUARIO','2001-01-19','001',60,10,49)")
-            Entorno.Empresa("insert into egresocab(refegreso,fecha,cliente,estado,contado,credito) values('ZZ-RC1','2001-01-19','0912345678','REGISTRO',60,0)")
-            Entorno.Empresa("insert into caja(directorio,usuario,fecha,hora,referencia,tipo,ingreso,egreso,estado) values('001','USUARIO','2001-01-19','9','ZZ-RC1','VENTA',60,0,'CERRADO')")
             File.Delete("C:\GALLELIX\REPORTEDIAVENTASVSCAJA.XLS")
             f.Button3.PerformClick()
             Dim hoja = File.ReadAllText("C:\GALLELIX\REPORTEDIAVENTASVSCAJA.XLS")
-            Assert.Contains("ZZ-RC1", hoja)
+            Assert.Contains(venta, hoja)
             Assert.Contains(">50<", hoja)
             ' the customer is written "'" & code: Excel's text mark, not part of the cell
-            Assert.Contains("<Data ss:Type=""String"">0912345678</Data>", hoja)
+            Assert.Contains("<Data ss:Type=""String"">" & CStr(Entorno.Empresa("select cliente from egresocab where refegreso=@p0", venta)) & "</Data>", hoja)
         Finally
             f.Close()
         End Try

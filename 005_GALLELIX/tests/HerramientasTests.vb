@@ -592,15 +592,7 @@ Public Class HerramientasTests
         Dim compra = ComprasTests.CompraGuardada("000931", #3/12/2031#, 30)
         If CLng(Entorno.Empresa("select count(*) from proveedores where ruc='1710034065'")) = 0 Then NuevoProveedor("1710034065", "PROVEEDOR LIQUIDACION")
         Dim liquidacion = ComprasTests.CompraGuardada("000932", #3/13/2031#, 30, "1710034065", tipodoc:="LCOMPRA")
-        Dim anulada = VentasTests.FacturaA(fecha:=#3/11/2031#)
-        Dim v = GALLELIX.My.MyProject.Forms.FrmVentaNuevo
-        v.txtnumero.Text = anulada
-        Using d As New Dialogos(VentasTests.Clave)
-            Tecla(v.txtnumero, Keys.Enter)
-        End Using
-        Using d As New Dialogos(VentasTests.Clave, Dialogos.Boton(DialogResult.Yes))
-            v.Button3.PerformClick()
-        End Using
+        VentasTests.Anular(VentasTests.FacturaA(fecha:=#3/11/2031#))
         Dim p = Parametros()
         p.chkstock.Checked = False
         Using d As New Dialogos()
@@ -1046,12 +1038,20 @@ Public Class HerramientasTests
         End Try
     End Sub
 
+    ' An unbalanced entry: a sale saved while the sales VAT account is one the chart lacks (the
+    ' sale warns and stays saved without its VAT line), beside a sale's balanced one.
     <Fact>
     Public Sub Analisis_de_desfase_envia_a_soporte_solo_los_diarios_descuadrados()
-        Entorno.Empresa("delete from transacciones where diario in (990901,990902)")
-        ' An unbalanced entry (990902), which no screen of the program saves, beside a balanced one.
-        Entorno.Empresa("insert into transacciones(diario,valor) values(990901,100),(990901,-100),(990902,50),(990902,-20.5)")
+        Dim cuadrado = Entorno.Empresa("select diario from transacciones where referencia=@p0", "CV-" & VentasTests.FacturaA())
         Dim f = Parametros()
+        f.txtctavaloriva.Text = "9.99.99"
+        Using d As New Dialogos()
+            Pulsar(f.Button3)
+        End Using
+        f.Close()
+        Dim descuadrado = Entorno.Empresa("select diario from transacciones where referencia=@p0", "CV-" & VentasTests.FacturaA())
+        Entorno.CuentasDeVentas()
+        f = Parametros()
         Try
             Dim mensaje = Correo(Sub()
                                      Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
@@ -1061,11 +1061,10 @@ Public Class HerramientasTests
                                  End Sub)
             Assert.Contains("To: soporte@soporte-tecnico.example", mensaje)
             Assert.Contains("Subject: DESFASE INFORMACION " & EMPRESAACTUAL, mensaje)
-            Assert.Matches("Diario 990902: 29[.,]50", mensaje)
-            Assert.DoesNotContain("Diario 990901", mensaje)
+            Assert.Matches("Diario " & descuadrado & ": 1[.,]20", mensaje)
+            Assert.DoesNotContain("Diario " & cuadrado & ":", mensaje)
         Finally
             f.Close()
-            Entorno.Empresa("delete from transacciones where diario in (990901,990902)")
         End Try
     End Sub
 

@@ -83,14 +83,27 @@ Public Class VentasTests
     End Function
 
     ' A sale for other classes, saved from Ventas → Factura: an invoice (or the document type
-    ' given) of one unit (10 + VAT 1.20) or the quantity given.
-    Friend Shared Function FacturaA(Optional cliente As String = Ruc, Optional fecha As Date = Nothing, Optional tipo As String = "FACTURA", Optional cantidad As String = "1") As String
+    ' given) of one unit (10 + VAT 1.20) or the quantity given, «Para facturar» if asked.
+    Friend Shared Function FacturaA(Optional cliente As String = Ruc, Optional fecha As Date = Nothing, Optional tipo As String = "FACTURA", Optional cantidad As String = "1", Optional paraFacturar As Boolean = False) As String
         Dim v = AbrirVenta()
         v.cmbtipodoc.Text = tipo
         v.Button4.PerformClick()
         If fecha <> Nothing Then v.dtfecha.Value = fecha
+        v.chkparafacturar.Checked = paraFacturar
         Return Vender(v, cantidad, cliente)
     End Function
+
+    ' The sale numero opened by its number (Enter) and voided (Eliminar), the password given.
+    Friend Shared Sub Anular(numero As String)
+        Dim v = GALLELIX.My.MyProject.Forms.FrmVentaNuevo
+        v.txtnumero.Text = numero
+        Using d As New Dialogos(Clave)
+            Tecla(v.txtnumero, Keys.Enter)
+        End Using
+        Using d As New Dialogos(Clave, Dialogos.Boton(DialogResult.Yes))
+            v.Button3.PerformClick()
+        End Using
+    End Sub
 
     ' Ventas → Vendedores: a new seller takes the next code; Guardar. Returns the code.
     Private Shared Function NuevoVendedor(nombre As String) As String
