@@ -784,17 +784,31 @@ Public Class ClientesBancosTests
         Return GALLELIX.My.MyProject.Forms.FrmCajaCierre
     End Function
 
-    ' J254 (refusals): no amount, a day already closed and a negative balance (a sale of 11.20, a
-    ' purchase's 42.96 paid in cash by a voucher) close nothing; an unbalanced count (a sale of
-    ' 44.80 more) is closed only if the user goes on.
+    ' Closes the cash of the day, counted valor, in a process of its own (the closing ends the
+    ' program): the child test Cierre_de_caja_hijo, started through the test runner with
+    ' GALLELIX_CIERRE_HIJO set to the day and the value.
+    Private Shared Sub CerrarCaja(fecha As Date, valor As String)
+        Dim runner = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), ".nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe")
+        Dim psi As New ProcessStartInfo("mono", "'" & runner & "' GALLELIX.Tests.dll -parallel none -method GALLELIX.Tests.ClientesBancosTests.Cierre_de_caja_hijo") With {.UseShellExecute = False, .WorkingDirectory = Environment.CurrentDirectory, .RedirectStandardOutput = True}
+        psi.EnvironmentVariables("GALLELIX_CIERRE_HIJO") = Format(fecha, "yyyy-MM-dd") & "|" & valor
+        Using p = Process.Start(psi)
+            Dim salida = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            Assert.True(p.ExitCode = 0 AndAlso Not salida.Contains("Total: 1"), salida)
+        End Using
+    End Sub
+
+    ' J254 (refusals): no amount, a day already closed (a sale's day closed in CerrarCaja) and a
+    ' negative balance (a sale of 11.20, a purchase's 42.96 paid in cash by a voucher) close
+    ' nothing; an unbalanced count (a sale of 44.80 more) is closed only if the user goes on.
     <Fact>
     Public Sub Cierre_de_caja_se_rechaza_sin_valor_ya_cerrado_o_en_negativo()
         Dim f = Cierre()
         Try
             Entorno.Empresa("delete from cierredia where fecha between '2001-01-16' and '2001-01-17'")
             Entorno.Empresa("delete from caja where fecha between '2001-01-16' and '2001-01-17'")
-            ' A day closed: the closing ends the program (its child test below), so its row stands in.
-            Entorno.Empresa("insert into cierredia(usuario,fecha,directorio) values(@p0,'2001-01-16','001')", usuario)
+            VentasTests.FacturaA(fecha:=#1/16/2001#)
+            CerrarCaja(#1/16/2001#, "11.2")
             VentasTests.FacturaA(fecha:=#1/17/2001#)
             Entorno.Empresa("delete from ingresocab where facturaproveedor='001-001-002541'")
             ComprasTests.Pagar(ComprasTests.CompraGuardada("002541", #1/17/2001#, 30, costo:="20"), #1/17/2001#)
@@ -826,9 +840,9 @@ Public Class ClientesBancosTests
         End Try
     End Sub
 
-    ' J254: closing the cash ends the program (End), so it runs in a process of its own: the child
-    ' half below, started through the test runner with GALLELIX_CIERRE_HIJO set. The day's cash:
-    ' a sale of 100.80, a purchase's 42.96 paid in cash by a voucher and a voided sale.
+    ' J254: closing the cash ends the program (End), so it runs in a process of its own
+    ' (CerrarCaja). The day's cash: a sale of 100.80, a purchase's 42.96 paid in cash by a voucher
+    ' and a voided sale.
     <Fact>
     Public Sub Cierre_de_caja_cierra_el_dia_imprime_dos_copias_y_termina()
         Entorno.Empresa("delete from cierredia where fecha='2001-01-15'")
@@ -838,14 +852,7 @@ Public Class ClientesBancosTests
         ComprasTests.Pagar(ComprasTests.CompraGuardada("002540", #1/15/2001#, 30, costo:="20"), #1/15/2001#)
         VentasTests.Anular(VentasTests.FacturaA(fecha:=#1/15/2001#))
         Dim antes = Largo()
-        Dim runner = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), ".nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe")
-        Dim psi As New ProcessStartInfo("mono", "'" & runner & "' GALLELIX.Tests.dll -parallel none -method GALLELIX.Tests.ClientesBancosTests.Cierre_de_caja_hijo") With {.UseShellExecute = False, .WorkingDirectory = Environment.CurrentDirectory, .RedirectStandardOutput = True}
-        psi.EnvironmentVariables("GALLELIX_CIERRE_HIJO") = "1"
-        Using p = Process.Start(psi)
-            Dim salida = p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
-            Assert.True(p.ExitCode = 0 AndAlso Not salida.Contains("Total: 1"), salida)
-        End Using
+        CerrarCaja(#1/15/2001#, "57.84")
         Assert.Equal(57.84, Math.Round(CDbl(Entorno.Empresa("select totalingresos-totalegresos from cierredia where fecha='2001-01-15' and usuario='USUARIO' and directorio='001'")), 2))
         Assert.Equal(57.84, Math.Round(CDbl(Entorno.Empresa("select totalcontadodinero from cierredia where fecha='2001-01-15'")), 2))
         Assert.Equal(3L, CLng(Entorno.Empresa("select count(*) from caja where fecha='2001-01-15' and estado='CERRADO'")))
@@ -861,10 +868,11 @@ Public Class ClientesBancosTests
 
     <Fact>
     Public Sub Cierre_de_caja_hijo()
-        If Environment.GetEnvironmentVariable("GALLELIX_CIERRE_HIJO") Is Nothing Then Return
+        Dim dia = Environment.GetEnvironmentVariable("GALLELIX_CIERRE_HIJO")
+        If dia Is Nothing Then Return
         Dim f = Cierre()
-        f.dtfecha.Value = #1/15/2001#
-        f.txtvalor.Text = "57.84"
+        f.dtfecha.Value = Date.ParseExact(dia.Split("|"c)(0), "yyyy-MM-dd", Nothing)
+        f.txtvalor.Text = dia.Split("|"c)(1)
         Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
             f.Button1.PerformClick()
         End Using
@@ -909,15 +917,13 @@ Public Class ClientesBancosTests
                 f.Button3.PerformClick()
                 Assert.Contains(d.Textos, Function(t) t.Contains("no esta cerrado"))
             End Using
-            ' A day with a sale, closed: the closing ends the program (its child test above), so its
-            ' row stands in.
             Dim venta = VentasTests.FacturaA(fecha:=#1/19/2001#)
-            Entorno.Empresa("insert into cierredia(pc,usuario,fecha,directorio,totalingresos,totalegresos,totalcontadodinero) values('PC1','USUARIO','2001-01-19','001',60,10,49)")
+            CerrarCaja(#1/19/2001#, "11.2")
             File.Delete("C:\GALLELIX\REPORTEDIAVENTASVSCAJA.XLS")
             f.Button3.PerformClick()
             Dim hoja = File.ReadAllText("C:\GALLELIX\REPORTEDIAVENTASVSCAJA.XLS")
             Assert.Contains(venta, hoja)
-            Assert.Contains(">50<", hoja)
+            Assert.Contains(">11.2<", hoja)
             ' the customer is written "'" & code: Excel's text mark, not part of the cell
             Assert.Contains("<Data ss:Type=""String"">" & CStr(Entorno.Empresa("select cliente from egresocab where refegreso=@p0", venta)) & "</Data>", hoja)
         Finally
