@@ -785,17 +785,9 @@ Public Class ClientesBancosTests
     End Function
 
     ' Closes the cash of the day, counted valor, in a process of its own (the closing ends the
-    ' program): the child test Cierre_de_caja_hijo, started through the test runner with
-    ' GALLELIX_CIERRE_HIJO set to the day and the value.
+    ' program): the child test Cierre_de_caja_hijo, started by HerramientasTests.EnHijo.
     Private Shared Sub CerrarCaja(fecha As Date, valor As String)
-        Dim runner = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), ".nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe")
-        Dim psi As New ProcessStartInfo("mono", "'" & runner & "' GALLELIX.Tests.dll -parallel none -method GALLELIX.Tests.ClientesBancosTests.Cierre_de_caja_hijo") With {.UseShellExecute = False, .WorkingDirectory = Environment.CurrentDirectory, .RedirectStandardOutput = True}
-        psi.EnvironmentVariables("GALLELIX_CIERRE_HIJO") = Format(fecha, "yyyy-MM-dd") & "|" & valor
-        Using p = Process.Start(psi)
-            Dim salida = p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
-            Assert.True(p.ExitCode = 0 AndAlso Not salida.Contains("Total: 1"), salida)
-        End Using
+        HerramientasTests.EnHijo(NameOf(Cierre_de_caja_hijo), GetType(ClientesBancosTests), Format(fecha, "yyyy-MM-dd") & "|" & valor)
     End Sub
 
     ' J254 (refusals): no amount, a day already closed (a sale's day closed in CerrarCaja) and a
@@ -866,10 +858,9 @@ Public Class ClientesBancosTests
         Entorno.Empresa("delete from cierredia where fecha='2001-01-15'")
     End Sub
 
-    <Fact>
+    <HerrHijo>
     Public Sub Cierre_de_caja_hijo()
-        Dim dia = Environment.GetEnvironmentVariable("GALLELIX_CIERRE_HIJO")
-        If dia Is Nothing Then Return
+        Dim dia = Environment.GetEnvironmentVariable("HERR_DATO")
         Dim f = Cierre()
         f.dtfecha.Value = Date.ParseExact(dia.Split("|"c)(0), "yyyy-MM-dd", Nothing)
         f.txtvalor.Text = dia.Split("|"c)(1)

@@ -1062,12 +1062,7 @@ Public Class ComprasTests
             ventas.Add(v.txtnumero.Text)
             VentasTests.VentaConTarjeta(v, "TARJETA J97")
         Next
-        Dim p = Entorno.Parametros()
-        p.txtcomisiontarjeta.Text = "5.02.01.12"
-        Using d As New Dialogos()
-            Pulsar(p.Button3)
-        End Using
-        p.Close()
+        VentasTests.ParametrosDeVentas(Sub(p) p.txtcomisiontarjeta.Text = "5.02.01.12")
         Entorno.Menu().ToolStripMenuItem10.PerformClick()
         Dim cobro = GALLELIX.My.MyProject.Forms.FrmClixCobrarTarj
         Using d As New Dialogos(Elegir("TARJETA J97"))
@@ -1081,12 +1076,12 @@ Public Class ComprasTests
             Tecla(cobro.txtbanco, Keys.F1)
         End Using
         cobro.txtdocumento.Text = "D97"
-        Dim recibo As String
         Using d As New Dialogos()
             cobro.Button1.PerformClick()
-            recibo = d.Textos.Select(Function(x) Text.RegularExpressions.Regex.Match(x, "CBTAR-\d{9}").Value).Single(Function(x) x <> "")
         End Using
         cobro.Close()
+        ' the receipt is the entry the collection marked the sales with
+        Dim recibo = "CBTAR-" & Format(CLng(Entorno.Empresa("select numdiario from egresocab where refegreso=@p0", ventas(1))), "000000000")
         Dim f = AbrirCompra(False)
         f.cmbplazo.SelectedIndex = 2
         Assert.Equal("CREDITO", f.cmbtipopago.Text)

@@ -593,12 +593,7 @@ Public Class HerramientasTests
         If CLng(Entorno.Empresa("select count(*) from proveedores where ruc='1710034065'")) = 0 Then NuevoProveedor("1710034065", "PROVEEDOR LIQUIDACION")
         Dim liquidacion = ComprasTests.CompraGuardada("000932", #3/13/2031#, 30, "1710034065", tipodoc:="LCOMPRA")
         VentasTests.Anular(VentasTests.FacturaA(fecha:=#3/11/2031#))
-        Dim p = Parametros()
-        p.chkstock.Checked = False
-        Using d As New Dialogos()
-            Pulsar(p.Button3)
-        End Using
-        p.Close()
+        VentasTests.ParametrosDeVentas(Sub(p) p.chkstock.Checked = False)
         Dim f = GALLELIX.My.MyProject.Forms.FrmVisionRapidaEmpresa
         Try
             VentasTests.FacturaA(fecha:=#3/10/2031#, cantidad:="102")
@@ -613,12 +608,7 @@ Public Class HerramientasTests
             Assert.Equal({"1142.40", "11.20", "1131.20", "11.20", "22.40"}, {f.lbl_ventas_facturas.Text, f.lbl_compras_facturas.Text, f.lbl_diferencia_facturas.Text, f.lbl_lc_compras.Text, f.lbl_total_compras.Text})
         Finally
             f.Close()
-            p = Parametros()
-            p.chkstock.Checked = True
-            Using d As New Dialogos()
-                Pulsar(p.Button3)
-            End Using
-            p.Close()
+            VentasTests.ParametrosDeVentas(Sub(p) p.chkstock.Checked = True)
             Entorno.Empresa("delete from ingresocab where refingreso=@p0", compra)
             Entorno.Empresa("delete from lcompracab where refingreso=@p0", liquidacion)
         End Try
@@ -864,14 +854,16 @@ Public Class HerramientasTests
         End Try
     End Sub
 
-    ' Jobs that end the program (End) run in a child test process (the method named, marked
-    ' <HerrHijo>); this one waits for it and reads what it left. The dll is named by CodeBase: under
-    ' shadow copying Location is a copy with no runner beside it. A child that ends by End prints no
-    ' summary; one that failed, was skipped or never started does.
-    Private Shared Sub EnHijo(metodo As String)
+    ' Jobs that end the program (End) run in a child test process (the method named, of this class
+    ' or the one given, marked <HerrHijo>; dato reaches it in HERR_DATO); this one waits for it and
+    ' reads what it left. The dll is named by CodeBase: under shadow copying Location is a copy with
+    ' no runner beside it. A child that ends by End prints no summary; one that failed, was skipped
+    ' or never started does.
+    Friend Shared Sub EnHijo(metodo As String, Optional clase As Type = Nothing, Optional dato As String = "")
         Dim consola = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), ".nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe")
-        Dim hijo As New ProcessStartInfo("mono", $"""{consola}"" ""{New Uri(GetType(HerramientasTests).Assembly.CodeBase).LocalPath}"" -method GALLELIX.Tests.HerramientasTests.{metodo} -parallel none -noshadow") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Dim hijo As New ProcessStartInfo("mono", $"""{consola}"" ""{New Uri(GetType(HerramientasTests).Assembly.CodeBase).LocalPath}"" -method {If(clase, GetType(HerramientasTests)).FullName}.{metodo} -parallel none -noshadow") With {.UseShellExecute = False, .RedirectStandardOutput = True}
         hijo.EnvironmentVariables("HERR_HIJO") = metodo
+        hijo.EnvironmentVariables("HERR_DATO") = dato
         Using p = Process.Start(hijo)
             Dim salida = p.StandardOutput.ReadToEnd()
             p.WaitForExit()
@@ -1043,15 +1035,10 @@ Public Class HerramientasTests
     <Fact>
     Public Sub Analisis_de_desfase_envia_a_soporte_solo_los_diarios_descuadrados()
         Dim cuadrado = Entorno.Empresa("select diario from transacciones where referencia=@p0", "CV-" & VentasTests.FacturaA())
-        Dim f = Parametros()
-        f.txtctavaloriva.Text = "9.99.99"
-        Using d As New Dialogos()
-            Pulsar(f.Button3)
-        End Using
-        f.Close()
+        VentasTests.ParametrosDeVentas(Sub(p) p.txtctavaloriva.Text = "9.99.99")
         Dim descuadrado = Entorno.Empresa("select diario from transacciones where referencia=@p0", "CV-" & VentasTests.FacturaA())
         Entorno.CuentasDeVentas()
-        f = Parametros()
+        Dim f = Parametros()
         Try
             Dim mensaje = Correo(Sub()
                                      Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))

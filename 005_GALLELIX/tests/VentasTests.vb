@@ -93,6 +93,16 @@ Public Class VentasTests
         Return Vender(v, cantidad, cliente)
     End Function
 
+    ' Herramientas › Parámetros: the Ventas tab's fields as cambio sets them, Actualizar.
+    Friend Shared Sub ParametrosDeVentas(cambio As Action(Of FrmHerrParam))
+        Dim p = Entorno.Parametros()
+        cambio(p)
+        Using d As New Dialogos()
+            Pulsar(p.Button3)
+        End Using
+        p.Close()
+    End Sub
+
     ' The sale numero opened by its number (Enter) and voided (Eliminar), the password given.
     Friend Shared Sub Anular(numero As String)
         Dim v = GALLELIX.My.MyProject.Forms.FrmVentaNuevo
