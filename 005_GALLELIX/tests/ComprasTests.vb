@@ -1255,13 +1255,6 @@ Public Class ComprasTests
         Assert.Equal(0.0, Val(f.txtsubtotal.Text))
         f.Close()
     End Sub
-    ' Answers the open-file dialog with this file.
-    Private Shared Function Archivo(ruta As String) As Action(Of Form)
-        Return Sub(dlg)
-                   Dialogos.Controles(dlg).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = ruta
-                   Dialogos.Controles(dlg).OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
-               End Sub
-    End Function
 
     ' J99: «XML» reads the supplier's e-invoice: RUC (and the supplier), authorization, number
     ' parts and date fill the purchase; a file without the tags gets the format message.
@@ -1273,13 +1266,13 @@ Public Class ComprasTests
         File.WriteAllText(xml, "<factura><infoTributaria><razonSocial>PROVEEDOR COMPRAS</razonSocial><ruc>" & RucProveedor & "</ruc><estab>002</estab><ptoEmi>003</ptoEmi><secuencial>000000123</secuencial></infoTributaria><numeroAutorizacion>1503202401179001167400120020030000001231234567813</numeroAutorizacion><infoFactura><fechaEmision>2024-03-15</fechaEmision></infoFactura></factura>")
         m.FacturaToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmCompraNuevo1
-        Using d As New Dialogos(Archivo(xml))
+        Using d As New Dialogos(Dialogos.Archivo(xml))
             Pulsar(f.Button32)
         End Using
         Assert.Equal({RucProveedor, "PROVEEDOR COMPRAS", "1503202401179001167400120020030000001231234567813", "002", "003", "123"}, {f.txtruc.Text, f.txtnombre.Text, f.txtautoriza.Text, f.txtnum1.Text, f.txtnum2.Text, f.txtnum3.Text})
         Assert.Equal(#3/15/2024#, f.dtfecha.Value.Date)
         File.WriteAllText(xml, "<factura></factura>")
-        Using d As New Dialogos(Archivo(xml), Dialogos.Boton(DialogResult.OK))
+        Using d As New Dialogos(Dialogos.Archivo(xml), Dialogos.Boton(DialogResult.OK))
             Pulsar(f.Button32)
             Assert.Contains(d.Textos, Function(t) t.Contains("formato de xml no es el estandar"))
         End Using
@@ -1300,7 +1293,7 @@ Public Class ComprasTests
         Dim xml = Path.Combine(Environment.CurrentDirectory, "nc109.xml")
         For Each afectada In {"729", "730"}
             File.WriteAllText(xml, "<notaCredito><infoTributaria><estab>002</estab><ptoEmi>003</ptoEmi><secuencial>000000055</secuencial></infoTributaria><numeroAutorizacion>1234567890</numeroAutorizacion><infoNotaCredito><fechaEmision>2024-03-15</fechaEmision><numDocModificado>001-001-000000" & afectada & "</numDocModificado></infoNotaCredito></notaCredito>")
-            Using d As New Dialogos(Archivo(xml), Dialogos.Boton(DialogResult.OK))
+            Using d As New Dialogos(Dialogos.Archivo(xml), Dialogos.Boton(DialogResult.OK))
                 Pulsar(f.btn_xml)
                 Assert.Equal(afectada = "730", d.Textos.Any(Function(t) t.Contains("no coincide con el numero de la factura")))
             End Using

@@ -610,10 +610,7 @@ Public Class ContabilidadTests
             Manejar(f, "btn_ver_comprobante_Click", f.btn_ver_comprobante, EventArgs.Empty)
             Assert.Contains(d.Textos, Function(t) t.Contains("No hay archivo relacionado"))
         End Using
-        Dim archivo = Dialogos.Con(Sub(p)
-                                     Dialogos.Controles(p).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = imagen
-                                     Dialogos.Controles(p).OfType(Of Button)().First(Function(c) c.Text = "Open").PerformClick()
-                                 End Sub)
+        Dim archivo = Dialogos.Archivo(imagen)
         Using d As New Dialogos(archivo)
             Manejar(f, "picfoto_Click", f.picfoto, EventArgs.Empty)
         End Using
@@ -978,10 +975,7 @@ Public Class ContabilidadTests
         f.cmbtipocomp.Text = "COMPROBANTE DE DIARIO"
         f.txtconcepto.Text = "DIARIO CON IMAGEN"
         Asiento(f, "1.01.01.01|CAJA|12||", "1.01.02.01|CLIENTES||12|")
-        Using d As New Dialogos(Dialogos.Con(Sub(p)
-                                                 Dialogos.Controles(p).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = imagen
-                                                 Dialogos.Controles(p).OfType(Of Button)().First(Function(c) c.Text = "Open").PerformClick()
-                                             End Sub))
+        Using d As New Dialogos(Dialogos.Archivo(imagen))
             Manejar(f, "picfoto_Click", f.picfoto, EventArgs.Empty)
         End Using
         Dim numero = CLng(f.lblnumero.Text)

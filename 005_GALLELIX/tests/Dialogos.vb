@@ -67,6 +67,29 @@ Public Class Dialogos
                End Sub
     End Function
 
+    ' An open-file dialog: types the file's path and opens it. Mono's dialog makes the folder's
+    ' image thumbnails on a thread that hands each one to the window while holding a lock, which
+    ' Open waits for: both hang. So that thread is told to stop, and its lock waited free, first.
+    Public Shared Function Archivo(ruta As String) As Action(Of Form)
+        Return Sub(f)
+                   Const Privado = BindingFlags.Instance Or BindingFlags.NonPublic
+                   Dim vista = Controles(f).FirstOrDefault(Function(c) c.GetType().Name = "MWFFileView")
+                   Dim creador = vista?.GetType().GetField("thumbCreator", Privado)?.GetValue(vista)
+                   If creador IsNot Nothing Then
+                       creador.GetType().GetField("stopped", Privado).SetValue(creador, True)
+                       Dim cerrojo = creador.GetType().GetField("lockobject", Privado).GetValue(creador)
+                       Dim libre = Function()
+                                       If Not Threading.Monitor.TryEnter(cerrojo) Then Return False
+                                       Threading.Monitor.Exit(cerrojo)
+                                       Return True
+                                   End Function
+                       Esperar(libre) : Esperar(Function() False, 300) : Esperar(libre)
+                   End If
+                   Controles(f).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = ruta
+                   Controles(f).OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+               End Sub
+    End Function
+
     ' Any other answer: the action receives the open dialog (fill it, click its buttons...).
     Public Shared Function Con(accion As Action(Of Form)) As Action(Of Form)
         Return accion

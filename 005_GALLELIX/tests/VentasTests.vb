@@ -899,10 +899,7 @@ Public Class VentasTests
                                                  n.btn_buscar_acrobar_reader.PerformClick()
                                                  n.Close()
                                              End Sub),
-                                Dialogos.Con(Sub(dlg)
-                                                 Dialogos.Controles(dlg).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = nuevo
-                                                 Dialogos.Controles(dlg).OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
-                                             End Sub))
+                                Dialogos.Archivo(nuevo))
             v.Button14.PerformClick()
         End Using
         Assert.Equal("visor-anterior.exe", visto)
