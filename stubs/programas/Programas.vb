@@ -8,17 +8,16 @@
 ' then a blank line. instalar.sh copies it under each name. When a script <name>.sh lies beside
 ' it (e.g. PrParametros.sh -> 005_GALLELIX/db/prparametros.sh, which serves /CREAROBDC), it hands
 ' the call on to that script and returns its exit code.
-Imports Microsoft.Win32
-
 Module Programas
     Function Main(ByVal args() As String) As Integer
         Dim propio = System.Reflection.Assembly.GetEntryAssembly().Location
         Dim nombre = propio.Substring(Math.Max(propio.LastIndexOf("\"c), propio.LastIndexOf("/"c)) + 1)
         Dim texto As New System.Text.StringBuilder
         texto.AppendLine(nombre & "|" & String.Join(" ", args))
-        Using raiz = Registry.CurrentUser.OpenSubKey("Software\VB and VBA Program Settings")
-            If raiz IsNot Nothing Then Volcar(raiz, "", texto)
-        End Using
+        ' Mono keeps each key's values in <key>/values.xml under ~/.mono/registry; they are read from
+        ' there, so that a file its caller is rewriting at this moment can be read again.
+        Dim raiz = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), ".mono", "registry", "CurrentUser", "software", "vb and vba program settings")
+        If Directory.Exists(raiz) Then Volcar(raiz, "", texto)
         texto.AppendLine()
         ' Calls started at the same moment take turns: the one that creates programas.lock writes
         ' (Mono's appends from several processes can overwrite each other).
@@ -46,14 +45,18 @@ Module Programas
         End Using
     End Function
 
-    Private Sub Volcar(ByVal clave As RegistryKey, ByVal ruta As String, ByVal texto As System.Text.StringBuilder)
-        For Each valor In clave.GetValueNames()
-            texto.AppendLine("  " & ruta & valor & "=" & Convert.ToString(clave.GetValue(valor)))
+    Private Sub Volcar(ByVal carpeta As String, ByVal ruta As String, ByVal texto As System.Text.StringBuilder)
+        Dim archivo = Path.Combine(carpeta, "values.xml")
+        For intento = 1 To 40
+            Try
+                If File.Exists(archivo) Then texto.Append(String.Concat(System.Xml.Linq.XDocument.Load(archivo).Root.Elements("value").Select(Function(v) "  " & ruta & v.Attribute("name").Value & "=" & v.Value & vbLf)))
+                Exit For
+            Catch ex As System.Xml.XmlException When intento < 40
+                Threading.Thread.Sleep(50)
+            End Try
         Next
-        For Each hija In clave.GetSubKeyNames()
-            Using sub_ = clave.OpenSubKey(hija)
-                Volcar(sub_, ruta & hija & "/", texto)
-            End Using
+        For Each hija In Directory.GetDirectories(carpeta).OrderBy(Function(d) d)
+            Volcar(hija, ruta & Path.GetFileName(hija) & "/", texto)
         Next
     End Sub
 End Module
