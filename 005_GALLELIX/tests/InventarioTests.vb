@@ -308,31 +308,9 @@ Public Class InventarioTests
         f.Close()
     End Sub
 
-    ' Ventas → Factura (or the document type given) of fecha for the customer VentasTests.Datos makes:
-    ' the product picked with F1 by its description, the quantity, the SRI payment, Guardar. The sale
-    ' screen stays open; returns the number.
+    ' Ventas → Factura (or the document type given) of fecha, the product picked by its description.
     Private Shared Function Vender(codigo As String, cantidad As String, fecha As Date, Optional tipo As String = "FACTURA") As String
-        Dim v = VentasTests.AbrirVenta()
-        v.cmbtipodoc.Text = tipo
-        v.Button4.PerformClick()
-        v.dtfecha.Value = fecha
-        Dim numero = v.txtnumero.Text
-        v.txtruc.Text = "1715551238"
-        Tecla(v.txtruc, Keys.Enter)
-        v.g.Row = 1 : v.g.Col = 1
-        Using d As New Dialogos(Sub(l)
-                                    Dim caja = Dialogos.Controles(l).OfType(Of TextBox)().First(Function(t) t.Name = "text1")
-                                    caja.Text = "PRODUCTO " & codigo
-                                    Tecla(caja, Keys.Enter)
-                                End Sub)
-            Tecla(v.g, Keys.F1)
-        End Using
-        Teclear(v.g, cantidad)
-        Using d As New Dialogos()
-            v.grillatipopagosri.set_TextMatrix(1, 2, v.txttotal.Text)
-            v.Button1.PerformClick()
-        End Using
-        Return numero
+        Return VentasTests.FacturaA(fecha:=fecha, tipo:=tipo, cantidad:=cantidad, producto:="PRODUCTO " & codigo)
     End Function
 
     ' INVAN1: 7 counted, an invoice of 1 forty days ago and a sales note (NVENTA) of 1 sixty days ago.

@@ -61,12 +61,12 @@ Public Class VentasTests
 
     ' Ventas → Factura: customer by RUC + Enter, product by F1 in the grid, quantity typed,
     ' SRI payment value, Guardar. Returns the number it was saved under.
-    Private Shared Function Vender(v As FrmVentaNuevo, cantidad As String, Optional cliente As String = Ruc, Optional plazo As String = Nothing) As String
+    Private Shared Function Vender(v As FrmVentaNuevo, cantidad As String, Optional cliente As String = Ruc, Optional plazo As String = Nothing, Optional producto As String = "PRODUCTO VENTAS") As String
         Dim numero = v.txtnumero.Text
-        Lineas(v, cantidad, cliente)
+        Lineas(v, cantidad, cliente, producto)
         If plazo IsNot Nothing Then v.cmbplazo.SelectedItem = plazo
-        v.grillatipopagosri.set_TextMatrix(1, 2, v.txttotal.Text)
         Using d As New Dialogos()
+            v.grillatipopagosri.set_TextMatrix(1, 2, v.txttotal.Text)
             v.Button1.PerformClick()
         End Using
         Return numero
@@ -83,14 +83,15 @@ Public Class VentasTests
     End Function
 
     ' A sale for other classes, saved from Ventas → Factura: an invoice (or the document type
-    ' given) of one unit (10 + VAT 1.20) or the quantity given, «Para facturar» if asked.
-    Friend Shared Function FacturaA(Optional cliente As String = Ruc, Optional fecha As Date = Nothing, Optional tipo As String = "FACTURA", Optional cantidad As String = "1", Optional paraFacturar As Boolean = False) As String
+    ' given) of one unit (10 + VAT 1.20) or the quantity given, of the product picked by its
+    ' description, «Para facturar» if asked.
+    Friend Shared Function FacturaA(Optional cliente As String = Ruc, Optional fecha As Date = Nothing, Optional tipo As String = "FACTURA", Optional cantidad As String = "1", Optional paraFacturar As Boolean = False, Optional producto As String = "PRODUCTO VENTAS") As String
         Dim v = AbrirVenta()
         v.cmbtipodoc.Text = tipo
         v.Button4.PerformClick()
         If fecha <> Nothing Then v.dtfecha.Value = fecha
         v.chkparafacturar.Checked = paraFacturar
-        Return Vender(v, cantidad, cliente)
+        Return Vender(v, cantidad, cliente, producto:=producto)
     End Function
 
     ' Herramientas › Parámetros: the Ventas tab's fields as cambio sets them, Actualizar.
@@ -436,11 +437,11 @@ Public Class VentasTests
     End Sub
 
     ' Customer by RUC, product by F1 in the grid, the quantity typed (a sale not yet saved).
-    Private Shared Sub Lineas(v As FrmVentaNuevo, cantidad As String, Optional cliente As String = Ruc)
+    Private Shared Sub Lineas(v As FrmVentaNuevo, cantidad As String, Optional cliente As String = Ruc, Optional producto As String = "PRODUCTO VENTAS")
         v.txtruc.Text = cliente
         Tecla(v.txtruc, Keys.Enter)
         v.g.Row = 1 : v.g.Col = 1
-        Using d As New Dialogos(Elegir("PRODUCTO VENTAS"))
+        Using d As New Dialogos(Elegir(producto))
             Tecla(v.g, Keys.F1)
         End Using
         Teclear(v.g, cantidad)
