@@ -620,7 +620,8 @@ Public Class ContabilidadTests
         Assert.True(visor.Visible)
         Assert.Same(f.picfoto.Image, visor.picfoto.Image)
         visor.Close()
-        SaveSetting("GALLELIX", "PATHRED", "COMPROBANTES_FISICOS", "/tmp")
+        Red(f, "/tmp")
+        Assert.Equal("/tmp", GetSetting("GALLELIX", "PATHRED", "COMPROBANTES_FISICOS"))
         Using d As New Dialogos(Dialogos.Boton(DialogResult.Cancel), Dialogos.Boton(DialogResult.Yes))
             Manejar(f, "btn_configurar_red_Click", f.btn_configurar_red, EventArgs.Empty)
         End Using
@@ -955,6 +956,14 @@ Public Class ContabilidadTests
         s.Close()
     End Sub
 
+    ' The vouchers' image folder (Red), chosen in its folder dialog.
+    Private Sub Red(f As FrmContaCompr, carpeta As String)
+        f.dir_comprobantes.SelectedPath = carpeta
+        Using d As New Dialogos(Dialogos.Con(Sub(p) Dialogos.Controles(p).OfType(Of Button)().First(Function(c) c.Text = "OK").PerformClick()))
+            Manejar(f, "btn_configurar_red_Click", f.btn_configurar_red, EventArgs.Empty)
+        End Using
+    End Sub
+
     ' Issue 18 (7): with the vouchers' image folder chosen (Red), a voucher saved with an image
     ' keeps it there under its type and number, and shows it again when it is opened.
     <Fact>
@@ -967,10 +976,7 @@ Public Class ContabilidadTests
             bmp.Save(imagen, Drawing.Imaging.ImageFormat.Jpeg)
         End Using
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
-        f.dir_comprobantes.SelectedPath = carpeta
-        Using d As New Dialogos(Dialogos.Con(Sub(p) Dialogos.Controles(p).OfType(Of Button)().First(Function(c) c.Text = "OK").PerformClick()))
-            Manejar(f, "btn_configurar_red_Click", f.btn_configurar_red, EventArgs.Empty)
-        End Using
+        Red(f, carpeta)
         Assert.Equal(carpeta, GetSetting("GALLELIX", "PATHRED", "COMPROBANTES_FISICOS"))
         f.cmbtipocomp.Text = "COMPROBANTE DE DIARIO"
         f.txtconcepto.Text = "DIARIO CON IMAGEN"
