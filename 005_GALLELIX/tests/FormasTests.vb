@@ -89,8 +89,8 @@ Public Class FormasTests
     <Fact>
     Public Sub IngresoDeCajaDelDiaSePideUnaSolaVez()
         Sesion()
-        ' Parámetros › Inicio saves this only to end the program (End): the setting stands in.
-        SaveSetting("GALLELIX", "DATOSBASICOS", "INGRESARVALORDIACAJA", "1")
+        ' Parámetros › Inicio saves it and ends the program (End): ticked in a child process.
+        HerramientasTests.EnHijo(NameOf(CajaDelDiaHijo), GetType(FormasTests))
         Empresa("delete from caja where tipo='INGDIA' and usuario=@p0", usuario)
         Using d As New Dialogos(Dialogos.Con(Sub(f)
                                                   DirectCast(f, FrmCajaIngreso).txtvalor.Text = "25"
@@ -104,6 +104,16 @@ Public Class FormasTests
             Assert.Empty(d.Textos)
         End Using
         SaveSetting("GALLELIX", "DATOSBASICOS", "INGRESARVALORDIACAJA", "0")
+    End Sub
+
+    <HerrHijo>
+    Public Sub CajaDelDiaHijo()
+        Dim f = Entorno.Parametros()
+        f.chkingresarvalordia.Checked = True
+        f.txtunidadred.Text = GetSetting("GALLELIX", "DATOSBASICOS", "UNIDADORED", "C:")
+        Using d As New Dialogos()
+            Pulsar(f.Button10)
+        End Using
     End Sub
 
     <Fact>

@@ -873,7 +873,6 @@ Public Class HerramientasTests
 
     <Fact>
     Public Sub Parametros_de_inicio_se_guardan_y_el_sistema_se_cierra()
-        SaveSetting("GALLELIX", "DATOSBASICOS", "AVISARDIA", "15")
         Try
             EnHijo(NameOf(InicioHijo))
             Assert.Equal("21", GetSetting("GALLELIX", "DATOSBASICOS", "AVISARDIA", ""))
