@@ -369,7 +369,7 @@ Partial Public Class FrmCompraNC
     End Sub
 
     Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
-
+        ListarNotas(g1, "fecha>=? and fecha<=?", dtdesde.Value.Date, dthasta.Value.Date)
     End Sub
     Private Sub g1_DblClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles g1.DblClick
         txtnumero.Text = g1.TextMatrix(g1.Row, 0)
@@ -377,11 +377,11 @@ Partial Public Class FrmCompraNC
         Call PresentarND(CLng(txtnumero.Text))
     End Sub
     Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
-
+        ListarNotas(g2, "cab.proveedor=?", txtproveedor.Text)
     End Sub
 
     Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
-
+        ListarNotas(g3, "cab.refingreso>=? and cab.refingreso<=?", Val(txtdesde.Text), Val(txthasta.Text))
     End Sub
 
 

@@ -25,7 +25,8 @@ Partial Public Class FrmCompraNC
         PresentarND(txtnumero.Text)
     End Sub
     Private Sub g3_DblClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles g3.DblClick
-
+        txtnumero.Text = g3.TextMatrix(g3.Row, 0)
+        PresentarND(txtnumero.Text)
     End Sub
 
     Private Sub g3_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles g3.Enter

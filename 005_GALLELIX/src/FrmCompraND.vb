@@ -236,8 +236,16 @@ Partial Public Class FrmCompraND
     Private Sub g_KeyDownEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyDownEvent) Handles g.KeyDownEvent
         Dim cn As ADODB.Connection
         Dim rs As ADODB.Recordset
-        If e.keyCode = 112 Then
-
+        ' F1 in the product column lists the products of the purchase (productosCompra) and fills
+        ' the line, as the credit note does.
+        If g.Col = 1 And e.keyCode = 112 Then
+            Call PresentarLista("select CODIGO,DESCRIPCION from productosCompra order by DESCRIPCION", "CODIGO                         |  DESCRIPCION                                                    ", NombreBD, contraseñabd)
+            If CodigoSeleccionado <> "" Then
+                g.TextMatrix(g.Row, 1) = CodigoSeleccionado
+                CodigoSeleccionado = ""
+                DescripcionSeleccionado = ""
+                Call PresentarProd()
+            End If
         End If
 
         ' F1 in the account column lists only accounts of type M from the accounting database, not

@@ -380,6 +380,66 @@ Partial Public Class FrmCompraNuevo1
         ReimprimirCompraDe(DataGridView4)
     End Sub
 
+    ''' <summary>
+    ''' Suffix of the document type's tables and codes: "" for FACTURA, nv, ne, lc (ingresonvcab,
+    ''' proveedorcuentanv, CCNV-, COMPRANV; lcompracab for lc).
+    ''' </summary>
+    Private Function SufijoCompra() As String
+        Return Choose(Array.IndexOf({"NVENTA", "NENTREGA", "LCOMPRA"}, cmbtipodoc.Text) + 2, "", "nv", "ne", "lc")
+    End Function
+
+    ''' <summary>
+    ''' «Procesar Documento» of each result list, the counterpart of Button31_Click «Estado
+    ''' Registro»: the purchase selected in the list of its tab (first cell = number), entered in the
+    ''' current warehouse and in REGISTRO or MODIFICADO, goes into stock and the kardex after
+    ''' confirmation (ProcesarCompra).
+    ''' </summary>
+    Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click, Button16.Click, Button18.Click, Button20.Click
+        Dim grilla As DataGridView = CType(sender, Control).Parent.Controls.OfType(Of DataGridView)().First()
+        Dim numero As Long = Val(grilla.SelectedCells(0).Value.ToString)
+        Dim s As String = SufijoCompra(), tabla As String = IIf(s = "lc", "lcompra", "ingreso" & s)
+        Dim cn As ADODB.Connection = ConectarMdl(NombreCONEXION & NombreBD & contraseñabd)
+        Dim rs As ADODB.Recordset = AbrirMdl(cn, "select estado,fecha,bodegac from " & tabla & "cab where refingreso=?", numero)
+        Dim estado As String = "", fecha As Date, bodega As String = ""
+        If rs.EOF = False Then estado = rs.Fields("estado").Value & "" : fecha = rs.Fields("fecha").Value : bodega = rs.Fields("bodegac").Value & ""
+        rs.Close()
+        cn.Close()
+        If estado <> "" And bodega <> Trim(CODIGOBODEGA) Then
+            MsgBox("Error: Esta compra fue ingresada en la bodega " & bodega & ", cambie de bodega para poder continuar", MsgBoxStyle.Information, "Información")
+        ElseIf estado <> "REGISTRO" And estado <> "MODIFICADO" Then
+            MsgBox("LA SITUACION DEL DOCUMENTO " & numero & vbCrLf & " NO ES LA ADECUADA PARA REALIZAR ESTA ACCION", MsgBoxStyle.Information, "ERROR")
+        ElseIf MsgBox("DESEA PROCESAR EL DOCUMENTO: COMPRA " & numero & "   [S/N]", MsgBoxStyle.YesNo, "Informacion") = MsgBoxResult.Yes Then
+            ProcesarCompra(numero, fecha, tabla & "cab", tabla & "det", "COMPRA" & UCase(s))
+            MsgBox("Procesado", MsgBoxStyle.Information, "Información")
+            If numero = Val(txtnumero.Text) Then Button1.Enabled = False : Button3.Enabled = False
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' «Eliminar» voids the purchase shown, as FrmCompraNC.Button3_Click voids a credit note
+    ''' (ADMINISTRADOR, password, confirmation): its journal entry and payable rows go, its cash row
+    ''' and its header become ELIMINADO, the audit notes it. PresentarCompra enables the button
+    ''' only for a REGISTRO or MODIFICADO purchase, so no stock moves.
+    ''' </summary>
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        If TIPOUSUARIO <> "ADMINISTRADOR" Then MsgBox("Accion a realizar no esta permitido por el usuario " & usuario, MsgBoxStyle.Information, "Nivel de Seguridad") : Exit Sub
+        FrmUsuarioClave.ShowDialog()
+        If CLAVECOMPROBACION = "NO" Then Exit Sub
+        Dim numero As Long = Val(txtnumero.Text), s As String = SufijoCompra()
+        If MsgBox("DESEA ELIMINAR AL DOCUMENTO " & numero, MsgBoxStyle.YesNo, "Proceso") = MsgBoxResult.No Then Exit Sub
+        Dim cn As ADODB.Connection = ConectarMdl(NombreCONEXION & NombreBDCON & CONTRASEÑABDCON)
+        EjecutarMdl(cn, "delete from transacciones where referencia=?", "CC" & UCase(s) & "-" & numero)
+        cn.Close()
+        cn = ConectarMdl(NombreCONEXION & NombreBD & contraseñabd)
+        EjecutarMdl(cn, "delete from proveedorcuenta" & s & " where ingreso=?", numero)
+        EjecutarMdl(cn, "update " & IIf(s = "lc", "lcompra", "ingreso" & s) & "cab set estado='ELIMINADO' where refingreso=?", numero)
+        cn.Close()
+        RegistrarCaja(DIRECTORIOACTUAL, DateValue(Now.Date), Str(Now.Hour), numero, "COMPRA" & UCase(s), 0, 0, "ELIMINADO", 0, 0)
+        MsgBox("Documento " & numero & " eliminado", MsgBoxStyle.Information, "Informacion")
+        RegistrarAuditoria(numero, "ANULACION DE COMPRA: " & cmbtipodoc.Text, "COMPRAS", usuario)
+        NuevaCompra()
+    End Sub
+
     ' Leaving the third part of the supplier's document number runs the duplicate check, which
     ' nothing called.
     Private Sub txtnum3_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtnum3.Leave

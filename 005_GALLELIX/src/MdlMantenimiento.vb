@@ -110,12 +110,11 @@ Module MdlMantenimiento
 
     ''' <summary>
     ''' The grid stand-in: one row a record, one column a field (dates as yyyy/MM/dd); the header
-    ''' row stays.
+    ''' row stays. The ? of sql take valores.
     ''' </summary>
-    Public Sub LlenarGrilla(ByVal grilla As AxMSFlexGridLib.AxMSFlexGrid, ByVal base As String, ByVal sql As String, ByVal encabezado As String)
+    Public Sub LlenarGrilla(ByVal grilla As AxMSFlexGridLib.AxMSFlexGrid, ByVal base As String, ByVal sql As String, ByVal encabezado As String, ByVal ParamArray valores() As Object)
         Dim cn As ADODB.Connection = ConectarMdl(base)
-        Dim rs As New ADODB.Recordset
-        rs.Open(sql, cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
+        Dim rs As ADODB.Recordset = AbrirMdl(cn, sql, valores)
         grilla.FormatString = encabezado
         grilla.Rows = 1
         While Not rs.EOF

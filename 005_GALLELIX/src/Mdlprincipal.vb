@@ -633,7 +633,8 @@ Module Mdlprincipal
     End Function
 
     ' Compra PROCESADO -> REGISTRO: saca del stock lo que entro y lo anota en el kardex.
-    Public Sub RegistroCompra(ByVal numero As Long, ByVal fecha As Date, ByVal tablacab As String, ByVal tabladet As String, ByVal tipokardex As String)
+    ' signo 1 (ProcesarCompra) hace lo contrario: REGISTRO -> PROCESADO, lo mete al stock.
+    Public Sub RegistroCompra(ByVal numero As Long, ByVal fecha As Date, ByVal tablacab As String, ByVal tabladet As String, ByVal tipokardex As String, Optional ByVal signo As Integer = -1)
         Dim cn As ADODB.Connection = ConectarMdl(NombreCONEXION & NombreBD & contraseñabd)
         Dim cnk As ADODB.Connection = ConectarMdl(NombreCONEXION & NombreBDKAR & CONTRASEÑABDKAR)
         Dim numk As Long = NumeroMdl(ValorMdl(cnk, "select max(numero) from kardex")) + 1
@@ -644,16 +645,22 @@ Module Mdlprincipal
             If rp.EOF = False Then
                 Dim stock As Double = NumeroMdl(rp.Fields("stock").Value)
                 EjecutarMdl(cnk, "insert into kardex(numero,fecha,referencia,concepto,codigo,descripcion,bodega,hora,minuto,fechacreacion,saldoanterior,ingreso,egreso,saldo,costo,precio,compraoventa) values(?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)",
-                            numk, DateValue(fecha), CStr(numero), "Compra a Registro " & tipokardex, rs.Fields("codigo").Value & "", " ", rs.Fields("bodegas").Value & "", Now.Hour, Now.Minute, Now.Date, stock, 0, cantidad, stock - cantidad, NumeroMdl(rs.Fields("costo").Value), NumeroMdl(rp.Fields("precio").Value), tipokardex)
-                EjecutarMdl(cn, "update productos set stock=stock-? where codigo=? and cbodega=?", cantidad, rs.Fields("codigo").Value & "", rs.Fields("bodegas").Value & "")
+                            numk, DateValue(fecha), CStr(numero), IIf(signo > 0, "Compra ", "Compra a Registro ") & tipokardex, rs.Fields("codigo").Value & "", " ", rs.Fields("bodegas").Value & "", Now.Hour, Now.Minute, Now.Date, stock, IIf(signo > 0, cantidad, 0), IIf(signo > 0, 0, cantidad), stock + signo * cantidad, NumeroMdl(rs.Fields("costo").Value), NumeroMdl(rp.Fields("precio").Value), tipokardex)
+                EjecutarMdl(cn, "update productos set stock=stock+? where codigo=? and cbodega=?", signo * cantidad, rs.Fields("codigo").Value & "", rs.Fields("bodegas").Value & "")
             End If
             rp.Close()
             rs.MoveNext()
         End While
         rs.Close()
-        EjecutarMdl(cn, "update " & tablacab & " set estado='REGISTRO' where refingreso=?", numero)
+        EjecutarMdl(cn, "update " & tablacab & " set estado=? where refingreso=?", IIf(signo > 0, "PROCESADO", "REGISTRO"), numero)
         cnk.Close()
         cn.Close()
+    End Sub
+
+    ' Compra REGISTRO o MODIFICADO -> PROCESADO («Procesar Documento»): cada linea entra al stock
+    ' de su bodega con su fila de kardex (ingreso); RegistroCompra lo deshace.
+    Public Sub ProcesarCompra(ByVal numero As Long, ByVal fecha As Date, ByVal tablacab As String, ByVal tabladet As String, ByVal tipokardex As String)
+        RegistroCompra(numero, fecha, tablacab, tabladet, tipokardex, 1)
     End Sub
 
     ' Stock inicial de productos (BDINV) -> asiento inicial en el kardex (BDKAR), una vez por producto.

@@ -397,30 +397,59 @@ Public Class ComprasTests
     End Sub
 
     ' A purchase of CompraGuardada (supplier invoice 001-001-factura, two units of CP1 at costo) of
-    ' fecha, PROCESADO; its number. The one of an earlier test with that invoice is removed first.
-    Private Shared Function CompraProcesada(factura As String, Optional fecha As Date = Nothing, Optional costo As String = "10") As Long
+    ' fecha, listed by date in the purchase screen's search tab (Button5, Button10) and processed
+    ' there («Procesar Documento», Button15); numero is its number. Dated purchases of these tests
+    ' fall in 2032, a year no other test's accounting report reads. The one of an earlier test with
+    ' that invoice is removed first.
+    Private Shared Function CompraListada(ByRef numero As Long, Optional factura As String = "000702", Optional fecha As Date = #3/10/2032#, Optional costo As String = "5") As FrmCompraNuevo1
         Entorno.Empresa("delete from ingresocab where facturaproveedor=@p0", "001-001-" & factura)
-        Dim numero = CompraGuardada(factura, If(fecha = Nothing, Now.Date, fecha), 30, costo:=costo)
-        ' No handler of the program processes a purchase («Procesar Documento» has none).
-        Entorno.Empresa("update ingresocab set estado='PROCESADO' where refingreso=@p0", numero)
-        Return numero
-    End Function
-
-    ' A purchase of 10 March 2032 (CompraProcesada, 2 × CP1 at 5), PROCESADO, listed by date in the
-    ' purchase screen's search tab (Button5, Button10); numero is its number. Dated purchases of
-    ' these tests fall in 2032, a year no other test's accounting report reads.
-    Private Shared Function CompraListada(ByRef numero As Long) As FrmCompraNuevo1
-        numero = CompraProcesada("000702", #3/10/2032#, "5")
+        numero = CompraGuardada(factura, fecha, 30, costo:=costo)
         Dim f = AbrirCompra(False)
         f.Button5.PerformClick()
-        f.dtdesde.Value = #3/10/2032# : f.dthasta.Value = #3/10/2032#
+        f.dtdesde.Value = fecha : f.dthasta.Value = fecha
         Pulsar(f.Button10)
         Dim n = CStr(numero)
         Dim fila = f.DataGridView1.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(0).Value) = n)
         Assert.Equal(RucProveedor, CStr(fila.Cells(5).Value))
         f.DataGridView1.CurrentCell = fila.Cells(0)
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes), Dialogos.Boton(DialogResult.OK))
+            Pulsar(f.Button15)
+        End Using
         Return f
     End Function
+
+    ' CompraListada's purchase of today for invoice factura at costo, processed; its number.
+    Private Shared Function CompraProcesada(factura As String, Optional costo As String = "10") As Long
+        Dim numero As Long
+        CompraListada(numero, factura, Now.Date, costo).Close()
+        Return numero
+    End Function
+
+    ' «Procesar Documento»: the listed purchase is PROCESADO, its 2 units of CP1 are in stock with a
+    ' kardex row COMPRA of its number, which the kardex-versus-documents analysis (J189) pairs with
+    ' the purchase line; a second press is refused.
+    <Fact>
+    Public Sub CompraListadaSeProcesa()
+        Datos()
+        Dim stock = CDbl(Entorno.Empresa("select stock from productos where codigo='CP1'"))
+        Dim numero As Long
+        Dim f = CompraListada(numero)
+        Assert.Equal("PROCESADO", CStr(Entorno.Empresa("select estado from ingresocab where refingreso=@p0", numero)))
+        Assert.Equal(stock + 2, CDbl(Entorno.Empresa("select stock from productos where codigo='CP1'")))
+        Assert.Equal("2", CStr(Entorno.Empresa("select ingreso from kardex where compraoventa='COMPRA' and referencia=@p0", CStr(numero))))
+        Using d As New Dialogos()
+            Pulsar(f.Button15)
+            Assert.Contains(d.Textos, Function(t) t.Contains("NO ES LA ADECUADA"))
+        End Using
+        f.Close()
+        Dim a As New aaFrmAnalizarKardexVsArchivos
+        a.Show()
+        a.txtcodigo.Text = "CP1"
+        a.Button1.PerformClick()
+        Dim r = Enumerable.Range(1, a.grilla.Rows - 1).Single(Function(i) a.grilla.get_TextMatrix(i, 1) = CStr(numero))
+        Assert.Equal({"COMPRAFAC", "2", "2"}, {0, 3, 5}.Select(Function(c) a.grilla.get_TextMatrix(r, c)).ToArray())
+        a.Close()
+    End Sub
 
     ' J100 + J103: purchases searched by date; the journal entry of the listed one is shown by
     ' the report program.
@@ -491,6 +520,26 @@ Public Class ComprasTests
         Assert.Equal("001", f.txtnum1.Text)
         Assert.Equal("CP1", f.g.get_TextMatrix(1, 1))
         Assert.Equal(11.2, Val(f.txttotal.Text))
+        f.Close()
+    End Sub
+
+    ' «Eliminar»: a REGISTRO purchase loaded by number is voided (password, confirmation): ELIMINADO,
+    ' its journal entry CC- and its payable gone.
+    <Fact>
+    Public Sub CompraEnRegistroSeAnula()
+        Dim numero = CompraGuardada("000731", Now.Date, 30)
+        Dim f = AbrirCompra(False)
+        f.txtnumero.Text = CStr(numero)
+        Using d As New Dialogos(Clave(""), Dialogos.Boton(DialogResult.Yes))
+            Tecla(f.txtnumero, Keys.Enter)
+        End Using
+        Using d As New Dialogos(Clave(""), Dialogos.Boton(DialogResult.Yes), Dialogos.Boton(DialogResult.OK))
+            Pulsar(f.Button3)
+            Assert.Contains(d.Textos, Function(t) t.Contains("Documento " & numero & " eliminado"))
+        End Using
+        Assert.Equal("ELIMINADO", CStr(Entorno.Empresa("select estado from ingresocab where refingreso=@p0", numero)))
+        Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from transacciones where referencia=@p0", "CC-" & numero)))
+        Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from proveedorcuenta where ingreso=@p0", numero)))
         f.Close()
     End Sub
 
@@ -786,8 +835,9 @@ Public Class ComprasTests
         Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from cheques where tipodoc='ANTPROV' and numdoc=@p0 and numerocuenta='2200' and chequenumero=456 and valor=30", CStr(numero))))
         f.Close()
     End Sub
-    ' J112: the note saved on the processed purchase is listed by product (Button13) and its journal
-    ' entry CND- shown by the report program.
+    ' J112 + J111: the note saved on the processed purchase is listed by product (Button13) and its
+    ' journal entry CND- shown by the report program; it is listed by date, supplier and number too
+    ' (Button10, 11, 12) after «Nuevo», and opened again with a double click on the number list.
     <Fact>
     Public Sub NotaDeCreditoListadaMuestraSuAsiento()
         Dim numero As Long
@@ -803,6 +853,18 @@ Public Class ComprasTests
         Dim desde = Marca()
         Pulsar(f.Button18)
         Assert.True(EnRegistro(desde, "PrParametros.exe|/REPDIARIOUNO " & diario))
+        f.Button4.PerformClick() : f.Button5.PerformClick()
+        f.dtdesde.Value = Now.Date : f.dthasta.Value = Now.Date
+        f.txtproveedor.Text = RucProveedor : f.txtdesde.Text = CStr(numero) : f.txthasta.Text = CStr(numero)
+        For Each b In {f.Button10, f.Button11, f.Button12}
+            Pulsar(b)
+        Next
+        For Each g In {f.g1, f.g2, f.g3}
+            Assert.Contains(CStr(numero), Enumerable.Range(1, g.Rows - 1).Select(Function(r) g.get_TextMatrix(r, 0)))
+        Next
+        f.g3.Row = 1
+        f.g3.GetType().GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.g3, {EventArgs.Empty})
+        Assert.Equal({CStr(numero), RucProveedor}, {f.txtnumero.Text, f.txtruc.Text})
         f.Close()
     End Sub
 
@@ -1207,7 +1269,8 @@ Public Class ComprasTests
         Assert.Equal(filas, f.g.Rows)
         f.Close()
     End Sub
-    ' J116: on the debit note of a processed purchase, F5 takes the product's first unit and cost; the
+    ' J116: on the debit note of a processed purchase, F1 in the product column picks a product of
+    ' the purchase and fills the line; F5 takes the product's first unit and cost; the
     ' quantity is capped at the purchased one unless «Con valores» (check1) is ticked, which also
     ' sets the first line to UNID 1; bank with F1; CREDITO carries the total; Delete clears a cell.
     <Fact>
@@ -1220,6 +1283,12 @@ Public Class ComprasTests
         Using d As New Dialogos(Elegir(CStr(compra)))
             Tecla(f.txtnumfactura, Keys.F1)
         End Using
+        f.g.set_TextMatrix(1, 0, "1")
+        f.g.Row = 1 : f.g.Col = 1
+        Using d As New Dialogos(Elegir("CP1"))
+            Tecla(f.g, Keys.F1)
+        End Using
+        Assert.Equal({"PRODUCTO COMPRAS", "2", "3"}, {f.g.get_TextMatrix(1, 2), f.g.get_TextMatrix(1, 6), CStr(f.g.Col)})
         For c = 0 To 7
             f.g.set_TextMatrix(1, c, {"1", "CP1", "PRODUCTO COMPRAS", "", "10", "", "2", "*"}(c))
         Next
