@@ -102,18 +102,18 @@ Public Class ComprasTests
     End Sub
 
     ' A FACTURA of supplier invoice 001-001-factura filled in the purchase screen: sustento C01
-    ' and income-tax code C312 (1%) picked with F1, two units of CP1 at costo (5: 11.20 with VAT),
-    ' 30% of the VAT withheld, the rest on credit.
-    Private Shared Function CompraConRetencion(factura As String, Optional ruc As String = RucProveedor, Optional costo As String = "5") As FrmCompraNuevo1
+    ' and income-tax code C312 (1%) picked with F1, one line (code|description|quantity, else two
+    ' units of CP1) at costo (5: 11.20 with VAT), 30% of the VAT withheld, the rest on credit.
+    Private Shared Function CompraConRetencion(factura As String, Optional ruc As String = RucProveedor, Optional costo As String = "5", Optional linea As String = "CP1|PRODUCTO COMPRAS|2") As FrmCompraNuevo1
         Dim f = AbrirCompra(False, ruc:=ruc)
-        Llenar(f, factura, costo)
+        Llenar(f, factura, costo, linea)
         Return f
     End Function
-    Private Shared Sub Llenar(f As FrmCompraNuevo1, factura As String, costo As String)
+    Private Shared Sub Llenar(f As FrmCompraNuevo1, factura As String, costo As String, Optional linea As String = "CP1|PRODUCTO COMPRAS|2")
         CodigosSRI(f)
         f.txtnum1.Text = "001" : f.txtnum2.Text = "001" : f.txtnum3.Text = factura
         For c = 0 To 9
-            f.g.set_TextMatrix(1, c, {"1", "CP1", "PRODUCTO COMPRAS", "2", costo, "10", "100", "*", "UNID", "1"}(c))
+            f.g.set_TextMatrix(1, c, ({"1"}.Concat(linea.Split("|"c)).Concat({costo, "10", "100", "*", "UNID", "1"}).ToArray())(c))
         Next
         f.cmbtipopago.Text = "CREDITO"
         f.txtporciva.Text = "30"
@@ -396,14 +396,14 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' A purchase of CompraGuardada (supplier invoice 001-001-factura, two units of CP1 at costo) of
-    ' fecha, listed by date in the purchase screen's search tab (Button5, Button10) and processed
+    ' A purchase of CompraGuardada (supplier invoice 001-001-factura, its line, else two units of
+    ' CP1, at costo) of fecha, listed by date in the purchase screen's search tab (Button5, Button10) and processed
     ' there («Procesar Documento», Button15); numero is its number. Dated purchases of these tests
     ' fall in 2032, a year no other test's accounting report reads. The one of an earlier test with
     ' that invoice is removed first.
-    Private Shared Function CompraListada(ByRef numero As Long, Optional factura As String = "000702", Optional fecha As Date = #3/10/2032#, Optional costo As String = "5") As FrmCompraNuevo1
+    Private Shared Function CompraListada(ByRef numero As Long, Optional factura As String = "000702", Optional fecha As Date = #3/10/2032#, Optional costo As String = "5", Optional linea As String = "CP1|PRODUCTO COMPRAS|2") As FrmCompraNuevo1
         Entorno.Empresa("delete from ingresocab where facturaproveedor=@p0", "001-001-" & factura)
-        numero = CompraGuardada(factura, fecha, 30, costo:=costo)
+        numero = CompraGuardada(factura, fecha, 30, costo:=costo, linea:=linea)
         Dim f = AbrirCompra(False)
         f.Button5.PerformClick()
         f.dtdesde.Value = fecha : f.dthasta.Value = fecha
@@ -419,9 +419,9 @@ Public Class ComprasTests
     End Function
 
     ' CompraListada's purchase of today for invoice factura at costo, processed; its number.
-    Private Shared Function CompraProcesada(factura As String, Optional costo As String = "10") As Long
+    Friend Shared Function CompraProcesada(factura As String, Optional costo As String = "10", Optional linea As String = "CP1|PRODUCTO COMPRAS|2") As Long
         Dim numero As Long
-        CompraListada(numero, factura, Now.Date, costo).Close()
+        CompraListada(numero, factura, Now.Date, costo, linea).Close()
         Return numero
     End Function
 
@@ -1005,8 +1005,8 @@ Public Class ComprasTests
     End Sub
     ' A purchase of CompraConRetencion (a document of type tipodoc) dated fecha with a term of
     ' plazo days, saved; its number.
-    Friend Shared Function CompraGuardada(factura As String, fecha As Date, plazo As Integer, Optional ruc As String = RucProveedor, Optional costo As String = "5", Optional tipodoc As String = "FACTURA") As Long
-        Dim f = CompraConRetencion(factura, ruc, costo)
+    Friend Shared Function CompraGuardada(factura As String, fecha As Date, plazo As Integer, Optional ruc As String = RucProveedor, Optional costo As String = "5", Optional tipodoc As String = "FACTURA", Optional linea As String = "CP1|PRODUCTO COMPRAS|2") As Long
+        Dim f = CompraConRetencion(factura, ruc, costo, linea)
         f.dtfecha.Value = fecha : f.cmbplazo.Text = CStr(plazo) : f.cmbtipodoc.Text = tipodoc
         Dim numero = CLng(Val(f.txtnumero.Text))
         Using d As New Dialogos(Responder("@", "Imprimir"))

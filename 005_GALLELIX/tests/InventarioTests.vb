@@ -345,13 +345,13 @@ Public Class InventarioTests
 
     ' Documents of their own for product INVKA1, of today: 10 at start (an opening kardex row of kind
     ' INICIAL, which no screen of the program writes), an invoice of 3 (Ventas › Factura), a transfer
-    ' of 2 to a branch (Transferencia a otro local) and a purchase of 6 without its kardex row
-    ' (documents and kardex that disagree, which no screen leaves so). Returns the invoice's number.
-    Private Shared Function Movimientos() As String
+    ' of 2 to a branch (Transferencia a otro local) and a purchase of 6 processed in Compras › Factura
+    ' (ComprasTests.CompraProcesada). Returns the invoice's and the purchase's numbers.
+    Private Shared Function Movimientos(Optional ByRef compra As Long = 0) As String
         Producto("INVKA1", 0, 1)
         Entorno.Empresa("update productos set stockinicial=10, stock=10 where codigo='INVKA1'")
         Entorno.Empresa("insert into kardex(numero,fecha,referencia,codigo,bodega,ingreso,egreso,compraoventa) values(0,CURDATE(),'0','INVKA1',@p0,'10','0','INICIAL')", CODIGOBODEGA)
-        For Each t In {"egresodet", "transferencialocal"}
+        For Each t In {"egresodet", "transferencialocal", "ingresodet"}
             Entorno.Empresa("delete from " & t & " where codigo='INVKA1'")
         Next
         Dim venta = Vender("INVKA1", "3", Today)
@@ -374,10 +374,7 @@ Public Class InventarioTests
         Finally
             Entorno.Sql("GALLELIX", "delete from empresas where nombre='INV SUCURSAL'")
         End Try
-        Entorno.Empresa("delete from ingresocab where refingreso=99043")
-        Entorno.Empresa("delete from ingresodet where refingreso=99043")
-        Entorno.Empresa("insert into ingresocab(refingreso,fecha,estado) values(99043,CURDATE(),'PROCESADO')")
-        Entorno.Empresa("insert into ingresodet(refingreso,codigo,cantidad,bodegas) values(99043,'INVKA1',6,@p0)", CODIGOBODEGA)
+        compra = ComprasTests.CompraProcesada("099043", "1", "INVKA1|PRODUCTO INVKA1|6")
         Return venta
     End Function
 
@@ -401,23 +398,24 @@ Public Class InventarioTests
         Assert.Equal(1, filas)
         Assert.Equal("INVKA1", f.txtcodigo.Text)
         f.Button1.PerformClick()
-        Assert.Equal({"INICIAL", "FACTURA", "TRANSFERENCIA"}, Enumerable.Range(1, f.grilla.Rows - 1).Select(Function(r) f.grilla.get_TextMatrix(r, 0)).ToArray())
-        Assert.Equal({"5", "5", "5"}, {f.TXTSTOCK.Text, f.TXTSTOCKARCHIVO.Text, f.TXTSTOCKKARDEX.Text})
+        Assert.Equal({"INICIAL", "FACTURA", "COMPRAFAC", "TRANSFERENCIA"}, Enumerable.Range(1, f.grilla.Rows - 1).Select(Function(r) f.grilla.get_TextMatrix(r, 0)).ToArray())
+        Assert.Equal({"11", "11", "11"}, {f.TXTSTOCK.Text, f.TXTSTOCKARCHIVO.Text, f.TXTSTOCKKARDEX.Text})
         f.Close()
     End Sub
 
     <Fact>
-    Public Sub J190_Kardex_contra_documentos_marca_la_compra_sin_kardex()
+    Public Sub J190_Kardex_contra_documentos_cuadra_la_compra_procesada_y_la_venta()
         Entorno.Menu()
-        Dim factura = Movimientos()
+        Dim numero As Long
+        Dim factura = Movimientos(numero)
         Dim f As New FrmAnalisisKardexvsdocumentosInv
         f.Show()
         Using d As New Dialogos(Elegir("INVKA1"))
             Tecla(f.txtcodigo, Keys.F1)
         End Using
         f.Button1.PerformClick()
-        Dim compra = Enumerable.Range(1, f.grilla.Rows - 1).Single(Function(r) f.grilla.get_TextMatrix(r, 1) = "99043")
-        Assert.Equal({"COMPRAS FAC", "6", "NE", "6"}, {0, 2, 3, 4}.Select(Function(c) f.grilla.get_TextMatrix(compra, c)).ToArray())
+        Dim compra = Enumerable.Range(1, f.grilla.Rows - 1).Single(Function(r) f.grilla.get_TextMatrix(r, 1) = CStr(numero))
+        Assert.Equal({"COMPRAS FAC", "6", "6", "0"}, {0, 2, 3, 4}.Select(Function(c) f.grilla.get_TextMatrix(compra, c)).ToArray())
         Dim venta = Enumerable.Range(1, f.grilla.Rows - 1).Single(Function(r) f.grilla.get_TextMatrix(r, 1) = factura)
         Assert.Equal({"3", "3", "0"}, {2, 3, 4}.Select(Function(c) f.grilla.get_TextMatrix(venta, c)).ToArray())
         f.Close()
