@@ -762,6 +762,20 @@ CREATE TABLE `formulaindices` (
   `nombre` VARCHAR(100),
   `tabla` VARCHAR(100)
 );
+-- The financial ratios a new company starts with (Índices financieros, F1). Each names its table:
+-- formula (the expression over the other columns) and total, then one column per summary account
+-- of the chart by its nombrecuenta, which the report fills with the account's balance. Credit
+-- balances are negative; a zero divisor gives 0.
+INSERT INTO formulaindices (nombre, concepto, formula, tabla) VALUES
+('LIQUIDEZ', 'LIQUIDEZ CORRIENTE', 'ACTIVO CORRIENTE / PASIVO CORRIENTE', 'indiceliquidez'),
+('ENDEUDAMIENTO', 'ENDEUDAMIENTO DEL ACTIVO', 'PASIVO / ACTIVO', 'indiceendeudamiento'),
+('RENTABILIDAD', 'RENTABILIDAD SOBRE VENTAS', '(INGRESOS - COSTOS Y GASTOS) / INGRESOS', 'indicerentabilidad');
+CREATE TABLE `indiceliquidez` (`formula` VARCHAR(500), `total` DOUBLE, `ACTIVO CORRIENTE` DOUBLE, `PASIVO CORRIENTE` DOUBLE);
+INSERT INTO indiceliquidez (formula) VALUES ('CASE WHEN [PASIVO CORRIENTE]=0 THEN 0 ELSE [ACTIVO CORRIENTE]/-[PASIVO CORRIENTE] END');
+CREATE TABLE `indiceendeudamiento` (`formula` VARCHAR(500), `total` DOUBLE, `PASIVO` DOUBLE, `ACTIVO` DOUBLE);
+INSERT INTO indiceendeudamiento (formula) VALUES ('CASE WHEN [ACTIVO]=0 THEN 0 ELSE -[PASIVO]/[ACTIVO] END');
+CREATE TABLE `indicerentabilidad` (`formula` VARCHAR(500), `total` DOUBLE, `INGRESOS` DOUBLE, `COSTOS Y GASTOS` DOUBLE);
+INSERT INTO indicerentabilidad (formula) VALUES ('CASE WHEN [INGRESOS]=0 THEN 0 ELSE ([INGRESOS]+[COSTOS Y GASTOS])/[INGRESOS] END');
 CREATE TABLE `gastos` (
   `codigoretencion` VARCHAR(100),
   `codigosustento` VARCHAR(100),

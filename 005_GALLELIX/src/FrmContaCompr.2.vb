@@ -34,6 +34,7 @@ Partial Public Class FrmContaCompr
         Me.NuevoCompr()
         Me.txtdesde.Text = GetSetting(NOMBREINFACO, "ULTIMONUMEROCONSULTADODESDE", "COMPROBANTES")
         Me.txthasta.Text = GetSetting(NOMBREINFACO, "ULTIMONUMEROCONSULTADOHASTA", "COMPROBANTES")
+        cmbmes.Items.AddRange({"ENERO", "FEBRERO", "MARZO", "ABRIL", "MAYO", "JUNIO", "JULIO", "AGOSTO", "SEPTIEMBRE", "OCTUBRE", "NOVIEMBRE", "DICIEMBRE"})
     End Sub
 
     Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles Button2.Click

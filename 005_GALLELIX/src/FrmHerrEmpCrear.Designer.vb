@@ -46,7 +46,6 @@ Partial Class FrmHerrEmpCrear
         '
         Me.txtdirectorio.Location = New System.Drawing.Point(150, 15)
         Me.txtdirectorio.Name = "txtdirectorio"
-        Me.txtdirectorio.ReadOnly = True
         Me.txtdirectorio.Size = New System.Drawing.Size(60, 20)
         Me.txtdirectorio.TabIndex = 1
         '

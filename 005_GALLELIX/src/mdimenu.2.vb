@@ -336,6 +336,7 @@ Partial Public Class mdimenu
     Private Sub LibroMayorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LibroMayorToolStripMenuItem.Click
         FrmContaLibroMayorTotal.MdiParent = Me
         FrmContaLibroMayorTotal.Show()
+        FrmContaLibroMayorTotal.presentar_cuentas()
     End Sub
 
     Private Sub CierreDePeriodoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CierreDePeriodoToolStripMenuItem.Click

@@ -565,8 +565,7 @@ Public Class ContabilidadTests
         Manejar(f, "DataGridView2_CellDoubleClick", f.DataGridView2, New DataGridViewCellEventArgs(0, 0))
         Assert.Equal({"BUSCAR 96", Ruc, "CLIENTE CONTA", "Actualizar"}, {f.txtconcepto.Text, f.txtruc.Text, f.txtnombre.Text, f.Button1.Text})
         Assert.Equal("1.01.01.01|CAJA|12.00|", Fila(f, 1))
-        f.cmbmes.Text = "FEBRERO"
-        Manejar(f, "cmbmes_SelectedIndexChanged", f.cmbmes, EventArgs.Empty)
+        f.cmbmes.SelectedItem = "FEBRERO"
         Assert.Equal(New Date(Now.Year, 2, 1), f.dtdesde.Value.Date)
         Assert.Equal(New Date(Now.Year, 3, 1).AddDays(-1), f.dthasta.Value.Date)
         f.Close()
@@ -646,17 +645,21 @@ Public Class ContabilidadTests
         Entorno.Empresa("delete from transacciones where diario=99613")
     End Sub
 
-    ' J219 + J220: the ledger: accounts with their year's balance (zero ones dropped on Yes),
-    ' then each account's movements and period balance; both lists go to the clipboard.
+    ' J219 + J220: the ledger: the menu offers the accounts' list (declined, it enables the step);
+    ' accounts with their year's balance (zero ones dropped on Yes), then each account's movements
+    ' and period balance; both lists go to the clipboard.
     <Fact>
     Public Sub J219_J220_libro_mayor_y_copia_para_excel()
         Dim r = Diarios(#3/5/2024#)
         Dim n = r.Select(AddressOf Numero).ToArray()
-        Dim f = Abrir(Of FrmContaLibroMayorTotal)(Entorno.Menu().LibroMayorToolStripMenuItem)
+        Dim f As FrmContaLibroMayorTotal
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.No))
+            f = Abrir(Of FrmContaLibroMayorTotal)(Entorno.Menu().LibroMayorToolStripMenuItem)
+        End Using
         f.dtdesde.Value = #3/1/2024#
         f.dthasta.Value = #3/31/2024#
         Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes), Dialogos.Boton(DialogResult.Yes))
-            Manejar(f, "Button3_Click", f.Button3, EventArgs.Empty)
+            f.Button3.PerformClick()
         End Using
         Dim cuentas = Enumerable.Range(0, f.g.Rows.Count).Select(Function(i) String.Join("|", Enumerable.Range(0, 5).Select(Function(c) f.g.Rows(i).Cells(c).Value & ""))).ToList()
         Assert.Contains("1.01.05.03|ANTICIPO DE IMPUESTO A LA RENTA|0.00|35.00|2", cuentas)
@@ -725,32 +728,25 @@ Public Class ContabilidadTests
         Borrar(referencias)
     End Sub
 
-    ' J226: the ratio picked with F1 is computed from its formula over the accounts named in its
-    ' table, and listed in repindices for the report.
+    ' J226: F1 offers the ratios a new company ships; each is computed from its formula over the
+    ' chart's summary accounts named in its table, and listed in repindices for the report. A
+    ' September voucher: cash 80 and expenses 20 against suppliers 20 and sales 80.
     <Fact>
-    Public Sub J226_indice_financiero_desde_su_formula()
-        Dim referencia = Grupo96("1.01.02.02", "1.01.03.02")
-        Entorno.Empresa("delete from formulaindices where nombre='LIQ96'")
-        ' The ratio and its table: no screen of the program writes them.
-        Entorno.Empresa("insert into formulaindices(nombre,concepto,formula,tabla) values('LIQ96','LIQUIDEZ NOVENTA Y SEIS','UNO / DOS','if96')")
-        Entorno.Empresa("drop table if exists if96")
-        Entorno.Empresa("create table if96(formula VARCHAR(200), total DOUBLE, `ANTICIPOS A EMPLEADOS` DOUBLE, `PRODUCTOS EN PROCESO` DOUBLE)")
-        Entorno.Empresa("insert into if96(formula) values('[ANTICIPOS A EMPLEADOS]/[PRODUCTOS EN PROCESO]')")
+    Public Sub J226_indices_financieros_de_la_empresa_nueva()
+        Entorno.Menu()
+        Dim referencia = Diario(#9/10/2024#, "1.01.01.01||80||", "5.02.01.11||20||", "2.01.03.01|||20|", "4.01.01|||80|")
         Dim f = Abrir(Of FrmContaRepIF)(Entorno.Menu().IndicesFinancierosToolStripMenuItem)
-        Using d As New Dialogos(Elegir("LIQUIDEZ NOVENTA Y SEIS"))
+        Using d As New Dialogos(Elegir("RENTABILIDAD SOBRE VENTAS"))
             Manejar(f, "txtif_KeyDown", f.txtif, New KeyEventArgs(Keys.F1))
         End Using
-        Assert.Equal("LIQ96", f.txtif.Text)
-        f.dtfecha.Value = #4/15/2024#
+        Assert.Equal("RENTABILIDAD", f.txtif.Text)
+        f.dtfecha.Value = #9/15/2024#
         f.chkacumulado.Checked = False
         Dim desde = Marca()
         f.Button1.PerformClick()
-        Assert.True(EnLog(desde, "/REPCONTAIF LIQ96"))
-        Assert.Equal("30|10|3", CStr(Entorno.Empresa("select concat(`ANTICIPOS A EMPLEADOS`,'|',`PRODUCTOS EN PROCESO`,'|',total) from if96")))
-        Assert.Equal(3.0, CDbl(Entorno.Empresa("select total from repindices where nombre='LIQ96'")))
+        Assert.True(EnLog(desde, "/REPCONTAIF RENTABILIDAD"))
+        Assert.Equal("ENDEUDAMIENTO=0.25,LIQUIDEZ=4,RENTABILIDAD=0.75", CStr(Entorno.Empresa("select group_concat(nombre,'=',total order by nombre) from repindices")))
         f.Close()
-        Entorno.Empresa("delete from formulaindices where nombre='LIQ96'")
-        Entorno.Empresa("drop table if exists if96")
         Borrar(referencia)
     End Sub
 

@@ -255,12 +255,13 @@ Public Module Entorno
         Next
     End Sub
 
-    ' Herramientas › Empresa › Crear: a new company of the name in the next directory (its
-    ' database made through PrParametros /CREAROBDC, waited for to its last view). Returns its directorio.
-    Public Function NuevaEmpresa(nombre As String) As String
+    ' Herramientas › Empresa › Crear: a new company of the name in the next directory or the one
+    ' typed (its database made through PrParametros /CREAROBDC, waited for to its last view). Returns its directorio.
+    Public Function NuevaEmpresa(nombre As String, Optional directorio As String = "") As String
         Menu().CrearToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmHerrEmpCrear
-        Dim directorio = f.txtdirectorio.Text
+        If directorio <> "" Then f.txtdirectorio.Text = directorio
+        directorio = f.txtdirectorio.Text
         Bash("mariadb --protocol=tcp -h 127.0.0.1 -P " & Puerto & " -u root -e 'drop database if exists GALLELIX" & directorio & "'")
         f.txtnombre.Text = nombre
         Using d As New Dialogos()

@@ -23,6 +23,12 @@ Public Class MantenimientoTests
         Try
             Assert.True(Dialogos.Esperar(Function() Entorno.Sql("GALLELIX", "select count(*) from information_schema.tables where table_schema=@p0 and table_name='productos'", "gallelix" & directorio) > 0, 60000), "no se creo la base de la empresa")
             Assert.Equal(Format(Val(directorio) + 1, "000"), f.txtdirectorio.Text)
+            ' A typed directory that has a company is refused.
+            f.txtdirectorio.Text = directorio : f.txtnombre.Text = "SUCURSAL SUR"
+            Using d As New Dialogos()
+                f.Button1.PerformClick()
+                Assert.Contains(d.Textos, Function(s) s.Contains("Ya existe una empresa en el directorio " & directorio))
+            End Using
             Using d As New Dialogos()
                 m.ToolStripMenuItem32.PerformClick()
             End Using

@@ -144,14 +144,13 @@ Public Class SRITests
     End Sub
     ' J252: two branches' sales and customers are merged into the joint company (directory 99):
     ' the second branch's sales keep their number with a trailing 0, a customer of both is kept
-    ' once; the same branch twice is refused. The branches are made in Empresa › Crear and their
-    ' sales and customers in a session of each (VentaEnSucursal).
+    ' once; the same branch twice is refused. The branches and the joint company (typed directory
+    ' 99) are made in Empresa › Crear and the branches' sales and customers in a session of each (VentaEnSucursal).
     <Fact>
     Public Sub J252_une_los_datos_de_dos_sucursales_para_el_sri()
         Entorno.Menu()
-        ' The joint company's database: no screen makes directory 99 (Empresa › Crear takes the next one).
-        Entorno.Bash("bash 005_GALLELIX/db/crear.sh --empresa GALLELIX99 >/dev/null")
-        Entorno.Sql("GALLELIX", "delete from empresas where nombre in ('SUCURSAL 96','SUCURSAL 97')")
+        Entorno.Sql("GALLELIX", "delete from empresas where nombre in ('SUCURSAL 96','SUCURSAL 97') or directorio='99'")
+        Entorno.NuevaEmpresa("SRI UNIDAS", "99")
         Dim directorios As New List(Of String), ventas As New List(Of String)
         For Each b In {"SUCURSAL 96", "SUCURSAL 97"}
             directorios.Add(Entorno.NuevaEmpresa(b))
@@ -175,7 +174,7 @@ Public Class SRITests
         Assert.Equal("0999600006,1715551238", CStr(Entorno.Sql("GALLELIX99", "select group_concat(ruc order by ruc) from clientes")))
         Assert.Equal(ventas(0) & "," & ventas(1) & "0", CStr(Entorno.Sql("GALLELIX99", "select group_concat(refegreso order by refegreso) from egresocab")))
         f.Close()
-        Entorno.Sql("GALLELIX", "delete from empresas where directorio in (@p0,@p1)", directorios(0), directorios(1))
+        Entorno.Sql("GALLELIX", "delete from empresas where directorio in (@p0,@p1,'99')", directorios(0), directorios(1))
     End Sub
 
     ' In a child process (J252): logs in to the branch SRI_SUCURSAL as the user does and sells
