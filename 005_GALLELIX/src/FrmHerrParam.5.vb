@@ -393,20 +393,25 @@ Partial Public Class FrmHerrParam
         ' user answers No.
         SaveSetting(NOMBREINFACO, "DATOSBASICOS", "INFORME GERENCIAL ENVIAR", Val(chkinformegerencial.Checked))
         If MsgBox("Desea generar informe gerencial a mail  ", MsgBoxStyle.YesNo) = vbYes Then
-            INFORMEGERENCIAL()
-
-            MsgBox("Listo informe enviado al mail: " & txtemail.Text)
-
+            Try
+                INFORMEGERENCIAL()
+                MsgBox("Listo informe enviado al mail: " & txtemail.Text)
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            End Try
         End If
     End Sub
 
     Private Sub Button26_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button26.Click
 
-        ' The confirmation is shown once the call returns. Nothing here checks whether the mail
-        ' was delivered.
+        ' The confirmation is shown once the mail server took the mail; else its error.
         If MsgBox("Desea enviar analisis a soporte cydatec", MsgBoxStyle.YesNo) = vbYes Then
-            enviaramailDESFASEINFORMACION("", "", "soporte@soporte-tecnico.example", "", "")
-            MsgBox("Listo enviado al mail soporte")
+            Try
+                enviaramailDESFASEINFORMACION("", "", "soporte@soporte-tecnico.example", "", "")
+                MsgBox("Listo enviado al mail soporte")
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            End Try
         End If
     End Sub
 

@@ -755,7 +755,7 @@ Partial Public Class FrmVentaNuevo
                     rsr.MoveNext()
                 End While
                 rsr.Close()
-                conivaiva = Math.Round(conivaiva, 2)
+                conivaiva = Format(conivaiva, "0.00") : sinivaiva = Format(sinivaiva, "0.00")
                 sumassiniva = conivaiva + sinivaiva
 
                 If cmbtipodoc.Text <> "PROFORMA" Then
@@ -772,16 +772,10 @@ Partial Public Class FrmVentaNuevo
                     cn.Execute("UPDATE NUMERACION SET NUMERO=" & NUMERODIARIO & " WHERE documento='DIARIO'")
 
                     ''''''''' asiento descuento ''''''''''''''''''
-                    cta = Format((sumassiniva / 100) * Val(txtdescuentoporc.Text), "0.00")
-                    cta = Val(txtdescuento.Text)
-
-                    'MODIFICACON DE DESCUENTO
-                    cta = 0
-                    For z = 1 To g.Rows - 1
-                        If Val(g.TextMatrix(z, 4)) <> Val(g.TextMatrix(z, 11)) Then
-                            cta = cta + (Val(g.TextMatrix(z, 11) * Val(g.TextMatrix(z, 3))) - Val(g.TextMatrix(z, 5)))
-                        End If
-                    Next
+                    ' The discount (the lines' and the header's) is what the sales lose from their
+                    ' amount before the discount (conivaiva, sinivaiva, credited below) to the net
+                    ' bases txtiva and txtiva0; 0 without a discount.
+                    cta = Math.Round(sumassiniva - Val(txtiva.Text) - Val(txtiva0.Text), 2)
 
                     rsco = New ADODB.Recordset
                     rsco.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSql(GetSetting(NOMBREINFACO, "DATOSBASICOS", "FDSCTOCUENTA", "")) & "'", cncontable, CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
@@ -793,7 +787,7 @@ Partial Public Class FrmVentaNuevo
                             ' retentions and card are posted positive, while sales, VAT, transport
                             ' and tip are posted negative. VerAsientoCuadre below checks that they
                             ' net to zero.
-                            cncontable.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & TextoSql(rsco.Fields("CUENTA").Value) & "','" & TextoSql(rsco.Fields("NOMBRECUENTA").Value) & "'," & NUMERODIARIO & ",1,'" & TextoSql(Mid(txtconcepto.Text, 1, 35)) & "   " & TextoSql(Mid(txtnombre.Text, 1, 35)) & "','" & PREFIJOT & TextoSql(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & cta + Val(TXTDESC0.Text) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & TextoSql(usuario) & "')")
+                            cncontable.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & TextoSql(rsco.Fields("CUENTA").Value) & "','" & TextoSql(rsco.Fields("NOMBRECUENTA").Value) & "'," & NUMERODIARIO & ",1,'" & TextoSql(Mid(txtconcepto.Text, 1, 35)) & "   " & TextoSql(Mid(txtnombre.Text, 1, 35)) & "','" & PREFIJOT & TextoSql(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & cta & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & TextoSql(usuario) & "')")
                         End If
                     End If
                     ''''''''''''''''''''''''''''''' ASIENTO DE IVA'''''''1010.1010.10 '''''''''''''''''''''''''''''''
@@ -813,10 +807,9 @@ Partial Public Class FrmVentaNuevo
 
                     If rsco.EOF = False Then
                         If chkparafacturar.Checked = False Then
-                            ' txtiva holds the subtotal with VAT (stored as tsubtotalconiva in the
-                            ' header), not the VAT amount. That amount is posted separately below
-                            ' from txtvaloriva.
-                            cncontable.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & TextoSql(rsco.Fields("CUENTA").Value) & "','" & TextoSql(rsco.Fields("NOMBRECUENTA").Value) & "'," & NUMERODIARIO & ",1,'" & TextoSql(Mid(txtconcepto.Text, 1, 35)) & "   " & TextoSql(Mid(txtnombre.Text, 1, 35)) & "','" & PREFIJOT & TextoSql(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & Val(txtiva.Text) * -1 & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & TextoSql(usuario) & "')")
+                            ' The VAT-bearing sales before the discount, not the VAT amount. That
+                            ' amount is posted separately below from txtvaloriva.
+                            cncontable.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & TextoSql(rsco.Fields("CUENTA").Value) & "','" & TextoSql(rsco.Fields("NOMBRECUENTA").Value) & "'," & NUMERODIARIO & ",1,'" & TextoSql(Mid(txtconcepto.Text, 1, 35)) & "   " & TextoSql(Mid(txtnombre.Text, 1, 35)) & "','" & PREFIJOT & TextoSql(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & conivaiva * -1 & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & TextoSql(usuario) & "')")
                         End If
                     End If
 
@@ -838,9 +831,8 @@ Partial Public Class FrmVentaNuevo
 
                     If rsco.EOF = False Then
                         If chkparafacturar.Checked = False Then
-                            ' txtiva0 holds the subtotal without VAT (stored as tsubtotalsiniva in
-                            ' the header).
-                            cncontable.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & TextoSql(rsco.Fields("CUENTA").Value) & "','" & TextoSql(rsco.Fields("NOMBRECUENTA").Value) & "'," & NUMERODIARIO & ",1,'" & TextoSql(Mid(txtconcepto.Text, 1, 35)) & "   " & TextoSql(Mid(txtnombre.Text, 1, 35)) & "','" & PREFIJOT & TextoSql(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & Val(txtiva0.Text) * -1 & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & TextoSql(usuario) & "')")
+                            ' The zero-rate sales before the discount.
+                            cncontable.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & TextoSql(rsco.Fields("CUENTA").Value) & "','" & TextoSql(rsco.Fields("NOMBRECUENTA").Value) & "'," & NUMERODIARIO & ",1,'" & TextoSql(Mid(txtconcepto.Text, 1, 35)) & "   " & TextoSql(Mid(txtnombre.Text, 1, 35)) & "','" & PREFIJOT & TextoSql(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & sinivaiva * -1 & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & TextoSql(usuario) & "')")
                         End If
                     End If
 

@@ -811,7 +811,8 @@ Module Mdlprincipal
         ImprimirConPrParametros("/REPPRODMASVEND", CStr(IndicaImpresion))
     End Sub
 
-    ' ==== correo: SMTP de DATOSBASICOS (HOST, PUERTO, EMAIL, CLAVE) ====
+    ' ==== correo: SMTP de DATOSBASICOS (HOST, PUERTO, EMAIL, CLAVE); sin HOST, el servidor de
+    ' correo de esta maquina (localhost), y el puerto 25 sin PUERTO ====
     Private Sub EnviarCorreoMdl(ByVal para As String, ByVal asunto As String, ByVal cuerpo As String, ByVal copia As String, ByVal ParamArray adjuntos() As String)
         Dim remitente As String = Trim(GetSetting(NOMBREINFACO, "DATOSBASICOS", "EMAIL", ""))
         Dim mensaje As New System.Net.Mail.MailMessage(remitente, para, asunto, cuerpo)
@@ -819,7 +820,9 @@ Module Mdlprincipal
         For Each adjunto As String In adjuntos
             If Trim(adjunto) <> "" Then mensaje.Attachments.Add(New System.Net.Mail.Attachment(adjunto))
         Next
-        Dim smtp As New System.Net.Mail.SmtpClient(GetSetting(NOMBREINFACO, "DATOSBASICOS", "HOST", ""), Val(GetSetting(NOMBREINFACO, "DATOSBASICOS", "PUERTO", "25")))
+        Dim host As String = Trim(GetSetting(NOMBREINFACO, "DATOSBASICOS", "HOST", ""))
+        Dim puerto As Integer = Val(GetSetting(NOMBREINFACO, "DATOSBASICOS", "PUERTO", ""))
+        Dim smtp As New System.Net.Mail.SmtpClient(If(host = "", "localhost", host), If(puerto = 0, 25, puerto))
         smtp.Credentials = New System.Net.NetworkCredential(remitente, GetSetting(NOMBREINFACO, "DATOSBASICOS", "CLAVE", ""))
         smtp.Send(mensaje)
         mensaje.Dispose()

@@ -410,7 +410,7 @@ Partial Class mdimenu
         'NewToolStripMenuItem
         '
         Me.NewToolStripMenuItem.Name = "NewToolStripMenuItem"
-        Me.NewToolStripMenuItem.Text = "&Nueva bodega"
+        Me.NewToolStripMenuItem.Text = "Nueva bodega"
         '
         'EstablecerBodegaToolStripMenuItem
         '
@@ -524,7 +524,7 @@ Partial Class mdimenu
         'OptionsToolStripMenuItem
         '
         Me.OptionsToolStripMenuItem.Name = "OptionsToolStripMenuItem"
-        Me.OptionsToolStripMenuItem.Text = "&Factura"
+        Me.OptionsToolStripMenuItem.Text = "Factura"
         '
         'NotasDeCreditoAFacturaToolStripMenuItem
         '

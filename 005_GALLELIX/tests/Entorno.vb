@@ -179,13 +179,13 @@ Public Module Entorno
         f.Close()
     End Sub
 
-    ' Productos › Mantenimiento: code, description, cost and price (VAT included), Guardar. A stock
-    ' is then counted in Toma física de inventarios, the code scanned unit by unit until the count
+    ' Productos › Mantenimiento: code, description, cost and price (VAT included), «Con IVA» unless
+    ' told, Guardar. A stock is then counted in Toma física de inventarios, the code scanned unit by unit until the count
     ' shows it, and registered (F12): the stock becomes the count.
-    Public Sub NuevoProducto(codigo As String, descripcion As String, costo As Double, precio As Double, stock As Integer)
+    Public Sub NuevoProducto(codigo As String, descripcion As String, costo As Double, precio As Double, stock As Integer, Optional conIva As Boolean = True)
         Menu().MantenimientoToolStripMenuItem.PerformClick()
         Dim p = GALLELIX.My.MyProject.Forms.FrmProdNuevo
-        p.txtcodigo.Text = codigo : p.txtdescripcion.Text = descripcion : p.txtcosto.Text = CStr(costo) : p.txtprecio.Text = CStr(precio)
+        p.txtcodigo.Text = codigo : p.txtdescripcion.Text = descripcion : p.txtcosto.Text = CStr(costo) : p.txtprecio.Text = CStr(precio) : p.chkiva.Checked = conIva
         Using d As New Dialogos()
             p.Button1.PerformClick()
         End Using

@@ -5,9 +5,10 @@ Imports GALLELIX
 ' GALLELIX's outside pieces through its own code: an Excel export (stubs/Excel), the delivery-note
 ' PDF (iTextSharp) and its viewer, PrParametros started from a report menu and a report form
 ' (stubs/programas, installed in the working directory by instalar.sh), and the management
-' report mailed on exit to a local SMTP server (python3-aiosmtpd). Company DB GALLELIX001 on the
-' private MariaDB (stubs/db/start.sh, 005_GALLELIX/db/crear.sh). Paths like C:\GALLELIX\X run
-' without MONO_IOMAP: they name a file of that literal name in the working directory.
+' report mailed on exit to a local SMTP server on port 25 (python3-aiosmtpd). Company DB
+' GALLELIX001 on the private MariaDB (stubs/db/start.sh, 005_GALLELIX/db/crear.sh). Paths like
+' C:\GALLELIX\X run without MONO_IOMAP: they name a file of that literal name in the working
+' directory.
 Public Class FueraTests
     Private Const Ruc As String = "1790000001001"
     Private Shared desde As Long
@@ -102,25 +103,17 @@ Public Class FueraTests
     End Sub
 
     ' Exiting ends the process (End), so the exit runs in a child test process while this one
-    ' holds the mail server.
+    ' holds the mail server (HerramientasTests.Correo).
     <Fact>
     Public Sub Salir_con_el_informe_gerencial_activo_envia_el_correo()
-        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        l.Start()
-        Dim puertoSmtp = CType(l.LocalEndpoint, Net.IPEndPoint).Port
-        l.Stop()
-        Dim servidor = Process.Start(New ProcessStartInfo("/usr/bin/python3", "-u -m aiosmtpd -n -l 127.0.0.1:" & puertoSmtp) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim recibido = servidor.StandardOutput.ReadToEndAsync()
-        Threading.Thread.Sleep(1500)
         Dim consola = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), ".nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe")
         Dim hijo As New ProcessStartInfo("mono", $"""{consola}"" ""{New Uri(GetType(FueraTests).Assembly.CodeBase).LocalPath}"" -method GALLELIX.Tests.FueraTests.Salida -parallel none -noshadow") With {.UseShellExecute = False}
-        hijo.EnvironmentVariables("FUERA_SMTP") = puertoSmtp.ToString()
-        Using p = Process.Start(hijo)
-            p.WaitForExit(120000)
-        End Using
-        Threading.Thread.Sleep(1000)
-        servidor.Kill()
-        Dim correo = recibido.Result
+        hijo.EnvironmentVariables("FUERA_SMTP") = "25"
+        Dim correo = HerramientasTests.Correo(Sub()
+                                                  Using p = Process.Start(hijo)
+                                                      p.WaitForExit(120000)
+                                                  End Using
+                                              End Sub)
         Assert.Contains("Subject: INFORME GERENCIAL " & CStr(Entorno.Sql("GALLELIX", "select nombre from empresas where directorio='001'")), correo)
         Assert.Contains("To: gerencia@empresa.example", correo)
     End Sub
@@ -128,13 +121,11 @@ Public Class FueraTests
     <EnProcesoHijo>
     Public Sub Salida()
         Sesion()
-        ' Parámetros: the mail server and its password (Actualizar of the electronic-invoicing tab),
-        ' the company's e-mail (Empresa) and the management report sent on exit, not sent now.
+        ' Parámetros: the company's e-mail (Empresa) and the management report sent on exit, not
+        ' sent now; no mail server set.
         Dim p = Entorno.Parametros()
-        p.txthost.Text = "127.0.0.1" : p.txtpuerto.Text = Environment.GetEnvironmentVariable("FUERA_SMTP") : p.txtclave.Text = "clave"
         p.txtemail.Text = "gerencia@empresa.example" : p.chkinformegerencial.Checked = True
         Using d As New Dialogos()
-            Pulsar(p.Button13)
             Pulsar(p.Button4)
             Pulsar(p.Button25)
         End Using

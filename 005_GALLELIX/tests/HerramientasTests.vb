@@ -464,7 +464,6 @@ Public Class HerramientasTests
         Try
             f.CMBFACTELECTRONICA.Text = "SI"
             f.txtfechavencimientocertificado.Text = "31/12/2030"
-            f.txthost.Text = "127.0.0.1"
             Using d As New Dialogos()
                 Pulsar(f.Button13)
             End Using
@@ -717,6 +716,7 @@ Public Class HerramientasTests
             "<step><start_location><lat>-2.9</lat><lng>-79.0</lng></start_location><duration><value>60</value><text>1 min</text></duration><distance><text>0.5 km</text></distance><html_instructions>Norte</html_instructions></step>" &
             "<step><start_location><lat>-2.8</lat><lng>-78.9</lng></start_location><duration><value>120</value><text>2 min</text></duration><distance><text>1 km</text></distance><html_instructions>Este</html_instructions></step>" &
             "<duration><value>180</value></duration><distance><value>1500</value></distance></leg></route></DirectionsResponse>")
+        File.WriteAllText(Path.Combine(carpeta, "rechazo.xml"), "<DirectionsResponse><status>REQUEST_DENIED</status></DirectionsResponse>")
         Dim base As String = Nothing
         Dim web = Servidor(carpeta, base)
         Try
@@ -733,6 +733,19 @@ Public Class HerramientasTests
             Finally
                 f.Close()
             End Try
+            ' Ventas › Clientes › Ruta google: two addresses, Calcular ruta; then a service that refuses
+            Entorno.Menu().RutaGoogleToolStripMenuItem.PerformClick()
+            Dim g = GALLELIX.My.MyProject.Forms.FrmGoogleRuta
+            g.txtorigen.Text = "AV LOJA" : g.txtdestino.Text = "AV SOLANO"
+            g.Button1.PerformClick()
+            Assert.Equal({"-2.9, -79.0   1 min   0.5 km   Norte", "-2.8, -78.9   2 min   1 km   Este"}, g.lstpuntos.Items.Cast(Of String)().ToArray())
+            Assert.Equal("Distancia total: 1500 m   Duracion total: 180 s", g.lblresultado.Text)
+            GALLELIX.My.MySettings.Default("DireccionRuta") = base & "rechazo.xml?"
+            g.Button1.PerformClick()
+            Assert.Empty(g.lstpuntos.Items)
+            Assert.Equal("Estado: REQUEST_DENIED", g.lblresultado.Text)
+            g.Close()
+            GALLELIX.My.MySettings.Default("DireccionRuta") = base & "ruta.xml?"
             Dim r As New Ruta()
             Dim puntos = r.CalcularRuta("AV LOJA", "AV SOLANO", Ruta.TipoTransporte.Andando, Ruta.RestriccionesVias.Sin_Peajes, New ArrayList From {"PARQUE CALDERON"}, True)
             Assert.Equal("OK", r.Status)
@@ -959,17 +972,11 @@ Public Class HerramientasTests
         Assert.Equal({"906", "PEREZ LOPEZ JUAN PABLO", "960", "0", "0", "40", "80", "1000", "80", "75", "90.72", "0", "107.04"}, fila.Elements(ss + "Cell").Select(Function(c) c.Value).ToArray())
     End Sub
 
-    ' Runs accion with DATOSBASICOS HOST/PUERTO/EMAIL/CLAVE pointed at a python3 aiosmtpd server on a
-    ' free port of 127.0.0.1; puts the settings back after and returns the message the server printed.
-    Private Shared Function Correo(accion As Action) As String
-        Dim claves = {"HOST", "PUERTO", "EMAIL", "CLAVE"}
-        Dim previos = claves.Select(Function(k) GetSetting("GALLELIX", "DATOSBASICOS", k, Nothing)).ToArray()
-        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        l.Start()
-        Dim puerto = CType(l.LocalEndpoint, Net.IPEndPoint).Port
-        l.Stop()
+    ' Runs accion while a python3 aiosmtpd server listens on 127.0.0.1:25, the mail server of this
+    ' machine the program sends to when none is set, and returns the message the server printed.
+    Friend Shared Function Correo(accion As Action) As String
         Dim salida As New Text.StringBuilder
-        Dim p = Process.Start(New ProcessStartInfo("/usr/bin/python3", "-u -m aiosmtpd -n -l 127.0.0.1:" & puerto) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim p = Process.Start(New ProcessStartInfo("/usr/bin/python3", "-u -m aiosmtpd -n -l 127.0.0.1:25") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         AddHandler p.OutputDataReceived, Sub(s, e)
                                              SyncLock salida
                                                  salida.AppendLine(e.Data)
@@ -979,16 +986,13 @@ Public Class HerramientasTests
         Try
             Assert.True(Dialogos.Esperar(Function()
                                              Try
-                                                 Using c As New Net.Sockets.TcpClient("127.0.0.1", puerto)
+                                                 Using c As New Net.Sockets.TcpClient("127.0.0.1", 25)
                                                      Return True
                                                  End Using
                                              Catch
                                                  Return False
                                              End Try
                                          End Function), "aiosmtpd no arranco")
-            For Each par In {"HOST|127.0.0.1", "PUERTO|" & puerto, "EMAIL|gerencia@empresa.example", "CLAVE|clave"}
-                SaveSetting("GALLELIX", "DATOSBASICOS", par.Split("|"c)(0), par.Split("|"c)(1))
-            Next
             accion()
             Dialogos.Esperar(Function() salida.ToString().Contains("END MESSAGE"))
             SyncLock salida
@@ -997,10 +1001,28 @@ Public Class HerramientasTests
         Finally
             p.Kill()
             p.Close()
-            For i = 0 To claves.Length - 1
-                If previos(i) Is Nothing Then DeleteSetting("GALLELIX", "DATOSBASICOS", claves(i)) Else SaveSetting("GALLELIX", "DATOSBASICOS", claves(i), previos(i))
-            Next
         End Try
+    End Function
+
+    ' Parámetros' mail button boton, answered Yes, with the company's e-mail saved as the sender
+    ' (Empresa tab, Actualizar) and no mail server set: with none on port 25 it shows the error and
+    ' the screen stays open; with one (Correo) it shows listo and the mail, returned, arrives.
+    Private Shared Function Enviar(f As FrmHerrParam, boton As Button, listo As String) As String
+        f.txtemail.Text = "gerencia@empresa.example"
+        Using d As New Dialogos()
+            Pulsar(f.Button4)
+        End Using
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            Pulsar(boton)
+            Assert.Contains(d.Textos, Function(t) t.Contains("could not be sent"))
+        End Using
+        Assert.True(f.Visible)
+        Return Correo(Sub()
+                          Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+                              Pulsar(boton)
+                              Assert.Contains(d.Textos, Function(t) t.Contains(listo))
+                          End Using
+                      End Sub)
     End Function
 
     <Fact>
@@ -1015,12 +1037,7 @@ Public Class HerramientasTests
                 Assert.DoesNotContain(d.Textos, Function(t) t.Contains("Listo informe"))
             End Using
             Assert.Equal("-1", GetSetting("GALLELIX", "DATOSBASICOS", "INFORME GERENCIAL ENVIAR", ""))
-            Dim mensaje = Correo(Sub()
-                                     Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
-                                         Pulsar(f.Button25)
-                                         Assert.Contains(d.Textos, Function(t) t.Contains("Listo informe enviado al mail"))
-                                     End Using
-                                 End Sub)
+            Dim mensaje = Enviar(f, f.Button25, "Listo informe enviado al mail")
             Assert.Contains("Subject: INFORME GERENCIAL " & EMPRESAACTUAL, mensaje)
             Assert.Contains("To: gerencia@empresa.example", mensaje)
             Assert.Contains("Caja egresos: ", mensaje)
@@ -1040,12 +1057,7 @@ Public Class HerramientasTests
         Entorno.CuentasDeVentas()
         Dim f = Parametros()
         Try
-            Dim mensaje = Correo(Sub()
-                                     Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
-                                         Pulsar(f.Button26)
-                                         Assert.Contains(d.Textos, Function(t) t.Contains("Listo enviado al mail soporte"))
-                                     End Using
-                                 End Sub)
+            Dim mensaje = Enviar(f, f.Button26, "Listo enviado al mail soporte")
             Assert.Contains("To: soporte@soporte-tecnico.example", mensaje)
             Assert.Contains("Subject: DESFASE INFORMACION " & EMPRESAACTUAL, mensaje)
             Assert.Matches("Diario " & descuadrado & ": 1[.,]20", mensaje)

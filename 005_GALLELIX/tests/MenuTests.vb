@@ -260,7 +260,8 @@ Public Class MenuTests
     End Sub
 
     ' J24, J25: a user sees only the modules of his usuarios row, and only the items he has a
-    ' restricciones_por_usuario row for; USUARIO is never restricted. User MENULIM is made in
+    ' restricciones_por_usuario row for (Ventas › Factura and Bodegas › Nueva bodega too); USUARIO
+    ' is never restricted. User MENULIM is made in
     ' Herramientas › Gestión (Guardar), "Notas de credito a factura" ticked in its submenu list
     ' (Aplicar), and Inventario and Contabilidad unticked in a child process (that button ends it).
     <Fact>
@@ -297,6 +298,7 @@ Public Class MenuTests
             Assert.True(m.NotasDeCreditoAFacturaToolStripMenuItem.Enabled)
             Assert.False(m.ToolStripMenuItem18.Enabled)
             Assert.False(m.ManteinimientoToolStripMenuItem.Enabled)
+            Assert.False(m.OptionsToolStripMenuItem.Enabled Or m.NewToolStripMenuItem.Enabled)
         Finally
             Mdlprincipal.usuario = anterior
             m.Dispose()

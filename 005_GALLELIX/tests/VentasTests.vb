@@ -59,15 +59,25 @@ Public Class VentasTests
     ' The user's own password (USUARIO has none) in FrmUsuarioClave, then Aceptar.
     Friend Shared ReadOnly Clave As Action(Of Form) = Sub(d) Dialogos.Controles(d).OfType(Of Button)().First(Function(b) b.Name = "Button1").PerformClick()
 
-    ' Ventas → Factura: customer by RUC + Enter, product by F1 in the grid, quantity typed,
-    ' SRI payment value, Guardar. Returns the number it was saved under.
-    Private Shared Function Vender(v As FrmVentaNuevo, cantidad As String, Optional cliente As String = Ruc, Optional plazo As String = Nothing, Optional producto As String = "PRODUCTO VENTAS") As String
+    ' The messages the last Vender's Guardar showed.
+    Friend Shared Mensajes As List(Of String)
+
+    ' Ventas → Factura: customer by RUC + Enter, product by F1 in the grid, quantity typed, a
+    ' discount when given («Descuento %» for "10%", else «Descuento $»), SRI payment value,
+    ' Guardar. Returns the number it was saved under.
+    Private Shared Function Vender(v As FrmVentaNuevo, cantidad As String, Optional cliente As String = Ruc, Optional plazo As String = Nothing, Optional producto As String = "PRODUCTO VENTAS", Optional descuento As String = Nothing) As String
         Dim numero = v.txtnumero.Text
         Lineas(v, cantidad, cliente, producto)
         If plazo IsNot Nothing Then v.cmbplazo.SelectedItem = plazo
+        If descuento IsNot Nothing Then
+            Using d As New Dialogos(Dialogos.Escribir(descuento.TrimEnd("%"c)))
+                If descuento.EndsWith("%") Then v.Button35.PerformClick() Else v.Button24.PerformClick()
+            End Using
+        End If
         Using d As New Dialogos()
             v.grillatipopagosri.set_TextMatrix(1, 2, v.txttotal.Text)
             v.Button1.PerformClick()
+            Mensajes = d.Textos
         End Using
         Return numero
     End Function
@@ -84,14 +94,14 @@ Public Class VentasTests
 
     ' A sale for other classes, saved from Ventas → Factura: an invoice (or the document type
     ' given) of one unit (10 + VAT 1.20) or the quantity given, of the product picked by its
-    ' description, «Para facturar» if asked.
-    Friend Shared Function FacturaA(Optional cliente As String = Ruc, Optional fecha As Date = Nothing, Optional tipo As String = "FACTURA", Optional cantidad As String = "1", Optional paraFacturar As Boolean = False, Optional producto As String = "PRODUCTO VENTAS") As String
+    ' description (a line each for "A|B"), «Para facturar» if asked, the discount given (Vender).
+    Friend Shared Function FacturaA(Optional cliente As String = Ruc, Optional fecha As Date = Nothing, Optional tipo As String = "FACTURA", Optional cantidad As String = "1", Optional paraFacturar As Boolean = False, Optional producto As String = "PRODUCTO VENTAS", Optional descuento As String = Nothing) As String
         Dim v = AbrirVenta()
         v.cmbtipodoc.Text = tipo
         v.Button4.PerformClick()
         If fecha <> Nothing Then v.dtfecha.Value = fecha
         v.chkparafacturar.Checked = paraFacturar
-        Return Vender(v, cantidad, cliente, producto:=producto)
+        Return Vender(v, cantidad, cliente, producto:=producto, descuento:=descuento)
     End Function
 
     ' Herramientas › Parámetros: the Ventas tab's fields as cambio sets them, Actualizar.
@@ -436,15 +446,20 @@ Public Class VentasTests
         GetType(Control).GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
     End Sub
 
-    ' Customer by RUC, product by F1 in the grid, the quantity typed (a sale not yet saved).
+    ' Customer by RUC, product by F1 in the grid, the quantity typed; a line each for "A|B" (a
+    ' sale not yet saved).
     Private Shared Sub Lineas(v As FrmVentaNuevo, cantidad As String, Optional cliente As String = Ruc, Optional producto As String = "PRODUCTO VENTAS")
         v.txtruc.Text = cliente
         Tecla(v.txtruc, Keys.Enter)
         v.g.Row = 1 : v.g.Col = 1
-        Using d As New Dialogos(Elegir(producto))
-            Tecla(v.g, Keys.F1)
-        End Using
-        Teclear(v.g, cantidad)
+        For Each p In producto.Split("|"c)
+            ' Enter on a line with its quantity opens the next one.
+            If v.g.get_TextMatrix(v.g.Row, 3) <> "" Then Tecla(v.g, Keys.Enter)
+            Using d As New Dialogos(Elegir(p))
+                Tecla(v.g, Keys.F1)
+            End Using
+            Teclear(v.g, cantidad)
+        Next
     End Sub
 
     ' J41: a 30-day term makes the sale CREDITO with the whole total on credit; the seller and the
@@ -630,6 +645,21 @@ Public Class VentasTests
         Assert.Equal("50", v.g.get_TextMatrix(1, 10))
         Assert.Equal(11.2, Val(v.txttotal.Text))
         SaveSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO", "BIEN")
+    End Sub
+
+    ' J40: «Descuento %» 10 and «Descuento $» 1.40 on two units each of a VAT-bearing and a
+    ' zero-rate product save a balanced entry with no «descuadrado» message: the sales credited
+    ' at their amount before the discount, the discount debited.
+    <Fact>
+    Public Sub VentasConDescuentoGuardanAsientoCuadrado()
+        Datos()
+        Entorno.NuevoProducto("VT0", "PRODUCTO SIN IVA", 1, 3, 10, conIva:=False)
+        For Each descuento In {"10%", "1.40"}
+            Dim diario = Entorno.Empresa("select diario from transacciones where referencia=@p0", "CV-" & FacturaA(cantidad:="2", producto:="PRODUCTO VENTAS|PRODUCTO SIN IVA", descuento:=descuento))
+            Assert.DoesNotContain(Mensajes, Function(t) t.Contains("descuadrado"))
+            Assert.Equal(0.0, CDbl(Entorno.Empresa("select round(sum(valor),2) from transacciones where diario=@p0", diario)))
+            Assert.Equal("-20.00|-6.00|" & If(descuento = "10%", "2.60", "1.40"), CStr(Entorno.Empresa("select group_concat(round(valor,2) order by cuenta separator '|') from transacciones where diario=@p0 and cuenta in ('4.01.01','4.01.02','4.01.10')", diario)))
+        Next
     End Sub
 
     ' J42: an advance entered in Anticipos de clientes (next number, no invoice yet) is offered when
