@@ -180,8 +180,8 @@ Public Module Entorno
     End Sub
 
     ' Productos › Mantenimiento: code, description, cost and price (VAT included), «Con IVA» unless
-    ' told, Guardar. A stock is then counted in Toma física de inventarios, the code scanned unit by unit until the count
-    ' shows it, and registered (F12): the stock becomes the count.
+    ' told, Guardar. A stock is then counted in Toma física de inventarios, the code scanned unit
+    ' by unit until the count shows it, and registered (F12): the stock becomes the count.
     Public Sub NuevoProducto(codigo As String, descripcion As String, costo As Double, precio As Double, stock As Integer, Optional conIva As Boolean = True)
         Menu().MantenimientoToolStripMenuItem.PerformClick()
         Dim p = GALLELIX.My.MyProject.Forms.FrmProdNuevo

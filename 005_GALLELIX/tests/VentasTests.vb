@@ -652,7 +652,6 @@ Public Class VentasTests
     ' at their amount before the discount, the discount debited.
     <Fact>
     Public Sub VentasConDescuentoGuardanAsientoCuadrado()
-        Datos()
         Entorno.NuevoProducto("VT0", "PRODUCTO SIN IVA", 1, 3, 10, conIva:=False)
         For Each descuento In {"10%", "1.40"}
             Dim diario = Entorno.Empresa("select diario from transacciones where referencia=@p0", "CV-" & FacturaA(cantidad:="2", producto:="PRODUCTO VENTAS|PRODUCTO SIN IVA", descuento:=descuento))
