@@ -29,6 +29,8 @@ Public Class FrmProdNuevo
         txtcosto.Text = ""
         txtprecio.Text = ""
         chkiva.Checked = True
+        txtminimo.Text = "" : txtmaximo.Text = "" : txtcategoria.Text = "" : txtfoto.Text = ""
+        txtpreciom.Text = "" : txtprecio3.Text = "" : txtcodigocuenta.Text = ""
         txtcodigo.Focus()
     End Sub
 
@@ -37,25 +39,31 @@ Public Class FrmProdNuevo
         If e.KeyCode <> Keys.Enter Then
             Exit Sub
         End If
-        Dim cn As New ADODB.Connection
-        Dim rs As New ADODB.Recordset
-        Dim cmd As New ADODB.Command
-        cn.CursorLocation = ADODB.CursorLocationEnum.adUseClient
-        cn.Open(NombreCONEXION & NombreBD & contraseñabd)
-        cmd.ActiveConnection = cn
-        cmd.CommandText = "select descripcion,costo,precio,conosiniva from productos where codigo=? and cbodega=?"
-        cmd.Parameters.Append(cmd.CreateParameter("codigo", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 255, txtcodigo.Text))
-        cmd.Parameters.Append(cmd.CreateParameter("cbodega", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 255, CODIGOBODEGA & ""))
-        rs.Open(cmd)
-        If Not rs.EOF Then
-            txtdescripcion.Text = rs.Fields("descripcion").Value & ""
-            txtcosto.Text = rs.Fields("costo").Value & ""
-            txtprecio.Text = rs.Fields("precio").Value & ""
-            chkiva.Checked = (rs.Fields("conosiniva").Value & "" = "*")
+        Dim fila As DataRow = FilaDe(BaseEmpresa, "select descripcion,costo,precio,conosiniva,minimo,maximo,categoria,foto,preciom,precio3,codigocuenta from productos where codigo=? and cbodega=?", txtcodigo.Text, CODIGOBODEGA & "")
+        If fila IsNot Nothing Then
+            txtdescripcion.Text = fila("descripcion") & ""
+            txtcosto.Text = fila("costo") & ""
+            txtprecio.Text = fila("precio") & ""
+            chkiva.Checked = (fila("conosiniva") & "" = "*")
+            txtminimo.Text = fila("minimo") & "" : txtmaximo.Text = fila("maximo") & "" : txtcategoria.Text = Trim(fila("categoria") & "")
+            txtfoto.Text = fila("foto") & "" : txtpreciom.Text = fila("preciom") & "" : txtprecio3.Text = fila("precio3") & ""
+            txtcodigocuenta.Text = fila("codigocuenta") & ""
         End If
-        rs.Close()
-        cn.Close()
         txtdescripcion.Focus()
+    End Sub
+
+    Private Sub txtcategoria_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtcategoria.KeyDown
+        If e.KeyCode = Keys.F1 Then ElegirEnLista(txtcategoria, "select categoria,categoria from categorias order by categoria", "CATEGORIA                          |  CATEGORIA                          ", NombreBD, contraseñabd)
+    End Sub
+
+    Private Sub txtcodigocuenta_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtcodigocuenta.KeyDown
+        If e.KeyCode = Keys.F1 Then ElegirEnLista(txtcodigocuenta, ListaCuentasMovimiento, "CUENTA                     |  NOMBRE DE CUENTA                                  ", NombreBDCON, CONTRASEÑABDCON)
+    End Sub
+
+    ' The picture file, chosen in the file dialog; with none the dialog's own name stays, as the
+    ' pictures list and the touch catalogue expect.
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then txtfoto.Text = OpenFileDialog1.FileName
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -63,42 +71,22 @@ Public Class FrmProdNuevo
             MsgBox("Ingrese el codigo y la descripcion", MsgBoxStyle.Information, "Productos")
             Exit Sub
         End If
-        Dim cn As New ADODB.Connection
-        Dim rs As New ADODB.Recordset
-        Dim cmd As New ADODB.Command
-        Dim existe As Boolean
-        Dim iva As String = IIf(chkiva.Checked, "*", " ")
-        cn.CursorLocation = ADODB.CursorLocationEnum.adUseClient
-        cn.Open(NombreCONEXION & NombreBD & contraseñabd)
-        cmd.ActiveConnection = cn
-        cmd.CommandText = "select codigo from productos where codigo=? and cbodega=?"
-        cmd.Parameters.Append(cmd.CreateParameter("codigo", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 255, Trim(txtcodigo.Text)))
-        cmd.Parameters.Append(cmd.CreateParameter("cbodega", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 255, CODIGOBODEGA & ""))
-        rs.Open(cmd)
-        existe = Not rs.EOF
-        rs.Close()
-        cmd = New ADODB.Command
-        cmd.ActiveConnection = cn
+        Dim existe As Boolean = FilaDe(BaseEmpresa, "select codigo from productos where codigo=? and cbodega=?", Trim(txtcodigo.Text), CODIGOBODEGA & "") IsNot Nothing
+        Dim sql As String
         If existe Then
-            cmd.CommandText = "update productos set descripcion=?,costo=?,precio=?,conosiniva=? where codigo=? and cbodega=?"
+            sql = "update productos set descripcion=?,costo=?,precio=?,conosiniva=?,minimo=?,maximo=?,categoria=?,FOTO=?,preciom=?,precio3=?,codigocuenta=? where codigo=? and cbodega=?"
         Else
-            ' The other columns start as a product moved in from another branch does; no ledger account
-            ' of its own, so a purchase takes the document type's expense account.
-            cmd.CommandText = "insert into productos(descripcion,costo,precio,conosiniva,codigo,cbodega,categoria,preciom,stock,minimo,maximo,fechacreacion,stockinicial,eti1,eti2,unid1,unid2,precio3,porc3,FOTO,porcpvp,porcmay,etiqueta,codigocuenta,estado_desactivado) values(?,?,?,?,?,?,' ',?,0,0,0,?,0,'UNID',' ',1,0,?,0,'OpenFileDialog1',0,0,' ','','NO')"
+            ' The other columns start as a product moved in from another branch does; without an
+            ' account of its own a purchase takes the document type's expense account.
+            sql = "insert into productos(descripcion,costo,precio,conosiniva,minimo,maximo,categoria,FOTO,preciom,precio3,codigocuenta,codigo,cbodega,fechacreacion,stock,stockinicial,eti1,eti2,unid1,unid2,porc3,porcpvp,porcmay,etiqueta,estado_desactivado) values(?,?,?,?,?,?,?,?,?,?,?,?,?,?,0,0,'UNID',' ',1,0,0,0,0,' ','NO')"
         End If
-        cmd.Parameters.Append(cmd.CreateParameter("descripcion", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 255, Trim(txtdescripcion.Text)))
-        cmd.Parameters.Append(cmd.CreateParameter("costo", ADODB.DataTypeEnum.adDouble, ADODB.ParameterDirectionEnum.adParamInput, , Val(txtcosto.Text)))
-        cmd.Parameters.Append(cmd.CreateParameter("precio", ADODB.DataTypeEnum.adDouble, ADODB.ParameterDirectionEnum.adParamInput, , Val(txtprecio.Text)))
-        cmd.Parameters.Append(cmd.CreateParameter("conosiniva", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 255, iva))
-        cmd.Parameters.Append(cmd.CreateParameter("codigo", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 255, Trim(txtcodigo.Text)))
-        cmd.Parameters.Append(cmd.CreateParameter("cbodega", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 255, CODIGOBODEGA & ""))
-        If Not existe Then
-            cmd.Parameters.Append(cmd.CreateParameter("preciom", ADODB.DataTypeEnum.adDouble, ADODB.ParameterDirectionEnum.adParamInput, , Val(txtprecio.Text)))
-            cmd.Parameters.Append(cmd.CreateParameter("fechacreacion", ADODB.DataTypeEnum.adDate, ADODB.ParameterDirectionEnum.adParamInput, , Now.Date))
-            cmd.Parameters.Append(cmd.CreateParameter("precio3", ADODB.DataTypeEnum.adDouble, ADODB.ParameterDirectionEnum.adParamInput, , Val(txtprecio.Text)))
-        End If
-        cmd.Execute()
-        cn.Close()
+        ' Without a wholesale price or third price they are the price, as before those fields.
+        Dim valores As New List(Of Object) From {Trim(txtdescripcion.Text), Val(txtcosto.Text), Val(txtprecio.Text), IIf(chkiva.Checked, "*", " "), Val(txtminimo.Text), Val(txtmaximo.Text),
+                   IIf(Trim(txtcategoria.Text) = "", " ", Trim(txtcategoria.Text)), IIf(Trim(txtfoto.Text) = "", "OpenFileDialog1", Trim(txtfoto.Text)),
+                   Val(IIf(Trim(txtpreciom.Text) = "", txtprecio.Text, txtpreciom.Text)), Val(IIf(Trim(txtprecio3.Text) = "", txtprecio.Text, txtprecio3.Text)), Trim(txtcodigocuenta.Text),
+                   Trim(txtcodigo.Text), CODIGOBODEGA & ""}
+        If Not existe Then valores.Add(Now.Date)
+        EjecutarEn(BaseEmpresa, sql, valores.ToArray())
         MsgBox("Producto guardado", MsgBoxStyle.Information, "Productos")
     End Sub
 End Class

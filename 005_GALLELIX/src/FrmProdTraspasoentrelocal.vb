@@ -302,7 +302,6 @@ Public Class FrmProdTraspasoentrelocal
     End Sub
 
     Private Sub GRILLA_KeyDownEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyDownEvent) Handles GRILLA.KeyDownEvent
-        Dim var
         If e.keyCode = 112 And GRILLA.Col = 0 Then
             If Trim(cmblocal2.Text) = "" Then
                 MsgBox("Ingrese Local destino", MsgBoxStyle.Critical, "Informacion")
@@ -319,50 +318,11 @@ Public Class FrmProdTraspasoentrelocal
                 PresentarProductoOrigen()
             End If
         End If
-        If e.keyCode = 46 Then
-            If Trim(GRILLA.Text) = "" Then
-                GRILLA.RemoveItem(GRILLA.Row)
-                GRILLA.Focus()
-            Else
-                GRILLA.Text = ""
-                GRILLA.Focus()
-            End If
-        End If
-        If e.keyCode = 13 Then
-            If GRILLA.Row = GRILLA.Rows - 1 Then
-                GRILLA.Col = 0
-                GRILLA.Rows = GRILLA.Rows + 1
-                GRILLA.Row = GRILLA.Rows - 1
-            Else
-                GRILLA.Col = 0
-                GRILLA.Row = GRILLA.Row + 1
-            End If
-        End If
-        If e.keyCode = 8 Then
-            var = Len(GRILLA.Text) - 1
-            If var < 0 Then
-                Beep()
-                Exit Sub
-            End If
-            Dim dirimp As Object
-            dirimp = Mid(GRILLA.Text, 1, var)
-            GRILLA.Text = dirimp
-        End If
+        TeclaGrilla(GRILLA, e.keyCode)
     End Sub
 
     Private Sub GRILLA_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles GRILLA.KeyPressEvent
-        If e.keyAscii <> 8 And e.keyAscii <> 13 And e.keyAscii <> 27 Then
-            If GRILLA.Col = 2 Then
-                GRILLA.Text = GRILLA.Text & Chr(e.keyAscii)
-            End If
-        End If
-        If GRILLA.Col = 2 Then
-            If Val(GRILLA.TextMatrix(GRILLA.Row, 2)) > Val(GRILLA.TextMatrix(GRILLA.Row, 3)) Then
-                MsgBox("No disponible", MsgBoxStyle.Information, "Información")
-                GRILLA.TextMatrix(GRILLA.Row, 2) = ""
-                Exit Sub
-            End If
-        End If
+        TeclearCantidad(GRILLA, e.keyAscii)
         If GRILLA.Col = 0 Then
             If Trim(cmblocal2.Text) = "" Then
                 MsgBox("Ingrese Local destino", MsgBoxStyle.Critical, "Informacion")
@@ -421,17 +381,7 @@ Public Class FrmProdTraspasoentrelocal
         rec.Close()
         con.Close()
         'terminar transferencia 16 agosto 2010
-        Dim i As Object
-        For i = GRILLA.Rows - 1 To 1 Step -1
-            If GRILLA.TextMatrix(GRILLA.Row, 0) = GRILLA.TextMatrix(i, 0) And i <> GRILLA.Row Then
-                MsgBox("El código del Item ya existe", vbInformation, "Informacion")
-                GRILLA.TextMatrix(GRILLA.Row, 0) = ""
-                GRILLA.TextMatrix(GRILLA.Row, 1) = ""
-                GRILLA.TextMatrix(GRILLA.Row, 2) = ""
-                GRILLA.TextMatrix(GRILLA.Row, 3) = ""
-            End If
-        Next i
-        GRILLA.Focus()
+        QuitarRepetido(GRILLA)
     End Sub
     Private Shared Function TextoSql(ByVal valor As Object) As String
         If valor Is Nothing OrElse IsDBNull(valor) Then Return ""
@@ -672,5 +622,74 @@ Public Class FrmProdTraspasoentrelocal
         Next
         registros.Close()
         conexion.Close()
+    End Sub
+
+    ''' <summary>
+    ''' The transfer grid's keys (here and in FrmBodTraspaso): Delete empties the cell or drops an
+    ''' empty line, Enter goes to the next line (a new one at the end), Backspace erases the last
+    ''' character.
+    ''' </summary>
+    Public Shared Sub TeclaGrilla(ByVal GRILLA As AxMSFlexGridLib.AxMSFlexGrid, ByVal keyCode As Integer)
+        Dim var
+        If keyCode = 46 Then
+            If Trim(GRILLA.Text) = "" Then
+                GRILLA.RemoveItem(GRILLA.Row)
+                GRILLA.Focus()
+            Else
+                GRILLA.Text = ""
+                GRILLA.Focus()
+            End If
+        End If
+        If keyCode = 13 Then
+            If GRILLA.Row = GRILLA.Rows - 1 Then
+                GRILLA.Col = 0
+                GRILLA.Rows = GRILLA.Rows + 1
+                GRILLA.Row = GRILLA.Rows - 1
+            Else
+                GRILLA.Col = 0
+                GRILLA.Row = GRILLA.Row + 1
+            End If
+        End If
+        If keyCode = 8 Then
+            var = Len(GRILLA.Text) - 1
+            If var < 0 Then
+                Beep()
+                Exit Sub
+            End If
+            Dim dirimp As Object
+            dirimp = Mid(GRILLA.Text, 1, var)
+            GRILLA.Text = dirimp
+        End If
+    End Sub
+
+    ''' <summary>A key typed in the quantity column: more than the origin's stock is refused.</summary>
+    Public Shared Sub TeclearCantidad(ByVal GRILLA As AxMSFlexGridLib.AxMSFlexGrid, ByVal keyAscii As Short)
+        If keyAscii <> 8 And keyAscii <> 13 And keyAscii <> 27 Then
+            If GRILLA.Col = 2 Then
+                GRILLA.Text = GRILLA.Text & Chr(keyAscii)
+            End If
+        End If
+        If GRILLA.Col = 2 Then
+            If Val(GRILLA.TextMatrix(GRILLA.Row, 2)) > Val(GRILLA.TextMatrix(GRILLA.Row, 3)) Then
+                MsgBox("No disponible", MsgBoxStyle.Information, "Información")
+                GRILLA.TextMatrix(GRILLA.Row, 2) = ""
+                Exit Sub
+            End If
+        End If
+    End Sub
+
+    ''' <summary>A code already on another line of the grid is cleared from this one.</summary>
+    Public Shared Sub QuitarRepetido(ByVal GRILLA As AxMSFlexGridLib.AxMSFlexGrid)
+        Dim i As Object
+        For i = GRILLA.Rows - 1 To 1 Step -1
+            If GRILLA.TextMatrix(GRILLA.Row, 0) = GRILLA.TextMatrix(i, 0) And i <> GRILLA.Row Then
+                MsgBox("El código del Item ya existe", vbInformation, "Informacion")
+                GRILLA.TextMatrix(GRILLA.Row, 0) = ""
+                GRILLA.TextMatrix(GRILLA.Row, 1) = ""
+                GRILLA.TextMatrix(GRILLA.Row, 2) = ""
+                GRILLA.TextMatrix(GRILLA.Row, 3) = ""
+            End If
+        Next i
+        GRILLA.Focus()
     End Sub
 End Class

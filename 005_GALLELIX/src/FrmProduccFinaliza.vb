@@ -1,6 +1,8 @@
 ''' <summary>
 ''' Finalizar orden: a production order still in REGISTRO becomes FINALIZADO, after which the order
-''' screen opens it read-only and refuses to save it again (FrmProduccOrden).
+''' screen opens it read-only and refuses to save it again (FrmProduccOrden). Its raw materials
+''' leave their warehouses' stock and its finished products enter theirs, each with its kardex
+''' ORDPROD row (referencia the order's number), as Frmkardexvsproducc reads them.
 ''' </summary>
 Public Class FrmProduccFinaliza
 
@@ -26,6 +28,12 @@ Public Class FrmProduccFinaliza
         End If
         If MsgBox("Finalizar la orden " & Val(txtnumero.Text), MsgBoxStyle.YesNo, "Finalizar orden") = MsgBoxResult.No Then Exit Sub
         EjecutarEn(BaseEmpresa, "update ordenprodcab set estado='FINALIZADO' where numeroord=?", Val(txtnumero.Text))
+        For Each mp As DataRow In TablaDe(BaseEmpresa, "select codigomp,bodegamp,cantidadmp,costomp from ordenproddetmp where numeroord=?", Val(txtnumero.Text)).Rows
+            MoverStock(Now.Date, Val(txtnumero.Text), "ORDEN PRODUCCION MP", mp("codigomp") & "", mp("bodegamp") & "", 0, mp("cantidadmp"), mp("costomp"), "ORDPROD")
+        Next
+        For Each pt As DataRow In TablaDe(BaseEmpresa, "select codigopt,bodegapt,cantidadpt,costopt from ordenproddet where numeroord=?", Val(txtnumero.Text)).Rows
+            MoverStock(Now.Date, Val(txtnumero.Text), "ORDEN PRODUCCION PT", pt("codigopt") & "", pt("bodegapt") & "", pt("cantidadpt"), 0, pt("costopt"), "ORDPROD")
+        Next
         RegistrarAuditoria(txtnumero.Text, "FINALIZAR ORDEN PRODUCCION", "PRODUCCION", usuario)
         MsgBox("Orden " & Val(txtnumero.Text) & " finalizada", MsgBoxStyle.Information, "Finalizar orden")
         ListarOrdenes()

@@ -58,16 +58,35 @@ Module MdlMantenimiento
     End Sub
 
     ''' <summary>
-    ''' Saves the row of a key: deletes it and inserts it again. claves and otras are the column
-    ''' lists ("codigo", "descripcion,ctacontable"); valores are the keys' values, then the others'.
+    ''' Saves the row of a key: updates its other columns when it exists (the columns the screen does
+    ''' not show stay as they are), else inserts it. claves and otras are the column lists ("codigo",
+    ''' "descripcion,ctacontable"); valores are the keys' values, then the others'.
     ''' </summary>
     Public Sub Reemplazar(ByVal base As String, ByVal tabla As String, ByVal claves As String, ByVal otras As String, ByVal ParamArray valores() As Object)
-        Borrar(base, tabla, claves, valores.Take(claves.Split(","c).Length).ToArray())
+        Dim llaves() As Object = valores.Take(claves.Split(","c).Length).ToArray()
+        Dim donde As String = " where " & String.Join(" and ", claves.Split(","c).Select(Function(c) c & "=?"))
+        If FilaDe(base, "select * from " & tabla & donde, llaves) IsNot Nothing Then
+            EjecutarEn(base, "update " & tabla & " set " & String.Join(",", otras.Split(","c).Select(Function(c) c & "=?")) & donde, valores.Skip(llaves.Length).Concat(llaves).ToArray())
+            Exit Sub
+        End If
         EjecutarEn(base, "insert into " & tabla & "(" & claves & "," & otras & ") values(" & String.Join(",", Enumerable.Repeat("?", valores.Length)) & ")", valores)
     End Sub
 
     Public Sub Borrar(ByVal base As String, ByVal tabla As String, ByVal claves As String, ByVal ParamArray valores() As Object)
         EjecutarEn(base, "delete from " & tabla & " where " & String.Join(" and ", claves.Split(","c).Select(Function(c) c & "=?")), valores)
+    End Sub
+
+    ''' <summary>
+    ''' A document of that date moves a product's stock in a warehouse: its kardex row of the kind tipo
+    ''' (balance before and after, referencia the document's number) and the product's new stock.
+    ''' </summary>
+    Public Sub MoverStock(ByVal fecha As Date, ByVal referencia As String, ByVal concepto As String, ByVal codigo As String, ByVal bodega As String, ByVal ingreso As Double, ByVal egreso As Double, ByVal costo As Double, ByVal tipo As String)
+        Dim producto As DataRow = FilaDe(BaseEmpresa, "select stock,precio from productos where codigo=? and cbodega=?", codigo, bodega)
+        Dim stock As Double = If(producto Is Nothing, 0, Val(producto("stock") & ""))
+        Dim kardex As String = NombreCONEXION & NombreBDKAR & CONTRASEÑABDKAR
+        EjecutarEn(kardex, "insert into kardex(numero,fecha,referencia,concepto,codigo,descripcion,bodega,hora,minuto,fechacreacion,saldoanterior,ingreso,egreso,saldo,costo,precio,compraoventa) values(?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)",
+                   Val(TextoDe(kardex, "select max(numero) from kardex")) + 1, fecha, referencia, concepto, codigo, " ", bodega, Now.Hour, Now.Minute, Now.Date, stock, ingreso, egreso, stock + ingreso - egreso, costo, If(producto Is Nothing, 0, Val(producto("precio") & "")), tipo)
+        EjecutarEn(BaseEmpresa, "update productos set stock=stock+? where codigo=? and cbodega=?", ingreso - egreso, codigo, bodega)
     End Sub
 
     ' Las filas de la consulta: para las listas y para leer un registro.

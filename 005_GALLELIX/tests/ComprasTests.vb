@@ -1016,8 +1016,7 @@ Public Class ComprasTests
     <Fact>
     Public Sub LineasDeCompraAvisanSobreStockYCalculanTotales()
         Dim f = AbrirCompra(False)
-        ' No screen of the program sets a product's maximum (Productos has no such field).
-        Entorno.Empresa("update productos set maximo=50 where codigo='CP1'")
+        CambiarProducto("CP1", Sub(p) p.txtmaximo.Text = "50")
         For c = 0 To 9
             f.g.set_TextMatrix(1, c, {"1", "CP1", "PRODUCTO COMPRAS", "", "5", "", "45", "*", "UNID", "1"}(c))
         Next
@@ -1044,7 +1043,7 @@ Public Class ComprasTests
             Assert.Equal(1L, f.VerSiExisteCodigo())
             Assert.Contains(d.Textos, Function(t) t.Contains("Codigo no existe->NOEXISTE"))
         End Using
-        Entorno.Empresa("update productos set maximo=0 where codigo='CP1'")
+        CambiarProducto("CP1", Sub(p) p.txtmaximo.Text = "0")
         f.Close()
     End Sub
     ' J97: the term sets cash or credit; bank, cash-flow type and SRI payment form picked with F1;
@@ -1154,8 +1153,7 @@ Public Class ComprasTests
     Public Sub LineasDeNotaDeCreditoSeEditan()
         Dim compra = CompraProcesada("000708")
         Dim m = Datos()
-        ' No screen of the program gives a product its ledger account (Productos has no such field).
-        Entorno.Empresa("update productos set codigocuenta='1.01.03.01' where codigo='CP1'")
+        CambiarProducto("CP1", Sub(p) Tecla(p.txtcodigocuenta, Keys.F1), Elegir("1.01.03.01"))
         m.NotasDeCreditoAFacturasToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmCompraNC
         Using d As New Dialogos(Elegir(CStr(compra)))

@@ -203,6 +203,22 @@ Public Module Entorno
         t.Close()
     End Sub
 
+    ' Productos › Mantenimiento: the product of that code shown (Enter), the fields llenar types or
+    ' picks (F1, the picture's file dialog: the dialogs answered by respuestas), Guardar.
+    Public Sub CambiarProducto(codigo As String, llenar As Action(Of FrmProdNuevo), ParamArray respuestas() As Action(Of Form))
+        Menu().MantenimientoToolStripMenuItem.PerformClick()
+        Dim p = GALLELIX.My.MyProject.Forms.FrmProdNuevo
+        p.txtcodigo.Text = codigo
+        Tecla(p.txtcodigo, Keys.Enter)
+        Using d As New Dialogos(respuestas)
+            llenar(p)
+        End Using
+        Using d As New Dialogos()
+            p.Button1.PerformClick()
+        End Using
+        p.Close()
+    End Sub
+
     ' Proveedores → Mantenimiento: a new supplier with RUC (13 digits) or cédula and name, the
     ' address QUITO and the default supplier account the screen proposes, else 2.01.03.01; Guardar,
     ' its questions answered Yes.

@@ -110,13 +110,16 @@ Public Class InventarioTests
         Dim bodega = CODIGOBODEGA
         CODIGOBODEGA = "INV9"
         Try
-            Producto("INVII1", 0, 2)
-            Producto("INVII2", 0, 3)
-            Entorno.Empresa("update productos set categoria='INVCAT', stockinicial=0 where codigo in ('INVII1','INVII2')")
-            Entorno.Empresa("update productos set stockinicial=4 where codigo='INVII2'")
-            ' Categories are kept by the outside PrParametros (/CAT), not by a screen of the program.
+            ' Categories are kept by the outside PrParametros (/CAT), not by a screen of the program;
+            ' each product's is picked with F1 in Mantenimiento.
             Entorno.Empresa("delete from categorias where categoria='INVCAT'")
             Entorno.Empresa("insert into categorias(categoria) values('INVCAT')")
+            For Each codigo In {"INVII1", "INVII2"}
+                Producto(codigo, 0, If(codigo = "INVII1", 2, 3))
+                CambiarProducto(codigo, Sub(p) Tecla(p.txtcategoria, Keys.F1), Elegir("INVCAT"))
+            Next
+            Entorno.Empresa("update productos set stockinicial=0 where codigo in ('INVII1','INVII2')")
+            Entorno.Empresa("update productos set stockinicial=4 where codigo='INVII2'")
             Dim f As New FrmProdInvInicial With {.MdiParent = Entorno.Menu()}
             f.Show()
             Assert.Contains("INVCAT", f.cmbcategorias.Items.Cast(Of Object).Select(Function(x) CStr(x)))
@@ -289,13 +292,14 @@ Public Class InventarioTests
     <Fact>
     Public Sub J184_J185_Productos_con_foto_se_listan_y_se_reportan()
         Dim m = Entorno.Menu()
-        Producto("INVIM1", 1, 1)
-        Producto("INVIM2", 1, 1)
         Using b As New Drawing.Bitmap(4, 4)
             b.Save("invim1.png", Drawing.Imaging.ImageFormat.Png)
         End Using
-        ' No screen of the program sets a product's photo; Mantenimiento leaves INVIM2's placeholder.
-        Entorno.Empresa("update productos set foto=@p0 where codigo='INVIM1'", Path.GetFullPath("invim1.png"))
+        Producto("INVIM1", 1, 1)
+        Producto("INVIM2", 1, 1)
+        ' INVIM1's picture chosen in Mantenimiento's file dialog; INVIM2 keeps the placeholder.
+        CambiarProducto("INVIM1", Sub(p) p.Button4.PerformClick(), Dialogos.Archivo(Path.GetFullPath("invim1.png")))
+        Assert.Equal(Path.GetFullPath("invim1.png") & " OpenFileDialog1", Entorno.Empresa("select concat(max(case when codigo='INVIM1' then foto end),' ',max(case when codigo='INVIM2' then foto end)) from productos"))
         m.ToolStripMenuItem13.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmProdListImagenes
         f.Button1.PerformClick()
@@ -563,37 +567,82 @@ Public Class InventarioTests
         f.Close()
     End Sub
 
-    ' Frmkardexvsproducc has no caller in the checkout: opened directly. An order of 5 March 2026
-    ' saved in Ordenes (4 INVMP1 at 3 from warehouse 3) and finished in Finalizar orden has no kardex
-    ' exit of its material: listed DIF, Button2 writes it as of the order's date; the next listing
-    ' finds it and keeps it.
+    ' Frmkardexvsproducc has no caller in the checkout: opened directly. An order of 2 INVPT1 (4
+    ' INVMP1 at 3 from warehouse 3) saved in Ordenes and finished in Finalizar orden moves both
+    ' stocks with its kardex ORDPROD rows: the listing finds the material's exit (no DIF) and
+    ' Button2 writes no second one.
     <Fact>
-    Public Sub J198_J199_Produccion_finalizada_contra_kardex_lista_y_genera_las_salidas_que_faltan()
+    Public Sub J198_J199_Produccion_finalizada_mueve_el_stock_y_cuadra_con_el_kardex()
         Formula()
         Dim o = NuevaOrden("2")
         Dim numero = o.txtnumero.Text
-        o.dtfecha.Value = #3/5/2026#
         Using d As New Dialogos(Dialogos.Boton(DialogResult.OK), Dialogos.Boton(DialogResult.No))
             o.Button1.PerformClick()
         End Using
         o.Close()
         Finalizar(numero)
-        For Each generar In {True, False}
-            Dim f As New Frmkardexvsproducc
-            f.Show()
-            Using d As New Dialogos()
-                f.Button1.PerformClick()
-                If generar Then Assert.Contains(d.Textos, Function(t) t.Contains(numero))
+        Assert.Equal("96 2", Entorno.Empresa("select concat(sum(case when codigo='INVMP1' and cbodega='3' then stock else 0 end),' ',sum(case when codigo='INVPT1' and cbodega='1' then stock else 0 end)) from productos"))
+        Assert.Equal("0 2 0 2", Entorno.Empresa("select concat(saldoanterior,' ',ingreso,' ',egreso,' ',saldo) from kardex where referencia=@p0 and compraoventa='ORDPROD' and codigo='INVPT1'", numero))
+        Dim f As New Frmkardexvsproducc
+        f.Show()
+        Using d As New Dialogos()
+            f.Button1.PerformClick()
+        End Using
+        Dim fila = Enumerable.Range(1, f.grilla.Rows - 1).Single(Function(r) f.grilla.get_TextMatrix(r, 0) = numero)
+        Assert.Equal({"INVMP1", "4", "4", ""}, {1, 2, 6, 9}.Select(Function(c) f.grilla.get_TextMatrix(fila, c)).ToArray())
+        Using d As New Dialogos()
+            f.Button2.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("listo"))
+        End Using
+        Assert.Equal("1 4 3 3 100 96", Entorno.Empresa("select concat(count(*),' ',max(egreso),' ',max(costo),' ',max(bodega),' ',max(saldoanterior),' ',max(saldo)) from kardex where referencia=@p0 and compraoventa='ORDPROD' and codigo='INVMP1'", numero))
+    End Sub
+
+    ' Bodegas › Traspasos de bodega: 8 INVTB1 and 5 INVTB2 of warehouse 1 (20 and 10 counted) to a
+    ' new warehouse 2 picked with F1, each product picked with F1 and its quantity typed, Registrar:
+    ' both stocks move (warehouse 2's rows made), and the kardex analysis of each warehouse finds
+    ' the transfer's TRASPASOEG or TRASPASOIN row.
+    <Fact>
+    Public Sub Traspaso_de_bodega_mueve_ambos_stocks_y_el_analisis_los_encuentra()
+        Dim m = Entorno.Menu()
+        Producto("INVTB1", 20, 2)
+        Producto("INVTB2", 10, 1)
+        NuevaBodega("2", "BODEGA DOS", "1.01.03.01")
+        m.TraspasosDeBodegaToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmBodTraspaso
+        Using d As New Dialogos(Elegir("2"))
+            Tecla(f.txtbodega, Keys.F1)
+        End Using
+        Dim numero = f.lblnumero.Text
+        f.GRILLA.Row = 1 : f.GRILLA.Col = 0
+        For Each linea In {"INVTB1 8", "INVTB2 5"}
+            If linea.StartsWith("INVTB2") Then Tecla(f.GRILLA, Keys.Enter)
+            Using d As New Dialogos(Elegir(linea.Split(" "c)(0)))
+                Tecla(f.GRILLA, Keys.F1)
             End Using
-            Dim fila = Enumerable.Range(1, f.grilla.Rows - 1).Single(Function(r) f.grilla.get_TextMatrix(r, 0) = numero)
-            Assert.Equal({"INVMP1", "4", If(generar, "", "4"), If(generar, "DIF", "")}, {1, 2, 6, 9}.Select(Function(c) f.grilla.get_TextMatrix(fila, c)).ToArray())
-            If Not generar Then f.Close() : Exit For
-            Using d As New Dialogos()
-                f.Button2.PerformClick()
-                Assert.Contains(d.Textos, Function(t) t.Contains("listo"))
-            End Using
+            Teclear(f.GRILLA, linea.Split(" "c)(1))
         Next
-        Assert.Equal("2026-03-05 4 3 3", Entorno.Empresa("select concat(date(fecha),' ',egreso,' ',costo,' ',bodega) from kardex where referencia=@p0 and compraoventa='ORDPROD' and codigo='INVMP1'", numero))
+        Assert.Equal({"PRODUCTO INVTB2", "5", "10"}, {1, 2, 3}.Select(Function(c) f.GRILLA.get_TextMatrix(2, c)).ToArray())
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            f.Button2.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("Procesado traspaso " & numero))
+        End Using
+        f.Close()
+        Assert.Equal("1 12 2 8 1 5 2 5", Entorno.Empresa("select group_concat(cbodega,' ',stock order by codigo,cbodega separator ' ') from productos where codigo in ('INVTB1','INVTB2')"))
+        Dim bodega = CODIGOBODEGA
+        Try
+            For Each b In {"1", "2"}
+                CODIGOBODEGA = b
+                Dim a As New aaFrmAnalizarKardexVsArchivos
+                a.Show()
+                a.txtcodigo.Text = "INVTB1"
+                a.Button1.PerformClick()
+                Dim fila = Enumerable.Range(1, a.grilla.Rows - 1).Single(Function(r) a.grilla.get_TextMatrix(r, 1) = numero)
+                Assert.Equal(If(b = "1", {"TRASPASOEG", "-8", "-8"}, {"TRASPASOIN", "8", "8"}), {0, 3, 5}.Select(Function(c) a.grilla.get_TextMatrix(fila, c)).ToArray())
+                a.Close()
+            Next
+        Finally
+            CODIGOBODEGA = bodega
+        End Try
     End Sub
 
     ' J89/J90 (jobs.md 3.6) use this group's products; the brief puts the form in this group.
@@ -601,8 +650,7 @@ Public Class InventarioTests
     Public Sub J89_J90_Estadisticas_de_ventas_por_producto_filtran_por_categoria_y_fecha_y_se_copian()
         Dim m = Entorno.Menu()
         Producto("INVES1", 20, 5)
-        ' No screen of the program sets a product's category (categories are the outside PrParametros' /CAT).
-        Entorno.Empresa("update productos set categoria='INVCATE' where codigo='INVES1'")
+        CambiarProducto("INVES1", Sub(p) p.txtcategoria.Text = "INVCATE")
         Entorno.Empresa("delete from egresodet where codigo='INVES1'")
         ' Invoices of 2 and 3 today, one of 7 today voided (found by date, loaded, Eliminar), one of 1 yesterday.
         Vender("INVES1", "2", Today) : Vender("INVES1", "3", Today) : Vender("INVES1", "1", Today.AddDays(-1))
@@ -702,14 +750,17 @@ Public Class InventarioTests
         Assert.Equal("MATRIZ", ds.BODEGAS.FindByCODIGO("1").DESCRIPCION)
     End Sub
 
-    ' Bodegas → Nueva bodega makes a second warehouse with its account; Establecer bodega makes it
-    ' the session's, shows it in the toolbar and keeps it for the next login; warehouse 1 is set
-    ' back the same way.
+    ' Bodegas → Nueva bodega makes a second warehouse with its account (and changes one, keeping its
+    ' other columns); Establecer bodega makes it the session's, shows it in the toolbar and keeps it
+    ' for the next login; warehouse 1 is set back the same way.
     <Fact>
     Public Sub Bodega_nueva_se_establece_como_la_actual()
         Dim m = Entorno.Menu()
         NuevaBodega("INV2", "BODEGA DOS", "1.01.03.01")
         Assert.Equal("BODEGA DOS|1.01.03.01", CStr(Entorno.Empresa("select concat(descripcion,'|',ctacontable) from bodegas where codigo='INV2'")))
+        ' Saved again, a warehouse the program made keeps what Bodegas does not show (ubicacion, responsable).
+        NuevaBodega("99", "GASTOS", CStr(Entorno.Empresa("select ctacontable from bodegas where codigo='99'")))
+        Assert.Equal("GASTOS|.|.", CStr(Entorno.Empresa("select concat(descripcion,'|',ubicacion,'|',responsable) from bodegas where codigo='99'")))
         Dim establecer = Sub(codigo As String)
                              m.EstablecerBodegaToolStripMenuItem.PerformClick()
                              Dim f = GALLELIX.My.MyProject.Forms.FrmBodEstablece

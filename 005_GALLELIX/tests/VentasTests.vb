@@ -156,10 +156,12 @@ Public Class VentasTests
         Assert.Equal(0.0, Math.Round(CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0", "CV-" & numero)), 2))
     End Sub
 
-    ' J39 rule: a quantity above the stock shown is cut back to it, with a message.
+    ' J39 rule: a quantity above the stock shown is cut back to it, with a message; what it leaves
+    ' is under the minimum of 5 that Productos › Mantenimiento gave the product: warned too.
     <Fact>
     Public Sub CantidadMayorAlStockSeRecortaAlDisponible()
         Dim v = AbrirVenta()
+        CambiarProducto(Prod, Sub(p) p.txtminimo.Text = "5")
         v.Button4.PerformClick()
         v.g.Row = 1 : v.g.Col = 1
         Using d As New Dialogos(Elegir("PRODUCTO VENTAS"))
@@ -168,8 +170,10 @@ Public Class VentasTests
         Using d As New Dialogos()
             Teclear(v.g, "500")
             Assert.Contains(d.Textos, Function(t) t.Contains("Stock no disponible"))
+            Assert.Contains(d.Textos, Function(t) t.Contains("Producto por debajo de lo minimo"))
         End Using
         Assert.Equal("100", v.g.get_TextMatrix(1, 3))
+        CambiarProducto(Prod, Sub(p) p.txtminimo.Text = "0")
         SaveSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO", "BIEN")
     End Sub
 
@@ -1077,25 +1081,35 @@ Public Class VentasTests
         Assert.Equal({"_" & Ruc, Prod, "PRODUCTO VENTAS", "3", "10"}, {fila(3), fila(5), fila(6), fila(7), fila(8)})
     End Sub
 
-    ' J50: with the touch catalogue opened from the sale (it makes the SEI table), a saved
-    ' selection SEI-n is imported into a new sale: its products and quantities become the lines,
-    ' priced, and the concept names the selection.
+    ' J50: with the touch catalogue opened from the sale (it makes the SEI table), the category
+    ' (kept by PrParametros /CAT) that Productos › Mantenimiento gave the product opens its products;
+    ' the product clicked, 4 accepted in the calculator, the cart is exported as selection SEI-n and
+    ' imported into a new sale: its products and quantities become the lines, priced, and the
+    ' concept names the selection.
     <Fact>
     Public Sub SeleccionDelCatalogoTactilPasaALaVenta()
         Dim v = AbrirVenta()
+        Entorno.Empresa("delete from categorias where categoria='VTCAT'")
+        Entorno.Empresa("insert into categorias(categoria) values('VTCAT')")
+        CambiarProducto(Prod, Sub(p) Tecla(p.txtcategoria, Keys.F1), Elegir("VTCAT"))
         Using d As New Dialogos()
             v.btn_SEI.PerformClick()
         End Using
-        GALLELIX.My.MyProject.Forms.FrmVentaTouch.Close()
         SaveSetting("GALLELIX", "SEI", "INGRESOS", "0")
-        Entorno.Empresa("delete from sei where seleccion=9771")
-        ' The catalog reaches a product through its category, which no product screen sets: the
-        ' selection the catalog would export stands in.
-        Entorno.Empresa("insert into sei(seleccion,codigo,cantidad) values(9771,@p0,4)", Prod)
-        Using d As New Dialogos(Dialogos.Escribir("9771"), Dialogos.Boton(DialogResult.Yes))
+        Dim t = GALLELIX.My.MyProject.Forms.FrmVentaTouch
+        Dim clic = Sub(c As Control) GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
+        For Each etiqueta In {"VTCAT", Prod}
+            clic(Dialogos.Controles(t).First(Function(c) c.Name.StartsWith("boton") AndAlso c.Visible AndAlso CStr(c.Tag) = etiqueta))
+        Next
+        t.txt_calc_cantidad.Text = "4"
+        t.btn_calc_aceptar.PerformClick()
+        clic(t.btn_exportar_seleccion)
+        Dim seleccion = t.lbl_numero_seleccion.Text.Replace("SEI-", "")
+        t.Close()
+        Using d As New Dialogos(Dialogos.Escribir(seleccion), Dialogos.Boton(DialogResult.Yes))
             v.btn_SEI_seleccion.PerformClick()
         End Using
-        Assert.Equal("SEI-9771", v.txtconcepto.Text)
+        Assert.Equal("SEI-" & seleccion, v.txtconcepto.Text)
         Assert.Equal(2, v.g.Rows)
         Assert.Equal({Prod, "4", "10"}, {v.g.get_TextMatrix(1, 1), v.g.get_TextMatrix(1, 3), v.g.get_TextMatrix(1, 4)})
         Assert.Equal(44.8, Val(v.txttotal.Text))
