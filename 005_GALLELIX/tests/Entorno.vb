@@ -73,6 +73,27 @@ Public Module Entorno
         Return GALLELIX.My.MyProject.Forms.FrmHerrParam
     End Function
 
+    ' Its electronic-invoicing tab's PDF reader (the stand-in's lector-pdf.exe), saved by Actualizar.
+    Public Sub LectorPdf()
+        Dim p = Parametros()
+        p.txtacrobatreader.Text = Path.GetFullPath("bin/lector-pdf.exe")
+        Using d As New Dialogos()
+            Pulsar(p.Button13)
+        End Using
+        p.Close()
+    End Sub
+
+    ' Its Inicio tab, filled by llenar, saved by Actualizar (Button10), which ends the program: for
+    ' a child process.
+    Public Sub Inicio(llenar As Action(Of FrmHerrParam))
+        Dim f = Parametros()
+        llenar(f)
+        f.txtunidadred.Text = GetSetting("GALLELIX", "DATOSBASICOS", "UNIDADORED", "C:")
+        Using d As New Dialogos()
+            Pulsar(f.Button10)
+        End Using
+    End Sub
+
     ' Its Inicio tab's "Cambiar Numeración de Documentos": saves the SRI authorization of each
     ' document type at the series its documents use (keeping the type's numbering).
     Public Sub Autorizar(autorizacion As String, ParamArray tipos() As String)

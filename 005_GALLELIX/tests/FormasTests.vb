@@ -108,12 +108,7 @@ Public Class FormasTests
 
     <HerrHijo>
     Public Sub CajaDelDiaHijo()
-        Dim f = Entorno.Parametros()
-        f.chkingresarvalordia.Checked = True
-        f.txtunidadred.Text = GetSetting("GALLELIX", "DATOSBASICOS", "UNIDADORED", "C:")
-        Using d As New Dialogos()
-            Pulsar(f.Button10)
-        End Using
+        Entorno.Inicio(Sub(f) f.chkingresarvalordia.Checked = True)
     End Sub
 
     <Fact>

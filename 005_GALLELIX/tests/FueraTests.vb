@@ -54,12 +54,7 @@ Public Class FueraTests
         Sesion()
         Dim nota = CStr(Val(VentasTests.FacturaA(Ruc, tipo:="NENTREGA", cantidad:="3")))
         ' The PDF viewer, in Parámetros (Actualizar of the electronic-invoicing tab).
-        Dim par = Entorno.Parametros()
-        par.txtacrobatreader.Text = Path.GetFullPath("bin/lector-pdf.exe")
-        Using d As New Dialogos()
-            Pulsar(par.Button13)
-        End Using
-        par.Close()
+        Entorno.LectorPdf()
         Dim pdf = "C:\GALLELIX\comprobantes\" & nota & ".pdf"
         File.Delete(pdf)
         Dim f As New frm_reporte_nentrega()

@@ -901,15 +901,12 @@ Public Class HerramientasTests
 
     <HerrHijo>
     Public Sub InicioHijo()
-        Dim f = Parametros()
-        f.txtdia.Text = "21"
-        f.chkrespaldoauto.Checked = True
-        f.chkruc.Checked = False
-        f.chkchat.Checked = True
-        f.txtunidadred.Text = GetSetting("GALLELIX", "DATOSBASICOS", "UNIDADORED", "C:")
-        Using d As New Dialogos()
-            Pulsar(f.Button10)
-        End Using
+        Entorno.Inicio(Sub(f)
+                           f.txtdia.Text = "21"
+                           f.chkrespaldoauto.Checked = True
+                           f.chkruc.Checked = False
+                           f.chkchat.Checked = True
+                       End Sub)
     End Sub
 
     <Fact>

@@ -158,12 +158,7 @@ Public Class MenuTests
         Dim desde = Largo()
         m.CalculadoraToolStripMenuItem.PerformClick()
         Llamada(desde, "calc.exe|")
-        Dim p = Entorno.Parametros()
-        p.txtacrobatreader.Text = Path.GetFullPath("bin/lector-pdf.exe")
-        Using d As New Dialogos()
-            Pulsar(p.Button13)
-        End Using
-        p.Close()
+        Entorno.LectorPdf()
         m.ToolStripLabel4.PerformClick()
         Llamada(desde, "lector-pdf.exe|c:\GALLELIX\MANUALINFACO.pdf")
         m.ReportesToolStripMenuItem5.PerformClick()
