@@ -12,7 +12,8 @@ RAIZ=$(cd "$AQUI/../.." && pwd)
 DIR=$(mkdir -p "${1:-.}" && cd "${1:-.}" && pwd)
 EXE=${PROGRAMAS_EXE:-}
 if [ -z "$EXE" ]; then
-  ART=${PROGRAMAS_ART:-/tmp/art-programas}
+  # one build folder per checkout: two checkouts installing at once must not build into the same one
+  ART=${PROGRAMAS_ART:-/tmp/art-programas-$(echo "$RAIZ" | md5sum | cut -c1-8)}
   dotnet build "$AQUI/programas.vbproj" --artifacts-path "$ART" -nologo -v q -clp:ErrorsOnly >&2
   EXE=$ART/bin/programas/debug/programas.exe
 fi
