@@ -359,8 +359,13 @@ Public Class HerramientasTests
             Assert.Equal(otras, Entorno.Empresa("select count(*) from puntoemision where coalesce(autorizacion,'')<>'1234567890'"))
         Finally
             f.Close()
-            Entorno.Sql("GALLELIX", "update empresas set nombre=@p0 where directorio='001'", nombre)
-            EMPRESAACTUAL = nombre
+            ' its name put back in the Empresa tab (Actualizar), which later saves of that tab keep
+            f = Parametros()
+            f.txtnombreempresa.Text = nombre
+            Using d As New Dialogos()
+                Pulsar(f.Button4)
+            End Using
+            f.Close()
         End Try
     End Sub
 
