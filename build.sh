@@ -33,19 +33,20 @@ for p in $pruebas; do
   raiz=$(basename "$p" .vbproj)
   # one run per test class, each with its own time limit, so a hung window fails only its class
   for clase in $(grep -l '<Fact' "$(dirname "$p")"/*.vb | xargs grep -ho '^Public Class [A-Za-z0-9_]*Tests\b' | awk '{print $3}'); do
-    # Mono may crash natively (libgdiplus double-freeing a font on the finalizer thread): a class
-    # that failed in a run where that happened (its report in the output, or in the output of a
-    # child process the run wrote to the test folder) runs once more.
+    # Mono may crash natively (libgdiplus double-freeing a font on the finalizer thread), or hang
+    # on the heap that crash corrupted: a class that failed in a run where that happened (its report
+    # in the output, or in the output of a child process the run wrote to the test folder), or that
+    # was stopped at its time limit, runs once more.
     for vez in 1 2; do
       marca=$(mktemp)
-      salida=$( cd "$(dirname "$dll")" && env $entorno timeout -k 30 900 mono "$consola" "$(basename "$dll")" -parallel none -noshadow -noappdomain -class "$raiz.$clase" 2>&1 )
+      salida=$( cd "$(dirname "$dll")" && env $entorno timeout -k 30 420 mono "$consola" "$(basename "$dll")" -parallel none -noshadow -noappdomain -class "$raiz.$clase" 2>&1 )
       rc=$?
       echo "$salida" | grep -vE '^\s+at |^\s*$'
       total=$(echo "$salida" | grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*' | tail -1)
       caida=$( { echo "$salida"; find "$(dirname "$dll")" -maxdepth 1 -type f -newer "$marca" -size -2M -exec cat {} + 2>/dev/null; } | grep -ac 'Native Crash Reporting' )
       rm -f "$marca"
-      [ "$total" != "${total%Errors: 0, Failed: 0}" ] || [ "$caida" = 0 ] && break
-      [ $vez = 1 ] && echo "!! $clase: Mono crashed natively, run once more"
+      [ "$total" != "${total%Errors: 0, Failed: 0}" ] || { [ "$caida" = 0 ] && [ $rc -ne 124 ] && [ $rc -ne 137 ]; } && break
+      [ $vez = 1 ] && echo "!! $clase: Mono crashed natively or hung (rc=$rc), run once more"
     done
     # judged by the summary: Mono may still crash tearing down windows after it is written
     [ -z "$total" ] && { echo "!! $clase: no result (rc=$rc)"; falla=1; fallaron=$((fallaron+1)); continue; }
