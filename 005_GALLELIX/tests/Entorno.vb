@@ -215,10 +215,14 @@ Public Module Entorno
         Menu().TomaFisicaDeInventariosToolStripMenuItem.PerformClick()
         Dim t = GALLELIX.My.MyProject.Forms.FrmProdTomaFisica
         Using d As New Dialogos()
+            ' one unit a click; a product the count can't find fails here instead of looping on
+            Dim vez = 0
             Do
                 t.txtcodigo.Text = codigo
                 t.Button1.PerformClick()
-            Loop Until Val(t.g.get_TextMatrix(1, 6)) >= stock
+                vez += 1
+            Loop Until Val(t.g.get_TextMatrix(1, 6)) >= stock OrElse vez > stock + 2
+            Assert.True(Val(t.g.get_TextMatrix(1, 6)) >= stock, "toma fisica de " & codigo & ": " & String.Join(" | ", d.Textos))
             Tecla(t, Keys.F12)
         End Using
         t.Close()
