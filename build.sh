@@ -20,9 +20,12 @@ pruebas="002_FichaRespaldo/tests/FichaRespaldo.Tests.vbproj 004_espacio/tests/es
 [ -f stubs/db/start.sh ] && { bash stubs/db/start.sh || falla=1; }
 # the tests begin on fresh GALLELIX databases and settings, also where an earlier run left them
 # (Mono's mwf_config keeps the file dialogs' last folder, which a new clone may not have yet)
-rm -rf ~/.mono/registry/CurrentUser/software/"vb and vba program settings"/{fichapjv,gallelix,gallelixsocio,infaco} ~/.mono/mwf_config
 sql() { mariadb --protocol=tcp -h 127.0.0.1 -P "${DB_PORT:-3307}" -u "${DB_USER:-root}" ${DB_PASSWORD:+-p"$DB_PASSWORD"} "$@"; }
-for b in $(sql -N -e "show databases like 'gallelix%'" 2>/dev/null); do sql -e "drop database \`$b\`"; done
+limpiar() {
+  rm -rf ~/.mono/registry/CurrentUser/software/"vb and vba program settings"/{fichapjv,gallelix,gallelixsocio,infaco} ~/.mono/mwf_config
+  for b in $(sql -N -e "show databases like 'gallelix%'" 2>/dev/null); do sql -e "drop database \`$b\`"; done
+}
+limpiar
 consola=~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
 pasaron=0; fallaron=0
 for p in $pruebas; do
@@ -46,7 +49,9 @@ for p in $pruebas; do
       caida=$( { echo "$salida"; find "$(dirname "$dll")" -maxdepth 1 -type f -newer "$marca" -size -2M -exec cat {} + 2>/dev/null; } | grep -ac 'Native Crash Reporting' )
       rm -f "$marca"
       [ "$total" != "${total%Errors: 0, Failed: 0}" ] || { [ "$caida" = 0 ] && [ $rc -ne 124 ] && [ $rc -ne 137 ]; } && break
-      [ $vez = 1 ] && echo "!! $clase: Mono crashed natively or hung (rc=$rc), run once more"
+      # once more from fresh databases and settings, as each class can run alone: the broken run
+      # left its data half made
+      [ $vez = 1 ] && echo "!! $clase: Mono crashed natively or hung (rc=$rc), run once more" && limpiar
     done
     # judged by the summary: Mono may still crash tearing down windows after it is written
     [ -z "$total" ] && { echo "!! $clase: no result (rc=$rc)"; falla=1; fallaron=$((fallaron+1)); continue; }
