@@ -77,7 +77,7 @@ Public Class FrmBodTraspaso
 
     Private Sub GRILLA_KeyDownEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyDownEvent) Handles GRILLA.KeyDownEvent
         If e.keyCode = 112 And GRILLA.Col = 0 Then
-            PresentarLista("select CODIGO,DESCRIPCION from PRODUCTOS where cbodega='" & Replace(CODIGOBODEGA, "'", "''") & "' order by DESCRIPCION", "CODIGO                         |  DESCRIPCION                                                                           ", NombreBD, contraseñabd)
+            PresentarLista("select CODIGO,DESCRIPCION from PRODUCTOS where cbodega=? order by DESCRIPCION", "CODIGO                         |  DESCRIPCION                                                                           ", NombreBD, contraseñabd, CODIGOBODEGA & "")
             If CodigoSeleccionado <> "" Then
                 GRILLA.TextMatrix(GRILLA.Row, 0) = CodigoSeleccionado
                 CodigoSeleccionado = ""

@@ -394,8 +394,8 @@ Module Mdlprincipal
         NombreMes = Choose(mes, "ENERO", "FEBRERO", "MARZO", "ABRIL", "MAYO", "JUNIO", "JULIO", "AGOSTO", "SEPTIEMBRE", "OCTUBRE", "NOVIEMBRE", "DICIEMBRE")
     End Function
 
-    ' ==== listas F1 ====
-    Public Sub PresentarLista(ByVal sql As String, ByVal encabezado As String, ByVal basedatos As String, ByVal clave As String)
+    ' ==== listas F1 (los ? de sql toman valores) ====
+    Public Sub PresentarLista(ByVal sql As String, ByVal encabezado As String, ByVal basedatos As String, ByVal clave As String, ByVal ParamArray valores() As Object)
         Dim cn As ADODB.Connection
         ' frmherrUsrNuevo pasa la cadena completa (NombreCONEXION & ...USUARIOS.MDB; o NombreCONEXIONUSUARIO)
         If InStr(1, basedatos, "PROVIDER=", vbTextCompare) > 0 Or InStr(1, basedatos, "DSN=", vbTextCompare) > 0 Then
@@ -403,8 +403,7 @@ Module Mdlprincipal
         Else
             cn = ConectarMdl(NombreCONEXION & basedatos & clave)
         End If
-        Dim rs As New ADODB.Recordset
-        rs.Open(sql, cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
+        Dim rs As ADODB.Recordset = AbrirMdl(cn, sql, valores)
         CodigoSeleccionado = ""
         DescripcionSeleccionado = ""
         With FrmListaGrilla

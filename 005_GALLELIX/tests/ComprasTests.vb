@@ -446,7 +446,7 @@ Public Class ComprasTests
         a.Show()
         a.txtcodigo.Text = "CP1"
         a.Button1.PerformClick()
-        Dim r = Enumerable.Range(1, a.grilla.Rows - 1).Single(Function(i) a.grilla.get_TextMatrix(i, 1) = CStr(numero))
+        Dim r = Enumerable.Range(1, a.grilla.Rows - 1).Single(Function(i) a.grilla.get_TextMatrix(i, 1) = CStr(numero) AndAlso a.grilla.get_TextMatrix(i, 0).StartsWith("COMPRA"))
         Assert.Equal({"COMPRAFAC", "2", "2"}, {0, 3, 5}.Select(Function(c) a.grilla.get_TextMatrix(r, c)).ToArray())
         a.Close()
     End Sub

@@ -634,7 +634,7 @@ Public Class InventarioTests
                 a.Show()
                 a.txtcodigo.Text = "INVTB1"
                 a.Button1.PerformClick()
-                Dim fila = Enumerable.Range(1, a.grilla.Rows - 1).Single(Function(r) a.grilla.get_TextMatrix(r, 1) = numero)
+                Dim fila = Enumerable.Range(1, a.grilla.Rows - 1).Single(Function(r) a.grilla.get_TextMatrix(r, 1) = numero AndAlso a.grilla.get_TextMatrix(r, 0).StartsWith("TRASPASO"))
                 Assert.Equal(If(b = "1", {"TRASPASOEG", "-8", "-8"}, {"TRASPASOIN", "8", "8"}), {0, 3, 5}.Select(Function(c) a.grilla.get_TextMatrix(fila, c)).ToArray())
                 a.Close()
             Next

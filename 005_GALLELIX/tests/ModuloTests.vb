@@ -63,7 +63,7 @@ Public Class ModuloTests
         Dim cn = Empresa()
         cn.Close()
         Using d As New Dialogos(Dialogos.Con(Sub(f) f.GetType().GetMethod("text1_KeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {Ctl(f, "text1"), New KeyEventArgs(Keys.Escape)})))
-            M("PresentarLista", "select 'X1','UNO' from cuentas", "CODIGO |  DESCRIPCION ", "", "")
+            M("PresentarLista", "select 'X1','UNO' from cuentas", "CODIGO |  DESCRIPCION ", "", "", New Object() {})
         End Using
         Assert.Equal("", CStr(G("CodigoSeleccionado")))
     End Sub
