@@ -277,13 +277,20 @@ Partial Public Class FrmVentaTouch
         btn_carrito.Text = lst_codigos.Items.Count & " Items por " & Format(total, "$0.00")
     End Sub
 
-    ''' <summary>The cart button shows or hides the cart lists.</summary>
+    ''' <summary>
+    ''' The cart button shows or hides the cart lists; while they show, the cart's pair (Vaciar
+    ''' carrito, Exportar selección) takes the bottom slots of Configuración and Salir.
+    ''' </summary>
     Private Sub btn_carrito_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_carrito.Click
         Dim ver As Boolean = Not lst_codigos.Visible
         lst_codigos.Visible = ver
         lst_cantidades.Visible = ver
         lbl_mas.Visible = ver
         lbl_menos.Visible = ver
+        btn_vaciar_carrito.Visible = ver
+        btn_exportar_seleccion.Visible = ver
+        btn_configuracion.Visible = Not ver
+        btn_salir.Visible = Not ver
         If ver Then
             lst_codigos.BringToFront()
             lst_cantidades.BringToFront()

@@ -1111,37 +1111,56 @@ Public Class VentasTests
     End Sub
 
     ' J50: with the touch catalogue opened from the sale (it makes the SEI table), the category
-    ' (kept by PrParametros /CAT) that Productos › Mantenimiento gave the product opens its products;
-    ' the product clicked, 4 accepted in the calculator, the cart is exported as selection SEI-n and
-    ' imported into a new sale: its products and quantities become the lines, priced, and the
-    ' concept names the selection.
+    ' (kept by PrParametros /CAT) that Productos › Mantenimiento gave two products opens them; each
+    ' clicked and its quantity accepted in the calculator, the cart button shows the cart with
+    ' «Vaciar carrito» and «Exportar selección» in place of Configuración and Salir; the cart is
+    ' exported as selection SEI-n and imported into a new sale: its products and quantities become
+    ' the lines, priced, and the concept names the selection. A cart emptied with «Vaciar carrito»
+    ' and hidden brings Configuración and Salir back.
     <Fact>
     Public Sub SeleccionDelCatalogoTactilPasaALaVenta()
         Dim v = AbrirVenta()
         Entorno.Empresa("delete from categorias where categoria='VTCAT'")
         Entorno.Empresa("insert into categorias(categoria) values('VTCAT')")
-        CambiarProducto(Prod, Sub(p) Tecla(p.txtcategoria, Keys.F1), Elegir("VTCAT"))
+        Entorno.NuevoProducto("VT0", "PRODUCTO SIN IVA", 1, 3, 0, conIva:=False)
+        For Each codigo In {Prod, "VT0"}
+            CambiarProducto(codigo, Sub(p) Tecla(p.txtcategoria, Keys.F1), Elegir("VTCAT"))
+        Next
         Using d As New Dialogos()
             v.btn_SEI.PerformClick()
         End Using
         SaveSetting("GALLELIX", "SEI", "INGRESOS", "0")
         Dim t = GALLELIX.My.MyProject.Forms.FrmVentaTouch
-        Dim clic = Sub(c As Control) GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
-        For Each etiqueta In {"VTCAT", Prod}
-            clic(Dialogos.Controles(t).First(Function(c) c.Name.StartsWith("boton") AndAlso c.Visible AndAlso CStr(c.Tag) = etiqueta))
-        Next
-        t.txt_calc_cantidad.Text = "4"
-        t.btn_calc_aceptar.PerformClick()
-        clic(t.btn_exportar_seleccion)
+        Dim clic = Sub(etiqueta As String) GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Dialogos.Controles(t).First(Function(c) c.Name.StartsWith("boton") AndAlso c.Visible AndAlso CStr(c.Tag) = etiqueta), {EventArgs.Empty})
+        Dim poner = Sub(codigo As String, cantidad As String)
+                        clic(codigo)
+                        t.txt_calc_cantidad.Text = cantidad
+                        t.btn_calc_aceptar.PerformClick()
+                    End Sub
+        Dim barra = Function() {t.btn_vaciar_carrito.Visible, t.btn_exportar_seleccion.Visible, t.btn_configuracion.Visible, t.btn_salir.Visible}
+        clic("VTCAT")
+        poner(Prod, "4") : poner("VT0", "2")
+        t.btn_carrito.PerformClick()
+        Assert.Equal({True, True, False, False}, barra())
+        t.btn_exportar_seleccion.PerformClick()
         Dim seleccion = t.lbl_numero_seleccion.Text.Replace("SEI-", "")
+        t.btn_aceptar_numero_SEI.PerformClick()
+        poner(Prod, "1")
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            t.btn_vaciar_carrito.PerformClick()
+        End Using
+        Assert.Equal({0, 0}, {t.lst_codigos.Items.Count, t.lst_cantidades.Items.Count})
+        Assert.StartsWith("0 Items", t.btn_carrito.Text)
+        t.btn_carrito.PerformClick()
+        Assert.Equal({False, False, True, True}, barra())
         t.Close()
         Using d As New Dialogos(Dialogos.Escribir(seleccion), Dialogos.Boton(DialogResult.Yes))
             v.btn_SEI_seleccion.PerformClick()
         End Using
         Assert.Equal("SEI-" & seleccion, v.txtconcepto.Text)
-        Assert.Equal(2, v.g.Rows)
-        Assert.Equal({Prod, "4", "10"}, {v.g.get_TextMatrix(1, 1), v.g.get_TextMatrix(1, 3), v.g.get_TextMatrix(1, 4)})
-        Assert.Equal(44.8, Val(v.txttotal.Text))
+        Assert.Equal(3, v.g.Rows)
+        Assert.Equal({Prod, "4", "10", "VT0", "2", "3"}, {v.g.get_TextMatrix(1, 1), v.g.get_TextMatrix(1, 3), v.g.get_TextMatrix(1, 4), v.g.get_TextMatrix(2, 1), v.g.get_TextMatrix(2, 3), v.g.get_TextMatrix(2, 4)})
+        Assert.Equal(50.8, Val(v.txttotal.Text))
     End Sub
 
     ' J86: in the touch catalogue the idle count that starts the screensaver goes back to 0 on a
