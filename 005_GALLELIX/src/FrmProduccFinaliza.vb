@@ -28,10 +28,10 @@ Public Class FrmProduccFinaliza
         End If
         If MsgBox("Finalizar la orden " & Val(txtnumero.Text), MsgBoxStyle.YesNo, "Finalizar orden") = MsgBoxResult.No Then Exit Sub
         EjecutarEn(BaseEmpresa, "update ordenprodcab set estado='FINALIZADO' where numeroord=?", Val(txtnumero.Text))
-        For Each mp As DataRow In TablaDe(BaseEmpresa, "select codigomp,bodegamp,cantidadmp,costomp from ordenproddetmp where numeroord=?", Val(txtnumero.Text)).Rows
+        For Each mp As DataRow In TablaDe(BaseEmpresa, "select codigomp,bodegamp,cantidadmp,costomp from ordenproddetmp where numeroord=? and codigomp<>'' and cantidadmp<>0", Val(txtnumero.Text)).Rows
             MoverStock(Now.Date, Val(txtnumero.Text), "ORDEN PRODUCCION MP", mp("codigomp") & "", mp("bodegamp") & "", 0, mp("cantidadmp"), mp("costomp"), "ORDPROD")
         Next
-        For Each pt As DataRow In TablaDe(BaseEmpresa, "select codigopt,bodegapt,cantidadpt,costopt from ordenproddet where numeroord=?", Val(txtnumero.Text)).Rows
+        For Each pt As DataRow In TablaDe(BaseEmpresa, "select codigopt,bodegapt,cantidadpt,costopt from ordenproddet where numeroord=? and codigopt<>'' and cantidadpt<>0", Val(txtnumero.Text)).Rows
             MoverStock(Now.Date, Val(txtnumero.Text), "ORDEN PRODUCCION PT", pt("codigopt") & "", pt("bodegapt") & "", pt("cantidadpt"), 0, pt("costopt"), "ORDPROD")
         Next
         RegistrarAuditoria(txtnumero.Text, "FINALIZAR ORDEN PRODUCCION", "PRODUCCION", usuario)

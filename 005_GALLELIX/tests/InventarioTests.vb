@@ -566,19 +566,21 @@ Public Class InventarioTests
     End Sub
 
     ' Frmkardexvsproducc has no caller in the checkout: opened directly. An order of 2 INVPT1 (4
-    ' INVMP1 at 3 from warehouse 3) saved in Ordenes and finished in Finalizar orden moves both
-    ' stocks with its kardex ORDPROD rows: the listing finds the material's exit (no DIF) and
-    ' Button2 writes no second one.
+    ' INVMP1 at 3 from warehouse 3) saved in Ordenes with the empty line Enter adds and finished in
+    ' Finalizar orden moves both stocks with its kardex ORDPROD rows, none for the empty line: the
+    ' listing finds the material's exit (no DIF) and Button2 writes no second one.
     <Fact>
     Public Sub J198_J199_Produccion_finalizada_mueve_el_stock_y_cuadra_con_el_kardex()
         Formula()
         Dim o = NuevaOrden("2")
         Dim numero = o.txtnumero.Text
+        Tecla(o.grilla, Keys.Enter)
         Using d As New Dialogos(Dialogos.Boton(DialogResult.OK), Dialogos.Boton(DialogResult.No))
             o.Button1.PerformClick()
         End Using
         o.Close()
         Finalizar(numero)
+        Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from kardex where referencia=@p0 and compraoventa='ORDPROD' and coalesce(codigo,'')=''", numero)))
         Assert.Equal("96 2", Entorno.Empresa("select concat(sum(case when codigo='INVMP1' and cbodega='3' then stock else 0 end),' ',sum(case when codigo='INVPT1' and cbodega='1' then stock else 0 end)) from productos"))
         Assert.Equal("0 2 0 2", Entorno.Empresa("select concat(saldoanterior,' ',ingreso,' ',egreso,' ',saldo) from kardex where referencia=@p0 and compraoventa='ORDPROD' and codigo='INVPT1'", numero))
         Dim f As New Frmkardexvsproducc
