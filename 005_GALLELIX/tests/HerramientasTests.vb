@@ -192,8 +192,6 @@ Public Class HerramientasTests
         Dim carpeta = Path.Combine(Path.GetTempPath(), "herr-respaldo-" & Guid.NewGuid().ToString("N"))
         Dim adicional = carpeta & "-adicional"
         Directory.CreateDirectory(carpeta) : Directory.CreateDirectory(adicional)
-        ' The main database's name: no screen of the program writes this setting.
-        SaveSetting("GALLELIX", "SQL", "BASEDATOS", "GALLELIX")
         Entorno.Empresa("delete from bodegas where codigo='HR1'")
         NuevaBodega("HR1", "BODEGA RESPALDADA", "1.01.01")
         Using d As New Dialogos()

@@ -118,8 +118,6 @@ Public Class InventarioTests
                 Producto(codigo, 0, If(codigo = "INVII1", 2, 3))
                 CambiarProducto(codigo, Sub(p) Tecla(p.txtcategoria, Keys.F1), Elegir("INVCAT"))
             Next
-            Entorno.Empresa("update productos set stockinicial=0 where codigo in ('INVII1','INVII2')")
-            Entorno.Empresa("update productos set stockinicial=4 where codigo='INVII2'")
             Dim f As New FrmProdInvInicial With {.MdiParent = Entorno.Menu()}
             f.Show()
             Assert.Contains("INVCAT", f.cmbcategorias.Items.Cast(Of Object).Select(Function(x) CStr(x)))
@@ -134,6 +132,9 @@ Public Class InventarioTests
             Teclear(f.grilla, "12'")
             Assert.Equal("12", f.grilla.get_TextMatrix(1, 3))
             Assert.Equal(Drawing.Color.Yellow.ToArgb(), f.grilla.CellBackColor.ToArgb())
+            f.grilla.Row = 2
+            f.grilla.Text = ""
+            Teclear(f.grilla, "4")
             Using d As New Dialogos()
                 f.Button2.PerformClick()
                 Assert.Contains(d.Textos, Function(t) t.Contains("Inventario actualizado"))
@@ -328,10 +329,9 @@ Public Class InventarioTests
         Next
         Vender("INVAN1", "1", Today.AddDays(-40))
         Vender("INVAN1", "1", Today.AddDays(-60), "NVENTA")
-        ' A purchase of 6 ninety days ago: ComprasTests' purchase helpers buy its product CP1 only.
-        Entorno.Empresa("delete from ingresocab where refingreso=99042")
-        Entorno.Empresa("insert into ingresocab(refingreso,fecha) values(99042,DATE_SUB(CURDATE(),INTERVAL 90 DAY))")
-        Entorno.Empresa("insert into ingresodet(refingreso,codigo,cantidad) values(99042,'INVAN1',6)")
+        ' A purchase of 6 ninety days ago, saved in Compras › Factura.
+        Entorno.Empresa("delete from ingresocab where facturaproveedor=@p0", "001-001-099042")
+        ComprasTests.CompraGuardada("099042", Today.AddDays(-90), 30, linea:="INVAN1|PRODUCTO INVAN1|6")
         m.AntiguedadDelInventarioSinRotaciónToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.Frm_antiguedad_producto_sin_venta
         Dim fila = Function(c As String) f.Dgv_listado.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = c)
@@ -347,14 +347,22 @@ Public Class InventarioTests
         f.Close()
     End Sub
 
-    ' Documents of their own for product INVKA1, of today: 10 at start (an opening kardex row of kind
-    ' INICIAL, which no screen of the program writes), an invoice of 3 (Ventas › Factura), a transfer
-    ' of 2 to a branch (Transferencia a otro local) and a purchase of 6 processed in Compras › Factura
-    ' (ComprasTests.CompraProcesada). Returns the invoice's and the purchase's numbers.
+    ' Documents of their own for product INVKA1, of today: 10 at start (typed in Inventario inicial,
+    ' opened as J166 opens it, whose «Actualizar Inventario» writes the kardex row INICIAL and the
+    ' stock; its recount of the warehouse from kardex leaves the other products' stock as the
+    ' screens keep it), an invoice of 3 (Ventas › Factura), a transfer of 2 to a branch (Transferencia a otro
+    ' local) and a purchase of 6 processed in Compras › Factura (ComprasTests.CompraProcesada).
+    ' Returns the invoice's and the purchase's numbers.
     Private Shared Function Movimientos(Optional ByRef compra As Long = 0) As String
         Producto("INVKA1", 0, 1)
-        Entorno.Empresa("update productos set stockinicial=10, stock=10 where codigo='INVKA1'")
-        Entorno.Empresa("insert into kardex(numero,fecha,referencia,codigo,bodega,ingreso,egreso,compraoventa) values(0,CURDATE(),'0','INVKA1',@p0,'10','0','INICIAL')", CODIGOBODEGA)
+        Dim i As New FrmProdInvInicial With {.MdiParent = Entorno.Menu()}
+        i.Show()
+        i.grilla.Row = Enumerable.Range(1, i.grilla.Rows - 1).Single(Function(r) i.grilla.get_TextMatrix(r, 1) = "INVKA1") : i.grilla.Col = 3
+        i.grilla.Text = ""
+        Teclear(i.grilla, "10")
+        Using d As New Dialogos()
+            i.Button2.PerformClick()
+        End Using
         For Each t In {"egresodet", "transferencialocal", "ingresodet"}
             Entorno.Empresa("delete from " & t & " where codigo='INVKA1'")
         Next

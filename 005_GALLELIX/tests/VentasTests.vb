@@ -707,17 +707,19 @@ Public Class VentasTests
     ' with a warning, a click on it loads its lines, and saving marks it invoiced.
     <Fact>
     Public Sub NotaDeEntregaPendienteSeFactura()
+        ' A customer of its own, so no other test's delivery note is pending for it.
+        Const Cliente As String = "1715551253"
+        Entorno.NuevoCliente(Cliente, "CLIENTE NOTAS")
         Dim v = AbrirVenta()
-        Entorno.Empresa("update notaentregacab set facturado=1 where cliente=@p0", Ruc)
         v.cmbtipodoc.Text = "NENTREGA"
         v.Button4.PerformClick()
         v.chkparafacturar.Checked = True
-        Dim nota = Vender(v, "3")
+        Dim nota = Vender(v, "3", Cliente)
         Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from notaentregacab where refegreso=@p0 and facturado=0", nota)))
         v.cmbtipodoc.Text = "FACTURA"
         v.Button4.PerformClick()
         Dim factura = v.txtnumero.Text
-        v.txtruc.Text = Ruc
+        v.txtruc.Text = Cliente
         Using d As New Dialogos()
             Tecla(v.txtruc, Keys.Enter)
             Assert.Contains(d.Textos, Function(t) t.Contains("notas de entrega pendientes"))
