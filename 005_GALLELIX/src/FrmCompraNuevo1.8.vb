@@ -381,6 +381,52 @@ Partial Public Class FrmCompraNuevo1
     End Sub
 
     ''' <summary>
+    ''' The lists of the «Número» and «Producto» tabs, in the form of Presentarcompras (same columns,
+    ''' headers and widths, over the tables of the document type): the purchases that meet condicion,
+    ''' whose ? take valores.
+    ''' </summary>
+    Private Sub ListarCompras(ByVal grilla As DataGridView, ByVal condicion As String, ByVal ParamArray valores() As Object)
+        Dim s As String = SufijoCompra(), tabla As String = IIf(s = "lc", "lcompra", "ingreso" & s)
+        Dim titulos() As String = {"REF", "DESCRIPCION", "FECHA", "ESTADO", "# FAC PROVEED.", "RUC PROVEEDOR", "NOMBRE", "SUBT. IVA 0%", "SUBT. IVA %", "TRANSPORTE", "IVA %", "IVA", "TOTAL", "RET IMPTO", "RET IVA", "NUM.RETENCION"}
+        With grilla
+            .VirtualMode = False
+            .ForeColor = Color.Black
+            .DataSource = TablaDe(BaseEmpresa, "SELECT cab.refingreso,DESCRIPCION, FECHA, cab.ESTADO, FACTURAPROVEEDOR, PROVEEDOR,NOMBRE, TSUBTOTALSINIVA, TSUBTOTALCONIVA,TRANSPORTE,IVA,TVALORIVA,TTOTAL,RETENCIONIMPUESTO,RETENCIONIVA,cab.serieret + cab.NUMERORETENCION From " & tabla & "cab cab,PROVEEDORES p Where cab.PROVEEDOR=p.RUC and " & condicion & " ORDER BY cab.REFINGRESO DESC", valores)
+            For i As Integer = 0 To 15
+                .Columns(i).HeaderText = titulos(i)
+                If i < 15 Then .Columns(i).Width = If(i = 6, 300, 100)
+            Next
+            .VirtualMode = True
+            .AlternatingRowsDefaultCellStyle.BackColor = SystemColors.ControlLight
+            .Columns(1).HeaderCell.Style.BackColor = Color.GreenYellow
+        End With
+    End Sub
+
+    ' «Presentar» of «Número»: numbers from Desde to Hasta, or the supplier invoice typed in «#Fact. Prov».
+    Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
+        If Trim(txtnumfactbusq.Text) <> "" Then
+            ListarCompras(DataGridView3, "cab.facturaproveedor=?", Trim(txtnumfactbusq.Text))
+        Else
+            ListarCompras(DataGridView3, "cab.refingreso>=? and cab.refingreso<=?", Val(txtdesde.Text), Val(txthasta.Text))
+        End If
+    End Sub
+
+    ' «Presentar» of «Producto»: the purchases with a line of the product in Código.
+    Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
+        Dim s As String = SufijoCompra()
+        ListarCompras(DataGridView4, "cab.refingreso in (select refingreso from " & IIf(s = "lc", "lcompra", "ingreso" & s) & "det where codigo=?)", Trim(txtcodigo.Text))
+    End Sub
+
+    ' F1 on Código picks a product of the current warehouse, as on the credit note's.
+    Private Sub txtcodigo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtcodigo.KeyDown
+        If e.KeyCode <> Keys.F1 Then Exit Sub
+        PresentarLista("select CODIGO,DESCRIPCION from PRODUCTOS WHERE CBODEGA=? order by DESCRIPCION", "CODIGO                         |  DESCRIPCION                                                    ", NombreBD, contraseñabd, CODIGOBODEGA)
+        If CodigoSeleccionado <> "" Then txtcodigo.Text = CodigoSeleccionado : txtdescripcionprod.Text = DescripcionSeleccionado
+        CodigoSeleccionado = ""
+        DescripcionSeleccionado = ""
+    End Sub
+
+    ''' <summary>
     ''' Suffix of the document type's tables and codes: "" for FACTURA, nv, ne, lc (ingresonvcab,
     ''' proveedorcuentanv, CCNV-, COMPRANV; lcompracab for lc).
     ''' </summary>
@@ -396,6 +442,7 @@ Partial Public Class FrmCompraNuevo1
     ''' </summary>
     Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click, Button16.Click, Button18.Click, Button20.Click
         Dim grilla As DataGridView = CType(sender, Control).Parent.Controls.OfType(Of DataGridView)().First()
+        If grilla.SelectedCells.Count = 0 Then Exit Sub
         Dim numero As Long = Val(grilla.SelectedCells(0).Value.ToString)
         Dim s As String = SufijoCompra(), tabla As String = IIf(s = "lc", "lcompra", "ingreso" & s)
         Dim cn As ADODB.Connection = ConectarMdl(NombreCONEXION & NombreBD & contraseñabd)

@@ -977,6 +977,48 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
+    ' The search tab «Número» lists the purchases of a number range, or of the supplier invoice typed
+    ' in «#Fact. Prov» (Button12); the «Producto» tab those with a line of the product picked with F1
+    ' (Button13). A double-click opens one, «Procesar Documento» processes one from each tab, and
+    ' pressed on an empty list does nothing.
+    <Fact>
+    Public Sub ComprasPorNumeroYPorProducto()
+        Datos()
+        If CLng(Entorno.Empresa("select count(*) from productos where codigo='CP2'")) = 0 Then NuevoProducto("CP2", "OTRO PRODUCTO", 2, 4, 50)
+        Dim a = CompraGuardada("000741", Now.Date, 30), b = CompraGuardada("000742", Now.Date, 30, linea:="CP2|OTRO PRODUCTO|3"), c = CompraGuardada("000743", Now.Date, 30)
+        Dim f = AbrirCompra(False)
+        Dim lista = Function(g As DataGridView) String.Join(",", g.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value)))
+        Dim procesar = Sub(g As DataGridView, numero As Long, boton As Button)
+                           g.CurrentCell = g.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = CStr(numero)).Cells(0)
+                           Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes), Dialogos.Boton(DialogResult.OK))
+                               Pulsar(boton)
+                           End Using
+                           Assert.Equal("PROCESADO", CStr(Entorno.Empresa("select estado from ingresocab where refingreso=@p0", numero)))
+                       End Sub
+        f.Button5.PerformClick()
+        Pulsar(f.Button18)
+        f.txtdesde.Text = CStr(a) : f.txthasta.Text = CStr(b)
+        Pulsar(f.Button12)
+        Assert.Equal(b & "," & a, lista(f.DataGridView3))
+        f.txtnumfactbusq.Text = "001-001-000743"
+        Pulsar(f.Button12)
+        Assert.Equal(CStr(c), lista(f.DataGridView3))
+        procesar(f.DataGridView3, c, f.Button18)
+        Using d As New Dialogos(Elegir("CP2"))
+            Tecla(f.txtcodigo, Keys.F1)
+        End Using
+        Assert.Equal("OTRO PRODUCTO", f.txtdescripcionprod.Text)
+        Pulsar(f.Button13)
+        Assert.Contains(CStr(b), lista(f.DataGridView4).Split(","c))
+        Assert.DoesNotContain(CStr(a), lista(f.DataGridView4).Split(","c))
+        procesar(f.DataGridView4, b, f.Button20)
+        Using d As New Dialogos(Clave(""), Dialogos.Boton(DialogResult.Yes))
+            Manejar(f, "DataGridView4_CellDoubleClick", f.DataGridView4, New DataGridViewCellEventArgs(0, f.DataGridView4.CurrentCell.RowIndex))
+        End Using
+        Assert.Equal({CStr(b), "000742"}, {f.txtnumero.Text, f.txtnum3.Text})
+        f.Close()
+    End Sub
+
     ' J105: «Cartera» (a button the form keeps hidden, so its handler is called) shows the
     ' supplier's open purchases with their balance (debe less paid: 5 of 10.74 paid by a voucher);
     ' one paid in full is left out.
