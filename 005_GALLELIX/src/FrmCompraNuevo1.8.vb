@@ -386,7 +386,7 @@ Partial Public Class FrmCompraNuevo1
     ''' whose ? take valores.
     ''' </summary>
     Private Sub ListarCompras(ByVal grilla As DataGridView, ByVal condicion As String, ByVal ParamArray valores() As Object)
-        Dim s As String = SufijoCompra(), tabla As String = IIf(s = "lc", "lcompra", "ingreso" & s)
+        Dim tabla As String = TablaCompra()
         Dim titulos() As String = {"REF", "DESCRIPCION", "FECHA", "ESTADO", "# FAC PROVEED.", "RUC PROVEEDOR", "NOMBRE", "SUBT. IVA 0%", "SUBT. IVA %", "TRANSPORTE", "IVA %", "IVA", "TOTAL", "RET IMPTO", "RET IVA", "NUM.RETENCION"}
         With grilla
             .VirtualMode = False
@@ -413,8 +413,7 @@ Partial Public Class FrmCompraNuevo1
 
     ' «Presentar» of «Producto»: the purchases with a line of the product in Código.
     Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
-        Dim s As String = SufijoCompra()
-        ListarCompras(DataGridView4, "cab.refingreso in (select refingreso from " & IIf(s = "lc", "lcompra", "ingreso" & s) & "det where codigo=?)", Trim(txtcodigo.Text))
+        ListarCompras(DataGridView4, "cab.refingreso in (select refingreso from " & TablaCompra() & "det where codigo=?)", Trim(txtcodigo.Text))
     End Sub
 
     ' F1 on Código picks a product of the current warehouse, as on the credit note's.
@@ -434,6 +433,12 @@ Partial Public Class FrmCompraNuevo1
         Return Choose(Array.IndexOf({"NVENTA", "NENTREGA", "LCOMPRA"}, cmbtipodoc.Text) + 2, "", "nv", "ne", "lc")
     End Function
 
+    ''' <summary>The document type's tables, before cab and det: ingreso, ingresonv, ingresone or lcompra.</summary>
+    Private Function TablaCompra() As String
+        Dim s As String = SufijoCompra()
+        Return IIf(s = "lc", "lcompra", "ingreso" & s)
+    End Function
+
     ''' <summary>
     ''' «Procesar Documento» of each result list, the counterpart of Button31_Click «Estado
     ''' Registro»: the purchase selected in the list of its tab (first cell = number), entered in the
@@ -444,7 +449,7 @@ Partial Public Class FrmCompraNuevo1
         Dim grilla As DataGridView = CType(sender, Control).Parent.Controls.OfType(Of DataGridView)().First()
         If grilla.SelectedCells.Count = 0 Then Exit Sub
         Dim numero As Long = Val(grilla.SelectedCells(0).Value.ToString)
-        Dim s As String = SufijoCompra(), tabla As String = IIf(s = "lc", "lcompra", "ingreso" & s)
+        Dim s As String = SufijoCompra(), tabla As String = TablaCompra()
         Dim cn As ADODB.Connection = ConectarMdl(NombreCONEXION & NombreBD & contraseñabd)
         Dim rs As ADODB.Recordset = AbrirMdl(cn, "select estado,fecha,bodegac from " & tabla & "cab where refingreso=?", numero)
         Dim estado As String = "", fecha As Date, bodega As String = ""
@@ -479,7 +484,7 @@ Partial Public Class FrmCompraNuevo1
         cn.Close()
         cn = ConectarMdl(NombreCONEXION & NombreBD & contraseñabd)
         EjecutarMdl(cn, "delete from proveedorcuenta" & s & " where ingreso=?", numero)
-        EjecutarMdl(cn, "update " & IIf(s = "lc", "lcompra", "ingreso" & s) & "cab set estado='ELIMINADO' where refingreso=?", numero)
+        EjecutarMdl(cn, "update " & TablaCompra() & "cab set estado='ELIMINADO' where refingreso=?", numero)
         cn.Close()
         RegistrarCaja(DIRECTORIOACTUAL, DateValue(Now.Date), Str(Now.Hour), numero, "COMPRA" & UCase(s), 0, 0, "ELIMINADO", 0, 0)
         MsgBox("Documento " & numero & " eliminado", MsgBoxStyle.Information, "Informacion")
