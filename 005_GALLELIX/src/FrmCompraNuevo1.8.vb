@@ -402,10 +402,10 @@ Partial Public Class FrmCompraNuevo1
         End With
     End Sub
 
-    ' «Presentar» of «Número»: numbers from Desde to Hasta, or the supplier invoice typed in «#Fact. Prov».
+    ' «Presentar» of «Número»: numbers from Desde to Hasta, or the supplier invoices holding the text typed in «#Fact. Prov».
     Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
         If Trim(txtnumfactbusq.Text) <> "" Then
-            ListarCompras(DataGridView3, "cab.facturaproveedor=?", Trim(txtnumfactbusq.Text))
+            ListarCompras(DataGridView3, "cab.facturaproveedor like ?", "%" & Trim(txtnumfactbusq.Text) & "%")
         Else
             ListarCompras(DataGridView3, "cab.refingreso>=? and cab.refingreso<=?", Val(txtdesde.Text), Val(txthasta.Text))
         End If

@@ -977,15 +977,16 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' The search tab «Número» lists the purchases of a number range, or of the supplier invoice typed
-    ' in «#Fact. Prov» (Button12); the «Producto» tab those with a line of the product picked with F1
-    ' (Button13). A double-click opens one, «Procesar Documento» processes one from each tab, and
-    ' pressed on an empty list does nothing.
+    ' The search tab «Número» lists the purchases of a number range, or those whose supplier invoice
+    ' holds the text typed in «#Fact. Prov» (Button12; its 15 characters hold only part of a 17-character
+    ' number); the «Producto» tab those with a line of the product picked with F1 (Button13). A
+    ' double-click opens one, «Procesar Documento» processes one from each tab, and pressed on an
+    ' empty list does nothing.
     <Fact>
     Public Sub ComprasPorNumeroYPorProducto()
         Datos()
         If CLng(Entorno.Empresa("select count(*) from productos where codigo='CP2'")) = 0 Then NuevoProducto("CP2", "OTRO PRODUCTO", 2, 4, 50)
-        Dim a = CompraGuardada("000741", Now.Date, 30), b = CompraGuardada("000742", Now.Date, 30, linea:="CP2|OTRO PRODUCTO|3"), c = CompraGuardada("000743", Now.Date, 30)
+        Dim a = CompraGuardada("000741", Now.Date, 30), b = CompraGuardada("000742", Now.Date, 30, linea:="CP2|OTRO PRODUCTO|3"), c = CompraGuardada("000000743", Now.Date, 30)
         Dim f = AbrirCompra(False)
         Dim lista = Function(g As DataGridView) String.Join(",", g.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value)))
         Dim procesar = Sub(g As DataGridView, numero As Long, boton As Button)
@@ -1000,7 +1001,7 @@ Public Class ComprasTests
         f.txtdesde.Text = CStr(a) : f.txthasta.Text = CStr(b)
         Pulsar(f.Button12)
         Assert.Equal(b & "," & a, lista(f.DataGridView3))
-        f.txtnumfactbusq.Text = "001-001-000743"
+        f.txtnumfactbusq.Text = "001-001-0000007"
         Pulsar(f.Button12)
         Assert.Equal(CStr(c), lista(f.DataGridView3))
         procesar(f.DataGridView3, c, f.Button18)
