@@ -125,7 +125,7 @@ L0:
         DB.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         DB.Open(NombreCONEXION & NombreBD & contraseñabd)
 
-        Kill(txtBackup.Text)
+        Kill(txtBackupcopia.Text)
 
         DB.Close()
     End Sub

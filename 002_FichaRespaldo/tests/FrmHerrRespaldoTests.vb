@@ -115,6 +115,28 @@ Public Class FrmHerrRespaldoTests
         Assert.False(File.Exists(ruta))
     End Sub
 
+    ' J349 (public call, no button): the backup to the copy file leaves the main backup file.
+    <Fact>
+    Public Sub RespaldarCopiaDejaElRespaldoPrincipal()
+        Sql("DROP DATABASE IF EXISTS frtest_copia")
+        Sql("CREATE DATABASE frtest_copia")
+        Sql("CREATE TABLE frtest_copia.pacientes (nombre VARCHAR(40))")
+        Sql("INSERT INTO frtest_copia.pacientes VALUES (@p0)", "Rosa Quispe")
+        Dim principal = Temporal("respaldo.bak"), copia = Temporal("copia.bak")
+        File.WriteAllText(principal, "respaldo principal")
+        Dim f = Abrir()
+        Ctl(f, "txtbase").Text = "frtest_copia"
+        Ctl(f, "txtBackup").Text = principal
+        Ctl(f, "txtBackupcopia").Text = copia
+        Using d As New Dialogos("OK")
+            f.RESPALDARBASECOPIA()
+            Assert.Equal({"Respaldada informacion de copia " & copia}, d.Textos)
+        End Using
+        f.Close()
+        Assert.Contains("Rosa Quispe", File.ReadAllText(copia))
+        Assert.Equal("respaldo principal", File.ReadAllText(principal))
+    End Sub
+
     <Fact>
     Public Sub CrearBaseHaceLaBaseConLaTablaContactos()
         Sql("DROP DATABASE IF EXISTS frtest_crear")
