@@ -160,6 +160,24 @@ Public Class FrmHerrRespaldoTests
         f.Close()
     End Sub
 
+    ' J348: "Panel de Control" starts Rundll32, here a script on PATH that notes its arguments.
+    <Fact>
+    Public Sub PanelDeControlLlamaARundll32()
+        Dim carpeta = Path.GetDirectoryName(Temporal("x")), nota = Temporal("llamada.txt")
+        Dim programa = Path.Combine(carpeta, "Rundll32.exe")
+        File.WriteAllText(programa, "#!/bin/sh" & vbLf & "echo ""$@"" > '" & nota & "'" & vbLf)
+        Process.Start("chmod", "+x " & programa).WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", carpeta & ":" & Environ("PATH"))
+        Dim f = Abrir()
+        Pulsar(f, "Button5")
+        f.Close()
+        For i = 1 To 100
+            If File.Exists(nota) AndAlso File.ReadAllText(nota) <> "" Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Assert.Equal("shell32.dll,Control_RunDLL", File.ReadAllText(nota).Trim())
+    End Sub
+
     <Fact>
     Public Sub RestaurarConClaveErradaCopiaAlTemporalYSeDetieneSinMensaje()
         Dim ruta = Temporal("copia.bak")
