@@ -90,11 +90,11 @@ Public Class ActualizacionTests
 
     <Fact>
     Public Sub InstalaLaActualizacionYArrancaElPrograma()
-        Actualizar(New Dictionary(Of String, String) From {{"uno.txt.gz", "primero"}, {"dos.dat.gz", "segundo"}, {"tres.txt", "tercero"}},
+        Actualizar(New Dictionary(Of String, String) From {{"uno.txt.gz", "primero"}, {"dos.dat.gz", "segundo"}, {"tres.txt", "tercero" & vbLf}},
                    {"uno.txt.gz", "dos.dat.gz", "tres.txt"})
         Assert.Equal("primero", File.ReadAllText(Path.Combine(inst, "uno.txt")))
         Assert.Equal("segundo", File.ReadAllText(Path.Combine(inst, "dos.dat")))
-        Assert.Equal("tercero", File.ReadAllText(Path.Combine(inst, "tres.txt")))
+        Assert.Equal("tercero" & vbLf, File.ReadAllText(Path.Combine(inst, "tres.txt"))) ' byte for byte: the download is binary (an ASCII transfer sends CR LF)
         Dim rev = Path.Combine(inst, "actualizaciones", Revision)
         Assert.Equal({"dos.dat", "tres.txt", "uno.txt"}, Directory.GetFiles(rev).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f).ToArray())
         Assert.True(Iniciado(), "the installed program was not started")
