@@ -14,7 +14,7 @@ for p in $proyectos; do
 done
 [ "${1:-}" = "--no-test" ] && exit $falla
 
-pruebas="002_FichaRespaldo/tests/FichaRespaldo.Tests.vbproj 004_espacio/tests/espacio.Tests.vbproj 006_WindowsApplication1/tests/WindowsApplication1.Tests.vbproj
+pruebas="001_AxDDActiveReportsViewer2/tests/AxDDActiveReportsViewer2.Tests.csproj 002_FichaRespaldo/tests/FichaRespaldo.Tests.vbproj 004_espacio/tests/espacio.Tests.vbproj 006_WindowsApplication1/tests/WindowsApplication1.Tests.vbproj
  005_GALLELIX/tests/GALLELIX.Tests.vbproj"
 [ -z "${DISPLAY:-}" ] && { Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 & export DISPLAY=:99; sleep 2; }
 [ -f stubs/db/start.sh ] && { bash stubs/db/start.sh || falla=1; }
@@ -31,11 +31,11 @@ pasaron=0; fallaron=0
 for p in $pruebas; do
   echo "== test $p"
   dotnet build "$p" -nologo -v q -clp:ErrorsOnly || { falla=1; fallaron=$((fallaron+1)); continue; }
-  dll=$(ls "$(dirname "$p")"/bin/Debug/net48/$(basename "$p" .vbproj).dll)
+  dll=$(ls "$(dirname "$p")"/bin/Debug/net48/$(basename "${p%.*}").dll)
   entorno=""; [ -f "$(dirname "$p")/mono.env" ] && entorno=$(grep -v '^#' "$(dirname "$p")/mono.env" | xargs)
-  raiz=$(basename "$p" .vbproj)
+  raiz=$(basename "${p%.*}")
   # one run per test class, each with its own time limit, so a hung window fails only its class
-  for clase in $(grep -l '<Fact' "$(dirname "$p")"/*.vb | xargs grep -ho '^Public Class [A-Za-z0-9_]*Tests\b' | awk '{print $3}'); do
+  for clase in $(grep -lE '<Fact|\[Fact' "$(dirname "$p")"/*.{vb,cs} 2>/dev/null | xargs grep -hoi '^\s*Public Class [A-Za-z0-9_]*Tests\b' | awk '{print $3}'); do
     # Mono may crash natively (libgdiplus double-freeing a font on the finalizer thread), or hang
     # on the heap that crash corrupted: a class that failed in a run where that happened (its report
     # in the output, or in the output of a child process the run wrote to the test folder), or that
