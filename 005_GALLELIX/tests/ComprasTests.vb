@@ -474,6 +474,41 @@ Public Class ComprasTests
         Assert.True(EnRegistro(desde, "PrParametros.exe|/IMPRRET " & RucProveedor))
         Assert.Contains("001-001-000702", File.ReadAllText(Bitacora).Substring(desde))
         f.Close()
+        ' With electronic invoicing, a settlement's (LCOMPRA) withholding is queued as RETENCION-LC:
+        ' its PDF is asked for with that type and the access key stored for it.
+        Dim p = Entorno.Parametros()
+        Try
+            p.CMBFACTELECTRONICA.Text = "SI" : p.txtfechavencimientocertificado.Text = "31/12/2030"
+            Using d As New Dialogos()
+                Pulsar(p.Button13)
+            End Using
+            p.Close()
+            Entorno.Empresa("delete from lcompracab where facturaproveedor='001-001-000703'")
+            If CLng(Entorno.Empresa("select count(*) from proveedores where ruc=@p0", Ruc)) = 0 Then NuevoProveedor(Ruc, "PROVEEDOR LIQUIDACION")
+            CompraGuardada("000703", #3/10/2032#, 30, Ruc, tipodoc:="LCOMPRA")
+            Dim lc = CLng(Entorno.Empresa("select refingreso from lcompracab where facturaproveedor='001-001-000703'"))
+            Dim numret = CStr(Entorno.Empresa("select numeroretencion from lcompracab where refingreso=@p0", lc))
+            Dim clave = CStr(Entorno.Empresa("select clave_acceso from documentos_electronicos where tipo_documento='RETENCION-LC' and numero_documento=@p0", numret))
+            f = AbrirCompra(False)
+            f.cmbtipodoc.Text = "LCOMPRA"
+            f.Button5.PerformClick()
+            f.dtdesde.Value = #3/10/2032# : f.dthasta.Value = #3/10/2032#
+            Pulsar(f.Button10)
+            f.DataGridView1.CurrentCell = f.DataGridView1.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(0).Value) = CStr(lc)).Cells(0)
+            desde = Marca()
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+                Pulsar(f.Button26)
+            End Using
+            Assert.True(EnRegistro(desde, "Facturacion-E.exe|PDF " & clave & " RETENCION-LC " & numret & " "))
+            f.Close()
+        Finally
+            p = Entorno.Parametros()
+            p.CMBFACTELECTRONICA.Text = "NO"
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+                Pulsar(p.Button13)
+            End Using
+            p.Close()
+        End Try
     End Sub
 
     ' J104: «Estado Registro» returns the PROCESADO purchase to REGISTRO and takes its units
