@@ -297,9 +297,9 @@ Partial Public Class FrmCompraNuevo1
             r2 = New ADODB.Recordset
 
             ' The electronic retention is looked up by the retention number read from the purchase
-            ' header, under the type GuardarCompra queued it as: RETENCION-LC for a settlement.
-            Dim TIPORET As String = IIf(cmbtipodoc.Text = "LCOMPRA", "RETENCION-LC", "RETENCION")
-            r2.Open(CrearConsultaParametrizada(conClavedeAcceso, "select * FROM Documentos_Electronicos Where TIPO_DOCUMENTO=? AND NUMERO_DOCUMENTO=?", TIPORET, numretencion), , CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
+            ' header, under the type GuardarCompra queued it as: RETENCION plus tc, -LC for a settlement.
+            Dim tc As String = IIf(cmbtipodoc.Text = "LCOMPRA", "-LC", "")
+            r2.Open("select * FROM Documentos_Electronicos Where TIPO_DOCUMENTO='RETENCION" & tc & "' AND NUMERO_DOCUMENTO='" & Replace(numretencion, "'", "''") & "'", conClavedeAcceso, CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
             If r2.EOF = False Then
                 CLAVEACCESO = r2.Fields("CLAVE_ACCESO").Value
             End If
@@ -320,7 +320,7 @@ Partial Public Class FrmCompraNuevo1
                     SaveSetting(NOMBREINFACO, "EMPRESA", "DIRECTACTUAL", DIRECTORIOACTUAL)
                     Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /IMPRRET " & VE & " " & NUMERODEDOCUMENTO, 1)
                 Else
-                    Shell("C:\MMfirma-E\FE\Facturacion-E.exe PDF " & CLAVEACCESO & " " & TIPORET & " " & numretencion & " " & VARIABLEPDFMMFIRMAE & DIRECTORIOACTUAL, vbMaximizedFocus) 'FUNCIONAMIENTO MMFIRMA-E DIRECTO
+                    Shell("C:\MMfirma-E\FE\Facturacion-E.exe PDF " & CLAVEACCESO & " RETENCION" & tc & " " & numretencion & " " & VARIABLEPDFMMFIRMAE & DIRECTORIOACTUAL, vbMaximizedFocus) 'FUNCIONAMIENTO MMFIRMA-E DIRECTO
                 End If
             End If
             '*********
