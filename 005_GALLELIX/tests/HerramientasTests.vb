@@ -593,7 +593,7 @@ Public Class HerramientasTests
         Entorno.Empresa("delete from lcompracab where facturaproveedor='001-001-000932'")
         Dim compra = ComprasTests.CompraGuardada("000931", #3/12/2031#, 30)
         If CLng(Entorno.Empresa("select count(*) from proveedores where ruc='1710034065'")) = 0 Then NuevoProveedor("1710034065", "PROVEEDOR LIQUIDACION")
-        Dim liquidacion = ComprasTests.CompraGuardada("000932", #3/13/2031#, 30, "1710034065", tipodoc:="LCOMPRA")
+        ComprasTests.CompraGuardada("000932", #3/13/2031#, 30, "1710034065", tipodoc:="LCOMPRA")
         VentasTests.Anular(VentasTests.FacturaA(fecha:=#3/11/2031#))
         VentasTests.ParametrosDeVentas(Sub(p) p.chkstock.Checked = False)
         Dim f = GALLELIX.My.MyProject.Forms.FrmVisionRapidaEmpresa
@@ -612,7 +612,7 @@ Public Class HerramientasTests
             f.Close()
             VentasTests.ParametrosDeVentas(Sub(p) p.chkstock.Checked = True)
             Entorno.Empresa("delete from ingresocab where refingreso=@p0", compra)
-            Entorno.Empresa("delete from lcompracab where refingreso=@p0", liquidacion)
+            Entorno.Empresa("delete from lcompracab where facturaproveedor='001-001-000932'")
         End Try
     End Sub
 
