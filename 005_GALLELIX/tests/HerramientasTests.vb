@@ -226,6 +226,31 @@ Public Class HerramientasTests
         End Try
     End Sub
 
+    ' J306: Herramientas › Respaldar informacion first shows the system message, left unanswered:
+    ' it closes itself after 2 s (Dialogos would close it only after 5 s), then the backup opens.
+    <Fact>
+    Public Sub Mensaje_del_sistema_se_cierra_solo_a_los_dos_segundos()
+        Dim m = Entorno.Menu()
+        Dim etiqueta = "", texto = "", visto As DateTime, cerrado As DateTime
+        Using d As New Dialogos(Dialogos.Con(Sub(f)
+                                                 Dim msj = DirectCast(f, FrmMensajes)
+                                                 etiqueta = msj.LBLETIQUETA.Text : texto = msj.TXTMENSAJE.Text
+                                                 visto = DateTime.Now
+                                                 AddHandler msj.FormClosed, Sub() cerrado = DateTime.Now
+                                             End Sub))
+            m.InformacionToolStripMenuItem.PerformClick()
+        End Using
+        Dim r = GALLELIX.My.MyProject.Forms.FrmHerrRespaldo
+        Try
+            Assert.Equal("INFORMACION", etiqueta)
+            Assert.Equal("Se recomienda respaldar por lo menos 1 vez a la semana la informacion", texto)
+            Assert.InRange((cerrado - visto).TotalSeconds, 1.5, 3.5)
+            Assert.True(r.Visible)
+        Finally
+            r.Close()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Usuarios_se_crean_buscan_restringen_por_submenu_y_eliminan()
         Dim m = Entorno.Menu()
@@ -822,6 +847,25 @@ Public Class HerramientasTests
             f.Opacity = 1
             Manejar(f, "Timer1_Tick", f.Timer1, EventArgs.Empty)
             Assert.Equal(0.92, f.Opacity, 2)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ' J310: About › «Pasos Iniciales» drops and makes base_prueba with the table Contactos, then shows
+    ' the help window; pressed twice, so the second finds the database and drops it first.
+    <Fact>
+    Public Sub Pasos_iniciales_crea_la_base_de_prueba_y_abre_la_ayuda()
+        Entorno.Menu().PrintToolStripButton.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmAcercade
+        Try
+            For vez = 1 To 2
+                Using d As New Dialogos()
+                    f.Button2.PerformClick()
+                    Assert.Equal({"Pasos Iniciales"}, d.Textos)
+                End Using
+            Next
+            Assert.Equal("Nombre,Apellido,Email", Entorno.Sql("GALLELIX", "select group_concat(column_name order by ordinal_position) from information_schema.columns where table_schema='base_prueba' and table_name='contactos'").ToString())
         Finally
             f.Close()
         End Try
