@@ -543,7 +543,8 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' J160, J162, J163, J164: the other payables reports hand their options to the report program.
+    ' J160: the other payables reports hand their options to the report program; this one, the
+    ' summary of all documents, the supplier's RUC.
     <Fact>
     Public Sub ResumenDeCuentasPorPagar()
         Dim f = Kardex()
@@ -553,6 +554,7 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
+    ' J162: overdue supplier invoices, of the document type chosen.
     <Fact>
     Public Sub FacturasVencidasPorTipoDeDocumento()
         Dim f = Kardex()
@@ -564,6 +566,7 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
+    ' J163: payables ageing, of the document type chosen.
     <Fact>
     Public Sub AntiguedadDeCuentasPorPagar()
         Dim f = Kardex()
@@ -575,6 +578,7 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
+    ' J164: supplier advances, pending only when so checked.
     <Fact>
     Public Sub AnticiposDeProveedoresPendientes()
         Dim f = Kardex()
@@ -708,7 +712,8 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' J276: «Actualizar» of the Compras tab stores its accounts in the registry.
+    ' «Actualizar» of the Compras tab (Button1, a handler the first commit lacked: no job of its own)
+    ' stores its accounts in the registry.
     <Fact>
     Public Sub CuentasDeComprasSeGuardanConActualizar()
         Dim m = Datos()

@@ -4,9 +4,9 @@ Imports GALLELIX
 ' only they write (survey of issue r19).
 Public Class MantenimientoTests
 
-    ' J23/J173: Empresa › Crear makes a second company (next directory, its database through
-    ' PrParametros /CREAROBDC); the transfer to another branch then opens and offers it; Eliminar
-    ' takes it off the list again.
+    ' J23 and J175: Empresa › Crear makes a second company (next directory, its database through
+    ' PrParametros /CREAROBDC); the transfer to another branch then opens (J23) and offers it as the
+    ' destination (cmblocal2, J175); Eliminar takes it off the list again.
     <Fact>
     Public Sub EmpresaCreadaEnCrearEsElLocalDeLaTransferencia()
         Dim m = Entorno.Menu()
