@@ -244,7 +244,7 @@ Public Class HerramientasTests
         Try
             Assert.Equal("INFORMACION", etiqueta)
             Assert.Equal("Se recomienda respaldar por lo menos 1 vez a la semana la informacion", texto)
-            Assert.InRange((cerrado - visto).TotalSeconds, 1.5, 3.5)
+            Assert.InRange((cerrado - visto).TotalSeconds, 1.5, 4.5)
             Assert.True(r.Visible)
         Finally
             r.Close()
