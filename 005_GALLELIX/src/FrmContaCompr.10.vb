@@ -242,8 +242,8 @@ Partial Public Class FrmContaCompr
     End Sub
 
     ''' <summary>
-    ''' Voids the voucher shown: only an administrator; it is marked ELIMINADO and its journal
-    ''' entry removed.
+    ''' Voids the voucher shown: only an administrator; it is marked ELIMINADO, its journal
+    ''' entry and payments removed and its cash record voided, as the other voids do.
     ''' </summary>
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         If TIPOUSUARIO <> "ADMINISTRADOR" Then
@@ -268,6 +268,7 @@ Partial Public Class FrmContaCompr
         ComandoConParametros(cn, "delete from transacciones where diario=?", numdiario).Execute()
         cn.Close()
         BorrarAbonos(numero)
+        If Trim(Mid(ReferenciaAbono(numero), 1, 7)) <> "DIARIO" Then RegistrarCaja(DIRECTORIOACTUAL, DateValue(Now.Date), Str(Now.Hour), numero, Trim(Mid(ReferenciaAbono(numero), 1, 7)), 0, 0, "ELIMINADO", 0, 0)
         RegistrarAuditoria(CStr(numero), "ELIMINACION DE " & cmbtipocomp.Text, "CONTABILIDAD", usuario)
         MsgBox("Registro Eliminado", MsgBoxStyle.Information, "Informacion")
         NuevoCompr()

@@ -230,6 +230,29 @@ Public Class ContabilidadTests
         f.Close()
     End Sub
 
+    ' J200: a payment voucher, opened from the number search and voided (Eliminar), gives back the
+    ' purchase's balance and voids its cash record, so the cash closing no longer counts it.
+    <Fact>
+    Public Sub J200_anular_comprobante_de_egreso_devuelve_el_saldo_y_anula_la_caja()
+        Dim compra = ComprasTests.CompraGuardada("096520", Now.Date, 30)
+        ComprasTests.Pagar(compra, Now.Date, "4")
+        Dim numero = CLng(Entorno.Empresa("select max(documento) from comprobanteegrc"))
+        Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
+        f.cmbtipocomp.Text = "COMPROBANTE DE EGRESO"
+        f.txtdesde.Text = CStr(numero)
+        Manejar(f, "Button12_Click", f.Button12, EventArgs.Empty)
+        f.DataGridView2.CurrentCell = f.DataGridView2.Rows(0).Cells(0)
+        Manejar(f, "DataGridView2_CellDoubleClick", f.DataGridView2, New DataGridViewCellEventArgs(0, 0))
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            Manejar(f, "Button3_Click", f.Button3, EventArgs.Empty)
+            Assert.Contains(d.Textos, Function(t) t.Contains("Registro Eliminado"))
+        End Using
+        Assert.Equal("ELIMINADO", CStr(Entorno.Empresa("select estadocompr from comprobanteegrc where documento=@p0", numero)))
+        Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from proveedorcuenta where comprobante=@p0", "C.EGR. " & numero)))
+        Assert.Equal(0.0, CDbl(Entorno.Empresa("select coalesce(sum(egreso),0) from caja where tipo='C.EGR.' and referencia=@p0 and estado<>'ELIMINADO'", CStr(numero))))
+        f.Close()
+    End Sub
+
     ' J227: the cash-flow type catalogue; J253: the SRI filing calendar opens in the menu.
     <Fact>
     Public Sub J227_J253_catalogo_de_flujo_y_calendario_sri()
