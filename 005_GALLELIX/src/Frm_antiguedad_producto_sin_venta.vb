@@ -6,6 +6,7 @@ Public Class Frm_antiguedad_producto_sin_venta
     End Sub
 
     Private Sub btn_actualizar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_actualizar.Click
+        configura_dgv_con_columnas()
         presentar_antiguedad_del_producto_sin_ventas()
     End Sub
 

@@ -186,7 +186,8 @@ Public Class InventarioTests
             Assert.Equal(15.0, CDbl(Entorno.Empresa("select stock from productos where codigo='INVTR1'")))
             Assert.Equal(5.0, CDbl(Entorno.Sql(baseSucursal, "select stock from productos where codigo='INVTR1' and cbodega=@p0", CODIGOBODEGA)))
             Assert.Equal("TRANSFERENCIA 5 15", Entorno.Empresa("select concat(compraoventa,' ',egreso,' ',saldo) from kardex where codigo='INVTR1' and compraoventa='TRANSFERENCIA'"))
-            Assert.Equal("TRANSFERENCIA 5", Entorno.Sql(baseSucursal, "select concat(compraoventa,' ',ingreso) from kardex where codigo='INVTR1' and compraoventa='TRANSFERENCIA'"))
+            ' the branch's kardex runs on from the branch's own stock (0), not from this one's 20
+            Assert.Equal("TRANSFERENCIA 0 5 5", Entorno.Sql(baseSucursal, "select concat(compraoventa,' ',saldoanterior,' ',ingreso,' ',saldo) from kardex where codigo='INVTR1' and compraoventa='TRANSFERENCIA'"))
             Assert.Equal(-10.0, CDbl(Entorno.Empresa("select sum(valor) from transacciones where cuenta='1.01.03.01' and referencia=@p0", "TRASPL-" & numero)))
             Assert.Equal(10.0, CDbl(Entorno.Sql(baseSucursal, "select sum(valor) from transacciones where cuenta='1.01.03.01' and referencia=@p0", "TRASPL-" & numero)))
 
@@ -339,6 +340,9 @@ Public Class InventarioTests
         Assert.Equal(Today.AddDays(-90), CDate(fila("INVAN1").Cells(7).Value))
         Assert.Equal(Today.AddDays(-40), CDate(fila("INVAN1").Cells(8).Value))
         Assert.Equal({"Nunca se ha vendido", "Sin compras", "Sin ventas"}, {5, 7, 8}.Select(Function(c) CStr(fila("INVAN2").Cells(c).Value)).ToArray())
+        ' «Actualizar» lists each product once again, not a second time below the first list
+        f.btn_actualizar.PerformClick()
+        Assert.Equal("5", CStr(fila("INVAN1").Cells(2).Value))
         Using d As New Dialogos()
             f.btn_exportar.PerformClick()
             Assert.Contains(d.Textos, Function(t) t.Contains("Copiado a portapapeles"))
