@@ -16,7 +16,7 @@ done
 
 pruebas="001_AxDDActiveReportsViewer2/tests/AxDDActiveReportsViewer2.Tests.csproj 002_FichaRespaldo/tests/FichaRespaldo.Tests.vbproj 004_espacio/tests/espacio.Tests.vbproj 006_WindowsApplication1/tests/WindowsApplication1.Tests.vbproj
  005_GALLELIX/tests/GALLELIX.Tests.vbproj"
-[ -z "${DISPLAY:-}" ] && { Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 & export DISPLAY=:99; sleep 2; }
+[ -z "${DISPLAY:-}" ] && { Xvfb :99 -screen 0 1280x1024x24 -noreset >/dev/null 2>&1 & export DISPLAY=:99; sleep 2; }
 [ -f stubs/db/start.sh ] && { bash stubs/db/start.sh || falla=1; }
 # the tests begin on fresh GALLELIX databases and settings, also where an earlier run left them
 # (Mono's mwf_config keeps the file dialogs' last folder, which a new clone may not have yet)

@@ -221,7 +221,7 @@ Public Class FrmProdTraspasoentrelocal
                         preciosinivapro = factdetalle2.Fields("precio").Value
                     End If
                     ' The branch's kardex runs on from the branch's own stock (saldoa is this company's).
-                    Dim stockdestino As ADODB.Recordset = ComandoConParametros(conexion3, "select stock from productos where codigo=? and cbodega=?", factdetalle2.Fields("codigo").Value & "", txtbodega.Text).Execute()
+                    Dim stockdestino As ADODB.Recordset = ComandoConParametros(conexion3, "select coalesce(sum(stock),0) as stock from productos where codigo=? and cbodega=?", factdetalle2.Fields("codigo").Value & "", txtbodega.Text).Execute()
                     conexion3.Execute("insert into kardex(numero,fecha,referencia,concepto,bodega,codigo,descripcion,saldoanterior,ingreso,egreso,saldo,costo,precio,compraoventa,hora,minuto,fechacreacion)values(" & numero4 & "," & sigfech & (Format(dtfecha.Value, FORMATF)) & sigfech & ",'" & Val(lblnumero.Text) & "','" & txtconcep1.Text.Replace("'", "''") & "','" & TextoSql(txtbodega.Text) & "','" & TextoSql(factdetalle2.Fields("codigo").Value) & "',' '," & stockdestino.Fields("stock").Value & "," & Val(GRILLA.TextMatrix(i, 2)) & ",0," & stockdestino.Fields("stock").Value + cosa & "," & factdetalle2.Fields("costo").Value & "," & preciosinivapro & ",'TRANSFERENCIA'," & Val(Now.Hour) & "," & Val(Now.Minute) & "," & sigfech & Format(DateValue(Now.Date), FORMATF) & sigfech & ")")
                     stockdestino.Close()
                     conexion3.Execute("UPDATE PRODUCTOS SET STOCK=STOCK+" & Val(GRILLA.TextMatrix(i, 2)) & " WHERE CODIGO='" & TextoSql(GRILLA.TextMatrix(i, 0)) & "' and cbodega='" & TextoSql(txtbodega.Text) & "'")
