@@ -62,7 +62,9 @@ Partial Public Class FrmVentaNuevo
         Dim rs1 As New ADODB.Recordset
         ' Single quotes are doubled so the number can sit inside a SQL string literal. The same
         ' escaping is used in every query below.
-        rs1.Open("select * from Documentos_Electronicos where Tipo_documento='FACTURA' and Numero_documento='" & Replace(numeroventa, "'", "''") & "'", CON, CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
+        ' The e-document row is looked for under the type shown, as the save stores it (only
+        ' invoices get one): a nota de venta shares its number series with the invoices.
+        rs1.Open("select * from Documentos_Electronicos where Tipo_documento='" & Replace(cmbtipodoc.Text, "'", "''") & "' and Numero_documento='" & Replace(numeroventa, "'", "''") & "'", CON, CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
         If Not rs1.EOF Then
             MsgBox("El Numero de autorizacion electronica " & rs1.Fields("Clave_acceso").Value & " se ha copiado al portapapeles")
             Clipboard.SetText(rs1.Fields("Clave_acceso").Value)

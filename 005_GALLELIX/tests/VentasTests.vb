@@ -1298,6 +1298,52 @@ Public Class VentasTests
         Assert.Equal({"Actualizar", Ruc, "3"}, {v.Button1.Text, v.txtruc.Text, v.g.get_TextMatrix(1, 3)})
     End Sub
 
+    ' J30 on a nota de venta with electronic invoicing: numbered (Cambiar Numeración de
+    ' Documentos) as an e-invoice already issued, it opens without that invoice's access key,
+    ' which the save stored under FACTURA.
+    <Fact>
+    Public Sub NotaDeVentaNoTomaLaClaveElectronicaDeLaFacturaDeSuNumero()
+        Dim v = AbrirVenta()
+        Dim p = Entorno.Parametros()
+        p.CMBFACTELECTRONICA.Text = "SI" : p.txtfechavencimientocertificado.Text = "31/12/2030"
+        Using d As New Dialogos()
+            Pulsar(p.Button13)
+        End Using
+        p.Close()
+        Try
+            Dim factura = Vender(v, "1")
+            Dim acceso = CStr(Entorno.Empresa("select clave_acceso from documentos_electronicos where tipo_documento='FACTURA' and numero_documento=@p0", factura))
+            p = Entorno.Parametros()
+            Using d As New Dialogos(Dialogos.Con(Sub(f)
+                                                     Dim n = DirectCast(f, FrmHerrPuntoEmision)
+                                                     n.cmbtipo.Text = "NV"
+                                                     n.txtnumero.Text = CStr(Val(Mid(factura, 9)))
+                                                     n.Button1.PerformClick()
+                                                     n.Close()
+                                                 End Sub))
+                Pulsar(p.Button7)
+            End Using
+            p.Close()
+            v.cmbtipodoc.Text = "NVENTA"
+            v.Button4.PerformClick()
+            Assert.Equal(factura, Vender(v, "1"))
+            v.txtnumero.Text = factura
+            Using d As New Dialogos(Clave, Dialogos.Boton(DialogResult.Yes))
+                Tecla(v.txtnumero, Keys.Enter)
+                Assert.DoesNotContain(d.Textos, Function(t) t.Contains(acceso))
+            End Using
+            Assert.Equal({"Actualizar", Ruc}, {v.Button1.Text, v.txtruc.Text})
+        Finally
+            p = Entorno.Parametros()
+            p.CMBFACTELECTRONICA.Text = "NO"
+            Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+                Pulsar(p.Button13)
+            End Using
+            p.Close()
+            v.cmbtipodoc.Text = "FACTURA"
+        End Try
+    End Sub
+
     ' J39: a code typed as letters into the grid stays there (no letter is taken as a shortcut of
     ' the main window's menu) and Enter loads its product.
     <Fact>
