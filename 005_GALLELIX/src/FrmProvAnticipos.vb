@@ -625,7 +625,6 @@ Public Class FrmProvAnticipos
                 Label4.Visible = True
                 Label7.Visible = True
                 Label8.Visible = True
-                cmbtipodoc.Text = "FACTURA"
             End If
             ' This message appears whenever the advance carries a document number.
             If med.Fields("numfactura").Value <> "" Then MsgBox("Ya se a aplicado este anticipo a la factura " & med.Fields("numfactura").Value)

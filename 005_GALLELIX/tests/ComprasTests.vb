@@ -747,6 +747,63 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
+    ' J152 + J155 + J154: an advance applied to a supplier's NVENTA (the type chosen before F1 lists
+    ' its purchases, its balance shown) lowers that document's payable; listed by number and opened
+    ' it keeps its type, so voiding it gives the amount back to that NVENTA.
+    <Fact>
+    Public Sub AnticipoAplicadoAUnaNotaDeVentaSeAnulaSobreEsaNota()
+        Dim m = Datos()
+        Entorno.Empresa("delete from proveedoranticipos where proveedor=@p0", RucProveedor)
+        m.FacturaToolStripMenuItem.PerformClick()
+        Dim c = GALLELIX.My.MyProject.Forms.FrmCompraNuevo1
+        c.cmbtipodoc.Text = "NVENTA"
+        c.Button4.PerformClick()
+        c.txtruc.Text = RucProveedor
+        Using d As New Dialogos()
+            Tecla(c.txtruc, Keys.Enter)
+        End Using
+        c.txtautoriza.Text = "1234567890"
+        Llenar(c, "000790", "5")
+        c.g.set_TextMatrix(1, 10, "5.01.04")
+        Dim compra = CLng(Val(c.txtnumero.Text))
+        Using d As New Dialogos(Responder("@", "Imprimir"))
+            c.Button1.PerformClick()
+        End Using
+        c.Close()
+        Dim saldo = Function() CDbl(Entorno.Empresa("select saldo from proveedorcuentanv where proveedor=@p0 and ingreso=@p1", RucProveedor, compra))
+        Dim antes = saldo()
+        m.ToolStripMenuItem29.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmProvAnticipos
+        f.cmbtipo.Text = "AFECTAR A FACT"
+        f.cmbtipodoc.Text = "NVENTA"
+        Using d As New Dialogos(Elegir(RucProveedor))
+            Tecla(f.txtruc, Keys.F1)
+        End Using
+        f.cmbfacturas.SelectedItem = f.cmbfacturas.Items.Cast(Of Object)().Single(Function(o) CLng(o) = compra)
+        Assert.Equal(antes, Val(f.txtvalorfac.Text), 2)
+        f.TXTvaloranticipo.Text = "3"
+        Dim numero = CLng(Val(f.txtnumero.Text))
+        Using d As New Dialogos(Responder("@", "IMPRIMIR"))
+            f.Button1.PerformClick()
+        End Using
+        Assert.Equal(antes - 3, saldo(), 2)
+        f.Button5.PerformClick()
+        f.txtdesde.Text = CStr(numero)
+        Pulsar(f.Button12)
+        f.DataGridView2.CurrentCell = f.DataGridView2.Rows(0).Cells(0)
+        Using d As New Dialogos()
+            GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.DataGridView2, {New DataGridViewCellEventArgs(0, 0)})
+        End Using
+        Assert.Equal("NVENTA", f.cmbtipodoc.Text)
+        Using d As New Dialogos(Clave(""), Dialogos.Boton(DialogResult.Yes), Dialogos.Boton(DialogResult.OK), Dialogos.Boton(DialogResult.OK))
+            Pulsar(f.Button3)
+            Assert.Contains(d.Textos, Function(t) t.Contains("Documento " & numero & " eliminado"))
+        End Using
+        Assert.Equal(antes, saldo(), 2)
+        Entorno.Empresa("delete from ingresonvcab where refingreso=@p0 and proveedor=@p1", compra, RucProveedor)
+        f.Close()
+    End Sub
+
     ' «Actualizar» of the Compras tab (Button1, a handler the first commit lacked: no job of its own)
     ' stores its accounts in the registry.
     <Fact>
