@@ -22,8 +22,8 @@ Partial Public Class FrmCompraNC
         abv1 = "NDEBITO"
         tip = "N.DEBITO"
         Dim op As String = cmbtipodoc.Text
-        ' The document type picks the header table, ledger tables, reference prefix and kardex
-        ' concept. TABLA2 stays the same detail table for every type.
+        ' The document type picks the header and detail tables, ledger tables, reference prefix
+        ' and kardex concept.
         Select Case op
             Case "FACTURA"
                 TABLA1 = "notadebitocab"
@@ -34,6 +34,7 @@ Partial Public Class FrmCompraNC
                 tip = "N.DEBITO"
             Case "NVENTA"
                 TABLA1 = "notadebitonvcab"
+                TABLA2 = "notadebitonvdet"
                 TABLAPD = "proveedorcuentandnv"
                 TABLAPK = "proveedorcuentanv"
                 abv0 = "CNDNV-"
@@ -41,6 +42,7 @@ Partial Public Class FrmCompraNC
                 tip = "N.DEBITONV"
             Case "NENTREGA"
                 TABLA1 = "notadebitonecab"
+                TABLA2 = "notadebitonedet"
                 TABLAPD = "proveedorcuentandne"
                 TABLAPK = "proveedorcuentane"
                 abv0 = "CNDNE-"
@@ -48,6 +50,7 @@ Partial Public Class FrmCompraNC
                 tip = "N.DEBITONE"
             Case "LCOMPRA"
                 TABLA1 = "notadebitolccab"
+                TABLA2 = "notadebitolcdet"
                 TABLAPD = "proveedorcuentandlc"
                 TABLAPK = "proveedorcuentalc"
                 abv0 = "CNDLC-"

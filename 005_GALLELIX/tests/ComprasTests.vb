@@ -226,6 +226,63 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
+    ' J110 of a sales note (NVENTA): a purchase of that type (Compras › Factura, its line's
+    ' account typed) processed; a credit note of type NVENTA returns two of its units; voided, the
+    ' note puts back in stock the two units of its own lines.
+    <Fact>
+    Public Sub NotaDeCreditoDeNotaDeVentaCompradaSeAnulaConSusLineas()
+        Dim m = Datos()
+        m.FacturaToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmCompraNuevo1
+        f.cmbtipodoc.Text = "NVENTA"
+        f.txtruc.Text = RucProveedor
+        Using d As New Dialogos()
+            Tecla(f.txtruc, Keys.Enter)
+        End Using
+        f.txtautoriza.Text = "1234567890"
+        Llenar(f, "000891", "10")
+        f.g.set_TextMatrix(1, 10, "1.01.01.01")
+        Using d As New Dialogos(Responder("@", "Imprimir"))
+            f.Button1.PerformClick()
+        End Using
+        Dim compra = CStr(Entorno.Empresa("select max(refingreso) from ingresonvcab where facturaproveedor='001-001-000891'"))
+        f.Button5.PerformClick()
+        f.dtdesde.Value = Now.Date : f.dthasta.Value = Now.Date
+        Pulsar(f.Button10)
+        f.DataGridView1.CurrentCell = f.DataGridView1.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = compra).Cells(0)
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes), Dialogos.Boton(DialogResult.OK))
+            Pulsar(f.Button15)
+        End Using
+        f.Close()
+        m.NotasDeCreditoAFacturasToolStripMenuItem.PerformClick()
+        Dim n = GALLELIX.My.MyProject.Forms.FrmCompraNC
+        n.cmbtipodoc.Text = "NVENTA"
+        n.Button4.PerformClick()
+        Using d As New Dialogos(Elegir(compra))
+            Tecla(n.txtnumfactura, Keys.F1)
+        End Using
+        Assert.Equal(RucProveedor, n.txtruc.Text)
+        For c = 0 To 10
+            n.g.set_TextMatrix(1, c, {"1", "CP1", "PRODUCTO COMPRAS", "2", "10", "", "2", "*", "UNID", "1", "1.01.01.01"}(c))
+        Next
+        n.Totales()
+        n.txtcontado.Text = "0" : n.txtcredito.Text = n.txttotal.Text
+        Dim numero = CStr(Val(n.txtnumero.Text))
+        Using d As New Dialogos(Responder("@", "Imprimir"))
+            n.Button1.PerformClick()
+        End Using
+        Assert.Equal("2", CStr(Entorno.Empresa("select cantidad from notadebitonvdet where refingreso=@p0", numero)))
+        Dim stock = CDbl(Entorno.Empresa("select stock from productos where codigo='CP1'"))
+        n.txtnumero.Text = numero
+        Tecla(n.txtnumero, Keys.Enter)
+        Using d As New Dialogos(Clave(""), Dialogos.Boton(DialogResult.Yes))
+            Pulsar(n.Button3)
+        End Using
+        Assert.Equal("ELIMINADO", CStr(Entorno.Empresa("select estado from notadebitonvcab where refingreso=@p0", numero)))
+        Assert.Equal(stock + 2, CDbl(Entorno.Empresa("select stock from productos where codigo='CP1'")))
+        n.Close()
+    End Sub
+
     ' J142 + J143: Proveedores → Mantenimiento; a new supplier is saved, found again by RUC +
     ' Enter (update mode) and its name changed.
     <Fact>

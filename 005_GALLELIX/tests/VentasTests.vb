@@ -794,11 +794,13 @@ Public Class VentasTests
         Assert.DoesNotContain(filas, Function(x) x.StartsWith(contado & "="))
     End Sub
 
-    ' Ventas → Notas de credito: Nuevo, the invoice picked with F1, the product (F1) and the
-    ' quantity on one line, Guardar. Returns its number.
-    Private Shared Function NotaDeCredito(factura As String, cantidad As String, Optional fecha As Date = Nothing) As String
+    ' Ventas → Notas de credito: the document type typed (FACTURA unless given), Nuevo, the
+    ' invoice picked with F1, the product (F1) and the quantity on one line, Guardar. Returns its
+    ' number.
+    Private Shared Function NotaDeCredito(factura As String, cantidad As String, Optional fecha As Date = Nothing, Optional tipo As String = "FACTURA") As String
         Entorno.Menu().NotasDeCreditoAFacturaToolStripMenuItem.PerformClick()
         Dim nc = GALLELIX.My.MyProject.Forms.FrmVentaNC
+        nc.cmbtipodoc.Text = tipo
         nc.Button4.PerformClick()
         If fecha <> Nothing Then nc.dtfecha.Value = fecha
         Dim numero = nc.txtnumero.Text
@@ -849,6 +851,35 @@ Public Class VentasTests
         End Using
         Assert.Equal("ELIMINADO", CStr(Entorno.Empresa("select estado from notacreditocab where refegreso=@p0", numero)))
         Assert.Equal(96.0, Stock())
+    End Sub
+
+    ' J52 + J55 of a sales note (NVENTA, typed in the screen's type box): the credit note on a
+    ' sales note sold on credit keeps that note's number as the document it credits and lowers its
+    ' balance; voided, the sales note's balance is whole again.
+    <Fact>
+    Public Sub NotaDeCreditoDeNotaDeVentaSeAnulaYDevuelveElSaldo()
+        Dim v = AbrirVenta()
+        v.cmbtipodoc.Text = "NVENTA"
+        v.Button4.PerformClick()
+        Dim venta = Vender(v, "4", plazo:="30")
+        Dim saldo = Function() CDbl(Entorno.Empresa("select saldo from clientenotacuenta where factura=@p0 and descripcion='FACTURA'", venta))
+        Assert.Equal(44.8, saldo(), 2)
+        Dim numero = NotaDeCredito(venta, "1", tipo:="NVENTA")
+        Assert.Equal(venta, CStr(Entorno.Empresa("select nfactura from notacreditonvcab where refegreso=@p0", numero)))
+        Assert.Equal(33.6, saldo(), 2)
+        Dim nc = GALLELIX.My.MyProject.Forms.FrmVentaNC
+        nc.dtdesde.Value = Date.Today : nc.dthasta.Value = Date.Today
+        nc.Button5.PerformClick()
+        nc.TabControl.SelectedTab = nc.TabPage1
+        nc.Button10.PerformClick()
+        nc.g1.Row = Enumerable.Range(1, nc.g1.Rows - 1).First(Function(i) nc.g1.get_TextMatrix(i, 0) = numero)
+        DobleClic(nc.g1)
+        Using d As New Dialogos(Clave, Dialogos.Boton(DialogResult.Yes))
+            nc.Button3.PerformClick()
+        End Using
+        Assert.Equal("ELIMINADO", CStr(Entorno.Empresa("select estado from notacreditonvcab where refegreso=@p0", numero)))
+        Assert.Equal(44.8, saldo(), 2)
+        nc.cmbtipodoc.Text = "FACTURA"
     End Sub
 
     ' J62 + J63: a saved debit note is found by date and its journal entry (NDCLI-) is shown
