@@ -226,16 +226,18 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' J110 of a sales note (NVENTA): a purchase of that type (Compras › Factura, its line's
-    ' account typed) processed; a credit note of type NVENTA returns two of its units; voided, the
-    ' note puts back in stock the two units of its own lines.
+    ' J110 of a sales note (NVENTA): a purchase of that type from a supplier of its own (Compras ›
+    ' Factura, its line's account typed) processed; a credit note of type NVENTA returns two of
+    ' its units; voided, the note puts back in stock the two units of its own lines.
     <Fact>
     Public Sub NotaDeCreditoDeNotaDeVentaCompradaSeAnulaConSusLineas()
+        Const Ruc110 As String = "1790023451001"
         Dim m = Datos()
+        If CLng(Entorno.Empresa("select count(*) from proveedores where ruc=@p0", Ruc110)) = 0 Then NuevoProveedor(Ruc110, "PROVEEDOR NOTAS DE VENTA")
         m.FacturaToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmCompraNuevo1
         f.cmbtipodoc.Text = "NVENTA"
-        f.txtruc.Text = RucProveedor
+        f.txtruc.Text = Ruc110
         Using d As New Dialogos()
             Tecla(f.txtruc, Keys.Enter)
         End Using
@@ -261,7 +263,7 @@ Public Class ComprasTests
         Using d As New Dialogos(Elegir(compra))
             Tecla(n.txtnumfactura, Keys.F1)
         End Using
-        Assert.Equal(RucProveedor, n.txtruc.Text)
+        Assert.Equal(Ruc110, n.txtruc.Text)
         For c = 0 To 10
             n.g.set_TextMatrix(1, c, {"1", "CP1", "PRODUCTO COMPRAS", "2", "10", "", "2", "*", "UNID", "1", "1.01.01.01"}(c))
         Next
