@@ -183,9 +183,7 @@ Public Class ComprasTests
         Assert.Equal(RucProveedor, f.txtruc.Text)
         Assert.Equal("PROVEEDOR COMPRAS", f.txtnombre.Text)
         Assert.Equal("22.40", f.lbltotal.Text)
-        For c = 0 To 10
-            f.g.set_TextMatrix(1, c, {"1", "CP1", "PRODUCTO COMPRAS", "1", "10", "", "2", "*", "UNID", "1", "1.01.01.01"}(c))
-        Next
+        LineaDeNota(f.g, "1")
         f.Totales()
         Assert.Equal(11.2, Val(f.txttotal.Text))
         f.txtcontado.Text = "0" : f.txtcredito.Text = "11.2"
@@ -195,6 +193,33 @@ Public Class ComprasTests
         End Using
         Return f
     End Function
+
+    ' Compras › Factura, Tipo Doc NVENTA and Nuevo: a purchase from ruc on its note 001-001-factura
+    ' of CP1 at costo, the line on cuenta, saved (the form stays open); its number.
+    Private Shared Function CompraNotaDeVenta(factura As String, ruc As String, costo As String, cuenta As String) As Long
+        Datos().FacturaToolStripMenuItem.PerformClick()
+        Dim f = GALLELIX.My.MyProject.Forms.FrmCompraNuevo1
+        f.cmbtipodoc.Text = "NVENTA"
+        f.Button4.PerformClick()
+        f.txtruc.Text = ruc
+        Using d As New Dialogos()
+            Tecla(f.txtruc, Keys.Enter)
+        End Using
+        f.txtautoriza.Text = "1234567890"
+        Llenar(f, factura, costo)
+        f.g.set_TextMatrix(1, 10, cuenta)
+        Using d As New Dialogos(Responder("@", "Imprimir"))
+            f.Button1.PerformClick()
+        End Using
+        Return CLng(Entorno.Empresa("select max(refingreso) from ingresonvcab where facturaproveedor=@p0", "001-001-" & factura))
+    End Function
+
+    ' A note's line (credit or debit note to a supplier): cantidad of CP1 at 10, on account 1.01.01.01.
+    Private Shared Sub LineaDeNota(g As AxMSFlexGridLib.AxMSFlexGrid, cantidad As String)
+        For c = 0 To 10
+            g.set_TextMatrix(1, c, {"1", "CP1", "PRODUCTO COMPRAS", cantidad, "10", "", "2", "*", "UNID", "1", "1.01.01.01"}(c))
+        Next
+    End Sub
 
     ' J107 + J106: the note is stored with its lines and a balanced journal entry CND-.
     <Fact>
@@ -234,20 +259,8 @@ Public Class ComprasTests
         Const Ruc110 As String = "1790023451001"
         Dim m = Datos()
         If CLng(Entorno.Empresa("select count(*) from proveedores where ruc=@p0", Ruc110)) = 0 Then NuevoProveedor(Ruc110, "PROVEEDOR NOTAS DE VENTA")
-        m.FacturaToolStripMenuItem.PerformClick()
+        Dim compra = CStr(CompraNotaDeVenta("000891", Ruc110, "10", "1.01.01.01"))
         Dim f = GALLELIX.My.MyProject.Forms.FrmCompraNuevo1
-        f.cmbtipodoc.Text = "NVENTA"
-        f.txtruc.Text = Ruc110
-        Using d As New Dialogos()
-            Tecla(f.txtruc, Keys.Enter)
-        End Using
-        f.txtautoriza.Text = "1234567890"
-        Llenar(f, "000891", "10")
-        f.g.set_TextMatrix(1, 10, "1.01.01.01")
-        Using d As New Dialogos(Responder("@", "Imprimir"))
-            f.Button1.PerformClick()
-        End Using
-        Dim compra = CStr(Entorno.Empresa("select max(refingreso) from ingresonvcab where facturaproveedor='001-001-000891'"))
         f.Button5.PerformClick()
         f.dtdesde.Value = Now.Date : f.dthasta.Value = Now.Date
         Pulsar(f.Button10)
@@ -263,10 +276,7 @@ Public Class ComprasTests
         Using d As New Dialogos(Elegir(compra))
             Tecla(n.txtnumfactura, Keys.F1)
         End Using
-        Assert.Equal(Ruc110, n.txtruc.Text)
-        For c = 0 To 10
-            n.g.set_TextMatrix(1, c, {"1", "CP1", "PRODUCTO COMPRAS", "2", "10", "", "2", "*", "UNID", "1", "1.01.01.01"}(c))
-        Next
+        LineaDeNota(n.g, "2")
         n.Totales()
         n.txtcontado.Text = "0" : n.txtcredito.Text = n.txttotal.Text
         Dim numero = CStr(Val(n.txtnumero.Text))
@@ -535,13 +545,8 @@ Public Class ComprasTests
         f.Close()
         ' With electronic invoicing, a settlement's (LCOMPRA) withholding is queued as RETENCION-LC:
         ' its PDF is asked for with that type and the access key stored for it.
-        Dim p = Entorno.Parametros()
         Try
-            p.CMBFACTELECTRONICA.Text = "SI" : p.txtfechavencimientocertificado.Text = "31/12/2030"
-            Using d As New Dialogos()
-                Pulsar(p.Button13)
-            End Using
-            p.Close()
+            Entorno.FacturacionElectronica(True)
             Entorno.Empresa("delete from lcompracab where facturaproveedor='001-001-000703'")
             If CLng(Entorno.Empresa("select count(*) from proveedores where ruc=@p0", Ruc)) = 0 Then NuevoProveedor(Ruc, "PROVEEDOR LIQUIDACION")
             CompraGuardada("000703", #3/10/2032#, 30, Ruc, tipodoc:="LCOMPRA")
@@ -561,12 +566,7 @@ Public Class ComprasTests
             Assert.True(EnRegistro(desde, "Facturacion-E.exe|PDF " & clave & " RETENCION-LC " & numret & " "))
             f.Close()
         Finally
-            p = Entorno.Parametros()
-            p.CMBFACTELECTRONICA.Text = "NO"
-            Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
-                Pulsar(p.Button13)
-            End Using
-            p.Close()
+            Entorno.FacturacionElectronica(False)
         End Try
     End Sub
 
@@ -695,9 +695,7 @@ Public Class ComprasTests
             Tecla(f.txtnumfactura, Keys.F1)
         End Using
         Assert.Equal(RucProveedor, f.txtruc.Text)
-        For c = 0 To 10
-            f.g.set_TextMatrix(1, c, {"1", "CP1", "PRODUCTO COMPRAS", "1", "10", "", "2", "*", "UNID", "1", "1.01.01.01"}(c))
-        Next
+        LineaDeNota(f.g, "1")
         f.Totales()
         f.txtcontado.Text = "0" : f.txtcredito.Text = f.txttotal.Text
         f.txtautoriza.Text = "1234567890"
@@ -813,22 +811,8 @@ Public Class ComprasTests
     Public Sub AnticipoAplicadoAUnaNotaDeVentaSeAnulaSobreEsaNota()
         Dim m = Datos()
         Entorno.Empresa("delete from proveedoranticipos where proveedor=@p0", RucProveedor)
-        m.FacturaToolStripMenuItem.PerformClick()
-        Dim c = GALLELIX.My.MyProject.Forms.FrmCompraNuevo1
-        c.cmbtipodoc.Text = "NVENTA"
-        c.Button4.PerformClick()
-        c.txtruc.Text = RucProveedor
-        Using d As New Dialogos()
-            Tecla(c.txtruc, Keys.Enter)
-        End Using
-        c.txtautoriza.Text = "1234567890"
-        Llenar(c, "000790", "5")
-        c.g.set_TextMatrix(1, 10, "5.01.04")
-        Dim compra = CLng(Val(c.txtnumero.Text))
-        Using d As New Dialogos(Responder("@", "Imprimir"))
-            c.Button1.PerformClick()
-        End Using
-        c.Close()
+        Dim compra = CompraNotaDeVenta("000790", RucProveedor, "5", "5.01.04")
+        GALLELIX.My.MyProject.Forms.FrmCompraNuevo1.Close()
         Dim saldo = Function() CDbl(Entorno.Empresa("select saldo from proveedorcuentanv where proveedor=@p0 and ingreso=@p1", RucProveedor, compra))
         Dim antes = saldo()
         m.ToolStripMenuItem29.PerformClick()

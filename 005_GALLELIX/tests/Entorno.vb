@@ -83,6 +83,18 @@ Public Module Entorno
         p.Close()
     End Sub
 
+    ' Its electronic-invoicing tab switched on (certificate valid to 2030) or off, saved by
+    ' Actualizar (Button13); switching off is confirmed.
+    Public Sub FacturacionElectronica(si As Boolean)
+        Dim p = Parametros()
+        p.CMBFACTELECTRONICA.Text = If(si, "SI", "NO")
+        If si Then p.txtfechavencimientocertificado.Text = "31/12/2030"
+        Using d As New Dialogos(If(si, New Action(Of Form)() {}, {Dialogos.Boton(DialogResult.Yes)}))
+            Pulsar(p.Button13)
+        End Using
+        p.Close()
+    End Sub
+
     ' Its Inicio tab, filled by llenar, saved by Actualizar (Button10), which ends the program: for
     ' a child process.
     Public Sub Inicio(llenar As Action(Of FrmHerrParam))

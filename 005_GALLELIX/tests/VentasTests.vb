@@ -1335,16 +1335,11 @@ Public Class VentasTests
     <Fact>
     Public Sub NotaDeVentaNoTomaLaClaveElectronicaDeLaFacturaDeSuNumero()
         Dim v = AbrirVenta()
-        Dim p = Entorno.Parametros()
-        p.CMBFACTELECTRONICA.Text = "SI" : p.txtfechavencimientocertificado.Text = "31/12/2030"
-        Using d As New Dialogos()
-            Pulsar(p.Button13)
-        End Using
-        p.Close()
+        Entorno.FacturacionElectronica(True)
         Try
             Dim factura = Vender(v, "1")
             Dim acceso = CStr(Entorno.Empresa("select clave_acceso from documentos_electronicos where tipo_documento='FACTURA' and numero_documento=@p0", factura))
-            p = Entorno.Parametros()
+            Dim p = Entorno.Parametros()
             Using d As New Dialogos(Dialogos.Con(Sub(f)
                                                      Dim n = DirectCast(f, FrmHerrPuntoEmision)
                                                      n.cmbtipo.Text = "NV"
@@ -1365,12 +1360,7 @@ Public Class VentasTests
             End Using
             Assert.Equal({"Actualizar", Ruc}, {v.Button1.Text, v.txtruc.Text})
         Finally
-            p = Entorno.Parametros()
-            p.CMBFACTELECTRONICA.Text = "NO"
-            Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
-                Pulsar(p.Button13)
-            End Using
-            p.Close()
+            Entorno.FacturacionElectronica(False)
             v.cmbtipodoc.Text = "FACTURA"
         End Try
     End Sub
