@@ -173,7 +173,7 @@ Public Class ComprasTests
     ' Compras → Notas de crédito: F1 in the purchase number lists the processed purchase
     ' (CompraProcesada, 22.40) and loads its supplier and returnable lines; one unit goes back on
     ' credit (Guardar). Returns the form and the note's number.
-    Private Shared Function NotaDeCredito(ByRef numero As Long) As FrmCompraNC
+    Friend Shared Function NotaDeCredito(ByRef numero As Long) As FrmCompraNC
         Dim compra = CompraProcesada("000701")
         Datos().NotasDeCreditoAFacturasToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmCompraNC

@@ -124,6 +124,30 @@ Public Class SRITests
         f.Close()
     End Sub
 
+    ' J250 of a supplier's credit note (NCREDITO, notadebitocab), made in Compras › Notas de
+    ' crédito: its expiry month shows as the note keeps it (MM/yyyy), and the corrected
+    ' authorization and expiry are saved to the note and shown when the month is loaded again.
+    <Fact>
+    Public Sub J250_guarda_los_datos_sri_de_una_nota_de_credito()
+        Dim numero As Long
+        ComprasTests.NotaDeCredito(numero).Close()
+        Dim f = Abrir()
+        f.cmbtipodoc.Text = "NCREDITO"
+        f.Button1.PerformClick()
+        Dim i = Enumerable.Range(1, f.G.Rows - 1).Single(Function(r) f.G.get_TextMatrix(r, 0) = CStr(numero))
+        Assert.Equal(Format(Now, "MM/yyyy"), f.G.get_TextMatrix(i, 10))
+        f.G.set_TextMatrix(i, 8, "3333333333")
+        f.G.set_TextMatrix(i, 10, "12/2030")
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            f.Button2.PerformClick()
+        End Using
+        f.Button1.PerformClick()
+        i = Enumerable.Range(1, f.G.Rows - 1).Single(Function(r) f.G.get_TextMatrix(r, 0) = CStr(numero))
+        Assert.Equal("3333333333|12/2030", f.G.get_TextMatrix(i, 8) & "|" & f.G.get_TextMatrix(i, 10))
+        Assert.Equal("12/2030", CStr(Entorno.Empresa("select fechacaduca from notadebitocab where refingreso=@p0", numero)))
+        f.Close()
+    End Sub
+
     ' J251: the electronic withholdings' authorizations in generados go to the month's purchases
     ' with the same withholding number.
     <Fact>
