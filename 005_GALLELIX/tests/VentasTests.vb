@@ -1100,6 +1100,24 @@ Public Class VentasTests
         Assert.Equal(vendidas - devueltas, CDbl(Entorno.Empresa("select unid from REPRODMASVENDIDOS where codigo=@p0", Prod)))
     End Sub
 
+    ' J70: best-selling products: the temp tables are rebuilt for the range, the units sold less
+    ' the units credited (3 sold, 1 credited), and the report is called (/VPRODMASVEND).
+    <Fact>
+    Public Sub MasVendidosDescuentaNotasDeCredito()
+        Dim v = AbrirVenta()
+        Dim dia = New Date(2031, 4, 14)
+        v.Button4.PerformClick()
+        v.dtfecha.Value = dia
+        NotaDeCredito(Vender(v, "3"), "1", dia)
+        Entorno.Menu().ToolStripMenuItem3.PerformClick()
+        Dim r = GALLELIX.My.MyProject.Forms.FrmVentaRep
+        r.dtdesde.Value = dia : r.dthasta.Value = dia
+        Dim antes = Largo()
+        r.Button11.PerformClick()
+        Llamada(antes, "PrParametros.exe|/VPRODMASVEND ")
+        Assert.Equal(2.0, CDbl(Entorno.Empresa("select unid from REPRODMASVENDIDOS where codigo=@p0", Prod)))
+    End Sub
+
     ' The rows of a sheet the Excel stand-in saved: each row as column number → text.
     Private Shared Function Filas(archivo As String) As List(Of Dictionary(Of Integer, String))
         Dim ss As Xml.Linq.XNamespace = "urn:schemas-microsoft-com:office:spreadsheet"
