@@ -1070,19 +1070,25 @@ Public Class VentasTests
         Assert.Equal(22.4, CDbl(Entorno.Empresa("select ttotal from egresocab where refegreso=@p0 and estado<>'ELIMINADO'", nuevo)))
     End Sub
 
-    ' J71: best-selling statistics: FrmImprimir asks for the output; with "pantalla" the temp
-    ' tables are rebuilt for the range (3 sold less 1 credited) and the report is called
-    ' (/REPPRODMASVEND 1); closed without choosing, nothing runs.
-    <Fact>
-    Public Sub EstadisticaDeMasVendidosPideSalidaYDescuentaNotasDeCredito()
+    ' 3 units sold and 1 credited on dia; Ventas › Reportes opened for that day.
+    Private Shared Function ReportesConNotaDeCredito(dia As Date) As FrmVentaRep
         Dim v = AbrirVenta()
-        Dim dia = New Date(2031, 4, 4)
         v.Button4.PerformClick()
         v.dtfecha.Value = dia
         NotaDeCredito(Vender(v, "3"), "1", dia)
         Entorno.Menu().ToolStripMenuItem3.PerformClick()
         Dim r = GALLELIX.My.MyProject.Forms.FrmVentaRep
         r.dtdesde.Value = dia : r.dthasta.Value = dia
+        Return r
+    End Function
+
+    ' J71: best-selling statistics: FrmImprimir asks for the output; with "pantalla" the temp
+    ' tables are rebuilt for the range (3 sold less 1 credited) and the report is called
+    ' (/REPPRODMASVEND 1); closed without choosing, nothing runs.
+    <Fact>
+    Public Sub EstadisticaDeMasVendidosPideSalidaYDescuentaNotasDeCredito()
+        Dim dia = New Date(2031, 4, 4)
+        Dim r = ReportesConNotaDeCredito(dia)
         ' The designer hides Button12, so its Click is raised directly.
         Dim clic = Sub() GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(r.Button12, {EventArgs.Empty})
         Dim antes = Largo()
@@ -1104,14 +1110,8 @@ Public Class VentasTests
     ' the units credited (3 sold, 1 credited), and the report is called (/VPRODMASVEND).
     <Fact>
     Public Sub MasVendidosDescuentaNotasDeCredito()
-        Dim v = AbrirVenta()
         Dim dia = New Date(2031, 4, 14)
-        v.Button4.PerformClick()
-        v.dtfecha.Value = dia
-        NotaDeCredito(Vender(v, "3"), "1", dia)
-        Entorno.Menu().ToolStripMenuItem3.PerformClick()
-        Dim r = GALLELIX.My.MyProject.Forms.FrmVentaRep
-        r.dtdesde.Value = dia : r.dthasta.Value = dia
+        Dim r = ReportesConNotaDeCredito(dia)
         Dim antes = Largo()
         r.Button11.PerformClick()
         Llamada(antes, "PrParametros.exe|/VPRODMASVEND ")
