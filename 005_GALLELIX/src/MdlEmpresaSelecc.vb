@@ -462,7 +462,7 @@ L0:     MsgBox(Err.Description)
                 ' The old .bak for this weekday is deleted first because BACKUP DATABASE without
                 ' INIT appends to an existing file instead of replacing it.
                 Kill(nombarchivo & "\BDRespaldo" & directorioEmpresa & Format(Now.Date, "dddd") & ".bak")
-                MyConnection.Execute("BACKUP DATABASE " & MyBD & DIRECTORIOACTUAL & " TO DISK='" & nombarchivo & "\BDRespaldo" & directorioEmpresa & Format(Now.Date, "dddd") & ".bak'")
+                MyConnection.Execute("BACKUP DATABASE " & MyBD & directorioEmpresa & " TO DISK='" & nombarchivo & "\BDRespaldo" & directorioEmpresa & Format(Now.Date, "dddd") & ".bak'")
                 MyConnection.Close()
             End If
         End If

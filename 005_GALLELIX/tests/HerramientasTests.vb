@@ -934,11 +934,15 @@ Public Class HerramientasTests
     <Fact>
     Public Sub Parametros_de_inicio_se_guardan_y_el_sistema_se_cierra()
         Try
+            ' the next login's automatic backup dumps the company being opened, under its file name
+            Dim copia = Path.GetFullPath("C:\GALLELIX\BDRespaldo001" & Format(Now.Date, "dddd") & ".bak")
+            File.Delete(copia)
             EnHijo(NameOf(InicioHijo))
             Assert.Equal("21", GetSetting("GALLELIX", "DATOSBASICOS", "AVISARDIA", ""))
             Assert.Equal("-1", GetSetting("GALLELIX", "DATOSBASICOS", "RESPALDOAUTOMATICO_SQL", ""))
             Assert.Equal("0", GetSetting("GALLELIX", "CONFIGURACION", "CIRUC", ""))
             EnHijo(NameOf(ChatHijo))
+            Assert.Contains("CREATE TABLE `cuentas`", File.ReadAllText(copia))
         Finally
             SaveSetting("GALLELIX", "DATOSBASICOS", "INICIARCHAT", "0")
             SaveSetting("GALLELIX", "DATOSBASICOS", "RESPALDOAUTOMATICO_SQL", "0")
@@ -951,6 +955,7 @@ Public Class HerramientasTests
         Entorno.Inicio(Sub(f)
                            f.txtdia.Text = "21"
                            f.chkrespaldoauto.Checked = True
+                           f.txtcarpetarespaldo.Text = "C:\GALLELIX"
                            f.chkruc.Checked = False
                            f.chkchat.Checked = True
                        End Sub)
