@@ -97,10 +97,9 @@ Public Class FrmVisionRapidaEmpresa
 
     End Sub
     ''' <summary>
-    ''' The sum comes back as a Long, so any fraction is lost before the caller formats it with
-    ''' "0.00". A NULL sum or an empty result returns 0.
+    ''' A NULL sum or an empty result returns 0.
     ''' </summary>
-    Function PresentarSuma(ByVal tabla As String, ByVal campo As String, ByVal condicion As String, ByVal modulo As String) As Long
+    Function PresentarSuma(ByVal tabla As String, ByVal campo As String, ByVal condicion As String, ByVal modulo As String) As Double
         Dim mconsulta As New ADODB.Connection
         Dim RR As ADODB.Recordset
         mconsulta.CursorLocation = ADODB.CursorLocationEnum.adUseClient

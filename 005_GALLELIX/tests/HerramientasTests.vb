@@ -610,7 +610,8 @@ Public Class HerramientasTests
     End Sub
 
     ' The month's sales: one voided, and one of 102 units of the 100 counted, saved with Control
-    ' de stock off (Parámetros, Ventas tab), which leaves the product's stock negative.
+    ' de stock off (Parámetros, Ventas tab), which leaves the product's stock negative. A product
+    ' costing 2.35 and sold at 4.10 puts cents in the stock values.
     <Fact>
     Public Sub Vision_rapida_cuenta_el_inventario_y_compara_compras_con_ventas_del_mes()
         Entorno.Empresa("delete from egresocab where year(fecha)=2031 and month(fecha)=3")
@@ -621,6 +622,7 @@ Public Class HerramientasTests
         ComprasTests.CompraGuardada("000932", #3/13/2031#, 30, "1710034065", tipodoc:="LCOMPRA")
         VentasTests.Anular(VentasTests.FacturaA(fecha:=#3/11/2031#))
         VentasTests.ParametrosDeVentas(Sub(p) p.chkstock.Checked = False)
+        If CLng(Entorno.Empresa("select count(*) from productos where codigo='VR1'")) = 0 Then NuevoProducto("VR1", "PRODUCTO VISION", 2.35, 4.1, 3)
         Dim f = GALLELIX.My.MyProject.Forms.FrmVisionRapidaEmpresa
         Try
             VentasTests.FacturaA(fecha:=#3/10/2031#, cantidad:="102")
@@ -630,6 +632,8 @@ Public Class HerramientasTests
             Assert.Equal("Existe items con stock negativo.", f.lbl_items_stock_negativo_ayuda.Text)
             Assert.Equal(CStr(Entorno.Empresa("select count(*) from productos where (precio<=costo or preciom<=costo or precio3<=costo) and cbodega<>'99'")), f.lbl_items_mal_definidos.Text)
             Assert.Equal(Format(CDbl(Entorno.Empresa("select sum(stock*costo) from productos where conosiniva='*' and cbodega<>'99'")), "0.00"), f.lbl_costo_inventario.Text)
+            Assert.Equal(Format(CDbl(Entorno.Empresa("select sum(stock*precio) from productos where conosiniva='*' and cbodega<>'99'")), "0.00"), f.lbl_pvp_inventario.Text)
+            Assert.Equal(Format(CDbl(Entorno.Empresa("select sum(stock*(precio-costo)) from productos where conosiniva='*' and cbodega<>'99'")), "0.00"), f.lbl_utilidad_inventario.Text)
             f.Button2.PerformClick()
             f.DateTimePicker1.Value = #3/15/2031#
             Assert.Equal({"1142.40", "11.20", "1131.20", "11.20", "22.40"}, {f.lbl_ventas_facturas.Text, f.lbl_compras_facturas.Text, f.lbl_diferencia_facturas.Text, f.lbl_lc_compras.Text, f.lbl_total_compras.Text})
