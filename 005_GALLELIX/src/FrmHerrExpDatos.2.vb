@@ -38,7 +38,7 @@ Partial Public Class FrmHerrExpDatos
         Hoja.Columns("I").Select()
         App.selection.NumberFormat = "@"
 
-        contador = 4
+        contador = 5
         Numero = 0
 
         Dim Rs As New ADODB.Recordset

@@ -41,8 +41,10 @@ Public Class FueraTests
         f.Button6.PerformClick()
         f.Close()
         Dim ss As XNamespace = "urn:schemas-microsoft-com:office:spreadsheet"
-        Dim fila = XDocument.Load("C:\GALLELIX\LISTADOCLIENTESEXPORTA.XLS").Descendants(ss + "Row").
-            Single(Function(r) r.Elements(ss + "Cell").Any(Function(c) c.Value = Ruc))
+        Dim filas = XDocument.Load("C:\GALLELIX\LISTADOCLIENTESEXPORTA.XLS").Descendants(ss + "Row")
+        ' the headers of row 4 stay above the customers
+        Assert.Contains(filas, Function(r) r.Attribute(ss + "Index")?.Value = "4" AndAlso r.Elements(ss + "Cell").First().Value = "RUC ")
+        Dim fila = filas.Single(Function(r) r.Elements(ss + "Cell").Any(Function(c) c.Value = Ruc))
         Dim celda = Function(i As Integer) fila.Elements(ss + "Cell").Single(Function(c) CInt(c.Attribute(ss + "Index")) = i).Element(ss + "Data")
         Assert.Equal("CLIENTE FUERA", celda(2).Value)
         ' columns A and I are formatted as text ("@"): the RUC and "00" stay text; J is a number
