@@ -482,7 +482,7 @@ Public Class FrmHerrUsrNuevo
         reg.Open("select menu from restricciones_por_usuario where usuario='" & TextoSQL(txtusuario.Text) & "'", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
         For X = 1 To reg.RecordCount
-            Dim indiceMenu As Integer = chk_list_menus.FindString(Trim(reg.Fields("menu").Value))
+            Dim indiceMenu As Integer = chk_list_menus.FindStringExact(Trim(reg.Fields("menu").Value))
             If indiceMenu >= 0 Then
                 chk_list_menus.SetItemChecked(indiceMenu, True)
             End If

@@ -291,9 +291,11 @@ Public Class HerramientasTests
             Assert.Equal("Actualizar", f.Button1.Text)
             Assert.False(f.chkventas.Checked)
             Assert.True(f.chkcompras.Checked)
-            ' submenu restrictions: list the menu's items, allow all but one, save, then copy to HERRUSR2
+            ' submenu restrictions: list the menu's items, allow only one, save, list again with just
+            ' that one ticked (not «Comprobantes de ingreso / egreso», which begins as it does), then
+            ' copy to HERRUSR2
             f.Button6.PerformClick()
-            Dim item = f.chk_list_menus.Items.Cast(Of String)().First(Function(i) i.EndsWith("SUBMENU Mantenimiento de empleados"))
+            Dim item = f.chk_list_menus.Items.Cast(Of String)().First(Function(i) i.EndsWith("SUBMENU Comprobantes"))
             f.Button10.PerformClick()
             f.chk_list_menus.SetItemChecked(f.chk_list_menus.Items.IndexOf(item), True)
             Using d As New Dialogos()
