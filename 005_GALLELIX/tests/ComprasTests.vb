@@ -145,49 +145,47 @@ Public Class ComprasTests
     ' code brings its 1% and the number is the emission point's counter plus one) and 30% of the VAT
     ' withheld; its line goes into warehouse 2, refused until Bodegas → Nueva bodega makes it; saved
     ' with header (state REGISTRO, rate 15 and its VAT), payable, withholding voucher, balanced journal
-    ' entry with the VAT withholding's account; the withholding is printed. The rate goes back to 12.
+    ' entry with the VAT withholding's account; the withholding is printed. The rate goes back to 12
+    ' once the screen has read it.
     <Fact>
     Public Sub CompraConRetencionSeGuardaYSeImprimeLaRetencion()
         Dim siguiente = CLng(Entorno.Empresa("select max(numeracion) from puntoemision where tipo='RET' and punto_de_venta='001-001-'")) + 1
         IvaDeCompras("15")
-        Try
-            Dim f = CompraConRetencion("000777")
-            Dim numero = f.txtnumero.Text
-            Assert.Equal(15.0, Val(f.txtivaporc.Text))
-            Assert.Equal("01", f.txtcodsust.Text)
-            Assert.Equal(1.0, Val(f.txtporcrenta.Text))
-            Assert.Equal(siguiente, CLng(Val(f.txtnumret.Text)))
-            Assert.Equal(11.5, Val(f.txttotal.Text))
-            Assert.Equal(0.1, Val(f.txtvalorretrenta.Text))
-            Assert.Equal(0.45, Val(f.txtvalorretiva.Text))
-            f.g.set_TextMatrix(1, 0, "2")
-            Entorno.Empresa("delete from bodegas where codigo='2'")
-            Using d As New Dialogos()
-                f.Button1.PerformClick()
-                Assert.Contains(d.Textos, Function(t) t.Contains("no existe bodega ->[ 2 ]"))
-            End Using
-            NuevaBodega("2", "BODEGA COMPRAS", "1.01.01")
-            Dim desde = Marca()
-            Using d As New Dialogos(Responder("Imprimir Retencion", "Imprimir Compra"))
-                f.Button1.PerformClick()
-            End Using
-            Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from ingresocab where refingreso=@p0 and proveedor=@p1 and facturaproveedor='001-001-000777'", Val(numero), RucProveedor)))
-            Assert.Equal(15.0, CDbl(Entorno.Empresa("select iva from ingresocab where refingreso=@p0", Val(numero))))
-            Assert.Equal(1.5, CDbl(Entorno.Empresa("select tvaloriva from ingresocab where refingreso=@p0", Val(numero))), 2)
-            Assert.Equal(11.5, CDbl(Entorno.Empresa("select ttotal from ingresocab where refingreso=@p0", Val(numero))), 2)
-            Assert.Equal("2", CStr(Entorno.Empresa("select bodegas from ingresodet where refingreso=@p0 and codigo='CP1'", Val(numero))))
-            Assert.Equal(0.1, CDbl(Entorno.Empresa("select sum(valor) from comprobanteretd where numerofactura='001-001-000777' and impuesto='RENTA'")), 2)
-            Assert.Equal(0.45, CDbl(Entorno.Empresa("select sum(valor) from comprobanteretd where numerofactura='001-001-000777' and impuesto='IVA'")), 2)
-            Assert.Equal(10.95, CDbl(Entorno.Empresa("select saldo from proveedorcuenta where ingreso=@p0", Val(numero))), 2)
-            Assert.Equal(0.45, Math.Abs(CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0 and cuenta='2.01.07.01.03'", "CC-" & Val(numero)))), 2)
-            Assert.Equal(0.0, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0", "CC-" & Val(numero))), 2)
-            Assert.Equal(siguiente, CLng(Entorno.Empresa("select numeracion from puntoemision where tipo='RET' and punto_de_venta='001-001-'")))
-            Assert.True(EnRegistro(desde, "PrParametros.exe|/IMPRRET " & RucProveedor))
-            Assert.NotEqual(numero, f.txtnumero.Text)
-            f.Close()
-        Finally
-            IvaDeCompras("12")
-        End Try
+        Dim f = CompraConRetencion("000777")
+        IvaDeCompras("12")
+        Dim numero = f.txtnumero.Text
+        Assert.Equal(15.0, Val(f.txtivaporc.Text))
+        Assert.Equal("01", f.txtcodsust.Text)
+        Assert.Equal(1.0, Val(f.txtporcrenta.Text))
+        Assert.Equal(siguiente, CLng(Val(f.txtnumret.Text)))
+        Assert.Equal(11.5, Val(f.txttotal.Text))
+        Assert.Equal(0.1, Val(f.txtvalorretrenta.Text))
+        Assert.Equal(0.45, Val(f.txtvalorretiva.Text))
+        f.g.set_TextMatrix(1, 0, "2")
+        Entorno.Empresa("delete from bodegas where codigo='2'")
+        Using d As New Dialogos()
+            f.Button1.PerformClick()
+            Assert.Contains(d.Textos, Function(t) t.Contains("no existe bodega ->[ 2 ]"))
+        End Using
+        NuevaBodega("2", "BODEGA COMPRAS", "1.01.01")
+        Dim desde = Marca()
+        Using d As New Dialogos(Responder("Imprimir Retencion", "Imprimir Compra"))
+            f.Button1.PerformClick()
+        End Using
+        Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from ingresocab where refingreso=@p0 and proveedor=@p1 and facturaproveedor='001-001-000777'", Val(numero), RucProveedor)))
+        Assert.Equal(15.0, CDbl(Entorno.Empresa("select iva from ingresocab where refingreso=@p0", Val(numero))))
+        Assert.Equal(1.5, CDbl(Entorno.Empresa("select tvaloriva from ingresocab where refingreso=@p0", Val(numero))), 2)
+        Assert.Equal(11.5, CDbl(Entorno.Empresa("select ttotal from ingresocab where refingreso=@p0", Val(numero))), 2)
+        Assert.Equal("2", CStr(Entorno.Empresa("select bodegas from ingresodet where refingreso=@p0 and codigo='CP1'", Val(numero))))
+        Assert.Equal(0.1, CDbl(Entorno.Empresa("select sum(valor) from comprobanteretd where numerofactura='001-001-000777' and impuesto='RENTA'")), 2)
+        Assert.Equal(0.45, CDbl(Entorno.Empresa("select sum(valor) from comprobanteretd where numerofactura='001-001-000777' and impuesto='IVA'")), 2)
+        Assert.Equal(10.95, CDbl(Entorno.Empresa("select saldo from proveedorcuenta where ingreso=@p0", Val(numero))), 2)
+        Assert.Equal(0.45, Math.Abs(CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0 and cuenta='2.01.07.01.03'", "CC-" & Val(numero)))), 2)
+        Assert.Equal(0.0, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0", "CC-" & Val(numero))), 2)
+        Assert.Equal(siguiente, CLng(Entorno.Empresa("select numeracion from puntoemision where tipo='RET' and punto_de_venta='001-001-'")))
+        Assert.True(EnRegistro(desde, "PrParametros.exe|/IMPRRET " & RucProveedor))
+        Assert.NotEqual(numero, f.txtnumero.Text)
+        f.Close()
     End Sub
 
     ' Compras → Notas de crédito: F1 in the purchase number lists the processed purchase
