@@ -85,6 +85,7 @@ Partial Public Class FrmHerrParam
         SaveSetting(Mdlprincipal.NOMBREINFACO, "PRODUCTO", "DESTINOIMPRESION", cmb_preguntar_destino_imp.Text)
         SaveSetting(Mdlprincipal.NOMBREINFACO, "PRODUCTO", "1DEFAULT", Val(chkdefault1.Checked))
         SaveSetting(Mdlprincipal.NOMBREINFACO, "PARAMETROS", "CONTROLSTOCK", IIf(chkstock.Checked, 1, 0))
+        SaveSetting(Mdlprincipal.NOMBREINFACO, "PARAMETROS", "ELEGIRVENDEDOR", IIf(chkelegirvendedor.Checked, 1, 0))
         RegistrarAuditoria("VENTAS", "ACTUALIZACION DE PARAMETROS", "HERRAMIENTAS", usuario)
         MsgBox("Datos de Ventas Actualizados", MsgBoxStyle.Information, "Informacion")
     End Sub

@@ -159,6 +159,7 @@ Partial Public Class FrmHerrParam
         txttipoflujoventa.Text = GetSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "VTIPOFLUJO", "")
         txttipoflujocompra.Text = GetSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "CTIPOFLUJO", "")
         chkdefault1.Checked = Not Val(GetSetting(Mdlprincipal.NOMBREINFACO, "PRODUCTO", "1DEFAULT", 0)) = 0
+        chkelegirvendedor.Checked = Val(GetSetting(Mdlprincipal.NOMBREINFACO, "PARAMETROS", "ELEGIRVENDEDOR", "")) = 1
 
         txtctafreservaporpagar.Text = GetSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "FRESERVAPORPAGAR", "")
         txtctaxiiiporpagar.Text = GetSetting(Mdlprincipal.NOMBREINFACO, "DATOSBASICOS", "ROLXIIIPORPAGAR", "")

@@ -1186,9 +1186,9 @@ Public Class HerramientasTests
                           f.Close()
                       End Sub
         Dim primeros = valores(Parametros())
-        ' Not of these: the hidden withholding authorization (the numbering screen's) and the seller
-        ' choice (the Load doesn't read it); the price options go as one.
-        Dim otros = primeros.Where(Function(v) v.Key <> "txtautorizaretencion" AndAlso v.Key <> "chkelegirvendedor" AndAlso Not v.Key.StartsWith("opt")).ToDictionary(Function(v) v.Key, Function(v) If(v.Value = "True" OrElse v.Value = "False", CStr(Not CBool(v.Value)), CStr(700 + primeros.Keys.ToList().IndexOf(v.Key))))
+        ' Not of these: the hidden withholding authorization (the numbering screen's); the price
+        ' options go as one.
+        Dim otros = primeros.Where(Function(v) v.Key <> "txtautorizaretencion" AndAlso Not v.Key.StartsWith("opt")).ToDictionary(Function(v) v.Key, Function(v) If(v.Value = "True" OrElse v.Value = "False", CStr(Not CBool(v.Value)), CStr(700 + primeros.Keys.ToList().IndexOf(v.Key))))
         otros("CMBTIPODOCDEFAULT") = "NVENTA" : otros("cmb_preguntar_destino_imp") = "Pdf" : otros("optpreciomay") = "True"
         Try
             guardar(GALLELIX.My.MyProject.Forms.FrmHerrParam, otros)

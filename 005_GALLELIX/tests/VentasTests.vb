@@ -513,6 +513,12 @@ Public Class VentasTests
         v.cmbplazo.SelectedItem = "30"
         Assert.Equal("CREDITO", v.cmbtipopago.Text)
         Assert.Equal(22.4, Val(v.txtcredito.Text))
+        ' With «Elegir vendedor al facturar» (Parámetros, Ventas) the sale without a seller is refused.
+        ParametrosDeVentas(Sub(p) p.chkelegirvendedor.Checked = True)
+        Using d As New Dialogos()
+            v.Button1.PerformClick()
+            Assert.Contains(d.Textos, Function(x) x.Contains("Escoja vendedor"))
+        End Using
         Using d As New Dialogos(Elegir("VENDEDOR COBROS"))
             Tecla(v.txtvendedor, Keys.F1)
         End Using
@@ -527,6 +533,7 @@ Public Class VentasTests
         Using d As New Dialogos()
             v.Button1.PerformClick()
         End Using
+        ParametrosDeVentas(Sub(p) p.chkelegirvendedor.Checked = False)
         Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from egresocab where refegreso=@p0 and pago='CREDITO' and plazo='30' and vendedor=@p1 and credito=22.4 and tipopagosri='98'", numero, vendedor)))
         f.txtcodigo.Text = vendedor
         Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
