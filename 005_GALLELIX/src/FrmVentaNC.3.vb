@@ -333,7 +333,7 @@ Partial Public Class FrmVentaNC
                     ' stock.
                     a = Val(g.TextMatrix(k, 3)) * Val(g.TextMatrix(k, 9))
                     EjecutarSQL(Co2, "insert into kardex(numero,fecha,referencia,concepto,bodega,codigo,descripcion,saldoanterior,ingreso,egreso,saldo,costo,precio,compraoventa,hora,minuto,fechacreacion,horacompleta) " &
-                    " values(" & numerokardex & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",?,'Ingreso Merc. " & tabla & "',?,?,' '," & K9 & "," & Val(g.TextMatrix(k, 3)) * Val(g.TextMatrix(k, 9)) & ",0," & K9 - a & "," & KCOSTO & "," & Val(g.TextMatrix(k, 4)) & ",'" & tabla & "'," & Now.Hour & "," & Now.Minute & "," & sigfech & Format(DateValue(Now.Date), FORMATF) & sigfech & ",'" & TimeString & "')", txtnumero.Text, g.TextMatrix(k, 0), g.TextMatrix(k, 1))
+                    " values(" & numerokardex & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",?,'Ingreso Merc. " & tabla & "',?,?,' '," & K9 & "," & Val(g.TextMatrix(k, 3)) * Val(g.TextMatrix(k, 9)) & ",0," & K9 + a & "," & KCOSTO & "," & Val(g.TextMatrix(k, 4)) & ",'" & tabla & "'," & Now.Hour & "," & Now.Minute & "," & sigfech & Format(DateValue(Now.Date), FORMATF) & sigfech & ",'" & TimeString & "')", txtnumero.Text, g.TextMatrix(k, 0), g.TextMatrix(k, 1))
                     ' This mirrors the subtraction done on modification: both use cantidad*unid
                     ' for the same product and warehouse.
                     EjecutarSQL(Co, "UPDATE PRODUCTOS SET STOCK=STOCK+" & Val(g.TextMatrix(k, 3)) * Val(g.TextMatrix(k, 9)) & " WHERE CODIGO=? and cbodega=?", g.TextMatrix(k, 1), g.TextMatrix(k, 0))

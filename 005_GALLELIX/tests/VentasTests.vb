@@ -829,6 +829,8 @@ Public Class VentasTests
         Dim numero = NotaDeCredito(factura, "3")
         Dim nc = GALLELIX.My.MyProject.Forms.FrmVentaNC
         Assert.Equal(99.0, Stock())
+        ' Its kardex row takes the 3 units in: 96 before, 99 after.
+        Assert.Equal("96 3 99", Entorno.Empresa("select concat(saldoanterior,' ',ingreso,' ',saldo) from kardex where referencia=@p0 and compraoventa='NCREDITO'", numero))
         nc.dtdesde.Value = Date.Today : nc.dthasta.Value = Date.Today
         nc.Button5.PerformClick()
         nc.TabControl.SelectedTab = nc.TabPage1
