@@ -785,12 +785,14 @@ Public Class ClientesBancosTests
     End Function
 
     ' Closes the cash of the day, counted valor, in a process of its own (the closing ends the
-    ' program): the child test Cierre_de_caja_hijo, started by HerramientasTests.EnHijo.
-    Private Shared Sub CerrarCaja(fecha As Date, valor As String)
-        HerramientasTests.EnHijo(NameOf(Cierre_de_caja_hijo), GetType(ClientesBancosTests), Format(fecha, "yyyy-MM-dd") & "|" & valor)
+    ' program): the child test Cierre_de_caja_hijo, started by HerramientasTests.EnHijo. With
+    ' cuadra, a «No cuadra» prompt is answered No, so the day is closed only if the count matches.
+    Private Shared Sub CerrarCaja(fecha As Date, valor As String, Optional cuadra As Boolean = False)
+        HerramientasTests.EnHijo(NameOf(Cierre_de_caja_hijo), GetType(ClientesBancosTests), Format(fecha, "yyyy-MM-dd") & "|" & valor & If(cuadra, "|cuadra", ""))
     End Sub
 
-    ' J254 (refusals): no amount, a day already closed (a sale's day closed in CerrarCaja) and a
+    ' J254 (refusals): no amount, a day already closed (a sale's day of 11.20 closed in CerrarCaja
+    ' with 11.2 counted, which matches: the cash amounts keep their cents exactly) and a
     ' negative balance (a sale of 11.20, a purchase's 42.96 paid in cash by a voucher) close
     ' nothing; an unbalanced count (a sale of 44.80 more) is closed only if the user goes on.
     <Fact>
@@ -800,7 +802,7 @@ Public Class ClientesBancosTests
             Entorno.Empresa("delete from cierredia where fecha between '2001-01-16' and '2001-01-17'")
             Entorno.Empresa("delete from caja where fecha between '2001-01-16' and '2001-01-17'")
             VentasTests.FacturaA(fecha:=#1/16/2001#)
-            CerrarCaja(#1/16/2001#, "11.2")
+            CerrarCaja(#1/16/2001#, "11.2", cuadra:=True)
             VentasTests.FacturaA(fecha:=#1/17/2001#)
             Entorno.Empresa("delete from ingresocab where facturaproveedor='001-001-002541'")
             ComprasTests.Pagar(ComprasTests.CompraGuardada("002541", #1/17/2001#, 30, costo:="20"), #1/17/2001#)
@@ -864,7 +866,7 @@ Public Class ClientesBancosTests
         Dim f = Cierre()
         f.dtfecha.Value = Date.ParseExact(dia.Split("|"c)(0), "yyyy-MM-dd", Nothing)
         f.txtvalor.Text = dia.Split("|"c)(1)
-        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes), Dialogos.Boton(If(dia.EndsWith("|cuadra"), DialogResult.No, DialogResult.OK)))
             f.Button1.PerformClick()
         End Using
         Assert.True(False, "el cierre no termino el programa")
@@ -894,7 +896,8 @@ Public Class ClientesBancosTests
         End Try
     End Sub
 
-    ' J257 (J256 is FueraTests'): the sales-vs-cash sheet is made only for a closed day.
+    ' J257 (J256 is FueraTests'): the sales-vs-cash sheet is made only for a closed day; the
+    ' closing's totals and the cash row's income keep their cents (11.2, not 11.1999998...).
     <Fact>
     Public Sub Ventas_contra_caja_solo_de_un_dia_cerrado()
         Entorno.Menu().ReporteDiaToolStripMenuItem1.PerformClick()
@@ -915,6 +918,7 @@ Public Class ClientesBancosTests
             Dim hoja = File.ReadAllText("C:\GALLELIX\REPORTEDIAVENTASVSCAJA.XLS")
             Assert.Contains(venta, hoja)
             Assert.Contains(">11.2<", hoja)
+            Assert.DoesNotContain(">11.19999", hoja)
             ' the customer is written "'" & code: Excel's text mark, not part of the cell
             Assert.Contains("<Data ss:Type=""String"">" & CStr(Entorno.Empresa("select cliente from egresocab where refegreso=@p0", venta)) & "</Data>", hoja)
         Finally

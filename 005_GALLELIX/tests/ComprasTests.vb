@@ -1003,6 +1003,7 @@ Public Class ComprasTests
             Assert.Contains(CStr(numero), Enumerable.Range(1, g.Rows - 1).Select(Function(r) g.get_TextMatrix(r, 0)))
         Next
         f.g3.Row = 1
+        Assert.Equal("001-001-0", f.g3.get_TextMatrix(1, 15))
         f.g3.GetType().GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.g3, {EventArgs.Empty})
         Assert.Equal({CStr(numero), RucProveedor}, {f.txtnumero.Text, f.txtruc.Text})
         f.Close()
@@ -1059,6 +1060,7 @@ Public Class ComprasTests
             If f.g2.get_TextMatrix(r, 0) = numero Then f.g2.Row = r
         Next
         Assert.Equal(numero, f.g2.get_TextMatrix(f.g2.Row, 0))
+        Assert.Equal("001-001-0", f.g2.get_TextMatrix(f.g2.Row, 15))
         Dim desde = Marca()
         Pulsar(f.Button15)
         Assert.True(EnRegistro(desde, "PrParametros.exe|/REPDIARIOUNO " & diario))
