@@ -141,8 +141,10 @@ Partial Public Class FrmCompraNuevo1
             txtnum1.Text = Mid(rs.Fields("facturaproveedor").Value(), 1, 3)
             txtnum2.Text = Mid(rs.Fields("facturaproveedor").Value(), 5, 3)
             txtnum3.Text = Mid(rs.Fields("facturaproveedor").Value(), 9, 15)
-            cmbtipopago.Text = rs.Fields("pago").Value()
+            ' The term first: picking it sets CONTADO or CREDITO (cmbplazo_SelectedIndexChanged),
+            ' so the stored payment form, COMBINADO too, has to come after it.
             cmbplazo.Text = rs.Fields("plazo").Value()
+            cmbtipopago.Text = rs.Fields("pago").Value()
             txtcodret.Text = rs.Fields("codigoretencion").Value()
             txtcodsust.Text = rs.Fields("codigosustento").Value()
             txtcontado.Text = rs.Fields("contado").Value()

@@ -147,8 +147,9 @@ Partial Public Class FrmCompraNuevo1
         End If
         rs.Close()
         cn.Close()
-        If cmbtipodoc.Text = "LCOMPRA" And Button1.Text = "Guardar" Then
-            ' The settlement is a document this company issues: its own series takes the next number.
+        If cmbtipodoc.Text = "LCOMPRA" And Trim(txtnum3.Text) = "" Then
+            ' The settlement is a document this company issues: a new one (its number still blank)
+            ' takes the next number of its own series; a number typed stays for GuardarCompra.
             Dim cn2 As New ADODB.Connection
             cn2.CursorLocation = ADODB.CursorLocationEnum.adUseClient
             cn2.Open(NombreCONEXION & NombreBD & contraseñabd)
@@ -470,8 +471,9 @@ Partial Public Class FrmCompraNuevo1
     ''' <summary>
     ''' «Eliminar» voids the purchase shown, as FrmCompraNC.Button3_Click voids a credit note
     ''' (ADMINISTRADOR, password, confirmation): its journal entry and payable rows go, its cash row
-    ''' and its header become ELIMINADO, the audit notes it. PresentarCompra enables the button
-    ''' only for a REGISTRO or MODIFICADO purchase, so no stock moves.
+    ''' and its header become ELIMINADO, the audit notes it; the supplier advance it applied is
+    ''' freed, as the sale's void frees the customer's. PresentarCompra enables the button only for
+    ''' a REGISTRO or MODIFICADO purchase, so no stock moves.
     ''' </summary>
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         If TIPOUSUARIO <> "ADMINISTRADOR" Then MsgBox("Accion a realizar no esta permitido por el usuario " & usuario, MsgBoxStyle.Information, "Nivel de Seguridad") : Exit Sub
@@ -485,6 +487,7 @@ Partial Public Class FrmCompraNuevo1
         cn = ConectarMdl(NombreCONEXION & NombreBD & contraseñabd)
         EjecutarMdl(cn, "delete from proveedorcuenta" & s & " where ingreso=?", numero)
         EjecutarMdl(cn, "update " & TablaCompra() & "cab set estado='ELIMINADO' where refingreso=?", numero)
+        EjecutarMdl(cn, "update proveedoranticipos set tipodoc='',numfactura='' where proveedor=? and numfactura=? and numero=?", txtruc.Text, CStr(numero), Val(TXTANTICIPONUMERO.Text))
         cn.Close()
         RegistrarCaja(DIRECTORIOACTUAL, DateValue(Now.Date), Str(Now.Hour), numero, "COMPRA" & UCase(s), 0, 0, "ELIMINADO", 0, 0)
         MsgBox("Documento " & numero & " eliminado", MsgBoxStyle.Information, "Informacion")

@@ -90,7 +90,9 @@ Public Class ComprasTests
     End Function
 
     ' J98: the supplier has an unapplied advance: loading the supplier asks for its number and
-    ' whether to apply it; the advance then counts as payment of the purchase.
+    ' whether to apply it; the advance then counts as payment of the purchase (saved, the payable is
+    ' the rest and the advance is marked with the purchase). The purchase voided («Eliminar», loaded
+    ' by number), the advance is free again: the next purchase is offered it.
     <Fact>
     Public Sub AnticipoPendienteSeOfreceAlCargarElProveedor()
         Dim numero As Long
@@ -98,6 +100,25 @@ Public Class ComprasTests
         Dim f = AbrirCompra(True, {Dialogos.Escribir(CStr(numero)), Dialogos.Boton(DialogResult.Yes)})
         Assert.Equal(CStr(numero), f.TXTANTICIPONUMERO.Text)
         Assert.Equal(5.0, Val(f.txtanticipo.Text))
+        Llenar(f, "000798", "5")
+        Dim compra = f.txtnumero.Text
+        Using d As New Dialogos(Responder("@", "Imprimir"))
+            f.Button1.PerformClick()
+        End Using
+        Assert.Equal(5.74, CDbl(Entorno.Empresa("select saldo from proveedorcuenta where ingreso=@p0", Val(compra))), 2)
+        Assert.Equal(compra, CStr(Entorno.Empresa("select numfactura from proveedoranticipos where numero=@p0", numero)))
+        f.txtnumero.Text = compra
+        Using d As New Dialogos(Clave(""), Dialogos.Boton(DialogResult.Yes), Dialogos.Boton(DialogResult.OK))
+            Tecla(f.txtnumero, Keys.Enter)
+        End Using
+        Using d As New Dialogos(Clave(""), Dialogos.Boton(DialogResult.Yes), Dialogos.Boton(DialogResult.OK))
+            Pulsar(f.Button3)
+            Assert.Contains(d.Textos, Function(t) t.Contains("Documento " & compra & " eliminado"))
+        End Using
+        f.Close()
+        Assert.Equal("", CStr(Entorno.Empresa("select numfactura from proveedoranticipos where numero=@p0", numero)))
+        f = AbrirCompra(True, {Dialogos.Escribir(CStr(numero)), Dialogos.Boton(DialogResult.Yes)})
+        Assert.Equal(CStr(numero), f.TXTANTICIPONUMERO.Text)
         f.Close()
     End Sub
 
@@ -146,7 +167,8 @@ Public Class ComprasTests
     ' withheld; its line goes into warehouse 2, refused until Bodegas → Nueva bodega makes it; saved
     ' with header (state REGISTRO, rate 15 and its VAT), payable, withholding voucher, balanced journal
     ' entry with the VAT withholding's account; the withholding is printed. The rate goes back to 12
-    ' once the screen has read it.
+    ' once the screen has read it. A settlement (LCOMPRA, to a cédula) opens with the next number of
+    ' its own series; a number typed over it is the one saved, and the series goes on from it.
     <Fact>
     Public Sub CompraConRetencionSeGuardaYSeImprimeLaRetencion()
         Dim siguiente = CLng(Entorno.Empresa("select max(numeracion) from puntoemision where tipo='RET' and punto_de_venta='001-001-'")) + 1
@@ -185,6 +207,28 @@ Public Class ComprasTests
         Assert.Equal(siguiente, CLng(Entorno.Empresa("select numeracion from puntoemision where tipo='RET' and punto_de_venta='001-001-'")))
         Assert.True(EnRegistro(desde, "PrParametros.exe|/IMPRRET " & RucProveedor))
         Assert.NotEqual(numero, f.txtnumero.Text)
+        f.Close()
+        Entorno.Autorizar("1234567890", "LCOMPRA")
+        If CLng(Entorno.Empresa("select count(*) from proveedores where ruc=@p0", Ruc)) = 0 Then NuevoProveedor(Ruc, "PROVEEDOR LIQUIDACION")
+        Dim serie = Function() CLng(Entorno.Empresa("select numeracion from puntoemision where tipo='LCOMPRA' and punto_de_venta='001-001-'"))
+        Datos().FacturaToolStripMenuItem.PerformClick()
+        f = GALLELIX.My.MyProject.Forms.FrmCompraNuevo1
+        f.cmbtipodoc.Text = "LCOMPRA"
+        f.Button4.PerformClick()
+        Assert.Equal(CStr(serie() + 1), f.txtnum3.Text)
+        f.txtruc.Text = Ruc
+        Using d As New Dialogos()
+            Tecla(f.txtruc, Keys.Enter)
+        End Using
+        f.txtautoriza.Text = "1234567890"
+        Dim tecleado = CStr(serie() + 5)
+        Llenar(f, tecleado, "5")
+        numero = f.txtnumero.Text
+        Using d As New Dialogos(Responder("@", "Imprimir"))
+            f.Button1.PerformClick()
+        End Using
+        Assert.Equal("001-001-" & tecleado, CStr(Entorno.Empresa("select facturaproveedor from lcompracab where refingreso=@p0", Val(numero))))
+        Assert.Equal(CLng(tecleado), serie())
         f.Close()
     End Sub
 
@@ -617,7 +661,8 @@ Public Class ComprasTests
     End Function
 
     ' J93: a purchase is loaded by number + Enter after the password check and confirmation; a
-    ' PROCESADO one is shown read-only with its state.
+    ' PROCESADO one is shown read-only with its state. One paid part in cash and the rest on a
+    ' 30-day term (COMBINADO) loads with that split.
     <Fact>
     Public Sub CompraSeCargaPorNumeroConClave()
         Dim numero As Long
@@ -632,6 +677,21 @@ Public Class ComprasTests
         Assert.Equal("001", f.txtnum1.Text)
         Assert.Equal("CP1", f.g.get_TextMatrix(1, 1))
         Assert.Equal(11.2, Val(f.txttotal.Text))
+        f.Close()
+        Entorno.Empresa("delete from ingresocab where facturaproveedor='001-001-000799'")
+        f = CompraConRetencion("000799")
+        f.cmbplazo.Text = "30" : f.cmbtipopago.Text = "COMBINADO"
+        f.txtcontado.Text = "4" : f.txtcredito.Text = "6.74"
+        numero = CLng(Val(f.txtnumero.Text))
+        Using d As New Dialogos(Responder("@", "Imprimir"))
+            f.Button1.PerformClick()
+        End Using
+        f.txtnumero.Text = CStr(numero)
+        Using d As New Dialogos(Clave(""), Dialogos.Boton(DialogResult.Yes))
+            Tecla(f.txtnumero, Keys.Enter)
+        End Using
+        Assert.Equal({"COMBINADO", "30"}, {f.cmbtipopago.Text, f.cmbplazo.Text})
+        Assert.Equal({4.0, 6.74}, {Val(f.txtcontado.Text), Val(f.txtcredito.Text)})
         f.Close()
     End Sub
 
