@@ -391,7 +391,7 @@ Partial Public Class FrmCompraNC
                                        "ingreso,egreso,saldo,costo,precio,compraoventa,horacompleta) " & _
                                        "values(" & numeroKardex & "," & sigfech & "" & Format(DateValue(dtfecha.Value), FORMATF) & "" & sigfech & ",'" & Val(txtnumero.Text) & "','Egreso Merc. " & procedencia2 & "','" & textoSql(rskark.Fields("CODIGO").Value) & "',' ','" & textoSql(rskark.Fields("BODEGAS").Value) & _
                                        "'," & Date.Now.Hour & "," & Date.Now.Minute & "," & sigfech & "" & Format(DateValue(Date.Now), FORMATF) & "" & sigfech & "," & rsgk2.Fields("stock").Value & _
-                                       ",0," & rskark.Fields("cantidad").Value * rskark.Fields("unid").Value & "," & canto2 - cantid & "," & rskark.Fields("costo").Value & "," & precioi & _
+                                       ",0," & rskark.Fields("cantidad").Value * rskark.Fields("unid").Value & "," & rsgk2.Fields("stock").Value - cantid & "," & rskark.Fields("costo").Value & "," & precioi & _
                                        ",'" & procedencia2 & "','" & TimeString & "')")
 
                     ' Stock is lowered only after the kardex row is written, because that row's

@@ -283,7 +283,7 @@ Public Class ComprasTests
         Next
     End Sub
 
-    ' J107 + J106: the note is stored with its lines and a balanced journal entry CND-.
+    ' J107 + J106: the note is stored with its lines, a balanced journal entry CND- and its kardex row.
     <Fact>
     Public Sub NotaDeCreditoDeCompraSeGuardaSobreLaCompraProcesada()
         Dim numero As Long
@@ -291,6 +291,8 @@ Public Class ComprasTests
         Assert.Equal(11.2, CDbl(Entorno.Empresa("select ttotal from notadebitocab where refingreso=@p0", numero)), 2)
         Assert.Equal(1.0, CDbl(Entorno.Empresa("select sum(cantidad) from notadebitodet where refingreso=@p0", numero)))
         Assert.Equal(0.0, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0", "CND-" & numero)), 2)
+        ' its kardex row takes the unit out of the stock it had: closing = opening - 1
+        Assert.Equal(1.0, CDbl(Entorno.Empresa("select saldoanterior-saldo from kardex where referencia=@p0 and compraoventa='N.DEBITO' and codigo='CP1'", CStr(numero))))
         f.Close()
     End Sub
 
