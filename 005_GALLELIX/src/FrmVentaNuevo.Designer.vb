@@ -494,7 +494,7 @@ Partial Class FrmVentaNuevo
         '
         Me.TXTANTICIPONUMERO.Location = New System.Drawing.Point(602, 80)
         Me.TXTANTICIPONUMERO.Name = "TXTANTICIPONUMERO"
-        Me.TXTANTICIPONUMERO.Size = New System.Drawing.Size(80, 20)
+        Me.TXTANTICIPONUMERO.Size = New System.Drawing.Size(50, 20)
         Me.TXTANTICIPONUMERO.TabIndex = 34
         '
         'Label61
@@ -547,7 +547,7 @@ Partial Class FrmVentaNuevo
         '
         'chkseleccNE
         '
-        Me.chkseleccNE.Location = New System.Drawing.Point(562, 104)
+        Me.chkseleccNE.Location = New System.Drawing.Point(562, 128)
         Me.chkseleccNE.Name = "chkseleccNE"
         Me.chkseleccNE.Size = New System.Drawing.Size(190, 17)
         Me.chkseleccNE.TabIndex = 45

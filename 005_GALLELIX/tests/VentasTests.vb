@@ -696,6 +696,8 @@ Public Class VentasTests
             Assert.Contains(d.Textos, Function(t) t.Contains(anticipo & "-> 5"))
         End Using
         Assert.Equal("5", v.txtanticipo.Text)
+        ' The advance number's box leaves the label «% Rta» of the income-tax withholding % uncovered.
+        Assert.False(v.TXTANTICIPONUMERO.Bounds.IntersectsWith(v.Label13.Bounds))
         v.g.Row = 1 : v.g.Col = 1
         Using d As New Dialogos(Elegir("PRODUCTO VENTAS"))
             Tecla(v.g, Keys.F1)
@@ -731,6 +733,9 @@ Public Class VentasTests
             Tecla(v.txtruc, Keys.Enter)
             Assert.Contains(d.Textos, Function(t) t.Contains("notas de entrega pendientes"))
         End Using
+        ' The pending notes' box, now shown, covers neither the withholding VAT % nor its label.
+        Assert.True(v.chkseleccNE.Visible)
+        Assert.False(v.chkseleccNE.Bounds.IntersectsWith(v.txtporciva.Bounds) OrElse v.chkseleccNE.Bounds.IntersectsWith(v.Label14.Bounds))
         Assert.Equal(nota, v.gne.get_TextMatrix(1, 0))
         v.gne.Row = 1 : v.gne.Col = 0
         GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(v.gne, {EventArgs.Empty})
