@@ -1093,11 +1093,29 @@ Public Class VentasTests
 
     ' J71: best-selling statistics: FrmImprimir asks for the output; with "pantalla" the temp
     ' tables are rebuilt for the range (3 sold less 1 credited) and the report is called
-    ' (/REPPRODMASVEND 1); closed without choosing, nothing runs.
+    ' (/REPPRODMASVEND 1); closed without choosing, nothing runs. The product is also kept in a
+    ' second warehouse (1 unit moved there in Bodegas › Traspasos de bodega): each line still
+    ' counts once.
     <Fact>
     Public Sub EstadisticaDeMasVendidosPideSalidaYDescuentaNotasDeCredito()
         Dim dia = New Date(2031, 4, 4)
         Dim r = ReportesConNotaDeCredito(dia)
+        NuevaBodega("V2", "BODEGA VENTAS DOS", "1.01.03.01")
+        Entorno.Menu().TraspasosDeBodegaToolStripMenuItem.PerformClick()
+        Dim t = GALLELIX.My.MyProject.Forms.FrmBodTraspaso
+        Using d As New Dialogos(Entorno.Elegir("V2"))
+            Tecla(t.txtbodega, Keys.F1)
+        End Using
+        t.GRILLA.Row = 1 : t.GRILLA.Col = 0
+        Using d As New Dialogos(Entorno.Elegir(Prod))
+            Tecla(t.GRILLA, Keys.F1)
+        End Using
+        Teclear(t.GRILLA, "1")
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            t.Button2.PerformClick()
+        End Using
+        t.Close()
+        Assert.Equal(1.0, CDbl(Entorno.Empresa("select stock from productos where codigo=@p0 and cbodega='V2'", Prod)))
         ' The designer hides Button12, so its Click is raised directly.
         Dim clic = Sub() GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(r.Button12, {EventArgs.Empty})
         Dim antes = Largo()
@@ -1113,6 +1131,7 @@ Public Class VentasTests
         Dim devueltas = CDbl(Entorno.Empresa("select sum(d.cantidad) from notacreditodet d join notacreditocab c on c.refegreso=d.refegreso where d.codigo=@p0 and c.fecha=@p1", Prod, dia))
         Assert.True(vendidas >= 3 And devueltas >= 1)
         Assert.Equal(vendidas - devueltas, CDbl(Entorno.Empresa("select unid from REPRODMASVENDIDOS where codigo=@p0", Prod)))
+        Entorno.Empresa("delete from productos where codigo=@p0 and cbodega='V2'", Prod)
     End Sub
 
     ' J70: best-selling products: the temp tables are rebuilt for the range, the units sold less
