@@ -657,13 +657,30 @@ Public Class InventarioTests
         End Try
     End Sub
 
-    ' J89/J90 (jobs.md 3.6) use this group's products; the brief puts the form in this group.
+    ' J89/J90 (jobs.md 3.6) use this group's products; the brief puts the form in this group. The
+    ' product is kept in two warehouses.
     <Fact>
     Public Sub J89_J90_Estadisticas_de_ventas_por_producto_filtran_por_categoria_y_fecha_y_se_copian()
         Dim m = Entorno.Menu()
         Producto("INVES1", 20, 5)
         CambiarProducto("INVES1", Sub(p) p.txtcategoria.Text = "INVCATE")
         Entorno.Empresa("delete from egresodet where codigo='INVES1'")
+        ' One unit of it moved to warehouse 2 (Traspasos de bodega): its sales still count once.
+        NuevaBodega("2", "BODEGA DOS", "1.01.03.01")
+        m.TraspasosDeBodegaToolStripMenuItem.PerformClick()
+        Dim traspaso = GALLELIX.My.MyProject.Forms.FrmBodTraspaso
+        Using d As New Dialogos(Elegir("2"))
+            Tecla(traspaso.txtbodega, Keys.F1)
+        End Using
+        traspaso.GRILLA.Row = 1 : traspaso.GRILLA.Col = 0
+        Using d As New Dialogos(Elegir("INVES1"))
+            Tecla(traspaso.GRILLA, Keys.F1)
+        End Using
+        Teclear(traspaso.GRILLA, "1")
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            traspaso.Button2.PerformClick()
+        End Using
+        traspaso.Close()
         ' Invoices of 2 and 3 today, one of 7 today voided (found by date, loaded, Eliminar), one of 1 yesterday.
         Vender("INVES1", "2", Today) : Vender("INVES1", "3", Today) : Vender("INVES1", "1", Today.AddDays(-1))
         Dim anulada = Vender("INVES1", "7", Today)
