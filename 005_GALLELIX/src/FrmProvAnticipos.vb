@@ -301,7 +301,7 @@ Public Class FrmProvAnticipos
 
         ' Audit and cash register entries are written after the commit, outside both transactions.
         RegistrarAuditoria(txtnumero.Text, "REGISTRO DE ANTICIPO PROV", "COMPRAS", usuario)
-        RegistrarCaja(DIRECTORIOACTUAL, DateValue(dtfecha.Value), Str(Date.Now.Hour), txtnumero.Text, "ANTICIPOPROV", Val(TXTvaloranticipo.Text), 0, "MODIFICADO", Val(TXTvaloranticipo.Text), 0)
+        RegistrarCaja(DIRECTORIOACTUAL, DateValue(dtfecha.Value), Str(Date.Now.Hour), txtnumero.Text, "ANTICIPOPROV", 0, Val(TXTvaloranticipo.Text), "MODIFICADO", Val(TXTvaloranticipo.Text), 0)
 
 
         If Trim(txtbanco.Text) <> "" Then

@@ -439,7 +439,8 @@ Public Class ComprasTests
     End Sub
 
     ' J151 + J152: Proveedores → Anticipos; supplier picked with F1, a standalone advance of 50
-    ' paid in cash: advance row, journal entry ANTPROV- (advance account against cash), printed.
+    ' paid in cash: advance row, journal entry ANTPROV- (advance account against cash), the cash
+    ' paid out in the cash rows (egreso), printed.
     <Fact>
     Public Sub AnticipoDeProveedorSeRegistraYSeImprime()
         Dim f = Anticipo("50")
@@ -454,6 +455,7 @@ Public Class ComprasTests
         Assert.Equal(50.0, CDbl(Entorno.Empresa("select valor from proveedoranticipos where numero=@p0 and proveedor=@p1", numero, RucProveedor)))
         Assert.Equal(50.0, CDbl(Entorno.Empresa("select valor from transacciones where referencia=@p0 and cuenta='1.01.04.01'", "ANTPROV-" & numero)))
         Assert.Equal(0.0, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0", "ANTPROV-" & numero)))
+        Assert.Equal(50.0, CDbl(Entorno.Empresa("select sum(egreso) - sum(ingreso) from caja where referencia=@p0 and tipo='ANTICIPOPROV' and estado<>'ELIMINADO'", CStr(numero))))
         Assert.True(EnRegistro(desde, "PrParametros.exe|/IMPRANTPROV " & numero))
         Assert.Equal(numero + 1, CLng(Val(f.txtnumero.Text)))
         f.Close()
