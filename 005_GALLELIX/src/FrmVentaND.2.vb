@@ -550,9 +550,9 @@ Partial Public Class FrmVentaND
             Else
                 estado = "MODIFICADO"
             End If
-            ' The cash register records cash plus cheque, and the credit part is left out. The
+            ' The cash register records cash plus cheque received, and the credit part is left out. The
             ' state is REGISTRO for a new note and MODIFICADO for an edit.
-            RegistrarCaja(DIRECTORIOACTUAL, DateValue(dtfecha.Value), Str(Now.Hour), txtnumero.Text, numerot, 0, Val(txtcontado.Text) + Val(txtcheque.Text), estado, Val(txtcontado.Text), Val(txtcheque.Text))
+            RegistrarCaja(DIRECTORIOACTUAL, DateValue(dtfecha.Value), Str(Now.Hour), txtnumero.Text, numerot, Val(txtcontado.Text) + Val(txtcheque.Text), 0, estado, Val(txtcontado.Text), Val(txtcheque.Text))
 
             If tipo = 1 Then MsgBox("Registro Actualizado", MsgBoxStyle.Information, "Ingreso")
             Dim respu As MsgBoxResult

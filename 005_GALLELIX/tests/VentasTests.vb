@@ -318,6 +318,8 @@ Public Class VentasTests
             nd.Button1.PerformClick()
         End Using
         Assert.Equal(11.2, CDbl(Entorno.Empresa("select ttotal from notacreditondcab where refegreso=@p0 and nfactura=@p1", numero, factura)))
+        ' the cash it collects is the cash row's ingreso, as the entry's cash line is a debit
+        Assert.Equal(11.2, CDbl(Entorno.Empresa("select sum(ingreso) - sum(egreso) from caja where referencia=@p0 and tipo='NDEBITO' and estado<>'ELIMINADO'", numero)), 2)
     End Sub
 
     Private Shared Function Numeros(g As DataGridView) As List(Of String)
