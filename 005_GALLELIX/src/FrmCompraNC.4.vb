@@ -645,8 +645,9 @@ Partial Public Class FrmCompraNC
             Dim estado As String
             If tipo = 0 Then estado = "REGISTRO" Else estado = "MODIFICADO"
             ' The cash register entry is written after the commits and is not part of any
-            ' transaction. It receives only contado + cheque; the credit part is left out.
-            Mdlprincipal.RegistrarCaja(Mdlprincipal.DIRECTORIOACTUAL, DateValue(dtfecha.Value), Str(Date.Now.Hour), Val(txtnumero.Text), procedencia2, 0, Val(txtcontado.Text) + Val(txtcheque.Text), estado, Val(txtcontado.Text), Val(txtcheque.Text))
+            ' transaction. It receives only contado + cheque, the money the supplier gives back, as
+            ' an ingreso; the credit part is left out.
+            Mdlprincipal.RegistrarCaja(Mdlprincipal.DIRECTORIOACTUAL, DateValue(dtfecha.Value), Str(Date.Now.Hour), Val(txtnumero.Text), procedencia2, Val(txtcontado.Text) + Val(txtcheque.Text), 0, estado, Val(txtcontado.Text), Val(txtcheque.Text))
             If tipo = 1 Then
                 MsgBox("Registro Actualizado", vbInformation, "Ingreso")
             End If

@@ -234,9 +234,10 @@ Public Class ComprasTests
 
     ' Compras → Notas de crédito: F1 in the purchase number lists the processed purchase
     ' (CompraProcesada, 22.40) and loads its supplier and returnable lines; one unit goes back on
-    ' credit (Guardar). Returns the form and the note's number.
-    Friend Shared Function NotaDeCredito(ByRef numero As Long) As FrmCompraNC
-        Dim compra = CompraProcesada("000701")
+    ' credit, or in cash when contado (the purchase then paid in cash) (Guardar). Returns the form and
+    ' the note's number.
+    Friend Shared Function NotaDeCredito(ByRef numero As Long, Optional contado As Boolean = False) As FrmCompraNC
+        Dim compra = CompraProcesada("000701", plazo:=If(contado, 0, 30))
         Datos().NotasDeCreditoAFacturasToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmCompraNC
         Using d As New Dialogos(Elegir(CStr(compra)))
@@ -248,7 +249,7 @@ Public Class ComprasTests
         LineaDeNota(f.g, "1")
         f.Totales()
         Assert.Equal(11.2, Val(f.txttotal.Text))
-        f.txtcontado.Text = "0" : f.txtcredito.Text = "11.2"
+        f.txtcontado.Text = If(contado, "11.2", "0") : f.txtcredito.Text = If(contado, "0", "11.2")
         numero = CLng(Val(f.txtnumero.Text))
         Using d As New Dialogos(Responder("@", "Imprimir"))
             f.Button1.PerformClick()
@@ -283,12 +284,14 @@ Public Class ComprasTests
         Next
     End Sub
 
-    ' J107 + J106: the note is stored with its lines, a balanced journal entry CND- and its kardex row.
+    ' J107 + J106: the note, paid back in cash, is stored with its lines, the cash received (ingreso),
+    ' a balanced journal entry CND- and its kardex row.
     <Fact>
     Public Sub NotaDeCreditoDeCompraSeGuardaSobreLaCompraProcesada()
         Dim numero As Long
-        Dim f = NotaDeCredito(numero)
+        Dim f = NotaDeCredito(numero, contado:=True)
         Assert.Equal(11.2, CDbl(Entorno.Empresa("select ttotal from notadebitocab where refingreso=@p0", numero)), 2)
+        Assert.Equal(11.2, CDbl(Entorno.Empresa("select sum(ingreso) - sum(egreso) from caja where referencia=@p0 and tipo='N.DEBITO' and estado<>'ELIMINADO'", CStr(numero))), 2)
         Assert.Equal(1.0, CDbl(Entorno.Empresa("select sum(cantidad) from notadebitodet where refingreso=@p0", numero)))
         Assert.Equal(0.0, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0", "CND-" & numero)), 2)
         ' its kardex row takes the unit out of the stock it had: closing = opening - 1
@@ -536,9 +539,9 @@ Public Class ComprasTests
     ' there («Procesar Documento», Button15); numero is its number. Dated purchases of these tests
     ' fall in 2032, a year no other test's accounting report reads. The one of an earlier test with
     ' that invoice is removed first.
-    Private Shared Function CompraListada(ByRef numero As Long, Optional factura As String = "000702", Optional fecha As Date = #3/10/2032#, Optional costo As String = "5", Optional linea As String = "CP1|PRODUCTO COMPRAS|2") As FrmCompraNuevo1
+    Private Shared Function CompraListada(ByRef numero As Long, Optional factura As String = "000702", Optional fecha As Date = #3/10/2032#, Optional costo As String = "5", Optional linea As String = "CP1|PRODUCTO COMPRAS|2", Optional plazo As Integer = 30) As FrmCompraNuevo1
         Entorno.Empresa("delete from ingresocab where facturaproveedor=@p0", "001-001-" & factura)
-        numero = CompraGuardada(factura, fecha, 30, costo:=costo, linea:=linea)
+        numero = CompraGuardada(factura, fecha, plazo, costo:=costo, linea:=linea)
         Dim f = AbrirCompra(False)
         f.Button5.PerformClick()
         f.dtdesde.Value = fecha : f.dthasta.Value = fecha
@@ -554,9 +557,9 @@ Public Class ComprasTests
     End Function
 
     ' CompraListada's purchase of today for invoice factura at costo, processed; its number.
-    Friend Shared Function CompraProcesada(factura As String, Optional costo As String = "10", Optional linea As String = "CP1|PRODUCTO COMPRAS|2") As Long
+    Friend Shared Function CompraProcesada(factura As String, Optional costo As String = "10", Optional linea As String = "CP1|PRODUCTO COMPRAS|2", Optional plazo As Integer = 30) As Long
         Dim numero As Long
-        CompraListada(numero, factura, Now.Date, costo, linea).Close()
+        CompraListada(numero, factura, Now.Date, costo, linea, plazo).Close()
         Return numero
     End Function
 
@@ -1271,10 +1274,11 @@ Public Class ComprasTests
         f.Close()
     End Sub
     ' A purchase of CompraConRetencion (a document of type tipodoc) dated fecha with a term of
-    ' plazo days, saved; its number.
+    ' plazo days (0: paid in cash), saved; its number.
     Friend Shared Function CompraGuardada(factura As String, fecha As Date, plazo As Integer, Optional ruc As String = RucProveedor, Optional costo As String = "5", Optional tipodoc As String = "FACTURA", Optional linea As String = "CP1|PRODUCTO COMPRAS|2") As Long
         Dim f = CompraConRetencion(factura, ruc, costo, linea)
         f.dtfecha.Value = fecha : f.cmbplazo.Text = CStr(plazo) : f.cmbtipodoc.Text = tipodoc
+        If plazo = 0 Then f.cmbtipopago.Text = "CONTADO" : f.Totales()
         Dim numero = CLng(Val(f.txtnumero.Text))
         Using d As New Dialogos(Responder("@", "Imprimir"))
             f.Button1.PerformClick()
