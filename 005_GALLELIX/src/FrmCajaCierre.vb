@@ -144,8 +144,9 @@ Public Class FrmCajaCierre
                 Exit Sub
             End If
             ' Val reads only a leading number with a period as the decimal separator, so the
-            ' counted amount must be typed in that form to match.
-            If tingr - tegre <> Val(txtvalor.Text) Then
+            ' counted amount must be typed in that form to match; the balance is compared in cents
+            ' (100.80 - 42.96 gives 57.839999999999996 as a Double).
+            If Math.Round(tingr - tegre, 2) <> Val(txtvalor.Text) Then
                 If MsgBox("No cuadra la caja, Desea Continuar", vbYesNo + vbInformation, "Información") = vbNo Then
                     rs.Close()
                     cnn.Close()
