@@ -320,7 +320,8 @@ Public Class ComprasTests
 
     ' J110 of a sales note (NVENTA): a purchase of that type from a supplier of its own (Compras ›
     ' Factura, its line's account typed) processed; a credit note of type NVENTA returns two of
-    ' its units; voided, the note puts back in stock the two units of its own lines.
+    ' its units; voided, the note puts back in stock the two units of its own lines, its kardex row
+    ' running on from the stock it had.
     <Fact>
     Public Sub NotaDeCreditoDeNotaDeVentaCompradaSeAnulaConSusLineas()
         Const Ruc110 As String = "1790023451001"
@@ -359,6 +360,7 @@ Public Class ComprasTests
         End Using
         Assert.Equal("ELIMINADO", CStr(Entorno.Empresa("select estado from notadebitonvcab where refingreso=@p0", numero)))
         Assert.Equal(stock + 2, CDbl(Entorno.Empresa("select stock from productos where codigo='CP1'")))
+        Assert.Equal(stock & " 2 " & (stock + 2), CStr(Entorno.Empresa("select concat(saldoanterior,' ',ingreso,' ',saldo) from kardex where referencia=@p0 and concepto='Ingreso Merc.Elim.N.DEBITONV'", numero)))
         n.Close()
     End Sub
 
