@@ -101,7 +101,7 @@ Public Class FrmComparaCreditoProvvsConta
         ' Row 0 is the header. Columns 7 and 8 are only filled on "no existe" rows, and blank
         ' separator rows add 0 through Val. The sum runs before the voucher section is added, so
         ' voucher rows never count toward the totals.
-        For i = 1 To grilla.Rows - 2
+        For i = 1 To grilla.Rows - 1
             suma = suma + Val(grilla.TextMatrix(i, 7))
             sumanc = sumanc + Val(grilla.TextMatrix(i, 8))
         Next
@@ -246,7 +246,7 @@ Public Class FrmComparaCreditoProvvsConta
         ' Same totals as in Button1_Click: column 7 comes from egresocab rows and column 8 from
         ' notacreditocab rows. Both cover only rows with no posting in the account, and the sum is
         ' taken before the voucher section is added.
-        For i = 1 To grilla.Rows - 2
+        For i = 1 To grilla.Rows - 1
             suma = suma + Val(grilla.TextMatrix(i, 7))
             sumanc = sumanc + Val(grilla.TextMatrix(i, 8))
         Next

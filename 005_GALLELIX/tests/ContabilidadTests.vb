@@ -861,6 +861,7 @@ Public Class ContabilidadTests
         Dim filas = Renglones(f.grilla, 1, 8)
         Assert.Contains("96802|15||no existe|||15|", filas)
         Assert.Contains("96803|8||no existe||96||8", filas)
+        Assert.Equal(Enumerable.Range(1, f.grilla.Rows - 2).Sum(Function(i) Val(f.grilla.get_TextMatrix(i, 8))), Val(f.grilla.get_TextMatrix(f.grilla.Rows - 1, 8)))
         Assert.DoesNotContain(filas, Function(l) l.StartsWith(compra & "|" & credito & "|") OrElse l.StartsWith(pago & "|" & credito & "|"))
         f.Close()
         Entorno.Empresa("delete from ingresocab where refingreso='96802'")
@@ -882,6 +883,8 @@ Public Class ContabilidadTests
         Entorno.Empresa("insert into comprobanteingc(documento,fecha,valor,estadocompr) values(99664,'2024-06-02',30,'REGISTRO')")
         Entorno.Empresa("delete from clientecuenta where comprobante='C.ING. 99664'")
         Entorno.Empresa("insert into clientecuenta(descripcion,comprobante,paga,fecha) values('ABONO','C.ING. 99664',25,'2024-06-02')")
+        Entorno.Empresa("delete from notacreditocab where refegreso='001-001-0096702'")
+        Entorno.Empresa("insert into notacreditocab(refegreso,fecha,credito,estado,nfactura) values('001-001-0096702','2024-06-01',6,'REGISTRO','96')")
         Dim f As New FrmComparaCreditoProvvsConta
         f.Show()
         f.txtcuenta.Text = "1.01.02.01"
@@ -892,11 +895,13 @@ Public Class ContabilidadTests
         Assert.Contains("001-001-0096701|50||45", filas)
         Assert.Contains("99664|25|30|", filas)
         Assert.Contains("99664|30||NO EXISTE", filas)
+        Assert.Equal(Enumerable.Range(1, f.grilla.Rows - 2).Sum(Function(i) Val(f.grilla.get_TextMatrix(i, 8))), Val(f.grilla.get_TextMatrix(f.grilla.Rows - 1, 8)))
         f.Close()
         Entorno.Empresa("delete from egresocab where refegreso='001-001-0096701'")
         Entorno.Empresa("delete from transacciones where diario=99619")
         Entorno.Empresa("delete from comprobanteingc where documento=99664")
         Entorno.Empresa("delete from clientecuenta where comprobante='C.ING. 99664'")
+        Entorno.Empresa("delete from notacreditocab where refegreso='001-001-0096702'")
     End Sub
 
     ' Contabilidad › Registrar nueva cuenta: the account typed is saved with Guardar.
