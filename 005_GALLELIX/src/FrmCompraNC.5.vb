@@ -82,9 +82,7 @@ Partial Public Class FrmCompraNC
         If g.Col = 3 And Val(g.TextMatrix(g.Row, 3)) > Val(g.TextMatrix(g.Row, 6)) Then
             If check1.CheckState = System.Windows.Forms.CheckState.Unchecked Then
                 MsgBox("Stock no disponible, MAXIMO ->" & Val(g.TextMatrix(g.Row, 6)), vbInformation, "INFORMACION")
-                ' Column 7 also holds the "*" taxed marker, and Val("*") is 0, so a taxed row's
-                ' quantity resets to 0.
-                g.TextMatrix(g.Row, 3) = Val(g.TextMatrix(g.Row, 7))
+                g.TextMatrix(g.Row, 3) = Val(g.TextMatrix(g.Row, 6))
                 Totales()
                 g.Focus()
             End If

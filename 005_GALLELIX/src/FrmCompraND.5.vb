@@ -86,7 +86,7 @@ Partial Public Class FrmCompraND
         If g.Col = 3 And Val(g.TextMatrix(g.Row, 3)) > Val(g.TextMatrix(g.Row, 6)) Then
             If check1.CheckState = CheckState.Unchecked Then
                 MsgBox("Stock no disponible, MAXIMO ->" & Val(g.TextMatrix(g.Row, 6)), MsgBoxStyle.Information, "INFORMACION")
-                g.TextMatrix(g.Row, 3) = Val(g.TextMatrix(g.Row, 7))
+                g.TextMatrix(g.Row, 3) = Val(g.TextMatrix(g.Row, 6))
                 Call Totales()
                 g.Focus()
             End If

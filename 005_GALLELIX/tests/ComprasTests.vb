@@ -1506,7 +1506,9 @@ Public Class ComprasTests
         Using d As New Dialogos(Responder("@"))
             pulso.Invoke(f.g, {New KeyPressEventArgs("5"c)})
             Assert.Contains(d.Textos, Function(t) t.Contains("Stock no disponible, MAXIMO ->2"))
+            Assert.Equal("2", f.g.get_TextMatrix(1, 3))
         End Using
+        f.g.set_TextMatrix(1, 3, "")
         pulso.Invoke(f.g, {New KeyPressEventArgs("1"c)})
         Assert.Equal(1.0, Val(f.g.get_TextMatrix(1, 3)))
         f.txtivaporc.Text = "12"
@@ -1579,6 +1581,7 @@ Public Class ComprasTests
             f.check1.Checked = False
             pulso.Invoke(f.g, {New KeyPressEventArgs("0"c)})
             Assert.Contains(d.Textos, Function(t) t.Contains("Stock no disponible, MAXIMO ->2"))
+            Assert.Equal("2", f.g.get_TextMatrix(1, 3))
         End Using
         f.g.set_TextMatrix(1, 3, "2")
         f.txtivaporc.Text = "12"
