@@ -145,20 +145,19 @@ Partial Public Class FrmCompraNC
     Private Sub txtnumero_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtnumero.KeyDown
         If e.KeyCode = Keys.F1 Then
             Dim sql, tabla, seleccion As String
-            tabla = "ingresocab"
+            tabla = "notadebitocab"
             seleccion = cmbtipodoc.Text
             Select Case seleccion
                 Case "FACTURA"
-                    tabla = "ingresocab"
+                    tabla = "notadebitocab"
                 Case "NVENTA"
-                    tabla = "ingresonvcab"
+                    tabla = "notadebitonvcab"
                 Case "NENTREGA"
-                    tabla = "ingresonecab"
+                    tabla = "notadebitonecab"
                 Case "LCOMPRA"
-                    tabla = "lcompracab"
+                    tabla = "notadebitolccab"
             End Select
-            ' Lists every purchase of the selected type, not only those that already have a debit
-            ' note.
+            ' Lists every note of the selected type.
             sql = "select refingreso,facturaproveedor from " & tabla & " cab order by refingreso"
             PresentarLista(sql, "NUMERO  |FACTURA PROVEEDOR   ", NombreBD, contraseñabd)
             ' An empty selection leaves the number unchanged. F1 only fills the number, and Enter

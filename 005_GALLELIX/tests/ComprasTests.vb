@@ -304,8 +304,18 @@ Public Class ComprasTests
     <Fact>
     Public Sub NotaDeCreditoDeCompraSeAbreYSeAnula()
         Dim numero As Long
+        CompraProcesada("000702")
         Dim f = NotaDeCredito(numero)
-        f.txtnumero.Text = CStr(numero)
+        ' F1 in the note's number lists the notes (their numbers), and the picked one is loaded
+        Dim claves As New List(Of String)
+        Using d As New Dialogos(Sub(p)
+                                    Dim l = DirectCast(p, FrmListaGrilla)
+                                    For r = 1 To l.g1.Rows - 1 : claves.Add(l.g1.get_TextMatrix(r, 0)) : Next
+                                    Elegir(CStr(numero))(p)
+                                End Sub)
+            Tecla(f.txtnumero, Keys.F1)
+        End Using
+        Assert.Equal(CStr(Entorno.Empresa("select group_concat(refingreso order by refingreso) from notadebitocab")), String.Join(",", claves))
         Tecla(f.txtnumero, Keys.Enter)
         Assert.Equal(RucProveedor, f.txtruc.Text)
         Assert.Equal(11.2, Val(f.txttotal.Text), 2)
