@@ -141,17 +141,17 @@ Partial Public Class FrmCompraND
     Private Sub txtnumero_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtnumero.KeyDown
 
         If e.KeyCode = Keys.F1 Then
-            Dim COD As String = "ingresocab"
+            Dim COD As String = "notadebitoNDcab"
 
 
             Select Case cmbtipodoc.Text
 
                 Case "FACTURA"
-                    COD = "ingresocab"
+                    COD = "notadebitoNDcab"
 
             End Select
 
-            ' Numbers are listed from ingresocab, so a chosen purchase may have no debit note.
+            ' Lists the debit notes.
             PresentarLista("select refingreso,facturaproveedor from " & COD & " cab order by refingreso", "NUMERO  |FACTURA PROVEEDOR   ", NombreBD, contraseñabd)
             ' An empty selection means the list was closed without a choice; picking a number only
             ' fills the box, and Enter still has to load it.

@@ -304,7 +304,7 @@ Public Class ComprasTests
     <Fact>
     Public Sub NotaDeCreditoDeCompraSeAbreYSeAnula()
         Dim numero As Long
-        CompraProcesada("000702")
+        CompraProcesada("000781")
         Dim f = NotaDeCredito(numero)
         ' F1 in the note's number lists the notes (their numbers), and the picked one is loaded
         Dim claves As New List(Of String)
@@ -1144,6 +1144,7 @@ Public Class ComprasTests
     ' starts over in the NOTA DE DEBITO1 series (FACTURA only).
     <Fact>
     Public Sub NotaDeDebitoSeBuscaSeAbreYMuestraSuAsiento()
+        CompraProcesada("000782")
         Dim f = NotaDeDebito("000706")
         Dim numero = CStr(Val(f.txtnumero.Text))
         Using d As New Dialogos(Responder("@", "Imprimir"))
@@ -1165,6 +1166,16 @@ Public Class ComprasTests
         Assert.Equal(RucProveedor, f.txtruc.Text)
         Assert.Equal("CP1", f.g.get_TextMatrix(1, 1))
         Assert.Equal(11.2, Val(f.txttotal.Text), 2)
+        ' F1 in the note's number lists the debit notes (their numbers)
+        Dim claves As New List(Of String)
+        Using d As New Dialogos(Sub(p)
+                                    Dim l = DirectCast(p, FrmListaGrilla)
+                                    For r = 1 To l.g1.Rows - 1 : claves.Add(l.g1.get_TextMatrix(r, 0)) : Next
+                                    Tecla(l, Keys.Escape)
+                                End Sub)
+            Tecla(f.txtnumero, Keys.F1)
+        End Using
+        Assert.Equal(CStr(Entorno.Empresa("select group_concat(refingreso order by refingreso) from notadebitondcab")), String.Join(",", claves))
         f.Button4.PerformClick()
         Assert.Equal(CLng(Entorno.Empresa("select max(numero) from numeracion where documento='NOTA DE DEBITO1'")) + 1, CLng(Val(f.txtnumero.Text)))
         Assert.Equal("", f.txtruc.Text)
