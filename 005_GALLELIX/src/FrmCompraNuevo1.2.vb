@@ -60,9 +60,9 @@ Partial Public Class FrmCompraNuevo1
         End If
         LBLTOTALNC.Text = ""
         rs = New ADODB.Recordset
-        ' Always reads NOTADEBITOCAB, whatever the document type. Deleted notes are excluded. When
+        ' Reads the notes of the document type's own table. Deleted notes are excluded. When
         ' no note exists, SUM is NULL and the label shows 0.
-        rs.Open("select SUM(CONTADO+CREDITO+CHEQUE) AS TOTALNC from NOTADEBITOCAB WHERE ESTADO<>'ELIMINADO' AND NFACTURA=" & numerocompra & "", Cn, 0, 1)
+        rs.Open("select SUM(CONTADO+CREDITO+CHEQUE) AS TOTALNC from " & nombretablanc & " WHERE ESTADO<>'ELIMINADO' AND NFACTURA=" & numerocompra & "", Cn, 0, 1)
         If rs.EOF = False Then
             LBLTOTALNC.Text = IIf(IsDBNull(rs.Fields("TOTALNC").Value), 0, "TOTAL NC." & rs.Fields("TOTALNC").Value)
         End If

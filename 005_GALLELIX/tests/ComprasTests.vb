@@ -330,8 +330,8 @@ Public Class ComprasTests
 
     ' J110 of a sales note (NVENTA): a purchase of that type from a supplier of its own (Compras ›
     ' Factura, its line's account typed) processed; a credit note of type NVENTA returns two of
-    ' its units; voided, the note puts back in stock the two units of its own lines, its kardex row
-    ' running on from the stock it had.
+    ' its units, and the purchase loaded by number shows that note's total; voided, the note puts
+    ' back in stock the two units of its own lines, its kardex row running on from the stock it had.
     <Fact>
     Public Sub NotaDeCreditoDeNotaDeVentaCompradaSeAnulaConSusLineas()
         Const Ruc110 As String = "1790023451001"
@@ -362,6 +362,17 @@ Public Class ComprasTests
             n.Button1.PerformClick()
         End Using
         Assert.Equal("2", CStr(Entorno.Empresa("select cantidad from notadebitonvdet where refingreso=@p0", numero)))
+        ' loaded by number, the purchase shows the total of its own notes (TOTAL NC.)
+        Dim total = CDbl(Entorno.Empresa("select contado+credito+cheque from notadebitonvcab where refingreso=@p0", numero))
+        m.FacturaToolStripMenuItem.PerformClick()
+        f = GALLELIX.My.MyProject.Forms.FrmCompraNuevo1
+        f.cmbtipodoc.Text = "NVENTA"
+        f.txtnumero.Text = compra
+        Using d As New Dialogos(Clave(""), Dialogos.Boton(DialogResult.Yes), Dialogos.Boton(DialogResult.OK))
+            Tecla(f.txtnumero, Keys.Enter)
+        End Using
+        Assert.Equal("TOTAL NC." & total, f.LBLTOTALNC.Text)
+        f.Close()
         Dim stock = CDbl(Entorno.Empresa("select stock from productos where codigo='CP1'"))
         n.txtnumero.Text = numero
         Tecla(n.txtnumero, Keys.Enter)
