@@ -162,9 +162,8 @@ Public Class ComprasTests
     End Sub
 
     ' J92 + J94: a FACTURA bought on credit at the Compras tab's «% IVA» (15; the Ventas tab's is
-    ' 12); sustento and income-tax codes picked with F1 (the
-    ' code brings its 1% and the number is the emission point's counter plus one) and 30% of the VAT
-    ' withheld; its line goes into warehouse 2, refused until Bodegas → Nueva bodega makes it; saved
+    ' 12); sustento and income-tax codes picked with F1 (the code brings its 1% and the number is
+    ' the emission point's counter plus one) and 30% of the VAT withheld; its line goes into warehouse 2, refused until Bodegas → Nueva bodega makes it; saved
     ' with header (state REGISTRO, rate 15 and its VAT), payable, withholding voucher, balanced journal
     ' entry with the VAT withholding's account; the withholding is printed. The rate goes back to 12
     ' once the screen has read it. A settlement (LCOMPRA, to a cédula) opens with the next number of
