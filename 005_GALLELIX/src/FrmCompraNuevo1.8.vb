@@ -96,6 +96,7 @@ Partial Public Class FrmCompraNuevo1
         tabcontrol.Visible = False
         lbleliminado.Visible = False
         lbleliminado1.Visible = False
+        LBLTOTALNC.Text = ""
         txtivaporc.Text = GetSetting(NOMBREINFACO, "DATOSBASICOS", "CIVA", "12")
         If cmbtipodoc.Text <> "FACTURA" And cmbtipodoc.Text <> "LCOMPRA" Then txtivaporc.Text = 0
         txtdescuentoporc.Text = 0

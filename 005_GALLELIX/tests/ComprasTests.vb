@@ -329,7 +329,7 @@ Public Class ComprasTests
 
     ' J110 of a sales note (NVENTA): a purchase of that type from a supplier of its own (Compras ›
     ' Factura, its line's account typed) processed; a credit note of type NVENTA returns two of
-    ' its units, and the purchase loaded by number shows that note's total; voided, the note puts
+    ' its units, and the purchase loaded by number shows that note's total, which Nuevo clears; voided, the note puts
     ' back in stock the two units of its own lines, its kardex row running on from the stock it had.
     <Fact>
     Public Sub NotaDeCreditoDeNotaDeVentaCompradaSeAnulaConSusLineas()
@@ -371,6 +371,8 @@ Public Class ComprasTests
             Tecla(f.txtnumero, Keys.Enter)
         End Using
         Assert.Equal("TOTAL NC." & total, f.LBLTOTALNC.Text)
+        f.Button4.PerformClick()
+        Assert.Equal("", f.LBLTOTALNC.Text)
         f.Close()
         Dim stock = CDbl(Entorno.Empresa("select stock from productos where codigo='CP1'"))
         n.txtnumero.Text = numero
