@@ -25,7 +25,9 @@ Public Class FueraTests
         Dim bloque As String = Nothing
         Dialogos.Esperar(Function()
                              If Not File.Exists("programas.log") Then Return False
-                             bloque = Text.Encoding.UTF8.GetString(File.ReadAllBytes("programas.log").Skip(CInt(desde)).ToArray()).Split({vbLf & vbLf}, StringSplitOptions.None).LastOrDefault(Function(b) b.TrimStart().StartsWith(inicio))
+                             ' The last piece may be a call still being written: only ended blocks count.
+                             Dim bloques = Text.Encoding.UTF8.GetString(File.ReadAllBytes("programas.log").Skip(CInt(desde)).ToArray()).Split({vbLf & vbLf}, StringSplitOptions.None)
+                             bloque = bloques.Take(bloques.Length - 1).LastOrDefault(Function(b) b.TrimStart().StartsWith(inicio))
                              Return bloque IsNot Nothing
                          End Function, 20000)
         Assert.NotNull(bloque)

@@ -27,7 +27,9 @@ Public Class InventarioTests
         Dim bloque As String = Nothing
         Dialogos.Esperar(Function()
                              If Not File.Exists("programas.log") Then Return False
-                             bloque = File.ReadAllText("programas.log").Split({vbLf & vbLf}, StringSplitOptions.None).LastOrDefault(Function(b) b.TrimStart().StartsWith(inicio))
+                             ' The last piece may be a call still being written: only ended blocks count.
+                             Dim bloques = File.ReadAllText("programas.log").Split({vbLf & vbLf}, StringSplitOptions.None)
+                             bloque = bloques.Take(bloques.Length - 1).LastOrDefault(Function(b) b.TrimStart().StartsWith(inicio))
                              Return bloque IsNot Nothing
                          End Function, 20000)
         Assert.NotNull(bloque)
