@@ -9,6 +9,11 @@ Public Class Form1
 
     Private Sub Decompress(ByVal fileToDecompress As FileInfo)
 
+        If fileToDecompress.Extension = "" Then
+            MsgBox("El archivo no tiene extensión: " & fileToDecompress.Name, MsgBoxStyle.OKOnly, "MM descompresor...")
+            Exit Sub
+        End If
+
         Using originalFileStream As FileStream = fileToDecompress.OpenRead()
 
             Dim currentFileName As String = fileToDecompress.FullName
@@ -16,13 +21,22 @@ Public Class Form1
             ' "C:\datos\informe.txt".
             Dim newFileName As String = currentFileName.Remove(currentFileName.Length - fileToDecompress.Extension.Length)
 
-            ' File.Create overwrites any existing file with that name.
-            Using decompressedFileStream As FileStream = File.Create(newFileName)
-                Using decompressionStream As GZipStream = New GZipStream(originalFileStream, CompressionMode.Decompress)
-                    decompressionStream.CopyTo(decompressedFileStream)
-                    Console.WriteLine("Decompressed: {0}", fileToDecompress.Name)
+            Dim tempFileName As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+
+            Try
+                ' The output goes to a temporary file first; File.Copy then overwrites any existing file with that name.
+                Using decompressedFileStream As FileStream = File.Create(tempFileName)
+                    Using decompressionStream As GZipStream = New GZipStream(originalFileStream, CompressionMode.Decompress)
+                        decompressionStream.CopyTo(decompressedFileStream)
+                    End Using
                 End Using
-            End Using
+                File.Copy(tempFileName, newFileName, True)
+                Console.WriteLine("Decompressed: {0}", fileToDecompress.Name)
+            Catch ex As Exception When TypeOf ex Is InvalidDataException OrElse TypeOf ex Is IOException
+                MsgBox("El archivo no es un archivo gzip válido: " & fileToDecompress.Name, MsgBoxStyle.OKOnly, "MM descompresor...")
+            Finally
+                File.Delete(tempFileName)
+            End Try
         End Using
 
     End Sub
@@ -59,11 +73,12 @@ Public Class Form1
                 Exit Sub
             End If
 
+            ' A relative argument is resolved against the current folder before matching.
+            Dim archivo As String = IO.Path.GetFullPath(Trim(My.Application.CommandLineArgs.Item(0)))
             Dim Directory As New DirectoryInfo(carpeta)
             For Each File As FileInfo In Directory.GetFiles()
-                ' Only a file whose trimmed full path equals the trimmed argument is decompressed,
-                ' so a relative path never matches.
-                If Trim(File.FullName) = Trim(My.Application.CommandLineArgs.Item(0)) Then
+                ' Only a file whose trimmed full path equals the resolved argument is decompressed.
+                If Trim(File.FullName) = archivo Then
                     Decompress(File)
                 End If
             Next
