@@ -86,7 +86,7 @@ Public Class FrmCBReportes
         Dim CN As New Connection
         CN.CursorLocation = 3
         CN.Open(NombreCONEXION & NombreBDCON & CONTRASEÑABDCON)
-
+        Try
 
         ' option1, option2 and option3 are radio buttons in one group. Only one of them is
         ' checked, so only one of these blocks fills a grid.
@@ -231,6 +231,9 @@ Public Class FrmCBReportes
 
 
         End If
+        Finally
+            If CN.State = ObjectStateEnum.adStateOpen Then CN.Close()
+        End Try
         ' The export runs only after the grid is filled, sorted and totalled. ENVIAREXCEL and
         ' ENVIAREXCELDOC read the grid and Label4 rather than the database.
         If option1.Checked = True And CHKEXCEL.Checked = True Then
@@ -300,7 +303,11 @@ Public Class FrmCBReportes
         ' after this routine ends.
         oExcel.UserControl = True
         ' ENVIAREXCEL and ENVIAREXCELDOC save to the same fixed file name.
-        libro.SaveAs("C:\" & NOMBREINFACO & "\DOCUMENTO_B.XLS")
+        Try
+            libro.SaveAs("C:\" & NOMBREINFACO & "\DOCUMENTO_B.XLS")
+        Catch ex As Exception
+            MsgBox(ex.Message, vbExclamation)
+        End Try
 
 
 
@@ -347,7 +354,11 @@ Public Class FrmCBReportes
         oExcel.UserControl = True
         ' This uses the same path as ENVIAREXCEL, so a documents export and a cheques export end
         ' up in one file name.
-        libro.SaveAs("C:\" & NOMBREINFACO & "\DOCUMENTO_B.XLS")
+        Try
+            libro.SaveAs("C:\" & NOMBREINFACO & "\DOCUMENTO_B.XLS")
+        Catch ex As Exception
+            MsgBox(ex.Message, vbExclamation)
+        End Try
 
 
 
@@ -579,7 +590,11 @@ Public Class FrmCBReportes
         hoja.Range("L" & Val(i + 5)).Value = "TOTAL SALDO " & Math.Round(saldo, 2)
         oExcel.Visible = True
         oExcel.UserControl = True
-        libro.SaveAs("C:\" & NOMBREINFACO & "\TODOS.XLS")
+        Try
+            libro.SaveAs("C:\" & NOMBREINFACO & "\TODOS.XLS")
+        Catch ex As Exception
+            MsgBox(ex.Message, vbExclamation)
+        End Try
     End Sub
 
     Private Sub grilla2_ClickEvent(ByVal sender As Object, ByVal e As System.EventArgs) Handles grilla2.ClickEvent
@@ -600,6 +615,7 @@ Public Class FrmCBReportes
         ' The balance history for the bank that was clicked, newest first. Row 0 of GRILLASALDOS
         ' stays as the header.
         rs.Open("select * from saldosbancarios where banco='" & SqlTexto(grilla2.get_TextMatrix(grilla2.Row, 0)) & "' order by fechasaldo desc", CN, CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
+        GRILLASALDOS.Rows = 1
         If rs.RecordCount > 0 Then
             GRILLASALDOS.Rows = rs.RecordCount + 1
             For i = 1 To rs.RecordCount

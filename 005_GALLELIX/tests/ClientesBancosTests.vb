@@ -659,6 +659,9 @@ Public Class ClientesBancosTests
             Manejar(f, "grilla2_ClickEvent", f.grilla2, EventArgs.Empty)
             Assert.Equal(3, f.GRILLASALDOS.Rows)
             Assert.Equal("650", f.GRILLASALDOS.TextMatrix(1, 1))
+            Entorno.Empresa("delete from saldosbancarios where banco='ZZB'")
+            Manejar(f, "grilla2_ClickEvent", f.grilla2, EventArgs.Empty)
+            Assert.Equal(1, f.GRILLASALDOS.Rows)
         Finally
             f.Close()
         End Try

@@ -41,6 +41,11 @@ Public Enum CommandTypeEnum
     adCmdText = 1
 End Enum
 
+Public Enum ObjectStateEnum
+    adStateClosed = 0
+    adStateOpen = 1
+End Enum
+
 Public Class Connection
     Friend Link As MySqlConnection
     Private transaction As MySqlTransaction
@@ -48,6 +53,12 @@ Public Class Connection
     Public Property CursorLocation As CursorLocationEnum = CursorLocationEnum.adUseServer
     Public Property CommandTimeout As Integer = 30
     Public Property ConnectionTimeout As Integer = 15
+
+    Public ReadOnly Property State As ObjectStateEnum
+        Get
+            Return If(Link Is Nothing, ObjectStateEnum.adStateClosed, ObjectStateEnum.adStateOpen)
+        End Get
+    End Property
 
     ' A server that can't be reached or a database that can't be opened is ADO's connection
     ' failure: a COMException with HRESULT 0x80004005 (Err.Number -2147467259).
@@ -145,8 +156,16 @@ Public Class Recordset
     Private position As Integer
     Private adding As Boolean
     Private ReadOnly changed As New List(Of Integer)
+    Private isOpen As Boolean
 
     Public Property CursorLocation As CursorLocationEnum
+
+    ' A command that returns no rows leaves the Recordset closed, as in ADO.
+    Public ReadOnly Property State As ObjectStateEnum
+        Get
+            Return If(isOpen, ObjectStateEnum.adStateOpen, ObjectStateEnum.adStateClosed)
+        End Get
+    End Property
 
     Public Sub Open(Optional Source As Object = Nothing, Optional ActiveConnection As Object = Nothing, Optional CursorType As CursorTypeEnum = CursorTypeEnum.adOpenForwardOnly, Optional LockType As LockTypeEnum = LockTypeEnum.adLockReadOnly, Optional Options As Integer = -1)
         Dim values As List(Of Object) = Nothing
@@ -182,6 +201,7 @@ Public Class Recordset
                 End While
             End Using
         End Using
+        isOpen = True
     End Sub
 
     Public Sub Close()
@@ -193,6 +213,7 @@ Public Class Recordset
         position = 0
         adding = False
         changed.Clear()
+        isOpen = False
     End Sub
 
     Public ReadOnly Property EOF As Boolean
