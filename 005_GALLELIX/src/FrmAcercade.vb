@@ -46,21 +46,21 @@ Public Class FrmAcercade
         ' creamos una conexion con el proveedor
         Dim nuevabases As New OleDb.OleDbConnection _
         ("Provider=SQLOLEDB.1;Integrated Security=SSPI; Persist Security Info=False;User ID=usuario;Initial Catalog=;Data Source=(local)\SQL2008")
-        ' The script drops any existing base_prueba first, so each call leaves a fresh database
-        ' holding only the empty Contactos table.
+        ' The script keeps any existing base_prueba and its data, creating the database and the
+        ' Contactos table only when they are missing.
         Try
             ' SCRIPT SQL para crear la base de datos base_prueba
             ' mediante el metodo de codigo SQL
             Dim lineaSQL As String = _
-                "IF EXISTS (SELECT * FROM master..sysdatabases WHERE Name = 'base_prueba')" & _
-                vbCrLf & "DROP DATABASE base_prueba" & vbCrLf & _
-                "CREATE DATABASE base_prueba"
+                "IF NOT EXISTS (SELECT * FROM master..sysdatabases WHERE Name = 'base_prueba')" & _
+                vbCrLf & "CREATE DATABASE base_prueba"
             nuevabases.Open() 'abrimos la conexion
             Dim nuevaComand As New OleDb.OleDbCommand(lineaSQL, nuevabases)
             ' ejecutamos la creacion de la BD con SQL
             nuevaComand.ExecuteNonQuery()
             ' creamos una tabla con Script SQL
             lineaSQL = "USE base_prueba" & vbCrLf & _
+            "IF OBJECT_ID('Contactos') IS NULL" & vbCrLf & _
             "CREATE TABLE Contactos (Nombre NVarChar(30) NOT NULL," & _
             "Apellido NVarChar(15) NOT NULL,Email NVarChar(50))"
 

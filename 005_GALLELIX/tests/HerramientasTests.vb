@@ -858,20 +858,23 @@ Public Class HerramientasTests
         End Try
     End Sub
 
-    ' J310: About › «Pasos Iniciales» drops and makes base_prueba with the table Contactos, then shows
-    ' the help window; pressed twice, so the second finds the database and drops it first.
+    ' J310: About › «Pasos Iniciales» makes base_prueba with the table Contactos when missing, then
+    ' shows the help window; pressed twice, so the second finds the database and keeps its data.
     <Fact>
     Public Sub Pasos_iniciales_crea_la_base_de_prueba_y_abre_la_ayuda()
         Entorno.Menu().PrintToolStripButton.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmAcercade
         Try
+            Entorno.Sql("GALLELIX", "drop database if exists base_prueba")
             For vez = 1 To 2
                 Using d As New Dialogos()
                     f.Button2.PerformClick()
                     Assert.Equal({"Pasos Iniciales"}, d.Textos)
                 End Using
+                If vez = 1 Then Entorno.Sql("base_prueba", "insert into contactos (nombre, apellido) values ('ANA', 'PEREZ')")
             Next
             Assert.Equal("Nombre,Apellido,Email", Entorno.Sql("GALLELIX", "select group_concat(column_name order by ordinal_position) from information_schema.columns where table_schema='base_prueba' and table_name='contactos'").ToString())
+            Assert.Equal(1L, CLng(Entorno.Sql("base_prueba", "select count(*) from contactos")))
         Finally
             f.Close()
         End Try

@@ -11,9 +11,9 @@
 '
 ' SqlServerStandIn.Rewrite is the one place where SQL Server dialect the server does not take is
 ' turned into MariaDB's (TOP n, SELECT ... INTO, UPDATE ... FROM, string "+", CAST AS NVARCHAR,
-' CONVERT(varchar,x,112), batches with IF EXISTS/USE, [bracketed] type names, 'yyyyMMdd HH:mm:ss'
-' and day-first 'dd/MM/yyyy [hh:mm:ss a. m.]' literals); BACKUP DATABASE, RESTORE DATABASE and
-' CREATE DATABASE are carried out here.
+' CONVERT(varchar,x,112), batches with IF [NOT] EXISTS/USE, IF OBJECT_ID(...) IS NULL CREATE TABLE,
+' [bracketed] type names, 'yyyyMMdd HH:mm:ss' and day-first 'dd/MM/yyyy [hh:mm:ss a. m.]'
+' literals); BACKUP DATABASE, RESTORE DATABASE and CREATE DATABASE are carried out here.
 ' GETDATE, LEN, STR and sysobjects come from stubs/db/mssql-functions.sql in each database.
 
 Namespace Global.System.Data.OleDb
@@ -179,9 +179,9 @@ Namespace Global.System.Data.OleDb
                 Restore(cn, Unbracket(m.Groups(1).Value), m.Groups(2).Value.Replace("''", "'"))
                 Return Nothing
             End If
-            m = Text.RegularExpressions.Regex.Match(statement, "^\s*CREATE\s+DATABASE\s+" & name & "\s*;?\s*$", Flags)
+            m = Text.RegularExpressions.Regex.Match(statement, "^\s*CREATE\s+DATABASE\s+(IF\s+NOT\s+EXISTS\s+)?" & name & "\s*;?\s*$", Flags)
             If m.Success Then
-                CreateDatabase(cn, Unbracket(m.Groups(1).Value))
+                If Not m.Groups(1).Success OrElse Not Exists(cn, Unbracket(m.Groups(2).Value)) Then CreateDatabase(cn, Unbracket(m.Groups(2).Value))
                 Return Nothing
             End If
             Dim cmd As New Global.MySqlConnector.MySqlCommand(Rewrite(statement), cn)
@@ -213,9 +213,14 @@ Namespace Global.System.Data.OleDb
                 If m.Success Then
                     result.Add("DROP DATABASE IF EXISTS " & Quote(Unbracket(m.Groups(1).Value)))
                 Else
-                    m = Text.RegularExpressions.Regex.Match(rest, "^\s*((?:USE|DROP\s+DATABASE|CREATE\s+DATABASE)\s+" & name & ")[ \t]*(\r?\n|;)", Flags)
-                    If Not m.Success Then Exit Do
-                    result.Add(m.Groups(1).Value)
+                    m = Text.RegularExpressions.Regex.Match(rest, "^\s*IF\s+NOT\s+EXISTS\s*\(\s*SELECT\s+\*\s+FROM\s+master\.\.sysdatabases\s+WHERE\s+name\s*=\s*'[^']*'\s*\)\s*CREATE\s+DATABASE\s+" & name & "[ \t]*(\r?\n|;|$)", Flags)
+                    If m.Success Then
+                        result.Add("CREATE DATABASE IF NOT EXISTS " & m.Groups(1).Value)
+                    Else
+                        m = Text.RegularExpressions.Regex.Match(rest, "^\s*((?:USE|DROP\s+DATABASE|CREATE\s+DATABASE)\s+" & name & ")[ \t]*(\r?\n|;)", Flags)
+                        If Not m.Success Then Exit Do
+                        result.Add(m.Groups(1).Value)
+                    End If
                 End If
                 rest = rest.Substring(m.Length)
             Loop
@@ -226,6 +231,8 @@ Namespace Global.System.Data.OleDb
         ''' <summary>SQL Server grammar MariaDB (sql_mode MSSQL) rejects or misreads, in MariaDB's form.</summary>
         Friend Shared Function Rewrite(sql As String) As String
             Dim s = sql
+            ' IF OBJECT_ID('t') IS NULL CREATE TABLE t (...)
+            s = Text.RegularExpressions.Regex.Replace(s, "^\s*IF\s+OBJECT_ID\s*\(\s*'[^']*'\s*\)\s+IS\s+NULL\s+CREATE\s+TABLE\s", "CREATE TABLE IF NOT EXISTS ", Flags)
             s = RewriteTop(s)
             s = RewriteSelectInto(s)
             s = RewriteUpdateFrom(s)
@@ -398,6 +405,13 @@ Namespace Global.System.Data.OleDb
                 s = s.Substring(0, ms(n).Index) & ms(n).Groups(1).Value & s.Substring(ms(n).Index + ms(n).Length)
             Next
             Return s
+        End Function
+
+        Private Shared Function Exists(cn As Global.MySqlConnector.MySqlConnection, database As String) As Boolean
+            Using cmd As New Global.MySqlConnector.MySqlCommand("SELECT COUNT(*) FROM information_schema.schemata WHERE schema_name = @d", cn)
+                cmd.Parameters.AddWithValue("@d", database)
+                Return CLng(cmd.ExecuteScalar()) > 0
+            End Using
         End Function
 
         ''' <summary>CREATE DATABASE, then the missing SQL Server functions into it.</summary>
