@@ -50,6 +50,7 @@ Public Class FrmCajaCierre
             Exit Sub
         End If
         cnn = New ADODB.Connection
+        Try
         cnn.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         If TipoBase = "ACCESS" Then
             cnn.Open(NombreCONEXION & UNIDADoRED & "\" & NOMBREINFACO & "\BDCaja.MDB;Jet OLEDB:Database Password=DB_PASSWORD;")
@@ -157,7 +158,7 @@ Public Class FrmCajaCierre
         rs.Close()
         ' Entries are marked CERRADO before the closing row is added. Entries already marked
         ' ELIMINADO keep that state.
-        cnn.Execute("update caja set estado='CERRADO' WHERE usuario='" & SqlTexto(usuario) & "' and ESTADO<>'ELIMINADO' AND FECHA=" & sigfech & Format(dtfecha.Value, FORMATF) & sigfech & "")
+        cnn.Execute("update caja set estado='CERRADO' WHERE usuario='" & SqlTexto(usuario) & "' and ESTADO<>'ELIMINADO' AND FECHA=" & sigfech & Format(dtfecha.Value, FORMATF) & sigfech & " and directorio='" & SqlTexto(DIRECTORIOACTUAL) & "'")
 
         rs = New ADODB.Recordset
         ' The query opens an updatable cursor only for AddNew. The row it returns is not read.
@@ -176,6 +177,9 @@ Public Class FrmCajaCierre
         rs.Update()
         rs.Close()
         cnn.Close()
+        Finally
+            If (cnn.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then cnn.Close()
+        End Try
         ' Holds the system balance, e.g. 380 in the example above. It is set after the connection
         ' has closed.
         TOTALSISTEMA = tingr - tegre
@@ -219,6 +223,8 @@ Public Class FrmCajaCierre
             New Point(x + w, y + h), _
             c1, c2)
             e.Graphics.FillRectangle(lgb, x, y, w, h)
+            lgb.Dispose()
+            lgb1.Dispose()
         End With
 
     End Sub

@@ -839,7 +839,8 @@ Public Class ClientesBancosTests
 
     ' J254: closing the cash ends the program (End), so it runs in a process of its own
     ' (CerrarCaja). The day's cash: a sale of 100.80, a purchase's 42.96 paid in cash by a voucher
-    ' and a voided sale; 57.84 counted balances, with no «No cuadra» prompt.
+    ' and a voided sale; 57.84 counted balances, with no «No cuadra» prompt. Another directory's
+    ' entry of that day stays open.
     <Fact>
     Public Sub Cierre_de_caja_cierra_el_dia_imprime_dos_copias_y_termina()
         Entorno.Empresa("delete from cierredia where fecha='2001-01-15'")
@@ -848,8 +849,12 @@ Public Class ClientesBancosTests
         Entorno.Empresa("delete from ingresocab where facturaproveedor='001-001-002540'")
         ComprasTests.Pagar(ComprasTests.CompraGuardada("002540", #1/15/2001#, 30, costo:="20"), #1/15/2001#)
         VentasTests.Anular(VentasTests.FacturaA(fecha:=#1/15/2001#))
+        ' An entry of another directory, which only the shared Access cash file holds: no screen
+        ' writes one into this company's database.
+        Entorno.Empresa("insert into caja (directorio, usuario, fecha, tipo, ingreso, estado) values ('002', 'USUARIO', '2001-01-15', 'INGDIA', 0, 'REGISTRO')")
         Dim antes = Largo()
         CerrarCaja(#1/15/2001#, "57.84", cuadra:=True)
+        Assert.Equal("REGISTRO", Entorno.Empresa("select estado from caja where fecha='2001-01-15' and directorio='002'"))
         Assert.Equal(57.84, Math.Round(CDbl(Entorno.Empresa("select totalingresos-totalegresos from cierredia where fecha='2001-01-15' and usuario='USUARIO' and directorio='001'")), 2))
         Assert.Equal(57.84, Math.Round(CDbl(Entorno.Empresa("select totalcontadodinero from cierredia where fecha='2001-01-15'")), 2))
         Assert.Equal(3L, CLng(Entorno.Empresa("select count(*) from caja where fecha='2001-01-15' and estado='CERRADO'")))
