@@ -51,7 +51,7 @@ Public Class FrmCajaRep
         Dim cnFACtura As New ADODB.Connection
         Dim cnCAJA As New ADODB.Connection
         Dim rs, rstotalcontado As ADODB.Recordset
-        Dim hp As Long
+        Dim hp, hpFactura As Long
 
         cnFACtura.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         cnFACtura.Open(NombreCONEXION + NombreBD + contraseñabd)
@@ -164,6 +164,7 @@ Public Class FrmCajaRep
 
             ' Cash entries restart at row 5 in columns E to H beside the invoices; rows are
             ' matched by position, not by reference.
+            hpFactura = hp
             hp = 4
 
             rs = New ADODB.Recordset
@@ -185,8 +186,8 @@ Public Class FrmCajaRep
 
             If rs.EOF = False Then
                 ' The bottle total goes four rows below the last row written, counted from the
-                ' cash-entry list.
-                hp = hp + 4
+                ' longer of the invoice and cash-entry lists.
+                hp = Math.Max(hp, hpFactura) + 4
                 hjCX.Range("A" & hp).Value = "TOTAL COMPR BOTELLA"
                 hjCX.Range("B" & hp).Value = rs.Fields("totalbotella").Value
 

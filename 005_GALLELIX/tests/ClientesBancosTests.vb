@@ -920,11 +920,18 @@ Public Class ClientesBancosTests
                 Assert.Contains(d.Textos, Function(t) t.Contains("no esta cerrado"))
             End Using
             Dim venta = VentasTests.FacturaA(fecha:=#1/19/2001#)
+            ' four more cash invoices saved «Para facturar», which register no cash row: the invoice
+            ' list is the longer one
+            Dim ultima = ""
+            For i = 1 To 4
+                ultima = VentasTests.FacturaA(fecha:=#1/19/2001#, paraFacturar:=True)
+            Next
             CerrarCaja(#1/19/2001#, "11.2")
             File.Delete("C:\GALLELIX\REPORTEDIAVENTASVSCAJA.XLS")
             f.Button3.PerformClick()
             Dim hoja = File.ReadAllText("C:\GALLELIX\REPORTEDIAVENTASVSCAJA.XLS")
             Assert.Contains(venta, hoja)
+            Assert.Contains(ultima, hoja)
             Assert.Contains(">11.2<", hoja)
             Assert.DoesNotContain(">11.19999", hoja)
             ' the customer is written "'" & code: Excel's text mark, not part of the cell
