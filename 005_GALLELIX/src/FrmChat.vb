@@ -10,9 +10,9 @@ Public Class FrmChat
     End Sub
 
     Private Sub FrmChat_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Every close request is cancelled, so the chat window stays open for the life of the
+        ' A close request from the user is cancelled, so the chat window stays open for the life of the
         ' application.
-        e.Cancel = True
+        If e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
 
     End Sub
 
@@ -67,6 +67,7 @@ Public Class FrmChat
 
         ' Cursor type 3 and lock type 3 let AddNew and Update write; top 1 keeps the fetch small
         ' because the row set is only used to append.
+        Try
         Tabla.Open("select top 1 * from mensajes", Cnn, 3, 3)
         Tabla.AddNew()
         ' Receivers match destino against their own computer name, so the sender is stored by name
@@ -75,8 +76,10 @@ Public Class FrmChat
         Tabla.Fields("destino").Value = combo1.Text
         Tabla.Fields("mensaje").Value = txtorigen.Text
         Tabla.Update()
-        Tabla.Close()
-        Cnn.Close()
+        Finally
+            If Tabla.State = ADODB.ObjectStateEnum.adStateOpen Then Tabla.Close()
+            Cnn.Close()
+        End Try
 
 
         txthistorial.Text = txthistorial.Text & " [" & My.Computer.Name & "] " & txtorigen.Text & vbCrLf
@@ -114,7 +117,7 @@ Public Class FrmChat
         Cnn.CursorLocation = ADODB.CursorLocationEnum.adUseClient
 
         If TipoBase = "ACCESS" Then
-            Cnn.Open(NombreCONEXION & UNIDADoRED & "\" & NOMBREINFACO & "\ayuda.mdb;")
+            Cnn.Open(NombreCONEXION & UNIDADoRED & "\" & NOMBREINFACO & "\USUARIOS.MDB;" & CONTRASEÑABDUSUARIO)
             Cnn.Execute("create table PCSENRED(PC text(50),USUARIO text(50),FECHA datetime,HORA text(50))")
         End If
 
@@ -161,22 +164,26 @@ Public Class FrmChat
         Else
             Cnn.Open("Provider=MSDataShape;DSN=" & NOMBREODBC & ";uid=" & ODBCUID & ";pwd=" & ODBCCLAVE)
         End If
+        Try
         ' Single quotes are doubled to keep the name inside the SQL literal, e.g. O'Hara becomes
         ' 'O''Hara'.
         Tabla.Open("select * from mensajes where destino='" & Replace(My.Computer.Name, "'", "''") & "'", Cnn, 3, 3)
-        If Not Tabla.EOF Then
+        Do While Not Tabla.EOF
             txtdestino.Text = ("MENSAJE DE:") & Tabla.Fields("ORIGEN").Value & vbCrLf & Tabla.Fields("mensaje").Value
             txthistorial.Text = txthistorial.Text & txtdestino.Text & vbCrLf
             txthistorial.Select(txthistorial.Text.Length, 0)
             txthistorial.ScrollToCaret()
             ' An incoming message restores a minimized window.
             Me.WindowState = FormWindowState.Normal
-        End If
-        ' Runs after reading, on every tick, and removes all rows addressed to this computer so
-        ' none is shown again.
-        Cnn.Execute("delete from mensajes where destino='" & Replace(My.Computer.Name, "'", "''") & "'")
-        Tabla.Close()
-        Cnn.Close()
+            ' Each row shown is removed, so none is shown again; one that arrives meanwhile waits
+            ' for the next tick.
+            Tabla.Delete()
+            Tabla.MoveNext()
+        Loop
+        Finally
+            If Tabla.State = ADODB.ObjectStateEnum.adStateOpen Then Tabla.Close()
+            Cnn.Close()
+        End Try
 
     End Sub
 

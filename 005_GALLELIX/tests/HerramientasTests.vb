@@ -815,6 +815,12 @@ Public Class HerramientasTests
             Assert.Contains("MENSAJE DE:PC-HERR", f.txtdestino.Text)
             Assert.Contains("RESPUESTA HERR", f.txthistorial.Text)
             Assert.Equal(0L, Entorno.Sql("GALLELIX", "select count(*) from mensajes where destino=@p0", My.Computer.Name))
+            ' two messages within one poll: both are shown
+            Entorno.Sql("GALLELIX", "insert into mensajes(origen,destino,mensaje) values('PC-HERR',@p0,'PRIMERO HERR'),('PC-HERR',@p0,'SEGUNDO HERR')", My.Computer.Name)
+            Manejar(f, "Timer3_Tick", f.Timer3, EventArgs.Empty)
+            Assert.Contains("PRIMERO HERR", f.txthistorial.Text)
+            Assert.Contains("SEGUNDO HERR", f.txthistorial.Text)
+            Assert.Equal(0L, Entorno.Sql("GALLELIX", "select count(*) from mensajes where destino=@p0", My.Computer.Name))
         Finally
             f.Dispose()
             Entorno.Sql("GALLELIX", "delete from mensajes where destino='PC-HERR'")

@@ -330,6 +330,28 @@ Public Class Recordset
         adding = False
         changed.Clear()
     End Sub
+
+    ' DELETE of the current row, found by all its original values as Update finds it; the
+    ' cursor stays on the deleted row until it moves.
+    Public Sub Delete()
+        Dim table = baseTables.FirstOrDefault(Function(t) t <> "")
+        If table Is Nothing Then Throw New InvalidOperationException("Insufficient base table information for updating or refreshing.")
+        Dim cmd As New MySqlCommand("", connection.Link)
+        Dim conditions As New List(Of String)
+        For i = 0 To baseColumns.Count - 1
+            If baseColumns(i) = "" Then Continue For
+            Dim original = originals(position)(i)
+            If IsDBNull(original) Then
+                conditions.Add(SqlServerStandIn.Quote(baseColumns(i)) & " IS NULL")
+            Else
+                conditions.Add(SqlServerStandIn.Quote(baseColumns(i)) & If(TypeOf original Is Single, " = CAST(? AS FLOAT)", " = ?"))
+                cmd.Parameters.Add(New MySqlParameter With {.Value = original})
+            End If
+        Next
+        cmd.CommandText = "DELETE FROM " & table & " WHERE " & String.Join(" AND ", conditions) & " LIMIT 1"
+        If cmd.ExecuteNonQuery() = 0 Then Throw New InvalidOperationException("Row cannot be located for updating. Some values may have been changed since it was last read.")
+        changed.Clear()
+    End Sub
 End Class
 
 Public Class Fields
