@@ -21,6 +21,9 @@ Public Class FrmCliChequeProtestado
 
         dtdesde.Value = Date.Now
         dthasta.Value = Date.Now
+        For c As Integer = 0 To 3
+            GRILLA.TextMatrix(3, c) = ""
+        Next
         lbleliminado.Visible = False
         numerochequeprotestado()
         Button1.Text = "Guardar"
@@ -42,7 +45,7 @@ Public Class FrmCliChequeProtestado
         Dim lUltimoNumeroCheque As Long
 
         ' lUltimoNumeroCheque is only a flag here. It is 1 when the table is empty, and 0 means
-        ' the count query must still run.
+        ' the number query must still run.
         If rsNumCheque.EOF = True Then
             lUltimoNumeroCheque = 1
             txtnumero.Text = 1
@@ -50,11 +53,10 @@ Public Class FrmCliChequeProtestado
         rsNumCheque.Close()
         If lUltimoNumeroCheque = 0 Then
             rsNumCheque = New ADODB.Recordset
-            ' The next number is the row count plus one. With 41 rows the new number is built from
-            ' 42, no matter what numbers the existing rows carry.
-            rsNumCheque.Open("select COUNT(NUMERO) as maximo from chequesprotestados", cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
+            ' The next number is the highest stored number plus one.
+            rsNumCheque.Open("select MAX(NUMERO) as maximo from chequesprotestados", cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If rsNumCheque.EOF = False Then
-                txtnumero.Text = rsNumCheque.Fields.Item("MAXIMO").Value + 1
+                txtnumero.Text = Val(Mid(rsNumCheque.Fields.Item("MAXIMO").Value, 3)) + 1
             End If
             rsNumCheque.Close()
         End If
@@ -140,6 +142,8 @@ Public Class FrmCliChequeProtestado
         cn2.Open(NombreCONEXION & NombreBDCON & CONTRASEÑABDCON)
         'COMENZAMOS LA TRANSACCION
 
+        Dim bConfirmado As Boolean = False
+        Try
         cn1.BeginTrans()
         cn2.BeginTrans()
 
@@ -198,7 +202,16 @@ Public Class FrmCliChequeProtestado
         Next
 
         cn1.CommitTrans()
+        bConfirmado = True
         cn2.CommitTrans()
+        Catch ex As Exception
+            If Not bConfirmado Then cn1.RollbackTrans()
+            cn2.RollbackTrans()
+            cn1.Close()
+            cn2.Close()
+            MsgBox("Se produjo un error" & Err.Description, MsgBoxStyle.Critical, "titulo")
+            Exit Sub
+        End Try
         cn1.Close()
         cn2.Close()
         RegistrarAuditoria(txtnumero.Text, "REGISTRO DE CHEQUES PROTESTADOS", "BANCOS", usuario)
@@ -232,8 +245,8 @@ Public Class FrmCliChequeProtestado
                 cn.BeginTrans()
 
                 ' A void deletes the bank movement, the customer charge and the journal lines, but
-                ' only marks the cheque record ELIMINADO. The record keeps its number, and the
-                ' count used for numbering still includes it.
+                ' only marks the cheque record ELIMINADO. The record keeps its number, and
+                ' numbering still takes it into account.
                 cn.Execute("DELETE FROM DOCUMENTOS WHERE TIPODOC='" & "PROT" & "' AND NUMDOC='" & Replace(txtnumero.Text, "'", "''") & "'")
                 cn1.Execute("UPDATE chequesprotestados SET ESTADO='" & "ELIMINADO" & "' WHERE NUMERO='" & Replace(txtnumero.Text, "'", "''") & "'")
                 cn1.Execute("delete from clientecuentane where factura='" & Replace(txtnumero.Text, "'", "''") & "' and descripcion='" & "FACTURA" & "'")
@@ -305,7 +318,7 @@ Public Class FrmCliChequeProtestado
     End Sub
 
     Private Sub txtruc_TextChanged(sender As Object, e As EventArgs) Handles txtruc.TextChanged
-
+        GENERARASIENTO()
     End Sub
 
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
@@ -373,8 +386,8 @@ Public Class FrmCliChequeProtestado
     End Sub
 
     Private Sub DataGridView1_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
-        ' The first selected cell is taken as the record number and loaded into the form.
-        txtnumero.Text = DataGridView1.SelectedCells(0).Value.ToString
+        ' The number cell of the selected row is taken as the record number and loaded into the form.
+        txtnumero.Text = DataGridView1.SelectedCells(0).OwningRow.Cells(0).Value.ToString
         PresentarCHEQUEPROTESTADO(txtnumero.Text)
     End Sub
 
@@ -383,7 +396,7 @@ Public Class FrmCliChequeProtestado
     End Sub
 
     Private Sub DataGridView2_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView2.CellDoubleClick
-        txtnumero.Text = DataGridView2.SelectedCells(0).Value.ToString
+        txtnumero.Text = DataGridView2.SelectedCells(0).OwningRow.Cells(0).Value.ToString
         PresentarCHEQUEPROTESTADO(txtnumero.Text)
     End Sub
     Sub PresentarCHEQUEPROTESTADO(NUMEROCHEQUE As String)
@@ -398,6 +411,7 @@ Public Class FrmCliChequeProtestado
             ' An ABONO row in clientecuentane with this record number as factura means a payment
             ' was applied. The form then shows DOC ABONADO and disables saving and voiding.
             rsAbonado.Open("select * from clientecuentane pc where pc.factura='" & Replace(NUMEROCHEQUE, "'", "''") & "' and pc.descripcion='" & "ABONO" & "'", cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
+            Dim bAbonado As Boolean = (rsAbonado.EOF = False)
             If rsAbonado.EOF = False Then
                 Button1.Enabled = False
                 Button3.Enabled = False
@@ -419,7 +433,7 @@ Public Class FrmCliChequeProtestado
             txtbanco.Text = rs.Fields.Item("BANCO").Value
             TXTBANCODESTINO.Text = rs.Fields.Item("BANCODESTINO").Value
             Button1.Enabled = True
-            Button3.Enabled = True
+            Button3.Enabled = Not bAbonado
             ' Button1 always ends up disabled here, so a loaded record can be viewed or voided but
             ' never saved again.
             Button1.Enabled = False
@@ -500,7 +514,7 @@ Public Class FrmCliChequeProtestado
     End Sub
 
     Private Sub TXTBANCODESTINO_TextChanged(sender As Object, e As EventArgs) Handles TXTBANCODESTINO.TextChanged
-
+        GENERARASIENTO()
     End Sub
 
     Private Sub txtvalor_TextChanged(sender As Object, e As EventArgs) Handles txtvalor.TextChanged
@@ -589,7 +603,7 @@ Public Class FrmCliChequeProtestado
         Dim numasiento As Long
         ' Mid from position 3 drops the first two characters, the "PR" prefix, before looking up
         ' the journal entry.
-        numasiento = VerAsientoCompraVenta("PR", Mid(DataGridView1.SelectedCells(0).Value.ToString, 3, 20))
+        numasiento = VerAsientoCompraVenta("PR", Mid(DataGridView1.SelectedCells(0).OwningRow.Cells(0).Value.ToString, 3, 20))
         ActualizarLaContabilidad(Now.Year, Now.Month)
         SaveSetting(NOMBREINFACO, "EMPRESA", "DIRECTACTUAL", DIRECTORIOACTUAL)
         ' The journal report runs as a separate program from a fixed folder on drive C, with the
@@ -599,7 +613,7 @@ Public Class FrmCliChequeProtestado
 
     Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
         Dim numasiento As Long
-        numasiento = VerAsientoCompraVenta("PR", Mid(DataGridView2.SelectedCells(0).Value.ToString, 3, 20))
+        numasiento = VerAsientoCompraVenta("PR", Mid(DataGridView2.SelectedCells(0).OwningRow.Cells(0).Value.ToString, 3, 20))
         ActualizarLaContabilidad(Now.Year, Now.Month)
         SaveSetting(NOMBREINFACO, "EMPRESA", "DIRECTACTUAL", DIRECTORIOACTUAL)
         Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /REPDIARIOUNO " & numasiento, AppWinStyle.NormalFocus)

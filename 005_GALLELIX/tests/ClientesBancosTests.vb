@@ -446,6 +446,7 @@ Public Class ClientesBancosTests
             End Using
             Assert.Equal("X", f.txtconcepto.Text)
             Assert.False(f.Button1.Enabled)
+            Assert.False(f.Button3.Enabled)
         Finally
             f.Close()
         End Try
