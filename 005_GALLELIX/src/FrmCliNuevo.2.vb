@@ -37,17 +37,27 @@ Partial Public Class FrmCliNuevo
                     If RES.EOF Then
                         MsgBox("RUC/CI no encontrado", MsgBoxStyle.Information, "Información")
                         RES.Close()
+                        CON.RollbackTrans()
+                        COND.RollbackTrans()
                         CON.Close()
+                        COND.Close()
                         Exit Sub
                     End If
                     RES.Close()
                     RUCNUE = InputBox("Ingrese el nuevo RUC/CI del cliente ", "Actualizar RUC/CI", "", -1, -1)
                     If Trim(RUCNUE) = "" Then
+                        CON.RollbackTrans()
+                        COND.RollbackTrans()
                         CON.Close()
+                        COND.Close()
                         Exit Sub
                     End If
                     If Trim(RUCNUE) = Trim(txtci.Text) Then
                         MsgBox("Tiene que poner diferente el numero de ruc nuevo, imposible continuar")
+                        CON.RollbackTrans()
+                        COND.RollbackTrans()
+                        CON.Close()
+                        COND.Close()
                         Exit Sub
                     End If
                     RUCNUESQL = Replace(CStr(RUCNUE), "'", "''")
@@ -58,6 +68,11 @@ Partial Public Class FrmCliNuevo
                     Else
                         CON.Execute("delete from clientes where ruc='" & RUCANTSQL & "'")
                         MsgBox("Ruc existente, imposible continuar")
+                        RES.Close()
+                        CON.RollbackTrans()
+                        COND.RollbackTrans()
+                        CON.Close()
+                        COND.Close()
                         Exit Sub
                     End If
                     RES.Close()
