@@ -90,6 +90,7 @@ Partial Public Class FrmCliNuevo
         Button3.Enabled = False
         Button6.Visible = False
         Button1.Text = "Guardar"
+        Button1.Enabled = True
         txtci.Enabled = True
 
         ' When clicrear is nonzero, an ID already in the box is kept and only the other fields are
@@ -120,6 +121,10 @@ Partial Public Class FrmCliNuevo
         txtdescuentoporc.Text = ""
         txtplazo.Text = ""
         txtrazonsocial.Text = ""
+        txtcupomaximocredito.Text = ""
+        cmbsexo.Text = ""
+        cmbestadocivil.Text = ""
+        cmbparterel.Text = ""
 
         TXTCODCANTON.Text = ""
         TXTCODPROVINCIA.Text = ""
