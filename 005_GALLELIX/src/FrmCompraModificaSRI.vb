@@ -53,6 +53,7 @@ Public Class FrmCompraModificaSRI
         Cn = New ADODB.Connection
         Cn.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         Cn.Open(NombreCONEXION + NombreBD + contraseñabd)
+        Try
         If chkventas.Checked = False Then
             rec = New ADODB.Recordset
             ' The type branches below replace this result. Only combo text outside the listed
@@ -75,7 +76,7 @@ Public Class FrmCompraModificaSRI
             ' ignores the supplier and invoice filters and leaves out NENTREGA documents.
             If cmbtipodoc.Text = "GASTOS" Then
                 rec = New ADODB.Recordset
-                rec.Open("SELECT FECHA,' ' as numeroautorizacionretencion,codigosustento,numero as refingreso, referencia as facturaproveedor, rucPROVEEDOR as proveedor,NOMBREproveedor as nombre, subtotal as total,retencionrenta as retencionimpuesto,retencioniva,gastos.numeroautorizacion,codigoretencion,fechacaduca,numeroretencion From gastos Where estado<>'ELIMINADO' and month(FECHA)=" & Month(DTFECHA.Value) & " and  year(fecha)=" & Year(DTFECHA.Value) & " AND TIPODOC<>'NENTREGA' ORDER BY numero", Cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
+                rec.Open("SELECT ' ' as tipopagoSRI,' ' as CODRET2,' ' as BIENOSERVICIO,FECHA,' ' as numeroautorizacionretencion,codigosustento,numero as refingreso, referencia as facturaproveedor, rucPROVEEDOR as proveedor,NOMBREproveedor as nombre, subtotal as total,retencionrenta as retencionimpuesto,retencioniva,gastos.numeroautorizacion,codigoretencion,fechacaduca,numeroretencion From gastos Where estado<>'ELIMINADO' and month(FECHA)=" & Month(DTFECHA.Value) & " and  year(fecha)=" & Year(DTFECHA.Value) & " AND TIPODOC<>'NENTREGA' ORDER BY numero", Cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             End If
             If cmbtipodoc.Text = "LCOMPRA" Then
                 rec = New ADODB.Recordset
@@ -112,17 +113,17 @@ Public Class FrmCompraModificaSRI
                     G.Row = G.Rows - 1
                     G.CellForeColor = Color.Red
                 End If
-                G.set_TextMatrix(G.Rows - 1, 2, rec.Fields("fecha").Value)
-                G.set_TextMatrix(G.Rows - 1, 3, rec.Fields("proveedor").Value)
-                G.set_TextMatrix(G.Rows - 1, 4, rec.Fields("nombre").Value)
-                G.set_TextMatrix(G.Rows - 1, 5, rec.Fields("total").Value)
-                G.set_TextMatrix(G.Rows - 1, 6, rec.Fields("retencionimpuesto").Value)
-                G.set_TextMatrix(G.Rows - 1, 7, rec.Fields("retencioniva").Value)
-                G.set_TextMatrix(G.Rows - 1, 8, rec.Fields("numeroautorizacion").Value)
-                G.set_TextMatrix(G.Rows - 1, 9, rec.Fields("codigoretencion").Value)
-                G.set_TextMatrix(G.Rows - 1, 10, rec.Fields("fechacaduca").Value)
-                G.set_TextMatrix(G.Rows - 1, 11, rec.Fields("numeroretencion").Value)
-                G.set_TextMatrix(G.Rows - 1, 12, rec.Fields("codigosustento").Value)
+                G.set_TextMatrix(G.Rows - 1, 2, rec.Fields("fecha").Value & "")
+                G.set_TextMatrix(G.Rows - 1, 3, rec.Fields("proveedor").Value & "")
+                G.set_TextMatrix(G.Rows - 1, 4, rec.Fields("nombre").Value & "")
+                G.set_TextMatrix(G.Rows - 1, 5, rec.Fields("total").Value & "")
+                G.set_TextMatrix(G.Rows - 1, 6, rec.Fields("retencionimpuesto").Value & "")
+                G.set_TextMatrix(G.Rows - 1, 7, rec.Fields("retencioniva").Value & "")
+                G.set_TextMatrix(G.Rows - 1, 8, rec.Fields("numeroautorizacion").Value & "")
+                G.set_TextMatrix(G.Rows - 1, 9, rec.Fields("codigoretencion").Value & "")
+                G.set_TextMatrix(G.Rows - 1, 10, rec.Fields("fechacaduca").Value & "")
+                G.set_TextMatrix(G.Rows - 1, 11, rec.Fields("numeroretencion").Value & "")
+                G.set_TextMatrix(G.Rows - 1, 12, rec.Fields("codigosustento").Value & "")
                 ' A null retention authorization shows as an empty cell.
                 If IsDBNull(rec.Fields("numeroautorizacionretencion").Value) = True Then
                     G.set_TextMatrix(G.Rows - 1, 13, "")
@@ -143,17 +144,17 @@ Public Class FrmCompraModificaSRI
 
 
                 If cmbtipodoc.Text <> "NCREDITO" Then
-                    G.set_TextMatrix(G.Rows - 1, 14, rec.Fields("BIENOSERVICIO").Value)
+                    G.set_TextMatrix(G.Rows - 1, 14, rec.Fields("BIENOSERVICIO").Value & "")
                 Else
                     G.set_TextMatrix(G.Rows - 1, 14, " ")
                 End If
 
-                G.set_TextMatrix(G.Rows - 1, 15, rec.Fields("CODRET2").Value)
-                G.set_TextMatrix(G.Rows - 1, 16, rec.Fields("tipopagoSRI").Value)
+                G.set_TextMatrix(G.Rows - 1, 15, rec.Fields("CODRET2").Value & "")
+                G.set_TextMatrix(G.Rows - 1, 16, rec.Fields("tipopagoSRI").Value & "")
                 If cmbtipodoc.Text = "FACTURA" Then
                     ' For invoices, the retention-number cell turns red when withholding amounts
                     ' are recorded but numeroretencion is "0".
-                    If (rec.Fields("retencionimpuesto").Value <> 0 Or rec.Fields("retencioniva").Value) And rec.Fields("numeroretencion").Value = "0" Then
+                    If (rec.Fields("retencionimpuesto").Value <> 0 Or rec.Fields("retencioniva").Value <> 0) And rec.Fields("numeroretencion").Value & "" = "0" Then
                         G.Col = 11
                         G.Row = G.Rows - 1
                         G.CellForeColor = Color.Red
@@ -240,8 +241,10 @@ Public Class FrmCompraModificaSRI
 
 
         End If
-        Cn.Close()
-        G.Visible = True
+        Finally
+            Cn.Close()
+            G.Visible = True
+        End Try
     End Sub
 
     ''' <summary>
@@ -261,6 +264,7 @@ Public Class FrmCompraModificaSRI
             If Trim(G.get_TextMatrix(i, 1)) = "" Then
 
                 MsgBox("Digite un numero de Factura")
+                Cn.Close()
                 Exit Sub
             End If
             If Trim(G.get_TextMatrix(i, 1)) <> "" Then
@@ -269,11 +273,13 @@ Public Class FrmCompraModificaSRI
                 If Mid(G.get_TextMatrix(i, 1), 4, 1) <> "-" Then
 
                     MsgBox("El formato de Factura es 000-000-0000000")
+                    Cn.Close()
                     Exit Sub
                 End If
                 If Mid(G.get_TextMatrix(i, 1), 8, 1) <> "-" Then
 
                     MsgBox("El formato de Factura es 000-000-0000000")
+                    Cn.Close()
                     Exit Sub
                 End If
             End If
@@ -306,10 +312,10 @@ Public Class FrmCompraModificaSRI
                 Cn.Execute("update ingresonvcab set tipopagoSRI='" & TextoSQL(G.get_TextMatrix(i, 16)) & "' where refingreso=" & Val(G.get_TextMatrix(i, 0)) & " and proveedor='" & TextoSQL(G.get_TextMatrix(i, 3)) & "'")
             End If
             If cmbtipodoc.Text = "GASTOS" Then
-                Cn.Execute("update gastos set numeroautorizacion='" & TextoSQL(G.get_TextMatrix(i, 8)) & "' where numero=" & Val(G.get_TextMatrix(i, 0)) & " and rucproveedor='" & TextoSQL(G.get_TextMatrix(i, 2)) & "'")
-                Cn.Execute("update gastos set codigoretencion='" & TextoSQL(G.get_TextMatrix(i, 9)) & "' where numero=" & Val(G.get_TextMatrix(i, 0)) & " and rucproveedor='" & TextoSQL(G.get_TextMatrix(i, 2)) & "'")
-                Cn.Execute("update gastos set fechacaduca='" & TextoSQL(G.get_TextMatrix(i, 10)) & "' where numero=" & Val(G.get_TextMatrix(i, 0)) & " and rucproveedor='" & TextoSQL(G.get_TextMatrix(i, 2)) & "'")
-                Cn.Execute("update gastos set codigosustento='" & TextoSQL(G.get_TextMatrix(i, 12)) & "' where numero=" & Val(G.get_TextMatrix(i, 0)) & " and rucproveedor='" & TextoSQL(G.get_TextMatrix(i, 2)) & "'")
+                Cn.Execute("update gastos set numeroautorizacion='" & TextoSQL(G.get_TextMatrix(i, 8)) & "' where numero=" & Val(G.get_TextMatrix(i, 0)) & " and rucproveedor='" & TextoSQL(G.get_TextMatrix(i, 3)) & "'")
+                Cn.Execute("update gastos set codigoretencion='" & TextoSQL(G.get_TextMatrix(i, 9)) & "' where numero=" & Val(G.get_TextMatrix(i, 0)) & " and rucproveedor='" & TextoSQL(G.get_TextMatrix(i, 3)) & "'")
+                Cn.Execute("update gastos set fechacaduca='" & TextoSQL(G.get_TextMatrix(i, 10)) & "' where numero=" & Val(G.get_TextMatrix(i, 0)) & " and rucproveedor='" & TextoSQL(G.get_TextMatrix(i, 3)) & "'")
+                Cn.Execute("update gastos set codigosustento='" & TextoSQL(G.get_TextMatrix(i, 12)) & "' where numero=" & Val(G.get_TextMatrix(i, 0)) & " and rucproveedor='" & TextoSQL(G.get_TextMatrix(i, 3)) & "'")
             End If
             If cmbtipodoc.Text = "LCOMPRA" Then
                 Cn.Execute("update lcompracab set FACTURAPROVEEDOR='" & TextoSQL(G.get_TextMatrix(i, 1)) & "' where refingreso=" & Val(G.get_TextMatrix(i, 0)) & " and proveedor='" & TextoSQL(G.get_TextMatrix(i, 3)) & "'")
