@@ -42,6 +42,7 @@ Partial Public Class FrmCompraNC
         cn = New ADODB.Connection
         cn.CursorLocation = CursorLocationEnum.adUseClient
         cn.Open(NombreCONEXION & NombreBD & contraseñabd)
+        Try
         cab = New Recordset
 
         ' This is an inner join on the supplier RUC, so a note whose supplier is missing from
@@ -138,7 +139,9 @@ Partial Public Class FrmCompraNC
                 TabControl.Visible = False
             End If
             cab.Close()
-        cn.Close()
+        Finally
+            If cn.State = ObjectStateEnum.adStateOpen Then cn.Close()
+        End Try
         ' Runs even when no note was found, so totals reflect whatever the grid holds.
         Totales()
     End Sub
@@ -168,8 +171,9 @@ Partial Public Class FrmCompraNC
 
         End If
         If e.KeyCode = Keys.Enter Then
-            ' CLng raises an error if the text is empty or not numeric.
-            PresentarND(CLng(txtnumero.Text))
+            ' Text that is empty or not a whole number is ignored.
+            Dim numero As Long
+            If Long.TryParse(txtnumero.Text, numero) Then PresentarND(numero)
         End If
     End Sub
 
