@@ -65,21 +65,28 @@ Partial Public Class FrmCompraNC
             ' Single quotes are doubled so the RUC fits inside SQL string literals.
             Dim rucprov As String = Replace(txtruc.Text, "'", "''")
             Dim cnt1, cnt2, CONTBV As New ADODB.Connection
-            cnt1.CursorLocation = ADODB.CursorLocationEnum.adUseClient
-            cnt1.Open(NombreCONEXION & NombreBD & contraseñabd)
-            cnt2.CursorLocation = ADODB.CursorLocationEnum.adUseClient
-            cnt2.Open(NombreCONEXION & NombreBDKAR & CONTRASEÑABDKAR)
-            CONTBV.CursorLocation = ADODB.CursorLocationEnum.adUseClient
-            CONTBV.Open(NombreCONEXION & NombreBDCON & CONTRASEÑABDCON)
             Dim RSD As New ADODB.Recordset
             Dim RSF, RSP, rstemp As ADODB.Recordset
-            ' This pre-check runs before any transaction. An already ELIMINADO document stops
-            ' here, and all three connections are closed first.
-            RSD.Open("select * from " & TABLA1 & " where refingreso=" & Val(txtnumero.Text) & "", cnt1, ADODB.CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
-            If RSD.EOF = False Then
-                If RSD.Fields("estado").Value = "ELIMINADO" Then MsgBox("Este documento ya fue eliminado, imposible continuar", MsgBoxStyle.Critical) : RSD.Close() : cnt1.Close() : cnt2.Close() : CONTBV.Close() : Exit Sub
-            End If
-            RSD.Close()
+            cnt1.CursorLocation = ADODB.CursorLocationEnum.adUseClient
+            cnt1.Open(NombreCONEXION & NombreBD & contraseñabd)
+            Try
+                cnt2.CursorLocation = ADODB.CursorLocationEnum.adUseClient
+                cnt2.Open(NombreCONEXION & NombreBDKAR & CONTRASEÑABDKAR)
+                CONTBV.CursorLocation = ADODB.CursorLocationEnum.adUseClient
+                CONTBV.Open(NombreCONEXION & NombreBDCON & CONTRASEÑABDCON)
+                ' This pre-check runs before any transaction. An already ELIMINADO document stops
+                ' here, and all three connections are closed first.
+                RSD.Open("select * from " & TABLA1 & " where refingreso=" & Val(txtnumero.Text) & "", cnt1, ADODB.CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
+                If RSD.EOF = False Then
+                    If RSD.Fields("estado").Value = "ELIMINADO" Then MsgBox("Este documento ya fue eliminado, imposible continuar", MsgBoxStyle.Critical) : RSD.Close() : cnt1.Close() : cnt2.Close() : CONTBV.Close() : Exit Sub
+                End If
+                RSD.Close()
+            Catch
+                If cnt2.State = ADODB.ObjectStateEnum.adStateOpen Then cnt2.Close()
+                If CONTBV.State = ADODB.ObjectStateEnum.adStateOpen Then CONTBV.Close()
+                cnt1.Close()
+                Throw
+            End Try
             Try
                 ' Each of the three databases gets its own transaction. All three are committed
                 ' together below, or all rolled back in the Catch, so stock, ledger and accounting
@@ -189,7 +196,8 @@ Partial Public Class FrmCompraNC
                 RegistrarAuditoria(txtnumero.Text, "ANULACION DE N.CREDITO COMPRA: " & cmbtipodoc.Text, "COMPRAS", usuario)
                 NuevaND()
             Catch ex As Exception
-                cnt1.RollbackTrans() : cnt2.RollbackTrans() : CONTBV.RollbackTrans() : cnt1.Close() : cnt2.Close() : CONTBV.Close() : MsgBox("Se produjo un error" & Err.Description, MsgBoxStyle.Critical, "titulo")
+                If cnt1.State = ADODB.ObjectStateEnum.adStateOpen Then cnt1.RollbackTrans() : cnt2.RollbackTrans() : CONTBV.RollbackTrans() : cnt1.Close() : cnt2.Close() : CONTBV.Close()
+                MsgBox("Se produjo un error" & Err.Description, MsgBoxStyle.Critical, "titulo")
             End Try
         End If
 salir0:
