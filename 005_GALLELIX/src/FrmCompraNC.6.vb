@@ -61,16 +61,19 @@ Partial Public Class FrmCompraNC
         End Select
         CONEXAUXILIAR.CursorLocation = ADODB.CursorLocationEnum.adUseServer
         CONEXAUXILIAR.Open(NombreCONEXION & NombreBD & contraseñabd)
-        ' The proposed number is the highest number recorded for this note type plus one, for
-        ' example 57 gives 58.
-        RegAuxNumeros.Open("select max(numero) as maximo from numeracion where documento='" & TABLASALIDA & "'", CONEXAUXILIAR, 0, 1)
-        If Not RegAuxNumeros.EOF Then
-            txtnumero.Text = (RegAuxNumeros.Fields("maximo").Value + 1)
-        Else
-            txtnumero.Text = 1
-        End If
-        RegAuxNumeros.Close()
-        CONEXAUXILIAR.Close()
+        Try
+            ' The proposed number is the highest number recorded for this note type plus one, for
+            ' example 57 gives 58.
+            RegAuxNumeros.Open("select max(numero) as maximo from numeracion where documento='" & TABLASALIDA & "'", CONEXAUXILIAR, 0, 1)
+            If Not RegAuxNumeros.EOF AndAlso Not IsDBNull(RegAuxNumeros.Fields("maximo").Value) Then
+                txtnumero.Text = (RegAuxNumeros.Fields("maximo").Value + 1)
+            Else
+                txtnumero.Text = 1
+            End If
+        Finally
+            If RegAuxNumeros.State <> ADODB.ObjectStateEnum.adStateClosed Then RegAuxNumeros.Close()
+            CONEXAUXILIAR.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -195,7 +198,7 @@ Partial Public Class FrmCompraNC
             txtnum3.Text = Mid(REGAUXILIAR.Fields("facturaproveedor").Value, 9, 15)
 
             txtcontado.Text = REGAUXILIAR.Fields("contado").Value
-            txtcredito.Text = REGAUXILIAR.Fields("credito").Value
+            If SALDO = 0 Then txtcredito.Text = REGAUXILIAR.Fields("credito").Value
             txtdescuentoporc.Text = REGAUXILIAR.Fields("descuento").Value
             If REGAUXILIAR.Fields("descuento").Value <> 0 Then
                 ' Answering No zeroes the discount for this note only. The purchase record is not
@@ -227,9 +230,20 @@ Partial Public Class FrmCompraNC
         ' Quantities already returned on non-deleted notes are subtracted per product code.
         ' Example: 10 bought and 4 returned leaves 6.
         If TipoBase = "ACCESS" Then
-            CONEXAUXILIAR.Execute("UPDATE productosCompra,OTRASNOTASDEBITO SET productosCompra.STOCK= productosCompra.STOCK-OTRASNOTASDEBITO.CANTIDAD WHERE productosCompra.CODIGO=OTRASNOTASDEBITO.CODIGO")
+            auxrs = New ADODB.Recordset
+            auxrs.Open("select CODIGO,SUM(CANTIDAD) AS TOTALDEV from OTRASNOTASDEBITO group by CODIGO", CONEXAUXILIAR, 0, 1)
+            Do While Not auxrs.EOF
+                Dim cmdDevuelto As New ADODB.Command
+                cmdDevuelto.ActiveConnection = CONEXAUXILIAR
+                cmdDevuelto.CommandText = "UPDATE productosCompra SET productosCompra.STOCK= productosCompra.STOCK-? WHERE productosCompra.CODIGO=?"
+                cmdDevuelto.Parameters.Append(cmdDevuelto.CreateParameter("", ADODB.DataTypeEnum.adDouble, ADODB.ParameterDirectionEnum.adParamInput, , auxrs.Fields("TOTALDEV").Value))
+                cmdDevuelto.Parameters.Append(cmdDevuelto.CreateParameter("", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 255, auxrs.Fields("CODIGO").Value))
+                cmdDevuelto.Execute()
+                auxrs.MoveNext()
+            Loop
+            auxrs.Close()
         Else
-            CONEXAUXILIAR.Execute("UPDATE productosCompra SET productosCompra.STOCK= productosCompra.STOCK-OTRASNOTASDEBITO.CANTIDAD from productosCompra,OTRASNOTASDEBITO WHERE productosCompra.CODIGO=OTRASNOTASDEBITO.CODIGO")
+            CONEXAUXILIAR.Execute("UPDATE productosCompra SET productosCompra.STOCK= productosCompra.STOCK-(SELECT SUM(OTRASNOTASDEBITO.CANTIDAD) FROM OTRASNOTASDEBITO WHERE productosCompra.CODIGO=OTRASNOTASDEBITO.CODIGO) WHERE productosCompra.CODIGO IN (SELECT CODIGO FROM OTRASNOTASDEBITO)")
         End If
         ' Lines with less than 1 left are removed, so fully returned items disappear. Fractional
         ' remainders below 1 are removed too.

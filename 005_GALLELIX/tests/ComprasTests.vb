@@ -327,6 +327,30 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
+    ' A purchase of three units with two credit notes of one unit each: loaded in a third note,
+    ' one unit is left to return.
+    <Fact>
+    Public Sub NotaDeCreditoRestaLoDevueltoEnCadaNota()
+        Dim compra = CompraProcesada("000796", linea:="CP1|PRODUCTO COMPRAS|3")
+        For i = 1 To 3
+            Datos().NotasDeCreditoAFacturasToolStripMenuItem.PerformClick()
+            Dim f = GALLELIX.My.MyProject.Forms.FrmCompraNC
+            Using d As New Dialogos(Elegir(CStr(compra)))
+                Tecla(f.txtnumfactura, Keys.F1)
+            End Using
+            If i < 3 Then
+                LineaDeNota(f.g, "1")
+                f.Totales()
+                f.txtcontado.Text = "0" : f.txtcredito.Text = f.txttotal.Text
+                Using d As New Dialogos(Responder("@", "Imprimir"))
+                    f.Button1.PerformClick()
+                End Using
+            End If
+            f.Close()
+        Next
+        Assert.Equal(1.0, CDbl(Entorno.Empresa("select stock from productoscompra where codigo='CP1'")))
+    End Sub
+
     ' J110 of a sales note (NVENTA): a purchase of that type from a supplier of its own (Compras ›
     ' Factura, its line's account typed) processed; a credit note of type NVENTA returns two of
     ' its units, and the purchase loaded by number shows that note's total, which Nuevo clears; voided, the note puts
