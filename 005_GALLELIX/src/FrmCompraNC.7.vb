@@ -104,20 +104,25 @@ Partial Public Class FrmCompraNC
     Private Sub btn_xml_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_xml.Click
         '' leer datos del xml
         On Error GoTo termina
-        filexml.ShowDialog()
+        If filexml.ShowDialog() <> DialogResult.OK Then
+            Exit Sub
+        End If
         Dim ruta As String = filexml.FileName
         If ruta = "OpenFileDialog1" Then
             ' Cancelling leaves FileName unchanged, so this preset value is treated as "no file
             ' chosen".
             Exit Sub
         End If
-        txtautoriza.Text = recuperarvalorcampoXML(ruta, "numeroAutorizacion")
+        Dim autorizaxml As String = recuperarvalorcampoXML(ruta, "numeroAutorizacion")
         ' Val drops the leading zeros of secuencial, e.g. "000001234" becomes 1234, giving
         ' "001-002-1234".
-        txtconcepto.Text = recuperarvalorcampoXML(ruta, "estab") & "-" & recuperarvalorcampoXML(ruta, "ptoEmi") & "-" & Val(Val(recuperarvalorcampoXML(ruta, "secuencial")))
+        Dim conceptoxml As String = recuperarvalorcampoXML(ruta, "estab") & "-" & recuperarvalorcampoXML(ruta, "ptoEmi") & "-" & Val(Val(recuperarvalorcampoXML(ruta, "secuencial")))
         ' DateValue parses with the current culture, so the fechaEmision text must match the
         ' machine's date order.
-        dtfecha.Value = DateValue(recuperarvalorcampoXML(ruta, "fechaEmision"))
+        Dim fechaxml As Date = DateValue(recuperarvalorcampoXML(ruta, "fechaEmision"))
+        dtfecha.Value = fechaxml
+        txtautoriza.Text = autorizaxml
+        txtconcepto.Text = conceptoxml
 
         Dim serie As Object, serie1 As String
         serie = recuperarvalorcampoXML(ruta, "numDocModificado")
@@ -133,8 +138,9 @@ Partial Public Class FrmCompraNC
         End If
 
         Exit Sub
-' Any failure above ends the handler silently, leaving whatever fields were already filled.
+' Any failure above ends the handler with a message, before any field is changed.
 termina:
+        MsgBox("Imposible recuperar datos del XML, no se modifico ningun campo")
 
     End Sub
 
