@@ -143,6 +143,8 @@ Partial Public Class FrmCompraNC
         g.TextMatrix(1, 6) = ""
         g.TextMatrix(1, 7) = ""
         g.TextMatrix(1, 8) = ""
+        g.TextMatrix(1, 9) = ""
+        g.TextMatrix(1, 10) = ""
         ' Row 1 starts in the current warehouse, because product lookups match on code and
         ' warehouse together.
         g.TextMatrix(1, 0) = Mdlprincipal.CODIGOBODEGA
@@ -153,7 +155,7 @@ Partial Public Class FrmCompraNC
         ' MAX always returns one row, so the proposed number is the highest used in this series
         ' plus one.
         RegistroDocumento.Open("select max(numero) as maximo from numeracion where documento='" & tipodoc & "'", CONEXION, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
-        If RegistroDocumento.EOF = False Then
+        If RegistroDocumento.EOF = False AndAlso Not IsDBNull(RegistroDocumento.Fields("maximo").Value) Then
             txtnumero.Text = RegistroDocumento.Fields("maximo").Value + 1
         Else
             txtnumero.Text = 1
@@ -306,7 +308,7 @@ Partial Public Class FrmCompraNC
             ' an empty cell removes the whole row; otherwise it clears only that cell.
             If g.Col <> 6 And g.Col <> 7 Then
                 If Trim(g.Text) = "" Then
-                    g.RemoveItem(g.Row)
+                    If g.Rows > g.FixedRows + 1 Then g.RemoveItem(g.Row)
                     Call Totales()
                     g.Focus()
                 Else

@@ -1597,6 +1597,10 @@ Public Class ComprasTests
         f.g.Row = f.g.Rows - 1 : f.g.Col = 3
         Tecla(f.g, Keys.Delete)
         Assert.Equal(filas, f.g.Rows)
+        ' Delete on an empty cell of the only line keeps that line
+        f.g.Row = 1 : f.g.Col = 3 : f.g.set_TextMatrix(1, 3, "")
+        Tecla(f.g, Keys.Delete)
+        Assert.Equal(2, f.g.Rows)
         f.Close()
     End Sub
     ' J116: on the debit note of a processed purchase, F1 in the product column picks a product of

@@ -144,6 +144,12 @@ Namespace AxMSFlexGridLib
             End Set
         End Property
 
+        Public ReadOnly Property FixedRows As Integer
+            Get
+                Return fixedRowCount
+            End Get
+        End Property
+
         Public Property Cols As Integer
             Get
                 Return colCount
