@@ -26,6 +26,7 @@ Partial Public Class FrmCompraND
 
 
         Dim Rs1 As New ADODB.Recordset
+        Try
         ' The header is joined to proveedores on RUC, so a note whose supplier is missing there
         ' counts as not found and the screen keeps its previous values.
         Rs1.Open("select cab.*,prov.nombre,prov.telefono,prov.direccion from " & TABLA1 & " CAB,proveedores prov where cab.proveedor=prov.ruc and cab.refingreso=" & numerocompra & "", conex, 0, 1)
@@ -132,8 +133,10 @@ Partial Public Class FrmCompraND
             TabControl.Visible = False
 
         End If
-        Rs1.Close()
-        conex.Close()
+        Finally
+            If Rs1.State <> ADODB.ObjectStateEnum.adStateClosed Then Rs1.Close()
+            conex.Close()
+        End Try
 
         ' Totals are recalculated even when no note was found.
         Totales()
