@@ -53,6 +53,7 @@ Partial Public Class FrmCompraND
         Dim abono As String = "proveedorcuenta"
         Dim v10 As String, v20 As String = "proveedorcuentandND"
         Dim serieret As String
+        Dim guardado As Boolean = False
 
         ' Totales runs first so the total and tax boxes read below hold current values.
         Call Totales()
@@ -404,6 +405,7 @@ Partial Public Class FrmCompraND
                 End If
                 per.Close()
                 tc = ""
+                p.Close()
                 p = New Recordset
                 p.Open("select * from PROVEEDORES where ruc='" & EscaparSQL(Trim(txtruc.Text)) & "'", b)
                 If p.EOF = False Then
@@ -472,6 +474,7 @@ Partial Public Class FrmCompraND
                     t3 = valoriva
                     bkar.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & per.Fields("CUENTA").Value & "','" & per.Fields("NOMBRECUENTA").Value & "'," & diario & ",1,'" & EscaparSQL(Mid(txtconcepto.Text, 1, 35)) & "   " & EscaparSQL(Mid(txtnombre.Text, 1, 35)) & "','" & re & Val(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & Val(txtvaloriva.Text) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'REGISTRO'," & Date.Now.Hour & "," & Date.Now.Minute & ",'" & usuario & "')")
                 End If
+                per.Close()
                 'RETENCION IVA POR PAGAR
                 per = New Recordset
                 per.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "CRETCUENTA", "") & "'", bkar)
@@ -483,6 +486,7 @@ Partial Public Class FrmCompraND
                 ''''''CAJA'''''CAJA'''''CAJA
                 If w <> 0 Then
                     'PARA QUE REALICE EL ASIENTO CUANDO DE ALGUN VALOR EN CONTADO E IGUAL EN CREDITO PARA QUE NO HAGA ASIENTO
+                    per.Close()
                     per = New Recordset
                     ' Cash, credit and cheque amounts are posted negative to offset the positive
                     ' line, VAT and freight entries. Each is posted only when its amount is
@@ -494,6 +498,7 @@ Partial Public Class FrmCompraND
                     End If
                 End If
                 If vcredito <> 0 Then
+                    per.Close()
                     per = New Recordset
                     ' Credit posts against the supplier's own account. If the supplier was not
                     ' found, tc stays empty and no credit entry is made.
@@ -505,6 +510,7 @@ Partial Public Class FrmCompraND
                 End If
                 If vcheque <> 0 Then
 
+                    per.Close()
                     per = New Recordset
                     ' The cheque account comes from the bank matched by code in txtbanco. If no
                     ' bank matches, cuenta stays empty and no cheque entry is made.
@@ -515,6 +521,7 @@ Partial Public Class FrmCompraND
                     End If
                 End If
                 If Val(txttransporte.Text) <> 0 Then
+                    per.Close()
                     per = New Recordset
                     per.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "CTRANSCUENTA", "") & "'", bkar)
                     If per.EOF = False Then
@@ -525,6 +532,8 @@ Partial Public Class FrmCompraND
                 ' This removes zero-valued rows from the whole transactions table, not only from
                 ' this diary. Entries whose amount came out as zero therefore disappear.
                 bkar.Execute("delete from TRANSACCIONES WHERE VALOR=0")
+            Else
+                p.Close()
             End If
             ''''''''''''''''''''''
             p = New Recordset
@@ -548,6 +557,7 @@ Partial Public Class FrmCompraND
             b.CommitTrans()
             bd.CommitTrans()
             bkar.CommitTrans()
+            guardado = True
             b.Close()
             bd.Close()
             bkar.Close()
@@ -576,10 +586,15 @@ Partial Public Class FrmCompraND
             g.Rows = 2
             NuevaND()
         Catch
-            ' All three connections are rolled back together and the error text is shown.
-            b.RollbackTrans()
-            bd.RollbackTrans()
-            bkar.RollbackTrans()
+            ' Before the commits, all three connections are rolled back together and closed; the error text is shown.
+            If Not guardado Then
+                b.RollbackTrans()
+                bd.RollbackTrans()
+                bkar.RollbackTrans()
+                b.Close()
+                bd.Close()
+                bkar.Close()
+            End If
             MsgBox(Err.Description, MsgBoxStyle.Critical, "Error")
         End Try
     End Sub
