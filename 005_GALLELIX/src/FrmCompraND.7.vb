@@ -25,6 +25,7 @@ Partial Public Class FrmCompraND
             cnn.CursorLocation = CursorLocationEnum.adUseClient
             cnn.Open(NombreCONEXION & NombreBD & contraseñabd)
             Dim rs_NOTASCREDITOSCAB As New Recordset
+            Try
             ' Single quotes in the supplier code are doubled so the code stays inside its SQL
             ' string literal. Newest notes come first because results are ordered by REFINGRESO
             ' descending.
@@ -55,10 +56,12 @@ Partial Public Class FrmCompraND
                 rs_NOTASCREDITOSCAB.MoveNext()
             End While
             .Visible = True
+            Finally
             ' The recordset is closed before its connection. The connection is opened and closed
             ' on each search.
-            rs_NOTASCREDITOSCAB.Close()
+            If rs_NOTASCREDITOSCAB.State <> ObjectStateEnum.adStateClosed Then rs_NOTASCREDITOSCAB.Close()
             cnn.Close()
+            End Try
         End With
 
     End Sub
@@ -78,6 +81,7 @@ Partial Public Class FrmCompraND
             cnn.CursorLocation = CursorLocationEnum.adUseClient
             cnn.Open(NombreCONEXION & NombreBD & contraseñabd)
             Dim rs_NOTASCREDITOSCAB As New Recordset
+            Try
             ' Val turns the range boxes into numbers before they go into the SQL. Text that is not
             ' a number becomes 0, so an empty "hasta" gives an upper bound of 0 and usually no
             ' rows. The range includes both ends.
@@ -105,8 +109,10 @@ Partial Public Class FrmCompraND
                 rs_NOTASCREDITOSCAB.MoveNext()
             End While
             .Visible = True
-            rs_NOTASCREDITOSCAB.Close()
+            Finally
+            If rs_NOTASCREDITOSCAB.State <> ObjectStateEnum.adStateClosed Then rs_NOTASCREDITOSCAB.Close()
             cnn.Close()
+            End Try
         End With
 
     End Sub
