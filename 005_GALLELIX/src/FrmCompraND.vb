@@ -156,14 +156,17 @@ Partial Public Class FrmCompraND
         rs = New ADODB.Recordset
         ' The numbering key is the document label chosen above. The proposed number is the highest
         ' saved number plus one, so 41 becomes 42.
-        rs.Open("select max(numero) as maximo from numeracion where documento='" & nu & "'", cn, 0, 1)
-        If rs.EOF = False Then
-            txtnumero.Text = rs.Fields("maximo").Value + 1
-        Else
-            txtnumero.Text = 1
-        End If
-        rs.Close()
-        cn.Close()
+        Try
+            rs.Open("select max(numero) as maximo from numeracion where documento='" & nu & "'", cn, 0, 1)
+            If rs.EOF = False AndAlso Not IsDBNull(rs.Fields("maximo").Value) Then
+                txtnumero.Text = rs.Fields("maximo").Value + 1
+            Else
+                txtnumero.Text = 1
+            End If
+        Finally
+            If rs.State <> 0 Then rs.Close()
+            cn.Close()
+        End Try
         Button1.Text = "Guardar"
         Button1.Enabled = True
         Button3.Enabled = False
@@ -319,7 +322,7 @@ Partial Public Class FrmCompraND
             ' both cases.
             If g.Col <> 6 And g.Col <> 7 Then
                 If Trim(g.Text) = "" Then
-                    g.RemoveItem(g.Row)
+                    If g.Rows > g.FixedRows + 1 Then g.RemoveItem(g.Row)
                     Call Totales()
                     g.Focus()
                 Else
