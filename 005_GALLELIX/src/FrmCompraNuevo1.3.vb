@@ -185,6 +185,8 @@ Partial Public Class FrmCompraNuevo1
             If ccCEH.EOF = False Then
                 If ccCEH("SERIERET").Value <> lblpuntoemisionretencion.Text Then
                     If MsgBox("El anterior registro ingresado tenia un punto de emision " & ccCEH("serieret").Value & ", continuar de todos modos ?", vbCritical + vbYesNo) = vbNo Then
+                        ccCEH.Close()
+                        cn6.Close()
                         Exit Sub
                     End If
                 End If
@@ -469,13 +471,17 @@ Partial Public Class FrmCompraNuevo1
         cn4 = New ADODB.Connection
         cn4.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         cn4.Open(NombreCONEXION & NombreBDCON & CONTRASEÑABDCON)
-        ' Each of the three connections runs its own transaction, and the Catch rolls all three
-        ' back. Any error before the commits therefore undoes the writes in the main, kardex and
+        ' Each of the three connections runs its own transaction, and the Catch rolls back each
+        ' one not yet committed. Any error before the commits therefore undoes the writes in the main, kardex and
         ' accounting databases together.
+        Dim entrans2, entrans33, entrans4 As Boolean
         Try
             cn2.BeginTrans()
+            entrans2 = True
             cn33.BeginTrans()
+            entrans33 = True
             cn4.BeginTrans()
+            entrans4 = True
             If tipo = 0 Then
                 If cmbtipodoc.Text = "LCOMPRA" Then
                     ' For a purchase settlement, the document number typed in txtnum3 becomes the
@@ -509,10 +515,10 @@ Partial Public Class FrmCompraNuevo1
                 cn2.Execute("delete from " & tabla2 & " where refingreso=" & Val(Me.txtnumero.Text))
 
                 If Me.cmbtipodoc.Text = "FACTURA" Or Me.cmbtipodoc.Text = "LCOMPRA" Or Me.cmbtipodoc.Text = "NVENTA" Then
-                    cn2.Execute("delete from comprobanteretc where numerofactura='" & TextoSQL(numfac) & "'")
+                    cn2.Execute("delete from comprobanteretd where numerofactura='" & TextoSQL(numfac) & "' and numero in (select numero from comprobanteretc where numerofactura='" & TextoSQL(numfac) & "' and ruc='" & TextoSQL(txtruc.Text) & "')")
 
 
-                    cn2.Execute("delete from comprobanteretd where numerofactura='" & TextoSQL(numfac) & "'")
+                    cn2.Execute("delete from comprobanteretc where numerofactura='" & TextoSQL(numfac) & "' and ruc='" & TextoSQL(txtruc.Text) & "'")
                 End If
                 ' Journal lines are keyed by the prefix plus the number, for example "CC-" & 125 =
                 ' "CC-125". The inserts below must use the same text or the next modification will
@@ -552,8 +558,8 @@ Partial Public Class FrmCompraNuevo1
                     cn2.Execute("UPDATE NUMERACION SET NUMERO=" & numreteu & " WHERE DOCUMENTO='COMPROBANTE DE RETENCION'")
 
                     ''''ELIMINAR DETALLE
-                    cn2.Execute("delete from comprobanteretc WHERE NUMEROfactura='" & TextoSQL(numfac) & "'")
-                    cn2.Execute("delete from comprobanteretd WHERE NUMEROfactura='" & TextoSQL(numfac) & "'")
+                    cn2.Execute("delete from comprobanteretd WHERE NUMEROfactura='" & TextoSQL(numfac) & "' AND numero IN (select numero from comprobanteretc WHERE NUMEROfactura='" & TextoSQL(numfac) & "' AND ruc='" & TextoSQL(txtruc.Text) & "')")
+                    cn2.Execute("delete from comprobanteretc WHERE NUMEROfactura='" & TextoSQL(numfac) & "' AND ruc='" & TextoSQL(txtruc.Text) & "'")
 
                     numretiva = Val(txtvalorretiva.Text)
                     numrentaiva = Val(txtvalorretrenta.Text)
@@ -739,7 +745,7 @@ Partial Public Class FrmCompraNuevo1
                 If Val(TXTICE.Text) <> 0 Then
                     bb3 = New ADODB.Recordset
                     bb3.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "CCUENTAICE") & "'", cn4, 0, 1)
-                    If bb3.EOF = False Then
+                    If bb3.EOF = False And TXTNUMRECIBOTARJETA.Text = "" Then
                         cn4.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & TextoSQL(bb3("CUENTA").Value) & "','" & TextoSQL(bb3("NOMBRECUENTA").Value) & "'," & numdiario & ",1,'" & TextoSQL(Mid(txtconcepto.Text, 1, 35)) & "   " & TextoSQL(Mid(txtnombre.Text, 1, 35)) & "','" & tz & Val(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & Val(Me.TXTICE.Text) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & usuario & "')")
                     End If
                 End If
@@ -833,7 +839,7 @@ Partial Public Class FrmCompraNuevo1
                 If Val(txtanticipo.Text) <> 0 Then
                     bb3 = New ADODB.Recordset
                     bb3.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "FANTICIPOPROVCUENTA") & "'", cn4, 0, 1)
-                    If bb3.EOF = False Then
+                    If bb3.EOF = False And TXTNUMRECIBOTARJETA.Text = "" Then
                         cn4.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & TextoSQL(bb3("CUENTA").Value) & "','" & TextoSQL(bb3("NOMBRECUENTA").Value) & "'," & numdiario & ",1,'" & TextoSQL(Mid(txtconcepto.Text, 1, 35)) & "   " & TextoSQL(Mid(txtnombre.Text, 1, 35)) & "','" & tz & TextoSQL(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & (Val(txtanticipo.Text) * -1) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & usuario & "')")
                     End If
                     bb3.Close()
@@ -884,8 +890,11 @@ Partial Public Class FrmCompraNuevo1
             ' The commits run one after another. From here on, the header, detail, payable,
             ' withholding rows and entry are already stored.
             cn2.CommitTrans()
+            entrans2 = False
             cn33.CommitTrans()
+            entrans33 = False
             cn4.CommitTrans()
+            entrans4 = False
             cn2.Close()
             cn33.Close()
             cn4.Close()
@@ -909,7 +918,7 @@ Partial Public Class FrmCompraNuevo1
 
             If Me.cmbtipodoc.Text = "FACTURA" Or Me.cmbtipodoc.Text = "LCOMPRA" Or Me.cmbtipodoc.Text = "NVENTA" Then
 
-                If cmbtipodoc.Text = "LCOMPRA" Then
+                If cmbtipodoc.Text = "LCOMPRA" And FACELETRONICA = 1 Then
                     ' Shell returns as soon as the program has started. The PDF step runs
                     ' alongside the rest of this method and is not awaited.
                     Shell("C:\MMfirma-E\FE\Facturacion-E.exe PDF " & clavecomo & " " & "LCOMPRA" & " " & Trim(txtnumero.Text) & " " & VARIABLEPDFMMFIRMAE & DIRECTORIOACTUAL, AppWinStyle.MaximizedFocus)
@@ -954,9 +963,12 @@ Partial Public Class FrmCompraNuevo1
                 Call NuevaCompra()
             End If
         Catch ex As Exception
-            cn2.RollbackTrans()
-            cn33.RollbackTrans()
-            cn4.RollbackTrans()
+            If entrans2 Then cn2.RollbackTrans()
+            If entrans33 Then cn33.RollbackTrans()
+            If entrans4 Then cn4.RollbackTrans()
+            If cn2.State = ADODB.ObjectStateEnum.adStateOpen Then cn2.Close()
+            If cn33.State = ADODB.ObjectStateEnum.adStateOpen Then cn33.Close()
+            If cn4.State = ADODB.ObjectStateEnum.adStateOpen Then cn4.Close()
             Call RegistrarAuditoria(txtnumero.Text, "ERROR REGISTRA COMPRA: " & Me.cmbtipodoc.Text & " ERR:" & Mid(Err.Description, 1, 60), "COMPRAS", usuario)
             MsgBox(Err.Description, MsgBoxStyle.Critical, "Error")
         End Try

@@ -231,6 +231,18 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
+    ' Two suppliers' withholding purchases with the same document number: saving the second keeps
+    ' the first one's withholding voucher and its lines.
+    <Fact>
+    Public Sub RetencionDeOtroProveedorConElMismoNumeroSeConserva()
+        Const Ruc110 As String = "1790023451001"
+        If CLng(Entorno.Empresa("select count(*) from proveedores where ruc=@p0", Ruc110)) = 0 Then NuevoProveedor(Ruc110, "PROVEEDOR NOTAS DE VENTA")
+        CompraGuardada("000795", Now.Date, 30)
+        CompraGuardada("000795", Now.Date, 30, Ruc110)
+        Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from comprobanteretc where numerofactura='001-001-000795' and ruc=@p0", RucProveedor)))
+        Assert.Equal(2L, CLng(Entorno.Empresa("select count(distinct numero) from comprobanteretd where numerofactura='001-001-000795'")))
+    End Sub
+
     ' Compras → Notas de crédito: F1 in the purchase number lists the processed purchase
     ' (CompraProcesada, 22.40) and loads its supplier and returnable lines; one unit goes back on
     ' credit, or in cash when contado (the purchase then paid in cash) (Guardar). Returns the form and
