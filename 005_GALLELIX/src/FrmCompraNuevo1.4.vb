@@ -27,10 +27,10 @@ Partial Public Class FrmCompraNuevo1
                 Dim rs As New ADODB.Recordset
                 rs.Open("select * from TablaRetencionesRenta where codigo='" & Replace(txtcodret.Text, "'", "''") & "'", cone)
                 If rs.EOF = False Then
-                    txtporcrenta.Text = rs.Fields("porcentaje").Value
-                    ' Val reads only "." as the decimal separator, but the Text assignment above
-                    ' follows the current culture. Under a comma culture, 8.5 becomes "8,5", Val
-                    ' gives 8, the values no longer match, and the code is cleared.
+                    txtporcrenta.Text = Convert.ToString(rs.Fields("porcentaje").Value, Globalization.CultureInfo.InvariantCulture)
+                    ' Val reads only "." as the decimal separator, so the Text assignment above
+                    ' uses the invariant culture. Under a comma culture, 8.5 still becomes "8.5",
+                    ' Val gives 8.5, and the values match.
                     If Val(txtporcrenta.Text) <> rs.Fields("porcentaje").Value Then
                         MsgBox("porcentaje de Retencion no corresponde a este codigo", MsgBoxStyle.Critical, "Error")
                         txtcodret.Text = ""
