@@ -290,6 +290,7 @@ Partial Public Class FrmCompraNuevo1
                 numretencion = r3.Fields("NUMERORETENCION").Value
             End If
             r3.Close()
+            conProveedor.Close()
             '***************
             conClavedeAcceso = New ADODB.Connection
             conClavedeAcceso.CursorLocation = CursorLocationEnum.adUseClient
@@ -395,7 +396,7 @@ Partial Public Class FrmCompraNuevo1
                 RSI = New ADODB.Recordset
                 RSI.Open("select * from TablaRetencionesRenta where codigo='" & Replace(txtcodret2.Text, "'", "''") & "'", CONSULTA, CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
                 If RSI.EOF = False Then
-                    porcretrenta2.Text = RSI.Fields("porcentaje").Value
+                    porcretrenta2.Text = Convert.ToString(RSI.Fields("porcentaje").Value, Globalization.CultureInfo.InvariantCulture)
                     If Val(porcretrenta2.Text) <> RSI.Fields("porcentaje").Value Then
                         MsgBox("porcentaje de Retencion no corresponde a este codigo", MsgBoxStyle.Critical, "Error")
                         txtcodret2.Text = ""
