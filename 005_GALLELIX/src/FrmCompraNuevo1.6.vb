@@ -56,6 +56,9 @@ Partial Public Class FrmCompraNuevo1
                     Exit Sub
                 End If
             Else
+                ReclibroCompra.Close()
+                RegCo.Close()
+                Exit Sub
             End If
             ' The connection is closed before any dialog, so none stays open while the user
             ' answers.
@@ -184,6 +187,7 @@ Partial Public Class FrmCompraNuevo1
 
         ' Turns a discount amount into a percent of the subtotal. For example, 15 on a subtotal of
         ' 300 gives 5.
+        If Val(txtsubtotal.Text) = 0 Then Exit Sub
         valor = (subtotal * 100) / Val(txtsubtotal.Text)
         txtdescuentoporc.Text = valor
 
@@ -211,6 +215,7 @@ Partial Public Class FrmCompraNuevo1
             RET = "NO"
         End If
         rsr.Close()
+        REGS.Close()
         ' NENTREGA documents pass regardless of whether the codes exist.
         If cmbtipodoc.Text = "NENTREGA" Then RET = "SI"
         Return RET
@@ -309,6 +314,7 @@ Partial Public Class FrmCompraNuevo1
 
         End If
         RecAsT.Close()
+        regX.Close()
 
     End Sub
 
@@ -386,7 +392,7 @@ Partial Public Class FrmCompraNuevo1
     Private Sub Button32_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button32.Click
         ' Any failure while reading the file ends the routine with no message.
         On Error GoTo err
-        filexml.ShowDialog()
+        If filexml.ShowDialog() <> DialogResult.OK Then Exit Sub
         Dim archi As String
         archi = filexml.FileName
         ' A FileName still equal to "OpenFileDialog1" is taken to mean no file was chosen.
