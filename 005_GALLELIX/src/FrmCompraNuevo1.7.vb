@@ -17,6 +17,7 @@ Partial Public Class FrmCompraNuevo1
         Dim conbDBF As New ADODB.Connection
         conbDBF.CursorLocation = CursorLocationEnum.adUseClient
         conbDBF.Open(NombreCONEXION & NombreBD & contraseñabd)
+        On Error GoTo CerrarConexion
         Dim cartera As Double
         Dim rs As ADODB.Recordset
         Dim rsc As ADODB.Recordset
@@ -185,7 +186,7 @@ Partial Public Class FrmCompraNuevo1
             ' A row counts as settled when its balance, rounded to 3 decimals, reads as zero.
             ' Example: 0.0004 becomes 0 and the row is removed. Negative balances stay in the
             ' list.
-            If Val(FrmPantallaCuentaCli.grilla.get_TextMatrix(i, 3)) = 0 And Val(FrmPantallaCuentaCli.grilla.get_TextMatrix(i, 4)) = 0 Then
+            If CDbl(FrmPantallaCuentaCli.grilla.get_TextMatrix(i, 3)) = 0 And CDbl(FrmPantallaCuentaCli.grilla.get_TextMatrix(i, 4)) = 0 Then
                 FrmPantallaCuentaCli.grilla.RemoveItem(i)
             End If
         Next i
@@ -197,5 +198,10 @@ Partial Public Class FrmCompraNuevo1
         End If
         FrmPantallaCuentaCli.grilla.Enabled = False
         FrmPantallaCuentaCli.ShowDialog()
+        Exit Sub
+CerrarConexion:
+        Dim errorConsulta As Exception = Err.GetException()
+        conbDBF.Close()
+        Throw errorConsulta
     End Sub
 End Class
