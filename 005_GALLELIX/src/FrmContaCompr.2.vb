@@ -207,7 +207,7 @@ Partial Public Class FrmContaCompr
             If rr.EOF = False Then
                 ' The next number is the highest DOCUMENTO plus 1, so 57 gives 58. A NULL maximum
                 ' gives 1.
-                lblnumero.Text = IIf(IsDBNull(rr.Fields("maximo").Value), 1, rr.Fields("maximo").Value + 1)
+                lblnumero.Text = If(IsDBNull(rr.Fields("maximo").Value), 1, rr.Fields("maximo").Value + 1)
             Else
                 lblnumero.Text = 1
             End If
