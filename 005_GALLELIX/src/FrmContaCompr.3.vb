@@ -187,7 +187,7 @@ Partial Public Class FrmContaCompr
             rs = New ADODB.Recordset
             rs.Open(cadena2, cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If rs.EOF = False Then
-                Me.lblnumero.Text = IIf(IsDBNull(rs.Fields("maximo").Value), 1, rs.Fields("maximo").Value + 1)
+                Me.lblnumero.Text = If(IsDBNull(rs.Fields("maximo").Value), 1, rs.Fields("maximo").Value + 1)
             Else
                 Me.lblnumero.Text = CStr(1)
             End If
@@ -195,6 +195,7 @@ Partial Public Class FrmContaCompr
         End If
 
         cn.Close()
+        txtreferencia1.Text = Microsoft.VisualBasic.Left(txtreferencia1.Text, 7) & Val(lblnumero.Text)
 
     End Sub
 
@@ -420,24 +421,27 @@ Partial Public Class FrmContaCompr
         ' The client cursor keeps the recordset on the client side.
         cn.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         cn.Open(NombreCONEXION & NombreBD & contraseñabd)
-        Dim cmd As New ADODB.Command
-        cmd.ActiveConnection = cn
-        cmd.CommandText = "select nombre,direccion from clientes WHERE ruc=?"
-        ' The size is held at a minimum of 1, so an empty RUC still produces a varchar parameter
-        ' with a non-zero length. The RUC is sent as a parameter, not joined into the SQL text.
-        cmd.Parameters.Append(cmd.CreateParameter("ruc", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, Math.Max(1, Len(txtruc.Text)), txtruc.Text))
-        Dim rs As New ADODB.Recordset
-        rs.Open(cmd, , ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
-        If Not rs.EOF Then
-            ' The database name replaces the description copied from the lookup list.
-            txtnombre.Text = rs.Fields("nombre").Value
-            txtdireccion.Text = rs.Fields("direccion").Value
-            txtconcepto.Focus()
-        Else
-            MsgBox("No existe..", MsgBoxStyle.Information, "Cliente")
-        End If
-        rs.Close()
-        cn.Close()
+        Try
+            Dim cmd As New ADODB.Command
+            cmd.ActiveConnection = cn
+            cmd.CommandText = "select nombre,direccion from clientes WHERE ruc=?"
+            ' The size is held at a minimum of 1, so an empty RUC still produces a varchar parameter
+            ' with a non-zero length. The RUC is sent as a parameter, not joined into the SQL text.
+            cmd.Parameters.Append(cmd.CreateParameter("ruc", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, Math.Max(1, Len(txtruc.Text)), txtruc.Text))
+            Dim rs As New ADODB.Recordset
+            rs.Open(cmd, , ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
+            If Not rs.EOF Then
+                ' The database name replaces the description copied from the lookup list.
+                txtnombre.Text = rs.Fields("nombre").Value
+                txtdireccion.Text = IIf(IsDBNull(rs.Fields("direccion").Value), "", rs.Fields("direccion").Value)
+                txtconcepto.Focus()
+            Else
+                MsgBox("No existe..", MsgBoxStyle.Information, "Cliente")
+            End If
+            rs.Close()
+        Finally
+            cn.Close()
+        End Try
     End Sub
 
     Public Sub PresentarDatosProveedor()
@@ -452,7 +456,7 @@ Partial Public Class FrmContaCompr
         rs.Open(cmd, , ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If Not rs.EOF Then
             txtnombre.Text = rs.Fields("nombre").Value
-            txtdireccion.Text = rs.Fields("direccion").Value
+            txtdireccion.Text = IIf(IsDBNull(rs.Fields("direccion").Value), "", rs.Fields("direccion").Value)
             txtconcepto.Focus()
         Else
             MsgBox("No existe..", MsgBoxStyle.Information, "Proveedor")

@@ -404,6 +404,24 @@ Public Class ContabilidadTests
         Assert.True(guion.Handled)
         f.Close()
     End Sub
+    ' J202: a customer or supplier stored without an address (by another tool: the screens store
+    ' «.») is taken all the same.
+    <Fact>
+    Public Sub J202_cliente_y_proveedor_sin_direccion()
+        Entorno.Menu()
+        For Each tabla In {"clientes", "proveedores"}
+            Entorno.Empresa("delete from " & tabla & " where ruc='0999600096'")
+            Entorno.Empresa("insert into " & tabla & "(ruc,nombre) values('0999600096','SIN DIRECCION 96')")
+        Next
+        Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
+        f.txtruc.Text = "0999600096"
+        f.PresentarDatosCliente()
+        Assert.Equal("SIN DIRECCION 96|", f.txtnombre.Text & "|" & f.txtdireccion.Text)
+        f.txtnombre.Text = ""
+        f.PresentarDatosProveedor()
+        Assert.Equal("SIN DIRECCION 96|", f.txtnombre.Text & "|" & f.txtdireccion.Text)
+        f.Close()
+    End Sub
 
     ' A button of the voucher screen pressed, and the message it answers with.
     Private Shared Sub Mensaje(boton As Button, texto As String)
