@@ -57,9 +57,12 @@ Partial Public Class FrmContaCompr
             Dim Dt As New DataTable
             Dim Da As New System.Data.OleDb.OleDbDataAdapter(sSQL, Conexion)
             Conexion.Open()
-            Da.Fill(Dt)
+            Try
+                Da.Fill(Dt)
+            Finally
+                Conexion.Close()
+            End Try
             .DataSource = Dt
-            Conexion.Close()
             ' Column indexes follow the SELECT list order: DOCUMENTO, FECHA, the bracketed state
             ' plus concept, then TOTAL. Reordering the query changes which column gets which width
             ' and header.
@@ -170,6 +173,9 @@ Partial Public Class FrmContaCompr
                     "AND COMPROBANTEDIARIOC.DOCUMENTO>=" & Val(txtdesde.Text) & " AND COMPROBANTEDIARIOC.DOCUMENTO<=" & Val(txthasta.Text) & " " &
                     "GROUP BY COMPROBANTEDIARIOC.DOCUMENTO,FECHA,estadocompr,CONCEPTO order by COMPROBANTEDIARIOC.documento DESC"
         End Select
+        If sSQL = "" Then
+            Exit Sub
+        End If
         With DataGridView2
             .VirtualMode = False
             .ForeColor = Color.Black
@@ -179,9 +185,12 @@ Partial Public Class FrmContaCompr
             Dim Dt As New DataTable
             Dim Da As New System.Data.OleDb.OleDbDataAdapter(sSQL, Conexion)
             Conexion.Open()
-            Da.Fill(Dt)
+            Try
+                Da.Fill(Dt)
+            Finally
+                Conexion.Close()
+            End Try
             .DataSource = Dt
-            Conexion.Close()
             .Columns(0).Width = 80
             .Columns(1).Width = 80
             .Columns(2).Width = 300
@@ -227,6 +236,9 @@ Partial Public Class FrmContaCompr
                    "AND codigo=? " &
                    "GROUP BY COMPROBANTEDIARIOC.DOCUMENTO,FECHA,estadocompr,CONCEPTO order by COMPROBANTEDIARIOC.documento DESC"
         End Select
+        If sSQL = "" Then
+            Exit Sub
+        End If
         With DataGridView3
             .VirtualMode = False
             .ForeColor = Color.Black
@@ -239,9 +251,12 @@ Partial Public Class FrmContaCompr
             ' exactly as typed.
             Da.SelectCommand.Parameters.AddWithValue("?", txtcodigo.Text)
             Conexion.Open()
-            Da.Fill(Dt)
+            Try
+                Da.Fill(Dt)
+            Finally
+                Conexion.Close()
+            End Try
             .DataSource = Dt
-            Conexion.Close()
             .Columns(0).Width = 80
             .Columns(1).Width = 80
             .Columns(2).Width = 300
