@@ -364,7 +364,7 @@ Partial Public Class FrmContaCompr
                         If cmbtipodoc.Text = "NENTREGA" Then
                             rs.Open("SELECT CLIENTE, FECHA, FACTURA From CLIENTECUENTANE Where CLIENTE='" & rucSql & "' AND DESCRIPCION='FACTURA' AND DEBE<>PAGA order by fecha", conectabase, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                         End If
-                        While rs.EOF = False
+                        While rs.State = ADODB.ObjectStateEnum.adStateOpen AndAlso rs.EOF = False
                             FrmPantallaCuentaCli.grilla.TextMatrix(FrmPantallaCuentaCli.grilla.Rows - 1, 0) = rs("FECHA").Value
                             FrmPantallaCuentaCli.grilla.TextMatrix(FrmPantallaCuentaCli.grilla.Rows - 1, 1) = rs("FACTURA").Value
 
@@ -390,17 +390,19 @@ Partial Public Class FrmContaCompr
                                 rs.Open("select " & condiciif & " AS DEB,PAGA from clientecuentane WHERE cliente='" & rucSql & "' AND factura='" & Replace(FrmPantallaCuentaCli.grilla.TextMatrix(i, 1), "'", "''") & "'", conectabase, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                             End If
 
-                            While rs.EOF = False
+                            While rs.State = ADODB.ObjectStateEnum.adStateOpen AndAlso rs.EOF = False
                                 xdebe = xdebe + rs("DEB").Value
                                 xpaga = xpaga + rs("PAGA").Value
                                 rs.MoveNext()
                             End While
-                            rs.Close()
+                            If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
                             Dim xsaldo As Double = xdebe - xpaga
                             FrmPantallaCuentaCli.grilla.TextMatrix(i, 3) = Math.Round(xsaldo, 3)
                             FrmPantallaCuentaCli.grilla.TextMatrix(i, 4) = Math.Round(xsaldo, 3)
                         Next
                         FrmPantallaCuentaCli.Text = "DATOS DEL CLIENTE [CUENTAS]"
+                        conectabase.Close()
+                        conectabase = Nothing
                     End If
                     ' This branch does not set the width of column 2, so the column keeps the
                     ' width from the previous time the form was used.
@@ -420,7 +422,7 @@ Partial Public Class FrmContaCompr
                         If cmbtipodoc.Text = "LCOMPRA" Then
                             rs.Open("SELECT PROVEEDOR, FECHA, INGRESO From PROVEEDORCUENTAlc Where PROVEEDOR='" & rucSql & "' AND DESCRIPCION='COMPRA' AND DEBE<>PAGA order by fecha", conectabase, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                         End If
-                        While rs.EOF = False
+                        While rs.State = ADODB.ObjectStateEnum.adStateOpen AndAlso rs.EOF = False
                             FrmPantallaCuentaCli.grilla.TextMatrix(FrmPantallaCuentaCli.grilla.Rows - 1, 0) = rs("FECHA").Value
                             FrmPantallaCuentaCli.grilla.TextMatrix(FrmPantallaCuentaCli.grilla.Rows - 1, 1) = Math.Round(rs("INGRESO").Value, 2)
 
@@ -447,7 +449,7 @@ Partial Public Class FrmContaCompr
                             FrmPantallaCuentaCli.grilla.Rows = FrmPantallaCuentaCli.grilla.Rows + 1
                             rs.MoveNext()
                         End While
-                        rs.Close()
+                        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
                         Dim xdebe As Double
                         Dim xpaga As Double
                         For i = 1 To FrmPantallaCuentaCli.grilla.Rows - 1
@@ -466,12 +468,12 @@ Partial Public Class FrmContaCompr
                             If cmbtipodoc.Text = "LCOMPRA" Then
                                 rs.Open("select " & condiciif & " AS DEB,PAGA from proveedorcuentalc WHERE proveedor='" & rucSql & "' AND ingreso=" & Val(FrmPantallaCuentaCli.grilla.TextMatrix(i, 1)), conectabase, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                             End If
-                            While rs.EOF = False
+                            While rs.State = ADODB.ObjectStateEnum.adStateOpen AndAlso rs.EOF = False
                                 xdebe = xdebe + rs("DEB").Value
                                 xpaga = xpaga + rs("PAGA").Value
                                 rs.MoveNext()
                             End While
-                            rs.Close()
+                            If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
                             Dim xsaldo As Double = xdebe - xpaga
                             FrmPantallaCuentaCli.grilla.TextMatrix(i, 3) = Math.Round(xsaldo, 3)
                             FrmPantallaCuentaCli.grilla.TextMatrix(i, 4) = Math.Round(xsaldo, 3)
