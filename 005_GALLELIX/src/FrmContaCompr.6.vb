@@ -12,14 +12,15 @@ Partial Public Class FrmContaCompr
 
     Public Sub GenerarTablaPagosGastos()
         ' The DROP statements fail when the tables do not exist yet, and execution simply
-        ' continues past them. Any other failure in this routine is skipped the same way.
-        On Error Resume Next
+        ' continues past them. Any other failure in this routine is raised to the caller.
         Dim cn3 As New ADODB.Connection
         cn3.CursorLocation = 3
         cn3.Open(NombreCONEXION & NombreBD & contraseñabd)
 
+        On Error Resume Next
         cn3.Execute("DROP TABLE repgastopago")
         cn3.Execute("DROP TABLE repgastopago1")
+        On Error GoTo 0
 
         cn3.Execute("select NUMERO,FECHA,referencia,rucproveedor,contado-(valorretrenta+valorretiva) as VALOR into repgastopago " & _
         "from gastos where rucproveedor='" & Replace(txtruc.Text, "'", "''") & "' and estado<>'ELIMINADO' and estadopago='PENDIENTE'")
