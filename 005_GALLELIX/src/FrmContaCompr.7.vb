@@ -262,6 +262,10 @@ Partial Public Class FrmContaCompr
 
     End Sub
     Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
+        If CheckBox1.Checked = False Then
+            TabControl1.Visible = False
+            Exit Sub
+        End If
 
         ' Outside journal vouchers, the bank document tab can only be used together with the bank
         ' debit/credit option.
@@ -309,7 +313,7 @@ Partial Public Class FrmContaCompr
         End Select
 
 
-        ' The tab follows the checkbox only after every check above has passed.
+        ' When checked, the tab is shown only after every check above has passed.
         If CheckBox1.Checked = False Then
             TabControl1.Visible = False
         Else
@@ -390,8 +394,8 @@ Partial Public Class FrmContaCompr
         txtreferencia1.Text = ""
         txtvalor1.Text = ""
         TabControl1.Visible = False
-        ' Unchecking raises CheckBox1_CheckedChanged. That handler copies txtcheque into
-        ' txtvalor1, rewrites txtreferencia1 and may show its message, all after the reset above.
+        ' Unchecking raises CheckBox1_CheckedChanged, which only hides the tab and leaves the
+        ' reset above as it is.
         CheckBox1.Checked = False
 
     End Sub
@@ -405,7 +409,7 @@ Partial Public Class FrmContaCompr
         txtDocumentoNumero1.Text = ""
         cmbconcepto1.Text = ""
         txtreferencia1.Text = ""
-        txtvalor.Text = ""
+        txtvalor1.Text = ""
 
         Dim conta As New ADODB.Connection
         conta.CursorLocation = ADODB.CursorLocationEnum.adUseClient
@@ -427,7 +431,7 @@ Partial Public Class FrmContaCompr
         conta.Close()
         ' Refills the document from the voucher, using the cheque number and amount.
         txtDocumentoNumero1.Text = txtnumcheque.Text
-        txtvalor.Text = txtcheque.Text
+        txtvalor1.Text = txtcheque.Text
         ' The reference becomes the voucher concept, replacing any CMP reference set when the tab
         ' was opened.
         txtreferencia1.Text = txtconcepto.Text

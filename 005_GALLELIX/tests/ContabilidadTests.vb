@@ -549,6 +549,21 @@ Public Class ContabilidadTests
         Assert.Equal("Registrado en conciliacion", f.lblregistrado.Text)
         f.Close()
     End Sub
+    ' J206: the bank account's row takes the cheque typed after the tab was opened.
+    <Fact>
+    Public Sub J206_la_cuenta_del_banco_toma_el_valor_del_cheque()
+        ClientesBancosTests.BancoNuevo("BANCO 96", "BANCO 96", "1.01.01.02", "96001")
+        Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
+        f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
+        f.chkdebitocreditobanc.Checked = True
+        f.CheckBox1.Checked = True
+        f.txtnumcheque.Text = "96CH2"
+        f.txtcheque.Text = "60"
+        f.grilla2.Row = Enumerable.Range(1, f.grilla2.Rows - 1).First(Function(i) f.grilla2.get_TextMatrix(i, 0) = "BANCO 96")
+        Manejar(f, "grilla2_ClickEvent", f.grilla2, EventArgs.Empty)
+        Assert.Equal({"96CH2", "60"}, {f.txtDocumentoNumero1.Text, f.txtvalor1.Text})
+        f.Close()
+    End Sub
 
     ' J207: a payment voucher's cheque goes to the cheque-issuing screen with the voucher's bank
     ' account; a receipt can't issue one.
