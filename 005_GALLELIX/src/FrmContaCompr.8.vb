@@ -93,9 +93,12 @@ Partial Public Class FrmContaCompr
             ' cash).
             da.SelectCommand.Parameters.AddWithValue("?", txtproveedor.Text)
             Conexion.Open()
-            da.Fill(dt)
-            .DataSource = dt
-            Conexion.Close()
+            Try
+                da.Fill(dt)
+                .DataSource = dt
+            Finally
+                Conexion.Close()
+            End Try
             ' The widths and headers below assume the four columns in the order the SELECT returns
             ' them, for every voucher type.
             .Columns(0).Width = 80
@@ -339,14 +342,14 @@ Partial Public Class FrmContaCompr
             ' account equals the customer's (income) or supplier's (expense, petty cash) account,
             ' otherwise 0. Other voucher types always give 0.
             For i As Long = 1 To g.Rows - 1
-                If g.TextMatrix(i, 0) = cuentacli Then
+                If cuentacli IsNot Nothing AndAlso g.TextMatrix(i, 0) = cuentacli Then
                     fila = 1
                 End If
             Next i
         End If
         If cmbtipocomp.Text = "COMPROBANTE DE EGRESO" Or cmbtipocomp.Text = "COMPROBANTE DE EGRESO DE CAJA" Then
             For i As Long = 1 To g.Rows - 1
-                If g.TextMatrix(i, 0) = cuentapro Then
+                If cuentapro IsNot Nothing AndAlso g.TextMatrix(i, 0) = cuentapro Then
                     fila = 1
                 End If
             Next i
@@ -490,9 +493,13 @@ Partial Public Class FrmContaCompr
         tam = resol.Size
         ' Only the primary screen is captured, from its top-left corner, at its full size.
         bm = New Bitmap(tam.Width, tam.Height, gres)
+        gres.Dispose()
         gr2 = Graphics.FromImage(bm)
         gr2.CopyFromScreen(0, 0, 0, 0, tam)
+        gr2.Dispose()
+        Dim anterior As Image = picCaptura.Image
         picCaptura.Image = bm
+        If anterior IsNot Nothing Then anterior.Dispose()
         ' The file name is fixed, so each capture replaces the previous one.
         picCaptura.Image.Save("C:\" & NOMBREINFACO & "\imagenes\ERRORSISTEMA.jpg", ImageFormat.Jpeg)
 
