@@ -10,6 +10,7 @@ Partial Public Class FrmContaCompr
         Dim cn As New Connection
         cn.CursorLocation = CursorLocationEnum.adUseClient
         cn.Open(NombreCONEXION & NombreBD & contraseñabd)
+        Try
         Dim rs As recordset
         Dim cmd As Command
         Dim fechafact As Date
@@ -60,6 +61,9 @@ Partial Public Class FrmContaCompr
                 End If
             End If
         Next
+        Finally
+            cn.Close()
+        End Try
     End Function
     Private Sub picfoto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picfoto.Click
         file_comprobante.ShowDialog()
@@ -68,10 +72,8 @@ Partial Public Class FrmContaCompr
         ' chosen".
         If lugar = "OpenFileDialog1" Then Exit Sub
 
-        Dim fs As New System.IO.FileStream(lugar, IO.FileMode.Open, IO.FileAccess.Read)
-
-        picfoto.Image = System.Drawing.Image.FromStream(fs)
-        fs.Close()
+        ' The file is read whole into memory, so it is not held open and the image keeps a live stream.
+        picfoto.Image = System.Drawing.Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(lugar)))
         lbl_archivo_relacionado.Text = file_comprobante.FileName
     End Sub
 
