@@ -231,6 +231,7 @@ Public Class FrmContaDiarios
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' The accounting update always uses the current year and month, not the dates picked on
         ' the form.
+        If DataGridView1.SelectedCells.Count = 0 Then Exit Sub
         ActualizarLaContabilidad(Now.Year, Now.Month)
         ' The directory is written to the registry before Shell so the report program can read it
         ' when it starts. Shell returns without waiting for that program.
@@ -353,6 +354,7 @@ Public Class FrmContaDiarios
 
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         Dim NUMASIENTO As Long
+        If DataGridView1.SelectedCells.Count = 0 Then Exit Sub
         NUMASIENTO = Val(DataGridView1.SelectedCells.Item(0).Value.ToString)
         ' The entry number is assigned before Show so it is already set when the form opens.
         FrmContaAsientoModifica.numerodiario = NUMASIENTO
@@ -361,6 +363,7 @@ Public Class FrmContaDiarios
 
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         Dim NUMASIENTO As Long
+        If DataGridView1.SelectedCells.Count = 0 Then Exit Sub
         NUMASIENTO = Val(DataGridView1.SelectedCells.Item(0).Value.ToString)
         ActualizaAsientodescuadre1centavoVenta(NUMASIENTO)
     End Sub

@@ -183,6 +183,10 @@ Public Class ContabilidadTests
         f.cmbmes.Text = "DICIEMBRE"
         Manejar(f, "cmbmes_SelectedIndexChanged", f.cmbmes, EventArgs.Empty)
         Assert.Equal({New Date(Now.Year, 12, 1), New Date(Now.Year, 12, 31)}, {f.dtdesde.Value.Date, f.dthasta.Value.Date})
+        ' With nothing listed, printing an entry does nothing.
+        f.txtdesde.Text = "0" : f.txthasta.Text = "0"
+        Manejar(f, "Button12_Click", f.Button12, EventArgs.Empty)
+        f.Button1.PerformClick()
         f.Close()
     End Sub
 
