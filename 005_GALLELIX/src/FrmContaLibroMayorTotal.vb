@@ -51,12 +51,14 @@ Public Class FrmContaLibroMayorTotal
         ' The RecordCount-driven loop needs the client-side cursor set on the connection, which
         ' gives a known count. Arguments 0 and 1 open it forward-only and read-only.
         rec.Open("SELECT cuenta, nombrecuenta,saldoinicial,saldosfinal from cuentas where tipo='M'", con, 0, 1)
+        g.Rows.Clear()
         For rg = 1 To rec.RecordCount
             rec1 = New ADODB.Recordset
             ' The count covers the whole calendar year of the start date, not the chosen range.
             ' Quotes in the account code are doubled to keep the literal intact.
             rec1.Open("SELECT COUNT(numeracion) AS transacciones FROM TRANSACCIONES WHERE CUENTA = '" & Replace(Convert.ToString(rec.Fields("cuenta").Value), "'", "''") & "' and year(fechareferencia)=" & dtdesde.Value.Year, con, 0, 1)
             numero_transacciones = rec1.Fields("transacciones").Value
+            rec1.Close()
             ' Balances are stored as "0.00" text; later steps parse them back with Val.
             g.Rows.Add(rec.Fields("cuenta").Value, rec.Fields("nombrecuenta").Value, Format(rec.Fields("saldoinicial").Value, "0.00"), Format(rec.Fields("saldosfinal").Value, "0.00"), numero_transacciones)
             rec.MoveNext()
@@ -185,6 +187,7 @@ Public Class FrmContaLibroMayorTotal
             Else
                 g1.CurrentRow.Cells(1).Value = g.CurrentRow.Cells(1).Value & " Saldo Inicial:" & g.CurrentRow.Cells(2).Value & " Saldo Actual:" & g.CurrentRow.Cells(3).Value
             End If
+            rec.Close()
             rec = New ADODB.Recordset
             ' Both range ends are inclusive, and rows are listed by date.
             rec.Open("SELECT DIARIO, DESCRIPCION, REFERENCIA, ORIGEN, VALOR, FECHAREFERENCIA " + "FROM TRANSACCIONES WHERE CUENTA = '" + Replace(Trim(g.CurrentRow.Cells(0).Value), "'", "''") + "' and fechareferencia >=" + sigfech + Format(dtdesde.Value, FORMATF) + sigfech + " AND FECHAreferencia<=" + sigfech + Format(dthasta.Value, FORMATF) + sigfech + "  ORDER BY FECHAREFERENCIA", con, 0, 1)
