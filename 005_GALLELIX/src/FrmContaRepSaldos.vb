@@ -120,6 +120,7 @@ Public Class FrmContaRepSaldos
         }
         miconexion.Open(NombreCONEXION & NombreBDCON & CONTRASEÑABDCON)
         miconexion.Execute("DROP TABLE SaldosCuentasGeneral")
+        On Error GoTo 0
         miconexion.Execute("SELECT cuenta,nombrecuenta, saldoinicial, 9999999999.99999999999 AS totaldebe,9999999999.99999999999 as totalhaber,9999999999.99999999999 as saldoactual INTO SaldosCuentasGeneral From CUENTAS where tipo='M'")
         miconexion.Execute("update SaldosCuentasGeneral set totaldebe=0,totalhaber=0,saldoactual=0")
         Dim rstotal As ADODB.Recordset
@@ -130,13 +131,13 @@ Public Class FrmContaRepSaldos
             RSSALDO = New ADODB.Recordset
             RSSALDO.Open("select cuenta,sum(valor) as totaldebe FROM transacciones where valor>0 and year(fechareferencia)=" & Year(Now.Date) & " and cuenta='" & rstotal.Fields("cuenta").Value & "' group by cuenta", miconexion)
             If RSSALDO.EOF = False Then
-                miconexion.Execute("update SaldosCuentasGeneral set totaldebe=" & RSSALDO.Fields("totaldebe").Value & " where cuenta='" & rstotal.Fields("cuenta").Value & "'")
+                miconexion.Execute("update SaldosCuentasGeneral set totaldebe=" & Str(RSSALDO.Fields("totaldebe").Value) & " where cuenta='" & rstotal.Fields("cuenta").Value & "'")
             End If
             RSSALDO.Close()
             RSSALDO = New ADODB.Recordset
             RSSALDO.Open("select cuenta,sum(valor) as totalhaber FROM transacciones where valor<0 and year(fechareferencia)=" & Year(Now.Date) & " and cuenta='" & rstotal.Fields("cuenta").Value & "' group by cuenta", miconexion)
             If RSSALDO.EOF = False Then
-                miconexion.Execute("update SaldosCuentasGeneral set totalhaber=" & Math.Abs(RSSALDO.Fields("totalhaber").Value) & " where cuenta='" & rstotal.Fields("cuenta").Value & "'")
+                miconexion.Execute("update SaldosCuentasGeneral set totalhaber=" & Str(Math.Abs(RSSALDO.Fields("totalhaber").Value)) & " where cuenta='" & rstotal.Fields("cuenta").Value & "'")
             End If
             RSSALDO.Close()
             rstotal.MoveNext()
@@ -157,6 +158,7 @@ Public Class FrmContaRepSaldos
         ' The first time this runs the table does not exist, so the DROP fails. On Error Resume
         ' Next lets the rebuild carry on past that error.
         miconexion.Execute("DROP TABLE SaldosCuentas")
+        On Error GoTo 0
         miconexion.Execute("SELECT month(fechareferencia) AS mes, '                                   ' AS cmes, sum(valor) AS totaldebe, sum(valor) AS totalhaber INTO SaldosCuentas From transacciones Where CUENTA='" + Me.txtcuenta.Text.Replace("'", "''") + "' AND VALOR > 0 And Year(fechareferencia) = " & Year(Now.Date) & " GROUP BY month(fechareferencia);")
         miconexion.Execute("update SaldosCuentas set totalhaber=0")
         Dim RS As ADODB.Recordset
@@ -180,7 +182,7 @@ Public Class FrmContaRepSaldos
         RS = New ADODB.Recordset
         RS.Open("select month(fechareferencia) as mes,sum(valor) as totaldebe,SUM(VALOR) as totalhaber from transacciones where CUENTA='" + txtcuenta.Text.Replace("'", "''") + "' AND valor<0 and year(fechareferencia)=" & Year(Now.Date) & " group by month(fechareferencia)", miconexion)
         While RS.EOF = False
-            miconexion.Execute("UPDATE SALDOSCUENTAS SET TOTALHABER=" & Math.Abs(RS.Fields("TOTALHABER").Value) & " WHERE MES=" & RS.Fields("MES").Value)
+            miconexion.Execute("UPDATE SALDOSCUENTAS SET TOTALHABER=" & Str(Math.Abs(RS.Fields("TOTALHABER").Value)) & " WHERE MES=" & RS.Fields("MES").Value)
             RS.MoveNext()
         End While
         RS.Close()
