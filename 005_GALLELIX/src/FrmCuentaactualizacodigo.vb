@@ -51,6 +51,7 @@ Public Class FrmCuentaactualizacodigo
         oconsulta.CursorLocation = CursorLocationEnum.adUseClient
         oconsulta.Open(NombreCONEXION & NombreBDCON & CONTRASEÑABDCON)
         If MsgBox("Actualizar codigos de cuentas", vbYesNo) = vbNo Then
+            oconsulta.Close()
             Exit Sub
         End If
         ' Row 0 is the header from FormatString.
