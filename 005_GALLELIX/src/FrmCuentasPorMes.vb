@@ -93,7 +93,7 @@ Public Class FrmCuentasPorMes
     ''' </summary>
     Sub presentar_listado_cuentas()
         Dim Conex As New ADODB.Connection
-        Dim registros As ADODB.Recordset
+        Dim registros As ADODB.Recordset = Nothing
         Dim sql As String
 
         Dim i As Integer
@@ -103,6 +103,7 @@ Public Class FrmCuentasPorMes
         ' The connection is opened each time the list is loaded and closed at the end of this
         ' method.
         Conex.Open(NombreCONEXION + NombreBD + contraseñabd)
+        Try
 
         Dim consolidar_por_mes As Integer
         ' The question is asked every time the list is loaded. Any answer other than Yes shows the
@@ -210,8 +211,10 @@ Public Class FrmCuentasPorMes
         ' RecordCount has to be read before the recordset is closed below.
         Me.lbl_numero_registros.Text = "Registros: " & registros.RecordCount
 
-        registros.Close()
-        Conex.Close()
+        Finally
+            If registros IsNot Nothing AndAlso (registros.State And CInt(ADODB.ObjectStateEnum.adStateOpen)) <> 0 Then registros.Close()
+            Conex.Close()
+        End Try
 
         ' Resizing to the content after filling replaces the fixed widths set in Load.
         Dgv_listado.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.AllCells)
@@ -242,7 +245,7 @@ Public Class FrmCuentasPorMes
                     ' Column 4 holds tipocuenta, and its text is always prefixed with "Clave: " in
                     ' the copied data.
                     If c = 4 Then
-                        registro = registro & "Clave: " & Trim(Me.Dgv_listado.CurrentRow.Cells(c).Value) & vbTab
+                        registro = registro & "Clave: " & Trim(Convert.ToString(Me.Dgv_listado.CurrentRow.Cells(c).Value)) & vbTab
                     Else
                         If IsNothing(Me.Dgv_listado.CurrentRow.Cells(c).Value) Then
                             MsgBox("Nada")
