@@ -8,8 +8,9 @@ Public Class FrmGoogleStreet
                                ByVal zoom As Integer = 90)
         Dim img As New System.Drawing.Bitmap(tamañoImagen.Width, tamañoImagen.Height) ' Crear el objeto de imagen en blanco
         Dim tamañoURL As String = ("size=" & tamañoImagen.Width & "x" & tamañoImagen.Height)
-        ' Only spaces become "+"; commas and accented letters go into the query exactly as typed.
-        direccion = direccion.Replace(" ", "+")
+        ' The address is percent-encoded, spaces as "+", so every character reaches the query as a
+        ' literal value.
+        direccion = Uri.EscapeDataString(direccion).Replace("%20", "+")
         direccion = "&location=" & direccion
         ' -1 leaves heading out of the request. The button passes HShorizontal.Value, whose
         ' minimum is 0, so a click always sends a heading.
@@ -30,8 +31,12 @@ Public Class FrmGoogleStreet
             Dim corrientedatos As IO.Stream
             solicitud = WebRequest.Create(URL)
             respuesta = solicitud.GetResponse()
-            corrientedatos = respuesta.GetResponseStream()
-            OImagen = New Bitmap(corrientedatos)
+            Using respuesta
+                corrientedatos = respuesta.GetResponseStream()
+                Using original As New Bitmap(corrientedatos)
+                    OImagen = New Bitmap(original)
+                End Using
+            End Using
         Catch ex As Exception
             ' Ocurrió un error, devolver una imagen nula.
         End Try
