@@ -15,12 +15,19 @@ Public Class FrmHerrFacturaFormato
 
 
     Private Sub FrmHerrFacturaFormato_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        AddHandler papel.Paint, AddressOf papel_DibujarCuadricula
+        papel.Invalidate()
+
+    End Sub
+
+
+    Private Sub papel_DibujarCuadricula(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
         Dim x As Long
         ' Grid lines are 10 units apart, at 10 to 160.
         For i As Long = 1 To 16
             x = i * 10 'pulgadas
-            papel.CreateGraphics().DrawLine(Pens.Black, 0, x, 1000, x)
-            papel.CreateGraphics().DrawLine(Pens.Black, x, 0, x, 1500)
+            e.Graphics.DrawLine(Pens.Black, 0, x, 1000, x)
+            e.Graphics.DrawLine(Pens.Black, x, 0, x, 1500)
         Next
 
     End Sub
