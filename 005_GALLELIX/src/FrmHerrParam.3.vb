@@ -121,7 +121,9 @@ Partial Public Class FrmHerrParam
         If LOGO <> "" Then
             ' Image.FromFile throws if the path is missing or is not an image. It also keeps the
             ' file locked while the image is in use.
+            Dim fondoAnterior As Image = mdimenu.BackgroundImage
             mdimenu.BackgroundImage = Image.FromFile(LOGO)
+            If fondoAnterior IsNot Nothing Then fondoAnterior.Dispose()
         End If
 
     End Sub
@@ -149,7 +151,9 @@ Partial Public Class FrmHerrParam
         Dim PREVACIO
         PREVACIO = GetSetting(NOMBREINFACO, "DATOSBASICOS", "SISTEMA", "")
         If PREVACIO <> "" Then
+            Dim fondoPrevio As Image = mdimenu.BackgroundImage
             mdimenu.BackgroundImage = Image.FromFile(PREVACIO)
+            If fondoPrevio IsNot Nothing Then fondoPrevio.Dispose()
         End If
         If chkruc.Checked = True Then                                            'DATOS CONFIGURACION EMPRESA
             ' This flag goes to the CONFIGURACION section, not DATOSBASICOS like the others.
