@@ -65,7 +65,10 @@ Partial Public Class FrmHerrParam
         txtnombreplantilla.Enabled = True
         Exit Sub
 hayerror:
-        Connect.RollbackTrans()
+        If Connect.State = ADODB.ObjectStateEnum.adStateOpen Then
+            Connect.RollbackTrans()
+            Connect.Close()
+        End If
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Error")
     End Sub
 
@@ -105,7 +108,10 @@ hayerror:
         txtnombreplantilla.Enabled = True
         Exit Sub
 hayerror:
-        Connect.RollbackTrans()
+        If Connect.State = ADODB.ObjectStateEnum.adStateOpen Then
+            Connect.RollbackTrans()
+            Connect.Close()
+        End If
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Error")
     End Sub
 
@@ -348,10 +354,13 @@ hayerror:
         ' 1. Val turns non-numeric text into 0, and a concept with no matching record updates
         ' nothing. There is no transaction, so an exception partway through leaves the earlier
         ' rows saved.
-        For f = 1 To g.Rows - 1 Step 1
-            EjecutarConParametros(connectr, "Update configurarol set valor=? where concepto=?", Val(g.TextMatrix(f, 1)), g.TextMatrix(f, 0))
-        Next
-        connectr.Close()
+        Try
+            For f = 1 To g.Rows - 1 Step 1
+                EjecutarConParametros(connectr, "Update configurarol set valor=? where concepto=?", Val(g.TextMatrix(f, 1)), g.TextMatrix(f, 0))
+            Next
+        Finally
+            connectr.Close()
+        End Try
 
         ' The payroll account codes and the XIII and XIV payment months are written to the
         ' per-user settings store under NOMBREINFACO and DATOSBASICOS exactly as typed. Nothing
