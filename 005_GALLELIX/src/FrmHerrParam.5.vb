@@ -19,6 +19,7 @@ Partial Public Class FrmHerrParam
             PresentarLista("select cuenta,descripcion from tipoflujo where tipoie='E' order by cuenta", "CODIGO       |  CONCEPTO                                                                                   ", NombreBDCON, CONTRASEÑABDCON)
             If CodigoSeleccionado <> "" Then
                 txttipoflujocompra.Text = CodigoSeleccionado
+                CodigoSeleccionado = ""
             End If
         End If
     End Sub
@@ -33,6 +34,7 @@ Partial Public Class FrmHerrParam
             PresentarLista("select cuenta,descripcion from tipoflujo where tipoie='I' order by cuenta", "CODIGO       |  CONCEPTO                                                                                   ", NombreBDCON, CONTRASEÑABDCON)
             If CodigoSeleccionado <> "" Then
                 txttipoflujoventa.Text = CodigoSeleccionado
+                CodigoSeleccionado = ""
             End If
         End If
     End Sub
@@ -205,7 +207,7 @@ Partial Public Class FrmHerrParam
     ''' </summary>
     Private Sub picfoto_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picfoto.Click
 
-        file.ShowDialog()
+        If file.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         Dim ruta As String
         ruta = file.FileName
         lbllogoempresa.Text = file.FileName
@@ -213,8 +215,11 @@ Partial Public Class FrmHerrParam
         If ruta = "OpenFileDialog1" Then
         Else
             Dim fs As New FileStream(ruta, FileMode.Open, FileAccess.Read)
-            picfoto.Image = Image.FromStream(fs)
-            fs.Close()
+            Try
+                picfoto.Image = Image.FromStream(fs)
+            Finally
+                fs.Close()
+            End Try
 
         End If
     End Sub
@@ -440,16 +445,16 @@ Partial Public Class FrmHerrParam
         rs2.Open("select * FROM fichas", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
         rs = New ADODB.Recordset
-        ' Only source rows whose name columns match the fixed LIKE filters are copied.
-        rs.Open("select MO_CONSULT,ANTECEDE,NOMBRE,APELLIDOS FROM fichas WHERE     (APELLIDOS LIKE '%GARCIA%') AND (NOMBRE LIKE '%MARIA%')", cn2, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
+        ' Every source row is copied.
+        rs.Open("select MO_CONSULT,ANTECEDE,NOMBRE,APELLIDOS FROM fichas", cn2, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
 
         While Not rs.EOF
             fecha = rs.Fields("MO_CONSULT").Value
             Clipboard.Clear()
-            Clipboard.SetText(fecha)
+            If fecha <> "" Then Clipboard.SetText(fecha)
             cadena = rs.Fields("ANTECEDE").Value
             Clipboard.Clear()
-            Clipboard.SetText(cadena)
+            If cadena <> "" Then Clipboard.SetText(cadena)
             ' Both fields pass through filtrarletrasynumerodecadena, so any character outside
             ' letters, digits, space, period, comma, slash and colon is lost in the copy.
             fecha = filtrarletrasynumerodecadena(fecha)

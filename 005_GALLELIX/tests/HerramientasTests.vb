@@ -561,12 +561,17 @@ Public Class HerramientasTests
     Public Sub Compras_y_ventas_toman_el_tipo_de_flujo_y_la_cuenta_elegidos()
         Dim f = Parametros()
         Try
+            Dim cuenta = f.txttransportevtas.Text
             Using d As New Dialogos(Elegir("95010201"))
                 Tecla(f.txttipoflujocompra, Keys.F7)
             End Using
+            Manejar(f, "txttransportevtas_GotFocus", f.txttransportevtas, EventArgs.Empty)
             Using d As New Dialogos(Elegir("95010101"))
                 Tecla(f.txttipoflujoventa, Keys.F7)
             End Using
+            Manejar(f, "txttransportevtas_GotFocus", f.txttransportevtas, EventArgs.Empty)
+            ' a flow type picked with F7 does not land in the next account box
+            Assert.Equal(cuenta, f.txttransportevtas.Text)
             Assert.Equal("95010201", f.txttipoflujocompra.Text)
             Assert.Equal("95010101", f.txttipoflujoventa.Text)
             ' an account picked from the F1 list lands in the next account box that gets focus
