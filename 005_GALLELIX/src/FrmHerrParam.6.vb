@@ -127,8 +127,10 @@ Partial Public Class FrmHerrParam
         On Error Resume Next
         Dim g As Graphics = Me.CreateGraphics()
         Dim bmp As New Bitmap(Screen.PrimaryScreen.Bounds.Width, Screen.PrimaryScreen.Bounds.Height, g)
+        g.Dispose()
         Dim memoryGraphics As Graphics = Graphics.FromImage(bmp)
         memoryGraphics.CopyFromScreen(0, 0, 0, 0, Screen.PrimaryScreen.Bounds.Size)
+        memoryGraphics.Dispose()
         picCaptura.Image = bmp
         picCaptura.Image.Save("C:\" + NOMBREINFACO + "\imagenes\CONFIGURASISTEMA.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
         enviaramailCONFIGURACIONSISTEMA("C:\" + NOMBREINFACO + "\imagenes\CONFIGURASISTEMA.jpg", "CONFIGURACION SISTEMA " + NOMBREINFACO, "soporte@proveedor.example", "", "", "")
