@@ -15,9 +15,13 @@ Public Class FrmHerrReporteCrear
       cnn.ConnectionString = NombreCONEXION : Dim ds As DataSet = New DataSet()
       Dim dt As New DataTable
       Dim da As OleDbDataAdapter = New System.Data.OleDb.OleDbDataAdapter(Me.txtselect.Text, cnn)
-      cnn.Open() : da.Fill(dt) : .DataSource = dt
-      cnn.Close()
+      Try
+        cnn.Open() : da.Fill(dt) : .DataSource = dt
+      Finally
+        cnn.Close()
+      End Try
 
+      If .Columns.Count >= 6 Then
                     .Columns(0).Width = 100
                     .Columns(1).Width = 200
                     .Columns(2).Width = 100
@@ -33,6 +37,7 @@ Public Class FrmHerrReporteCrear
       .Columns(4).HeaderText = "NOMBRE"
       .Columns(5).HeaderText = "TOTAL"
                     .Columns(5).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+      End If
       .VirtualMode = True
     End With
   End Sub
