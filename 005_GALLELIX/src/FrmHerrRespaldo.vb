@@ -58,11 +58,8 @@ Public Class FrmHerrRespaldo
 
         SaveSetting(NOMBREINFACO, "DATOSBASICOS", "CARPETARESPALDO", txtcarpetarespaldo.Text)
         SaveSetting(NOMBREINFACO, "DATOSBASICOS", "CARPETARESPALDOADICIONAL", txtcarpetaadicional.Text)
-        ' The backup date is saved before any backup runs.
-        SaveSetting(NOMBREINFACO, "DATOSBASICOS", "FECHARESPALDOS", DateValue(Now.Date))
-
         ''RESPALDOS NUEVOS CON CORE
-        On Error Resume Next
+        On Error GoTo ErrorRespaldo
         If TipoBase = "SQL" Then
 
             Dim cnx, cnx2 As ADODB.Connection
@@ -76,7 +73,7 @@ Public Class FrmHerrRespaldo
             cnx.Open(NombreCONEXION & NombreBD & contraseñabd)
             ' BACKUP appends to an existing file by default. Deleting it first leaves one backup
             ' set per file.
-            Kill(txtcarpetarespaldo.Text & "\RESPALDO" & DIRECTORIOACTUAL & ".bak")
+            If My.Computer.FileSystem.FileExists(txtcarpetarespaldo.Text & "\RESPALDO" & DIRECTORIOACTUAL & ".bak") Then Kill(txtcarpetarespaldo.Text & "\RESPALDO" & DIRECTORIOACTUAL & ".bak")
 
             ' The database name is the base name plus the company directory, e.g. INV and 2 give
             ' [INV2] written to RESPALDO2.bak.
@@ -86,14 +83,16 @@ Public Class FrmHerrRespaldo
             ' RESPALDO.bak. With an empty one, the step above already wrote that file.
             If DIRECTORIOACTUAL <> "" Then
                 cnx = New ADODB.Connection
+                cnx.CommandTimeout = 0
                 cnx.CursorLocation = ADODB.CursorLocationEnum.adUseClientBatch
                 cnx.Open(NombreCONEXION & NombreBD & contraseñabd)
-                Kill(txtcarpetarespaldo.Text & "\RESPALDO" & ".bak")
+                If My.Computer.FileSystem.FileExists(txtcarpetarespaldo.Text & "\RESPALDO" & ".bak") Then Kill(txtcarpetarespaldo.Text & "\RESPALDO" & ".bak")
                 cnx.Execute("BACKUP DATABASE " & NombreSql(txtbasesql.Text) & " TO DISK='" & RutaSql(txtcarpetarespaldo.Text & "\RESPALDO") & ".bak'")
                 cnx.Close()
             End If
 
             cnx = New ADODB.Connection
+            cnx.CommandTimeout = 0
 
             cnx.CursorLocation = ADODB.CursorLocationEnum.adUseClientBatch
             cnx.Open(NombreCONEXION & NombreBD & contraseñabd)
@@ -101,7 +100,7 @@ Public Class FrmHerrRespaldo
             '-----explicarle al gerente que debe comprar mmbackup
             '-----para comprar el mmbackup y asi hacer el backup a la nube, es un servicio adicional.
             '-----en la instalacion hay que enviar email y mirar los datos de la conexion a sql
-            Kill(txtcarpetaadicional.Text & "\RESPALDO" & DIRECTORIOACTUAL & ".bak")
+            If My.Computer.FileSystem.FileExists(txtcarpetaadicional.Text & "\RESPALDO" & DIRECTORIOACTUAL & ".bak") Then Kill(txtcarpetaadicional.Text & "\RESPALDO" & DIRECTORIOACTUAL & ".bak")
 
             ' The same current-company backup is written again to the extra folder.
             cnx.Execute("BACKUP DATABASE " & NombreSql(txtbasesql.Text & DIRECTORIOACTUAL) & " TO DISK='" & RutaSql(txtcarpetaadicional.Text & "\RESPALDO" & DIRECTORIOACTUAL) & ".bak'")
@@ -119,10 +118,11 @@ Public Class FrmHerrRespaldo
                 If rs!DIRECTORIO <> DIRECTORIOACTUAL Then
 
                     cnx = New ADODB.Connection
+                    cnx.CommandTimeout = 0
                     cnx.CursorLocation = ADODB.CursorLocationEnum.adUseClientBatch
                     cnx.Open("Provider=MSDataShape" & ";DSN=" & NOMBREODBC & (rs!DIRECTORIO) & ";uid=" & ODBCUID & ";pwd=" & ODBCCLAVE & "")
 
-                    Kill(txtcarpetarespaldo.Text & "\RESPALDO" & (rs!DIRECTORIO) & ".bak")
+                    If My.Computer.FileSystem.FileExists(txtcarpetarespaldo.Text & "\RESPALDO" & (rs!DIRECTORIO) & ".bak") Then Kill(txtcarpetarespaldo.Text & "\RESPALDO" & (rs!DIRECTORIO) & ".bak")
                     cnx.Execute("BACKUP DATABASE " & NombreSql(txtbasesql.Text & (rs!DIRECTORIO)) & " TO DISK='" & RutaSql(txtcarpetarespaldo.Text & "\RESPALDO" & (rs!DIRECTORIO)) & ".bak'")
                     cnx.Close()
 
@@ -133,6 +133,7 @@ Public Class FrmHerrRespaldo
 
             rs.Close()
             cnx2.Close()
+            SaveSetting(NOMBREINFACO, "DATOSBASICOS", "FECHARESPALDOS", DateValue(Now.Date))
 
             MsgBox("Respaldada informacion " & txtcarpetarespaldo.Text & "\RESPALDO" & DIRECTORIOACTUAL & ".bak")
             ' These keys are written under the fixed name INFACO, not NOMBREINFACO, and describe
@@ -142,6 +143,7 @@ Public Class FrmHerrRespaldo
             SaveSetting("INFACO", "RESPALDOS", "DIRECTORIO", txtcarpetarespaldo.Text & "\")
             SaveSetting("INFACO", "RESPALDOS", "IDEMPRESA", DIRECTORIOACTUAL)
             ' The uploader starts hidden, and this code does not wait for it.
+            On Error Resume Next
             Shell("c:\" & NOMBREINFACO & "\respaldos\respaldar.exe", AppWinStyle.Hide)
             ' Leaving here keeps the SQL path from running the Access copies and leaves the form
             ' open.
@@ -164,9 +166,14 @@ Public Class FrmHerrRespaldo
         ' BdEmpresas sits in the system root, not in the company directory.
         My.Computer.FileSystem.CopyFile(UNIDADoRED & "\" & NOMBREINFACO & "\BdEmpresas.MDB", UNIDADoRED & "\" & NOMBREINFACO & "\BdEmpresasbk.mdb", True)
 
+        SaveSetting(NOMBREINFACO, "DATOSBASICOS", "FECHARESPALDOS", DateValue(Now.Date))
         MsgBox("Informacion respaldada", MsgBoxStyle.Information, "Respaldos")
 
         Me.Close()
+        Exit Sub
+
+ErrorRespaldo:
+        MsgBox("No se pudo completar el respaldo: " & Err.Description, MsgBoxStyle.Critical, "Respaldos")
 
     End Sub
 

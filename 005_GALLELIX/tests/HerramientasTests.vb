@@ -226,6 +226,30 @@ Public Class HerramientasTests
         End Try
     End Sub
 
+    ' A backup that fails (its extra folder is missing) says so instead of "Respaldada informacion".
+    <Fact>
+    Public Sub Respaldo_que_falla_lo_dice()
+        Dim m = Entorno.Menu()
+        Dim carpeta = Path.Combine(Path.GetTempPath(), "herr-respaldo-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(carpeta)
+        Using d As New Dialogos()
+            m.InformacionToolStripMenuItem.PerformClick()
+        End Using
+        Dim f = GALLELIX.My.MyProject.Forms.FrmHerrRespaldo
+        Try
+            f.txtcarpetarespaldo.Text = carpeta
+            f.txtcarpetaadicional.Text = carpeta & "-falta"
+            Using d As New Dialogos()
+                f.Button1.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("No se pudo completar el respaldo"))
+                Assert.DoesNotContain(d.Textos, Function(t) t.Contains("Respaldada informacion"))
+            End Using
+        Finally
+            f.Close()
+            Directory.Delete(carpeta, True)
+        End Try
+    End Sub
+
     ' J306: Herramientas › Respaldar informacion first shows the system message, left unanswered:
     ' it closes itself after 2 s (Dialogos would close it only after 5 s), then the backup opens.
     <Fact>
