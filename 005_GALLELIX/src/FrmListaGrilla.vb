@@ -57,8 +57,8 @@ Public Class FrmListaGrilla
         Dim i As Long
         For i = 1 To Me.g.Rows - 1
             ' Case-insensitive match anywhere in the description, e.g. "ace" matches "ACEITE" and
-            ' "PLACE". Typed ?, # or [ are read as Like pattern characters.
-            If UCase(Me.g.TextMatrix(i, 1)) Like "*" & UCase(Me.text1.Text) & "*" Then
+            ' "PLACE". Typed ? or # are read as Like pattern characters; a typed [ is matched as is.
+            If UCase(Me.g.TextMatrix(i, 1)) Like "*" & Replace(UCase(Me.text1.Text), "[", "[[]") & "*" Then
                 g1.Rows = g1.Rows + 1
                 g1.TextMatrix(g1.Rows - 1, 0) = Me.g.TextMatrix(i, 0)
                 g1.TextMatrix(g1.Rows - 1, 1) = Me.g.TextMatrix(i, 1)

@@ -200,9 +200,12 @@ Public Class ClientesBancosTests
         GALLELIX.My.MyProject.Forms.FrmProvincias.Close()
         m.ManteinimientoToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmCliNuevo
+        Dim corchete = 0
         Try
             Using d As New Dialogos(Dialogos.Con(Sub(l)
                                                      Dim g = DirectCast(l, FrmListaGrilla)
+                                                     ' a typed [ is searched as it is: no row holds it
+                                                     g.text1.Text = "[" : corchete = g.g1.Rows : g.text1.Text = ""
                                                      For i = 1 To g.g1.Rows - 1
                                                          If g.g1.TextMatrix(i, 0) = "ZZ" Then g.g1.Row = i
                                                      Next
@@ -211,6 +214,7 @@ Public Class ClientesBancosTests
                 Tecla(f.TXTCODPROVINCIA, Keys.F1)
             End Using
             Assert.Equal("ZZ", f.TXTCODPROVINCIA.Text)
+            Assert.Equal(1, corchete)
             Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
                 f.Button7.PerformClick()
             End Using
