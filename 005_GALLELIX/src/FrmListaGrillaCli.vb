@@ -51,12 +51,15 @@ Public Class FrmListaGrillaCli
             ' and one for razon.
             MiCMD.SelectCommand.Parameters.AddWithValue("?", "%" & strCampos & "%")
             MiCMD.SelectCommand.Parameters.AddWithValue("?", "%" & strCampos & "%")
-            conexa.Open()
-            MiCMD.Fill(dt)
+            Try
+                conexa.Open()
+                MiCMD.Fill(dt)
 
 
-            .DataSource = dt
-            conexa.Close()
+                .DataSource = dt
+            Finally
+                conexa.Close()
+            End Try
             ' Columns exist only after DataSource is set, so widths and headers must follow the
             ' binding. Column 1 is the combined name and razon.
             .Columns(0).Width = 100
@@ -99,8 +102,8 @@ Public Class FrmListaGrillaCli
         ' they held before. The form still closes.
         On Error Resume Next
 
-        CodigoSeleccionado = Me.DataGridView1.SelectedCells(0).Value.ToString
-        DescripcionSeleccionado = Me.DataGridView1.SelectedCells(1).Value.ToString
+        CodigoSeleccionado = Me.DataGridView1.SelectedCells(0).OwningRow.Cells(0).Value.ToString
+        DescripcionSeleccionado = Me.DataGridView1.SelectedCells(0).OwningRow.Cells(1).Value.ToString
 
         text1.Text = ""
         Me.Close()
