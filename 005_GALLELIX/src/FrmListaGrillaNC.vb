@@ -71,10 +71,13 @@ Public Class FrmListaGrillaNC
             Dim Da As New OleDbDataAdapter("select refegreso,refegreso+' '+NOMBRE from " & tablaventanc & " CAB,CLIENTES C where CAB.CLIENTE=C.RUC AND CAB.estado<>'ELIMINADO' and  (nombre like ? OR REFEGRESO LIKE ?) order by REFEGRESO DESC", Conexion)
             Da.SelectCommand.Parameters.AddWithValue("@nombre", "%" & cadena & "%")
             Da.SelectCommand.Parameters.AddWithValue("@refegreso", "%" & cadena & "%")
-            Conexion.Open()
-            Da.Fill(dt)
-            .DataSource = dt
-            Conexion.Close()
+            Try
+                Conexion.Open()
+                Da.Fill(dt)
+                .DataSource = dt
+            Finally
+                Conexion.Close()
+            End Try
             ' Rebinding regenerates the columns, so widths and headers must be set after each
             ' fill.
             .Columns(0).Width = 120
@@ -96,7 +99,7 @@ Public Class FrmListaGrillaNC
     Public Sub ACEPTAR()
         ' An empty result leaves nothing selected, so no code is returned.
         If DataGridView1.SelectedCells.Count = 0 Then Exit Sub
-        CodigoSeleccionado = DataGridView1.SelectedCells(0).Value.ToString
+        CodigoSeleccionado = DataGridView1.Rows(DataGridView1.SelectedCells(0).RowIndex).Cells(0).Value.ToString
         text1.Text = ""
         Me.Close()
 
