@@ -59,7 +59,7 @@ Public Class FrmListaGrillaPlanCuentas
             g.Row = g.Rows - 1
             SendKeys.Send("{DOWN}")
         End If
-        If e.KeyCode = Keys.Down Then
+        If e.KeyCode = Keys.Down AndAlso g.Rows > 1 Then
             SendKeys.Send("{TAB}")
             g.Row = 1
             SendKeys.Send("{DOWN}")
@@ -89,6 +89,7 @@ Public Class FrmListaGrillaPlanCuentas
         ' rcuentas is rebuilt on every keystroke; On Error Resume Next lets the drop fail when the
         ' table does not exist yet.
         objconexion.Execute("drop table rcuentas")
+        On Error GoTo hayerror
 
 
         g.Clear()
@@ -174,6 +175,11 @@ Public Class FrmListaGrillaPlanCuentas
         g.Col = 0
         g.Sort = 1
         g.Visible = True
+
+        Exit Sub
+hayerror:
+        g.Visible = True
+        MsgBox(Err.Description, MsgBoxStyle.Critical, "Error")
 
     End Sub
 
