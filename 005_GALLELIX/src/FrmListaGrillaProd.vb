@@ -75,10 +75,13 @@ Public Class FrmListaGrillaProd
             ' filter. A null warehouse code is sent as an empty string.
             DACliente.SelectCommand.Parameters.AddWithValue("?", If(CODIGOBODEGA, ""))
             DACliente.SelectCommand.Parameters.AddWithValue("?", filtro)
-            cn.Open()
-            DACliente.Fill(dsClientes)
-            .DataSource = dsClientes
-            cn.Close()
+            Try
+                cn.Open()
+                DACliente.Fill(dsClientes)
+                .DataSource = dsClientes
+            Finally
+                cn.Close()
+            End Try
             ' Column indexes follow the SELECT list, so reordering its fields shifts these widths,
             ' headers and formats.
             .Columns(0).Width = 100
@@ -114,7 +117,7 @@ Public Class FrmListaGrillaProd
         ' Any error, such as no selected row, is ignored; the form still closes and
         ' CodigoSeleccionado keeps its previous value.
         On Error Resume Next
-        CodigoSeleccionado = DataGridView1.SelectedCells(0).Value.ToString()
+        CodigoSeleccionado = DataGridView1.SelectedCells(0).OwningRow.Cells(0).Value.ToString()
         ' Clearing the box raises TextChanged, which runs the query once more before closing.
         text1.Text = ""
         Me.Close()
