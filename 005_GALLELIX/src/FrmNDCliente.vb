@@ -14,14 +14,27 @@ Public Class FrmNDCliente
         Return Replace(texto, "'", "''")
     End Function
 
+    Private Sub DeshacerConexion(ByVal cn As ADODB.Connection)
+        Try
+            cn.RollbackTrans()
+        Catch
+        End Try
+        Try
+            cn.Close()
+        Catch
+        End Try
+    End Sub
+
     Private Sub txtruc_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtruc.KeyDown
         If e.KeyCode = Keys.F1 Then
             Call PresentarLista("select ruc,nombre from clientes order by nombre", "RUC                     |  NOMBRE DE CLIENTE                                  ", NombreBD, contraseñabd)
-            txtruc.Text = CodigoSeleccionado
-            txtnombre.Text = DescripcionSeleccionado
-            ' The shared selection globals are cleared so the next F1 lookup starts empty.
-            CodigoSeleccionado = ""
-            DescripcionSeleccionado = ""
+            If CodigoSeleccionado <> "" Then
+                txtruc.Text = CodigoSeleccionado
+                txtnombre.Text = DescripcionSeleccionado
+                ' The shared selection globals are cleared so the next F1 lookup starts empty.
+                CodigoSeleccionado = ""
+                DescripcionSeleccionado = ""
+            End If
             Call PresentarClientes()
         End If
         If e.KeyCode = Keys.Enter Then
@@ -42,9 +55,9 @@ Public Class FrmNDCliente
         Mrecordsetrefe.Open("select * from clientes where RUC='" & TextoSQL(txtruc.Text) & "';", mconexion, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         ' If no client matches the RUC, name, address and phone keep their previous values.
         If Mrecordsetrefe.EOF = False Then
-            txtnombre.Text = Mrecordsetrefe.Fields("NOMBRE").Value
-            txtdir.Text = Mrecordsetrefe.Fields("DIRECCION").Value
-            txttelefono.Text = Mrecordsetrefe.Fields("TELEFONO").Value
+            txtnombre.Text = Mrecordsetrefe.Fields("NOMBRE").Value & ""
+            txtdir.Text = Mrecordsetrefe.Fields("DIRECCION").Value & ""
+            txttelefono.Text = Mrecordsetrefe.Fields("TELEFONO").Value & ""
         End If
         Mrecordsetrefe.Close()
         mconexion.Close()
@@ -86,6 +99,7 @@ Public Class FrmNDCliente
         mconexion.BeginTrans()
         mconexionKARDEX.BeginTrans()
         mconexionCON.BeginTrans()
+        Try
         ' An update deletes the note, its client account row and its journal lines, then inserts
         ' them all again below. The "ND-CLI-" & number reference must match the one written at
         ' 970/975 and the one deleted by Button3.
@@ -136,7 +150,7 @@ Public Class FrmNDCliente
             ' The debit line uses the positive value. The description is the first 35 characters
             ' of the concept, three spaces, then the first 35 characters of the name. Periodo is
             ' the month of the note date.
-            mconexionCON.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & Rcuentas.Fields("CUENTA").Value & "','" & Rcuentas.Fields("NOMBRECUENTA").Value & "'," & mnumdiario & ",1,'" & TextoSQL(Mid(txtconcepto.Text, 1, 35)) & "   " & TextoSQL(Mid(txtnombre.Text, 1, 35)) & "','" & "ND-CLI-" & txtnumero.Text & "','ING'," & Month(dtfecha.Value) & "," & Val(txtvalor.Text) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & usuario & "')")
+            mconexionCON.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & Rcuentas.Fields("CUENTA").Value & "','" & TextoSQL(Rcuentas.Fields("NOMBRECUENTA").Value) & "'," & mnumdiario & ",1,'" & TextoSQL(Mid(txtconcepto.Text, 1, 35)) & "   " & TextoSQL(Mid(txtnombre.Text, 1, 35)) & "','" & "ND-CLI-" & txtnumero.Text & "','ING'," & Month(dtfecha.Value) & "," & Val(txtvalor.Text) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & TextoSQL(usuario) & "')")
         End If
         Rcuentas = New ADODB.Recordset
         ' The account typed in txtcuenta is not checked against tipo='M' here. If it does not
@@ -145,7 +159,7 @@ Public Class FrmNDCliente
         If Rcuentas.EOF = False Then
             ' The credit line is the same value negated, e.g. 150 gives +150 on the client account
             ' and -150 on txtcuenta, so the two lines sum to zero.
-            mconexionCON.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & Rcuentas.Fields("CUENTA").Value & "','" & Rcuentas.Fields("NOMBRECUENTA").Value & "'," & mnumdiario & ",1,'" & TextoSQL(Mid(txtconcepto.Text, 1, 35)) & "   " & TextoSQL(Mid(txtnombre.Text, 1, 35)) & "','" & "ND-CLI-" & txtnumero.Text & "','ING'," & Month(dtfecha.Value) & "," & (Val(txtvalor.Text) * -1) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & usuario & "')")
+            mconexionCON.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & Rcuentas.Fields("CUENTA").Value & "','" & TextoSQL(Rcuentas.Fields("NOMBRECUENTA").Value) & "'," & mnumdiario & ",1,'" & TextoSQL(Mid(txtconcepto.Text, 1, 35)) & "   " & TextoSQL(Mid(txtnombre.Text, 1, 35)) & "','" & "ND-CLI-" & txtnumero.Text & "','ING'," & Month(dtfecha.Value) & "," & (Val(txtvalor.Text) * -1) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & TextoSQL(usuario) & "')")
         End If
         Rcuentas.Close()
         ' This removes every zero-valued row in TRANSACCIONES, not only this note's. A note with
@@ -159,6 +173,12 @@ Public Class FrmNDCliente
         mconexion.Close()
         mconexionKARDEX.Close()
         mconexionCON.Close()
+        Catch
+            Call DeshacerConexion(mconexion)
+            Call DeshacerConexion(mconexionKARDEX)
+            Call DeshacerConexion(mconexionCON)
+            Throw
+        End Try
 
         If Button1.Text = "Guardar" Then
             MsgBox("Registro Guardado", MsgBoxStyle.Information, "Ingreso")
@@ -237,6 +257,7 @@ Public Class FrmNDCliente
         mconexion = New ADODB.Connection
         mconexion.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         mconexion.Open(NombreCONEXION & NombreBD & contraseñabd)
+        mconexion.Close()
         Call NumeroND() 'asigna un numero a la nota de debito nueva
         lbleliminado.Visible = False
         Button1.Text = "Guardar"
