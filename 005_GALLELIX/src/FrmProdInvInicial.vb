@@ -60,6 +60,7 @@ Public Class FrmProdInvInicial
         adoConnS1.CursorLocation = 3
         adoConnS1.Open(NombreCONEXION & NombreBD & contraseñabd)
         adoPrimaryRS = New ADODB.Recordset
+        Try
         adoPrimaryRS.Open("select CBODEGA ,CODIGO,DESCRIPCION,STOCKINICIAL" & _
                            " from PRODUCTOS where CBODEGA='" & CODIGOBODEGA & "' " & w & " " & order & y & y1 & y2, adoConnS1, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         ' Keeps only the header row, so each search replaces the previous result. The column order
@@ -73,8 +74,10 @@ Public Class FrmProdInvInicial
             grilla.TextMatrix(grilla.Rows - 1, 3) = adoPrimaryRS.Fields("stockinicial").Value
             adoPrimaryRS.MoveNext()
         Loop
-        adoPrimaryRS.Close()
-        adoConnS1.Close()
+        Finally
+            If adoPrimaryRS.State = ADODB.ObjectStateEnum.adStateOpen Then adoPrimaryRS.Close()
+            adoConnS1.Close()
+        End Try
     End Sub
 
     Private Sub FrmProdInvInicial_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -105,9 +108,9 @@ Public Class FrmProdInvInicial
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Dim i As Long
         MsgBox("Se actualizara el stock del Inventario", MsgBoxStyle.Information, "Informacion")
-        ' From here on a failing statement is skipped and the next one still runs. This lets the
-        ' DROP TABLE steps pass when the table does not exist yet.
-        On Error Resume Next
+        ' From here on a failing statement stops the save and is reported. Only the DROP TABLE
+        ' steps may fail and be skipped, when the table does not exist yet.
+        On Error GoTo ErrGuardar
 
         Dim adoConnS11 As New ADODB.Connection
         adoConnS11.CursorLocation = 3
@@ -138,7 +141,9 @@ Public Class FrmProdInvInicial
         adoConnS11.CursorLocation = 3
         adoConnS11.Open(NombreCONEXION & NombreBDKAR & CONTRASEÑABDKAR)
         ' SELECT INTO fails if the target table already exists, so the table is dropped first.
+        On Error Resume Next
         adoConnS11.Execute("DROP TABLE ACTUALIZAINVENTARIO")
+        On Error GoTo ErrGuardar
         ' Current stock is recomputed as receipts minus issues per warehouse and product. Example:
         ' opening 10, later receipt 5, issue 3 gives 12. Products with no ledger rows get no total
         ' and keep their stock.
@@ -154,7 +159,9 @@ Public Class FrmProdInvInicial
         adoConnS11.Open(NombreCONEXION & NombreBD & contraseñabd)
         ' productos1 is dropped for the same reason before it is rebuilt from the ledger
         ' database's productos.
+        On Error Resume Next
         adoConnS11.Execute("drop table productos1")
+        On Error GoTo ErrGuardar
         adoConnS11.Close()
         adoConnS11 = New ADODB.Connection
         adoConnS11.CursorLocation = 3
@@ -181,6 +188,10 @@ Public Class FrmProdInvInicial
         MsgBox("Inventario actualizado con los nuevos datos", MsgBoxStyle.Information, "Actualiza")
         RegistrarAuditoria("", "REGISTRO DE INVENTARIO INICIAL", "INVENTARIOS", usuario)
         Me.Close()
+        Exit Sub
+ErrGuardar:
+        MsgBox("No se pudo actualizar el inventario: " & Err.Description, MsgBoxStyle.Critical, "Error")
+        If adoConnS11.State = ADODB.ObjectStateEnum.adStateOpen Then adoConnS11.Close()
     End Sub
 
     Sub CargarCategorias()
