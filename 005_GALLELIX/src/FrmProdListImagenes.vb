@@ -3,7 +3,7 @@ Public Class FrmProdListImagenes
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' With Resume Next, a row whose photo file cannot be loaded keeps its text and the loop
         ' goes on.
-        On Error Resume Next
+        On Error GoTo ErrorCarga
         grilla.FormatString = "CODIGO     | DESCRIPCION                                                    |  FOTO                                        "
         Dim canal As New ADODB.Connection
         Dim res As New ADODB.Recordset
@@ -26,14 +26,22 @@ Public Class FrmProdListImagenes
             ' photo column first.
             grilla.Row = grilla.Rows - 1
             grilla.Col = 2
+            On Error Resume Next
             If res.Fields("foto").Value <> "OpenFileDialog1" Then
-                grilla.CellPicture = Image.FromFile(res.Fields("FOTO").Value)
+                Dim foto As Image = Nothing
+                foto = Image.FromFile(res.Fields("FOTO").Value)
+                grilla.CellPicture = foto
+                foto.Dispose()
             End If
+            On Error GoTo ErrorCarga
 
             res.MoveNext()
         End While
         res.Close()
         canal.Close()
+        Exit Sub
+ErrorCarga:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click

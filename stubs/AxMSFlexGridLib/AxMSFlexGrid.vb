@@ -344,7 +344,9 @@ Namespace AxMSFlexGridLib
                 Return If(c Is Nothing, Nothing, c.Picture)
             End Get
             Set(ByVal value As Image)
-                CellAt(curRow, curCol, True).Picture = value
+                ' The control keeps a picture of its own, as the wrapper hands the OCX a copy, so
+                ' the caller may dispose the image it set.
+                CellAt(curRow, curCol, True).Picture = If(value Is Nothing, Nothing, New Bitmap(value))
                 Invalidate()
             End Set
         End Property
