@@ -173,8 +173,6 @@ Public Class FrmProdTomaFisica
             g.TextMatrix(g.Rows - 1, 5) = r!stock.Value
 
             If Val(g.TextMatrix(i, 6)) > Val(g.TextMatrix(i, 5)) Then
-                MsgBox("Stock no disponible", MsgBoxStyle.Critical, "Error")
-                g.TextMatrix(i, 6) = Val(g.TextMatrix(i, 5))
             End If
         Else
             MsgBox("No existe", MsgBoxStyle.Critical, "Error")
@@ -453,8 +451,9 @@ Public Class FrmProdTomaFisica
             g.TextMatrix(g.Rows - 1, 3) = R!cant.Value
             g.TextMatrix(g.Rows - 1, 4) = R!accion.Value
             g.TextMatrix(g.Rows - 1, 5) = R!disponible.Value
-            g.TextMatrix(g.Rows - 1, 6) = R!costo.Value
-            g.TextMatrix(g.Rows - 1, 7) = R!valoraj.Value
+            g.TextMatrix(g.Rows - 1, 6) = IIf(UCase(R!accion.Value & "") = "AÑADIR", Val(R!disponible.Value & "") + Val(R!cant.Value & ""), Val(R!disponible.Value & "") - Val(R!cant.Value & ""))
+            g.TextMatrix(g.Rows - 1, 7) = R!costo.Value
+            g.TextMatrix(g.Rows - 1, 8) = R!valoraj.Value
 
             R.MoveNext()
         End While
@@ -595,7 +594,7 @@ Public Class FrmProdTomaFisica
                         precio = r2!PRECIO.Value
                     Else
                         r2.Close()
-                        Exit Sub
+                        Throw New Exception("No existe " & g.TextMatrix(i, 0))
                     End If
                     r2.Close()
                     r2 = New ADODB.Recordset
@@ -677,10 +676,16 @@ Public Class FrmProdTomaFisica
             txtreferencia.Text = ""
 
         Catch
-            CONEXIONADO.RollbackTrans()
-            CONEXIONADOKA.RollbackTrans()
-            CONEXIONADOCON.RollbackTrans()
-            MsgBox(Err.Description, MsgBoxStyle.Critical, "Error")
+            Dim mensaje As String = Err.Description
+            If CONEXIONADO.State = ObjectStateEnum.adStateOpen Then
+                CONEXIONADO.RollbackTrans()
+                CONEXIONADOKA.RollbackTrans()
+                CONEXIONADOCON.RollbackTrans()
+                CONEXIONADO.Close()
+                CONEXIONADOKA.Close()
+                CONEXIONADOCON.Close()
+            End If
+            MsgBox(mensaje, MsgBoxStyle.Critical, "Error")
         End Try
 
     End Sub

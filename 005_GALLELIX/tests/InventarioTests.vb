@@ -251,6 +251,8 @@ Public Class InventarioTests
         End Using
         Dim fila = Enumerable.Range(1, f.g.Rows - 1).Single(Function(r) f.g.get_TextMatrix(r, 0) = "INVTT1")
         Assert.Equal({"PRODUCTO INVTT1", "TOMA FISICA", "2", "Añadir", "8"}, Enumerable.Range(1, 5).Select(Function(c) f.g.get_TextMatrix(fila, c)).ToArray())
+        ' counted (8 + 2), cost and value in their own columns
+        Assert.Equal({"10", "1.5", "3"}, {6, 7, 8}.Select(Function(c) f.g.get_TextMatrix(fila, c)).ToArray())
         f.Close()
     End Sub
 
