@@ -26,7 +26,7 @@ Public Class FrmProvNuevo
         If e.KeyCode = Keys.Enter Then
             System.Windows.Forms.SendKeys.Send("{TAB}")
         End If
-        If e.KeyCode = Keys.F12 Then
+        If e.KeyCode = Keys.F12 AndAlso Button1.Enabled Then
             boton_click()
         End If
 
@@ -63,6 +63,7 @@ Public Class FrmProvNuevo
         Button11.Visible = False
 
         Button1.Text = "Guardar"
+        Button1.Enabled = True
         txtci1.Enabled = True
 
 
@@ -381,7 +382,7 @@ Public Class FrmProvNuevo
                     End If
                 End If
             End If
-            If Len(txtci1.Text) = 10 Or Len(txtci1.Text) = 13 And CMBTIPOID.Text <> "PASAPORTE" Then
+            If (Len(txtci1.Text) = 10 Or Len(txtci1.Text) = 13) And CMBTIPOID.Text <> "PASAPORTE" Then
                 ' Only the first 10 characters are checked, so a 13-character RUC is validated on
                 ' its leading 10 characters.
                 If Not VerificaCedula2(Mid(txtci1.Text, 1, 10)) Then
@@ -410,8 +411,8 @@ Public Class FrmProvNuevo
             Exit Sub
         End If
 
-        If Trim(txtdireccion.Text) = "" Then txtdireccion.Text = "."
-        If Trim(txttelefono.Text) = "" Then txttelefono.Text = "."
+        If Trim(txtdireccion1.Text) = "" Then txtdireccion1.Text = "."
+        If Trim(txttelefono1.Text) = "" Then txttelefono1.Text = "."
 
         Dim CONEXIONSQL As New ADODB.Connection
         CONEXIONSQL.CursorLocation = ADODB.CursorLocationEnum.adUseClient
@@ -486,6 +487,7 @@ Public Class FrmProvNuevo
             ' that changes it. fechacaduca must keep the MM/yyyy form that PresentarProveedor
             ' parses.
             CONEXIONSQL.Execute("update proveedores set parterel='" & SqlTexto(cmbparterel.Text) & "',TIPOID='" & SqlTexto(CMBTIPOID.Text) & "',IMPRENTA=" & Val(txtRENTA.Text) & ",IMPIVA=" & Val(TXTIVA.Text) & ",fechacaduca='" & Format(Month(dtfechacaduca.Value), "00") & "/" & Year(dtfechacaduca.Value) & "',codigoretencion='" & SqlTexto(txtcodret.Text) & "',nombre='" & SqlTexto(txtnombre1.Text) & "',estado='" & SqlTexto(txtestado1.Text) & "',provincia='" & SqlTexto(txtprovincia1.Text) & "',ciudad='" & SqlTexto(txtciudad1.Text) & "',direccion='" & SqlTexto(txtdireccion1.Text) & "',telefono='" & SqlTexto(txttelefono1.Text) & "',fax='" & SqlTexto(txtfax1.Text) & "',notas='" & SqlTexto(txttelefono12.Text) & "',tipoproveedor='" & SqlTexto(txtcelular1.Text) & "',proveedorcuenta='" & SqlTexto(txtcuentacontable1.Text) & "',email='" & SqlTexto(txtemail1.Text) & "',NUMEROAUTORIZACION='" & SqlTexto(txtautorizacion.Text) & "' where RUC='" & SqlTexto(txtci1.Text) & "'")
+            CONEXIONSQL.Close()
             MsgBox("Registro Actualizado", MsgBoxStyle.Information, "Informacion")
             RegistrarAuditoria(txtci1.Text, "ACTUALIZACION DE PROVEEDOR", "COMPRAS", usuario)
             ActivarNuevo()
@@ -519,6 +521,7 @@ Public Class FrmProvNuevo
         Dim conexionsql As ADODB.Connection = Nothing
         Dim conexionsqlcon As ADODB.Connection = Nothing
         Dim Rs As ADODB.Recordset
+        Dim enTransaccion As Boolean = False
         If Trim(txtci1.Text) = "" Then
             Exit Sub
         End If
@@ -541,6 +544,7 @@ Public Class FrmProvNuevo
                     MsgBox("RUC/CI no encontrado", MsgBoxStyle.Information, "Información")
                     Rs.Close()
                     conexionsql.Close()
+                    conexionsqlcon.Close()
                     Exit Sub
                 Else
                     Rs.Close()
@@ -549,10 +553,13 @@ Public Class FrmProvNuevo
                 factno = InputBox("Ingrese el nuevo RUC/CI del proveedor ", "Actualizar RUC/CI")
                 If Trim(factno) = "" Then
                     conexionsql.Close()
+                    conexionsqlcon.Close()
                     Exit Sub
                 End If
                 If Trim(factno) = Trim(txtci1.Text) Then
                     MsgBox("Tiene que poner diferente el numero de ruc nuevo, imposible continuar")
+                    conexionsql.Close()
+                    conexionsqlcon.Close()
                     Exit Sub
                 End If
 
@@ -560,6 +567,7 @@ Public Class FrmProvNuevo
                 ' the two databases together.
                 conexionsql.BeginTrans()
                 conexionsqlcon.BeginTrans()
+                enTransaccion = True
 
                 Rs = New ADODB.Recordset
                 ' The new RUC must not belong to another supplier yet. This check runs before
@@ -569,6 +577,11 @@ Public Class FrmProvNuevo
                     conexionsql.Execute("update proveedores set ruc='" & SqlTexto(factno) & "' where ruc='" & SqlTexto(fact) & "'")
                 Else
                     MsgBox("Ruc existente, imposible continuar")
+                    Rs.Close()
+                    conexionsql.RollbackTrans()
+                    conexionsqlcon.RollbackTrans()
+                    conexionsql.Close()
+                    conexionsqlcon.Close()
                     Exit Sub
                 End If
                 Rs.Close()
@@ -602,6 +615,7 @@ Public Class FrmProvNuevo
                 ' order in step with the order of BeginTrans above.
                 conexionsql.CommitTrans()
                 conexionsqlcon.CommitTrans()
+                enTransaccion = False
 
                 conexionsql.Close()
                 conexionsqlcon.Close()
@@ -616,11 +630,14 @@ Public Class FrmProvNuevo
 
             End If
         Catch
-            conexionsql.RollbackTrans()
-            conexionsqlcon.RollbackTrans()
-            conexionsql.Close()
-            conexionsqlcon.Close()
-            MsgBox("Se produjo un error" & Err.Description, MsgBoxStyle.Critical, "titulo")
+            Dim mensaje As String = Err.Description
+            If enTransaccion Then
+                conexionsql.RollbackTrans()
+                conexionsqlcon.RollbackTrans()
+            End If
+            If conexionsql IsNot Nothing AndAlso conexionsql.State = ADODB.ObjectStateEnum.adStateOpen Then conexionsql.Close()
+            If conexionsqlcon IsNot Nothing AndAlso conexionsqlcon.State = ADODB.ObjectStateEnum.adStateOpen Then conexionsqlcon.Close()
+            MsgBox("Se produjo un error" & mensaje, MsgBoxStyle.Critical, "titulo")
         End Try
     End Sub
 
