@@ -12,6 +12,7 @@ Public Class FrmProvincias
         cn.CursorLocation = CursorLocationEnum.adUseClient
         cn.Open(NombreCONEXION & NombreBD & contraseñabd)
         Dim rs As New ADODB.Recordset
+        Try
         rs.Open("select codigo,nombre from provincias ORDER BY codigo", cn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
         'luego agregamos los datos a la cuadricula
         GRILLA.FormatString = "CODIGO |CONCEPTO                                                                                                                                        "
@@ -25,8 +26,10 @@ Public Class FrmProvincias
             rs.MoveNext()
         End While
 
-        rs.Close()
-        cn.Close()
+        Finally
+            If rs.State <> ObjectStateEnum.adStateClosed Then rs.Close()
+            cn.Close()
+        End Try
     End Sub
 
     Private Sub GRILLA_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles GRILLA.Enter
@@ -38,6 +41,7 @@ Public Class FrmProvincias
         If e.keyCode = Keys.Insert Then
             CODIGO = InputBox("Ingrese el codigo", "Codigo")
             NOMBRE = InputBox("Ingrese el nombre", "concepto")
+            If CODIGO = "" And NOMBRE = "" Then Exit Sub
             Dim cn As New ADODB.Connection
             cn.CursorLocation = CursorLocationEnum.adUseClient
             cn.Open(NombreCONEXION & NombreBD & contraseñabd)
@@ -45,14 +49,15 @@ Public Class FrmProvincias
             Dim cmd As New ADODB.Command
             cmd.ActiveConnection = cn
             cmd.CommandText = "insert into provincias (codigo,nombre)values (?,?)"
+            Try
             ' The size is kept at 1 or more because an empty entry, such as a cancelled InputBox,
             ' has length 0.
             cmd.Parameters.Append(cmd.CreateParameter("codigo", DataTypeEnum.adVarChar, ParameterDirectionEnum.adParamInput, Math.Max(1, Len(CODIGO)), CODIGO))
             cmd.Parameters.Append(cmd.CreateParameter("nombre", DataTypeEnum.adVarChar, ParameterDirectionEnum.adParamInput, Math.Max(1, Len(NOMBRE)), NOMBRE))
             cmd.Execute()
-
-
-            cn.Close()
+            Finally
+                cn.Close()
+            End Try
             MsgBox("Registro Ingresado", MsgBoxStyle.Information, "")
             ' The new row goes at the bottom; order by code returns only on reload.
             GRILLA.Rows = GRILLA.Rows + 1
@@ -83,14 +88,20 @@ Public Class FrmProvincias
                     Dim cmd As New ADODB.Command
                     cmd.ActiveConnection = cn
                     cmd.CommandText = "delete from provincias where codigo=?"
+                    Try
                     cmd.Parameters.Append(cmd.CreateParameter("codigo", DataTypeEnum.adVarChar, ParameterDirectionEnum.adParamInput, Math.Max(1, Len(codigoBorrar)), codigoBorrar))
                     cmd.Execute()
-
-                    cn.Close()
+                    Finally
+                        cn.Close()
+                    End Try
                     MsgBox("Registro eliminado", MsgBoxStyle.Information, "")
                     ' Reached only if Execute did not throw, so the grid row goes only after the
                     ' table row is deleted.
-                    GRILLA.RemoveItem(GRILLA.Row)
+                    If GRILLA.Rows > GRILLA.FixedRows + 1 Then
+                        GRILLA.RemoveItem(GRILLA.Row)
+                    Else
+                        GRILLA.Rows = GRILLA.FixedRows
+                    End If
                 Else
                 End If
             End If
