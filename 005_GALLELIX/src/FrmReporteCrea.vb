@@ -187,6 +187,8 @@ Public Class FrmReporteCrea
 
         Cnn.Open(NombreCONEXION & NombreBD & contraseñabd)
 
+        Try
+        Cnn.BeginTrans()
         Cnn.Execute("delete from generareporte where nombrereporte='" & SqlTexto(txtreporte.Text) & "'")
 
 
@@ -195,7 +197,14 @@ Public Class FrmReporteCrea
                     "" & Val(txtancho1.Text) & ", " & Val(txtancho2.Text) & " ," & Val(txtancho3.Text) & "," & Val(txtancho4.Text) & "," & Val(txtancho5.Text) & "," & Val(txtancho6.Text) & "," & Val(txtancho7.Text) & "," & Val(txtancho8.Text) & ",   " & Val(chktotal2.Checked) & "," & Val(chktotal3.Checked) & "," & Val(chktotal4.Checked) & "," & Val(chktotal5.Checked) & "," & Val(chktotal6.Checked) & "," & Val(chktotal7.Checked) & "," & Val(chktotal8.Checked) & ",  '" & SqlTexto(txtformato.Text) & "'," & Val(chkaexcel.Checked) & ",'" & SqlTexto(txtorderby.Text) & "'," & Val(chkestadistico.Checked) & ",'" & SqlTexto(txtcamposvisibles.Text) & "')")
 
 
-        Cnn.Close()
+            Cnn.CommitTrans()
+        Catch ex As Exception
+            Cnn.RollbackTrans()
+            MsgBox("Se produjo un error " & ex.Message, MsgBoxStyle.Critical, "titulo")
+            Exit Sub
+        Finally
+            Cnn.Close()
+        End Try
         MsgBox("Registro guardado ", MsgBoxStyle.Information, "Informacion")
         activarnuevo()
     End Sub
@@ -280,9 +289,9 @@ Public Class FrmReporteCrea
             .Columns(4).Width = 100
             .Columns(5).Width = 100
 
-            .Columns(0).HeaderText = "MODULO"
-            .Columns(1).HeaderText = "NOMBRE REPORTE"
-            .Columns(2).HeaderText = "TITULO"
+            .Columns(0).HeaderText = "NOMBRE REPORTE"
+            .Columns(1).HeaderText = "TITULO"
+            .Columns(2).HeaderText = "MODULO"
 
             .VirtualMode = True
 
@@ -367,6 +376,7 @@ Public Class FrmReporteCrea
 
         Rst.Close()
         Cnn.Close()
+        Cnnkar.Close()
     End Sub
 
 
@@ -375,7 +385,7 @@ Public Class FrmReporteCrea
     End Sub
 
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
-        txtreporte.Text = DataGridView1.SelectedCells(0).Value.ToString
+        txtreporte.Text = DataGridView1.CurrentRow.Cells(0).Value.ToString
 
         PresentarReporte()
         TabControl1.SelectedIndex = 0
