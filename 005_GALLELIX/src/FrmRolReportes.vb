@@ -209,6 +209,7 @@ Public Class FrmRolReportes
             ' sigfech, as in the clock query.
             Conexion.Execute("insert into rephoras(fecha,codigo,nombre,entrada,salida,horas) values(" & sigfech & Format(DateValue(GRILLA.TextMatrix(canter, 0)), FORMATF) & sigfech & ",'" & Replace(GRILLA.TextMatrix(canter, 1), "'", "''") & "','" & Replace(GRILLA.TextMatrix(canter, 2), "'", "''") & "','" & GRILLA.TextMatrix(canter, 3) & "','" & GRILLA.TextMatrix(canter, 4) & "','" & GRILLA.TextMatrix(canter, 5) & "')")
         Next canter
+        Conexion.Close()
 
         SaveSetting(NOMBREINFACO, "EMPRESA", "DIRECTACTUAL", DIRECTORIOACTUAL)
         ' Runs after the inserts, because the report reads the rephoras table filled above.
@@ -318,7 +319,10 @@ Public Class FrmRolReportes
         appexcel.UserControl = True
         ' The workbook is saved per year, so running the export again for the same year targets
         ' the same file name.
-        objx.SaveAs("C:\" & NOMBREINFACO & "\ROLANUAL" & Year(DTDESDE.Value) & ".XLS")
+        Try
+            objx.SaveAs("C:\" & NOMBREINFACO & "\ROLANUAL" & Year(DTDESDE.Value) & ".XLS")
+        Catch ex As System.Runtime.InteropServices.COMException
+        End Try
 
     End Sub
 
