@@ -62,6 +62,10 @@ Partial Public Class FrmSRIunirempresas
         If chkcontable.Checked = True Then
 
             RStempcontadependiente = New ADODB.Recordset
+            connbase2.Close()
+            connbase2 = New ADODB.Connection
+            connbase2.CursorLocation = 3
+            connbase2.Open("Provider=MSDataShape;DSN=" & NOMBREODBC & EncontrarNumeroLocal(cmblocal1.Text) & ";uid=" & ODBCUID & ";pwd=" & ODBCCLAVE)
             RStempcontadependiente.Open("select * from CIERRES", connbase2, CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
             While RStempcontadependiente.EOF = False
 
@@ -75,6 +79,10 @@ Partial Public Class FrmSRIunirempresas
                 RStempcontadependientef.Open("select * from CIERRES WHERE YEAR(FECHA)=" & Year(CDate(RStempcontadependiente.Fields("FECHA").Value)), connbase1, CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
                 If RStempcontadependientef.EOF = True Then
                     MsgBox("No se ha cerrado el año " & Year(CDate(RStempcontadependiente.Fields("FECHA").Value)) & " en la empresa 2,imposible unificar contablemente", MsgBoxStyle.Critical)
+                    RStempcontadependientef.Close()
+                    connbase1.Close()
+                    RStempcontadependiente.Close()
+                    connbase2.Close()
                     Exit Sub
                 End If
                 RStempcontadependientef.Close()
@@ -112,7 +120,11 @@ Partial Public Class FrmSRIunirempresas
 
             While RStempcontadependiente.EOF = False
 
-                connbase1.Execute("DROP TABLE C" & Year(CDate(RStempcontadependiente.Fields("FECHA").Value)) & " ")
+                Try
+                    connbase1.Execute("DROP TABLE C" & Year(CDate(RStempcontadependiente.Fields("FECHA").Value)) & " ")
+                Catch
+                    'la tabla del año puede no existir todavia
+                End Try
                 connbase1.Execute("SELECT * INTO C" & Year(CDate(RStempcontadependiente.Fields("FECHA").Value)) & " FROM CUENTAS")
 
                 connbase1.Execute("delete from C" & Year(CDate(RStempcontadependiente.Fields("FECHA").Value)) & " ")
@@ -127,7 +139,7 @@ Partial Public Class FrmSRIunirempresas
                     connbase1.Execute("insert into C" & Year(CDate(RStempcontadependiente.Fields("FECHA").Value)) & "(cuenta,nombrecuenta,nivel,tipo," & _
                                       "tipocuenta,saldoinicial,enero,febrero,marzo,abril,mayo,junio,julio,agosto,septiembre,octubre,noviembre,diciembre,CUENTANIF) " & _
                                       " values('" & RSVERIFICA.Fields("cuenta").Value & "','" & _
-                                      RSVERIFICA.Fields("NOMBREcuenta").Value & "'," & RSVERIFICA.Fields("NIVEL").Value & ",'" & RSVERIFICA.Fields("TIPO").Value & "','" & _
+                                      Convert.ToString(RSVERIFICA.Fields("NOMBREcuenta").Value).Replace("'", "''") & "'," & RSVERIFICA.Fields("NIVEL").Value & ",'" & RSVERIFICA.Fields("TIPO").Value & "','" & _
                                       RSVERIFICA.Fields("TIPOCUENTA").Value & "'," & RSVERIFICA.Fields("SALDOINICIAL").Value & "," & RSVERIFICA.Fields("enero").Value & _
                                        "," & RSVERIFICA.Fields("febrero").Value & "," & RSVERIFICA.Fields("marzo").Value & "," & RSVERIFICA.Fields("abril").Value & "," & RSVERIFICA.Fields("mayo").Value & "," & RSVERIFICA.Fields("junio").Value & "," & RSVERIFICA.Fields("julio").Value & "," & _
                                        RSVERIFICA.Fields("agosto").Value & "," & RSVERIFICA.Fields("septiembre").Value & "," & RSVERIFICA.Fields("octubre").Value & "," & RSVERIFICA.Fields("noviembre").Value & "," & RSVERIFICA.Fields("diciembre").Value & ",'" & RSVERIFICA.Fields("cuentaNIF").Value & "')")
@@ -182,6 +194,7 @@ Partial Public Class FrmSRIunirempresas
             RStempcontadependiente.Close()
 
             connbase2.Close()
+            connbase1.Close()
 
 
             If numerocuentas2 <> numerocuentas1 Then
@@ -247,7 +260,7 @@ Partial Public Class FrmSRIunirempresas
             While RStempcontadependiente.EOF = False
                 cignorar.Execute("insert into cuentas(cuenta,nombrecuenta,nivel,tipo," & _
                                  "tipocuenta,saldoinicial)  values('" & RStempcontadependiente.Fields("cuenta").Value & "','" & _
-                                 RStempcontadependiente.Fields("NOMBREcuenta").Value & "'," & RStempcontadependiente.Fields("NIVEL").Value & ",'" & RStempcontadependiente.Fields("TIPO").Value & "','" & _
+                                 Convert.ToString(RStempcontadependiente.Fields("NOMBREcuenta").Value).Replace("'", "''") & "'," & RStempcontadependiente.Fields("NIVEL").Value & ",'" & RStempcontadependiente.Fields("TIPO").Value & "','" & _
                                  RStempcontadependiente.Fields("TIPOCUENTA").Value & "'," & RStempcontadependiente.Fields("SALDOINICIAL").Value & ")")
 
                 RStempcontadependiente.MoveNext()
@@ -302,7 +315,7 @@ Partial Public Class FrmSRIunirempresas
         While rstemp.EOF = False
             cignorar.Execute("insert into clientes(ruc,nombre,direccion,telefono,tipoid,PARTEREL) " & _
                             " values('" & rstemp.Fields("ruc").Value & "','" & _
-                            rstemp.Fields("nombre").Value & "','" & _
+                            Convert.ToString(rstemp.Fields("nombre").Value).Replace("'", "''") & "','" & _
                             rstemp.Fields("direccion").Value & "','" & _
                             rstemp.Fields("telefono").Value & "','" & _
                             rstemp.Fields("tipoid").Value & "','" & _
@@ -338,7 +351,7 @@ Partial Public Class FrmSRIunirempresas
             'busca o ingresa el proveedor
             cignorar.Execute("insert into proveedores(ruc,nombre,direccion,telefono,PARTEREL,tipoid) " & _
                             " values('" & rstemp.Fields("ruc").Value & "','" & _
-                            rstemp.Fields("nombre").Value & "','" & _
+                            Convert.ToString(rstemp.Fields("nombre").Value).Replace("'", "''") & "','" & _
                             rstemp.Fields("direccion").Value & "','" & _
                             rstemp.Fields("telefono").Value & "','" & _
                             rstemp.Fields("PARTEREL").Value & "','" & _
@@ -458,6 +471,8 @@ Partial Public Class FrmSRIunirempresas
 
 
 
+        connbase2.Close()
+
         '=====================================================================================
         '=================================== SUCURSALES/LOCAL 2 ==============================
         '=====================================================================================
@@ -523,7 +538,7 @@ Partial Public Class FrmSRIunirempresas
             If rscuentas.EOF = True Then
                 cignorar.Execute("insert into clientes(ruc,nombre,direccion,telefono,tipoid,PARTEREL) " & _
                                 " values('" & rstemp.Fields("ruc").Value & "','" & _
-                                rstemp.Fields("nombre").Value & "','" & _
+                                Convert.ToString(rstemp.Fields("nombre").Value).Replace("'", "''") & "','" & _
                                 rstemp.Fields("direccion").Value & "','" & _
                                 rstemp.Fields("telefono").Value & "','" & _
                                rstemp.Fields("tipoid").Value & "','" & _
@@ -562,7 +577,7 @@ Partial Public Class FrmSRIunirempresas
             If rscuentas.EOF = True Then
                 cignorar.Execute("insert into proveedores(ruc,nombre,direccion,telefono,PARTEREL,tipoid) " & _
                                 " values('" & rstemp.Fields("ruc").Value & "','" & _
-                                rstemp.Fields("nombre").Value & "','" & _
+                                Convert.ToString(rstemp.Fields("nombre").Value).Replace("'", "''") & "','" & _
                                 rstemp.Fields("direccion").Value & "','" & _
                                 rstemp.Fields("telefono").Value & "','" & _
                                 rstemp.Fields("PARTEREL").Value & "','" & _
@@ -675,7 +690,7 @@ Partial Public Class FrmSRIunirempresas
         rstemp.Open("select * from notadebitocab WHERE DESCRIPCION<>'SALDO INICIAL'", connbase2, CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
         While rstemp.EOF = False
             cignorar.Execute("insert into notadebitocab(REFINGRESO,fecha,FACTURAPROVEEDOR,PROVEEDOR,DESCRIPCION,ESTADO,DESCUENTO,IVA,PAGO,APAGAR,CONTADO,CREDITO,CHEQUE,NUMCHEQUE,banco,transporte,numeroretencion,valorretencion,bodegac,tparcial,tvalordescuento,tsubtotal,ttransporte,tvalorsiniva,tvaloriva,ttotal,HORA,MINUTO,USUARIO,tsubtotalsiniva,tsubtotalconiva,fechacreacion,numeroautorizacion,codigoretencion,fechacaduca,codigosustento,numeroautorizacionretencion,bienoservicio,plazo,nfactura,ice) " & _
-                             " values(" & rstemp.Fields("refingreso").Value + 10000 & "," & sigfech & Format(rstemp.Fields("fecha").Value, FORMATF) & sigfech & ",'" & _
+                             " values(" & rstemp.Fields("refingreso").Value + 100000 & "," & sigfech & Format(rstemp.Fields("fecha").Value, FORMATF) & sigfech & ",'" & _
                              rstemp.Fields("FACTURAPROVEEDOR").Value & "','" & rstemp.Fields("PROVEEDOR").Value & "','" & rstemp.Fields("DESCRIPCION").Value & "','" & rstemp.Fields("ESTADO").Value & "'," & rstemp.Fields("DESCUENTO").Value & "," & rstemp.Fields("IVA").Value & ",'" & rstemp.Fields("PAGO").Value & "'," & rstemp.Fields("APAGAR").Value & "," & rstemp.Fields("CONTADO").Value & "," & rstemp.Fields("CREDITO").Value & "," & rstemp.Fields("CHEQUE").Value & ",'" & rstemp.Fields("NUMCHEQUE").Value & "','" & rstemp.Fields("banco").Value & "'," & rstemp.Fields("transporte").Value & ",'" & rstemp.Fields("numeroretencion").Value & "'," & rstemp.Fields("valorretencion").Value & ",'" & rstemp.Fields("bodegac").Value & "'," & rstemp.Fields("tparcial").Value & "," & _
                              rstemp.Fields("tvalordescuento").Value & "," & rstemp.Fields("tsubtotal").Value & "," & rstemp.Fields("ttransporte").Value & "," & rstemp.Fields("tvalorsiniva").Value & "," & rstemp.Fields("tvaloriva").Value & "," & rstemp.Fields("ttotal").Value & "," & rstemp.Fields("HORA").Value & "," & rstemp.Fields("MINUTO").Value & ",'" & rstemp.Fields("USUARIO").Value & "'," & rstemp.Fields("tsubtotalsiniva").Value & "," & rstemp.Fields("tsubtotalconiva").Value & "," & sigfech & Format(rstemp.Fields("fechacreacion").Value, FORMATF) & sigfech & ",'" & rstemp.Fields("numeroautorizacion").Value & "','" & _
                               rstemp.Fields("codigoretencion").Value & "','" & rstemp.Fields("fechacaduca").Value & "','" & rstemp.Fields("codigosustento").Value & "','" & rstemp.Fields("numeroautorizacionretencion").Value & "','" & rstemp.Fields("bienoservicio").Value & "','" & rstemp.Fields("plazo").Value & "','" & rstemp.Fields("nfactura").Value & "'," & rstemp.Fields("ice").Value & ")")
