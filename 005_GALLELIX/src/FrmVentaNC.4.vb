@@ -34,8 +34,8 @@ Partial Public Class FrmVentaNC
             If g.Col <> 0 Then g.Text = g.Text & Chr(e.keyAscii)
         End If
         ' Totals are recomputed on every key in columns 3 and up. This runs before the decimal and
-        ' stock checks below, so those corrections only show up in the totals on the next
-        ' recalculation.
+        ' stock checks below, so the decimal correction only shows up in the totals on the next
+        ' recalculation; the stock check recalculates them itself.
         If g.Col > 2 Then
             Totales()
             g.Focus()
@@ -58,6 +58,7 @@ Partial Public Class FrmVentaNC
             If check1.CheckState = CheckState.Unchecked Then
                 MsgBox("Stock no disponible, MAXIMO ->" & Val(g.TextMatrix(g.Row, 6)), MsgBoxStyle.Information, "INFORMACION")
                 g.TextMatrix(g.Row, 3) = Val(g.TextMatrix(g.Row, 6))
+                Totales()
                 g.Focus()
             End If
         End If
@@ -65,7 +66,7 @@ Partial Public Class FrmVentaNC
     ''' <summary>
     ''' Rows marked "*" in column 7 form the taxed base. Every other row goes into the untaxed sum.
     ''' Example: 2 x 10.00 marked "*", 1 x 5.00 unmarked, 10% discount, 12% tax and no transport
-    ''' give a subtotal of 25.00, a discount of 2.00, txtiva 18.00, txtiva0 4.50, tax 2.16 and a
+    ''' give a subtotal of 25.00, a discount of 2.50, txtiva 18.00, txtiva0 4.50, tax 2.16 and a
     ''' total of 24.66.
     ''' </summary>
     Sub Totales()
@@ -97,7 +98,7 @@ Partial Public Class FrmVentaNC
         txtiva.Text = 0
         txtiva0.Text = 0
         txtdescuento.Text = 0
-        txtdescuento.Text = Format((Val(txtdescuentoporc.Text) * sinivav) / 100, "0.00")
+        txtdescuento.Text = Format((Val(txtdescuentoporc.Text) * (sinivav + nograbaiva)) / 100, "0.00")
         If sinivav <> 0 Then txtiva.Text = Format(Val(sinivav) - ((Val(txtdescuentoporc.Text) * Val(sinivav)) / 100), "0.00")
         If nograbaiva <> 0 Then txtiva0.Text = Format(Val(nograbaiva) - ((Val(txtdescuentoporc.Text) * Val(nograbaiva)) / 100), "0.00")
         ' Tax is charged only on the discounted "*" base.
@@ -174,8 +175,8 @@ Partial Public Class FrmVentaNC
                         g.Focus()
                         Return conse
                     End If
-                    Rq.Close()
                 End If
+                Rq.Close()
             End If
         Next
         Cn.Close()
