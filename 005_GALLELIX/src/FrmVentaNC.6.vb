@@ -34,19 +34,20 @@ Partial Public Class FrmVentaNC
         CON.CursorLocation = 3
 
         CON.Open(NombreCONEXION & NombreBD & contraseñabd)
+        Try
 
         ' Nulls are filled in first so the warehouse and amount comparisons below never see Null.
         ' Access needs isnull(), other engines need "is null".
         If TipoBase = "ACCESS" Then
-            CON.Execute("update egresocab set bodegac='1' where isnull(bodegac)")
-            CON.Execute("update egresocab set contado=0 where isnull(contado)")
-            CON.Execute("update egresocab set credito=0 where isnull(credito)")
-            CON.Execute("update egresocab set descuento=0 where isnull(descuento)")
+            CON.Execute("update " & TABLAVENTA & " set bodegac='1' where isnull(bodegac)")
+            CON.Execute("update " & TABLAVENTA & " set contado=0 where isnull(contado)")
+            CON.Execute("update " & TABLAVENTA & " set credito=0 where isnull(credito)")
+            CON.Execute("update " & TABLAVENTA & " set descuento=0 where isnull(descuento)")
         Else
-            CON.Execute("update egresocab set bodegac='1' where bodegac is null")
-            CON.Execute("update egresocab set contado=0 where contado is null")
-            CON.Execute("update egresocab set credito=0 where credito is null")
-            CON.Execute("update egresocab set descuento=0 where descuento is null")
+            CON.Execute("update " & TABLAVENTA & " set bodegac='1' where bodegac is null")
+            CON.Execute("update " & TABLAVENTA & " set contado=0 where contado is null")
+            CON.Execute("update " & TABLAVENTA & " set credito=0 where credito is null")
+            CON.Execute("update " & TABLAVENTA & " set descuento=0 where descuento is null")
         End If
 
 
@@ -82,6 +83,7 @@ Partial Public Class FrmVentaNC
             If Reg.Fields("bodegac").Value <> CODIGOBODEGA Then
                 MsgBox("Esta Factura esta en diferente bodega, cambie o establezca a la bodega " & Reg.Fields("bodegac").Value & " que registro esta venta", MsgBoxStyle.Critical, "Informacion")
                 txtnumfactura.Text = ""
+                txtnumfactura.Enabled = True
                 Reg.Close()
                 CON.Close()
                 Exit Sub
@@ -94,6 +96,7 @@ Partial Public Class FrmVentaNC
                 Reg.Close()
                 CON.Close()
                 txtnumfactura.Text = ""
+                txtnumfactura.Enabled = True
                 Exit Sub
 
             End If
@@ -156,6 +159,7 @@ Partial Public Class FrmVentaNC
             Else
                 MsgBox("Esta factura esta eliminada", vbInformation, "Información")
                 txtnumfactura.Text = ""
+                txtnumfactura.Enabled = True
             End If
             ' The detail grid is enabled only when the document header exists.
             g.Enabled = True
@@ -177,7 +181,7 @@ Partial Public Class FrmVentaNC
         If TipoBase = "ACCESS" Then
             CON.Execute("UPDATE productosFactura,OTRASNOTASCREDITO SET productosFactura.STOCK= productosFactura.STOCK-OTRASNOTASCREDITO.CANTIDAD WHERE productosFactura.CODIGO=OTRASNOTASCREDITO.CODIGO")
         Else
-            CON.Execute("UPDATE productosFactura SET productosFactura.STOCK= productosFactura.STOCK-OTRASNOTASCREDITO.CANTIDAD from productosFactura,OTRASNOTASCREDITO WHERE productosFactura.CODIGO=OTRASNOTASCREDITO.CODIGO")
+            CON.Execute("UPDATE productosFactura SET productosFactura.STOCK= productosFactura.STOCK-(SELECT SUM(OTRASNOTASCREDITO.CANTIDAD) FROM OTRASNOTASCREDITO WHERE OTRASNOTASCREDITO.CODIGO=productosFactura.CODIGO) WHERE productosFactura.CODIGO IN (SELECT OTRASNOTASCREDITO.CODIGO FROM OTRASNOTASCREDITO)")
         End If
 
         ' Items fully credited, or left with less than 0.01 (for example 5 sold minus 5 credited,
@@ -186,6 +190,10 @@ Partial Public Class FrmVentaNC
 
 
         CON.Close()
+        Finally
+            If Reg IsNot Nothing AndAlso Reg.State <> 0 Then Reg.Close()
+            If CON.State <> 0 Then CON.Close()
+        End Try
 
         PresentarCli()
 

@@ -898,6 +898,27 @@ Public Class VentasTests
         nc.cmbtipodoc.Text = "FACTURA"
     End Sub
 
+    ' J52: with two earlier credit notes of 1 unit each on an invoice of 6, the invoice's line
+    ' offers the 4 units still open for credit.
+    <Fact>
+    Public Sub NotaDeCreditoDescuentaTodasLasNotasAnteriores()
+        Dim v = AbrirVenta()
+        v.Button4.PerformClick()
+        Dim factura = Vender(v, "6")
+        NotaDeCredito(factura, "1")
+        NotaDeCredito(factura, "1")
+        Dim nc = GALLELIX.My.MyProject.Forms.FrmVentaNC
+        nc.Button4.PerformClick()
+        Using d As New Dialogos(ElegirEnLista(factura))
+            Tecla(nc.txtnumfactura, Keys.F1)
+        End Using
+        nc.g.Row = 1 : nc.g.Col = 1
+        Using d As New Dialogos(Elegir("PRODUCTO VENTAS"))
+            Tecla(nc.g, Keys.F1)
+        End Using
+        Assert.Equal("4", nc.g.get_TextMatrix(1, 6))
+    End Sub
+
     ' J62 + J63: a saved debit note is found by date and its journal entry (NDCLI-) is shown
     ' through PrParametros /REPDIARIOUNO.
     <Fact>
