@@ -30,12 +30,13 @@ Partial Public Class FrmVentaND
             Totales()
             g.Focus()
         End If
-        ' This runs after Totales in the same keypress, so the clamped quantity reaches the totals
-        ' only at the next recalculation. When check1 is ticked, quantities above stock are kept.
+        ' This runs after Totales in the same keypress, so the totals are recalculated once the
+        ' quantity is clamped. When check1 is ticked, quantities above stock are kept.
         If g.Col = 3 And Val(g.TextMatrix(g.Row, 3)) > Val(g.TextMatrix(g.Row, 6)) Then
             If check1.CheckState = CheckState.Unchecked Then
                 MsgBox("Stock no disponible, MAXIMO ->" & Val(g.TextMatrix(g.Row, 6)), MsgBoxStyle.Information, "INFORMACION")
                 g.TextMatrix(g.Row, 3) = Val(g.TextMatrix(g.Row, 6))
+                Totales()
                 g.Focus()
             End If
         End If
@@ -76,11 +77,11 @@ Partial Public Class FrmVentaND
         txtiva.Text = 0
         txtiva0.Text = 0
         txtdescuento.Text = 0
-        ' The discount amount is taken from the starred base only, yet the lines below reduce both
+        ' The discount amount is taken from both bases, and the lines below reduce both
         ' bases by the same percentage. With a starred base of 100, an unstarred base of 50, 10%
-        ' discount and 12% VAT: discount 10.00, txtiva 90.00, txtiva0 45.00, VAT 10.80, total
+        ' discount and 12% VAT: discount 15.00, txtiva 90.00, txtiva0 45.00, VAT 10.80, total
         ' 145.80 plus transport.
-        txtdescuento.Text = Format(Val(txtdescuentoporc.Text) * st / 100, "0.00")
+        txtdescuento.Text = Format(Val(txtdescuentoporc.Text) * (st + st0) / 100, "0.00")
         If st <> 0 Then txtiva.Text = Format(Val(st) - Val(txtdescuentoporc.Text) * Val(st) / 100, "0.00")
         If st0 <> 0 Then txtiva0.Text = Format(Val(st0) - Val(txtdescuentoporc.Text) * Val(st0) / 100, "0.00")
         txtvaloriva.Text = Format(Val(txtiva.Text) * Val(txtivaporc.Text) / 100, "0.00")
@@ -148,8 +149,8 @@ Partial Public Class FrmVentaND
                         g.Focus()
                         Exit Function
                     End If
-                    rr.Close()
                 End If
+                rr.Close()
             End If
         Next
         A1.Close()
