@@ -180,12 +180,12 @@ Partial Public Class FrmVentaND
         End If
         ' An empty result or a NULL maximum means no note has been numbered for this point of sale
         ' yet, so numbering starts at 1. Otherwise a maximum of 41 gives 42.
-        If Not r.EOF AndAlso Not IsDBNull(r.Fields("maximo").Value) Then
+        If r.State = ObjectStateEnum.adStateOpen AndAlso Not r.EOF AndAlso Not IsDBNull(r.Fields("maximo").Value) Then
             numeroegreso = r.Fields("maximo").Value + 1
         Else
             numeroegreso = 1
         End If
-        r.Close()
+        If r.State = ObjectStateEnum.adStateOpen Then r.Close()
         Conn.Close()
         If cmbtipodoc.Text = "FACTURA" Then txtnumero.Text = GetSetting(NOMBREINFACO, "DATOSBASICOS", "FPUNTOVENTAND", "001-001-") & EncerarPuntoemision(numeroegreso, 7)
     End Sub
