@@ -72,6 +72,7 @@ Partial Public Class FrmVentaND
             If rs.Fields("bodegac").Value <> CODIGOBODEGA Then
                 MsgBox("Esta Factura esta en diferente bodega, cambie o establezca a la bodega " & rs.Fields("bodegac").Value & " que registro esta venta", MsgBoxStyle.Critical, "Informacion")
                 txtnumfactura.Text = ""
+                txtnumfactura.Enabled = True
                 rs.Close()
                 con.Close()
                 Exit Sub
@@ -84,6 +85,7 @@ Partial Public Class FrmVentaND
                 rs.Close()
                 con.Close()
                 txtnumfactura.Text = ""
+                txtnumfactura.Enabled = True
                 Exit Sub
             End If
 
@@ -125,6 +127,7 @@ Partial Public Class FrmVentaND
             Else
                 MsgBox("Esta factura esta eliminada", MsgBoxStyle.Information, "Información")
                 txtnumfactura.Text = ""
+                txtnumfactura.Enabled = True
             End If
 
             g.Enabled = True
@@ -152,7 +155,7 @@ Partial Public Class FrmVentaND
             ' those notes.
             con.Execute("UPDATE productosFactura,OTRASNOTASCREDITO SET productosFactura.STOCK= productosFactura.STOCK-OTRASNOTASCREDITO.CANTIDAD WHERE productosFactura.CODIGO=OTRASNOTASCREDITO.CODIGO")
         Else
-            con.Execute("UPDATE productosFactura SET productosFactura.STOCK= productosFactura.STOCK-OTRASNOTASCREDITO.CANTIDAD from productosFactura,OTRASNOTASCREDITO WHERE productosFactura.CODIGO=OTRASNOTASCREDITO.CODIGO")
+            con.Execute("UPDATE productosFactura SET productosFactura.STOCK= productosFactura.STOCK-(SELECT SUM(O.CANTIDAD) FROM OTRASNOTASCREDITO O WHERE O.CODIGO=productosFactura.CODIGO) WHERE EXISTS (SELECT 1 FROM OTRASNOTASCREDITO O WHERE O.CODIGO=productosFactura.CODIGO)")
         End If
 
         ' Products fully covered by earlier notes are removed. The 0.01 threshold also drops
