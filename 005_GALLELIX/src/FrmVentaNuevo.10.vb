@@ -157,7 +157,7 @@ Partial Public Class FrmVentaNuevo
         Dim count As Integer = 0
         Dim Fila As DataGridViewRow
         Dim Columna As DataGridViewColumn
-        Dim z As Long
+        Static z As Long
         ' Calculate the number of lines per page.
         ' Print each line in the DataGridView.
 
@@ -239,7 +239,7 @@ Partial Public Class FrmVentaNuevo
         Dim Lon As Object
         Dim NuevoTexto As Object
 
-        If e.keyCode = Keys.Delete And g.Col <> 10 Then
+        If e.keyCode = Keys.Delete And Me.grillatipopagosri.Col <> 10 Then
             Me.grillatipopagosri.Text = ("")
 
         End If
