@@ -86,7 +86,7 @@ Partial Public Class FrmVentaNuevo
     End Sub
 
     Private Sub btn_SEI_seleccion_Click(sender As Object, e As EventArgs) Handles btn_SEI_seleccion.Click
-        On Error Resume Next
+        On Error GoTo ErrorHandler
         Dim tst As New ADODB.Connection
         ' A client-side cursor is needed so RecordCount gives the real row count for the loop
         ' below.
@@ -113,6 +113,12 @@ Partial Public Class FrmVentaNuevo
         End If
 
 
+        consulta.Open("SELECT seleccion,codigo,cantidad FROM SEI WHERE SELECCION = " & seleccion_actual, tst, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
+        If consulta.EOF Then
+            consulta.Close()
+            tst.Close()
+            Exit Sub
+        End If
         'SI LA VENTA ACTUAL YA TIENE DATOS, SE CREA UNA NUEVA
         RESPUESTA = MsgBox("¿Desea crear una nueva venta para incluir la selección SEI?", MsgBoxStyle.YesNo)
         If RESPUESTA = vbYes Then
@@ -123,7 +129,6 @@ Partial Public Class FrmVentaNuevo
         ' Removes the leading space left when the concept was empty.
         txtconcepto.Text = Trim(txtconcepto.Text)
 
-        consulta.Open("SELECT seleccion,codigo,cantidad FROM SEI WHERE SELECCION = " & seleccion_actual, tst, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If consulta.EOF = False Then
             'INGRESAMOS LOS PRODUCTOS LEÍDOS DE LA SELECCION SEI ACTUAL
             For i = 1 To consulta.RecordCount
@@ -161,6 +166,10 @@ Partial Public Class FrmVentaNuevo
         Next
         Totales()
         txtruc.Focus()
+        Exit Sub
+ErrorHandler:
+        If tst.State = ADODB.ObjectStateEnum.adStateOpen Then tst.Close()
+        MsgBox("No se pudo importar la selección SEI: " & Err.Description, MsgBoxStyle.Critical)
     End Sub
 
 
