@@ -15,6 +15,7 @@ Partial Public Class FrmVentaNuevo
         Dim ttotal As Double
         Dim i As Integer
         Dim reco As New ADODB.Recordset
+        Try
         ' All three fonts are Arial 8, so choosing printFont_peq or printFont_gra changes no size
         ' until these sizes differ.
         printFont = New Font("Arial", 8)
@@ -151,11 +152,11 @@ Partial Public Class FrmVentaNuevo
             ' next line, which starts at the left edge.
             e.Graphics.DrawString(Mid(descripcionproducto, 1, 20), printFont, Brushes.Black, i + 30, line, New StringFormat)
 
-            stringsize = e.Graphics.MeasureString(Format(preciod, "0.00"), printFont)
+            stringsize = e.Graphics.MeasureString(Format(Val(preciod), "0.00"), printFont)
             widthoftext = stringsize.Width
             e.Graphics.DrawString(Format(Val(preciod), "0.00"), printFont, Brushes.Black, i + 210 - widthoftext, line, New StringFormat)
 
-            stringsize = e.Graphics.MeasureString(Format(subtotal, "0.00"), printFont)
+            stringsize = e.Graphics.MeasureString(Format(Val(subtotal), "0.00"), printFont)
             widthoftext = stringsize.Width
             e.Graphics.DrawString(Format(Val(subtotal), "0.00"), printFont, Brushes.Black, i + 250 - widthoftext, line, New StringFormat)
 
@@ -220,7 +221,10 @@ Partial Public Class FrmVentaNuevo
         widthoftext = stringsize.Width
         e.Graphics.DrawString(Format(tsubtotalsiniva + tsubtotalconiva + tvaloriva, "0.00"), printFont_gra, Brushes.Black, i + 250 - widthoftext, line, New StringFormat)
 
-        conelimina.Close()
+        Finally
+            If reco.State = ADODB.ObjectStateEnum.adStateOpen Then reco.Close()
+            conelimina.Close()
+        End Try
 
         ' The whole receipt is drawn on one page; an item list longer than the page is not
         ' continued on a second page.
