@@ -102,7 +102,7 @@ Partial Public Class FrmVentaNuevo
         On Error Resume Next
         ' Rows are walked bottom-up so that RemoveItem does not shift rows still to be checked.
         For item = FrmPantallaCuentaCli.grilla.Rows - 1 To 1 Step -1
-            If Val(FrmPantallaCuentaCli.grilla.TextMatrix(item, 3)) = 0 And Val(FrmPantallaCuentaCli.grilla.TextMatrix(item, 4)) = 0 Then
+            If CDbl(FrmPantallaCuentaCli.grilla.TextMatrix(item, 3)) = 0 And CDbl(FrmPantallaCuentaCli.grilla.TextMatrix(item, 4)) = 0 Then
                 FrmPantallaCuentaCli.grilla.RemoveItem(item)
             End If
         Next
