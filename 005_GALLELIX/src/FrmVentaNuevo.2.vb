@@ -23,6 +23,10 @@ Partial Public Class FrmVentaNuevo
         txttransnombre.Text = ""
         txttransruc.Text = ""
         txtplacas.Text = ""
+        txtnumguia.Text = ""
+        txtdocaduanero.Text = ""
+        txtcodigoestablecimiento.Text = ""
+        txtruta.Text = ""
         Dim egreso As String = "egresocab"
         Dim egresodet As String = "egresodet"
         Dim cuentacliente As String = "clientecuenta"
@@ -56,6 +60,7 @@ Partial Public Class FrmVentaNuevo
         Dim CON As New ADODB.Connection
         CON.CursorLocation = CursorLocationEnum.adUseClient
         CON.Open(NombreCONEXION & NombreBD & contraseñabd)
+        Try
 
         '*****************PRESENTAR EN LA FACTURA***************
         txtvendedor.Text = ""
@@ -333,7 +338,9 @@ Partial Public Class FrmVentaNuevo
             TabControl.Visible = False
         End If
         rs1.Close()
+        Finally
         CON.Close()
+        End Try
         ' Totals are recalculated from the grids even when no document row was found.
         Totales()
 
