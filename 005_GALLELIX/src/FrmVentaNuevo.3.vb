@@ -1,4 +1,5 @@
 Imports ADODB
+Imports System.Globalization
 
 Partial Public Class FrmVentaNuevo
     Inherits System.Windows.Forms.Form
@@ -53,7 +54,11 @@ Partial Public Class FrmVentaNuevo
         ' Copies the whole primary screen, not only this form, so the saved image shows whatever
         ' was visible at that moment.
         g.CopyFromScreen(0, 0, 0, 0, tamaño)
+        g.Dispose()
+        objGrafico.Dispose()
+        Dim imagenAnterior As Image = picCaptura.Image
         picCaptura.Image = imagen
+        If imagenAnterior IsNot Nothing Then imagenAnterior.Dispose()
         ' The file name is only the document number, e.g.
         ' C:\<NOMBREINFACO>\imagenes\AnulaVenta125.jpg, so voiding the same number from another
         ' document type reuses that name.
@@ -77,6 +82,21 @@ Partial Public Class FrmVentaNuevo
         Next
         Return cmd
     End Function
+
+    Private Function NumeroSQL(ByVal valor As Object) As String
+        Return Convert.ToString(valor, CultureInfo.InvariantCulture)
+    End Function
+
+    Private Sub CerrarConexion(ByVal conexion As ADODB.Connection)
+        Try
+            conexion.RollbackTrans()
+        Catch
+        End Try
+        Try
+            If conexion.State <> ObjectStateEnum.adStateClosed Then conexion.Close()
+        Catch
+        End Try
+    End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Dim id As Long
@@ -206,8 +226,8 @@ Partial Public Class FrmVentaNuevo
                             cantidad = cecnerecord.Fields("cantidad").Value * cecnerecord.Fields("unid").Value
 
                             If gne.Rows <= 1 Then
-                                ComandoConParametros(prx, "insert into kardex(numero,fecha,referencia,concepto,codigo,descripcion,saldoanterior,ingreso,egreso,saldo,costo,precio,COMPRAOVENTA,hora,minuto,fechacreacion,bodega,horacompleta) values(" & id & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",?,?,?,' '," & stock & "," & cecnerecord.Fields("cantidad").Value * cecnerecord.Fields("unid").Value & ",0," & stock + cantidad & "," & Rproductos.Fields("costo").Value & "," & Rproductos.Fields("precio").Value & ",'" & refabono & "'," & Now.Hour & "," & Now.Minute & "," & sigfech & Format(DateValue(Now.Date), FORMATF) & sigfech & ",?,'" & TimeString & "')", txtnumero.Text, "Ingreso Eliminacion Vta." & refabono & txtnumero.Text, Rproductos.Fields("CODIGO").Value, cecnerecord.Fields("bodegas").Value).Execute()
-                                ComandoConParametros(cECNE, "UPDATE PRODUCTOS SET STOCK=STOCK+" & cecnerecord.Fields("CANTIDAD").Value * cecnerecord.Fields("unid").Value & " WHERE CODIGO=? and CBODEGA=?", Rproductos.Fields("CODIGO").Value, cecnerecord.Fields("BODEGAS").Value).Execute()
+                                ComandoConParametros(prx, "insert into kardex(numero,fecha,referencia,concepto,codigo,descripcion,saldoanterior,ingreso,egreso,saldo,costo,precio,COMPRAOVENTA,hora,minuto,fechacreacion,bodega,horacompleta) values(" & id & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",?,?,?,' '," & NumeroSQL(stock) & "," & NumeroSQL(cecnerecord.Fields("cantidad").Value * cecnerecord.Fields("unid").Value) & ",0," & NumeroSQL(stock + cantidad) & "," & NumeroSQL(Rproductos.Fields("costo").Value) & "," & NumeroSQL(Rproductos.Fields("precio").Value) & ",'" & refabono & "'," & Now.Hour & "," & Now.Minute & "," & sigfech & Format(DateValue(Now.Date), FORMATF) & sigfech & ",?,'" & TimeString & "')", txtnumero.Text, "Ingreso Eliminacion Vta." & refabono & txtnumero.Text, Rproductos.Fields("CODIGO").Value, cecnerecord.Fields("bodegas").Value).Execute()
+                                ComandoConParametros(cECNE, "UPDATE PRODUCTOS SET STOCK=STOCK+" & NumeroSQL(cecnerecord.Fields("CANTIDAD").Value * cecnerecord.Fields("unid").Value) & " WHERE CODIGO=? and CBODEGA=?", Rproductos.Fields("CODIGO").Value, cecnerecord.Fields("BODEGAS").Value).Execute()
 
                             End If
 
@@ -246,8 +266,8 @@ Partial Public Class FrmVentaNuevo
                 cECNE.Close()
                 prx.Close()
                 CAJ.Close()
-                ' Fresh connections without a transaction handle delivery notes linked through
-                ' NUMEROFACTURA. Each one is marked deleted and its CVNE- cash entry removed.
+                ' For an invoice, fresh connections with their own transaction handle delivery notes
+                ' linked through NUMEROFACTURA. Each one is marked deleted and its CVNE- cash entry removed.
                 cECNE = New ADODB.Connection
                 cECNE.CursorLocation = ADODB.CursorLocationEnum.adUseClient
                 cECNE.Open(NombreCONEXION & NombreBD & contraseñabd)
@@ -255,29 +275,32 @@ Partial Public Class FrmVentaNuevo
                 CAJ = New ADODB.Connection
                 CAJ.CursorLocation = ADODB.CursorLocationEnum.adUseClient
                 CAJ.Open(NombreCONEXION & NombreBDCON & CONTRASEÑABDCON)
-                cecnerecord = ComandoConParametros(cECNE, "SELECT * FROM NOTAENTREGACAB WHERE NUMEROFACTURA=?", txtnumero.Text).Execute()
-                While Not cecnerecord.EOF
-                    ComandoConParametros(CAJ, "delete from transacciones where referencia=?", "CVNE-" & cecnerecord.Fields("refegreso").Value).Execute()
-                    ComandoConParametros(cECNE, "update notaentregacab set estado='ELIMINADO' WHERE REFEGRESO=?", cecnerecord.Fields("refegreso").Value).Execute()
-                    cecnerecord.MoveNext()
-                End While
-                cecnerecord.Close()
+                If origen = "FACTURA" Then
+                    cECNE.BeginTrans()
+                    CAJ.BeginTrans()
+                    cecnerecord = ComandoConParametros(cECNE, "SELECT * FROM NOTAENTREGACAB WHERE NUMEROFACTURA=?", txtnumero.Text).Execute()
+                    While Not cecnerecord.EOF
+                        ComandoConParametros(CAJ, "delete from transacciones where referencia=?", "CVNE-" & cecnerecord.Fields("refegreso").Value).Execute()
+                        ComandoConParametros(cECNE, "update notaentregacab set estado='ELIMINADO' WHERE REFEGRESO=?", cecnerecord.Fields("refegreso").Value).Execute()
+                        cecnerecord.MoveNext()
+                    End While
+                    cecnerecord.Close()
+                    cECNE.CommitTrans()
+                    CAJ.CommitTrans()
+                End If
                 MsgBox("Documento " & txtnumero.Text & " eliminado", MsgBoxStyle.Information, "Información")
                 RegistrarAuditoria(txtnumero.Text, "ANULACION DE VENTA: " & cmbtipodoc.Text, "VENTAS", usuario)
                 NuevaVenta()
 
             Catch
-                cECNE.RollbackTrans()
-                prx.RollbackTrans()
-                CAJ.RollbackTrans()
-
-                cECNE.Close()
-                prx.Close()
-                CAJ.Close()
-                MsgBox("Se produjo un error" & Err.Description, MsgBoxStyle.Critical, "titulo")
+                Dim mensajeError As String = Err.Description
+                CerrarConexion(cECNE)
+                CerrarConexion(prx)
+                CerrarConexion(CAJ)
+                MsgBox("Se produjo un error" & mensajeError, MsgBoxStyle.Critical, "titulo")
                 ' The error text is cut to 60 characters in the audit entry. The message box above
                 ' shows it in full.
-                RegistrarAuditoria(txtnumero.Text, "ERROR ELIMINA VENTA: " & cmbtipodoc.Text & " ERR:" & Mid(Err.Description, 1, 60), "VENTAS", usuario)
+                RegistrarAuditoria(txtnumero.Text, "ERROR ELIMINA VENTA: " & cmbtipodoc.Text & " ERR:" & Mid(mensajeError, 1, 60), "VENTAS", usuario)
 
             End Try
 
