@@ -435,6 +435,8 @@ Partial Public Class FrmVentaNuevo
                     ' row of the most recent date only.
                     If rsbuscaregreso.Fields("puntoemision").Value <> Mid(txtnumero.Text, 1, 8) Then
                         If MsgBox("El anterior registro ingresado tenia un punto de emision " & rsbuscaregreso.Fields("puntoemision").Value & ", continuar de todos modos ?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo) = MsgBoxResult.No Then
+                            rsbuscaregreso.Close()
+                            cn1.Close()
                             Exit Sub
                         End If
                     End If
@@ -478,6 +480,9 @@ Partial Public Class FrmVentaNuevo
                     If rseg.EOF = False Then
                         MsgBox("la Nota de entrega " & rseg.Fields("refegreso").Value & " fue eliminada desde otro pc o externamente mediante otra herramienta de Gestion de Base de Datos, salga e ingrese de nuevo la factura escogiendo las notas de entrega pendiente")
                         rseg.Close()
+                        cn.Close()
+                        cnkardex.Close()
+                        cncontable.Close()
                         Exit Sub
                     End If
 
@@ -488,11 +493,13 @@ Partial Public Class FrmVentaNuevo
         End If
 
         ''''''''''''''''
+        Dim transaccionabierta As Boolean = False
         Try
 
             cn.BeginTrans()
             cnkardex.BeginTrans()
             cncontable.BeginTrans()
+            transaccionabierta = True
 
             ''' eliminar si existe pagos multiples '''
 
@@ -1008,6 +1015,7 @@ Partial Public Class FrmVentaNuevo
             cn.CommitTrans()
             cnkardex.CommitTrans()
             cncontable.CommitTrans()
+            transaccionabierta = False
 
             cn.Close()
             cnkardex.Close()
@@ -1249,9 +1257,11 @@ Partial Public Class FrmVentaNuevo
         Catch
             ' The Try block extends past the commits, so errors in costing, printing or auditing
             ' also end up here.
-            cn.RollbackTrans()
-            cnkardex.RollbackTrans()
-            cncontable.RollbackTrans()
+            If transaccionabierta Then
+                cn.RollbackTrans()
+                cnkardex.RollbackTrans()
+                cncontable.RollbackTrans()
+            End If
 
             RegistrarAuditoria(txtnumero.Text, "ERROR REGISTRA VENTA: " & cmbtipodoc.Text & " ERR:" & Mid(Err.Description, 1, 60), "VENTAS", usuario)
             If Err.Description & Err.Source = "" Then
@@ -1259,6 +1269,9 @@ Partial Public Class FrmVentaNuevo
             Else
                 MsgBox(Err.Description & " >" & Err.Source, MsgBoxStyle.Critical, "Error")
             End If
+            If cn.State <> ObjectStateEnum.adStateClosed Then cn.Close()
+            If cnkardex.State <> ObjectStateEnum.adStateClosed Then cnkardex.Close()
+            If cncontable.State <> ObjectStateEnum.adStateClosed Then cncontable.Close()
 
 
         End Try
