@@ -5,7 +5,8 @@ Partial Public Class FrmVentaNuevo
     Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button19.Click
         Dim aux As Boolean
         ' Assumes the first selected cell of DataGridView3 holds the document reference. With no
-        ' selection, the indexer throws.
+        ' selection, nothing is printed.
+        If Me.DataGridView3.SelectedCells.Count = 0 Then Exit Sub
         aux = MsgBox("IMPRIMIR " + Me.cmbtipodoc.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Ingreso") = MsgBoxResult.Yes
         If aux = True Then ImprimirFacturas(Me.DataGridView3.SelectedCells.Item(0).Value.ToString, cmbtipodoc.Text)
 
@@ -24,6 +25,7 @@ Partial Public Class FrmVentaNuevo
 
     Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button21.Click
         Dim aux As Boolean
+        If Me.DataGridView4.SelectedCells.Count = 0 Then Exit Sub
         aux = MsgBox("IMPRIMIR " + Me.cmbtipodoc.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Ingreso") = MsgBoxResult.Yes
         ' Same flow as the DataGridView3 print button, reading the selection from DataGridView4.
         If aux = True Then ImprimirFacturas(Me.DataGridView4.SelectedCells.Item(0).Value.ToString, cmbtipodoc.Text)
