@@ -39,7 +39,7 @@ Partial Public Class FrmVentaNuevo
 
         ' The customer from the quote header has already been placed in txtruc, so answering No
         ' keeps that customer but loads no lines.
-        If MsgBox("Desea cargar los datos de la proforma N." & NUMERO & " a la pantalla", vbYesNo, Nothing) = vbNo Then Exit Sub
+        If MsgBox("Desea cargar los datos de la proforma N." & NUMERO & " a la pantalla", vbYesNo, Nothing) = vbNo Then VCONEXION.Close() : Exit Sub
 
 
         g.Rows = 2
@@ -202,7 +202,7 @@ Partial Public Class FrmVentaNuevo
                         'bucle que recorre todas las columnas del DataGridView 
                         For c As Integer = 0 To (.Columns.Count - 1)
                             'concatenos el texto de la grilla  
-                            texto &= .Item(c, r).Value.ToString() & ";"
+                            texto &= Convert.ToString(.Item(c, r).Value) & ";"
                         Next
                         'Escribimos todas las filas 
                         With writer
@@ -464,6 +464,7 @@ Partial Public Class FrmVentaNuevo
                 reg.Close()
             End If
         Next
+        VCONEXION.Close()
         Totales()
     End Sub
 
