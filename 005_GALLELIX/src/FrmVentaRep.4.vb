@@ -34,7 +34,7 @@ Partial Public Class FrmVentaRep
         oSheets.Range("B1").Value = "VENTAS : "
         oSheets.Range("C1").Value = ""
         oSheets.Range("B2").Value = ""
-        oSheets.Range("B2").Value = "PERIODO DEL: " & dtdesde.Value & " AL " & dthasta.Value
+        oSheets.Range("C1").Value = "PERIODO DEL: " & dtdesde.Value & " AL " & dthasta.Value
 
         oSheets.Range("A2").Value = "CODIGO ENTIDAD"
         oSheets.Range("B2").Value = "FECHA DATOS"
@@ -96,6 +96,7 @@ Partial Public Class FrmVentaRep
         ' 3 is adUseClient. The recordsets below open forward-only (0) and read-only (1).
         cn.CursorLocation = 3
         cn.Open(Mdlprincipal.NombreCONEXION & Mdlprincipal.NombreBD & Mdlprincipal.contraseñabd)
+        Try
         ' Row 2 holds the headers. The counter is raised before each write, so data starts at row
         ' 3.
         contxls = 2
@@ -150,6 +151,8 @@ Partial Public Class FrmVentaRep
             ' Every row carries the end of the chosen range as its data date.
             oSheets.Range("B" & contxls).Value = dthasta.Value
             ' A 10-character CLIENTE gives C/N and a 13-character one gives R/J.
+            tipoid = ""
+            clienti = ""
             If Len(rs.Fields("CLIENTE").Value) = 10 Then
                 tipoid = "C"
                 clienti = "N"
@@ -183,7 +186,7 @@ Partial Public Class FrmVentaRep
             ' a 31-day month gives the 31st.
             oSheets.Range("Q" & contxls).Value = DateAdd(DateInterval.Day, rs.Fields("plazo").Value, CDate(rs.Fields("fecha").Value))
             oSheets.Range("R" & contxls).Value = DateAdd(DateInterval.Day, rs.Fields("plazo").Value, CDate(rs.Fields("fecha").Value))
-            oSheets.Range("T" & contxls).Value = rs.Fields("plazo").Value
+            oSheets.Range("S" & contxls).Value = rs.Fields("plazo").Value
 
             f1 = DateAdd(DateInterval.Day, rs.Fields("plazo").Value, CDate(rs.Fields("fecha").Value))
 
@@ -194,8 +197,11 @@ Partial Public Class FrmVentaRep
             oSheets.Range("V" & contxls).Value = debe - abono
             rs.MoveNext()
         End While
-        rs.Close()
-        cn.Close()
+        Finally
+            If Not rs2 Is Nothing AndAlso rs2.State <> 0 Then rs2.Close()
+            If Not rs Is Nothing AndAlso rs.State <> 0 Then rs.Close()
+            cn.Close()
+        End Try
 
         ' Mostramos el libro Excel
         oExcel.Visible = True

@@ -1196,7 +1196,29 @@ Public Class VentasTests
         File.Delete("C:\GALLELIX\VENTASlistado.XLS")
         r.Button22.PerformClick()
         Dim fila = Filas("C:\GALLELIX\VENTASlistado.XLS").Single(Function(f) f.ContainsKey(13) AndAlso f(13) = Mid(numero, 9))
-        Assert.Equal({"VT01", "C", Ruc, "N", "22.4", "22.4", "30"}, {fila(1), fila(3), fila(4), fila(6), fila(14), fila(15), fila(20)})
+        Assert.Equal({"VT01", "C", Ruc, "N", "22.4", "22.4", "30"}, {fila(1), fila(3), fila(4), fila(6), fila(14), fila(15), fila(19)})
+    End Sub
+
+    ' J82: a passport customer's row after a cédula one takes no ID type or class from it; the
+    ' period shows in the title row.
+    <Fact>
+    Public Sub ArchivoDinardapNoArrastraElTipoDeIdAlPasaporte()
+        Dim v = AbrirVenta()
+        Entorno.NuevoCliente("PA123456", "CLIENTE PASAPORTE")
+        Dim dia = New Date(2031, 5, 7)
+        For Each cliente In {Ruc, "PA123456"}
+            v.Button4.PerformClick()
+            v.dtfecha.Value = dia
+            Vender(v, "1", cliente)
+        Next
+        Entorno.Menu().ToolStripMenuItem3.PerformClick()
+        Dim r = GALLELIX.My.MyProject.Forms.FrmVentaRep
+        r.dtdesde.Value = dia : r.dthasta.Value = dia
+        r.Button22.PerformClick()
+        Dim hoja = Filas("C:\GALLELIX\VENTASlistado.XLS")
+        Dim fila = hoja.Single(Function(f) f.ContainsKey(4) AndAlso f(4) = "PA123456")
+        Assert.Equal({False, False}, {fila.ContainsKey(3), fila.ContainsKey(6)})
+        Assert.StartsWith("PERIODO DEL: ", hoja(0)(3))
     End Sub
 
     ' J83: the item detail lists each line of the range's invoices with customer, product,
