@@ -48,7 +48,6 @@ Partial Public Class FrmVentaRep
         Dim CONEXIONE As New Connection
         CONEXIONE.CursorLocation = CursorLocationEnum.adUseClient
         CONEXIONE.Open(NombreCONEXION & NombreBD & contraseñabd)
-        cmbpuntoemision.Items.Clear()
 
         Dim servicio As New Recordset
         With servicio
@@ -75,6 +74,8 @@ Partial Public Class FrmVentaRep
                 .MoveNext()
             Loop
         End With
+        servicio.Close()
+        CONEXIONE.Close()
 
         AppExcel.Visible = True
         ' With UserControl set, Excel stays open for the user after this procedure ends.
