@@ -7,8 +7,8 @@ Partial Public Class FrmVentaTouch
     ''' its own connection.
     ''' </summary>
     Public Function COMPRUEBA_SI_EXISTE_TABLA(ByVal tabla As String) As Boolean
-        ' Any runtime error moves on to the next statement instead of being raised to the caller.
-        On Error Resume Next
+        ' Any runtime error is raised to the caller instead of being passed over.
+        On Error GoTo 0
         Dim cn As ADODB.Connection
         cn = New ADODB.Connection
         cn.CursorLocation = ADODB.CursorLocationEnum.adUseClient
