@@ -5,8 +5,8 @@ Partial Public Class FrmVentaTouch
     Dim d As Integer
 
     Private Sub FrmVentaTouch_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
-        ' Any failing step is skipped and the load carries on with the next line, so a failed
-        ' connection or table creation does not stop the screen from opening.
+        ' Up to the launch count, any failing step is skipped and the load carries on with the
+        ' next line, so a failed connection or table creation does not stop the screen from opening.
         On Error Resume Next
         Dim conn As Connection
         conn = New Connection
@@ -30,6 +30,8 @@ Partial Public Class FrmVentaTouch
             MsgBox("Finalizo el periodo de prueba por favor contactese para una versión completa...")
             Exit Sub
         End If
+        ' From here on a failing step stops the load and the error is shown.
+        On Error GoTo ErrorCarga
 
         Dim tamaño As Integer
         ' Toolbar buttons are a seventh of the form height, e.g. 700 px gives 100 px. Four stack
@@ -123,7 +125,10 @@ Partial Public Class FrmVentaTouch
         End If
 
         cargar_fotos_protector()
+        Exit Sub
 
+ErrorCarga:
+        MsgBox(Err.Description)
     End Sub
     ''' <summary>
     ''' Both counts must be above zero, since they divide the usable area.
