@@ -30,7 +30,7 @@ Partial Public Class FrmVentaTouch
         Dim Cn_foto As ADODB.Connection
         Dim Rst_foto As ADODB.Recordset
         Dim l_x As System.Random = New System.Random()
-        Dim l_y As System.Random = New System.Random()
+        Dim l_y As System.Random = l_x
         Dim vnumero_x As Integer
         Dim vnumero_y As Integer
         Dim vnumero_foto As Integer
@@ -56,7 +56,9 @@ Partial Public Class FrmVentaTouch
                     If vnumero_foto = vnumero_entra_foto Then
 
                         If System.IO.File.Exists(Rst_foto!foto) = True Then
+                            Dim l_anterior As Image = Me.Controls.Item("boton" & vnumero_x & vnumero_y).BackgroundImage
                             Me.Controls.Item("boton" & vnumero_x & vnumero_y).BackgroundImage = Image.FromFile(Rst_foto!foto)
+                            If l_anterior IsNot Nothing AndAlso l_anterior IsNot btn_sin_foto.BackgroundImage AndAlso l_anterior IsNot Me.Controls.Item("boton" & vnumero_x & vnumero_y).BackgroundImage Then l_anterior.Dispose()
                         Else
                             ' A missing file shows the btn_sin_foto image instead.
                             Me.Controls.Item("boton" & vnumero_x & vnumero_y).BackgroundImage = btn_sin_foto.BackgroundImage
