@@ -123,6 +123,7 @@ Public Class FrmVisionRapidaEmpresa
             PresentarSuma = IIf(IsDBNull(RR.Fields("cuenta").Value), 0, RR.Fields("cuenta").Value)
         End If
         RR.Close()
+        mconsulta.Close()
     End Function
 
     Function PresentarCuentaDistintos(ByVal tabla As String, ByVal campo As String, ByVal condicion As String, ByVal modulo As String) As Long
@@ -148,8 +149,11 @@ Public Class FrmVisionRapidaEmpresa
             PresentarCuentaDistintos = RR.Fields("cuenta").Value
         End If
         RR.Close()
+        mconsulta.Close()
         Exit Function
 salir:
+        If Not RR Is Nothing AndAlso RR.State = ADODB.ObjectStateEnum.adStateOpen Then RR.Close()
+        If Not mconsulta Is Nothing AndAlso mconsulta.State = ADODB.ObjectStateEnum.adStateOpen Then mconsulta.Close()
         MsgBox("Access no es compatible con el formato de busqueda para conteo avanzado por lo que todos los marcadores que utilicen esta busqueda saldran en cero...")
     End Function
 
@@ -174,6 +178,7 @@ salir:
             PresentarCuentaRegistros = RR.Fields("cuenta").Value
         End If
         RR.Close()
+        mconsulta.Close()
     End Function
 
     Private Sub TextBox1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbl_bodegas_marcador.TextChanged
@@ -285,6 +290,7 @@ salir:
             End If
         End If
         RR.Close()
+        mconsulta.Close()
     End Function
 
 End Class
