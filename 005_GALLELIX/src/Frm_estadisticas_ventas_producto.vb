@@ -31,6 +31,7 @@ Public Class Frm_estadisticas_ventas_producto
         ' A client-side cursor fills RecordCount, and the For loops at 349 and 453 depend on it.
         cndbusqueda.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         cndbusqueda.Open(NombreCONEXION & NombreBD & contraseñabd)
+        Try
         Dim rs As New ADODB.Recordset
         Dim cadena_sql As String
         ' "Todas" must match the first item added in cargar_categorias, which stands for no
@@ -58,7 +59,9 @@ Public Class Frm_estadisticas_ventas_producto
         End If
 
         rs.Close()
+        Finally
         cndbusqueda.Close()
+        End Try
 
         ' Resizing to the content replaces the fixed widths set in Load.
         Dgv_listado.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.AllCells)
