@@ -16,6 +16,7 @@ Public Class Frmkardexvsproducc
                 cn.Execute("DELETE FROM KARDEX WHERE REFERENCIA='" & Replace(grilla.TextMatrix(i, 0), "'", "''") & "' AND COMPRAOVENTA='ORDPROD' AND BODEGA='3'")
             End If
         Next
+        cn.Close()
         listar()
     End Sub
     ''' <summary>
@@ -130,10 +131,16 @@ Public Class Frmkardexvsproducc
                         num = rs("NUMMAXIMO").Value + 1
                     End If
                     rs.Close()
+                    Dim bod As String = "3"
+                    rs = ComandoConParametros(cn, "select bodegamp from ordenproddetmp where numeroord=? and codigomp=?", grilla.TextMatrix(i, 0), grilla.TextMatrix(i, 1)).Execute()
+                    If rs.EOF = False Then
+                        bod = rs("bodegamp").Value.ToString()
+                    End If
+                    rs.Close()
                     ' The date comes from the order (column 8), not today. Cost and price both
                     ' take column 3, the exit takes column 2, and the balances are written as 0.
                     ' Val returns 0 for text it cannot read.
-                    cn.Execute("insert into kardex(numero,fecha,referencia,concepto,codigo,bodega,descripcion,saldoanterior,costo,precio,hora,minuto,fechacreacion,ingreso,egreso,saldo,compraoventa,horacompleta) values(" & num & "," & sigfech & Format(DateValue(grilla.TextMatrix(i, 8)), FORMATF) & sigfech & ",'" & Replace(grilla.TextMatrix(i, 0), "'", "''") & "','ORDEN PRODUCCION MP','" & Replace(grilla.TextMatrix(i, 1), "'", "''") & "','3','DESC'," & 0 & "," & Val(grilla.TextMatrix(i, 3)) & "," & Val(grilla.TextMatrix(i, 3)) & "," & Now.Hour & "," & Now.Minute & "," & sigfech & Format(DateValue(Now.Date), FORMATF) & sigfech & ",0," & Val(grilla.TextMatrix(i, 2)) & "," & 0 & ",'ORDPROD','" & TimeString & "')")
+                    cn.Execute("insert into kardex(numero,fecha,referencia,concepto,codigo,bodega,descripcion,saldoanterior,costo,precio,hora,minuto,fechacreacion,ingreso,egreso,saldo,compraoventa,horacompleta) values(" & num & "," & sigfech & Format(DateValue(grilla.TextMatrix(i, 8)), FORMATF) & sigfech & ",'" & Replace(grilla.TextMatrix(i, 0), "'", "''") & "','ORDEN PRODUCCION MP','" & Replace(grilla.TextMatrix(i, 1), "'", "''") & "','" & Replace(bod, "'", "''") & "','DESC'," & 0 & "," & Val(grilla.TextMatrix(i, 3)) & "," & Val(grilla.TextMatrix(i, 3)) & "," & Now.Hour & "," & Now.Minute & "," & sigfech & Format(DateValue(Now.Date), FORMATF) & sigfech & ",0," & Val(grilla.TextMatrix(i, 2)) & "," & 0 & ",'ORDPROD','" & TimeString & "')")
                 End If
             Next
             ' Commits only after all rows are written. An error on any row rolls back every
@@ -144,8 +151,10 @@ Public Class Frmkardexvsproducc
             listar()
             Me.Close()
         Catch ex As Exception
-            cn.RollbackTrans()
-            cn.Close()
+            If cn.State = ADODB.ObjectStateEnum.adStateOpen Then
+                cn.RollbackTrans()
+                cn.Close()
+            End If
             MsgBox("Se produjo un error" & Err.Description, MsgBoxStyle.Critical, "titulo")
         End Try
     End Sub
