@@ -53,10 +53,10 @@ Public Class Ruta
         End Select
 
         ' Asignamos a las DireccionOrg/Direccion_Dest el parametro que se envia para la API
-        DireccionOrg = DireccionOrigen.Replace(" ", "+")
+        DireccionOrg = Uri.EscapeDataString(DireccionOrigen).Replace("%20", "+")
         DireccionOrg = "&origin=" & DireccionOrg
 
-        DireccionDest = DireccionDestino.Replace(" ", "+")
+        DireccionDest = Uri.EscapeDataString(DireccionDestino).Replace("%20", "+")
         DireccionDest = "&destination=" & DireccionDest
 
         ' Asignamos a los HITOS el parametro que se envia para la API
@@ -69,7 +69,7 @@ Public Class Ruta
         If Hitos IsNot Nothing Then
             For Each Hito In Hitos
                 Dim direccion As String
-                direccion = Hito.ToString().Replace(" ", "+")
+                direccion = Uri.EscapeDataString(Hito.ToString()).Replace("%20", "+")
                 ' Each stop is followed by "|", so the list always ends with a trailing "|".
                 direccion_Hitos = direccion_Hitos & direccion & "|"
             Next
@@ -108,7 +108,7 @@ Public Class Ruta
         myReq.Timeout = 5000
 
         Try
-            Dim myResp As System.Net.WebResponse = myReq.GetResponse()
+            Using myResp As System.Net.WebResponse = myReq.GetResponse()
             ' Genera el manejador de respuestas
             Dim streamResponse As System.IO.Stream = myResp.GetResponseStream()
             ' Procesa la respuesta en el flujo
@@ -149,10 +149,13 @@ Public Class Ruta
                 Copyright = nodeIter.Current.Value
             End While
 
+            OrdenHitos.Clear()
+            DuracionTotal.Clear()
+            DistanciaTotal.Clear()
             nodeIter = CType(xmlNav.Select(Hitosr), System.Xml.XPath.XPathNodeIterator)
             While nodeIter.MoveNext()
-                ' These lists are appended to and never cleared, so repeated calls on the same
-                ' instance accumulate values.
+                ' These lists are cleared above, so each call on the same instance starts
+                ' from empty.
                 OrdenHitos.Add(nodeIter.Current.Value)
             End While
 
@@ -212,6 +215,7 @@ Public Class Ruta
             Next
 
             streamResponse.Close()
+            End Using
         Catch ex As Exception
             ' A timeout, a network error or unreadable XML all end here. Only Status tells the
             ' caller about it.
