@@ -38,19 +38,20 @@ Public Class aaFrmAnalizarKardexVsArchivos
         ' Doubling apostrophes keeps a code that contains ' inside its SQL string literal. Every
         ' query below uses codigoSql, never txtcodigo.Text directly.
         Dim codigoSql As String = txtcodigo.Text.Replace("'", "''")
-        ' The grid stays hidden while rows are appended and is shown only at the end. Nothing here
-        ' catches errors, so an exception in between leaves it hidden.
+        ' The grid stays hidden while rows are appended and is shown only at the end. If an
+        ' exception occurs in between, the grid is shown again and open connections are closed.
         grilla.Visible = False
         ' Keeps only row 0, the header, so a second press starts from an empty list.
         grilla.Rows = 1
         Dim CONECCION As New ADODB.Connection
+        Dim CONECCIONKAR As New ADODB.Connection
+        Dim CONECCIONCON As New ADODB.Connection
+        Try
         CONECCION.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         ' Documents are read through this connection; ledger entries come from CONECCIONKAR.
         CONECCION.Open(NombreCONEXION + NombreBD + contraseñabd)
-        Dim CONECCIONKAR As New ADODB.Connection
         CONECCIONKAR.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         CONECCIONKAR.Open(NombreCONEXION + NombreBDKAR + CONTRASEÑABDKAR)
-        Dim CONECCIONCON As New ADODB.Connection
         CONECCIONCON.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         CONECCIONCON.Open(NombreCONEXION + NombreBDCON + CONTRASEÑABDCON)
         ' Seven columns, indexed 0 to 6 below. Column 3 is the document quantity and column 5 the
@@ -105,6 +106,7 @@ Public Class aaFrmAnalizarKardexVsArchivos
                     grilla.TextMatrix(grilla.Rows - 1, 4) = recKARDEX("FECHA").Value
                     grilla.TextMatrix(grilla.Rows - 1, 5) = recKARDEX("EGRESO").Value * -1
                 End If
+                recNOTAENTREGACAB.Close()
             End If
             ' One ledger query is opened and closed for each document line, so run time grows with
             ' the number of lines.
@@ -252,7 +254,7 @@ Public Class aaFrmAnalizarKardexVsArchivos
                 grilla.TextMatrix(grilla.Rows - 1, 2) = RECPRODUCTOS("FECHA").Value
                 grilla.TextMatrix(grilla.Rows - 1, 3) = RECPRODUCTOS("CANTIDAD").Value
                 grilla.TextMatrix(grilla.Rows - 1, 4) = recKARDEX("FECHA").Value
-                grilla.TextMatrix(grilla.Rows - 1, 5) = recKARDEX("EGRESO").Value * -1
+                grilla.TextMatrix(grilla.Rows - 1, 5) = recKARDEX("INGRESO").Value
             End If
             recKARDEX.Close()
             RECPRODUCTOS.MoveNext()
@@ -381,6 +383,11 @@ Public Class aaFrmAnalizarKardexVsArchivos
         ' set against TXTSTOCK from PRODUCTOS.
         TXTSTOCKARCHIVO.Text = SUM1
         TXTSTOCKKARDEX.Text = SUM2
+        Finally
+        If CONECCION.State <> ADODB.ObjectStateEnum.adStateClosed Then CONECCION.Close()
+        If CONECCIONKAR.State <> ADODB.ObjectStateEnum.adStateClosed Then CONECCIONKAR.Close()
+        If CONECCIONCON.State <> ADODB.ObjectStateEnum.adStateClosed Then CONECCIONCON.Close()
         grilla.Visible = True
+        End Try
     End Sub
 End Class
