@@ -235,9 +235,7 @@ Partial Public Class FrmContaCompr
         picfoto.Image = picfotoresp.Image
         lbl_archivo_relacionado.Text = "vacio"
         If archivo = "" OrElse Not System.IO.File.Exists(archivo) Then Exit Sub
-        Dim fs As New System.IO.FileStream(archivo, IO.FileMode.Open, IO.FileAccess.Read)
-        picfoto.Image = System.Drawing.Image.FromStream(fs)
-        fs.Close()
+        picfoto.Image = System.Drawing.Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(archivo)))
         lbl_archivo_relacionado.Text = archivo
     End Sub
 
