@@ -536,7 +536,11 @@ Partial Public Class FrmVentaTouch
         If lst_fotos_protector.Items.Count = 0 Then Exit Sub
         Dim azar As New System.Random()
         Dim foto As String = lst_fotos_protector.Items(azar.Next(0, lst_fotos_protector.Items.Count))
-        If System.IO.File.Exists(foto) Then pic_imagenes_protector.Image = Image.FromFile(foto)
+        If System.IO.File.Exists(foto) Then
+            Dim anterior As Image = pic_imagenes_protector.Image
+            pic_imagenes_protector.Image = Image.FromFile(foto)
+            If anterior IsNot Nothing Then anterior.Dispose()
+        End If
     End Sub
 
     ''' <summary>The two halves open again and the catalogue is back.</summary>
