@@ -238,8 +238,8 @@ Partial Public Class FrmCompraNC
                         g.Focus()
                         Exit Function
                     End If
-                    Res1.Close()
                 End If
+                Res1.Close()
             End If
         Next
         con1.Close()
