@@ -239,10 +239,9 @@ Partial Public Class FrmCompraND
                         g.Row = X
                         g.Focus()
                         Exit Function
-                    Else
-                        Rs.Close()
                     End If
                 End If
+                Rs.Close()
             End If
 
         Next X
