@@ -179,7 +179,7 @@ Partial Public Class FrmCompraND
         If TipoBase = "ACCESS" Then
             cn.Execute("UPDATE productosCompra,OTRASNOTASDEBITO SET productosCompra.STOCK= productosCompra.STOCK-OTRASNOTASDEBITO.CANTIDAD WHERE productosCompra.CODIGO=OTRASNOTASDEBITO.CODIGO")
         Else
-            cn.Execute("UPDATE productosCompra SET productosCompra.STOCK= productosCompra.STOCK-OTRASNOTASDEBITO.CANTIDAD from productosCompra,OTRASNOTASDEBITO WHERE productosCompra.CODIGO=OTRASNOTASDEBITO.CODIGO")
+            cn.Execute("UPDATE productosCompra SET productosCompra.STOCK= productosCompra.STOCK-(SELECT SUM(OTRASNOTASDEBITO.CANTIDAD) FROM OTRASNOTASDEBITO WHERE OTRASNOTASDEBITO.CODIGO=productosCompra.CODIGO) WHERE productosCompra.CODIGO IN (SELECT OTRASNOTASDEBITO.CODIGO FROM OTRASNOTASDEBITO)")
         End If
         ' Products with less than one unit left are removed, fractional remainders included. Only
         ' products that can still be returned stay in the list.
