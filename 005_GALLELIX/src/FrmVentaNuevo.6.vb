@@ -420,6 +420,7 @@ Partial Public Class FrmVentaNuevo
     Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
         ' Delivery notes print through their own report and never reach the delivery-guide prompt
         ' below.
+        If DataGridView1.SelectedCells.Count = 0 Then Exit Sub
         If cmbtipodoc.Text = "NENTREGA" Then
 
             frm_reporte_nentrega.lbl_nota_entrega.Text = Val(DataGridView1.SelectedCells.Item(0).Value.ToString)
@@ -487,7 +488,7 @@ Partial Public Class FrmVentaNuevo
 
     Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
 
-
+        If DataGridView2.SelectedCells.Count = 0 Then Exit Sub
         If MsgBox("IMPRIMIR " & cmbtipodoc.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Ingreso") = MsgBoxResult.Yes Then
 
             ImprimirFacturas(DataGridView2.SelectedCells.Item(0).Value.ToString, cmbtipodoc.Text)
