@@ -659,9 +659,14 @@ Partial Public Class FrmCompraNC
             g.Rows = 2
             NuevaND()
         Catch ex As Exception
-            contempkar.RollbackTrans()
-            contempconta2.RollbackTrans()
-            conexcon.RollbackTrans()
+            If contempkar.State = ADODB.ObjectStateEnum.adStateOpen Then
+                contempkar.RollbackTrans()
+                contempconta2.RollbackTrans()
+                conexcon.RollbackTrans()
+                contempkar.Close()
+                contempconta2.Close()
+                conexcon.Close()
+            End If
             MsgBox(Err.Description, MsgBoxStyle.Critical, "Error")
         End Try
     End Sub
