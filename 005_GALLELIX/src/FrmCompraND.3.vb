@@ -203,13 +203,15 @@ Partial Public Class FrmCompraND
                 Call RegistrarAuditoria(txtnumero.Text, "ANULACION DE N.DEBITO COMPRA: " & cmbtipodoc.Text, "COMPRAS", usuario)
                 NuevaND()
             Catch ex As Exception
-                ' Any exception inside the block rolls back all three databases.
-                conexion1.RollbackTrans()
-                otraconexion1.RollbackTrans()
-                otraconexion2.RollbackTrans()
-                conexion1.Close()
-                otraconexion1.Close()
-                otraconexion2.Close()
+                ' An exception before the commits rolls back and closes all three databases.
+                If conexion1.State = ADODB.ObjectStateEnum.adStateOpen Then
+                    conexion1.RollbackTrans()
+                    otraconexion1.RollbackTrans()
+                    otraconexion2.RollbackTrans()
+                    conexion1.Close()
+                    otraconexion1.Close()
+                    otraconexion2.Close()
+                End If
                 MsgBox("Se produjo un error" & Err.Description, MsgBoxStyle.Critical, "titulo")
             End Try
 
