@@ -268,10 +268,12 @@ Public Class FrmProdTraspasoentrelocal
             NumeroTransferencia()
             cargartransferencias()
         Catch
-            conexion4.RollbackTrans()
-            conexion3.RollbackTrans()
-            conexion4.Close()
-            conexion3.Close()
+            If conexion4.State = ADODB.ObjectStateEnum.adStateOpen Then
+                conexion4.RollbackTrans()
+                conexion3.RollbackTrans()
+                conexion4.Close()
+                conexion3.Close()
+            End If
             MsgBox("Se produjo un error" & Err.Description, MsgBoxStyle.Critical, "titulo")
         End Try
     End Sub
@@ -636,7 +638,7 @@ Public Class FrmProdTraspasoentrelocal
         Dim var
         If keyCode = 46 Then
             If Trim(GRILLA.Text) = "" Then
-                GRILLA.RemoveItem(GRILLA.Row)
+                If GRILLA.Rows > GRILLA.FixedRows + 1 Then GRILLA.RemoveItem(GRILLA.Row)
                 GRILLA.Focus()
             Else
                 GRILLA.Text = ""
