@@ -223,7 +223,7 @@ Public Class FrmProduccOrden
             Call RegistrarAuditoria(txtnumero.Text, "ORDEN DE PRODUCCION", "PRODUCCION", usuario)
             Call NuevaOrden()
         Catch
-            conx.RollbackTrans()
+            If conx.State = ADODB.ObjectStateEnum.adStateOpen Then conx.RollbackTrans() : conx.Close()
             MsgBox(Err.Description + " >" + Err.Source, MsgBoxStyle.Critical, "Error")
         End Try
 
@@ -317,7 +317,7 @@ Public Class FrmProduccOrden
         If e.keyCode = 46 And (grilla.Col = 3) Then
             totales()
             If Trim(grilla.Text) = "" Then
-                grilla.RemoveItem(grilla.Row)
+                If grilla.Rows > grilla.FixedRows + 1 Then grilla.RemoveItem(grilla.Row)
                 totales()
                 grilla.Focus()
                 listarmateriaprima(1)
@@ -598,8 +598,7 @@ Public Class FrmProduccOrden
                     Call RegistrarAuditoria(txtnumero.Text, "ELIMINAR ORDEN PRODUCCION", "PRODUCCION", usuario)
                     Call NuevaOrden()
                 Catch ex As Exception
-                    conx.RollbackTrans()
-                    conx.Close()
+                    If conx.State = ADODB.ObjectStateEnum.adStateOpen Then conx.RollbackTrans() : conx.Close()
                     MsgBox("Se produjo un error" & Err.Description, MsgBoxStyle.Critical, "titulo")
                 End Try
 
