@@ -812,6 +812,17 @@ Public Class VentasTests
     ' invoice picked with F1, the product (F1) and the quantity on one line, Guardar. Returns its
     ' number.
     Private Shared Function NotaDeCredito(factura As String, cantidad As String, Optional fecha As Date = Nothing, Optional tipo As String = "FACTURA") As String
+        Dim nc = GALLELIX.My.MyProject.Forms.FrmVentaNC
+        Dim numero = NotaConProducto(factura, fecha, tipo)
+        Teclear(nc.g, cantidad)
+        Using d As New Dialogos()
+            nc.Button1.PerformClick()
+        End Using
+        Return numero
+    End Function
+
+    ' The credit note's first steps up to the product picked on its line; returns the note's number.
+    Private Shared Function NotaConProducto(factura As String, Optional fecha As Date = Nothing, Optional tipo As String = "FACTURA") As String
         Entorno.Menu().NotasDeCreditoAFacturaToolStripMenuItem.PerformClick()
         Dim nc = GALLELIX.My.MyProject.Forms.FrmVentaNC
         nc.cmbtipodoc.Text = tipo
@@ -824,10 +835,6 @@ Public Class VentasTests
         nc.g.Row = 1 : nc.g.Col = 1
         Using d As New Dialogos(Elegir("PRODUCTO VENTAS"))
             Tecla(nc.g, Keys.F1)
-        End Using
-        Teclear(nc.g, cantidad)
-        Using d As New Dialogos()
-            nc.Button1.PerformClick()
         End Using
         Return numero
     End Function
@@ -907,16 +914,8 @@ Public Class VentasTests
         Dim factura = Vender(v, "6")
         NotaDeCredito(factura, "1")
         NotaDeCredito(factura, "1")
-        Dim nc = GALLELIX.My.MyProject.Forms.FrmVentaNC
-        nc.Button4.PerformClick()
-        Using d As New Dialogos(ElegirEnLista(factura))
-            Tecla(nc.txtnumfactura, Keys.F1)
-        End Using
-        nc.g.Row = 1 : nc.g.Col = 1
-        Using d As New Dialogos(Elegir("PRODUCTO VENTAS"))
-            Tecla(nc.g, Keys.F1)
-        End Using
-        Assert.Equal("4", nc.g.get_TextMatrix(1, 6))
+        NotaConProducto(factura)
+        Assert.Equal("4", GALLELIX.My.MyProject.Forms.FrmVentaNC.g.get_TextMatrix(1, 6))
     End Sub
 
     ' J62 + J63: a saved debit note is found by date and its journal entry (NDCLI-) is shown

@@ -293,13 +293,7 @@ Public Class Recordset
     ' found by all its original values (the tables the programs edit this way have no key).
     Public Sub Update()
         If Not adding AndAlso changed.Count = 0 Then Return
-        Dim table = ""
-        For Each t In baseTables
-            If t = "" Then Continue For
-            If table <> "" AndAlso Not t.Equals(table, StringComparison.OrdinalIgnoreCase) Then Throw New InvalidOperationException("Insufficient base table information for updating or refreshing.")
-            table = t
-        Next
-        If table = "" Then Throw New InvalidOperationException("Insufficient base table information for updating or refreshing.")
+        Dim table = BaseTable()
         Dim row = rows(position)
         Dim cmd As New MySqlCommand("", connection.Link)
         Dim columns As New List(Of String)
@@ -312,18 +306,7 @@ Public Class Recordset
             cmd.CommandText = "INSERT INTO " & table & " (" & String.Join(", ", columns) & ") VALUES (" & String.Join(", ", columns.Select(Function(c) "?")) & ")"
             cmd.ExecuteNonQuery()
         Else
-            Dim conditions As New List(Of String)
-            For i = 0 To baseColumns.Count - 1
-                If baseColumns(i) = "" Then Continue For
-                Dim original = originals(position)(i)
-                If IsDBNull(original) Then
-                    conditions.Add(SqlServerStandIn.Quote(baseColumns(i)) & " IS NULL")
-                Else
-                    conditions.Add(SqlServerStandIn.Quote(baseColumns(i)) & If(TypeOf original Is Single, " = CAST(? AS FLOAT)", " = ?"))
-                    cmd.Parameters.Add(New MySqlParameter With {.Value = original})
-                End If
-            Next
-            cmd.CommandText = "UPDATE " & table & " SET " & String.Join(", ", columns.Select(Function(c) c & " = ?")) & " WHERE " & String.Join(" AND ", conditions) & " LIMIT 1"
+            cmd.CommandText = "UPDATE " & table & " SET " & String.Join(", ", columns.Select(Function(c) c & " = ?")) & " WHERE " & OriginalRow(cmd) & " LIMIT 1"
             If cmd.ExecuteNonQuery() = 0 Then Throw New InvalidOperationException("Row cannot be located for updating. Some values may have been changed since it was last read.")
         End If
         originals(position) = row.Clone()
@@ -334,9 +317,27 @@ Public Class Recordset
     ' DELETE of the current row, found by all its original values as Update finds it; the
     ' cursor stays on the deleted row until it moves.
     Public Sub Delete()
-        Dim table = baseTables.FirstOrDefault(Function(t) t <> "")
-        If table Is Nothing Then Throw New InvalidOperationException("Insufficient base table information for updating or refreshing.")
         Dim cmd As New MySqlCommand("", connection.Link)
+        cmd.CommandText = "DELETE FROM " & BaseTable() & " WHERE " & OriginalRow(cmd) & " LIMIT 1"
+        If cmd.ExecuteNonQuery() = 0 Then Throw New InvalidOperationException("Row cannot be located for updating. Some values may have been changed since it was last read.")
+        changed.Clear()
+    End Sub
+
+    ' The single base table of the SELECT.
+    Private Function BaseTable() As String
+        Dim table = ""
+        For Each t In baseTables
+            If t = "" Then Continue For
+            If table <> "" AndAlso Not t.Equals(table, StringComparison.OrdinalIgnoreCase) Then Throw New InvalidOperationException("Insufficient base table information for updating or refreshing.")
+            table = t
+        Next
+        If table = "" Then Throw New InvalidOperationException("Insufficient base table information for updating or refreshing.")
+        Return table
+    End Function
+
+    ' The WHERE condition that finds the current row by all its original values; their parameters
+    ' are added to cmd.
+    Private Function OriginalRow(cmd As MySqlCommand) As String
         Dim conditions As New List(Of String)
         For i = 0 To baseColumns.Count - 1
             If baseColumns(i) = "" Then Continue For
@@ -348,10 +349,8 @@ Public Class Recordset
                 cmd.Parameters.Add(New MySqlParameter With {.Value = original})
             End If
         Next
-        cmd.CommandText = "DELETE FROM " & table & " WHERE " & String.Join(" AND ", conditions) & " LIMIT 1"
-        If cmd.ExecuteNonQuery() = 0 Then Throw New InvalidOperationException("Row cannot be located for updating. Some values may have been changed since it was last read.")
-        changed.Clear()
-    End Sub
+        Return String.Join(" AND ", conditions)
+    End Function
 End Class
 
 Public Class Fields
