@@ -83,6 +83,7 @@ Public Class aaFrmAnalizarcuentas
                     grilla.TextMatrix(grilla.Rows - 1, 2) = rs2!diario
                     rs2.MoveNext()
                 End While
+                rs2.Close()
 
             End If
             rs1.Close()
@@ -105,6 +106,7 @@ Public Class aaFrmAnalizarcuentas
             grilla.TextMatrix(grilla.Rows - 1, 1) = rs!TIPOCUENTA
             rs.MoveNext()
         End While
+        rs.Close()
 
         ' Each check below opens and closes its own connection.
         CN.Close()
@@ -147,6 +149,8 @@ Public Class aaFrmAnalizarcuentas
         Catch w As Exception
             ' Any error in the sales check ends it without a message; rows already added stay in
             ' the grid.
+            If rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()
+            If CN.State <> ADODB.ObjectStateEnum.adStateClosed Then CN.Close()
             Button1.Text = "Analizar"
         End Try
 
@@ -191,9 +195,12 @@ Public Class aaFrmAnalizarcuentas
                 grilla.TextMatrix(grilla.Rows - 1, 0) = mcuentapadre
                 grilla.TextMatrix(grilla.Rows - 1, 1) = "FALTA CUENTA"
             End If
+            rs2.Close()
             'revisar si es una cuenta titular o no y su correspondiente
 
             Dim q As ADODB.Recordset
+            mtitular = ""
+            mresumen = ""
 
             q = New ADODB.Recordset
             q.Open("select * from cuentas WHERE cuenta='" & Replace(Mcuenta, "'", "''") & "'", cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
@@ -240,6 +247,10 @@ Public Class aaFrmAnalizarcuentas
         c.Execute("select diario,fechareferencia,sum(valor) as totales into tdiarios from transacciones group by diario,fechareferencia")
         rs = New ADODB.Recordset
         rs.Open("select * from tdiarios where totales<>0", c, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
+        If rs.State <> ADODB.ObjectStateEnum.adStateOpen Then
+            c.Close()
+            Exit Sub
+        End If
         While Not rs.EOF
             ' Rounding hides floating-point residue such as 0.001 that passed the SQL filter.
             If Math.Round(rs!TOTALES, 2) <> 0 Then

@@ -853,12 +853,16 @@ Public Class ContabilidadTests
     ' J232 (no caller: opened directly): the analysis lists postings to a missing account, a
     ' date outside its period, a movement account under a movement account (summary account
     ' 1.01.04 made a movement one in Registrar nueva cuenta for the run), and the unbalanced
-    ' entry with its amount.
+    ' entry with its amount. The movement account next to it whose summary account was deleted
+    ' (1.01.04.00.01) has its summary reported missing, not badly defined.
     <Fact>
     Public Sub J232_analiza_niveles_de_cuentas_y_asientos_descuadrados()
         Entorno.Menu()
-        CuentaNueva("1.01.04", "PAGOS ANTICIPADOS", "M", "ACTIVO")
         Try
+            CuentaNueva("1.01.04.00", "OTROS ANTICIPOS", "R", "ACTIVO")
+            CuentaNueva("1.01.04.00.01", "ANTICIPOS VARIOS", "M", "ACTIVO")
+            CuentaEliminada("1.01.04.00")
+            CuentaNueva("1.01.04", "PAGOS ANTICIPADOS", "M", "ACTIVO")
             ' Broken postings no screen writes: a missing account, a period that is not the date's month.
             Entorno.Empresa("delete from transacciones where diario=99617")
             Entorno.Empresa("insert into transacciones(cuenta,nombrecuenta,diario,orden,referencia,periodo,valor,fechareferencia) values('1.01.04.01','ANTICIPOS A PROVEEDORES',99617,1,'CMP.DI.99617',5,5,'2024-05-02'),('9.6.49','SIN CUENTA',99617,2,'CMP.DI.99617',7,2,'2024-05-02')")
@@ -869,10 +873,13 @@ Public Class ContabilidadTests
             Assert.Contains("9.6.49|fecha no coincid con periodo|99617", filas)
             Assert.Contains("9.6.49|no existe|99617", filas)
             Assert.Contains("1.01.04|CUENTA 1.01.04 DEBE SER DE RESUMEN O TITULAR|", filas)
+            Assert.Contains("1.01.04.00|FALTA CUENTA|", filas)
+            Assert.DoesNotContain("1.01.04.00|CUENTA 1.01.04.00 DEBE SER DE RESUMEN O TITULAR|", filas)
             Assert.Contains(Renglones(f.grilla, 1, 5), Function(l) l.StartsWith("DESCUADRADO|99617 ") AndAlso l.EndsWith("|CMP.DI.99617|" & #5/2/2024# & "|7"))
             f.Close()
         Finally
             CuentaNueva("1.01.04", "PAGOS ANTICIPADOS", "R", "ACTIVO")
+            Entorno.Empresa("delete from cuentas where cuenta like '1.01.04.00%'")
             Entorno.Empresa("delete from transacciones where diario=99617")
         End Try
     End Sub
@@ -952,6 +959,16 @@ Public Class ContabilidadTests
         Using d As New Dialogos()
             f.Button1.PerformClick()
             Assert.Contains(d.Textos, Function(t) t.Contains("Cuenta guardada " & cuenta))
+        End Using
+        f.Close()
+    End Sub
+
+    ' Contabilidad › Registrar nueva cuenta: the account typed is deleted with Eliminar.
+    Private Shared Sub CuentaEliminada(cuenta As String)
+        Dim f = Abrir(Of FrmCuentaNuevo)(Entorno.Menu().RegistrarNuevaCuentaToolStripMenuItem)
+        f.txtcuenta.Text = cuenta
+        Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
+            f.Button3.PerformClick()
         End Using
         f.Close()
     End Sub
