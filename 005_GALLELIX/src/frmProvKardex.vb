@@ -410,7 +410,7 @@ Public Class FrmProvKardex
         Dim PORCENTAJEATRASADOS As Double
         ' This is the share of late rows out of all rows left after the period filter. For
         ' example, 3 late out of 12 gives 25.
-        PORCENTAJEATRASADOS = (DIASMAYOR0 * 100) / (DIASMAYOR0 + DIASMENORES0)
+        If DIASMAYOR0 + DIASMENORES0 > 0 Then PORCENTAJEATRASADOS = (DIASMAYOR0 * 100) / (DIASMAYOR0 + DIASMENORES0)
         LBLPORCENTAJEATRASO.Text = Math.Round(PORCENTAJEATRASADOS, 2)
         ' The export reads the grid and the label, so it must run after the filter, the sort and
         ' the percentage.

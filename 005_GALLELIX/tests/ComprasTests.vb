@@ -1413,6 +1413,10 @@ Public Class ComprasTests
         Dim filas = Enumerable.Range(1, f.GRILLA.Rows - 1).Select(Function(r) String.Join("|", {0, 4, 8, 9}.Select(Function(c) f.GRILLA.get_TextMatrix(r, c).Trim()))).ToArray()
         Assert.Equal({"FAC-" & antes & "|10.74|-26|FACTURA CANCELADA ANTES DE TIEMPO", "FAC-" & tarde & "|10.74|4|FACTURA ATRASADA NO CANCELADA A TIEMPO"}, filas)
         Assert.Equal("50", f.LBLPORCENTAJEATRASO.Text)
+        ' A period with no paid invoice shows 0, not NaN.
+        f.dtdesde.Value = #2/1/2033# : f.dthasta.Value = #2/28/2033#
+        Pulsar(f.Button11)
+        Assert.Equal("0", f.LBLPORCENTAJEATRASO.Text)
         f.Close()
     End Sub
     ' J95: quantity typed in the grid warns over the product's maximum; totals take the discount %
