@@ -77,6 +77,7 @@ Public Class frm_reporte_nentrega
         OLEcompeticion = New ADODB.Connection
         OLEcompeticion.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         OLEcompeticion.Open(NombreCONEXION & NombreBD & contraseñabd)
+        Try
         '''''''''''''''''''''ABRIMOS LA BASE DE DATOS PARA EXTRAER LAS VENTAS ''''''''''''''''''''''''''''''
         Dim rs As ADODB.Recordset
         rs = New ADODB.Recordset
@@ -97,8 +98,8 @@ Public Class frm_reporte_nentrega
         ' Longer numbers keep only their last 7 characters. An empty label gives length 6 and a
         ' start of 0, which makes Mid throw.
         numecorrejas = Mid(numecorrejas, tamaño - 7 + 1, tamaño)
-        ' The queries run before the Try block, so database errors here are not shown by the
-        ' MsgBox below and go to the caller.
+        ' The queries run before the inner Try block, so database errors here are not shown by
+        ' its MsgBox below and go to the caller (the Finally still closes the connection).
         abrir_consulta(rs, OLEcompeticion, "select * from NOTAENTREGACAB WHERE REFEGRESO=?", numecorrejas)
         ' When no header row exists, DESCRIPCION, FECHA and CLIENTE stay Nothing and APAGAR stays
         ' 0. The PDF is still produced with empty fields.
@@ -132,6 +133,7 @@ Public Class frm_reporte_nentrega
             OLEcompeticion1 = New ADODB.Connection
             OLEcompeticion1.CursorLocation = ADODB.CursorLocationEnum.adUseClient
             OLEcompeticion1.Open(NombreCONEXION & NombreBD & contraseñabd)
+            OLEcompeticion1.Close()
 
             Dim nombre_pdf = "C:\" & NOMBREINFACO & "\comprobantes\" & lbl_nota_entrega.Text & ".pdf"
             ' FileMode.Create overwrites an earlier PDF for the same note. If the file cannot be
@@ -299,6 +301,9 @@ Public Class frm_reporte_nentrega
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
+        Finally
+            OLEcompeticion.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -327,6 +332,7 @@ Public Class frm_reporte_nentrega
         OLEcompeticion = New ADODB.Connection
         OLEcompeticion.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         OLEcompeticion.Open(NombreCONEXION & NombreBD & contraseñabd)
+        Try
         '''''''''''''''''''''ABRIMOS LA BASE DE DATOS PARA EXTRAER LAS VENTAS ''''''''''''''''''''''''''''''
         Dim rs As ADODB.Recordset
         rs = New ADODB.Recordset
@@ -376,6 +382,7 @@ Public Class frm_reporte_nentrega
             OLEcompeticion1 = New ADODB.Connection
             OLEcompeticion1.CursorLocation = ADODB.CursorLocationEnum.adUseClient
             OLEcompeticion1.Open(NombreCONEXION & NombreBD & contraseñabd)
+            OLEcompeticion1.Close()
 
             Dim nombre_pdf = "C:\" & NOMBREINFACO & "\comprobantes\" & lbl_nota_entrega.Text & ".pdf"
             Using fs As FileStream = New FileStream(nombre_pdf, FileMode.Create, FileAccess.Write, FileShare.None)
@@ -470,6 +477,9 @@ Public Class frm_reporte_nentrega
 
         Catch ex As Exception
             MsgBox(ex.Message)
+        End Try
+        Finally
+            OLEcompeticion.Close()
         End Try
     End Sub
 
