@@ -410,7 +410,6 @@ Public Class FrmHerrUsrNuevo
 
             RegistrosUsuarios.Update()
             MsgBox("Restricciones Actualizado", MsgBoxStyle.Information, "Información")
-            End
         End If
 
         RegistrosUsuarios.Close()
@@ -584,7 +583,7 @@ Public Class FrmHerrUsrNuevo
         If chk_list_menus.CheckedItems.Count <> 0 Then
             Dim cadena_menus As String = ""
             For i = 0 To chk_list_menus.CheckedItems.Count - 1
-                cn.Execute("insert into restricciones_por_usuario(fecha,administrador,usuario,menu) values('" & Now & "','" & TextoSQL(txtusuario.Text) & "','" & TextoSQL(usuario_consulta) & "','" & TextoSQL(chk_list_menus.CheckedItems(i).ToString) & "')")
+                cn.Execute("insert into restricciones_por_usuario(fecha,administrador,usuario,menu) values('" & Now & "','" & TextoSQL(usuario) & "','" & TextoSQL(usuario_consulta) & "','" & TextoSQL(chk_list_menus.CheckedItems(i).ToString) & "')")
 
             Next
         End If

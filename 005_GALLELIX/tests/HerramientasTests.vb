@@ -306,13 +306,23 @@ Public Class HerramientasTests
             f.TabControl1.SelectedIndex = 1
             Assert.Contains("HERRUSR2", Enumerable.Range(1, f.G.Rows - 1).Select(Function(r) f.G.get_TextMatrix(r, 0)))
             f.TabControl1.SelectedIndex = 0
-            ' F1 picks a user and shows it; its Ventas permission taken away as Button5 leaves it
-            ' (Button5 ends the program: RestriccionesHijo runs it)
-            Entorno.Sql("GALLELIX", "update usuarios set ventas=0 where usuario='HERRUSR1'")
+            ' F1 picks a user; Actualizar (Button5) saves its modules with Ventas unticked, and the
+            ' form stays open; after Nuevo (all ticked) F1 shows them as saved
             Using d As New Dialogos(Elegir("HERRUSR1"))
                 Tecla(f.txtusuario, Keys.F1)
             End Using
             Assert.Equal("Actualizar", f.Button1.Text)
+            f.chkventas.Checked = False
+            Using d As New Dialogos()
+                f.Button5.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("Restricciones Actualizado"))
+            End Using
+            Assert.True(f.Visible)
+            Assert.Equal("0|-1", CStr(Entorno.Sql("GALLELIX", "select concat(ventas,'|',compras) from usuarios where usuario='HERRUSR1'")))
+            f.Button4.PerformClick()
+            Using d As New Dialogos(Elegir("HERRUSR1"))
+                Tecla(f.txtusuario, Keys.F1)
+            End Using
             Assert.False(f.chkventas.Checked)
             Assert.True(f.chkcompras.Checked)
             ' submenu restrictions: list the menu's items, allow only one, save, list again with just
@@ -333,6 +343,7 @@ Public Class HerramientasTests
                 f.Button11.PerformClick()
             End Using
             Assert.Equal(item, Entorno.Sql("GALLELIX", "select menu from restricciones_por_usuario where usuario='HERRUSR2'"))
+            Assert.Equal(Mdlprincipal.usuario, Entorno.Sql("GALLELIX", "select administrador from restricciones_por_usuario where usuario='HERRUSR2'"))
             ' delete: after the password check of the logged-in user
             Using d As New Dialogos(Dialogos.Con(Sub(c) DirectCast(c, FrmUsuarioClave).Button1.PerformClick()), Dialogos.Boton(DialogResult.Yes))
                 f.Button3.PerformClick()
@@ -1005,33 +1016,11 @@ Public Class HerramientasTests
                        End Sub)
     End Sub
 
-    <Fact>
-    Public Sub Restricciones_de_modulo_se_guardan_y_el_sistema_se_cierra()
-        Entorno.Sql("GALLELIX", "delete from usuarios where usuario='HERRUSR3'")
-        EnHijo(NameOf(RestriccionesHijo))
-        Assert.Equal(0, CInt(Entorno.Sql("GALLELIX", "select ventas from usuarios where usuario='HERRUSR3'")))
-        Assert.Equal(-1, CInt(Entorno.Sql("GALLELIX", "select compras from usuarios where usuario='HERRUSR3'")))
-    End Sub
-
     ' Gestión de usuarios (open as f): a new user with password abc, Guardar.
     Private Shared Sub NuevoUsuario(f As FrmHerrUsrNuevo, nombre As String)
         f.txtusuario.Text = nombre : f.txtclave.Text = "abc" : f.txtconfirmaclave.Text = "abc"
         Using d As New Dialogos()
             f.Button1.PerformClick()
-        End Using
-    End Sub
-
-    <HerrHijo>
-    Public Sub RestriccionesHijo()
-        Entorno.Menu().GestionToolStripMenuItem.PerformClick()
-        TIPOUSUARIO = "ADMINISTRADOR"
-        Dim f = GALLELIX.My.MyProject.Forms.FrmHerrUsrNuevo
-        NuevoUsuario(f, "HERRUSR3")
-        f.txtusuario.Text = "HERRUSR3"
-        f.PresentarUsr()
-        f.chkventas.Checked = False
-        Using d As New Dialogos()
-            f.Button5.PerformClick()
         End Using
     End Sub
 

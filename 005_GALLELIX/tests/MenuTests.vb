@@ -263,7 +263,7 @@ Public Class MenuTests
     ' restricciones_por_usuario row for (Ventas › Factura and Bodegas › Nueva bodega too); USUARIO
     ' is never restricted. User MENULIM is made in
     ' Herramientas › Gestión (Guardar), "Notas de credito a factura" ticked in its submenu list
-    ' (Aplicar), and Inventario and Contabilidad unticked in a child process (that button ends it).
+    ' (Aplicar), and Inventario and Contabilidad unticked (Actualizar).
     <Fact>
     Public Sub UsuarioVeSoloSusModulosYSusItems()
         Entorno.Menu().GestionToolStripMenuItem.PerformClick()
@@ -281,9 +281,10 @@ Public Class MenuTests
             g.Button6.PerformClick()
             g.chk_list_menus.SetItemChecked(g.chk_list_menus.Items.IndexOf("MENU VENTAS SUBMENU Notas de credito a factura"), True)
             g.Button7.PerformClick()
+            g.chkinventarios.Checked = False : g.chkcontabilidad.Checked = False
+            g.Button5.PerformClick()
         End Using
         g.Close()
-        EnHijo(NameOf(ModulosDeUsuario))
         Dim anterior = Mdlprincipal.usuario
         Dim m As New mdimenu
         Try
@@ -306,19 +307,6 @@ Public Class MenuTests
             Entorno.Sql("GALLELIX", "delete from restricciones_por_usuario where usuario='MENULIM'")
         End Try
         Assert.True(Entorno.Menu().ToolStripMenuItem18.Enabled)
-    End Sub
-
-    <HijoDelMenu>
-    Public Sub ModulosDeUsuario()
-        Entorno.Menu().GestionToolStripMenuItem.PerformClick()
-        Dim f = GALLELIX.My.MyProject.Forms.FrmHerrUsrNuevo
-        Using d As New Dialogos(Elegir("MENULIM"))
-            Tecla(f.txtusuario, Keys.F1)
-        End Using
-        f.chkinventarios.Checked = False : f.chkcontabilidad.Checked = False
-        Using d As New Dialogos()
-            f.Button5.PerformClick()
-        End Using
     End Sub
 
     ' J26, J27 on a company database of their own: an empty bodegas gets 1 and 99 and the first is
