@@ -29,9 +29,9 @@ Partial Public Class FrmVentaNuevo
         ' numbering updates commit or roll back together.
         conp.BeginTrans()
         Try
-            ' Removes earlier payment rows stored as FACTURA under this number, so saving the same
-            ' number again does not add them a second time.
-            conp.Execute("delete from facturaformaspagomultiples where tipodoc='FACTURA' and factura='" & TextoSql(txtnumero.Text) & "' ")
+            ' Removes earlier payment rows stored under the selected document type and this number,
+            ' so saving the same number again does not add them a second time.
+            conp.Execute("delete from facturaformaspagomultiples where tipodoc='" & TextoSql(cmbtipodoc.Text) & "' and factura='" & TextoSql(txtnumero.Text) & "' ")
             ' The payment grid is read from row 0. Column 0 holds the payment type, 1 the
             ' description and 2 the amount, and Val turns a blank or non-numeric amount into 0.
             For i = 0 To grillatipopagosri.Rows - 1
@@ -111,21 +111,24 @@ Partial Public Class FrmVentaNuevo
                     ' The description joins the first 35 characters of the concept and of the
                     ' customer name with three spaces. The reference is the number with the CV-
                     ' prefix.
-                    conp.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & TextoSql(rventa("CUENTA").Value & "") & "','" & TextoSql(rventa("NOMBRECUENTA").Value & "") & "'," & m & ",1,'" & TextoSql(Mid(txtconcepto.Text, 1, 35)) & "   " & TextoSql(Mid(txtnombre.Text, 1, 35)) & "','" & prefijo & TextoSql(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & r + Val(TXTDESC0.Text) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & "," & "'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & TextoSql(usuario & "") & "')")
+                    conp.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & TextoSql(rventa("CUENTA").Value & "") & "','" & TextoSql(rventa("NOMBRECUENTA").Value & "") & "'," & m & ",1,'" & TextoSql(Mid(txtconcepto.Text, 1, 35)) & "   " & TextoSql(Mid(txtnombre.Text, 1, 35)) & "','" & prefijo & TextoSql(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & Val(txtdescuento.Text) + Val(TXTDESC0.Text) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & "," & "'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & TextoSql(usuario & "") & "')")
                 End If
             End If
+            rventa.Close()
             rventa = New ADODB.Recordset
             rventa.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSql(GetSetting(NOMBREINFACO, "DATOSBASICOS", "FVENTASCUENTA", "")) & "'", conp, 0, 1)
             If rventa.EOF = False Then
                 If chkparafacturar.Checked = False Then
-                    conp.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & TextoSql(rventa("CUENTA").Value & "") & "','" & TextoSql(rventa("NOMBRECUENTA").Value & "") & "'," & m & ",1,'" & TextoSql(Mid(txtconcepto.Text, 1, 35)) & "   " & TextoSql(Mid(txtnombre.Text, 1, 35)) & "','" & prefijo & TextoSql(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & Val(s) * (-1) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & "," & "'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & TextoSql(usuario & "") & "')")
+                    conp.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & TextoSql(rventa("CUENTA").Value & "") & "','" & TextoSql(rventa("NOMBRECUENTA").Value & "") & "'," & m & ",1,'" & TextoSql(Mid(txtconcepto.Text, 1, 35)) & "   " & TextoSql(Mid(txtnombre.Text, 1, 35)) & "','" & prefijo & TextoSql(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & (Val(txtiva.Text) + Val(txtdescuento.Text)) * (-1) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & "," & "'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & TextoSql(usuario & "") & "')")
                 End If
             End If
+            rventa.Close()
             rventa = New ADODB.Recordset
             rventa.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSql(GetSetting(NOMBREINFACO, "DATOSBASICOS", "FIVA0CUENTA", "")) & "'", conp, 0, 1)
             If rventa.EOF = False Then
-                conp.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & TextoSql(rventa("CUENTA").Value & "") & "','" & TextoSql(rventa("NOMBRECUENTA").Value & "") & "'," & m & ",1,'" & TextoSql(Mid(txtconcepto.Text, 1, 35)) & "   " & TextoSql(Mid(txtnombre.Text, 1, 35)) & "','" & prefijo & TextoSql(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & t * (-1) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & "," & "'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & TextoSql(usuario & "") & "')")
+                conp.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & TextoSql(rventa("CUENTA").Value & "") & "','" & TextoSql(rventa("NOMBRECUENTA").Value & "") & "'," & m & ",1,'" & TextoSql(Mid(txtconcepto.Text, 1, 35)) & "   " & TextoSql(Mid(txtnombre.Text, 1, 35)) & "','" & prefijo & TextoSql(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & (Val(txtiva0.Text) + Val(TXTDESC0.Text)) * (-1) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & "," & "'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & TextoSql(usuario & "") & "')")
             End If
+            rventa.Close()
             rventa = New ADODB.Recordset
             rventa.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSql(GetSetting(NOMBREINFACO, "DATOSBASICOS", "FIVACUENTA", "")) & "'", conp, 0, 1)
             If rventa.EOF = False Then
@@ -137,6 +140,7 @@ Partial Public Class FrmVentaNuevo
             ' The cash line is written only for a nonzero cash amount. It is the only line,
             ' besides the card line, that stores the cash-flow type.
             If contado <> 0 Then
+                rventa.Close()
                 rventa = New ADODB.Recordset
                 rventa.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSql(GetSetting(NOMBREINFACO, "DATOSBASICOS", "FCAJACUENTA", "")) & "'", conp, 0, 1)
                 If rventa.EOF = False Then
@@ -149,6 +153,7 @@ Partial Public Class FrmVentaNuevo
             If credito <> 0 Then
                 ' The credit line uses the customer's own ledger account rather than a configured
                 ' one.
+                rventa.Close()
                 rventa = New ADODB.Recordset
                 rventa.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSql(cuentacli & "") & "'", conp, 0, 1)
                 If rventa.EOF = False Then
@@ -160,6 +165,7 @@ Partial Public Class FrmVentaNuevo
             ' as 45.68.
             If Trim(txtnombretarjeta.Text) <> "" Then
                 clientecuenta = ""
+                rventa.Close()
                 rventa = New ADODB.Recordset
                 rventa.Open("select CUENTA from TARJETAS where NOMBRE='" & TextoSql(txtnombretarjeta.Text) & "'", conp, 0, 1)
                 If rventa.EOF = False Then
@@ -181,6 +187,7 @@ Partial Public Class FrmVentaNuevo
 
         Catch
             conp.RollbackTrans()
+            conp.Close()
             MsgBox(Err.Description & " >" & Err.Source, MsgBoxStyle.Critical, "Error")
 
         End Try

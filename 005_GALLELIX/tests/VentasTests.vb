@@ -1323,10 +1323,12 @@ Public Class VentasTests
 
     ' J51 (public call, no caller): the integration's writer saves the sale on screen as an
     ' invoice under the number shown: header, lines, receivable, the cash and VAT lines of the
-    ' entry, and the point of sale's counter moves on. (Its sales/0%/discount lines read totals
-    ' the routine never computes, so they post 0.)
+    ' entry, and the point of sale's counter moves on. A sale with a 10% header discount on a
+    ' taxed and a zero-rate line credits both sales at their amount before the discount and
+    ' debits the discount: the entry nets to 0.
     <Fact>
     Public Sub VentaDeLaIntegracionSeGrabaComoFactura()
+        Entorno.NuevoProducto("VT0", "PRODUCTO SIN IVA", 1, 3, 10, conIva:=False)
         Dim v = AbrirVenta()
         v.Button4.PerformClick()
         Dim numero = v.txtnumero.Text
@@ -1342,6 +1344,16 @@ Public Class VentasTests
         Assert.Equal(1L, hay("transacciones where referencia=@p0 and cuenta=@p1 and valor=22.4", "CV-" & numero, "1.01.01.01"))
         Assert.Equal(1L, hay("transacciones where referencia=@p0 and cuenta=@p1 and valor=-2.4", "CV-" & numero, "2.01.07.01.01"))
         Assert.Equal(CLng(Val(Mid(numero, 9))), CLng(Entorno.Empresa("select numeracion from puntoemision where tipo='FAC' and punto_de_venta='001-001-'")))
+        v.Button4.PerformClick()
+        numero = v.txtnumero.Text
+        Lineas(v, "2", producto:="PRODUCTO VENTAS|PRODUCTO SIN IVA")
+        v.txtdescuentoporc.Text = "10"
+        Using d As New Dialogos()
+            v.paragrabarventaeninstitodiagnostico()
+            Assert.Empty(d.Textos)
+        End Using
+        Assert.Equal("-20.00|-6.00|2.60", CStr(Entorno.Empresa("select group_concat(round(valor,2) order by cuenta separator '|') from transacciones where referencia=@p0 and cuenta in ('4.01.01','4.01.02','4.01.10')", "CV-" & numero)))
+        Assert.Equal(0.0, CDbl(Entorno.Empresa("select round(sum(valor),2) from transacciones where referencia=@p0", "CV-" & numero)))
         SaveSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO", "BIEN")
     End Sub
 
