@@ -4,8 +4,12 @@ Partial Public Class FrmVentaRep
     Private Sub btn_rep_util_por_vendedor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_rep_util_por_vendedor.Click
 
         Dim oconec As New ADODB.Connection
+        Dim orst As New ADODB.Recordset
+        Dim ors As New ADODB.Recordset
+        Dim ou As String = ""
         oconec.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         oconec.Open(NombreCONEXION)
+        Try
         Dim sql As String = ""
         ' Both date bounds are inclusive. Inner joins drop invoices with no detail lines or whose
         ' RUC is missing from CLIENTES. Profit is price total minus cost total: 2 units costing
@@ -23,10 +27,7 @@ Partial Public Class FrmVentaRep
               "EGRESOCAB.REFEGRESO, EGRESOCAB.CLIENTE, " & _
               "EGRESOCAB.VENDEDOR, EGRESOCAB.FECHA, CLIENTES.NOMBRE"
 
-        Dim ou As String = ""
-        Dim orst As New ADODB.Recordset
         orst.Open(sql, oconec, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
-        Dim ors As New ADODB.Recordset
         Dim v As String = ""
         ou = "Factura" & vbTab & "Fecha" & vbTab & "Ruc Cliente" & vbTab & "Nombre cliente" & vbTab & "Codigo Vendedor" & vbTab & "Nombre Vendedor" & vbTab & "Costo" & vbTab & "Precio" & vbTab & "Utilidad" & vbNewLine
         Do While Not orst.EOF
@@ -53,6 +54,11 @@ Partial Public Class FrmVentaRep
         Loop
         orst.Close()
         oconec.Close()
+        Finally
+            If (ors.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then ors.Close()
+            If (orst.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then orst.Close()
+            If (oconec.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then oconec.Close()
+        End Try
 
         ' The header row means the text passed to SetText is never empty.
         Clipboard.Clear()
