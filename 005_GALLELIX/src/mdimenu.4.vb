@@ -61,7 +61,7 @@ Partial Public Class mdimenu
             Rscompras.Open("select nombre from empresas where nombre<>'" & Replace(EMPRESAACTUAL, "'", "''") & "' order by nombre;", Ecompras, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             ' Both the connection and the recordset are closed before leaving, so no connection
             ' stays open after the message.
-            If Rscompras.EOF = True Then MsgBox("No existe otra empresa para hacer la transferencia, imposible continuar") : Ecompras.Close() : Rscompras.Close() : Exit Sub
+            If Rscompras.EOF = True Then MsgBox("No existe otra empresa para hacer la transferencia, imposible continuar") : Rscompras.Close() : Ecompras.Close() : Exit Sub
             Rscompras.Close() : Ecompras.Close()
             FrmProdTraspasoentrelocal.MdiParent = Me : FrmProdTraspasoentrelocal.Show()
         End If
