@@ -11,6 +11,28 @@ Public Class Form1Tests
         Return ruta
     End Function
 
+    ' Buscar (Button3) on a new window, its file dialog answered with gz and every other dialog
+    ' closed; the texts the dialogs showed are kept.
+    Private Shared Function Buscar(gz As String) As Dialogos
+        Dim frm As New espacio.Form1
+        frm.Show()
+        Dim dialogos As New Dialogos(Sub(f)
+                                         If f.Text = "Open" Then
+                                             f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = gz
+                                             f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+                                         Else
+                                             f.Close()
+                                         End If
+                                     End Sub)
+        Try
+            frm.Button3.PerformClick()
+        Finally
+            dialogos.Detener()
+            frm.Close()
+        End Try
+        Return dialogos
+    End Function
+
     <Fact>
     Public Sub ConLaRutaEnLaLineaDeComandosDescomprimeYTermina()
         Dim carpeta = Path.Combine(Path.GetTempPath(), "espacio-" & Guid.NewGuid().ToString("N"))
@@ -25,20 +47,7 @@ Public Class Form1Tests
     Public Sub BuscarDescomprimeElArchivoElegido()
         Dim carpeta = Path.Combine(Path.GetTempPath(), "espacio-" & Guid.NewGuid().ToString("N"))
         Dim gz = EscribirGz(carpeta, "linea dos")
-        Dim frm As New espacio.Form1
-        frm.Show()
-        Dim dialogos As New Dialogos(Sub(f)
-                                         Dim botones = f.Controls.OfType(Of Button)()
-                                         If f.Text = "Open" Then
-                                             f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = gz
-                                             botones.First(Function(b) b.Text = "Open").PerformClick()
-                                         Else
-                                             f.Close()
-                                         End If
-                                     End Sub)
-        frm.Button3.PerformClick()
-        dialogos.Detener()
-        frm.Close()
+        Dim dialogos = Buscar(gz)
         Assert.Equal("linea dos", File.ReadAllText(Path.Combine(carpeta, "informe.txt")))
         Assert.Contains(dialogos.Textos, Function(t) t.Contains("Archivo descomprimido..."))
     End Sub
@@ -60,22 +69,7 @@ Public Class Form1Tests
         Dim gz = Path.Combine(carpeta, "informe.txt.gz")
         File.WriteAllText(gz, "no es gzip")
         File.WriteAllText(Path.Combine(carpeta, "informe.txt"), "previo")
-        Dim frm As New espacio.Form1
-        frm.Show()
-        Dim dialogos As New Dialogos(Sub(f)
-                                         If f.Text = "Open" Then
-                                             f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = gz
-                                             f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
-                                         Else
-                                             f.Close()
-                                         End If
-                                     End Sub)
-        Try
-            frm.Button3.PerformClick()
-        Finally
-            dialogos.Detener()
-            frm.Close()
-        End Try
+        Dim dialogos = Buscar(gz)
         Assert.Contains(dialogos.Textos, Function(t) t.Contains("no es un archivo gzip"))
         Assert.Equal("previo", File.ReadAllText(Path.Combine(carpeta, "informe.txt")))
     End Sub
