@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports GALLELIX
 
-' Purchases and suppliers (jobs.md sections 4 and 6) from the program's start: Entorno.Menu()
+' Purchases and suppliers from the program's start: Entorno.Menu()
 ' logs in, the menu item opens the form, dialogs are answered with Dialogos. Rows of their own:
 ' supplier 1790011674001, product CP1; accounts and SRI codes (withholding 312, sustento 01) are
 ' the company schema's own; also the customer/settings/voucher tests that came with this file.
@@ -89,7 +89,7 @@ Public Class ComprasTests
         Return f
     End Function
 
-    ' J98: the supplier has an unapplied advance: loading the supplier asks for its number and
+    ' The supplier has an unapplied advance: loading the supplier asks for its number and
     ' whether to apply it; the advance then counts as payment of the purchase (saved, the payable is
     ' the rest and the advance is marked with the purchase). The purchase voided («Eliminar», loaded
     ' by number), the advance is free again: the next purchase is offered it.
@@ -161,7 +161,7 @@ Public Class ComprasTests
         p.Close()
     End Sub
 
-    ' J92 + J94: a FACTURA bought on credit at the Compras tab's «% IVA» (15; the Ventas tab's is
+    ' A FACTURA bought on credit at the Compras tab's «% IVA» (15; the Ventas tab's is
     ' 12); sustento and income-tax codes picked with F1 (the code brings its 1% and the number is
     ' the emission point's counter plus one) and 30% of the VAT withheld; its line goes into warehouse 2, refused until Bodegas → Nueva bodega makes it; saved
     ' with header (state REGISTRO, rate 15 and its VAT), payable, withholding voucher, balanced journal
@@ -295,7 +295,7 @@ Public Class ComprasTests
         Next
     End Sub
 
-    ' J107 + J106: the note, paid back in cash, is stored with its lines, the cash received (ingreso),
+    ' The note, paid back in cash, is stored with its lines, the cash received (ingreso),
     ' a balanced journal entry CND- and its kardex row.
     <Fact>
     Public Sub NotaDeCreditoDeCompraSeGuardaSobreLaCompraProcesada()
@@ -310,7 +310,7 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' J111 + J110: the note is opened by number + Enter and voided (password, confirmation):
+    ' The note is opened by number + Enter and voided (password, confirmation):
     ' marked ELIMINADO and its journal entry removed.
     <Fact>
     Public Sub NotaDeCreditoDeCompraSeAbreYSeAnula()
@@ -363,7 +363,7 @@ Public Class ComprasTests
         Assert.Equal(1.0, CDbl(Entorno.Empresa("select stock from productoscompra where codigo='CP1'")))
     End Sub
 
-    ' J110 of a sales note (NVENTA): a purchase of that type from a supplier of its own (Compras ›
+    ' Voiding the credit note of a sales note (NVENTA): a purchase of that type from a supplier of its own (Compras ›
     ' Factura, its line's account typed) processed; a credit note of type NVENTA returns two of
     ' its units, and the purchase loaded by number shows that note's total, which Nuevo clears; voided, the note puts
     ' back in stock the two units of its own lines, its kardex row running on from the stock it had.
@@ -422,7 +422,7 @@ Public Class ComprasTests
         n.Close()
     End Sub
 
-    ' J142 + J143: Proveedores → Mantenimiento; a new supplier is saved, found again by RUC +
+    ' Proveedores → Mantenimiento; a new supplier is saved, found again by RUC +
     ' Enter (update mode) and its name changed.
     <Fact>
     Public Sub ProveedorSeGuardaYSeActualiza()
@@ -456,7 +456,7 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' J144 + J143 + J145: the listing tab shows the suppliers; a double click opens one in update
+    ' The listing tab shows the suppliers; a double click opens one in update
     ' mode; «Nuevo» clears the form for a new one.
     <Fact>
     Public Sub ListadoDeProveedoresAbreUnoYNuevoLimpia()
@@ -477,7 +477,7 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' J146: «Eliminar» stays disabled while the supplier has purchases; once it has none the
+    ' «Eliminar» stays disabled while the supplier has purchases; once it has none the
     ' supplier is deleted after confirmation.
     <Fact>
     Public Sub ProveedorConComprasNoSeElimina()
@@ -501,7 +501,7 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' J151 + J152: Proveedores → Anticipos; supplier picked with F1, a standalone advance of 50
+    ' Proveedores → Anticipos; supplier picked with F1, a standalone advance of 50
     ' paid in cash: advance row, journal entry ANTPROV- (advance account against cash), the cash
     ' paid out in the cash rows (egreso), printed.
     <Fact>
@@ -534,7 +534,7 @@ Public Class ComprasTests
         Return f
     End Function
 
-    ' J159: Reportes → Listado de cuentas por pagar, one supplier, only overdue: the report
+    ' Reportes → Listado de cuentas por pagar, one supplier, only overdue: the report
     ' program gets /REPCXPAG with the RUC after the date and the overdue flag are stored.
     <Fact>
     Public Sub CuentasPorPagarDeUnProveedorVanAlProgramaDeReportes()
@@ -547,7 +547,7 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' J95 + J92 + J161: a purchase of two lines typed in the grid, one picked with F1 (its cost typed
+    ' A purchase of two lines typed in the grid, one picked with F1 (its cost typed
     ' over after Enter) and one by its code in letters, is paid in cash and saved with both lines;
     ' the supplier kardex then leaves each document's balance as debe - paga (that purchase 0, an
     ' older one on credit still owed 10.74) and calls /REPPRVKAR with the period and document type.
@@ -624,7 +624,7 @@ Public Class ComprasTests
     End Function
 
     ' «Procesar Documento»: the listed purchase is PROCESADO, its 2 units of CP1 are in stock with a
-    ' kardex row COMPRA of its number, which the kardex-versus-documents analysis (J189) pairs with
+    ' kardex row COMPRA of its number, which the kardex-versus-documents analysis pairs with
     ' the purchase line; a second press is refused.
     <Fact>
     Public Sub CompraListadaSeProcesa()
@@ -649,7 +649,7 @@ Public Class ComprasTests
         a.Close()
     End Sub
 
-    ' J100 + J103: purchases searched by date; the journal entry of the listed one is shown by
+    ' Purchases searched by date; the journal entry of the listed one is shown by
     ' the report program.
     <Fact>
     Public Sub ComprasPorFechaYSuAsiento()
@@ -661,7 +661,7 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' J102: the withholding of the listed purchase is reprinted with its supplier and number.
+    ' The withholding of the listed purchase is reprinted with its supplier and number.
     <Fact>
     Public Sub RetencionDeCompraListadaSeReimprime()
         Dim f = CompraListada(0)
@@ -699,7 +699,7 @@ Public Class ComprasTests
         End Try
     End Sub
 
-    ' J104: «Estado Registro» returns the PROCESADO purchase to REGISTRO and takes its units
+    ' «Estado Registro» returns the PROCESADO purchase to REGISTRO and takes its units
     ' out of stock again; a second try is refused.
     <Fact>
     Public Sub CompraProcesadaVuelveARegistro()
@@ -727,7 +727,7 @@ Public Class ComprasTests
                End Sub
     End Function
 
-    ' J93: a purchase is loaded by number + Enter after the password check and confirmation; a
+    ' A purchase is loaded by number + Enter after the password check and confirmation; a
     ' PROCESADO one is shown read-only with its state. One paid part in cash and the rest on a
     ' 30-day term (COMBINADO) loads with that split.
     <Fact>
@@ -782,7 +782,7 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' J160: the other payables reports hand their options to the report program; this one, the
+    ' The other payables reports hand their options to the report program; this one, the
     ' summary of all documents, the supplier's RUC.
     <Fact>
     Public Sub ResumenDeCuentasPorPagar()
@@ -793,7 +793,7 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' J162: overdue supplier invoices, of the document type chosen.
+    ' Overdue supplier invoices, of the document type chosen.
     <Fact>
     Public Sub FacturasVencidasPorTipoDeDocumento()
         Dim f = Kardex()
@@ -805,7 +805,7 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' J163: payables ageing, of the document type chosen.
+    ' Payables ageing, of the document type chosen.
     <Fact>
     Public Sub AntiguedadDeCuentasPorPagar()
         Dim f = Kardex()
@@ -817,7 +817,7 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' J164: supplier advances, pending only when so checked.
+    ' Supplier advances, pending only when so checked.
     <Fact>
     Public Sub AnticiposDeProveedoresPendientes()
         Dim f = Kardex()
@@ -848,7 +848,7 @@ Public Class ComprasTests
         Return f
     End Function
 
-    ' J115 + J114: the debit note's save refuses a missing authorization and a document number out
+    ' The debit note's save refuses a missing authorization and a document number out
     ' of format 000-000-0000000, then writes the note with its journal entry CND1-.
     <Fact>
     Public Sub NotaDeDebitoDeCompraExigeAutorizacionYFormato()
@@ -914,7 +914,7 @@ Public Class ComprasTests
         Return f
     End Function
 
-    ' J157 + J158: the listed advance is reprinted and its journal entry shown.
+    ' The listed advance is reprinted and its journal entry shown.
     <Fact>
     Public Sub AnticipoListadoSeReimprimeYMuestraSuAsiento()
         Dim numero As Long
@@ -930,7 +930,7 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' J155 + J154: the advance saved today is listed by date and opened with a double click;
+    ' The advance saved today is listed by date and opened with a double click;
     ' «Eliminar» (password, confirmation) removes it with its journal entry.
     <Fact>
     Public Sub AnticipoSeListaSeAbreYSeAnula()
@@ -949,7 +949,7 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' J152 + J155 + J154: an advance applied to a supplier's NVENTA (the type chosen before F1 lists
+    ' An advance applied to a supplier's NVENTA (the type chosen before F1 lists
     ' its purchases, its balance shown) lowers that document's payable; listed by number and opened
     ' it keeps its type, so voiding it gives the amount back to that NVENTA.
     <Fact>
@@ -1010,7 +1010,7 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' J147: «Modificar RUC» moves the loaded supplier, its payables and purchase headers to the
+    ' «Modificar RUC» moves the loaded supplier, its payables and purchase headers to the
     ' RUC typed in the input box; a RUC of another supplier is refused.
     <Fact>
     Public Sub RucDeProveedorSeCambiaEnTodasSusTablas()
@@ -1044,7 +1044,7 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' J148: F1 in the withholding code brings its percentage; F1 in the ledger account fills it.
+    ' F1 in the withholding code brings its percentage; F1 in the ledger account fills it.
     <Fact>
     Public Sub CodigoDeRetencionYCuentaDelProveedorConF1()
         Datos().MantenimientoToolStripMenuItem2.PerformClick()
@@ -1061,7 +1061,7 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' J149 + J150: ID type from the length, the key filters, the e-mail domain and lower case;
+    ' ID type from the length, the key filters, the e-mail domain and lower case;
     ' «Proveedor Ejm» fills the demo supplier.
     <Fact>
     Public Sub AyudasDeIngresoDelProveedor()
@@ -1093,7 +1093,7 @@ Public Class ComprasTests
         Assert.Equal("RUC", f.CMBTIPOID.Text)
         f.Close()
     End Sub
-    ' J153 + J156: «Nuevo» clears the advance and takes the next number; the bank diagnostic
+    ' «Nuevo» clears the advance and takes the next number; the bank diagnostic
     ' (Button13_Click, which nothing calls) files once the cheque of an advance paid through a
     ' bank whose cheque row was lost.
     <Fact>
@@ -1120,7 +1120,7 @@ Public Class ComprasTests
         Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from cheques where tipodoc='ANTPROV' and numdoc=@p0 and numerocuenta='2200' and chequenumero=456 and valor=30", CStr(numero))))
         f.Close()
     End Sub
-    ' J112 + J111: the note saved on the processed purchase is listed by product (Button13) and its
+    ' The note saved on the processed purchase is listed by product (Button13) and its
     ' journal entry CND- shown by the report program; it is listed by date, supplier and number too
     ' (Button10, 11, 12) after «Nuevo», and opened again with a double click on the number list.
     <Fact>
@@ -1154,7 +1154,7 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' J113: the list offers FACTURA (NOTA DE DEBITO series); a type typed in, then «Nuevo», takes
+    ' The list offers FACTURA (NOTA DE DEBITO series); a type typed in, then «Nuevo», takes
     ' its own series and rules (NVENTA without VAT, NENTREGA with fixed codes).
     <Fact>
     Public Sub NuevaNotaDeCreditoSigueLaSerieDelTipo()
@@ -1187,7 +1187,7 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' J118 + J119 + J120: Compras → Nota de débito; a debit note of the supplier is listed by
+    ' Compras → Nota de débito; a debit note of the supplier is listed by
     ' supplier (Button11), opened with a double click, its journal entry CND1- shown; «Nuevo»
     ' starts over in the NOTA DE DEBITO1 series (FACTURA only).
     <Fact>
@@ -1229,7 +1229,7 @@ Public Class ComprasTests
         Assert.Equal("", f.txtruc.Text)
         f.Close()
     End Sub
-    ' J96: leaving the number checks it against the supplier's purchases (a repeat is refused and
+    ' Leaving the number checks it against the supplier's purchases (a repeat is refused and
     ' cleared); digits only, a double click steps the series, the authorization is composed.
     <Fact>
     Public Sub NumeroDeFacturaDelProveedorNoSeRepite()
@@ -1262,7 +1262,7 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' J101: the search tab lists the purchases of the supplier typed in (Button11).
+    ' The search tab lists the purchases of the supplier typed in (Button11).
     <Fact>
     Public Sub ComprasDeUnProveedor()
         Dim numero As Long
@@ -1318,7 +1318,7 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' J105: «Cartera» (a button the form keeps hidden, so its handler is called) shows the
+    ' «Cartera» (a button the form keeps hidden, so its handler is called) shows the
     ' supplier's open purchases with their balance (debe less paid: 5 of 10.74 paid by a voucher);
     ' one paid in full is left out.
     <Fact>
@@ -1396,7 +1396,7 @@ Public Class ComprasTests
         v.Close()
     End Sub
 
-    ' J165: paid invoices of the supplier in the period: days late against the term (one paid
+    ' Paid invoices of the supplier in the period: days late against the term (one paid
     ' late, one early), the share paid late. Both are bought on credit with 1% income tax and
     ' 30% of the VAT withheld (credit 10.74 of 11.20) and paid in full by payment vouchers.
     <Fact>
@@ -1419,7 +1419,7 @@ Public Class ComprasTests
         Assert.Equal("0", f.LBLPORCENTAJEATRASO.Text)
         f.Close()
     End Sub
-    ' J95: quantity typed in the grid warns over the product's maximum; totals take the discount %
+    ' Quantity typed in the grid warns over the product's maximum; totals take the discount %
     ' (or an amount through «D»), ICE into the VAT base; an unknown code is reported.
     <Fact>
     Public Sub LineasDeCompraAvisanSobreStockYCalculanTotales()
@@ -1454,7 +1454,7 @@ Public Class ComprasTests
         CambiarProducto("CP1", Sub(p) p.txtmaximo.Text = "0")
         f.Close()
     End Sub
-    ' J97: the term sets cash or credit; bank, cash-flow type and SRI payment form picked with F1;
+    ' The term sets cash or credit; bank, cash-flow type and SRI payment form picked with F1;
     ' F1 in the card receipt lists the paid card receipts CBTAR- (two card sales collected in Cobros
     ' con tarjeta, the commission typed with VAT on one and without on the other), loads the card's
     ' supplier and the commissions; a receipt already used by a purchase is refused.
@@ -1524,7 +1524,7 @@ Public Class ComprasTests
         Entorno.Empresa("delete from ingresocab where refingreso=@p0", numero)
         f.Close()
     End Sub
-    ' J117: a debit note saved (PROCESADO) is voided (password, confirmation): its payable and
+    ' A debit note saved (PROCESADO) is voided (password, confirmation): its payable and
     ' journal entry go, the purchase's debt drops by the note's credit, state ELIMINADO; opened
     ' again it can't be voided.
     <Fact>
@@ -1553,7 +1553,7 @@ Public Class ComprasTests
         Assert.Equal("ELIMINADO", f.lbleliminado.Text)
         f.Close()
     End Sub
-    ' J108: on the credit note of a processed purchase, F1 in the code column lists its returnable
+    ' On the credit note of a processed purchase, F1 in the code column lists its returnable
     ' products and fills the line (cost, stock, ledger account); more than bought is refused; F1 in
     ' the account column; ICE and payment type recompute; supplier and withholding code with F1
     ' (a code whose % differs is refused); Enter adds a line, Delete on an empty cell drops it.
@@ -1619,7 +1619,7 @@ Public Class ComprasTests
         Assert.Equal(2, f.g.Rows)
         f.Close()
     End Sub
-    ' J116: on the debit note of a processed purchase, F1 in the product column picks a product of
+    ' On the debit note of a processed purchase, F1 in the product column picks a product of
     ' the purchase and fills the line; F5 takes the product's first unit and cost; the
     ' quantity is capped at the purchased one unless «Con valores» (check1) is ticked, which also
     ' sets the first line to UNID 1; bank with F1; CREDITO carries the total; Delete clears a cell.
@@ -1676,7 +1676,7 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' J99: «XML» reads the supplier's e-invoice: RUC (and the supplier), authorization, number
+    ' «XML» reads the supplier's e-invoice: RUC (and the supplier), authorization, number
     ' parts and date fill the purchase; a file without the tags gets the format message.
     <Fact>
     Public Sub CompraSeLlenaDesdeElXmlDelProveedor()
@@ -1699,7 +1699,7 @@ Public Class ComprasTests
         Assert.Equal("", f.txtruc.Text)
         f.Close()
     End Sub
-    ' J109: on the credit note of a processed purchase (invoice 000729), «XML» fills authorization,
+    ' On the credit note of a processed purchase (invoice 000729), «XML» fills authorization,
     ' document number and date; the invoice the XML modifies is checked against the loaded purchase
     ' (warns otherwise).
     <Fact>
@@ -1759,9 +1759,9 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' J151 paid by cheque from a bank and account made in Bancos › Bancos and picked with F1:
+    ' A supplier advance paid by cheque from a bank and account made in Bancos › Bancos and picked with F1:
     ' the credit goes to the bank's account and the cheque, with its amount in words, is filed in impcheques (copied column
-    ' by column from cheques) for printing. J155: «Presentar» of the supplier tab (Button13) lists
+    ' by column from cheques) for printing. «Presentar» of the supplier tab (Button13) lists
     ' the advance.
     <Fact>
     Public Sub AnticipoPagadoConChequeDejaElChequeParaImprimir()

@@ -250,7 +250,7 @@ Public Class HerramientasTests
         End Try
     End Sub
 
-    ' J306: Herramientas › Respaldar informacion first shows the system message, left unanswered:
+    ' Herramientas › Respaldar informacion first shows the system message, left unanswered:
     ' it closes itself after 2 s (Dialogos would close it only after 5 s), then the backup opens.
     <Fact>
     Public Sub Mensaje_del_sistema_se_cierra_solo_a_los_dos_segundos()
@@ -402,7 +402,7 @@ Public Class HerramientasTests
         End Try
     End Sub
 
-    ' J273: «Cargar Datos ejemplo Empresa» writes the demo company to the current company's row and
+    ' «Cargar Datos ejemplo Empresa» writes the demo company to the current company's row and
     ' makes it the current one; the demo authorization is declined. The company is put back.
     <Fact>
     Public Sub Datos_de_ejemplo_renombran_la_empresa_actual()
@@ -904,7 +904,7 @@ Public Class HerramientasTests
         End Try
     End Sub
 
-    ' J310: About › «Pasos Iniciales» makes base_prueba with the table Contactos when missing, then
+    ' About › «Pasos Iniciales» makes base_prueba with the table Contactos when missing, then
     ' shows the help window; pressed twice, so the second finds the database and keeps its data.
     <Fact>
     Public Sub Pasos_iniciales_crea_la_base_de_prueba_y_abre_la_ayuda()

@@ -82,7 +82,7 @@ Public Class LoginTests
         Assert.Equal(UCase(GALLELIX.Mdlprincipal.EncriptarClave("Clave1")), GALLELIX.Mdlprincipal.EncriptarClave("CLAVE1"))
         Assert.Equal("", GALLELIX.Mdlprincipal.EncriptarClave(""))
     End Sub
-    ' J2, J3: picking a company shows its creation date and folder; picking a user shows its type.
+    ' Picking a company shows its creation date and folder; picking a user shows its type.
     <Fact>
     Public Sub ElegirEmpresaYUsuarioMuestranSusDatos()
         Using d As New Dialogos()
@@ -100,7 +100,7 @@ Public Class LoginTests
         End Using
     End Sub
 
-    ' J7: F3 asks for the support key and always clears the saved company number; only the right
+    ' F3 asks for the support key and always clears the saved company number; only the right
     ' key starts the query tool.
     <Fact>
     Public Sub F3PideLaClaveDeSoporteYSoloConEllaAbreConsultas()
@@ -119,7 +119,7 @@ Public Class LoginTests
         End Using
     End Sub
 
-    ' J5, J6: leaving from the login screen audits and ends; "Crear ODBC" saves the DSN, server and
+    ' Leaving from the login screen audits and ends; "Crear ODBC" saves the DSN, server and
     ' database typed, starts PrParametros /CREAROBDC and ends. Both end the process, so they run in
     ' a child test process.
     <Fact>
@@ -147,7 +147,7 @@ Public Class LoginTests
         Assert.Contains("gallelix/datosbasicos/NOMBREBASESQL=" & Dsn & "001", bloque)
     End Sub
 
-    ' J4: four wrong passwords are refused one by one; the fifth try ends the program.
+    ' Four wrong passwords are refused one by one; the fifth try ends the program.
     <Fact>
     Public Sub QuintoIntentoTerminaElPrograma()
         Preparar()
@@ -173,7 +173,7 @@ Public Class LoginTests
         File.WriteAllText(NameOf(CincoIntentos) & ".txt", "SIGUE?si")
     End Sub
 
-    ' J4: a user whose cash register is already closed today cannot enter: the program ends. The
+    ' A user whose cash register is already closed today cannot enter: the program ends. The
     ' day is closed first in Ventas › Cierre de caja, 1 counted and the difference accepted (which
     ' ends the program too).
     <Fact>
@@ -279,7 +279,7 @@ Public Class LoginTests
         File.WriteAllText(NameOf(OdbcDelIngreso) & ".txt", "SIGUE?si")
     End Sub
 
-    ' J1: with the database server down, the connection failure (ADO's 0x80004005) is shown once and
+    ' With the database server down, the connection failure (ADO's 0x80004005) is shown once and
     ' CrearEmpresaOriginal's branch for it (Crear ODBC) ends the program.
     <Fact>
     Public Sub SinServidorMuestraElErrorYTermina()

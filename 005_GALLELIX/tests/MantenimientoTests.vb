@@ -1,12 +1,12 @@
 Imports GALLELIX
 
 ' Maintenance screens that a bare menu form became because a job of the first commit reads what
-' only they write (survey of issue r19).
+' only they write.
 Public Class MantenimientoTests
 
-    ' J23 and J175: Empresa › Crear makes a second company (next directory, its database through
-    ' PrParametros /CREAROBDC); the transfer to another branch then opens (J23) and offers it as the
-    ' destination (cmblocal2, J175); Eliminar takes it off the list again.
+    ' Empresa › Crear makes a second company (next directory, its database through
+    ' PrParametros /CREAROBDC); the transfer to another branch then opens and offers it as the
+    ' destination (cmblocal2); Eliminar takes it off the list again.
     <Fact>
     Public Sub EmpresaCreadaEnCrearEsElLocalDeLaTransferencia()
         Dim m = Entorno.Menu()
@@ -50,7 +50,7 @@ Public Class MantenimientoTests
         Assert.Equal(0L, CLng(Entorno.Sql("GALLELIX", "select count(*) from empresas where directorio=@p0", directorio)))
     End Sub
 
-    ' J97 and the sale's lock: a COMBINADO sale paid with a card (5% commission, 1% income tax
+    ' The purchase's card receipt and the sale's lock: a COMBINADO sale paid with a card (5% commission, 1% income tax
     ' withheld) is collected in Ventas › Clientes › Cobros con tarjeta into a bank: one balanced entry
     ' CBTAR-<diario> (bank the net, commission and its VAT, the withholding, against the card's
     ' account); the sale reloaded says it is accredited and stays locked, and the purchase's F1 on

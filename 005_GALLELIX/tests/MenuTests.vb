@@ -1,6 +1,6 @@
 Imports GALLELIX
 
-' The main menu (mdimenu) after a real login (Entorno.Menu): the jobs it runs itself (J8-J27) and
+' The main menu (mdimenu) after a real login (Entorno.Menu): the jobs it runs itself and
 ' every item it offers. Jobs that end the program with End run in a child test process.
 Public Class MenuTests
 
@@ -85,7 +85,7 @@ Public Class MenuTests
         AddHandler Application.ThreadException, manejador
         Try
             For Each item In Hojas(m.MenuStrip.Items).Concat(Hojas(m.ToolStrip.Items)).ToList()
-                ' The update check (J12) has its own test with an FTP server. The manual (J11) is opened
+                ' The update check has its own test with an FTP server. The manual is opened
                 ' by shell-executing a .pdf, which Mono 6.8 cannot do (Win32Exception); its toolbar
                 ' button, which names the reader, is tested.
                 If item Is m.ActualizarSistemaToolStripMenuItem OrElse item Is m.ManualDelSistemaToolStripMenuItem Then Continue For
@@ -118,7 +118,7 @@ Public Class MenuTests
         Assert.True(fallos.Count = 0, String.Join(vbLf, fallos))
     End Sub
 
-    ' J8 (and issue 5): the exit asks "Realmente desea salir?", writes the audit, marks the day and
+    ' The exit asks "Realmente desea salir?", writes the audit, marks the day and
     ' ends the program; No leaves the menu open.
     <Fact>
     Public Sub SalirDelSistemaPreguntaAuditaMarcaElDiaYTermina()
@@ -150,7 +150,7 @@ Public Class MenuTests
         ClicEnHijo(Entorno.Menu().SalirDelSistemaToolStripMenuItem, NameOf(SalidaPorElMenu))
     End Sub
 
-    ' J9, J11 (toolbar), J21: the calculator, the manual in the reader named in the registry and
+    ' The calculator, the manual (from the toolbar) in the reader named in the registry and
     ' the report generator are started as outside programs.
     <Fact>
     Public Sub CalculadoraManualYGeneradorDeReportesArrancanSusProgramas()
@@ -165,7 +165,7 @@ Public Class MenuTests
         Llamada(desde, "generadorreportes.exe|")
     End Sub
 
-    ' J10: child windows are laid out in cascade.
+    ' Child windows are laid out in cascade.
     <Fact>
     Public Sub VentanasEnCascadaEscalonaLasVentanas()
         Dim m = Entorno.Menu()
@@ -181,7 +181,7 @@ Public Class MenuTests
         Next
     End Sub
 
-    ' J13: the visible menus and their items are listed on the clipboard.
+    ' The visible menus and their items are listed on the clipboard.
     <Fact>
     Public Sub ListarMenusCopiaMenusYSubmenusAlPortapapeles()
         Dim m = Entorno.Menu()
@@ -195,7 +195,7 @@ Public Class MenuTests
         Assert.Contains("MENU HERRAMIENTAS" & vbCrLf, lista)
     End Sub
 
-    ' J14-J16, J18-J20: report menus save the company folder (and the warehouse) and start
+    ' Report menus save the company folder (and the warehouse) and start
     ' PrParametros with their switch; the chart of accounts first fills the missing NIIF codes and
     ' the barcode generator writes an audit row.
     <Fact>
@@ -214,7 +214,7 @@ Public Class MenuTests
         Assert.Equal(1L, CLng(Entorno.Sql("GALLELIX", "select count(*) from auditoria where accion='GENERADOR DE CODIGOS DE BARRAS' and modulo='INVENTARIOS'")))
     End Sub
 
-    ' J22: the opening stock is refused once the kardex has other movements.
+    ' The opening stock is refused once the kardex has other movements.
     <Fact>
     Public Sub InventarioInicialSeNiegaConMovimientosEnElKardex()
         Dim m = Entorno.Menu()
@@ -234,7 +234,7 @@ Public Class MenuTests
         End Try
     End Sub
 
-    ' J23: the transfer between branches needs another company; with one more, made in Empresa ›
+    ' The transfer between branches needs another company; with one more, made in Empresa ›
     ' Crear, it opens and lists that one alone.
     <Fact>
     Public Sub TraspasoEntreLocalesNecesitaOtraEmpresa()
@@ -259,7 +259,7 @@ Public Class MenuTests
         End Try
     End Sub
 
-    ' J24, J25: a user sees only the modules of his usuarios row, and only the items he has a
+    ' A user sees only the modules of his usuarios row, and only the items he has a
     ' restricciones_por_usuario row for (Ventas › Factura and Bodegas › Nueva bodega too); USUARIO
     ' is never restricted. User MENULIM is made in
     ' Herramientas › Gestión (Guardar), "Notas de credito a factura" ticked in its submenu list
@@ -309,7 +309,7 @@ Public Class MenuTests
         Assert.True(Entorno.Menu().ToolStripMenuItem18.Enabled)
     End Sub
 
-    ' J26, J27 on a company database of their own: an empty bodegas gets 1 and 99 and the first is
+    ' On a company database of its own: an empty bodegas gets 1 and 99 and the first is
     ' saved as the company's warehouse; a service-only company (CONINVENTARIO 0) relabels the
     ' inventory menu and hides the stock items; FACELECTRO sets the e-invoicing flag.
     <Fact>
@@ -346,7 +346,7 @@ Public Class MenuTests
         End Try
     End Sub
 
-    ' J12: the update check downloads datos.txt by FTP (a local pyftpdlib server), writes
+    ' The update check downloads datos.txt by FTP (a local pyftpdlib server), writes
     ' directorio.txt; an installed revision needs nothing; a new one is offered and, accepted,
     ' starts MMdescarga.exe and ends the program.
     <Fact>

@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports GALLELIX
 
-' Sales jobs (jobs.md section 3) from the program's start: Entorno.Menu() logs in, the menu item
+' Sales jobs from the program's start: Entorno.Menu() logs in, the menu item
 ' opens the form, keys go to the controls as the user types them (grid F1 → FrmListaGrillaProd),
 ' dialogs are answered with Dialogos. Rows of their own: product VT1, customer 1715551238,
 ' documents numbered 001-001-09xxxxx; the points of emission are set up as the configuration does.
@@ -46,9 +46,9 @@ Public Class VentasTests
         End If
         ' Each test starts from 100 units counted.
         Entorno.NuevoProducto(Prod, "PRODUCTO VENTAS", 5, 11.2, 100)
-        ' No advance of the customer pending (J42 makes its own), so entering the RUC asks nothing.
+        ' No advance of the customer pending (AnticipoDelClienteSeAplicaALaFactura makes its own), so entering the RUC asks nothing.
         Entorno.Empresa("delete from clienteanticipos where cliente=@p0", Ruc)
-        ' No recovery copy pending, so opening the sale screen asks nothing (J49 sets one itself).
+        ' No recovery copy pending, so opening the sale screen asks nothing (VentaNoGuardadaSeRecuperaAlAbrirLaPantalla sets one itself).
         SaveSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO", "BIEN")
     End Sub
 
@@ -139,7 +139,7 @@ Public Class VentasTests
         Return codigo
     End Function
 
-    ' J29 + J39: the line is priced from the product (PVP without VAT), totals follow the typed
+    ' The line is priced from the product (PVP without VAT), totals follow the typed
     ' quantity, the sale is written and stock goes down.
     <Fact>
     Public Sub FacturaNuevaConLineaElegidaConF1SeGuarda()
@@ -166,7 +166,7 @@ Public Class VentasTests
         Assert.Equal(0.0, Math.Round(CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0", "CV-" & numero)), 2))
     End Sub
 
-    ' J39 rule: a quantity above the stock shown is cut back to it, with a message; what it leaves
+    ' A quantity above the stock shown is cut back to it, with a message; what it leaves
     ' is under the minimum of 5 that Productos › Mantenimiento gave the product: warned too.
     <Fact>
     Public Sub CantidadMayorAlStockSeRecortaAlDisponible()
@@ -187,7 +187,7 @@ Public Class VentasTests
         SaveSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO", "BIEN")
     End Sub
 
-    ' J32 + J30 + J31: search the day's invoices, double-click one to load it, void it with the
+    ' Search the day's invoices, double-click one to load it, void it with the
     ' password: stock comes back and the invoice is marked ELIMINADO.
     <Fact>
     Public Sub FacturaBuscadaPorFechaSeAbreYSeAnula()
@@ -213,7 +213,7 @@ Public Class VentasTests
         Assert.Equal(100.0, Stock())
     End Sub
 
-    ' J52 + J53 + J91 + J54: Ventas → Notas de credito; F1 on the invoice number lists the sales
+    ' Ventas → Notas de credito; F1 on the invoice number lists the sales
     ' (FrmListaGrillaNC), the chosen one loads its lines; two lines are entered with Enter (F1 and
     ' quantity on each, Enter after it: each new row is in the current warehouse, as the sale grid
     ' makes it); Guardar writes the credit note with both and returns the stock.
@@ -260,7 +260,7 @@ Public Class VentasTests
         Return r
     End Function
 
-    ' J64: Reportes → Ventas, sales book of invoices, credit only: PrParametros /REPVLV with the
+    ' Reportes → Ventas, sales book of invoices, credit only: PrParametros /REPVLV with the
     ' dates, after the filters are saved for it.
     <Fact>
     Public Sub LibroDeVentasLlamaAlReporteConSusFiltros()
@@ -275,7 +275,7 @@ Public Class VentasTests
         Assert.Contains("/empresa/DIRECTACTUAL=001", b)
     End Sub
 
-    ' J65-J81: every other report button of FrmVentaRep starts PrParametros with its switch.
+    ' Every other report button of FrmVentaRep starts PrParametros with its switch.
     <Fact>
     Public Sub CadaReporteDeVentasLlamaASuInforme()
         Dim r = AbrirReportes()
@@ -292,7 +292,7 @@ Public Class VentasTests
         Next
     End Sub
 
-    ' J59 + J60 + J61: Ventas → Nota de debito; F1 picks the invoice, F1 in the grid takes its
+    ' Ventas → Nota de debito; F1 picks the invoice, F1 in the grid takes its
     ' line, Guardar writes the debit note against the invoice.
     <Fact>
     Public Sub NotaDeDebitoConFacturaElegidaConF1SeGuarda()
@@ -326,7 +326,7 @@ Public Class VentasTests
         Return g.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value)).ToList()
     End Function
 
-    ' J33 + J34 + J35: the search tab finds the sale by customer (F1 picker), by number range and
+    ' The search tab finds the sale by customer (F1 picker), by number range and
     ' by product (F1 picker).
     <Fact>
     Public Sub VentaSeEncuentraPorClienteNumeroYProducto()
@@ -355,7 +355,7 @@ Public Class VentasTests
         Assert.Contains(numero, Numeros(v.DataGridView4))
     End Sub
 
-    ' J36 + J37: a listed sale is reprinted (PrParametros /IMPVENTA) and its journal entry shown
+    ' A listed sale is reprinted (PrParametros /IMPVENTA) and its journal entry shown
     ' (/REPDIARIOUNO with the entry's number).
     <Fact>
     Public Sub VentaListadaSeReimprimeYMuestraSuAsiento()
@@ -377,7 +377,7 @@ Public Class VentasTests
         Assert.StartsWith("PrParametros.exe|/REPDIARIOUNO " & diario, Llamada(antes, "PrParametros.exe|/REPDIARIOUNO"))
     End Sub
 
-    ' J89 + J90: Ventas → Reportes → Estadisticas por producto, "Hoy": the product sold today is
+    ' Ventas → Reportes → Estadisticas por producto, "Hoy": the product sold today is
     ' listed with its units and average price with VAT; the list is copied for Excel.
     <Fact>
     Public Sub EstadisticaDeHoyListaElProductoVendidoYSeCopia()
@@ -398,7 +398,7 @@ Public Class VentasTests
         Assert.Contains(Prod & vbTab, Clipboard.GetText())
     End Sub
 
-    ' J45: a proforma saved from the same screen moves no stock; loaded by number into a new
+    ' A proforma saved from the same screen moves no stock; loaded by number into a new
     ' invoice it brings customer and lines, and the invoice then sells them.
     <Fact>
     Public Sub ProformaSeConvierteEnFactura()
@@ -422,7 +422,7 @@ Public Class VentasTests
         Assert.Equal(97.0, Stock())
     End Sub
 
-    ' J85: the sale screen's SEI button opens the touch catalogue: the SEI table exists, the
+    ' The sale screen's SEI button opens the touch catalogue: the SEI table exists, the
     ' launch is counted and the button gallery is built; past 100 launches the trial ends.
     <Fact>
     Public Sub CatalogoTactilSeAbreDesdeLaVentaYCuentaLaPrueba()
@@ -468,7 +468,7 @@ Public Class VentasTests
         Next
     End Sub
 
-    ' J41: a 30-day term makes the sale CREDITO with the whole total on credit; the seller and the
+    ' A 30-day term makes the sale CREDITO with the whole total on credit; the seller and the
     ' SRI payment form come from their F1 lists and a double-click puts the total in the SRI grid;
     ' the invoice and the receivable are written so. The seller is made in Ventas → Vendedores and
     ' changed there, opened by the menu's search on it (code on the clipboard, pasted, Enter); the
@@ -570,7 +570,7 @@ Public Class VentasTests
         SaveSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO", "BIEN")
     End Sub
 
-    ' J38: an RUC not on file opens FrmCliNuevo with it; the customer saved there is shown in the
+    ' An RUC not on file opens FrmCliNuevo with it; the customer saved there is shown in the
     ' sale, and Label68 shows the e-mail. An ID that passes neither check is asked about first.
     <Fact>
     Public Sub ClienteNuevoSeCreaDesdeLaVentaYMuestraSuCorreo()
@@ -604,7 +604,7 @@ Public Class VentasTests
         End Using
     End Sub
 
-    ' J49: lines typed and not saved are kept in the registry; the sale screen opened again offers
+    ' Lines typed and not saved are kept in the registry; the sale screen opened again offers
     ' them and, accepted, brings back customer, lines and totals.
     <Fact>
     Public Sub VentaNoGuardadaSeRecuperaAlAbrirLaPantalla()
@@ -626,7 +626,7 @@ Public Class VentasTests
         Assert.Equal("BIEN", GetSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO"))
     End Sub
 
-    ' J40: 10% on all lines lowers the price; an amount of 2.00 on the total becomes the header
+    ' 10% on all lines lowers the price; an amount of 2.00 on the total becomes the header
     ' discount %; an amount on a line that already has a % is refused; re-pricing brings the
     ' list price back; an amount with VAT on the line (Yes) becomes its %.
     <Fact>
@@ -660,7 +660,7 @@ Public Class VentasTests
         SaveSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO", "BIEN")
     End Sub
 
-    ' J40: «Descuento %» 10 and «Descuento $» 1.40 on two units each of a VAT-bearing and a
+    ' «Descuento %» 10 and «Descuento $» 1.40 on two units each of a VAT-bearing and a
     ' zero-rate product save a balanced entry with no «descuadrado» message: the sales credited
     ' at their amount before the discount, the discount debited.
     <Fact>
@@ -674,7 +674,7 @@ Public Class VentasTests
         Next
     End Sub
 
-    ' J42: an advance entered in Anticipos de clientes (next number, no invoice yet) is offered when
+    ' An advance entered in Anticipos de clientes (next number, no invoice yet) is offered when
     ' the customer's RUC is entered in the sale; the chosen advance lowers the cash and the saved invoice takes it (numfactura set).
     <Fact>
     Public Sub AnticipoDelClienteSeAplicaALaFactura()
@@ -714,7 +714,7 @@ Public Class VentasTests
         Assert.Equal(5.0, CDbl(Entorno.Empresa("select valoranticipo from egresocab where refegreso=@p0", numero)))
     End Sub
 
-    ' J44: a delivery note marked for invoicing is pending for its customer: the invoice lists it
+    ' A delivery note marked for invoicing is pending for its customer: the invoice lists it
     ' with a warning, a click on it loads its lines, and saving marks it invoiced.
     <Fact>
     Public Sub NotaDeEntregaPendienteSeFactura()
@@ -751,7 +751,7 @@ Public Class VentasTests
         Assert.Equal(factura, CStr(Entorno.Empresa("select numerofactura from notaentregacab where refegreso=@p0 and facturado=1", nota)))
     End Sub
 
-    ' J47: two lines copied to the clipboard (one alone is refused) are pasted into a new
+    ' Two lines copied to the clipboard (one alone is refused) are pasted into a new
     ' document as the same lines.
     <Fact>
     Public Sub LineasSeCopianYSePeganEnOtroDocumento()
@@ -781,7 +781,7 @@ Public Class VentasTests
         SaveSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO", "BIEN")
     End Sub
 
-    ' J48: the account statement lists the customer's open invoices with their balance (a credit
+    ' The account statement lists the customer's open invoices with their balance (a credit
     ' sale); settled ones (a cash sale) are left out.
     <Fact>
     Public Sub CarteraDelClienteMuestraSusFacturasPendientes()
@@ -839,7 +839,7 @@ Public Class VentasTests
         Return numero
     End Function
 
-    ' J56 + J57 + J58 + J55: a saved credit note is found by date, reprinted (/IMPNCCLI), its
+    ' A saved credit note is found by date, reprinted (/IMPNCCLI), its
     ' journal entry shown (/REPDIARIOUNO); double-clicked it loads, and voiding it with the
     ' password marks it ELIMINADO and takes the returned stock out again.
     <Fact>
@@ -876,7 +876,7 @@ Public Class VentasTests
         Assert.Equal(96.0, Stock())
     End Sub
 
-    ' J52 + J55 of a sales note (NVENTA, typed in the screen's type box): the credit note on a
+    ' Credit note of a sales note (NVENTA, typed in the screen's type box): the credit note on a
     ' sales note sold on credit keeps that note's number as the document it credits and lowers its
     ' balance; voided, the sales note's balance is whole again.
     <Fact>
@@ -905,7 +905,7 @@ Public Class VentasTests
         nc.cmbtipodoc.Text = "FACTURA"
     End Sub
 
-    ' J52: with two earlier credit notes of 1 unit each on an invoice of 6, the invoice's line
+    ' With two earlier credit notes of 1 unit each on an invoice of 6, the invoice's line
     ' offers the 4 units still open for credit.
     <Fact>
     Public Sub NotaDeCreditoDescuentaTodasLasNotasAnteriores()
@@ -918,7 +918,7 @@ Public Class VentasTests
         Assert.Equal("4", GALLELIX.My.MyProject.Forms.FrmVentaNC.g.get_TextMatrix(1, 6))
     End Sub
 
-    ' J62 + J63: a saved debit note is found by date and its journal entry (NDCLI-) is shown
+    ' A saved debit note is found by date and its journal entry (NDCLI-) is shown
     ' through PrParametros /REPDIARIOUNO.
     <Fact>
     Public Sub NotaDeDebitoSeBuscaPorFechaYMuestraSuAsiento()
@@ -950,7 +950,7 @@ Public Class VentasTests
         Assert.StartsWith("PrParametros.exe|/REPDIARIOUNO " & diario, Llamada(antes, "PrParametros.exe|/REPDIARIOUNO"))
     End Sub
 
-    ' J84: Reportes → Ventas, profit by seller: each invoice of the range goes to the clipboard with
+    ' Reportes → Ventas, profit by seller: each invoice of the range goes to the clipboard with
     ' its seller's name, cost, price and profit (2 units costing 5 sold at 10).
     <Fact>
     Public Sub UtilidadPorVendedorSeCopiaAlPortapapeles()
@@ -973,7 +973,7 @@ Public Class VentasTests
         Assert.EndsWith(vbTab & vendedor & vbTab & "VENDEDOR UTILIDAD" & vbTab & "10.00" & vbTab & "20.00" & vbTab & "10.00" & vbTab, linea)
     End Sub
 
-    ' J88 (+ J87's caller): reprinting a listed delivery note opens its PDF screen with the saved
+    ' Reprinting a listed delivery note opens its PDF screen with the saved
     ' viewer; the viewer chosen there in the file dialog is saved for the next time.
     <Fact>
     Public Sub NotaDeEntregaListadaAbreSuPantallaYGuardaElVisor()
@@ -1015,7 +1015,7 @@ Public Class VentasTests
         Return Sub(f) f.DialogResult = If(Dialogos.TextoDe(f).Contains(clave), DialogResult.Yes, DialogResult.OK)
     End Function
 
-    ' J43: "con guia" shows the waybill group, the carrier made in Ventas → Transportistas comes
+    ' "con guia" shows the waybill group, the carrier made in Ventas → Transportistas comes
     ' from its F1 list; the invoice
     ' saves the waybill with the next GUIAR number and prints it (/IMPVGRE); the group's close
     ' button hides it.
@@ -1060,7 +1060,7 @@ Public Class VentasTests
         Assert.False(v.chkconguia.Checked)
     End Sub
 
-    ' J46: a voided invoice selected in the list is re-issued: its lines come back into a new
+    ' A voided invoice selected in the list is re-issued: its lines come back into a new
     ' sale, which is saved under a new number; a sale not voided is refused.
     <Fact>
     Public Sub VentaAnuladaSeReemiteComoNueva()
@@ -1118,7 +1118,7 @@ Public Class VentasTests
         Return r
     End Function
 
-    ' J71: best-selling statistics: FrmImprimir asks for the output; with "pantalla" the temp
+    ' Best-selling statistics: FrmImprimir asks for the output; with "pantalla" the temp
     ' tables are rebuilt for the range (3 sold less 1 credited) and the report is called
     ' (/REPPRODMASVEND 1); closed without choosing, nothing runs. The product is also kept in a
     ' second warehouse (1 unit moved there in Bodegas › Traspasos de bodega): each line still
@@ -1161,7 +1161,7 @@ Public Class VentasTests
         Entorno.Empresa("delete from productos where codigo=@p0 and cbodega='V2'", Prod)
     End Sub
 
-    ' J70: best-selling products: the temp tables are rebuilt for the range, the units sold less
+    ' Best-selling products: the temp tables are rebuilt for the range, the units sold less
     ' the units credited (3 sold, 1 credited), and the report is called (/VPRODMASVEND).
     <Fact>
     Public Sub MasVendidosDescuentaNotasDeCredito()
@@ -1179,7 +1179,7 @@ Public Class VentasTests
         Return Xml.Linq.XDocument.Load(archivo).Descendants(ss + "Row").Select(Function(r) r.Elements(ss + "Cell").ToDictionary(Function(c) CInt(c.Attribute(ss + "Index")), Function(c) c.Value)).ToList()
     End Function
 
-    ' J82: the DINARDAP credit file lists each invoice of the range with the customer's ID type,
+    ' The DINARDAP credit file lists each invoice of the range with the customer's ID type,
     ' the operation number (invoice without its point), value, balance and term.
     <Fact>
     Public Sub ArchivoDinardapListaLaVentaACreditoConSuSaldo()
@@ -1198,7 +1198,7 @@ Public Class VentasTests
         Assert.Equal({"VT01", "C", Ruc, "N", "22.4", "22.4", "30"}, {fila(1), fila(3), fila(4), fila(6), fila(14), fila(15), fila(19)})
     End Sub
 
-    ' J82: a passport customer's row after a cédula one takes no ID type or class from it; the
+    ' A passport customer's row after a cédula one takes no ID type or class from it; the
     ' period shows in the title row.
     <Fact>
     Public Sub ArchivoDinardapNoArrastraElTipoDeIdAlPasaporte()
@@ -1220,7 +1220,7 @@ Public Class VentasTests
         Assert.StartsWith("PERIODO DEL: ", hoja(0)(3))
     End Sub
 
-    ' J83: the item detail lists each line of the range's invoices with customer, product,
+    ' The item detail lists each line of the range's invoices with customer, product,
     ' quantity and price.
     <Fact>
     Public Sub DetalleDeItemsVendidosVaAExcel()
@@ -1238,7 +1238,7 @@ Public Class VentasTests
         Assert.Equal({"_" & Ruc, Prod, "PRODUCTO VENTAS", "3", "10"}, {fila(3), fila(5), fila(6), fila(7), fila(8)})
     End Sub
 
-    ' J50: with the touch catalogue opened from the sale (it makes the SEI table), the category
+    ' With the touch catalogue opened from the sale (it makes the SEI table), the category
     ' (kept by PrParametros /CAT) that Productos › Mantenimiento gave two products opens them; each
     ' clicked and its quantity accepted in the calculator, the cart button shows the cart with
     ' «Vaciar carrito» and «Exportar selección» in place of Configuración and Salir; the cart is
@@ -1291,7 +1291,7 @@ Public Class VentasTests
         Assert.Equal(50.8, Val(v.txttotal.Text))
     End Sub
 
-    ' J86: in the touch catalogue the idle count that starts the screensaver goes back to 0 on a
+    ' In the touch catalogue the idle count that starts the screensaver goes back to 0 on a
     ' mouse move and on either option box; a click on the screensaver picture leaves it (the lock
     ' buttons turn green).
     <Fact>
@@ -1321,7 +1321,7 @@ Public Class VentasTests
         End Try
     End Sub
 
-    ' J51 (public call, no caller): the integration's writer saves the sale on screen as an
+    ' The integration's writer (public call, no caller) saves the sale on screen as an
     ' invoice under the number shown: header, lines, receivable, the cash and VAT lines of the
     ' entry, and the point of sale's counter moves on. A sale with a 10% header discount on a
     ' taxed and a zero-rate line credits both sales at their amount before the discount and
@@ -1357,7 +1357,7 @@ Public Class VentasTests
         SaveSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO", "BIEN")
     End Sub
 
-    ' J30: a withholding registered on an issued invoice in Ventas → Retencion a factura (the
+    ' A withholding registered on an issued invoice in Ventas → Retencion a factura (the
     ' invoice brings its customer) keeps the invoice, loaded again, from being saved or voided;
     ' deleted there, the invoice is free again.
     <Fact>
@@ -1419,7 +1419,7 @@ Public Class VentasTests
         v.Button4.PerformClick()
     End Sub
 
-    ' J30 on a nota de venta: saved from the sale screen, it loads again by its number (Enter in
+    ' A nota de venta: saved from the sale screen, it loads again by its number (Enter in
     ' the number box, password, Yes) with its customer and lines, ready for update.
     <Fact>
     Public Sub NotaDeVentaSeCargaPorSuNumero()
@@ -1436,7 +1436,7 @@ Public Class VentasTests
         Assert.Equal({"Actualizar", Ruc, "3"}, {v.Button1.Text, v.txtruc.Text, v.g.get_TextMatrix(1, 3)})
     End Sub
 
-    ' J30 on a nota de venta with electronic invoicing: numbered (Cambiar Numeración de
+    ' A nota de venta with electronic invoicing: numbered (Cambiar Numeración de
     ' Documentos) as an e-invoice already issued, it opens without that invoice's access key,
     ' which the save stored under FACTURA.
     <Fact>
@@ -1472,7 +1472,7 @@ Public Class VentasTests
         End Try
     End Sub
 
-    ' J39: a code typed as letters into the grid stays there (no letter is taken as a shortcut of
+    ' A code typed as letters into the grid stays there (no letter is taken as a shortcut of
     ' the main window's menu) and Enter loads its product.
     <Fact>
     Public Sub CodigoEscritoEnLaGrillaCargaElProducto()
@@ -1488,7 +1488,7 @@ Public Class VentasTests
         Assert.Equal({Prod, "PRODUCTO VENTAS"}, {v.g.get_TextMatrix(1, 1), v.g.get_TextMatrix(1, 2)})
     End Sub
 
-    ' Issue 18 (4): a card made in Bancos › Tarjetas de credito, on an account made in Registrar
+    ' A card made in Bancos › Tarjetas de credito, on an account made in Registrar
     ' nueva cuenta, pays a COMBINADO sale, which saves with a balanced entry whose debit goes to
     ' the card's account.
     <Fact>
