@@ -1,4 +1,0 @@
-Partial Class FrmCompraNC
-    Inherits System.Windows.Forms.Form
-
-End Class

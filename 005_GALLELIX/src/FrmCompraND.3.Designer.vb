@@ -1,4 +1,0 @@
-Partial Class FrmCompraND
-    Inherits System.Windows.Forms.Form
-
-End Class

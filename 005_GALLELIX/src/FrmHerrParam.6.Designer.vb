@@ -1,4 +1,0 @@
-Partial Class FrmHerrParam
-    Inherits System.Windows.Forms.Form
-
-End Class

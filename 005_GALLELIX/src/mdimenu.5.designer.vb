@@ -1,4 +1,0 @@
-Partial Class mdimenu
-    Inherits System.Windows.Forms.Form
-
-End Class
