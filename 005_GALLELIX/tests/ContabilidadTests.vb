@@ -85,7 +85,7 @@ Public Class ContabilidadTests
     ' voucher; saving writes header, lines, journal entry, cash record and the ABONO row, and the
     ' invoice is then listed with 72 left.
     <Fact>
-    Public Sub J200_J203_comprobante_de_ingreso_abona_la_factura_del_cliente()
+    Public Sub Comprobante_de_ingreso_abona_la_factura_del_cliente()
         Dim factura = FacturaACredito()
         Dim listados As New List(Of String)
         Dim f = Cobro(#2/1/2024#, factura, "40", "ABONO PRUEBA", listados)
@@ -146,7 +146,7 @@ Public Class ContabilidadTests
 
     ' J211-J217: the journal by dates and origin type, by number and by account, and its reports.
     <Fact>
-    Public Sub J211_J217_libro_diario_filtra_y_manda_sus_reportes()
+    Public Sub Libro_diario_filtra_y_manda_sus_reportes()
         Dim n = Diarios(#3/5/2024#).Select(AddressOf Numero).ToArray()
         Dim f = Abrir(Of FrmContaDiarios)(Entorno.Menu().LibroDiarioToolStripMenuItem)
         f.dtdesde.Value = #3/1/2024#
@@ -193,7 +193,7 @@ Public Class ContabilidadTests
     ' J221-J224: one account's debits and credits of the year, all accounts' balances, and their
     ' reports.
     <Fact>
-    Public Sub J221_J224_saldos_de_cuentas()
+    Public Sub Saldos_de_cuentas()
         Diarios(Now.Date)
         Dim f = Abrir(Of FrmContaRepSaldos)(Entorno.Menu().SaldosDeCuentasToolStripMenuItem)
         f.txtcuenta.Text = "1.01.05.03"
@@ -215,7 +215,7 @@ Public Class ContabilidadTests
     End Sub
     ' The save's rules: an unbalanced entry, and a new receipt that pays no document, are refused.
     <Fact>
-    Public Sub J200_rechaza_asiento_descuadrado_y_comprobante_que_no_abona()
+    Public Sub Rechaza_asiento_descuadrado_y_comprobante_que_no_abona()
         DatosCliente()
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem33)
         f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
@@ -237,7 +237,7 @@ Public Class ContabilidadTests
     ' J200: a payment voucher, opened from the number search and voided (Eliminar), gives back the
     ' purchase's balance and voids its cash record, so the cash closing no longer counts it.
     <Fact>
-    Public Sub J200_anular_comprobante_de_egreso_devuelve_el_saldo_y_anula_la_caja()
+    Public Sub Anular_comprobante_de_egreso_devuelve_el_saldo_y_anula_la_caja()
         Dim compra = ComprasTests.CompraGuardada("096520", Now.Date, 30)
         ComprasTests.Pagar(compra, Now.Date, "4")
         Dim numero = CLng(Entorno.Empresa("select max(documento) from comprobanteegrc"))
@@ -259,7 +259,7 @@ Public Class ContabilidadTests
 
     ' J227: the cash-flow type catalogue; J253: the SRI filing calendar opens in the menu.
     <Fact>
-    Public Sub J227_J253_catalogo_de_flujo_y_calendario_sri()
+    Public Sub Catalogo_de_flujo_y_calendario_sri()
         Entorno.Menu()
         Dim f = Abrir(Of FrmContaTipoFlujo)(Entorno.Menu().ToolStripMenuItem24)
         Dim filas = Enumerable.Range(1, f.grilla.Rows - 1).Select(Function(i) f.grilla.get_TextMatrix(i, 0) & "|" & f.grilla.get_TextMatrix(i, 1) & "|" & f.grilla.get_TextMatrix(i, 2))
@@ -314,7 +314,7 @@ Public Class ContabilidadTests
     ' 2.01.07.03.02 gets opening balance 10 and journal vouchers of 5 in January and 2 in
     ' February 2024; the cumulative vertical analysis of March brings the months up to date.
     <Fact>
-    Public Sub J229_movimientos_de_cuentas_por_mes_acumulados()
+    Public Sub Movimientos_de_cuentas_por_mes_acumulados()
         Entorno.Menu()
         SaldoInicial("2.01.07.03.02", "10")
         Dim referencias = {Diario(#1/15/2024#, "2.01.07.03.02|APORTE PATRONAL IESS POR PAGAR|5||", "1.01.01.01|CAJA||5|"),
@@ -360,7 +360,7 @@ Public Class ContabilidadTests
 
     ' J201: each voucher type shows its own cheque/bank controls and proposes its next number.
     <Fact>
-    Public Sub J201_el_tipo_de_comprobante_adapta_la_pantalla_y_el_numero()
+    Public Sub El_tipo_de_comprobante_adapta_la_pantalla_y_el_numero()
         Entorno.Menu()
         ' A journal voucher saved first: its type has a number to follow.
         Borrar(Diario(#1/2/2024#, "5.02.01.10|COMISIONES|3||", "1.01.01.01|CAJA||3|"))
@@ -385,7 +385,7 @@ Public Class ContabilidadTests
 
     ' J202: F1 in the RUC box lists suppliers for a payment and customers for a receipt.
     <Fact>
-    Public Sub J202_F1_elige_el_proveedor_o_el_cliente()
+    Public Sub F1_elige_el_proveedor_o_el_cliente()
         DatosCliente()
         Entorno.NuevoProveedor(RucProv, "PROVEEDOR CONTA")
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
@@ -411,7 +411,7 @@ Public Class ContabilidadTests
     ' J202: a customer or supplier stored without an address (by another tool: the screens store
     ' «.») is taken all the same.
     <Fact>
-    Public Sub J202_cliente_y_proveedor_sin_direccion()
+    Public Sub Cliente_y_proveedor_sin_direccion()
         Entorno.Menu()
         For Each tabla In {"clientes", "proveedores"}
             Entorno.Empresa("delete from " & tabla & " where ruc='0999600096'")
@@ -438,7 +438,7 @@ Public Class ContabilidadTests
     ' J204: the receipt's entry on screen: cash account debit, customer account credit; without a
     ' customer it is refused.
     <Fact>
-    Public Sub J204_genera_el_asiento_en_pantalla_desde_contado_y_cliente()
+    Public Sub Genera_el_asiento_en_pantalla_desde_contado_y_cliente()
         DatosCliente()
         Entorno.CuentasDeVentas()
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
@@ -466,7 +466,7 @@ Public Class ContabilidadTests
     ' accounts and their summary parent, which can't be taken); typed amounts total; one line
     ' can't carry debit and credit; F1 on the flow column, F5 loads a template.
     <Fact>
-    Public Sub J205_J231_edita_el_asiento_con_plan_de_cuentas_flujo_y_plantilla()
+    Public Sub Edita_el_asiento_con_plan_de_cuentas_flujo_y_plantilla()
         DatosCliente()
         Entorno.PlantillaContable("PLANTILLA 96", "PAGO PLANTILLA", "1.01.01.01|CAJA|15|", "1.01.02.01|CLIENTES||15")
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
@@ -532,7 +532,7 @@ Public Class ContabilidadTests
     ' J206: with "Débito/Crédito bancario" and "Conciliación" ticked, a bank account of bancos1 is
     ' picked and the deposit is recorded in documentos; the main fields are required.
     <Fact>
-    Public Sub J206_registra_el_documento_bancario_del_comprobante()
+    Public Sub Registra_el_documento_bancario_del_comprobante()
         ClientesBancosTests.BancoNuevo("BANCO 96", "BANCO 96", "1.01.01.02", "96001")
         Entorno.Empresa("delete from documentos where documentonumero='96CH1'")
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
@@ -555,7 +555,7 @@ Public Class ContabilidadTests
     End Sub
     ' J206: the bank account's row takes the cheque typed after the tab was opened.
     <Fact>
-    Public Sub J206_la_cuenta_del_banco_toma_el_valor_del_cheque()
+    Public Sub La_cuenta_del_banco_toma_el_valor_del_cheque()
         ClientesBancosTests.BancoNuevo("BANCO 96", "BANCO 96", "1.01.01.02", "96001")
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
         f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
@@ -572,7 +572,7 @@ Public Class ContabilidadTests
     ' J207: a payment voucher's cheque goes to the cheque-issuing screen with the voucher's bank
     ' account; a receipt can't issue one.
     <Fact>
-    Public Sub J207_pasa_el_cheque_del_egreso_a_la_emision_de_cheques()
+    Public Sub Pasa_el_cheque_del_egreso_a_la_emision_de_cheques()
         Entorno.Menu()
         Entorno.NuevoProveedor(RucProv, "PROVEEDOR CONTA")
         ' The cheque screen finds the voucher's bank in bancos1 by the bank's name, which there is
@@ -600,7 +600,7 @@ Public Class ContabilidadTests
     ' J208: the voucher is found by dates, by number, by account and by customer; a double click
     ' shows it for update; the month presets the dates.
     <Fact>
-    Public Sub J208_busca_comprobantes_y_presenta_el_elegido()
+    Public Sub Busca_comprobantes_y_presenta_el_elegido()
         Dim numero = Comprobante96()
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
         f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
@@ -633,7 +633,7 @@ Public Class ContabilidadTests
 
     ' J209: each search tab reprints its selected voucher through PrParametros /REPCOMP.
     <Fact>
-    Public Sub J209_reimprime_el_comprobante_de_cada_busqueda()
+    Public Sub Reimprime_el_comprobante_de_cada_busqueda()
         Dim numero = Comprobante96()
         Dim f = Abrir(Of FrmContaCompr)(Entorno.Menu().ToolStripMenuItem1)
         f.cmbtipocomp.Text = "COMPROBANTE DE INGRESO"
@@ -658,7 +658,7 @@ Public Class ContabilidadTests
     ' J210: the scanned voucher is attached from a file and shown in the viewer; without one the
     ' viewer refuses; cancelling the network folder and answering Yes clears it.
     <Fact>
-    Public Sub J210_adjunta_y_muestra_la_imagen_del_comprobante()
+    Public Sub Adjunta_y_muestra_la_imagen_del_comprobante()
         Entorno.Menu()
         Dim imagen = Path.Combine(Environment.CurrentDirectory, "comprobante96.jpg")
         Using b As New Drawing.Bitmap(4, 4)
@@ -690,7 +690,7 @@ Public Class ContabilidadTests
     End Sub
     ' J218: a sale's entry off by one cent is squared by moving the cent onto its smallest credit.
     <Fact>
-    Public Sub J218_cuadra_el_centavo_del_asiento_de_venta()
+    Public Sub Cuadra_el_centavo_del_asiento_de_venta()
         Entorno.Menu()
         Entorno.Empresa("delete from transacciones where diario=99613")
         ' A sale's entry a cent off, which no screen saves.
@@ -710,7 +710,7 @@ Public Class ContabilidadTests
     ' accounts with their year's balance (zero ones dropped on Yes), then each account's movements
     ' and period balance; both lists go to the clipboard.
     <Fact>
-    Public Sub J219_J220_libro_mayor_y_copia_para_excel()
+    Public Sub Libro_mayor_y_copia_para_excel()
         Dim r = Diarios(#3/5/2024#)
         Dim n = r.Select(AddressOf Numero).ToArray()
         Dim f As FrmContaLibroMayorTotal
@@ -743,7 +743,7 @@ Public Class ContabilidadTests
 
     ' J230: the monthly movements go to the clipboard, the type column marked "Clave: ".
     <Fact>
-    Public Sub J230_exporta_los_movimientos_por_mes()
+    Public Sub Exporta_los_movimientos_por_mes()
         Entorno.Menu()
         Dim f As FrmCuentasPorMes
         Using d As New Dialogos(Dialogos.Boton(DialogResult.No))
@@ -766,7 +766,7 @@ Public Class ContabilidadTests
 
     ' J225: vertical analysis: each movement account's share of its group's level-1 total.
     <Fact>
-    Public Sub J225_analisis_vertical_del_grupo_por_mes()
+    Public Sub Analisis_vertical_del_grupo_por_mes()
         Dim referencias = {Grupo96("5.01.02.01", "5.02.01.10"), ""}
         Dim f = Abrir(Of FrmContaRepAV)(Entorno.Menu().AnalisisVerticalToolStripMenuItem)
         f.dtfecha.Value = #4/15/2024#
@@ -793,7 +793,7 @@ Public Class ContabilidadTests
     ' chart's summary accounts named in its table, and listed in repindices for the report. A
     ' September voucher: cash 80 and expenses 20 against suppliers 20 and sales 80.
     <Fact>
-    Public Sub J226_indices_financieros_de_la_empresa_nueva()
+    Public Sub Indices_financieros_de_la_empresa_nueva()
         Entorno.Menu()
         Dim referencia = Diario(#9/10/2024#, "1.01.01.01||80||", "5.02.01.11||20||", "2.01.03.01|||20|", "4.01.01|||80|")
         Dim f = Abrir(Of FrmContaRepIF)(Entorno.Menu().IndicesFinancierosToolStripMenuItem)
@@ -814,7 +814,7 @@ Public Class ContabilidadTests
     ' J228: a double click types the new code; "Actualizar Codigos" renames the account in the
     ' chart, the journal and the voucher lines (of a journal voucher saved on it).
     <Fact>
-    Public Sub J228_cambia_el_codigo_de_la_cuenta_en_todas_las_tablas()
+    Public Sub Cambia_el_codigo_de_la_cuenta_en_todas_las_tablas()
         Entorno.Menu()
         Dim referencia = Diario(#5/1/2024#, "4.02.01|SOBRANTE DE INVENTARIO|5||", "1.01.01.01|CAJA||5|")
         Try
@@ -856,7 +856,7 @@ Public Class ContabilidadTests
     ' entry with its amount. The movement account next to it whose summary account was deleted
     ' (1.01.04.00.01) has its summary reported missing, not badly defined.
     <Fact>
-    Public Sub J232_analiza_niveles_de_cuentas_y_asientos_descuadrados()
+    Public Sub Analiza_niveles_de_cuentas_y_asientos_descuadrados()
         Entorno.Menu()
         Try
             CuentaNueva("1.01.04.00", "OTROS ANTICIPOS", "R", "ACTIVO")
@@ -888,7 +888,7 @@ Public Class ContabilidadTests
     ' posted with its amount is not listed, one without posting and a debit note without posting
     ' are; a payment voucher paid in full and posted to the account is not.
     <Fact>
-    Public Sub J233_compara_credito_de_proveedores_con_la_contabilidad()
+    Public Sub Compara_credito_de_proveedores_con_la_contabilidad()
         Dim compra = ComprasTests.CompraGuardada("96801", #6/1/2024#, 30)
         ComprasTests.Pagar(compra, #6/2/2024#)
         Dim pago = CLng(Entorno.Empresa("select max(documento) from comprobanteegrc"))
@@ -916,7 +916,7 @@ Public Class ContabilidadTests
     ' another amount shows both; a receipt voucher paid only in part and without a line in the
     ' account is listed twice.
     <Fact>
-    Public Sub J234_compara_credito_de_clientes_con_la_contabilidad()
+    Public Sub Compara_credito_de_clientes_con_la_contabilidad()
         Entorno.Menu()
         ' Documents and postings that disagree, which no screen leaves so.
         Entorno.Empresa("delete from egresocab where refegreso='001-001-0096701'")

@@ -37,7 +37,7 @@ Public Class InventarioTests
     End Function
 
     <Fact>
-    Public Sub J178_J183_Reportes_de_inventario_arrancan_PrParametros_con_la_bodega()
+    Public Sub Reportes_de_inventario_arrancan_PrParametros_con_la_bodega()
         Dim m = Entorno.Menu()
         m.InventarioValorizadoToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmProdRepInv
@@ -72,7 +72,7 @@ Public Class InventarioTests
     End Sub
 
     <Fact>
-    Public Sub J169_J171_Toma_fisica_cuenta_y_se_afecta_al_inventario()
+    Public Sub Toma_fisica_cuenta_y_se_afecta_al_inventario()
         Dim m = Entorno.Menu()
         Producto("INVTF1", 10, 1.25)
         Entorno.Empresa("delete from ajusteinventario where codigo='INVTF1'")
@@ -107,7 +107,7 @@ Public Class InventarioTests
     ' shared company DB always does, so the form is opened as the menu opens it after its check;
     ' the test runs in a warehouse of its own (INV9) so the stock recompute touches only its rows.
     <Fact>
-    Public Sub J166_J168_Inventario_inicial_lista_se_teclea_y_pasa_al_kardex_y_al_stock()
+    Public Sub Inventario_inicial_lista_se_teclea_y_pasa_al_kardex_y_al_stock()
         Entorno.Menu()
         Dim bodega = CODIGOBODEGA
         CODIGOBODEGA = "INV9"
@@ -157,7 +157,7 @@ Public Class InventarioTests
     End Function
 
     <Fact>
-    Public Sub J173_J177_Transferencia_a_otro_local_se_registra_en_ambas_empresas_y_se_ve_y_reimprime()
+    Public Sub Transferencia_a_otro_local_se_registra_en_ambas_empresas_y_se_ve_y_reimprime()
         Dim m = Entorno.Menu()
         Dim baseSucursal = Sucursal()
         Try
@@ -211,7 +211,7 @@ Public Class InventarioTests
 
     ' Not posted: the listed count would zero every product of the shared warehouse.
     <Fact>
-    Public Sub J169_Listar_para_toma_fisica_parte_de_cero_en_cada_producto_activo()
+    Public Sub Listar_para_toma_fisica_parte_de_cero_en_cada_producto_activo()
         Dim m = Entorno.Menu()
         Producto("INVTF2", 12, 1)
         Producto("INVTF3", 0, 1)
@@ -239,7 +239,7 @@ Public Class InventarioTests
     ' The designer hides Button5 and nothing in the checkout shows it (or writes the temporary
     ' table), so the test shows it to run the handler the only way it can run.
     <Fact>
-    Public Sub J170_Toma_fisica_se_recupera_del_archivo_temporal()
+    Public Sub Toma_fisica_se_recupera_del_archivo_temporal()
         Dim m = Entorno.Menu()
         Entorno.Empresa("delete from temporaltomafisica where codigo='INVTT1'")
         Entorno.Empresa("insert into temporaltomafisica(codigo,descripcion,concepto,cant,accion,disponible,costo,valoraj) values('INVTT1','PRODUCTO INVTT1','TOMA FISICA','2','Añadir','8',1.5,3)")
@@ -257,7 +257,7 @@ Public Class InventarioTests
     End Sub
 
     <Fact>
-    Public Sub J172_Ajuste_pasado_se_reimprime()
+    Public Sub Ajuste_pasado_se_reimprime()
         Dim m = Entorno.Menu()
         ' A product whose stock is counted in Toma física: the adjustment to reprint.
         Entorno.NuevoProducto("INVTF9", "PRODUCTO INVTF9", 1, 2, 1)
@@ -274,7 +274,7 @@ Public Class InventarioTests
     End Sub
 
     <Fact>
-    Public Sub J169_J171_Codigo_inexistente_no_se_agrega_y_sin_items_no_se_registra()
+    Public Sub Codigo_inexistente_no_se_agrega_y_sin_items_no_se_registra()
         Dim m = Entorno.Menu()
         Entorno.Empresa("delete from productos where codigo='INVNO1'")
         m.TomaFisicaDeInventariosToolStripMenuItem.PerformClick()
@@ -296,7 +296,7 @@ Public Class InventarioTests
     End Sub
 
     <Fact>
-    Public Sub J184_J185_Productos_con_foto_se_listan_y_se_reportan()
+    Public Sub Productos_con_foto_se_listan_y_se_reportan()
         Dim m = Entorno.Menu()
         Using b As New Drawing.Bitmap(4, 4)
             b.Save("invim1.png", Drawing.Imaging.ImageFormat.Png)
@@ -325,7 +325,7 @@ Public Class InventarioTests
 
     ' INVAN1: 7 counted, an invoice of 1 forty days ago and a sales note (NVENTA) of 1 sixty days ago.
     <Fact>
-    Public Sub J186_J187_Antiguedad_sin_venta_da_dias_desde_la_ultima_venta_y_compra_y_se_copia()
+    Public Sub Antiguedad_sin_venta_da_dias_desde_la_ultima_venta_y_compra_y_se_copia()
         Dim m = Entorno.Menu()
         Producto("INVAN1", 7, 2)
         Producto("INVAN2", 3, 1)
@@ -400,7 +400,7 @@ Public Class InventarioTests
 
     ' Neither analysis form has a caller in the checkout: they are opened directly.
     <Fact>
-    Public Sub J188_J189_Buscador_de_productos_elige_y_el_analisis_rehace_el_historial()
+    Public Sub Buscador_de_productos_elige_y_el_analisis_rehace_el_historial()
         Entorno.Menu()
         Movimientos()
         Dim f As New aaFrmAnalizarKardexVsArchivos
@@ -424,7 +424,7 @@ Public Class InventarioTests
     End Sub
 
     <Fact>
-    Public Sub J190_Kardex_contra_documentos_cuadra_la_compra_procesada_y_la_venta()
+    Public Sub Kardex_contra_documentos_cuadra_la_compra_procesada_y_la_venta()
         Entorno.Menu()
         Dim numero As Long
         Dim factura = Movimientos(numero)
@@ -481,7 +481,7 @@ Public Class InventarioTests
     End Function
 
     <Fact>
-    Public Sub J192_J194_Orden_de_produccion_explota_la_formula_se_guarda_con_su_asiento_e_imprime()
+    Public Sub Orden_de_produccion_explota_la_formula_se_guarda_con_su_asiento_e_imprime()
         Entorno.Menu()
         Assert.Equal("1", CODIGOBODEGA)
         Formula()
@@ -506,7 +506,7 @@ Public Class InventarioTests
     End Sub
 
     <Fact>
-    Public Sub J193_Producto_terminado_repetido_se_borra_y_sin_costos_no_se_guarda()
+    Public Sub Producto_terminado_repetido_se_borra_y_sin_costos_no_se_guarda()
         Dim m = Entorno.Menu()
         Formula("0")
         m.OrdenesToolStripMenuItem.PerformClick()
@@ -531,7 +531,7 @@ Public Class InventarioTests
 
     ' An order saved today in Ordenes: 10 INVPT1 from 20 INVMP1 at 3, responsible JEFE.
     <Fact>
-    Public Sub J195_J197_Ordenes_se_listan_abren_reimprimen_y_anulan()
+    Public Sub Ordenes_se_listan_abren_reimprimen_y_anulan()
         Formula()
         Dim f = NuevaOrden("10")
         Dim numero = f.txtnumero.Text
@@ -586,7 +586,7 @@ Public Class InventarioTests
     ' Finalizar orden moves both stocks with its kardex ORDPROD rows, none for the empty line: the
     ' listing finds the material's exit (no DIF) and Button2 writes no second one.
     <Fact>
-    Public Sub J198_J199_Produccion_finalizada_mueve_el_stock_y_cuadra_con_el_kardex()
+    Public Sub Produccion_finalizada_mueve_el_stock_y_cuadra_con_el_kardex()
         Formula()
         Dim o = NuevaOrden("2")
         Dim numero = o.txtnumero.Text
@@ -664,7 +664,7 @@ Public Class InventarioTests
     ' J89/J90 (jobs.md 3.6) use this group's products; the brief puts the form in this group. The
     ' product is kept in two warehouses.
     <Fact>
-    Public Sub J89_J90_Estadisticas_de_ventas_por_producto_filtran_por_categoria_y_fecha_y_se_copian()
+    Public Sub Estadisticas_de_ventas_por_producto_filtran_por_categoria_y_fecha_y_se_copian()
         Dim m = Entorno.Menu()
         Producto("INVES1", 20, 5)
         CambiarProducto("INVES1", Sub(p) p.txtcategoria.Text = "INVCATE")
@@ -729,7 +729,7 @@ Public Class InventarioTests
     End Sub
 
     <Fact>
-    Public Sub J173_Transferencia_en_mes_bloqueado_o_con_cantidad_cero_no_se_registra()
+    Public Sub Transferencia_en_mes_bloqueado_o_con_cantidad_cero_no_se_registra()
         Dim m = Entorno.Menu()
         Sucursal()
         Enero2020(True)
@@ -758,7 +758,7 @@ Public Class InventarioTests
     End Sub
 
     <Fact>
-    Public Sub J192_Falta_de_materia_prima_pregunta_y_No_no_guarda()
+    Public Sub Falta_de_materia_prima_pregunta_y_No_no_guarda()
         Entorno.Menu()
         Formula(materia:=5)
         Dim f = NuevaOrden("10")
@@ -774,7 +774,7 @@ Public Class InventarioTests
     ' J191: the typed DataSet Dtproductos keys products by code and warehouse (case-insensitive)
     ' and warehouses by code.
     <Fact>
-    Public Sub J191_Dtproductos_busca_productos_por_codigo_y_bodega()
+    Public Sub Dtproductos_busca_productos_por_codigo_y_bodega()
         Dim ds As New Dtproductos()
         ds.BODEGAS.AddBODEGASRow("1", "MATRIZ", "", "", "")
         ds.PRODUCTOS.AddPRODUCTOSRow("AB1", "1", "", "PRODUCTO J191", "", 2, 3, 3, 10, 12, 0, True, 0, 5, "", Today, 10, "*", "", 0, 0, "", "", 1, 1, 3, 0, "")

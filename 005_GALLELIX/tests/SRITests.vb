@@ -42,7 +42,7 @@ Public Class SRITests
     ' J248: the month's invoices of the supplier picked with F1, with their ATS data; "Ventas"
     ' lists the month's totals per customer and marks a wrong RUC.
     <Fact>
-    Public Sub J248_presenta_las_compras_del_mes_y_las_ventas_por_cliente()
+    Public Sub Presenta_las_compras_del_mes_y_las_ventas_por_cliente()
         Dim numero = Compra()
         Entorno.NuevoCliente("0999600004", "CLIENTE SRI")
         Dim venta = VentasTests.FacturaA("0999600004", #7/6/2024#)
@@ -64,7 +64,7 @@ Public Class SRITests
     ' J249: editing the SRI cells: double click types a value, F4 pastes the value the cell had,
     ' Delete clears, typing appends, F1 lists the withholding and support codes.
     <Fact>
-    Public Sub J249_edita_los_campos_sri_en_la_grilla()
+    Public Sub Edita_los_campos_sri_en_la_grilla()
         Compra()
         Dim f = Cargar()
         f.G.Row = 1
@@ -102,7 +102,7 @@ Public Class SRITests
     ' J250: the corrected data is saved for every row; an invoice number out of the
     ' 000-000-0000000 format stops the save before anything is written.
     <Fact>
-    Public Sub J250_guarda_los_datos_sri_corregidos()
+    Public Sub Guarda_los_datos_sri_corregidos()
         Dim numero = Compra()
         Dim f = Cargar()
         f.G.set_TextMatrix(1, 1, "0010020000970")
@@ -128,7 +128,7 @@ Public Class SRITests
     ' crédito: its expiry month shows as the note keeps it (MM/yyyy), and the corrected
     ' authorization and expiry are saved to the note and shown when the month is loaded again.
     <Fact>
-    Public Sub J250_guarda_los_datos_sri_de_una_nota_de_credito()
+    Public Sub Guarda_los_datos_sri_de_una_nota_de_credito()
         Dim numero As Long
         ComprasTests.NotaDeCredito(numero).Close()
         Dim f = Abrir()
@@ -151,7 +151,7 @@ Public Class SRITests
     ' J251: the electronic withholdings' authorizations in generados go to the month's purchases
     ' with the same withholding number.
     <Fact>
-    Public Sub J251_copia_las_autorizaciones_de_retenciones_electronicas()
+    Public Sub Copia_las_autorizaciones_de_retenciones_electronicas()
         Dim numero = Compra()
         Dim retencion = CStr(Entorno.Empresa("select numeroretencion from ingresocab where refingreso=@p0", numero))
         Entorno.Empresa("delete from generados where factura=@p0", retencion)
@@ -171,7 +171,7 @@ Public Class SRITests
     ' once; the same branch twice is refused. The branches and the joint company (typed directory
     ' 99) are made in Empresa › Crear and the branches' sales and customers in a session of each (VentaEnSucursal).
     <Fact>
-    Public Sub J252_une_los_datos_de_dos_sucursales_para_el_sri()
+    Public Sub Une_los_datos_de_dos_sucursales_para_el_sri()
         Entorno.Menu()
         Entorno.Sql("GALLELIX", "delete from empresas where nombre in ('SUCURSAL 96','SUCURSAL 97') or directorio='99'")
         Entorno.NuevaEmpresa("SRI UNIDAS", "99")
