@@ -14,7 +14,6 @@ Public Class ClientesBancosTests
         Entorno.NuevoCliente(Ruc2, "ZZCLI DOS")
     End Sub
 
-    ' J121, J122, J123
     <Fact>
     Public Sub Cliente_se_lista_se_busca_por_ruc_y_se_limpia()
         Dim m = Entorno.Menu()
@@ -43,7 +42,7 @@ Public Class ClientesBancosTests
             f.Close()
         End Try
     End Sub
-    ' J124: F12 saves a new customer, and an update after the customer is shown.
+    ' F12 saves a new customer, and an update after the customer is shown.
     <Fact>
     Public Sub Cliente_nuevo_y_actualizado_se_guardan_con_F12()
         Dim m = Entorno.Menu()
@@ -83,7 +82,7 @@ Public Class ClientesBancosTests
         End Try
     End Sub
 
-    ' J124, J121 (rules): a wrong cedula is refused when the user does not go on, an existing
+    ' A wrong cedula is refused when the user does not go on, an existing
     ' RUC is not saved twice, and a customer with no sales can be deleted.
     <Fact>
     Public Sub Cliente_con_cedula_errada_o_repetido_no_se_guarda_y_sin_ventas_se_elimina()
@@ -119,7 +118,7 @@ Public Class ClientesBancosTests
         End Try
     End Sub
 
-    ' J125: the new RUC/CI replaces the old one in the customer and in its sales.
+    ' The new RUC/CI replaces the old one in the customer and in its sales.
     <Fact>
     Public Sub Cambiar_ruc_lo_cambia_tambien_en_sus_ventas()
         Dim m = Entorno.Menu()
@@ -148,7 +147,7 @@ Public Class ClientesBancosTests
         End Try
     End Sub
 
-    ' J126: the ID type follows the length, a RUC of a customer kept by cedula is warned of,
+    ' The ID type follows the length, a RUC of a customer kept by cedula is warned of,
     ' symbols can't be typed, the e-mail domain is appended and the e-mail lower-cased.
     <Fact>
     Public Sub Ayudas_de_ingreso_del_cliente()
@@ -187,7 +186,7 @@ Public Class ClientesBancosTests
         End Try
     End Sub
 
-    ' J127, J128: F1 picks the province code (one added in SRI › Provincias) from the list; the demo
+    ' F1 picks the province code (one added in SRI › Provincias) from the list; the demo
     ' button fills a customer.
     <Fact>
     Public Sub Provincia_se_elige_con_F1_y_datos_de_ejemplo()
@@ -327,7 +326,7 @@ Public Class ClientesBancosTests
         s.Close()
     End Sub
 
-    ' J129, J130, J131, J133, J132, J134: a bounced cheque is registered with its receivable,
+    ' A bounced cheque is registered with its receivable,
     ' bank debit and balanced journal entry, listed, opened, its entry shown, then voided.
     <Fact>
     Public Sub Cheque_protestado_se_registra_lista_y_anula()
@@ -400,7 +399,7 @@ Public Class ClientesBancosTests
         End Try
     End Sub
 
-    ' J133: a bounced cheque paid by a receipt voucher (Comprobantes, F1 in Facturas, its whole
+    ' A bounced cheque paid by a receipt voucher (Comprobantes, F1 in Facturas, its whole
     ' balance) says so when it is opened.
     <Fact>
     Public Sub Cheque_protestado_abonado_avisa_al_abrirse()
@@ -455,8 +454,8 @@ Public Class ClientesBancosTests
             f.Close()
         End Try
     End Sub
-    ' J136, J137, J135, J139, J140, J138 (FrmNDCliente has no caller in the program: opened as
-    ' itself): a customer debit note takes the next number, the customer and account from F1,
+    ' FrmNDCliente has no caller in the program: opened as
+    ' itself. A customer debit note takes the next number, the customer and account from F1,
     ' is saved with its receivable and balanced entry and printed, found by date, customer and
     ' number, reprinted, updated and voided.
     <Fact>
@@ -545,7 +544,7 @@ Public Class ClientesBancosTests
             f.Close()
         End Try
     End Sub
-    ' J141: the customer picker finds by name pieces in order ("zzcli dos" as %zzcli%dos%) and
+    ' The customer picker finds by name pieces in order ("zzcli dos" as %zzcli%dos%) and
     ' hands the RUC back to the customer form; Esc returns nothing.
     <Fact>
     Public Sub Lista_de_clientes_busca_por_partes_del_nombre()
@@ -575,7 +574,7 @@ Public Class ClientesBancosTests
             f.Close()
         End Try
     End Sub
-    ' J235, J236: the bank's documents are listed newest first; a document is deleted only when
+    ' The bank's documents are listed newest first; a document is deleted only when
     ' the question is answered yes.
     <Fact>
     Public Sub Documentos_del_banco_se_listan_y_eliminan()
@@ -622,7 +621,7 @@ Public Class ClientesBancosTests
         Return f
     End Function
 
-    ' J240, J243: issued cheques, received cheques and documents of the bank between the dates
+    ' Issued cheques, received cheques and documents of the bank between the dates
     ' with their total (documents: credits add, debits subtract), cheques sent to Excel; a click
     ' on the bank lists its recorded balances. Each made in its screen: cheques issued in Emisión
     ' de cheques, a cheque entered in Ingresar cheques recibidos and deposited in the bank's
@@ -672,7 +671,7 @@ Public Class ClientesBancosTests
         End Try
     End Sub
 
-    ' J241: all movements of the bank from the balance of the day before, as a running balance,
+    ' All movements of the bank from the balance of the day before, as a running balance,
     ' to Excel.
     <Fact>
     Public Sub Todos_los_movimientos_del_banco_a_excel_con_saldo()
@@ -705,7 +704,7 @@ Public Class ClientesBancosTests
         End Try
     End Sub
 
-    ' J238, J239, J242: the bank reports are the outside program's, started with their switch
+    ' The bank reports are the outside program's, started with their switch
     ' (the cheque report's button is hidden on the form: run through its handler).
     <Fact>
     Public Sub Reportes_bancarios_llaman_al_programa_de_reportes()
@@ -727,7 +726,7 @@ Public Class ClientesBancosTests
             f.Close()
         End Try
     End Sub
-    ' J244, J245, J246, J247: the reconciliation summary of a bank account for a period (picked in
+    ' The reconciliation summary of a bank account for a period (picked in
     ' Conciliación with the statement balance) takes the outstanding cheques, is edited in the grid, recalculated, saved to the
     ' history when it balances and printed by the outside program.
     <Fact>
@@ -799,7 +798,7 @@ Public Class ClientesBancosTests
         HerramientasTests.EnHijo(NameOf(Cierre_de_caja_hijo), GetType(ClientesBancosTests), Format(fecha, "yyyy-MM-dd") & "|" & valor & If(cuadra, "|cuadra", ""))
     End Sub
 
-    ' J254 (refusals): no amount, a day already closed (a sale's day of 11.20 closed in CerrarCaja
+    ' Cash closing refusals: no amount, a day already closed (a sale's day of 11.20 closed in CerrarCaja
     ' with 11.2 counted, which matches: the cash amounts keep their cents exactly) and a
     ' negative balance (a sale of 11.20, a purchase's 42.96 paid in cash by a voucher) close
     ' nothing; an unbalanced count (a sale of 44.80 more) is closed only if the user goes on.
@@ -842,7 +841,7 @@ Public Class ClientesBancosTests
         End Try
     End Sub
 
-    ' J254: closing the cash ends the program (End), so it runs in a process of its own
+    ' Closing the cash ends the program (End), so it runs in a process of its own
     ' (CerrarCaja). The day's cash: a sale of 100.80, a purchase's 42.96 paid in cash by a voucher
     ' and a voided sale; 57.84 counted balances, with no «No cuadra» prompt. Another directory's
     ' entry of that day stays open.
@@ -885,7 +884,7 @@ Public Class ClientesBancosTests
         Assert.True(False, "el cierre no termino el programa")
     End Sub
 
-    ' J255: «Rev.» adds to the cash, once, the sales of the day that have no cash row (one saved
+    ' «Rev.» adds to the cash, once, the sales of the day that have no cash row (one saved
     ' «Para facturar», which registers none); not a sale with its row, nor a voided one.
     <Fact>
     Public Sub Revision_agrega_a_la_caja_las_ventas_que_faltan()
@@ -909,7 +908,7 @@ Public Class ClientesBancosTests
         End Try
     End Sub
 
-    ' J257 (J256 is FueraTests'): the sales-vs-cash sheet is made only for a closed day; the
+    ' The sales-vs-cash sheet (the form's cash report is FueraTests') is made only for a closed day; the
     ' closing's totals and the cash row's income keep their cents (11.2, not 11.1999998...).
     <Fact>
     Public Sub Ventas_contra_caja_solo_de_un_dia_cerrado()
@@ -946,7 +945,7 @@ Public Class ClientesBancosTests
         End Try
     End Sub
 
-    ' Issue 18 (3, 5, 6): a bank and its account made in Bancos › Bancos issue a cheque; the
+    ' A bank and its account made in Bancos › Bancos issue a cheque; the
     ' reconciliation opened from Conciliación for that account and month counts it outstanding
     ' until it is marked debited in Ingresar cheques debitados.
     <Fact>

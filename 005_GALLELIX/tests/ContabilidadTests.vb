@@ -81,7 +81,7 @@ Public Class ContabilidadTests
         Return f
     End Function
 
-    ' J200 + J203: F1 in Facturas lists the open invoice; 40 of it is paid from a receipt
+    ' F1 in Facturas lists the open invoice; 40 of it is paid from a receipt
     ' voucher; saving writes header, lines, journal entry, cash record and the ABONO row, and the
     ' invoice is then listed with 72 left.
     <Fact>
@@ -144,7 +144,7 @@ Public Class ContabilidadTests
         Return g.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow AndAlso r.Cells(0).Value IsNot Nothing).Select(Function(r) CStr(r.Cells(0).Value) & "=" & CDbl(r.Cells(4).Value)).ToList()
     End Function
 
-    ' J211-J217: the journal by dates and origin type, by number and by account, and its reports.
+    ' The journal by dates and origin type, by number and by account, and its reports.
     <Fact>
     Public Sub Libro_diario_filtra_y_manda_sus_reportes()
         Dim n = Diarios(#3/5/2024#).Select(AddressOf Numero).ToArray()
@@ -190,7 +190,7 @@ Public Class ContabilidadTests
         f.Close()
     End Sub
 
-    ' J221-J224: one account's debits and credits of the year, all accounts' balances, and their
+    ' One account's debits and credits of the year, all accounts' balances, and their
     ' reports.
     <Fact>
     Public Sub Saldos_de_cuentas()
@@ -234,7 +234,7 @@ Public Class ContabilidadTests
         f.Close()
     End Sub
 
-    ' J200: a payment voucher, opened from the number search and voided (Eliminar), gives back the
+    ' A payment voucher, opened from the number search and voided (Eliminar), gives back the
     ' purchase's balance and voids its cash record, so the cash closing no longer counts it.
     <Fact>
     Public Sub Anular_comprobante_de_egreso_devuelve_el_saldo_y_anula_la_caja()
@@ -257,7 +257,7 @@ Public Class ContabilidadTests
         f.Close()
     End Sub
 
-    ' J227: the cash-flow type catalogue; J253: the SRI filing calendar opens in the menu.
+    ' The cash-flow type catalogue; the SRI filing calendar opens in the menu.
     <Fact>
     Public Sub Catalogo_de_flujo_y_calendario_sri()
         Entorno.Menu()
@@ -310,7 +310,7 @@ Public Class ContabilidadTests
             Entorno.Empresa("delete from transacciones where referencia=@p0", r)
         Next
     End Sub
-    ' J229: each month's balance with the opening balance, on answering Yes. Account
+    ' Each month's balance with the opening balance, on answering Yes. Account
     ' 2.01.07.03.02 gets opening balance 10 and journal vouchers of 5 in January and 2 in
     ' February 2024; the cumulative vertical analysis of March brings the months up to date.
     <Fact>
@@ -358,7 +358,7 @@ Public Class ContabilidadTests
         Return String.Join("|", Enumerable.Range(0, 4).Select(Function(c) f.g.get_TextMatrix(i, c)))
     End Function
 
-    ' J201: each voucher type shows its own cheque/bank controls and proposes its next number.
+    ' Each voucher type shows its own cheque/bank controls and proposes its next number.
     <Fact>
     Public Sub El_tipo_de_comprobante_adapta_la_pantalla_y_el_numero()
         Entorno.Menu()
@@ -383,7 +383,7 @@ Public Class ContabilidadTests
         f.Close()
     End Sub
 
-    ' J202: F1 in the RUC box lists suppliers for a payment and customers for a receipt.
+    ' F1 in the RUC box lists suppliers for a payment and customers for a receipt.
     <Fact>
     Public Sub F1_elige_el_proveedor_o_el_cliente()
         DatosCliente()
@@ -408,7 +408,7 @@ Public Class ContabilidadTests
         Assert.True(guion.Handled)
         f.Close()
     End Sub
-    ' J202: a customer or supplier stored without an address (by another tool: the screens store
+    ' A customer or supplier stored without an address (by another tool: the screens store
     ' «.») is taken all the same.
     <Fact>
     Public Sub Cliente_y_proveedor_sin_direccion()
@@ -435,7 +435,7 @@ Public Class ContabilidadTests
         End Using
     End Sub
 
-    ' J204: the receipt's entry on screen: cash account debit, customer account credit; without a
+    ' The receipt's entry on screen: cash account debit, customer account credit; without a
     ' customer it is refused.
     <Fact>
     Public Sub Genera_el_asiento_en_pantalla_desde_contado_y_cliente()
@@ -462,7 +462,7 @@ Public Class ContabilidadTests
         Mensaje(f.Button9, "Ingrese un banco")
         f.Close()
     End Sub
-    ' J205 + J231: F1 on an account cell opens the chart picker (typing filters to movement
+    ' F1 on an account cell opens the chart picker (typing filters to movement
     ' accounts and their summary parent, which can't be taken); typed amounts total; one line
     ' can't carry debit and credit; F1 on the flow column, F5 loads a template.
     <Fact>
@@ -529,7 +529,7 @@ Public Class ContabilidadTests
         Return String.Join(" ", DirectCast(g.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("DOCUMENTO")) & "=" & CStr(r("TOTAL"))))
     End Function
 
-    ' J206: with "Débito/Crédito bancario" and "Conciliación" ticked, a bank account of bancos1 is
+    ' With "Débito/Crédito bancario" and "Conciliación" ticked, a bank account of bancos1 is
     ' picked and the deposit is recorded in documentos; the main fields are required.
     <Fact>
     Public Sub Registra_el_documento_bancario_del_comprobante()
@@ -553,7 +553,7 @@ Public Class ContabilidadTests
         Assert.Equal("Registrado en conciliacion", f.lblregistrado.Text)
         f.Close()
     End Sub
-    ' J206: the bank account's row takes the cheque typed after the tab was opened.
+    ' The bank account's row takes the cheque typed after the tab was opened.
     <Fact>
     Public Sub La_cuenta_del_banco_toma_el_valor_del_cheque()
         ClientesBancosTests.BancoNuevo("BANCO 96", "BANCO 96", "1.01.01.02", "96001")
@@ -569,7 +569,7 @@ Public Class ContabilidadTests
         f.Close()
     End Sub
 
-    ' J207: a payment voucher's cheque goes to the cheque-issuing screen with the voucher's bank
+    ' A payment voucher's cheque goes to the cheque-issuing screen with the voucher's bank
     ' account; a receipt can't issue one.
     <Fact>
     Public Sub Pasa_el_cheque_del_egreso_a_la_emision_de_cheques()
@@ -597,7 +597,7 @@ Public Class ContabilidadTests
         f.Close()
     End Sub
 
-    ' J208: the voucher is found by dates, by number, by account and by customer; a double click
+    ' The voucher is found by dates, by number, by account and by customer; a double click
     ' shows it for update; the month presets the dates.
     <Fact>
     Public Sub Busca_comprobantes_y_presenta_el_elegido()
@@ -631,7 +631,7 @@ Public Class ContabilidadTests
         f.Close()
     End Sub
 
-    ' J209: each search tab reprints its selected voucher through PrParametros /REPCOMP.
+    ' Each search tab reprints its selected voucher through PrParametros /REPCOMP.
     <Fact>
     Public Sub Reimprime_el_comprobante_de_cada_busqueda()
         Dim numero = Comprobante96()
@@ -655,7 +655,7 @@ Public Class ContabilidadTests
         f.Close()
     End Sub
 
-    ' J210: the scanned voucher is attached from a file and shown in the viewer; without one the
+    ' The scanned voucher is attached from a file and shown in the viewer; without one the
     ' viewer refuses; cancelling the network folder and answering Yes clears it.
     <Fact>
     Public Sub Adjunta_y_muestra_la_imagen_del_comprobante()
@@ -688,7 +688,7 @@ Public Class ContabilidadTests
         Assert.Equal(Drawing.Color.Gray, f.btn_configurar_red.BackColor)
         f.Close()
     End Sub
-    ' J218: a sale's entry off by one cent is squared by moving the cent onto its smallest credit.
+    ' A sale's entry off by one cent is squared by moving the cent onto its smallest credit.
     <Fact>
     Public Sub Cuadra_el_centavo_del_asiento_de_venta()
         Entorno.Menu()
@@ -706,7 +706,7 @@ Public Class ContabilidadTests
         Entorno.Empresa("delete from transacciones where diario=99613")
     End Sub
 
-    ' J219 + J220: the ledger: the menu offers the accounts' list (declined, it enables the step);
+    ' The ledger: the menu offers the accounts' list (declined, it enables the step);
     ' accounts with their year's balance (zero ones dropped on Yes), then each account's movements
     ' and period balance; both lists go to the clipboard.
     <Fact>
@@ -741,7 +741,7 @@ Public Class ContabilidadTests
         f.Close()
     End Sub
 
-    ' J230: the monthly movements go to the clipboard, the type column marked "Clave: ".
+    ' The monthly movements go to the clipboard, the type column marked "Clave: ".
     <Fact>
     Public Sub Exporta_los_movimientos_por_mes()
         Entorno.Menu()
@@ -764,7 +764,7 @@ Public Class ContabilidadTests
         Return Diario(#4/10/2024#, uno & "||30||", dos & "||10||", "1.01.01.01|CAJA||40|")
     End Function
 
-    ' J225: vertical analysis: each movement account's share of its group's level-1 total.
+    ' Vertical analysis: each movement account's share of its group's level-1 total.
     <Fact>
     Public Sub Analisis_vertical_del_grupo_por_mes()
         Dim referencias = {Grupo96("5.01.02.01", "5.02.01.10"), ""}
@@ -789,7 +789,7 @@ Public Class ContabilidadTests
         Borrar(referencias)
     End Sub
 
-    ' J226: F1 offers the ratios a new company ships; each is computed from its formula over the
+    ' F1 offers the ratios a new company ships; each is computed from its formula over the
     ' chart's summary accounts named in its table, and listed in repindices for the report. A
     ' September voucher: cash 80 and expenses 20 against suppliers 20 and sales 80.
     <Fact>
@@ -811,7 +811,7 @@ Public Class ContabilidadTests
         Borrar(referencia)
     End Sub
 
-    ' J228: a double click types the new code; "Actualizar Codigos" renames the account in the
+    ' A double click types the new code; "Actualizar Codigos" renames the account in the
     ' chart, the journal and the voucher lines (of a journal voucher saved on it).
     <Fact>
     Public Sub Cambia_el_codigo_de_la_cuenta_en_todas_las_tablas()
@@ -850,7 +850,7 @@ Public Class ContabilidadTests
         End Using
     End Sub
 
-    ' J232 (no caller: opened directly): the analysis lists postings to a missing account, a
+    ' The analysis (no caller: opened directly) lists postings to a missing account, a
     ' date outside its period, a movement account under a movement account (summary account
     ' 1.01.04 made a movement one in Registrar nueva cuenta for the run), and the unbalanced
     ' entry with its amount. The movement account next to it whose summary account was deleted
@@ -884,7 +884,7 @@ Public Class ContabilidadTests
         End Try
     End Sub
 
-    ' J233 (no caller): supplier credits and payments against the accounting: a credit purchase
+    ' Supplier credits and payments against the accounting (no caller): a credit purchase
     ' posted with its amount is not listed, one without posting and a debit note without posting
     ' are; a payment voucher paid in full and posted to the account is not.
     <Fact>
@@ -912,7 +912,7 @@ Public Class ContabilidadTests
         Entorno.Empresa("delete from notadebitocab where refingreso='96803'")
     End Sub
 
-    ' J234 (no caller): customer credits and receipts against the accounting: a sale posted with
+    ' Customer credits and receipts against the accounting (no caller): a sale posted with
     ' another amount shows both; a receipt voucher paid only in part and without a line in the
     ' account is listed twice.
     <Fact>
@@ -973,7 +973,7 @@ Public Class ContabilidadTests
         f.Close()
     End Sub
 
-    ' Issue 18 (1): a movement account whose summary account is missing is refused; one made under
+    ' A movement account whose summary account is missing is refused; one made under
     ' a summary account of the shipped chart is found by the global search (pasted code + Enter
     ' shows it), picked with F1 in a voucher's line, and Modificar cuenta changes its name and
     ' opening balance.
@@ -1042,7 +1042,7 @@ Public Class ContabilidadTests
         End Using
     End Sub
 
-    ' Issue 18 (7): with the vouchers' image folder chosen (Red), a voucher saved with an image
+    ' With the vouchers' image folder chosen (Red), a voucher saved with an image
     ' keeps it there under its type and number, and shows it again when it is opened.
     <Fact>
     Public Sub Comprobante_guardado_con_imagen_la_muestra_al_abrirlo()

@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports GALLELIX
 
-' Inventario and Produccion jobs (jobs.md sections 7 and 8) from the program's start: login
+' Inventario and Produccion jobs from the program's start: login
 ' (Entorno.Menu), the menu item that opens the form, the form's own buttons; company DB GALLELIX001.
 Public Class InventarioTests
     Private Declare Function XOpenDisplay Lib "libX11" (nombre As IntPtr) As IntPtr
@@ -356,7 +356,7 @@ Public Class InventarioTests
     End Sub
 
     ' Documents of their own for product INVKA1, of today: 10 at start (typed in Inventario inicial,
-    ' opened as J166 opens it, whose «Actualizar Inventario» writes the kardex row INICIAL and the
+    ' opened as the opening-stock test opens it, whose «Actualizar Inventario» writes the kardex row INICIAL and the
     ' stock; its recount of the warehouse from kardex leaves the other products' stock as the
     ' screens keep it), an invoice of 3 (Ventas › Factura), a transfer of 2 to a branch (Transferencia a otro
     ' local) and a purchase of 6 processed in Compras › Factura (ComprasTests.CompraProcesada).
@@ -661,7 +661,7 @@ Public Class InventarioTests
         End Try
     End Sub
 
-    ' J89/J90 (jobs.md 3.6) use this group's products; the brief puts the form in this group. The
+    ' The sales statistics per product use this group's products. The
     ' product is kept in two warehouses.
     <Fact>
     Public Sub Estadisticas_de_ventas_por_producto_filtran_por_categoria_y_fecha_y_se_copian()
@@ -771,7 +771,7 @@ Public Class InventarioTests
         f.Close()
     End Sub
 
-    ' J191: the typed DataSet Dtproductos keys products by code and warehouse (case-insensitive)
+    ' The typed DataSet Dtproductos keys products by code and warehouse (case-insensitive)
     ' and warehouses by code.
     <Fact>
     Public Sub Dtproductos_busca_productos_por_codigo_y_bodega()

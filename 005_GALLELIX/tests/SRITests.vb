@@ -39,7 +39,7 @@ Public Class SRITests
         Return String.Join("|", Enumerable.Range(0, f.G.Cols).Select(Function(c) f.G.get_TextMatrix(i, c)))
     End Function
 
-    ' J248: the month's invoices of the supplier picked with F1, with their ATS data; "Ventas"
+    ' The month's invoices of the supplier picked with F1, with their ATS data; "Ventas"
     ' lists the month's totals per customer and marks a wrong RUC.
     <Fact>
     Public Sub Presenta_las_compras_del_mes_y_las_ventas_por_cliente()
@@ -61,7 +61,7 @@ Public Class SRITests
         Entorno.Empresa("delete from egresocab where refegreso=@p0", venta)
     End Sub
 
-    ' J249: editing the SRI cells: double click types a value, F4 pastes the value the cell had,
+    ' Editing the SRI cells: double click types a value, F4 pastes the value the cell had,
     ' Delete clears, typing appends, F1 lists the withholding and support codes.
     <Fact>
     Public Sub Edita_los_campos_sri_en_la_grilla()
@@ -99,7 +99,7 @@ Public Class SRITests
         f.Close()
     End Sub
 
-    ' J250: the corrected data is saved for every row; an invoice number out of the
+    ' The corrected data is saved for every row; an invoice number out of the
     ' 000-000-0000000 format stops the save before anything is written.
     <Fact>
     Public Sub Guarda_los_datos_sri_corregidos()
@@ -124,7 +124,7 @@ Public Class SRITests
         f.Close()
     End Sub
 
-    ' J250 of a supplier's credit note (NCREDITO, notadebitocab), made in Compras › Notas de
+    ' Saving the corrected data of a supplier's credit note (NCREDITO, notadebitocab), made in Compras › Notas de
     ' crédito: its expiry month shows as the note keeps it (MM/yyyy), and the corrected
     ' authorization and expiry are saved to the note and shown when the month is loaded again.
     <Fact>
@@ -148,7 +148,7 @@ Public Class SRITests
         f.Close()
     End Sub
 
-    ' J251: the electronic withholdings' authorizations in generados go to the month's purchases
+    ' The electronic withholdings' authorizations in generados go to the month's purchases
     ' with the same withholding number.
     <Fact>
     Public Sub Copia_las_autorizaciones_de_retenciones_electronicas()
@@ -166,7 +166,7 @@ Public Class SRITests
         f.Close()
         Entorno.Empresa("delete from generados where factura=@p0", retencion)
     End Sub
-    ' J252: two branches' sales and customers are merged into the joint company (directory 99):
+    ' Two branches' sales and customers are merged into the joint company (directory 99):
     ' the second branch's sales keep their number with a trailing 0, a customer of both is kept
     ' once; the same branch twice is refused. The branches and the joint company (typed directory
     ' 99) are made in Empresa › Crear and the branches' sales and customers in a session of each (VentaEnSucursal).
@@ -201,7 +201,7 @@ Public Class SRITests
         Entorno.Sql("GALLELIX", "delete from empresas where directorio in (@p0,@p1,'99')", directorios(0), directorios(1))
     End Sub
 
-    ' In a child process (J252): logs in to the branch SRI_SUCURSAL as the user does and sells
+    ' In a child process (for the branch merge): logs in to the branch SRI_SUCURSAL as the user does and sells
     ' there one invoice to the sales tests' customer (VentasTests.FacturaA); SUCURSAL 97 also gets
     ' customer 0999600006. Writes the invoice's number to its file.
     <HijoDelMenu>
