@@ -777,8 +777,8 @@ Public Class InventarioTests
     Public Sub Dtproductos_busca_productos_por_codigo_y_bodega()
         Dim ds As New Dtproductos()
         ds.BODEGAS.AddBODEGASRow("1", "MATRIZ", "", "", "")
-        ds.PRODUCTOS.AddPRODUCTOSRow("AB1", "1", "", "PRODUCTO J191", "", 2, 3, 3, 10, 12, 0, True, 0, 5, "", Today, 10, "*", "", 0, 0, "", "", 1, 1, 3, 0, "")
-        Assert.Equal("PRODUCTO J191", ds.PRODUCTOS.FindByCODIGOCBODEGA("ab1", "1").DESCRIPCION)
+        ds.PRODUCTOS.AddPRODUCTOSRow("AB1", "1", "", "PRODUCTO AB1", "", 2, 3, 3, 10, 12, 0, True, 0, 5, "", Today, 10, "*", "", 0, 0, "", "", 1, 1, 3, 0, "")
+        Assert.Equal("PRODUCTO AB1", ds.PRODUCTOS.FindByCODIGOCBODEGA("ab1", "1").DESCRIPCION)
         Assert.Null(ds.PRODUCTOS.FindByCODIGOCBODEGA("AB1", "2"))
         Assert.Equal("MATRIZ", ds.BODEGAS.FindByCODIGO("1").DESCRIPCION)
     End Sub
