@@ -1461,18 +1461,18 @@ Public Class ComprasTests
     <Fact>
     Public Sub DatosDePagoConF1YReciboDeTarjeta()
         Datos()
-        ClientesBancosTests.BancoNuevo("BC97", "BANCO J97", "1.01.01.01", "")
-        ClientesBancosTests.TarjetaNueva("TARJETA J97", RucProveedor, "1.01.01.01")
+        ClientesBancosTests.BancoNuevo("BC97", "BANCO TARJETA", "1.01.01.01", "")
+        ClientesBancosTests.TarjetaNueva("TARJETA COMPRAS", RucProveedor, "1.01.01.01")
         Dim ventas As New List(Of String)
         For i = 1 To 2
             Dim v = VentasTests.AbrirVenta()
             ventas.Add(v.txtnumero.Text)
-            VentasTests.VentaConTarjeta(v, "TARJETA J97")
+            VentasTests.VentaConTarjeta(v, "TARJETA COMPRAS")
         Next
         VentasTests.ParametrosDeVentas(Sub(p) p.txtcomisiontarjeta.Text = "5.02.01.12")
         Entorno.Menu().ToolStripMenuItem10.PerformClick()
         Dim cobro = GALLELIX.My.MyProject.Forms.FrmClixCobrarTarj
-        Using d As New Dialogos(Elegir("TARJETA J97"))
+        Using d As New Dialogos(Elegir("TARJETA COMPRAS"))
             Tecla(cobro.txttarjeta, Keys.F1)
         End Using
         For Each r In cobro.g.Rows.Cast(Of DataGridViewRow)().Where(Function(x) ventas.Contains(CStr(x.Cells(1).Value)))
@@ -1627,7 +1627,7 @@ Public Class ComprasTests
     Public Sub LineasDeNotaDeDebitoSeEditan()
         Dim compra = CompraProcesada("000719")
         Dim m = Datos()
-        ClientesBancosTests.BancoNuevo("BC16", "BANCO J116", "1.01.01.01", "")
+        ClientesBancosTests.BancoNuevo("BC16", "BANCO NOTA DEBITO", "1.01.01.01", "")
         m.ToolStripMenuItem19.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmCompraND
         Using d As New Dialogos(Elegir(CStr(compra)))

@@ -218,9 +218,9 @@ Public Class MenuTests
     <Fact>
     Public Sub InventarioInicialSeNiegaConMovimientosEnElKardex()
         Dim m = Entorno.Menu()
-        Entorno.Empresa("delete from kardex where codigo='MENU-J22'")
+        Entorno.Empresa("delete from kardex where codigo='MENU-INV'")
         ' A product whose stock is counted in Toma física: the count is a kardex movement.
-        Entorno.NuevoProducto("MENU-J22", "PRODUCTO MENU J22", 1, 2, 1)
+        Entorno.NuevoProducto("MENU-INV", "PRODUCTO MENU INV", 1, 2, 1)
         Try
             Dim antes = Visibles()
             Using d As New Dialogos()
@@ -229,8 +229,8 @@ Public Class MenuTests
             End Using
             Assert.Empty(Visibles().Except(antes))
         Finally
-            Entorno.Empresa("delete from kardex where codigo='MENU-J22'")
-            Entorno.Empresa("delete from productos where codigo='MENU-J22'")
+            Entorno.Empresa("delete from kardex where codigo='MENU-INV'")
+            Entorno.Empresa("delete from productos where codigo='MENU-INV'")
         End Try
     End Sub
 
