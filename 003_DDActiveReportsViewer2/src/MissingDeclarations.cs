@@ -228,7 +228,7 @@ namespace DDActiveReportsViewer2
     /// <summary>
     /// The viewer's properties, which AxARViewer2 reads and sets through IARViewer; each DispId is
     /// the one AxARViewer2 gives the property. Their vtable places among the methods of
-    /// Interop.DDActiveReportsViewer2.2.cs are not in these declarations: here they follow them.
+    /// Interop.DDActiveReportsViewer2.Classes.cs are not in these declarations: here they follow them.
     /// </summary>
     public partial interface IARViewer
     {
