@@ -7,13 +7,13 @@ namespace DDActiveReportsViewer2 {
     
     
     /// <summary>
-    /// The value 4160 is FDispatchable plus FDual, so calls go through the vtable in declaration
+    /// The type is FDispatchable plus FDual, so calls go through the vtable in declaration
     /// order, after the IDispatch slots. Reordering, inserting or removing members here shifts
     /// every later slot. DispIds must still match the component for late-bound callers. No
     /// signature here is PreserveSig, so a failing HRESULT from any member in this file is thrown
     /// as a COMException.
     /// </summary>
-    [TypeLibTypeAttribute(((short)4160))]
+    [TypeLibTypeAttribute(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
     [GuidAttribute("FA0BFF20-8D3D-11D1-8B5E-9AD7CD000000")]
     [DefaultMemberAttribute("Item")]
     [ComImportAttribute()]
@@ -77,7 +77,7 @@ namespace DDActiveReportsViewer2 {
     }
     
     [GuidAttribute("3CB5B0C3-8CF9-11D1-8B5E-9AD7CD000000")]
-    [TypeLibTypeAttribute(((short)4160))]
+    [TypeLibTypeAttribute(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
     [ComImportAttribute()]
     public interface IDDToolBar {
         
@@ -87,7 +87,7 @@ namespace DDActiveReportsViewer2 {
     }
 
     [GuidAttribute("FA0BFF23-8D3D-11D1-8B5E-9AD7CD000000")]
-    [TypeLibTypeAttribute(((short)4160))]
+    [TypeLibTypeAttribute(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
     [DefaultMemberAttribute("Caption")]
     [ComImportAttribute()]
     public interface IDDTool {
@@ -114,7 +114,7 @@ namespace DDActiveReportsViewer2 {
     }
 
     [GuidAttribute("057F8DD0-67B3-11D1-AA5F-0060081C43D9")]
-    [TypeLibTypeAttribute(((short)4160))]
+    [TypeLibTypeAttribute(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
     [DefaultMemberAttribute("Item")]
     [ComImportAttribute()]
     public interface IHistory {
@@ -177,7 +177,7 @@ namespace DDActiveReportsViewer2 {
     }
 
     [GuidAttribute("428C6910-241F-11D2-AB74-00C04FA372BC")]
-    [TypeLibTypeAttribute(((short)4160))]
+    [TypeLibTypeAttribute(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
     [DefaultMemberAttribute("Name")]
     [ComConversionLossAttribute()]
     [ComImportAttribute()]
@@ -362,16 +362,16 @@ namespace DDActiveReportsViewer2 {
                     ref RemotableHandle hDC);
         
         /// <summary>
-        /// TypeLibFunc 64 hides both accessors of Angle.
+        /// TypeLibFunc FHidden hides both accessors of Angle.
         /// </summary>
         [DispIdAttribute(8200)]
         short Angle {
             [MethodImplAttribute(MethodImplOptions.InternalCall)]
             [DispIdAttribute(8200)]
-            [TypeLibFuncAttribute(((short)64))]
+            [TypeLibFuncAttribute(TypeLibFuncFlags.FHidden)]
             get;
             [MethodImplAttribute(MethodImplOptions.InternalCall)]
-            [TypeLibFuncAttribute(((short)64))]
+            [TypeLibFuncAttribute(TypeLibFuncFlags.FHidden)]
             [DispIdAttribute(8200)]
             [param: In()]
             set;
@@ -382,13 +382,13 @@ namespace DDActiveReportsViewer2 {
         /// </summary>
         [DispIdAttribute(8201)]
         [MethodImplAttribute(MethodImplOptions.InternalCall)]
-        [TypeLibFuncAttribute(((short)64))]
+        [TypeLibFuncAttribute(TypeLibFuncFlags.FHidden)]
         void DeviceHeight(
                     out int pDevHeight);
     }
 
     [GuidAttribute("5C210E00-F309-11D0-A8E9-00A0C90F29FC")]
-    [TypeLibTypeAttribute(((short)4160))]
+    [TypeLibTypeAttribute(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
     [ComImportAttribute()]
     public interface IPrinter {
         
@@ -433,12 +433,12 @@ namespace DDActiveReportsViewer2 {
                     string code);
         
         /// <summary>
-        /// TypeLibFunc 64 marks this member as hidden. The parent handle is an optional VARIANT;
+        /// TypeLibFunc FHidden marks this member as hidden. The parent handle is an optional VARIANT;
         /// when omitted, it is sent as Type.Missing. This variant returns nothing, while
         /// SetupDialog below returns a bool.
         /// </summary>
         [DispIdAttribute(237)]
-        [TypeLibFuncAttribute(((short)64))]
+        [TypeLibFuncAttribute(TypeLibFuncFlags.FHidden)]
         [MethodImplAttribute(MethodImplOptions.InternalCall)]
         void _SetupDialog(
                     [MarshalAs(UnmanagedType.Struct)]
@@ -449,7 +449,7 @@ namespace DDActiveReportsViewer2 {
         /// Hidden, like _SetupDialog. It returns nothing, while PrintDialog below returns a bool.
         /// </summary>
         [DispIdAttribute(240)]
-        [TypeLibFuncAttribute(((short)64))]
+        [TypeLibFuncAttribute(TypeLibFuncFlags.FHidden)]
         [MethodImplAttribute(MethodImplOptions.InternalCall)]
         void _PrintDialog(
                     [MarshalAs(UnmanagedType.Struct)]
@@ -535,7 +535,7 @@ namespace DDActiveReportsViewer2 {
     }
 
     [GuidAttribute("4AB670E3-96C7-11D1-8B77-3C346B000000")]
-    [TypeLibTypeAttribute(((short)4160))]
+    [TypeLibTypeAttribute(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
     [DefaultMemberAttribute("Item")]
     [ComImportAttribute()]
     public interface IPages : System.Collections.IEnumerable {
@@ -646,7 +646,7 @@ namespace DDActiveReportsViewer2 {
     }
 
     [GuidAttribute("1731C330-651D-11D1-AA58-0060081C43D9")]
-    [TypeLibTypeAttribute(((short)4160))]
+    [TypeLibTypeAttribute(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
     [DefaultMemberAttribute("Item")]
     [ComImportAttribute()]
     public interface IPaperSizes : System.Collections.IEnumerable {
@@ -689,7 +689,7 @@ namespace DDActiveReportsViewer2 {
     }
 
     [GuidAttribute("D02701A1-67B1-11D1-AA5F-0060081C43D9")]
-    [TypeLibTypeAttribute(((short)4160))]
+    [TypeLibTypeAttribute(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
     [DefaultMemberAttribute("Item")]
     [ComImportAttribute()]
     public interface IToc {
