@@ -54,7 +54,7 @@ namespace AxDDActiveReportsViewer2 {
                 // The value goes through let_ReportSource rather than a plain property assignment.
                 // A COM property that has both a put and a putref accessor is exposed this way by
                 // interop, and this call selects the by-value put.
-                this.ocx.let_ReportSource((object)(value));
+                this.ocx.let_ReportSource(value);
             }
         }
         
