@@ -574,76 +574,76 @@ Public Class Field
         Return Value.ToString()
     End Function
 
-    Private Function ToString1(format As String, formatProvider As IFormatProvider) As String Implements IFormattable.ToString
+    Private Function IFormattable_ToString(format As String, formatProvider As IFormatProvider) As String Implements IFormattable.ToString
         If TypeOf Value Is IFormattable Then Return DirectCast(Value, IFormattable).ToString(format, formatProvider)
         Return ToString()
     End Function
 
-    Private Function GetTypeCode1() As TypeCode Implements IConvertible.GetTypeCode
+    Private Function IConvertible_GetTypeCode() As TypeCode Implements IConvertible.GetTypeCode
         Return Convert.GetTypeCode(Value)
     End Function
 
-    Private Function ToBoolean1(provider As IFormatProvider) As Boolean Implements IConvertible.ToBoolean
+    Private Function IConvertible_ToBoolean(provider As IFormatProvider) As Boolean Implements IConvertible.ToBoolean
         Return Convert.ToBoolean(Value, provider)
     End Function
 
-    Private Function ToChar1(provider As IFormatProvider) As Char Implements IConvertible.ToChar
+    Private Function IConvertible_ToChar(provider As IFormatProvider) As Char Implements IConvertible.ToChar
         Return Convert.ToChar(Value, provider)
     End Function
 
-    Private Function ToSByte1(provider As IFormatProvider) As SByte Implements IConvertible.ToSByte
+    Private Function IConvertible_ToSByte(provider As IFormatProvider) As SByte Implements IConvertible.ToSByte
         Return Convert.ToSByte(Value, provider)
     End Function
 
-    Private Function ToByte1(provider As IFormatProvider) As Byte Implements IConvertible.ToByte
+    Private Function IConvertible_ToByte(provider As IFormatProvider) As Byte Implements IConvertible.ToByte
         Return Convert.ToByte(Value, provider)
     End Function
 
-    Private Function ToInt161(provider As IFormatProvider) As Short Implements IConvertible.ToInt16
+    Private Function IConvertible_ToInt16(provider As IFormatProvider) As Short Implements IConvertible.ToInt16
         Return Convert.ToInt16(Value, provider)
     End Function
 
-    Private Function ToUInt161(provider As IFormatProvider) As UShort Implements IConvertible.ToUInt16
+    Private Function IConvertible_ToUInt16(provider As IFormatProvider) As UShort Implements IConvertible.ToUInt16
         Return Convert.ToUInt16(Value, provider)
     End Function
 
-    Private Function ToInt321(provider As IFormatProvider) As Integer Implements IConvertible.ToInt32
+    Private Function IConvertible_ToInt32(provider As IFormatProvider) As Integer Implements IConvertible.ToInt32
         Return Convert.ToInt32(Value, provider)
     End Function
 
-    Private Function ToUInt321(provider As IFormatProvider) As UInteger Implements IConvertible.ToUInt32
+    Private Function IConvertible_ToUInt32(provider As IFormatProvider) As UInteger Implements IConvertible.ToUInt32
         Return Convert.ToUInt32(Value, provider)
     End Function
 
-    Private Function ToInt641(provider As IFormatProvider) As Long Implements IConvertible.ToInt64
+    Private Function IConvertible_ToInt64(provider As IFormatProvider) As Long Implements IConvertible.ToInt64
         Return Convert.ToInt64(Value, provider)
     End Function
 
-    Private Function ToUInt641(provider As IFormatProvider) As ULong Implements IConvertible.ToUInt64
+    Private Function IConvertible_ToUInt64(provider As IFormatProvider) As ULong Implements IConvertible.ToUInt64
         Return Convert.ToUInt64(Value, provider)
     End Function
 
-    Private Function ToSingle1(provider As IFormatProvider) As Single Implements IConvertible.ToSingle
+    Private Function IConvertible_ToSingle(provider As IFormatProvider) As Single Implements IConvertible.ToSingle
         Return Convert.ToSingle(Value, provider)
     End Function
 
-    Private Function ToDouble1(provider As IFormatProvider) As Double Implements IConvertible.ToDouble
+    Private Function IConvertible_ToDouble(provider As IFormatProvider) As Double Implements IConvertible.ToDouble
         Return Convert.ToDouble(Value, provider)
     End Function
 
-    Private Function ToDecimal1(provider As IFormatProvider) As Decimal Implements IConvertible.ToDecimal
+    Private Function IConvertible_ToDecimal(provider As IFormatProvider) As Decimal Implements IConvertible.ToDecimal
         Return Convert.ToDecimal(Value, provider)
     End Function
 
-    Private Function ToDateTime1(provider As IFormatProvider) As Date Implements IConvertible.ToDateTime
+    Private Function IConvertible_ToDateTime(provider As IFormatProvider) As Date Implements IConvertible.ToDateTime
         Return Convert.ToDateTime(Value, provider)
     End Function
 
-    Private Function ToString2(provider As IFormatProvider) As String Implements IConvertible.ToString
+    Private Function IConvertible_ToString(provider As IFormatProvider) As String Implements IConvertible.ToString
         Return Convert.ToString(Value, provider)
     End Function
 
-    Private Function ToType1(conversionType As Type, provider As IFormatProvider) As Object Implements IConvertible.ToType
+    Private Function IConvertible_ToType(conversionType As Type, provider As IFormatProvider) As Object Implements IConvertible.ToType
         Return Convert.ChangeType(Value, conversionType, provider)
     End Function
 End Class
