@@ -359,7 +359,7 @@ Namespace AxMSFlexGridLib
         ''' </summary>
         Public WriteOnly Property Sort As Integer
             Set(ByVal value As Integer)
-                If value < 1 OrElse value > 8 Then Return
+                If value < MSFlexGridLib.SortSettings.flexSortGenericAscending OrElse value > MSFlexGridLib.SortSettings.flexSortStringDescending Then Return
                 Dim r1 = fixedRowCount, r2 = rowList.Count - 1
                 If r2 - r1 < 1 Then Return
                 Dim c1 = Math.Min(curCol, selCol), c2 = Math.Max(curCol, selCol)
@@ -837,12 +837,12 @@ Namespace AxMSFlexGridLib
 
         Private Shared Function CompareTexts(ByVal a As String, ByVal b As String, ByVal mode As Integer) As Integer
             Select Case mode
-                Case 1, 2
+                Case MSFlexGridLib.SortSettings.flexSortGenericAscending, MSFlexGridLib.SortSettings.flexSortGenericDescending
                     If IsNumeric(a) AndAlso IsNumeric(b) Then Return CDbl(a).CompareTo(CDbl(b))
                     Return String.Compare(a, b, StringComparison.CurrentCultureIgnoreCase)
-                Case 3, 4
+                Case MSFlexGridLib.SortSettings.flexSortNumericAscending, MSFlexGridLib.SortSettings.flexSortNumericDescending
                     Return If(IsNumeric(a), CDbl(a), 0.0).CompareTo(If(IsNumeric(b), CDbl(b), 0.0))
-                Case 5, 6
+                Case MSFlexGridLib.SortSettings.flexSortStringNoCaseAscending, MSFlexGridLib.SortSettings.flexSortStringNoCaseDescending
                     Return String.Compare(a, b, StringComparison.OrdinalIgnoreCase)
                 Case Else
                     Return String.CompareOrdinal(a, b)
