@@ -404,7 +404,7 @@ Namespace AxMSFlexGridLib
             If e.Shift Then sh = sh Or 1S
             If e.Control Then sh = sh Or 2S
             If e.Alt Then sh = sh Or 4S
-            RaiseEvent KeyDownEvent(Me, New DMSFlexGridEvents_KeyDownEvent(CShort(e.KeyCode And &HFFFF), sh))
+            RaiseEvent KeyDownEvent(Me, New DMSFlexGridEvents_KeyDownEvent(CShort(e.KeyCode), sh))
             If e.Handled OrElse IsDisposed OrElse rowList.Count <= fixedRowCount Then Return
             Dim r = Math.Max(curRow, fixedRowCount), c = Math.Max(curCol, fixedColCount)
             Select Case e.KeyCode
