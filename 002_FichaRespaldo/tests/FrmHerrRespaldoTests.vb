@@ -115,7 +115,7 @@ Public Class FrmHerrRespaldoTests
         Assert.False(File.Exists(ruta))
     End Sub
 
-    ' J349 (public call, no button): the backup to the copy file leaves the main backup file.
+    ' The backup to the copy file (a public call, no button) leaves the main backup file.
     <Fact>
     Public Sub RespaldarCopiaDejaElRespaldoPrincipal()
         Sql("DROP DATABASE IF EXISTS frtest_copia")
@@ -160,7 +160,7 @@ Public Class FrmHerrRespaldoTests
         f.Close()
     End Sub
 
-    ' J348: "Panel de Control" starts Rundll32, here a script on PATH that notes its arguments.
+    ' "Panel de Control" starts Rundll32, here a script on PATH that notes its arguments.
     <Fact>
     Public Sub PanelDeControlLlamaARundll32()
         Dim carpeta = Path.GetDirectoryName(Temporal("x")), nota = Temporal("llamada.txt")
