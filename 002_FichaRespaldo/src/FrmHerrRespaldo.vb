@@ -269,7 +269,6 @@ L0:
 
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
-        Dim fn
-        fn = Shell("Rundll32.exe shell32.dll,Control_RunDLL")
+        Shell("Rundll32.exe shell32.dll,Control_RunDLL")
     End Sub
 End Class
