@@ -257,7 +257,7 @@ L0:
             command.ExecuteNonQuery()
 
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
         Finally
             If connection.State = ConnectionState.Open Then
                 connection.Close()
