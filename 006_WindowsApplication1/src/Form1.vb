@@ -51,7 +51,7 @@ Public Class Form1
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Timer1.Enabled = False
-        Dim src, nayppf As String
+        Dim src, srcCopia As String
         Dim src2 As String
         Dim dirInfo As IO.DirectoryInfo
 
@@ -117,8 +117,8 @@ Public Class Form1
             My.Computer.FileSystem.DeleteFile(fileToDeleteZip.FullName)
         Next fileToDeleteZip
 
-        nayppf = "c:\" & Label2.Text & "\actualizaciones\" & src3 & "\"
-        dirInfo = New IO.DirectoryInfo(nayppf)
+        srcCopia = "c:\" & Label2.Text & "\actualizaciones\" & src3 & "\"
+        dirInfo = New IO.DirectoryInfo(srcCopia)
         For Each fileToCopy In dirInfo.GetFiles("*.*")
             My.Computer.FileSystem.CopyFile(fileToCopy.FullName, "c:\" & Label2.Text & "\" & fileToCopy.Name, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
         Next fileToCopy
