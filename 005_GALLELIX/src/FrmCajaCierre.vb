@@ -60,7 +60,7 @@ Public Class FrmCajaCierre
         rs = New ADODB.Recordset
         ' Any existing closing row for this user, date and directory means the day is already
         ' closed, so the method stops before any total is read or any row changes.
-        rs.Open("select * from cierredia where usuario='" & SqlTexto(usuario) & "' and fecha=" & sigfech & Format(dtfecha.Value, FORMATF) & sigfech & " and directorio='" & SqlTexto(DIRECTORIOACTUAL) & "'", cnn, 0, 1)
+        rs.Open("select * from cierredia where usuario='" & SqlTexto(usuario) & "' and fecha=" & sigfech & Format(dtfecha.Value, FORMATF) & sigfech & " and directorio='" & SqlTexto(DIRECTORIOACTUAL) & "'", cnn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If rs.EOF = False Then
             rs.Close()
             cnn.Close()
@@ -71,59 +71,59 @@ Public Class FrmCajaCierre
         rs = New ADODB.Recordset
         ' SUM over no matching rows still returns one row holding NULL, so EOF is false and the
         ' IsDBNull test turns it into 0. Rows marked ELIMINADO are left out of every total.
-        rs.Open("select sum(INGRESO) AS ting from Caja where usuario='" & SqlTexto(usuario) & "' and TIPO='VENTA' AND fecha=" & sigfech & Format(dtfecha.Value, FORMATF) & sigfech & " and directorio='" & SqlTexto(DIRECTORIOACTUAL) & "' and estado<>'ELIMINADO'", cnn, 0, 1)
+        rs.Open("select sum(INGRESO) AS ting from Caja where usuario='" & SqlTexto(usuario) & "' and TIPO='VENTA' AND fecha=" & sigfech & Format(dtfecha.Value, FORMATF) & sigfech & " and directorio='" & SqlTexto(DIRECTORIOACTUAL) & "' and estado<>'ELIMINADO'", cnn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If rs.EOF = False Then
             totalventas = IIf(IsDBNull(rs.Fields("TING").Value), 0, rs.Fields("TING").Value)
         End If
         rs.Close()
         rs = New ADODB.Recordset
-        rs.Open("select sum(INGRESO) AS ting from Caja where usuario='" & SqlTexto(usuario) & "' and TIPO='INGDIA' AND fecha=" & sigfech & Format(dtfecha.Value, FORMATF) & sigfech & " and directorio='" & SqlTexto(DIRECTORIOACTUAL) & "' and estado<>'ELIMINADO'", cnn, 0, 1)
+        rs.Open("select sum(INGRESO) AS ting from Caja where usuario='" & SqlTexto(usuario) & "' and TIPO='INGDIA' AND fecha=" & sigfech & Format(dtfecha.Value, FORMATF) & sigfech & " and directorio='" & SqlTexto(DIRECTORIOACTUAL) & "' and estado<>'ELIMINADO'", cnn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If rs.EOF = False Then
             TOTALDIA = IIf(IsDBNull(rs.Fields("TING").Value), 0, rs.Fields("TING").Value)
 
         End If
         rs.Close()
         rs = New ADODB.Recordset
-        rs.Open("select sum(INGRESO) AS ting from Caja where usuario='" & SqlTexto(usuario) & "' and TIPO='N.VENTA' AND fecha=" & sigfech & Format(dtfecha.Value, FORMATF) & sigfech & " and directorio='" & SqlTexto(DIRECTORIOACTUAL) & "' and estado<>'ELIMINADO'", cnn, 0, 1)
+        rs.Open("select sum(INGRESO) AS ting from Caja where usuario='" & SqlTexto(usuario) & "' and TIPO='N.VENTA' AND fecha=" & sigfech & Format(dtfecha.Value, FORMATF) & sigfech & " and directorio='" & SqlTexto(DIRECTORIOACTUAL) & "' and estado<>'ELIMINADO'", cnn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If rs.EOF = False Then
             TOTALNVENTAS = IIf(IsDBNull(rs.Fields("TING").Value), 0, rs.Fields("TING").Value)
 
         End If
         rs.Close()
         rs = New ADODB.Recordset
-        rs.Open("select sum(INGRESO) AS ting from Caja where usuario='" & SqlTexto(usuario) & "' and TIPO='N.ENTREGA' AND fecha=" & sigfech & Format(dtfecha.Value, FORMATF) & sigfech & " and directorio='" & SqlTexto(DIRECTORIOACTUAL) & "' and estado<>'ELIMINADO'", cnn, 0, 1)
+        rs.Open("select sum(INGRESO) AS ting from Caja where usuario='" & SqlTexto(usuario) & "' and TIPO='N.ENTREGA' AND fecha=" & sigfech & Format(dtfecha.Value, FORMATF) & sigfech & " and directorio='" & SqlTexto(DIRECTORIOACTUAL) & "' and estado<>'ELIMINADO'", cnn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If rs.EOF = False Then
             TOTALNOTAENTREGA = IIf(IsDBNull(rs.Fields("TING").Value), 0, rs.Fields("TING").Value)
 
         End If
         rs.Close()
         rs = New ADODB.Recordset
-        rs.Open("select sum(INGRESO) AS ting from Caja where usuario='" & SqlTexto(usuario) & "' and TIPO='C.ING.' AND fecha=" & sigfech & Format(dtfecha.Value, FORMATF) & sigfech & " and directorio='" & SqlTexto(DIRECTORIOACTUAL) & "' and estado<>'ELIMINADO'", cnn, 0, 1)
+        rs.Open("select sum(INGRESO) AS ting from Caja where usuario='" & SqlTexto(usuario) & "' and TIPO='C.ING.' AND fecha=" & sigfech & Format(dtfecha.Value, FORMATF) & sigfech & " and directorio='" & SqlTexto(DIRECTORIOACTUAL) & "' and estado<>'ELIMINADO'", cnn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If rs.EOF = False Then
             TOTALCOBROS = IIf(IsDBNull(rs.Fields("TING").Value), 0, rs.Fields("TING").Value)
         End If
         rs.Close()
         rs = New ADODB.Recordset
-        rs.Open("select sum(INGRESO) AS ting from Caja where usuario='" & SqlTexto(usuario) & "' and TIPO='COBRO.NE' AND fecha=" & sigfech & Format(dtfecha.Value, FORMATF) & sigfech & " and directorio='" & SqlTexto(DIRECTORIOACTUAL) & "' and estado<>'ELIMINADO'", cnn, 0, 1)
+        rs.Open("select sum(INGRESO) AS ting from Caja where usuario='" & SqlTexto(usuario) & "' and TIPO='COBRO.NE' AND fecha=" & sigfech & Format(dtfecha.Value, FORMATF) & sigfech & " and directorio='" & SqlTexto(DIRECTORIOACTUAL) & "' and estado<>'ELIMINADO'", cnn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If rs.EOF = False Then
             TOTALCOBROSNE = IIf(IsDBNull(rs.Fields("TING").Value), 0, rs.Fields("TING").Value)
         End If
         rs.Close()
         rs = New ADODB.Recordset
-        rs.Open("select sum(EGRESO) AS ting from Caja where usuario='" & SqlTexto(usuario) & "' and TIPO='COMPRA' AND fecha=" & sigfech & Format(dtfecha.Value, FORMATF) & sigfech & " and directorio='" & SqlTexto(DIRECTORIOACTUAL) & "' and estado<>'ELIMINADO'", cnn, 0, 1)
+        rs.Open("select sum(EGRESO) AS ting from Caja where usuario='" & SqlTexto(usuario) & "' and TIPO='COMPRA' AND fecha=" & sigfech & Format(dtfecha.Value, FORMATF) & sigfech & " and directorio='" & SqlTexto(DIRECTORIOACTUAL) & "' and estado<>'ELIMINADO'", cnn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If rs.EOF = False Then
             TOTALCOMPRAS = IIf(IsDBNull(rs.Fields("TING").Value), 0, rs.Fields("TING").Value)
             TOTALCOMPRAS = 0
         End If
         rs.Close()
         rs = New ADODB.Recordset
-        rs.Open("select sum(egreso) AS tegr from Caja where usuario='" & SqlTexto(usuario) & "' and (TIPO='C.EGR.' or TIPO='C.EGR.C') AND fecha=" & sigfech & Format(dtfecha.Value, FORMATF) & sigfech & " and directorio='" & SqlTexto(DIRECTORIOACTUAL) & "' and estado<>'ELIMINADO'", cnn, 0, 1)
+        rs.Open("select sum(egreso) AS tegr from Caja where usuario='" & SqlTexto(usuario) & "' and (TIPO='C.EGR.' or TIPO='C.EGR.C') AND fecha=" & sigfech & Format(dtfecha.Value, FORMATF) & sigfech & " and directorio='" & SqlTexto(DIRECTORIOACTUAL) & "' and estado<>'ELIMINADO'", cnn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If rs.EOF = False Then
             TOTALPAGOS = IIf(IsDBNull(rs.Fields("tegr").Value), 0, rs.Fields("tegr").Value)
         End If
         rs.Close()
         rs = New ADODB.Recordset
-        rs.Open("select sum(egreso) AS tegr from Caja where usuario='" & SqlTexto(usuario) & "' and TIPO='GASTO' AND fecha=" & sigfech & Format(dtfecha.Value, FORMATF) & sigfech & " and directorio='" & SqlTexto(DIRECTORIOACTUAL) & "' and estado<>'ELIMINADO'", cnn, 0, 1)
+        rs.Open("select sum(egreso) AS tegr from Caja where usuario='" & SqlTexto(usuario) & "' and TIPO='GASTO' AND fecha=" & sigfech & Format(dtfecha.Value, FORMATF) & sigfech & " and directorio='" & SqlTexto(DIRECTORIOACTUAL) & "' and estado<>'ELIMINADO'", cnn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If rs.EOF = False Then
             totalgastos = IIf(IsDBNull(rs.Fields("tegr").Value), 0, rs.Fields("tegr").Value)
             totalgastos = 0
@@ -132,7 +132,7 @@ Public Class FrmCajaCierre
         rs = New ADODB.Recordset
         ' The balance checks use this sum over all types, not the per-type totals above. Example:
         ' ingresos 500 and egresos 120 give 380, and a counted 380 passes without a prompt.
-        rs.Open("select sum(INGRESO) AS ting,sum(EGRESO) AS tegr from Caja where usuario='" & SqlTexto(usuario) & "' and fecha=" & sigfech & Format(dtfecha.Value, FORMATF) & sigfech & " and directorio='" & SqlTexto(DIRECTORIOACTUAL) & "' and estado<>'ELIMINADO'", cnn, 0, 1)
+        rs.Open("select sum(INGRESO) AS ting,sum(EGRESO) AS tegr from Caja where usuario='" & SqlTexto(usuario) & "' and fecha=" & sigfech & Format(dtfecha.Value, FORMATF) & sigfech & " and directorio='" & SqlTexto(DIRECTORIOACTUAL) & "' and estado<>'ELIMINADO'", cnn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If rs.EOF = False Then
             tingr = IIf(IsDBNull(rs.Fields("TING").Value), 0, rs.Fields("TING").Value)
             tegre = IIf(IsDBNull(rs.Fields("TEGR").Value), 0, rs.Fields("TEGR").Value)
@@ -244,12 +244,12 @@ Public Class FrmCajaCierre
         rsc = New ADODB.Recordset
         ' The convert style 112 comparison matches the date as yyyyMMdd text, ignoring the time.
         ' This path always opens NombreCONEXION and has no Access branch.
-        rsc.Open("select refegreso,contado,usuario from egresocab where estado<>'ELIMINADO' and convert(varchar,fecha,112)='" & Format(dtfecha.Value, "yyyyMMdd") & "'", cnn, 1, 3)
+        rsc.Open("select refegreso,contado,usuario from egresocab where estado<>'ELIMINADO' and convert(varchar,fecha,112)='" & Format(dtfecha.Value, "yyyyMMdd") & "'", cnn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         Do While Not rsc.EOF
             rsve = New ADODB.Recordset
             ' An empty result means the sale has no cash entry. The same keyset, optimistic
             ' recordset is then used to add that entry.
-            rsve.Open("select * from Caja where TIPO='VENTA' AND referencia='" & SqlTexto(rsc.Fields("refegreso").Value) & "' and convert(varchar,fecha,112)='" & Format(dtfecha.Value, "yyyyMMdd") & "' and directorio='" & SqlTexto(DIRECTORIOACTUAL) & "' and estado<>'ELIMINADO'", cnn, 1, 3)
+            rsve.Open("select * from Caja where TIPO='VENTA' AND referencia='" & SqlTexto(rsc.Fields("refegreso").Value) & "' and convert(varchar,fecha,112)='" & Format(dtfecha.Value, "yyyyMMdd") & "' and directorio='" & SqlTexto(DIRECTORIOACTUAL) & "' and estado<>'ELIMINADO'", cnn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             If rsve.EOF Then
                 MsgBox("se añadira el registro de venta " & rsc.Fields("refegreso").Value & " con valor " & rsc.Fields("CONTADO").Value & " en la caja")
                 rsve.AddNew()

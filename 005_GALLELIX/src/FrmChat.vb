@@ -65,10 +65,10 @@ Public Class FrmChat
         End If
 
 
-        ' Cursor type 3 and lock type 3 let AddNew and Update write; top 1 keeps the fetch small
+        ' A static cursor with optimistic locking lets AddNew and Update write; top 1 keeps the fetch small
         ' because the row set is only used to append.
         Try
-        Tabla.Open("select top 1 * from mensajes", Cnn, 3, 3)
+        Tabla.Open("select top 1 * from mensajes", Cnn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         Tabla.AddNew()
         ' Receivers match destino against their own computer name, so the sender is stored by name
         ' too.
@@ -140,7 +140,7 @@ Public Class FrmChat
 
 
         ' Leaves this computer out of the destination list.
-        Tabla.Open("select * from pcsenred where pc<>'" & Replace(My.Computer.Name, "'", "''") & "'", Cnn, 3, 3)
+        Tabla.Open("select * from pcsenred where pc<>'" & Replace(My.Computer.Name, "'", "''") & "'", Cnn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         Do While Not Tabla.EOF
 
             combo1.Items.Add(Tabla.Fields("pc").Value)
@@ -167,7 +167,7 @@ Public Class FrmChat
         Try
         ' Single quotes are doubled to keep the name inside the SQL literal, e.g. O'Hara becomes
         ' 'O''Hara'.
-        Tabla.Open("select * from mensajes where destino='" & Replace(My.Computer.Name, "'", "''") & "'", Cnn, 3, 3)
+        Tabla.Open("select * from mensajes where destino='" & Replace(My.Computer.Name, "'", "''") & "'", Cnn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         Do While Not Tabla.EOF
             txtdestino.Text = ("MENSAJE DE:") & Tabla.Fields("ORIGEN").Value & vbCrLf & Tabla.Fields("mensaje").Value
             txthistorial.Text = txthistorial.Text & txtdestino.Text & vbCrLf

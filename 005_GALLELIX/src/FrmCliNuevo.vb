@@ -258,7 +258,7 @@ Partial Public Class FrmCliNuevo
       
         Dim CN As New ADODB.Connection
         Dim RS As ADODB.Recordset
-        ' The recordsets are opened forward-only and read-only (0, 1), since they are only tested
+        ' The recordsets are opened forward-only and read-only, since they are only tested
         ' for EOF or read once.
         CN.CursorLocation = ADODB.CursorLocationEnum.adUseClientBatch
         CN.Open(NombreCONEXION & NombreBD & contraseñabd)
@@ -271,7 +271,7 @@ Partial Public Class FrmCliNuevo
             RS = New ADODB.Recordset
             'BUSCO SI ESTA COMO RUC
 
-            RS.Open("select * from clientes where len(ruc)=13 and " + cadenamid + "(ruc,1,10)='" & Replace(txtci.Text, "'", "''") & "'", CN, 0, 1)
+            RS.Open("select * from clientes where len(ruc)=13 and " + cadenamid + "(ruc,1,10)='" & Replace(txtci.Text, "'", "''") & "'", CN, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
 
             If RS.EOF = False Then
 
@@ -292,7 +292,7 @@ Partial Public Class FrmCliNuevo
             ' A 13-character RUC is matched against a cedula by its first 10 characters. For
             ' example, "1712345678001" is looked up as "1712345678". A hit means the same customer
             ' already exists under the shorter ID.
-            RS.Open("select * from clientes where ruc='" & Replace(Mid(txtci.Text, 1, Len(txtci.Text) - 3), "'", "''") & "'", CN, 0, 1)
+            RS.Open("select * from clientes where ruc='" & Replace(Mid(txtci.Text, 1, Len(txtci.Text) - 3), "'", "''") & "'", CN, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
 
             If RS.EOF = False Then
 
@@ -343,7 +343,7 @@ Partial Public Class FrmCliNuevo
         CN.Open(NombreCONEXION & NombreBD & contraseñabd)
 
         RS = New ADODB.Recordset
-        RS.Open("select * from clientes where ruc='" & Replace(txtci.Text, "'", "''") & "'", CN, 0, 1)
+        RS.Open("select * from clientes where ruc='" & Replace(txtci.Text, "'", "''") & "'", CN, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
 
         If RS.EOF = False Then
 
@@ -420,7 +420,7 @@ Partial Public Class FrmCliNuevo
         ' or notaentregacab references this ID. These checks must run after the record load,
         ' because that load re-enables Button3.
         RS = New ADODB.Recordset
-        RS.Open("select * from EGRESOCAB where CLIENTE='" & Replace(txtci.Text, "'", "''") & "'", CN, 0, 1)
+        RS.Open("select * from EGRESOCAB where CLIENTE='" & Replace(txtci.Text, "'", "''") & "'", CN, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
 
         If RS.EOF = False Then
             Button3.Enabled = False
@@ -429,7 +429,7 @@ Partial Public Class FrmCliNuevo
 
 
         RS = New ADODB.Recordset
-        RS.Open("select * from notaventacab where CLIENTE='" & Replace(txtci.Text, "'", "''") & "'", CN, 0, 1)
+        RS.Open("select * from notaventacab where CLIENTE='" & Replace(txtci.Text, "'", "''") & "'", CN, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
 
         If RS.EOF = False Then
             Button3.Enabled = False
@@ -439,7 +439,7 @@ Partial Public Class FrmCliNuevo
 
 
         RS = New ADODB.Recordset
-        RS.Open("select * from notaentregacab where CLIENTE='" & Replace(txtci.Text, "'", "''") & "'", CN, 0, 1)
+        RS.Open("select * from notaentregacab where CLIENTE='" & Replace(txtci.Text, "'", "''") & "'", CN, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
 
         If RS.EOF = False Then
             Button3.Enabled = False

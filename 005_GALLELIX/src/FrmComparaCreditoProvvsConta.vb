@@ -18,16 +18,15 @@ Public Class FrmComparaCreditoProvvsConta
         ' Boolean.
         grilla.Visible = "false"
         grilla.Rows = 1
-        ' Every recordset is opened client side with cursor type 3 (static) and lock type 3
-        ' (optimistic).
+        ' Every recordset is opened client side, static and optimistic.
         cn.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         cn.Open(NombreCONEXION & NombreBD & contraseñabd)
-        rsinfa.Open("SELECT * From ingresocab where credito<>0 and estado<>'ELIMINADO'", cn, 3, 3)
+        rsinfa.Open("SELECT * From ingresocab where credito<>0 and estado<>'ELIMINADO'", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         Do While Not rsinfa.EOF
             rs = New ADODB.Recordset
             ' Quotes in the account text are doubled so the SQL literal stays valid. The reference
             ' is "CC-" followed by REFINGRESO.
-            rs.Open("SELECT * From TRANSACCIONES where cuenta='" & txtcuenta.Text.Replace("'", "''") & "' and REFERENCIA='CC-" & rsinfa.Fields("REFINGRESO").Value & "'", cn, 3, 3)
+            rs.Open("SELECT * From TRANSACCIONES where cuenta='" & txtcuenta.Text.Replace("'", "''") & "' and REFERENCIA='CC-" & rsinfa.Fields("REFINGRESO").Value & "'", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
             If Not rs.EOF Then
                 ' The posted VALOR is compared by absolute value, so the posting sign does not
                 ' matter. Only the first matching transaction is compared.
@@ -50,7 +49,7 @@ Public Class FrmComparaCreditoProvvsConta
                 Dim rsf As New ADODB.Recordset
                 ' No posting exists in the chosen account, so any account with the same reference
                 ' is searched. The first match's diario goes to column 5.
-                rsf.Open("SELECT * From TRANSACCIONES where REFERENCIA='CC-" & rsinfa.Fields("REFINGRESO").Value & "'", cn, 3, 3)
+                rsf.Open("SELECT * From TRANSACCIONES where REFERENCIA='CC-" & rsinfa.Fields("REFINGRESO").Value & "'", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
                 If Not rsf.EOF Then
                     grilla.TextMatrix(grilla.Rows - 1, 5) = rsf.Fields("diario").Value
                 End If
@@ -63,10 +62,10 @@ Public Class FrmComparaCreditoProvvsConta
 
         ' 10 blank rows separate this section from the previous one.
         grilla.Rows = grilla.Rows + 10
-        rsinfa.Open("SELECT * From notadebitocab where credito<>0 and estado<>'ELIMINADO'", cn, 3, 3)
+        rsinfa.Open("SELECT * From notadebitocab where credito<>0 and estado<>'ELIMINADO'", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         Do While Not rsinfa.EOF
             rs = New ADODB.Recordset
-            rs.Open("SELECT * From TRANSACCIONES where cuenta='" & txtcuenta.Text.Replace("'", "''") & "' and REFERENCIA='CND-" & rsinfa.Fields("REFINGRESO").Value & "'", cn, 3, 3)
+            rs.Open("SELECT * From TRANSACCIONES where cuenta='" & txtcuenta.Text.Replace("'", "''") & "' and REFERENCIA='CND-" & rsinfa.Fields("REFINGRESO").Value & "'", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
             If Not rs.EOF Then
                 If rsinfa.Fields("CREDITO").Value <> Math.Abs(rs.Fields("VALOR").Value) Then
                     grilla.Rows = grilla.Rows + 1
@@ -88,7 +87,7 @@ Public Class FrmComparaCreditoProvvsConta
                 grilla.TextMatrix(grilla.Rows - 1, 8) = rsinfa.Fields("credito").Value
                 grilla.TextMatrix(grilla.Rows - 1, 6) = rsinfa.Fields("nfactura").Value
                 Dim rsf As New ADODB.Recordset
-                rsf.Open("SELECT * From TRANSACCIONES where REFERENCIA='CND-" & rsinfa.Fields("REFINGRESO").Value & "'", cn, 3, 3)
+                rsf.Open("SELECT * From TRANSACCIONES where REFERENCIA='CND-" & rsinfa.Fields("REFINGRESO").Value & "'", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
                 If Not rsf.EOF Then
                     grilla.TextMatrix(grilla.Rows - 1, 5) = rsf.Fields("diario").Value
                 End If
@@ -110,12 +109,12 @@ Public Class FrmComparaCreditoProvvsConta
         Dim rscp As New ADODB.Recordset, cxc As Long
 
         cxc = 0
-        rsinfa.Open("SELECT * From COMPROBANTEEGRC where ESTADOCOMPR<>'ELIMINADO'", cn, 3, 3)
+        rsinfa.Open("SELECT * From COMPROBANTEEGRC where ESTADOCOMPR<>'ELIMINADO'", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         Do While Not rsinfa.EOF
             cxc = 0
             ' SUBSTRING(COMPROBANTE,8,20) skips the first 7 characters, so DOCUMENTO must match
             ' characters 8 to 27 of COMPROBANTE exactly.
-            rscp.Open("SELECT * FROM PROVEEDORCUENTA WHERE DESCRIPCION='ABONO' AND SUBSTRING(COMPROBANTE,8,20)='" & rsinfa.Fields("DOCUMENTO").Value & "'", cn, 3, 3)
+            rscp.Open("SELECT * FROM PROVEEDORCUENTA WHERE DESCRIPCION='ABONO' AND SUBSTRING(COMPROBANTE,8,20)='" & rsinfa.Fields("DOCUMENTO").Value & "'", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
             If rscp.EOF Then
                 cxc = 1
             End If
@@ -124,7 +123,7 @@ Public Class FrmComparaCreditoProvvsConta
             ' cxc = 1 means the voucher has no ABONO rows, so the amount check is skipped. Such a
             ' voucher can still be listed by the account check below.
             If cxc = 0 Then
-                rscp.Open("SELECT SUM(PAGA) AS TPAGA FROM PROVEEDORCUENTA WHERE DESCRIPCION='ABONO' AND SUBSTRING(COMPROBANTE,8,20)='" & rsinfa.Fields("DOCUMENTO").Value & "'", cn, 3, 3)
+                rscp.Open("SELECT SUM(PAGA) AS TPAGA FROM PROVEEDORCUENTA WHERE DESCRIPCION='ABONO' AND SUBSTRING(COMPROBANTE,8,20)='" & rsinfa.Fields("DOCUMENTO").Value & "'", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
                 If Not rscp.EOF Then
                     ' Both sides are rounded to 2 decimals, so float noise is not reported. For
                     ' example, 150.004 and 150.0 count as equal. A NULL sum counts as 0.
@@ -146,7 +145,7 @@ Public Class FrmComparaCreditoProvvsConta
             rs = New ADODB.Recordset
             ' DOCUMENTO is compared without quotes, so it is matched as a number. CODIGO is
             ' trimmed on the server, but the text box value is not trimmed.
-            rs.Open("SELECT * FROM COMPROBANTEEGRD WHERE rtrim(ltrim(CODIGO))='" & txtcuenta.Text.Replace("'", "''") & "' AND DOCUMENTO=" & Trim(rsinfa.Fields("DOCUMENTO").Value) & "", cn, 3, 3)
+            rs.Open("SELECT * FROM COMPROBANTEEGRD WHERE rtrim(ltrim(CODIGO))='" & txtcuenta.Text.Replace("'", "''") & "' AND DOCUMENTO=" & Trim(rsinfa.Fields("DOCUMENTO").Value) & "", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
             If rs.EOF Then
                 grilla.Rows = grilla.Rows + 1
                 grilla.TextMatrix(grilla.Rows - 1, 0) = rsinfa.Fields("FECHA").Value
@@ -180,10 +179,10 @@ Public Class FrmComparaCreditoProvvsConta
         grilla.Rows = 1
         cn.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         cn.Open(NombreCONEXION & NombreBD & contraseñabd)
-        rsinfa.Open("SELECT * From egresocab where credito<>0 and estado<>'ELIMINADO'", cn, 3, 3)
+        rsinfa.Open("SELECT * From egresocab where credito<>0 and estado<>'ELIMINADO'", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         Do While Not rsinfa.EOF
             rs = New ADODB.Recordset
-            rs.Open("SELECT * From TRANSACCIONES where cuenta='" & txtcuenta.Text.Replace("'", "''") & "' and REFERENCIA='CV-" & rsinfa.Fields("REFEGRESO").Value & "'", cn, 3, 3)
+            rs.Open("SELECT * From TRANSACCIONES where cuenta='" & txtcuenta.Text.Replace("'", "''") & "' and REFERENCIA='CV-" & rsinfa.Fields("REFEGRESO").Value & "'", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
             If Not rs.EOF Then
                 If rsinfa.Fields("CREDITO").Value <> Math.Abs(rs.Fields("VALOR").Value) Then
                     grilla.Rows = grilla.Rows + 1
@@ -200,7 +199,7 @@ Public Class FrmComparaCreditoProvvsConta
                 grilla.TextMatrix(grilla.Rows - 1, 4) = "no existe"
                 grilla.TextMatrix(grilla.Rows - 1, 7) = rsinfa.Fields("credito").Value
                 Dim rsf As New ADODB.Recordset
-                rsf.Open("SELECT * From TRANSACCIONES where REFERENCIA='CV-" & rsinfa.Fields("REFEGRESO").Value & "'", cn, 3, 3)
+                rsf.Open("SELECT * From TRANSACCIONES where REFERENCIA='CV-" & rsinfa.Fields("REFEGRESO").Value & "'", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
                 If Not rsf.EOF Then
                     grilla.TextMatrix(grilla.Rows - 1, 5) = rsf.Fields("diario").Value
                 End If
@@ -212,10 +211,10 @@ Public Class FrmComparaCreditoProvvsConta
 
 
         grilla.Rows = grilla.Rows + 10
-        rsinfa.Open("SELECT * From notacreditocab where credito<>0 and estado<>'ELIMINADO'", cn, 3, 3)
+        rsinfa.Open("SELECT * From notacreditocab where credito<>0 and estado<>'ELIMINADO'", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         Do While Not rsinfa.EOF
             rs = New ADODB.Recordset
-            rs.Open("SELECT * From TRANSACCIONES where cuenta='" & txtcuenta.Text.Replace("'", "''") & "' and REFERENCIA='NC-" & rsinfa.Fields("REFEGRESO").Value & "'", cn, 3, 3)
+            rs.Open("SELECT * From TRANSACCIONES where cuenta='" & txtcuenta.Text.Replace("'", "''") & "' and REFERENCIA='NC-" & rsinfa.Fields("REFEGRESO").Value & "'", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
             If Not rs.EOF Then
                 If rsinfa.Fields("CREDITO").Value <> Math.Abs(rs.Fields("VALOR").Value) Then
                     grilla.Rows = grilla.Rows + 1
@@ -233,7 +232,7 @@ Public Class FrmComparaCreditoProvvsConta
                 grilla.TextMatrix(grilla.Rows - 1, 8) = rsinfa.Fields("credito").Value
                 grilla.TextMatrix(grilla.Rows - 1, 6) = rsinfa.Fields("nfactura").Value
                 Dim rsf As New ADODB.Recordset
-                rsf.Open("SELECT * From TRANSACCIONES where REFERENCIA='NC-" & rsinfa.Fields("REFEGRESO").Value & "'", cn, 3, 3)
+                rsf.Open("SELECT * From TRANSACCIONES where REFERENCIA='NC-" & rsinfa.Fields("REFEGRESO").Value & "'", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
                 If Not rsf.EOF Then
                     grilla.TextMatrix(grilla.Rows - 1, 5) = rsf.Fields("diario").Value
                 End If
@@ -256,16 +255,16 @@ Public Class FrmComparaCreditoProvvsConta
         '' ejecuta cuentas por cobrar
 
         cxc = 0
-        rsinfa.Open("SELECT * From COMPROBANTEINGC where ESTADOCOMPR<>'ELIMINADO'", cn, 3, 3)
+        rsinfa.Open("SELECT * From COMPROBANTEINGC where ESTADOCOMPR<>'ELIMINADO'", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         Do While Not rsinfa.EOF
             cxc = 0
-            rscp.Open("SELECT * FROM CLIENTECUENTA WHERE DESCRIPCION='ABONO' AND SUBSTRING(COMPROBANTE,8,20)='" & rsinfa.Fields("DOCUMENTO").Value & "'", cn, 3, 3)
+            rscp.Open("SELECT * FROM CLIENTECUENTA WHERE DESCRIPCION='ABONO' AND SUBSTRING(COMPROBANTE,8,20)='" & rsinfa.Fields("DOCUMENTO").Value & "'", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
             If rscp.EOF Then
                 cxc = 1
             End If
             rscp.Close()
             If cxc = 0 Then
-                rscp.Open("SELECT SUM(PAGA) AS TPAGA FROM CLIENTECUENTA WHERE DESCRIPCION='ABONO' AND SUBSTRING(COMPROBANTE,8,20)='" & rsinfa.Fields("DOCUMENTO").Value & "'", cn, 3, 3)
+                rscp.Open("SELECT SUM(PAGA) AS TPAGA FROM CLIENTECUENTA WHERE DESCRIPCION='ABONO' AND SUBSTRING(COMPROBANTE,8,20)='" & rsinfa.Fields("DOCUMENTO").Value & "'", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
                 If Not rscp.EOF Then
                     If Math.Round(rsinfa.Fields("VALOR").Value, 2) <> Math.Round(IIf(IsDBNull(rscp.Fields("TPAGA").Value) = True, 0, rscp.Fields("TPAGA").Value), 2) Then
                         grilla.Rows = grilla.Rows + 1
@@ -281,7 +280,7 @@ Public Class FrmComparaCreditoProvvsConta
 
 
             rs = New ADODB.Recordset
-            rs.Open("SELECT * FROM COMPROBANTEINGD WHERE rtrim(ltrim(CODIGO))='" & txtcuenta.Text.Replace("'", "''") & "' AND DOCUMENTO=" & Trim(rsinfa.Fields("DOCUMENTO").Value) & "", cn, 3, 3)
+            rs.Open("SELECT * FROM COMPROBANTEINGD WHERE rtrim(ltrim(CODIGO))='" & txtcuenta.Text.Replace("'", "''") & "' AND DOCUMENTO=" & Trim(rsinfa.Fields("DOCUMENTO").Value) & "", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
             If rs.EOF Then
                 grilla.Rows = grilla.Rows + 1
                 grilla.TextMatrix(grilla.Rows - 1, 0) = rsinfa.Fields("FECHA").Value

@@ -64,7 +64,7 @@ Partial Public Class FrmCompraNC
         Try
             ' The proposed number is the highest number recorded for this note type plus one, for
             ' example 57 gives 58.
-            RegAuxNumeros.Open("select max(numero) as maximo from numeracion where documento='" & TABLASALIDA & "'", CONEXAUXILIAR, 0, 1)
+            RegAuxNumeros.Open("select max(numero) as maximo from numeracion where documento='" & TABLASALIDA & "'", CONEXAUXILIAR, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If Not RegAuxNumeros.EOF AndAlso Not IsDBNull(RegAuxNumeros.Fields("maximo").Value) Then
                 txtnumero.Text = (RegAuxNumeros.Fields("maximo").Value + 1)
             Else
@@ -128,7 +128,7 @@ Partial Public Class FrmCompraNC
         End If
 
         REGAUXILIAR = New ADODB.Recordset
-        REGAUXILIAR.Open("select * from " & TABLACOMPRA & " where REFINGRESO=" & Val(txtnumfactura.Text), CONEXAUXILIAR, 0, 1)
+        REGAUXILIAR.Open("select * from " & TABLACOMPRA & " where REFINGRESO=" & Val(txtnumfactura.Text), CONEXAUXILIAR, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If Not REGAUXILIAR.EOF Then
             txtnumfactura.Enabled = False
 
@@ -161,7 +161,7 @@ Partial Public Class FrmCompraNC
 
         REGAUXILIAR.Close()
         REGAUXILIAR = New ADODB.Recordset
-        REGAUXILIAR.Open("select * from " & TABLACOMPRA & " where REFINGRESO=" & Val(txtnumfactura.Text) & "", CONEXAUXILIAR, 0, 1)
+        REGAUXILIAR.Open("select * from " & TABLACOMPRA & " where REFINGRESO=" & Val(txtnumfactura.Text) & "", CONEXAUXILIAR, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If Not REGAUXILIAR.EOF Then
 
 
@@ -179,7 +179,7 @@ Partial Public Class FrmCompraNC
             ' then comes from the saved FIVA setting, which defaults to 12.
             If TOTALTTOTAL = 0 Then
                 auxrs = New ADODB.Recordset
-                auxrs.Open("select debe from proveedorcuenta where descripcion='COMPRA' and ingreSo=" & Val(txtnumfactura.Text) & "", CONEXAUXILIAR, 0, 1)
+                auxrs.Open("select debe from proveedorcuenta where descripcion='COMPRA' and ingreSo=" & Val(txtnumfactura.Text) & "", CONEXAUXILIAR, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                 SALDO = 0
                 If Not auxrs.EOF Then
                     cmbtipopago.Text = "CREDITO"
@@ -213,7 +213,7 @@ Partial Public Class FrmCompraNC
         REGAUXILIAR = New ADODB.Recordset
         ' NFACTURA is matched as the text of the numeric purchase number. SUM returns Null when
         ' there are no notes, which becomes 0 below.
-        REGAUXILIAR.Open("select SUM(TTOTAL) AS TTOTAL1 from " & TABLANOTADEBITO & " where NFACTURA='" & Val(txtnumfactura.Text) & "' and estado<>'ELIMINADO'", CONEXAUXILIAR, 0, 1)
+        REGAUXILIAR.Open("select SUM(TTOTAL) AS TTOTAL1 from " & TABLANOTADEBITO & " where NFACTURA='" & Val(txtnumfactura.Text) & "' and estado<>'ELIMINADO'", CONEXAUXILIAR, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If Not REGAUXILIAR.EOF Then
             TOTALNC = IIf(IsDBNull(REGAUXILIAR.Fields("ttotal1").Value), 0, REGAUXILIAR.Fields("ttotal1").Value)
         End If
@@ -231,7 +231,7 @@ Partial Public Class FrmCompraNC
         ' Example: 10 bought and 4 returned leaves 6.
         If TipoBase = "ACCESS" Then
             auxrs = New ADODB.Recordset
-            auxrs.Open("select CODIGO,SUM(CANTIDAD) AS TOTALDEV from OTRASNOTASDEBITO group by CODIGO", CONEXAUXILIAR, 0, 1)
+            auxrs.Open("select CODIGO,SUM(CANTIDAD) AS TOTALDEV from OTRASNOTASDEBITO group by CODIGO", CONEXAUXILIAR, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             Do While Not auxrs.EOF
                 Dim cmdDevuelto As New ADODB.Command
                 cmdDevuelto.ActiveConnection = CONEXAUXILIAR

@@ -29,7 +29,7 @@ Partial Public Class FrmCompraND
         Try
         ' The header is joined to proveedores on RUC, so a note whose supplier is missing there
         ' counts as not found and the screen keeps its previous values.
-        Rs1.Open("select cab.*,prov.nombre,prov.telefono,prov.direccion from " & TABLA1 & " CAB,proveedores prov where cab.proveedor=prov.ruc and cab.refingreso=" & numerocompra & "", conex, 0, 1)
+        Rs1.Open("select cab.*,prov.nombre,prov.telefono,prov.direccion from " & TABLA1 & " CAB,proveedores prov where cab.proveedor=prov.ruc and cab.refingreso=" & numerocompra & "", conex, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
 
         If Rs1.EOF = False Then
 
@@ -47,7 +47,7 @@ Partial Public Class FrmCompraND
             End If
 
             Dim rsventa As New ADODB.Recordset
-            rsventa.Open("select * from " & TABLA3 & " pc where pc.INGRESO=" & numerocompra & " and pc.descripcion='ABONO'", conex, 0, 1)
+            rsventa.Open("select * from " & TABLA3 & " pc where pc.INGRESO=" & numerocompra & " and pc.descripcion='ABONO'", conex, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             ' A paid note is locked even if not deleted, and its label reads DOC ABONADO,
             ' replacing ELIMINADO.
             If rsventa.EOF = False Then
@@ -104,7 +104,7 @@ Partial Public Class FrmCompraND
             g.Rows = 1
 
             Dim rs2 As New ADODB.Recordset
-            rs2.Open("select det.* from " & TABLA2 & " det where det.refingreso=" & numerocompra & "", conex, 0, 1)
+            rs2.Open("select det.* from " & TABLA2 & " det where det.refingreso=" & numerocompra & "", conex, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             While rs2.EOF = False
 
                 g.Rows = g.Rows + 1

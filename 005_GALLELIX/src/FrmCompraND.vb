@@ -77,12 +77,12 @@ Partial Public Class FrmCompraND
 
         Dim cn As New ADODB.Connection
         Dim rs As New ADODB.Recordset
-        ' 3 is adUseClient. Recordsets here open with 0 and 1, meaning forward-only and read-only.
+        ' 3 is adUseClient.
         cn.CursorLocation = 3
         cn.Open(NombreCONEXION & NombreBD & contraseñabd)
 
         ' Single quotes are doubled so the RUC stays inside the SQL string literal.
-        rs.Open("select * from proveedores where ruc='" & Replace(txtruc.Text, "'", "''") & "'", cn, 0, 1)
+        rs.Open("select * from proveedores where ruc='" & Replace(txtruc.Text, "'", "''") & "'", cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
 
 
         ' An unknown RUC leaves whatever the user already typed in the supplier fields.
@@ -157,7 +157,7 @@ Partial Public Class FrmCompraND
         ' The numbering key is the document label chosen above. The proposed number is the highest
         ' saved number plus one, so 41 becomes 42.
         Try
-            rs.Open("select max(numero) as maximo from numeracion where documento='" & nu & "'", cn, 0, 1)
+            rs.Open("select max(numero) as maximo from numeracion where documento='" & nu & "'", cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If rs.EOF = False AndAlso Not IsDBNull(rs.Fields("maximo").Value) Then
                 txtnumero.Text = rs.Fields("maximo").Value + 1
             Else
@@ -273,7 +273,7 @@ Partial Public Class FrmCompraND
             cn.CursorLocation = 3
             cn.Open(NombreCONEXION & NombreBD & contraseñabd)
             rs = New ADODB.Recordset
-            rs.Open("select ETI1,UNID1,COSTO from PRODUCTOS where codigo='" & Replace(g.TextMatrix(g.Row, 1), "'", "''") & "' AND CBODEGA='" & Replace(g.TextMatrix(g.Row, 0), "'", "''") & "';", cn, 0, 1)
+            rs.Open("select ETI1,UNID1,COSTO from PRODUCTOS where codigo='" & Replace(g.TextMatrix(g.Row, 1), "'", "''") & "' AND CBODEGA='" & Replace(g.TextMatrix(g.Row, 0), "'", "''") & "';", cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If Not rs.EOF Then
 
                 If rs.Fields("UNID1").Value > 0 Then
@@ -298,7 +298,7 @@ Partial Public Class FrmCompraND
             cn.CursorLocation = 3
             cn.Open(NombreCONEXION & NombreBD & contraseñabd)
             rs = New ADODB.Recordset
-            rs.Open("select ETI2,UNID2,COSTO from PRODUCTOS where codigo='" & Replace(g.TextMatrix(g.Row, 1), "'", "''") & "' AND CBODEGA='" & Replace(g.TextMatrix(g.Row, 0), "'", "''") & "';", cn, 0, 1)
+            rs.Open("select ETI2,UNID2,COSTO from PRODUCTOS where codigo='" & Replace(g.TextMatrix(g.Row, 1), "'", "''") & "' AND CBODEGA='" & Replace(g.TextMatrix(g.Row, 0), "'", "''") & "';", cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If rs.EOF = False Then
 
                 If rs.Fields("UNID2").Value > 0 Then
@@ -358,7 +358,7 @@ Partial Public Class FrmCompraND
 
         ' Products are keyed by code and warehouse together. The same code in another warehouse is
         ' a different row.
-        rs.Open("select * from productoscompra where codigo='" & Replace(g.TextMatrix(g.Row, 1), "'", "''") & "' and cbodega='" & Replace(g.TextMatrix(g.Row, 0), "'", "''") & "'", cn, 0, 1)
+        rs.Open("select * from productoscompra where codigo='" & Replace(g.TextMatrix(g.Row, 1), "'", "''") & "' and cbodega='" & Replace(g.TextMatrix(g.Row, 0), "'", "''") & "'", cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If rs.EOF = False Then
             g.TextMatrix(g.Row, 1) = rs("codigo").Value
             g.TextMatrix(g.Row, 2) = rs("descripcion").Value
@@ -370,7 +370,7 @@ Partial Public Class FrmCompraND
             rs2 = New ADODB.Recordset
             ' The ledger account comes from the productos table, not productoscompra. If there is
             ' no matching row, column 10 keeps its previous value.
-            rs2.Open("select * from productos where codigo='" & Replace(g.TextMatrix(g.Row, 1), "'", "''") & "' and cbodega='" & Replace(g.TextMatrix(g.Row, 0), "'", "''") & "'", cn, 0, 1)
+            rs2.Open("select * from productos where codigo='" & Replace(g.TextMatrix(g.Row, 1), "'", "''") & "' and cbodega='" & Replace(g.TextMatrix(g.Row, 0), "'", "''") & "'", cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If rs2.EOF = False Then
                 g.TextMatrix(g.Row, 10) = rs2("CODIGOCUENTA").Value
             End If

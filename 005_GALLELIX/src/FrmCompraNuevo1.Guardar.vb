@@ -158,7 +158,7 @@ Partial Public Class FrmCompraNuevo1
         ' dropping out of the entry.
         For y = 1 To g.Rows - 1
             CE3 = New ADODB.Recordset
-            CE3.Open("select * from CUENTAS where CUENTA='" & TextoSQL(g.TextMatrix(y, 10)) & "'", cn3, 0, 1)
+            CE3.Open("select * from CUENTAS where CUENTA='" & TextoSQL(g.TextMatrix(y, 10)) & "'", cn3, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If CE3.EOF = True Then
                 CE3.Close()
                 cn3.Close()
@@ -181,7 +181,7 @@ Partial Public Class FrmCompraNuevo1
             ccCEH = New ADODB.Recordset
             ' The newest non-deleted header is compared against this retention emission point. A
             ' mismatch only warns.
-            ccCEH.Open("select TOP 1 * from INGRESOCAB where ESTADO<>'ELIMINADO' ORDER BY REFINGRESO DESC", cn6, 0, 1)
+            ccCEH.Open("select TOP 1 * from INGRESOCAB where ESTADO<>'ELIMINADO' ORDER BY REFINGRESO DESC", cn6, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If ccCEH.EOF = False Then
                 If ccCEH("SERIERET").Value <> lblpuntoemisionretencion.Text Then
                     If MsgBox("El anterior registro ingresado tenia un punto de emision " & ccCEH("serieret").Value & ", continuar de todos modos ?", vbCritical + vbYesNo) = vbNo Then
@@ -200,14 +200,14 @@ Partial Public Class FrmCompraNuevo1
             aretener = "NO"
             If Me.cmbtipodoc.Text = "FACTURA" Or Me.cmbtipodoc.Text = "LCOMPRA" Or Me.cmbtipodoc.Text = "NVENTA" Then
                 ccCEH = New ADODB.Recordset
-                ccCEH.Open("select * from Documentos_Electronicos where TIPO_DOCUMENTO='RETENCION' AND NUMERO_DOCUMENTO='" & TextoSQL(txtnumret.Text) & "'", cn6, 0, 1)
+                ccCEH.Open("select * from Documentos_Electronicos where TIPO_DOCUMENTO='RETENCION' AND NUMERO_DOCUMENTO='" & TextoSQL(txtnumret.Text) & "'", cn6, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                 If ccCEH.EOF = False Then aretener = "SI"
                 ccCEH.Close()
             End If
         End If
         If Val(txtporcrenta.Text) <> 0 Then
             ccCEH = New ADODB.Recordset
-            ccCEH.Open("select * from compracuentaretrenta where porcentaje=" & Val(txtporcrenta.Text) & "", cn6, 0, 1)
+            ccCEH.Open("select * from compracuentaretrenta where porcentaje=" & Val(txtporcrenta.Text) & "", cn6, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If ccCEH.EOF = False Then
                 ' The account saved here is read back through the CRETCUENTA setting when the
                 ' entry is posted. Without it, the first income-tax withholding would post to
@@ -226,7 +226,7 @@ Partial Public Class FrmCompraNuevo1
         ' later, just before the second-line postings.
         If Val(porcretiva2.Text) <> 0 Then
             ccCEH = New ADODB.Recordset
-            ccCEH.Open("select * from compracuentaretiva where porcentaje=" & Val(porcretiva2.Text) & "", cn6, 0, 1)
+            ccCEH.Open("select * from compracuentaretiva where porcentaje=" & Val(porcretiva2.Text) & "", cn6, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If ccCEH.EOF = True Then
                 MsgBox("No se ha definido la cuenta para el porcentaje renta, lo sentimos pero es imposible continuar, primero configure los porcentajes con sus respectivas cuentas", MsgBoxStyle.Critical, "Informacion")
                 ccCEH.Close()
@@ -238,7 +238,7 @@ Partial Public Class FrmCompraNuevo1
         End If
         If Val(txtporciva.Text) <> 0 Then
             ccCEH = New ADODB.Recordset
-            ccCEH.Open("select * from compracuentaretiva where porcentaje=" & Val(txtporciva.Text) & "", cn6, 0, 1)
+            ccCEH.Open("select * from compracuentaretiva where porcentaje=" & Val(txtporciva.Text) & "", cn6, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If ccCEH.EOF = False Then
                 ' The account saved here is read back through the CCNECUENTA setting when the
                 ' first IVA withholding is posted.
@@ -370,7 +370,7 @@ Partial Public Class FrmCompraNuevo1
             CD = New ADODB.Recordset
             ' On a new document, the same supplier cannot have a non-deleted document with the
             ' same number.
-            CD.Open("select * from " & tabla & " where estado<>'ELIMINADO' and proveedor='" & TextoSQL(txtruc.Text) & "' and facturaproveedor='" & TextoSQL(Trim(numfac)) & "';", cn1, 0, 1)
+            CD.Open("select * from " & tabla & " where estado<>'ELIMINADO' and proveedor='" & TextoSQL(txtruc.Text) & "' and facturaproveedor='" & TextoSQL(Trim(numfac)) & "';", cn1, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If CD.EOF = False Then
                 MsgBox("Ya se ha ingresado la Factura Imposible continuar", MsgBoxStyle.Critical, "REGISTRO INVALIDO")
                 CD.Close()
@@ -387,7 +387,7 @@ Partial Public Class FrmCompraNuevo1
         ' Every row's warehouse code in column 0 must exist in bodegas.
         For filabodega = 1 To g.Rows - 1
             CD = New ADODB.Recordset
-            CD.Open("select * from bodegas where codigo='" & TextoSQL(g.TextMatrix(filabodega, 0)) & "';", cn1, 0, 1)
+            CD.Open("select * from bodegas where codigo='" & TextoSQL(g.TextMatrix(filabodega, 0)) & "';", cn1, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If CD.EOF = True Then
                 g.Row = filabodega
                 g.Col = 0
@@ -419,7 +419,7 @@ Partial Public Class FrmCompraNuevo1
         If tipo = 0 Then
             ccCEH = New ADODB.Recordset
             ' On a new document, the internal number must not already exist in the header table.
-            ccCEH.Open("select * from " & tabla & " where refingreso=" & Val(Me.txtnumero.Text), cn5, 0, 1)
+            ccCEH.Open("select * from " & tabla & " where refingreso=" & Val(Me.txtnumero.Text), cn5, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If ccCEH.EOF = False Then MsgBox("Numero de Ingreso existente", MsgBoxStyle.Information, "Información") : ccCEH.Close() : cn5.Close() : Exit Sub
             ccCEH.Close()
         End If
@@ -430,7 +430,7 @@ Partial Public Class FrmCompraNuevo1
         cn5.Open(NombreCONEXION & NombreBD & contraseñabd)
         seriee = ""
         ccCEH = New ADODB.Recordset
-        ccCEH.Open("select * from PUNTOEMISION where TIPO='RET' AND punto_de_venta='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "CNUMEROSERIERET" & DIRECTORIOACTUAL, "001-001-") & "'", cn5, 0, 1)
+        ccCEH.Open("select * from PUNTOEMISION where TIPO='RET' AND punto_de_venta='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "CNUMEROSERIERET" & DIRECTORIOACTUAL, "001-001-") & "'", cn5, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If ccCEH.EOF = False Then seriee = ccCEH("autorizacion").Value
 
         ccCEH.Close()
@@ -445,7 +445,7 @@ Partial Public Class FrmCompraNuevo1
         End If
         ccCEH = New ADODB.Recordset
         ' The supplier must already exist.
-        ccCEH.Open("select RUC,numeroautorizacion from PROVEEDORES where RUC='" & TextoSQL(Me.txtruc.Text) & "';", cn5, 0, 1)
+        ccCEH.Open("select RUC,numeroautorizacion from PROVEEDORES where RUC='" & TextoSQL(Me.txtruc.Text) & "';", cn5, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If ccCEH.EOF = True Then
             MsgBox("No existe proveedor", MsgBoxStyle.Information, "Información")
             Me.txtruc.Focus()
@@ -539,7 +539,7 @@ Partial Public Class FrmCompraNuevo1
             If Val(Me.txtporciva.Text) + Val(Me.txtporcrenta.Text) + Val(porcretrenta2.Text) + Val(porcretiva2.Text) <> 0 Then
                 Call NumeroRetencion()
                 ccCEH = New ADODB.Recordset
-                ccCEH.Open("select top 1 * from comprobanteretc", cn2, 0, 1)
+                ccCEH.Open("select top 1 * from comprobanteretc", cn2, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                 If ccCEH.EOF = True Then
                     numreteu = 1
                     secue = 1
@@ -547,7 +547,7 @@ Partial Public Class FrmCompraNuevo1
                 ccCEH.Close()
                 If secue = 0 Then ''vamos a buscar consecutivo diferente de 0
                     ccCEH = New ADODB.Recordset
-                    ccCEH.Open("select max(numero) as maximo from comprobanteretc", cn2, 0, 1)
+                    ccCEH.Open("select max(numero) as maximo from comprobanteretc", cn2, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                     If ccCEH.EOF = False Then
                         numreteu = ccCEH("maximo").Value + 1
                     End If
@@ -652,7 +652,7 @@ Partial Public Class FrmCompraNuevo1
             ccCEH = New ADODB.Recordset
             ' The saved header is read back joined to its supplier. The entry is only posted when
             ' that join finds a row.
-            ccCEH.Open("select * from " & tabla & " CAB,PROVEEDORES WHERE CAB.PROVEEDOR=PROVEEDORES.RUC AND REFINGRESO=" & Val(Me.txtnumero.Text), cn2, 0, 1)
+            ccCEH.Open("select * from " & tabla & " CAB,PROVEEDORES WHERE CAB.PROVEEDOR=PROVEEDORES.RUC AND REFINGRESO=" & Val(Me.txtnumero.Text), cn2, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If ccCEH.EOF = False Then
                 Dim valiva, baseiva, tot As Double
                 valiva = ccCEH("tsubtotalsiniva").Value
@@ -662,12 +662,12 @@ Partial Public Class FrmCompraNuevo1
                 CEB = New ADODB.Recordset
                 ' The cheque credit goes to the account of the selected bank, and stays empty when
                 ' no bank matches.
-                CEB.Open("select * from bancos WHERE codigo='" & TextoSQL(txtbanco.Text) & "'", cn2, 0, 1)
+                CEB.Open("select * from bancos WHERE codigo='" & TextoSQL(txtbanco.Text) & "'", cn2, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                 If CEB.EOF = False Then cuenta = CEB("cuenta").Value
                 CEB.Close()
                 cuentaprov = ""
                 ccCEH = New ADODB.Recordset
-                ccCEH.Open("select * from PROVEEDORES where ruc='" & TextoSQL(Trim(txtruc.Text)) & "'", cn2, 0, 1)
+                ccCEH.Open("select * from PROVEEDORES where ruc='" & TextoSQL(Trim(txtruc.Text)) & "'", cn2, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                 If ccCEH.EOF = False Then cuentaprov = ccCEH("proveedorcuenta").Value
                 ccCEH.Close()
 
@@ -677,7 +677,7 @@ Partial Public Class FrmCompraNuevo1
                 ' Each line amount is rounded to cents before it is added. debe collects the rows
                 ' marked "*" and debe3 collects the rest. For example, 3 × 1.255 = 3.765, which is
                 ' added as 3.77.
-                ccCEH.Open("select CONOSINIVA,cantidad,costo from " & tabla2 & " where refingreso=" & Val(txtnumero.Text) & "", cn2, 0, 1)
+                ccCEH.Open("select CONOSINIVA,cantidad,costo from " & tabla2 & " where refingreso=" & Val(txtnumero.Text) & "", cn2, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                 Do Until ccCEH.EOF = True
                     If ccCEH("conosiniva").Value = "*" Then
                         debe += Math.Round(ccCEH("CANTIDAD").Value * ccCEH("costo").Value, 2)
@@ -694,7 +694,7 @@ Partial Public Class FrmCompraNuevo1
                 ' The journal number is the DIARIO counter plus 1, or 1 when no counter row
                 ' exists. The counter is only advanced when there is no card receipt number, which
                 ' is the same condition that gates most of the inserts below.
-                ccCEH.Open("select NUMERO from numeracion where documento='DIARIO'", cn2, 0, 1)
+                ccCEH.Open("select NUMERO from numeracion where documento='DIARIO'", cn2, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                 If ccCEH.EOF = False Then
                     numdiario = ccCEH("NUMERO").Value + 1
                 Else
@@ -712,7 +712,7 @@ Partial Public Class FrmCompraNuevo1
                 Dim VALORCAJA As Object
                 '''''''''CUENTA DE DESCUENTO
                 bb3 = New ADODB.Recordset
-                bb3.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "CDSCTOCUENTA") & "'", cn4, 0, 1)
+                bb3.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "CDSCTOCUENTA") & "'", cn4, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                 If bb3.EOF = False Then
                     If TXTNUMRECIBOTARJETA.Text = "" Then
                         ' Journal values are signed: debits (merchandise, IVA, ICE, transport) are
@@ -724,7 +724,7 @@ Partial Public Class FrmCompraNuevo1
                 ''''''''''''CUENTA DE MERCADERIA
                 For e = 1 To g.Rows - 1
                     CE3 = New ADODB.Recordset
-                    CE3.Open("select * from CUENTAS where CUENTA='" & TextoSQL(g.TextMatrix(e, 10)) & "'", cn4, 0, 1)
+                    CE3.Open("select * from CUENTAS where CUENTA='" & TextoSQL(g.TextMatrix(e, 10)) & "'", cn4, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                     If CE3.EOF = False Then
                         If TXTNUMRECIBOTARJETA.Text = "" Then
                             cn4.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & TextoSQL(CE3("CUENTA").Value) & "','" & TextoSQL(CE3("NOMBRECUENTA").Value) & "'," & numdiario & ",1,'" & TextoSQL(Mid(txtconcepto.Text, 1, 35)) & "   " & TextoSQL(Mid(txtnombre.Text, 1, 35)) & "','" & tz & Val(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & Val(g.TextMatrix(e, 5)) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & usuario & "')")
@@ -734,7 +734,7 @@ Partial Public Class FrmCompraNuevo1
                 Next
                 '''cuentabiva
                 bb3 = New ADODB.Recordset
-                bb3.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "CIVACUENTA") & "'", cn4, 0, 1)
+                bb3.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "CIVACUENTA") & "'", cn4, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                 If bb3.EOF = False Then
                     VALORCAJA = tot
                     If TXTNUMRECIBOTARJETA.Text = "" Then
@@ -744,14 +744,14 @@ Partial Public Class FrmCompraNuevo1
                 '''''''CUENTAICE
                 If Val(TXTICE.Text) <> 0 Then
                     bb3 = New ADODB.Recordset
-                    bb3.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "CCUENTAICE") & "'", cn4, 0, 1)
+                    bb3.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "CCUENTAICE") & "'", cn4, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                     If bb3.EOF = False And TXTNUMRECIBOTARJETA.Text = "" Then
                         cn4.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & TextoSQL(bb3("CUENTA").Value) & "','" & TextoSQL(bb3("NOMBRECUENTA").Value) & "'," & numdiario & ",1,'" & TextoSQL(Mid(txtconcepto.Text, 1, 35)) & "   " & TextoSQL(Mid(txtnombre.Text, 1, 35)) & "','" & tz & Val(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & Val(Me.TXTICE.Text) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & usuario & "')")
                     End If
                 End If
                 '''cuentteret
                 bb3 = New ADODB.Recordset
-                bb3.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "CRETCUENTA") & "'", cn4, 0, 1)
+                bb3.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "CRETCUENTA") & "'", cn4, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                 If bb3.EOF = False Then
                     If TXTNUMRECIBOTARJETA.Text = "" Then
                         cn4.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & TextoSQL(bb3("CUENTA").Value) & "','" & TextoSQL(bb3("NOMBRECUENTA").Value) & "'," & numdiario & ",1,'" & TextoSQL(Mid(txtconcepto.Text, 1, 35)) & "   " & TextoSQL(Mid(txtnombre.Text, 1, 35)) & "','" & tz & Val(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & (Val(Me.txtvalorretrenta.Text) * -1) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & usuario & "')")
@@ -759,14 +759,14 @@ Partial Public Class FrmCompraNuevo1
                 End If
                 ''''TRANSPORTE
                 bb3 = New ADODB.Recordset
-                bb3.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "CTRANSCUENTA") & "'", cn4, 0, 1)
+                bb3.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "CTRANSCUENTA") & "'", cn4, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                 If bb3.EOF = False Then
                     If TXTNUMRECIBOTARJETA.Text = "" Then
                         cn4.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & TextoSQL(bb3("CUENTA").Value) & "','" & TextoSQL(bb3("NOMBRECUENTA").Value) & "'," & numdiario & ",1,'" & TextoSQL(Mid(txtconcepto.Text, 1, 35)) & "   " & TextoSQL(Mid(txtnombre.Text, 1, 35)) & "','" & tz & Val(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & Val(txttransporte.Text) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & usuario & "')")
                     End If
                 End If
                 bb3 = New ADODB.Recordset
-                bb3.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "CCNECUENTA") & "'", cn4, 0, 1)
+                bb3.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "CCNECUENTA") & "'", cn4, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                 If bb3.EOF = False Then
                     If TXTNUMRECIBOTARJETA.Text = "" Then
                         cn4.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & TextoSQL(bb3("CUENTA").Value) & "','" & TextoSQL(bb3("NOMBRECUENTA").Value) & "'," & numdiario & ",1,'" & TextoSQL(Mid(txtconcepto.Text, 1, 35)) & "   " & TextoSQL(Mid(txtnombre.Text, 1, 35)) & "','" & tz & Val(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & (Val(Me.txtvalorretiva.Text) * -1) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & usuario & "')")
@@ -778,26 +778,26 @@ Partial Public Class FrmCompraNuevo1
                 ' second percentage, including a percentage of 0, the first-line account stays in
                 ' place. The zero-valued lines that produces are removed at the end of the entry.
                 ccCEH = New ADODB.Recordset
-                ccCEH.Open("select * from compracuentaretrenta where porcentaje=" & Val(porcretrenta2.Text) & "", cn2, 0, 1)
+                ccCEH.Open("select * from compracuentaretrenta where porcentaje=" & Val(porcretrenta2.Text) & "", cn2, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                 If ccCEH.EOF = False Then
                     SaveSetting(NOMBREINFACO, "DATOSBASICOS", "CRETCUENTA", ccCEH("cuenta").Value)
                 End If
                 ccCEH.Close()
                 ccCEH = New ADODB.Recordset
-                ccCEH.Open("select * from compracuentaretiva where porcentaje=" & Val(porcretiva2.Text) & "", cn2, 0, 1)
+                ccCEH.Open("select * from compracuentaretiva where porcentaje=" & Val(porcretiva2.Text) & "", cn2, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                 If ccCEH.EOF = False Then
                     SaveSetting(NOMBREINFACO, "DATOSBASICOS", "CCNECUENTA", ccCEH("cuenta").Value)
                 End If
 
                 bb3 = New ADODB.Recordset
-                bb3.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "CRETCUENTA") & "'", cn4, 0, 1)
+                bb3.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "CRETCUENTA") & "'", cn4, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                 If bb3.EOF = False Then
                     If TXTNUMRECIBOTARJETA.Text = "" Then
                         cn4.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & TextoSQL(bb3("CUENTA").Value) & "','" & TextoSQL(bb3("NOMBRECUENTA").Value) & "'," & numdiario & ",1,'" & TextoSQL(Mid(txtconcepto.Text, 1, 35)) & "   " & TextoSQL(Mid(txtnombre.Text, 1, 35)) & "','" & tz & Val(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & (Val(Me.valorretrta2.Text) * -1) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & usuario & "')")
                     End If
                 End If
                 bb3 = New ADODB.Recordset
-                bb3.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "CCNECUENTA") & "'", cn4, 0, 1)
+                bb3.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "CCNECUENTA") & "'", cn4, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                 If bb3.EOF = False Then
                     If TXTNUMRECIBOTARJETA.Text = "" Then
                         cn4.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & TextoSQL(bb3("CUENTA").Value) & "','" & TextoSQL(bb3("NOMBRECUENTA").Value) & "'," & numdiario & ",1,'" & TextoSQL(Mid(txtconcepto.Text, 1, 35)) & "   " & TextoSQL(Mid(txtnombre.Text, 1, 35)) & "','" & tz & Val(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & (Val(Me.valorretiva2.Text) * -1) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & usuario & "')")
@@ -807,7 +807,7 @@ Partial Public Class FrmCompraNuevo1
                 If contado <> 0 Then
                     ''''''''CONTADO
                     bb3 = New ADODB.Recordset
-                    bb3.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "CCAJACUENTA") & "'", cn4, 0, 1)
+                    bb3.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "CCAJACUENTA") & "'", cn4, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                     If bb3.EOF = False Then
                         If TXTNUMRECIBOTARJETA.Text = "" Then
                             cn4.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario,cuentaflujo) values('" & TextoSQL(bb3("CUENTA").Value) & "','" & TextoSQL(bb3("NOMBRECUENTA").Value) & "'," & numdiario & ",1,'" & TextoSQL(Mid(txtconcepto.Text, 1, 35)) & "   " & TextoSQL(Mid(txtnombre.Text, 1, 35)) & "','" & tz & Val(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & (Val(Me.txtcontado.Text) * -1) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & usuario & "','" & TextoSQL(Me.txttipoflujo.Text) & "')")
@@ -817,7 +817,7 @@ Partial Public Class FrmCompraNuevo1
                 ''''CREDITO
                 If credito <> 0 Then
                     bb3 = New ADODB.Recordset
-                    bb3.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSQL(cuentaprov) & "'", cn4, 0, 1)
+                    bb3.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSQL(cuentaprov) & "'", cn4, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                     If bb3.EOF = False Then
                         If TXTNUMRECIBOTARJETA.Text = "" Then
                             cn4.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & TextoSQL(bb3("CUENTA").Value) & "','" & TextoSQL(bb3("NOMBRECUENTA").Value) & "'," & numdiario & ",1,'" & TextoSQL(Mid(txtconcepto.Text, 1, 35)) & "   " & TextoSQL(Mid(txtnombre.Text, 1, 35)) & "','" & tz & Val(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & (Val(Me.txtcredito.Text) * -1) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & usuario & "')")
@@ -828,7 +828,7 @@ Partial Public Class FrmCompraNuevo1
                 '''cheque
                 If cheque <> 0 Then
                     bb3 = New ADODB.Recordset
-                    bb3.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSQL(cuenta) & "'", cn4, 0, 1)
+                    bb3.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSQL(cuenta) & "'", cn4, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                     If bb3.EOF = False Then
                         If TXTNUMRECIBOTARJETA.Text = "" Then
                             cn4.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario,cuentaflujo) values('" & TextoSQL(bb3("CUENTA").Value) & "','" & TextoSQL(bb3("NOMBRECUENTA").Value) & "'," & numdiario & ",1,'" & TextoSQL(Mid(txtconcepto.Text, 1, 35)) & "   " & TextoSQL(Mid(txtnombre.Text, 1, 35)) & "','" & tz & Val(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & (Val(Me.txtcheque.Text) * -1) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & usuario & "','" & TextoSQL(Me.txttipoflujo.Text) & "')")
@@ -838,7 +838,7 @@ Partial Public Class FrmCompraNuevo1
                 bb3.Close()
                 If Val(txtanticipo.Text) <> 0 Then
                     bb3 = New ADODB.Recordset
-                    bb3.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "FANTICIPOPROVCUENTA") & "'", cn4, 0, 1)
+                    bb3.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "FANTICIPOPROVCUENTA") & "'", cn4, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                     If bb3.EOF = False And TXTNUMRECIBOTARJETA.Text = "" Then
                         cn4.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & TextoSQL(bb3("CUENTA").Value) & "','" & TextoSQL(bb3("NOMBRECUENTA").Value) & "'," & numdiario & ",1,'" & TextoSQL(Mid(txtconcepto.Text, 1, 35)) & "   " & TextoSQL(Mid(txtnombre.Text, 1, 35)) & "','" & tz & TextoSQL(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & (Val(txtanticipo.Text) * -1) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & usuario & "')")
                     End If

@@ -52,7 +52,7 @@ Partial Public Class FrmCompraNuevo1
         ' overwritten from the record further down.
         If cmbtipocompra.Text = "LCOMPRA" Then
             rs = New ADODB.Recordset
-            rs.Open("select * from Documentos_Electronicos where Tipo_documento='LCOMPRA' and Numero_documento='" & numerocompra & "'", Cn, 0, 1)
+            rs.Open("select * from Documentos_Electronicos where Tipo_documento='LCOMPRA' and Numero_documento='" & numerocompra & "'", Cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If (rs.EOF = False) Then
                 MsgBox("El Numero de autorizacion electronica " & rs.Fields("Clave_acceso").Value() & " se ha copiado al portapapeles")
                 Clipboard.SetText(rs.Fields("Clave_acceso").Value())
@@ -62,7 +62,7 @@ Partial Public Class FrmCompraNuevo1
         rs = New ADODB.Recordset
         ' Reads the notes of the document type's own table. Deleted notes are excluded. When
         ' no note exists, SUM is NULL and the label shows 0.
-        rs.Open("select SUM(CONTADO+CREDITO+CHEQUE) AS TOTALNC from " & nombretablanc & " WHERE ESTADO<>'ELIMINADO' AND NFACTURA=" & numerocompra & "", Cn, 0, 1)
+        rs.Open("select SUM(CONTADO+CREDITO+CHEQUE) AS TOTALNC from " & nombretablanc & " WHERE ESTADO<>'ELIMINADO' AND NFACTURA=" & numerocompra & "", Cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If rs.EOF = False Then
             LBLTOTALNC.Text = IIf(IsDBNull(rs.Fields("TOTALNC").Value), 0, "TOTAL NC." & rs.Fields("TOTALNC").Value)
         End If
@@ -70,7 +70,7 @@ Partial Public Class FrmCompraNuevo1
         rs = New ADODB.Recordset
         ' When no header matches the number, no field is filled and the buttons keep their
         ' previous state. Totales still runs at the end.
-        rs.Open("select cab.*,prov.nombre,prov.telefono,prov.direccion from " & nombrecabecera & " CAB,proveedores prov where cab.proveedor=prov.ruc and cab.refingreso=" & numerocompra & "", Cn, 0, 1)
+        rs.Open("select cab.*,prov.nombre,prov.telefono,prov.direccion from " & nombrecabecera & " CAB,proveedores prov where cab.proveedor=prov.ruc and cab.refingreso=" & numerocompra & "", Cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If (rs.EOF = False) Then
             txtnumret.Enabled = False
             lblpuntoemisionretencion.Text = rs.Fields("serieret").Value()
@@ -91,7 +91,7 @@ Partial Public Class FrmCompraNuevo1
             End If
             rs3 = New ADODB.Recordset
             ' An applied advance only warns and does not lock editing.
-            rs3.Open("select * from proveedoranticipos where tipodoc='" & Replace(cmbtipodoc.Text, "'", "''") & "' and numfactura='" & numerocompra & "'", Cn, 0, 1)
+            rs3.Open("select * from proveedoranticipos where tipodoc='" & Replace(cmbtipodoc.Text, "'", "''") & "' and numfactura='" & numerocompra & "'", Cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If (rs3.EOF = False) Then
                 MsgBox("Se ha aplicado Anticipo a esta factura", MsgBoxStyle.Critical, "Informacion")
             End If
@@ -99,7 +99,7 @@ Partial Public Class FrmCompraNuevo1
             rs2 = New ADODB.Recordset
             ' Any ABONO row means the document has payments, so editing is locked. The voucher
             ' numbers are listed for the user.
-            rs2.Open("select * from " & nombrectasxpagar & " pc where pc.INGRESO=" & numerocompra & " and pc.descripcion='ABONO'", Cn, 0, 1)
+            rs2.Open("select * from " & nombrectasxpagar & " pc where pc.INGRESO=" & numerocompra & " and pc.descripcion='ABONO'", Cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If (rs2.EOF = False) Then
                 Button1.Enabled = False
                 Button3.Enabled = False
@@ -156,7 +156,7 @@ Partial Public Class FrmCompraNuevo1
             txtnumret.Text = rs.Fields("numeroretencion").Value()
             If cmbtipocompra.Text = "FACTURA" Then
                 rs3 = New ADODB.Recordset
-                rs3.Open("select * from Documentos_Electronicos where Tipo_documento='RETENCION' and Numero_documento='" & Replace(txtnumret.Text, "'", "''") & "'", Cn, 0, 1)
+                rs3.Open("select * from Documentos_Electronicos where Tipo_documento='RETENCION' and Numero_documento='" & Replace(txtnumret.Text, "'", "''") & "'", Cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                 If (rs3.EOF = False) Then
                     MsgBox("El Numero de autorizacion electronica de retencion " & rs3.Fields("Clave_acceso").Value() & " se ha copiado al portapapeles")
                     Clipboard.SetText(rs3.Fields("Clave_acceso").Value())
@@ -164,7 +164,7 @@ Partial Public Class FrmCompraNuevo1
             End If
             If cmbtipocompra.Text = "LCOMPRA" Then
                 rs3 = New ADODB.Recordset
-                rs3.Open("select * from Documentos_Electronicos where Tipo_documento='RETENCION-LC' and Numero_documento='" & Replace(txtnumret.Text, "'", "''") & "'", Cn, 0, 1)
+                rs3.Open("select * from Documentos_Electronicos where Tipo_documento='RETENCION-LC' and Numero_documento='" & Replace(txtnumret.Text, "'", "''") & "'", Cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                 If (rs3.EOF = False) Then
                     MsgBox("El Numero de autorizacion electronica de retencion LC " & rs3.Fields("Clave_acceso").Value() & " se ha copiado al portapapeles")
                     Clipboard.SetText(rs3.Fields("Clave_acceso").Value())
@@ -173,13 +173,13 @@ Partial Public Class FrmCompraNuevo1
             TXTICE.Text = rs.Fields("ICE").Value()
             rs3 = New ADODB.Recordset
             ' This warning and the next one can both appear for the same retention.
-            rs3.Open("select * from GENERADOS where TIPODOC='RET' AND FACTURA='" & Replace(txtnumret.Text, "'", "''") & "'", Cn, 0, 1)
+            rs3.Open("select * from GENERADOS where TIPODOC='RET' AND FACTURA='" & Replace(txtnumret.Text, "'", "''") & "'", Cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If rs3.EOF = False Then
                 MsgBox("PRECAUCION: Este documento es electronico, si modifica algun valor no se modificara en archivo SRI, " & vbCrLf & "si algo esta mal en este documento eliminelo y tambien en pagina SRI y luego vuelva a ingresar el documento", MsgBoxStyle.Critical)
             End If
             rs3.Close()
             rs3 = New ADODB.Recordset
-            rs3.Open("select * from Documentos_Electronicos where TIPO_DOCUMENTO='RETENCION' AND NUMERO_DOCUMENTO='" & Replace(txtnumret.Text, "'", "''") & "'", Cn, 0, 1)
+            rs3.Open("select * from Documentos_Electronicos where TIPO_DOCUMENTO='RETENCION' AND NUMERO_DOCUMENTO='" & Replace(txtnumret.Text, "'", "''") & "'", Cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If (rs3.EOF = False) Then
                 MsgBox("PRECAUCION: Este documento es electronico, si modifica algun valor no se modificara en archivo SRI, " & vbCrLf & "si algo esta mal en este documento eliminelo y tambien en pagina SRI y luego vuelva a ingresar el documento", MsgBoxStyle.Critical)
             End If
@@ -215,7 +215,7 @@ Partial Public Class FrmCompraNuevo1
             ' Keeps only the header row, dropping lines from any previously shown document.
             g.Rows = 1
             rs2 = New ADODB.Recordset
-            rs2.Open("select det.* from " & nombredetalle & " det where det.refingreso=" & numerocompra & "", Cn, 0, 1)
+            rs2.Open("select det.* from " & nombredetalle & " det where det.refingreso=" & numerocompra & "", Cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             Do While (rs2.EOF = False)
                 g.Rows = g.Rows + 1
                 g.set_TextMatrix(g.Rows - 1, 0, rs2.Fields("bodegas").Value())
@@ -230,7 +230,7 @@ Partial Public Class FrmCompraNuevo1
                 ' Stock is looked up per product code and warehouse. Appending "" turns a null
                 ' field into an empty string before quoting. When no product row matches, column 6
                 ' stays empty.
-                rs4.Open("select stock from productos where codigo='" & Replace(rs2.Fields("codigo").Value() & "", "'", "''") & "' and cbodega='" & Replace(rs2.Fields("bodegas").Value() & "", "'", "''") & "'", Cn, 0, 1)
+                rs4.Open("select stock from productos where codigo='" & Replace(rs2.Fields("codigo").Value() & "", "'", "''") & "' and cbodega='" & Replace(rs2.Fields("bodegas").Value() & "", "'", "''") & "'", Cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                 If (rs4.EOF = False) Then
                     g.set_TextMatrix(g.Rows - 1, 6, rs4.Fields("stock").Value())
                 End If

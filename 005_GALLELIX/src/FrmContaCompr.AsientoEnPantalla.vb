@@ -123,21 +123,21 @@ Partial Public Class FrmContaCompr
         Dim CUENTACCAJA = GetSetting(NOMBREINFACO, "DATOSBASICOS", "CCAJACUENTA", "")
         Dim CUENTAFCAJA = GetSetting(NOMBREINFACO, "DATOSBASICOS", "FCAJACUENTA", "")
         tb2 = New ADODB.Recordset
-        tb2.Open("select * from bancos where codigo='" & Replace(txtbanco.Text, "'", "''") & "'", cn2, 0, 1)
+        tb2.Open("select * from bancos where codigo='" & Replace(txtbanco.Text, "'", "''") & "'", cn2, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If tb2.EOF = False Then
             CTAHACIEND = tb2.Fields("cuenta").Value
         End If
         tb2.Close()
 
         tb2 = New ADODB.Recordset
-        tb2.Open("select * from clientes where ruc='" & Replace(txtruc.Text, "'", "''") & "'", cn2, 0, 1)
+        tb2.Open("select * from clientes where ruc='" & Replace(txtruc.Text, "'", "''") & "'", cn2, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If tb2.EOF = False Then
             varcliente = tb2.Fields("clientecuenta").Value
         End If
         tb2.Close()
 
         tb2 = New ADODB.Recordset
-        tb2.Open("select * from proveedores where ruc='" & Replace(txtruc.Text, "'", "''") & "'", cn2, 0, 1)
+        tb2.Open("select * from proveedores where ruc='" & Replace(txtruc.Text, "'", "''") & "'", cn2, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If tb2.EOF = False Then
             varproveedor = tb2.Fields("proveedorcuenta").Value
         End If
@@ -153,35 +153,35 @@ Partial Public Class FrmContaCompr
         cn2.Open(NombreCONEXION & NombreBDCON & CONTRASEÑABDCON)
 
         tb2 = New ADODB.Recordset
-        tb2.Open("select nombrecuenta from cuentas where cuenta='" & CUENTACCAJA & "'", cn2, 0, 1)
+        tb2.Open("select nombrecuenta from cuentas where cuenta='" & CUENTACCAJA & "'", cn2, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If tb2.EOF = False Then
             NOMBCAJAC = tb2.Fields("NOMBRECUENTA").Value
         End If
         tb2.Close()
 
         tb2 = New ADODB.Recordset
-        tb2.Open("select nombrecuenta from cuentas where cuenta='" & CUENTAFCAJA & "'", cn2, 0, 1)
+        tb2.Open("select nombrecuenta from cuentas where cuenta='" & CUENTAFCAJA & "'", cn2, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If tb2.EOF = False Then
             NOMBFC = tb2.Fields("NOMBRECUENTA").Value
         End If
         tb2.Close()
 
         tb2 = New ADODB.Recordset
-        tb2.Open("select nombrecuenta from cuentas where cuenta='" & varcliente & "'", cn2, 0, 1)
+        tb2.Open("select nombrecuenta from cuentas where cuenta='" & varcliente & "'", cn2, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If tb2.EOF = False Then
             NOMBCC = tb2.Fields("NOMBRECUENTA").Value
         End If
         tb2.Close()
 
         tb2 = New ADODB.Recordset
-        tb2.Open("select nombrecuenta from cuentas where cuenta='" & varproveedor & "'", cn2, 0, 1)
+        tb2.Open("select nombrecuenta from cuentas where cuenta='" & varproveedor & "'", cn2, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If tb2.EOF = False Then
             NOMBPROVE = tb2.Fields("NOMBRECUENTA").Value
         End If
         tb2.Close()
 
         tb2 = New ADODB.Recordset
-        tb2.Open("select nombrecuenta from cuentas where cuenta='" & CTAHACIEND & "'", cn2, 0, 1)
+        tb2.Open("select nombrecuenta from cuentas where cuenta='" & CTAHACIEND & "'", cn2, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If tb2.EOF = False Then
             NOMBHC = tb2.Fields("NOMBRECUENTA").Value
         End If

@@ -205,7 +205,7 @@ Partial Public Class FrmContaCompr
         REGISTROC = New ADODB.Recordset
         ' Doubling quotes keeps a bank code containing an apostrophe inside the SQL literal. When
         ' no row matches the code, NOMB stays "".
-        REGISTROC.Open("select * from bancos where codigo='" & Replace(txtbanco.Text, "'", "''") & "'", CONTA, 0, 1)
+        REGISTROC.Open("select * from bancos where codigo='" & Replace(txtbanco.Text, "'", "''") & "'", CONTA, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         NOMB = ""
         If REGISTROC.EOF = False Then
             NOMB = REGISTROC.Fields("banco").Value
@@ -337,7 +337,7 @@ Partial Public Class FrmContaCompr
 
 
         reg = New ADODB.Recordset
-        reg.Open("select * from bancos1 order by banco", conn, 0, 1)
+        reg.Open("select * from bancos1 order by banco", conn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
 
         ' With a client-side cursor, RecordCount holds the real row count. The extra row is the
         ' header, so an empty table leaves just the header row.
@@ -421,7 +421,7 @@ Partial Public Class FrmContaCompr
 
         ' Looks the account up by bank, account number and type together, since one bank can hold
         ' several accounts.
-        REGISTRO.Open("select * from bancos1  where banco='" & Replace(grilla2.TextMatrix(grilla2.Row, 0), "'", "''") & "'  and numerocuenta='" & Replace(grilla2.TextMatrix(grilla2.Row, 1), "'", "''") & "'  and tipocuenta='" & Replace(grilla2.TextMatrix(grilla2.Row, 2), "'", "''") & "'", conta, 0, 1)
+        REGISTRO.Open("select * from bancos1  where banco='" & Replace(grilla2.TextMatrix(grilla2.Row, 0), "'", "''") & "'  and numerocuenta='" & Replace(grilla2.TextMatrix(grilla2.Row, 1), "'", "''") & "'  and tipocuenta='" & Replace(grilla2.TextMatrix(grilla2.Row, 2), "'", "''") & "'", conta, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         txtbanco1.Text = REGISTRO.Fields("BANCO").Value
         txtnumerocuenta1.Text = REGISTRO.Fields("numerocuenta").Value
         txttipocuenta1.Text = REGISTRO.Fields("TIPOCUENTA").Value

@@ -323,13 +323,13 @@ Partial Public Class FrmContaCompr
         Dim cuentapro As String
         Dim fila As Long
         ' Single quotes in the RUC are doubled so the value stays inside the SQL literal.
-        rs.Open("select * from clientes where ruc='" & Replace(txtruc.Text, "'", "''") & "'", conectar, 0, 1)
+        rs.Open("select * from clientes where ruc='" & Replace(txtruc.Text, "'", "''") & "'", conectar, CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
         If Not rs.EOF Then
             cuentacli = rs("clientecuenta").Value
         End If
         rs.Close()
         rs = New ADODB.Recordset
-        rs.Open("select * from proveedores where ruc='" & Replace(txtruc.Text, "'", "''") & "'", conectar, 0, 1)
+        rs.Open("select * from proveedores where ruc='" & Replace(txtruc.Text, "'", "''") & "'", conectar, CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
         If Not rs.EOF Then
             cuentapro = rs("proveedorcuenta").Value
         End If
@@ -385,7 +385,7 @@ Partial Public Class FrmContaCompr
         conectar.CursorLocation = CursorLocationEnum.adUseClient
         conectar.Open(NombreCONEXION + NombreBDCON + CONTRASEÑABDCON)
         rs = New ADODB.Recordset
-        rs.Open("select nombrecuenta from cuentas where cuenta='" & Replace(CODCUENTA, "'", "''") & "'", conectar, 0, 1)
+        rs.Open("select nombrecuenta from cuentas where cuenta='" & Replace(CODCUENTA, "'", "''") & "'", conectar, CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
         If Not rs.EOF Then
             NOMBRECUENTA1 = rs("NOMBRECUENTA").Value
         End If
@@ -396,7 +396,7 @@ Partial Public Class FrmContaCompr
         conectar.CursorLocation = CursorLocationEnum.adUseClient
         conectar.Open(NombreCONEXION + NombreBD + contraseñabd)
         rs = New ADODB.Recordset
-        rs.Open("select * from bancos where codigo='" & Replace(txtbanco.Text, "'", "''") & "'", conectar, 0, 1)
+        rs.Open("select * from bancos where codigo='" & Replace(txtbanco.Text, "'", "''") & "'", conectar, CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
         If Not rs.EOF Then
 
             ctabanco = rs("cuenta").Value
@@ -408,7 +408,7 @@ Partial Public Class FrmContaCompr
         conectar.CursorLocation = CursorLocationEnum.adUseClient
         conectar.Open(NombreCONEXION + NombreBDCON + CONTRASEÑABDCON)
         rs = New ADODB.Recordset
-        rs.Open("select nombrecuenta from cuentas where cuenta='" & Replace(ctabanco, "'", "''") & "'", conectar, 0, 1)
+        rs.Open("select nombrecuenta from cuentas where cuenta='" & Replace(ctabanco, "'", "''") & "'", conectar, CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
         If Not rs.EOF Then
             NOMBRECUENTA = rs("NOMBRECUENTA").Value
         End If

@@ -98,7 +98,7 @@ Partial Public Class FrmContaCompr
             Dim numdiario As Long
             Dim rs As New ADODB.Recordset
             If nuevo Then
-                rs.Open("select NUMERO from numeracion where documento='DIARIO'", cnb, 0, 1)
+                rs.Open("select NUMERO from numeracion where documento='DIARIO'", cnb, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                 If rs.EOF = False Then numdiario = Val(rs.Fields("NUMERO").Value & "") + 1 Else numdiario = 1
                 rs.Close()
                 ComandoConParametros(cnb, "update numeracion set numero=? where documento='DIARIO'", numdiario).Execute()

@@ -49,14 +49,14 @@ Public Class FrmContaLibroMayorTotal
         rec = New ADODB.Recordset
 
         ' The RecordCount-driven loop needs the client-side cursor set on the connection, which
-        ' gives a known count. Arguments 0 and 1 open it forward-only and read-only.
-        rec.Open("SELECT cuenta, nombrecuenta,saldoinicial,saldosfinal from cuentas where tipo='M'", con, 0, 1)
+        ' gives a known count.
+        rec.Open("SELECT cuenta, nombrecuenta,saldoinicial,saldosfinal from cuentas where tipo='M'", con, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         g.Rows.Clear()
         For rg = 1 To rec.RecordCount
             rec1 = New ADODB.Recordset
             ' The count covers the whole calendar year of the start date, not the chosen range.
             ' Quotes in the account code are doubled to keep the literal intact.
-            rec1.Open("SELECT COUNT(numeracion) AS transacciones FROM TRANSACCIONES WHERE CUENTA = '" & Replace(Convert.ToString(rec.Fields("cuenta").Value), "'", "''") & "' and year(fechareferencia)=" & dtdesde.Value.Year, con, 0, 1)
+            rec1.Open("SELECT COUNT(numeracion) AS transacciones FROM TRANSACCIONES WHERE CUENTA = '" & Replace(Convert.ToString(rec.Fields("cuenta").Value), "'", "''") & "' and year(fechareferencia)=" & dtdesde.Value.Year, con, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             numero_transacciones = rec1.Fields("transacciones").Value
             rec1.Close()
             ' Balances are stored as "0.00" text; later steps parse them back with Val.
@@ -181,7 +181,7 @@ Public Class FrmContaLibroMayorTotal
             rec = New ADODB.Recordset
             ' This sums transactions from 1 January of the start year up to, but not including,
             ' the start date. SUM gives NULL when nothing matches, which takes the Else branch.
-            rec.Open("SELECT sum (valor) as valor_antes " + " FROM TRANSACCIONES WHERE CUENTA = '" + Replace(Trim(g.CurrentRow.Cells(0).Value), "'", "''") + "' and fechareferencia >=" + sigfech + Format(DateValue(CStr(dtdesde.Value.Year) + "/01/01"), FORMATF) + sigfech + " AND FECHAreferencia<" + sigfech + Format(dtdesde.Value, FORMATF) + sigfech, con, 0, 1)
+            rec.Open("SELECT sum (valor) as valor_antes " + " FROM TRANSACCIONES WHERE CUENTA = '" + Replace(Trim(g.CurrentRow.Cells(0).Value), "'", "''") + "' and fechareferencia >=" + sigfech + Format(DateValue(CStr(dtdesde.Value.Year) + "/01/01"), FORMATF) + sigfech + " AND FECHAreferencia<" + sigfech + Format(dtdesde.Value, FORMATF) + sigfech, con, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If Not IsDBNull(rec.Fields("valor_antes").Value) Then
                 g1.CurrentRow.Cells(1).Value = g.CurrentRow.Cells(1).Value & " Saldo Inicial:" & g.CurrentRow.Cells(2).Value & " + Transacciones:" & Format(rec.Fields("valor_antes").Value, "0.00") & "=" & Format(Val(g.CurrentRow.Cells(2).Value) + rec.Fields("valor_antes").Value, "0.00") & " Saldo Actual:" & g.CurrentRow.Cells(3).Value
             Else
@@ -190,7 +190,7 @@ Public Class FrmContaLibroMayorTotal
             rec.Close()
             rec = New ADODB.Recordset
             ' Both range ends are inclusive, and rows are listed by date.
-            rec.Open("SELECT DIARIO, DESCRIPCION, REFERENCIA, ORIGEN, VALOR, FECHAREFERENCIA " + "FROM TRANSACCIONES WHERE CUENTA = '" + Replace(Trim(g.CurrentRow.Cells(0).Value), "'", "''") + "' and fechareferencia >=" + sigfech + Format(dtdesde.Value, FORMATF) + sigfech + " AND FECHAreferencia<=" + sigfech + Format(dthasta.Value, FORMATF) + sigfech + "  ORDER BY FECHAREFERENCIA", con, 0, 1)
+            rec.Open("SELECT DIARIO, DESCRIPCION, REFERENCIA, ORIGEN, VALOR, FECHAREFERENCIA " + "FROM TRANSACCIONES WHERE CUENTA = '" + Replace(Trim(g.CurrentRow.Cells(0).Value), "'", "''") + "' and fechareferencia >=" + sigfech + Format(dtdesde.Value, FORMATF) + sigfech + " AND FECHAreferencia<=" + sigfech + Format(dthasta.Value, FORMATF) + sigfech + "  ORDER BY FECHAREFERENCIA", con, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             For c = 1 To rec.RecordCount
                 g1.Rows.Add(rec.Fields("diario").Value, rec.Fields("descripcion").Value, rec.Fields("referencia").Value, rec.Fields("origen").Value, Format(rec.Fields("valor").Value, "0.00"), rec.Fields("fechareferencia").Value)
                 sv2 = sv2 + rec.Fields("valor").Value
@@ -200,7 +200,7 @@ Public Class FrmContaLibroMayorTotal
             g1.Rows.Add("", "", "", "Saldo Periodo:", "", "")
             g1.CurrentCell = g1.Item(0, g1.Rows.Count - 1)
             rec = New ADODB.Recordset
-            rec.Open("SELECT sum (valor) as valor_antes " + " FROM TRANSACCIONES WHERE CUENTA = '" + Replace(Trim(g.CurrentRow.Cells(0).Value), "'", "''") + "' and fechareferencia >=" + sigfech + Format(DateValue(CStr(dtdesde.Value.Year) + "/01/01"), FORMATF) + sigfech + " AND FECHAreferencia<" + sigfech + Format(dtdesde.Value, FORMATF) + sigfech, con, 0, 1)
+            rec.Open("SELECT sum (valor) as valor_antes " + " FROM TRANSACCIONES WHERE CUENTA = '" + Replace(Trim(g.CurrentRow.Cells(0).Value), "'", "''") + "' and fechareferencia >=" + sigfech + Format(DateValue(CStr(dtdesde.Value.Year) + "/01/01"), FORMATF) + sigfech + " AND FECHAreferencia<" + sigfech + Format(dtdesde.Value, FORMATF) + sigfech, con, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If Not IsDBNull(rec.Fields("valor_antes").Value) Then
                 sv1 = rec.Fields("valor_antes").Value
                 ' For a start of 15/03, the label reads "01/01/Y hasta 14/03/Y". A start on 1

@@ -49,7 +49,7 @@ Partial Public Class FrmHerrExpDatos
 
         Dim rsC As ADODB.Recordset
         rsC = New ADODB.Recordset
-        rsC.Open("select * from PROVEEDORES order by RUC", conexionBack1, 0, 1)
+        rsC.Open("select * from PROVEEDORES order by RUC", conexionBack1, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         While Not rsC.EOF
 
             Dim rs As ADODB.Recordset
@@ -62,7 +62,7 @@ Partial Public Class FrmHerrExpDatos
             ' Doubling apostrophes keeps a RUC containing a quote inside the SQL literal, and & ""
             ' turns a Null RUC into an empty string. Grouping gives one row per document, with
             ' TOTALFAC = sum of DEBE-PAGA over its COMPRA lines.
-            rs.Open("select INGRESO,documento,FECHA,SUM(DEBE-PAGA) AS TOTALFAC from PROVEEDORCUENTA WHERE DESCRIPCION='COMPRA' AND PROVEEDOR='" & Replace(rsC.Fields("RUC").Value & "", "'", "''") & "' GROUP BY INGRESO,documento,FECHA", conexionBack1, 0, 1)
+            rs.Open("select INGRESO,documento,FECHA,SUM(DEBE-PAGA) AS TOTALFAC from PROVEEDORCUENTA WHERE DESCRIPCION='COMPRA' AND PROVEEDOR='" & Replace(rsC.Fields("RUC").Value & "", "'", "''") & "' GROUP BY INGRESO,documento,FECHA", conexionBack1, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If rs.EOF Then
                 NumRec = NumRec + 1
 
@@ -90,7 +90,7 @@ Partial Public Class FrmHerrExpDatos
                 ' TOTALABONO Null. So this recordset is not empty, and the Null check below
                 ' supplies the zero. INGRESO is concatenated unquoted, so it is compared as a
                 ' number.
-                rsECO.Open("select SUM(PAGA) AS TOTALABONO from PROVEEDORCUENTA WHERE DESCRIPCION='ABONO' AND PROVEEDOR='" & Replace(rsC.Fields("RUC").Value & "", "'", "''") & "' AND INGRESO=" & rs.Fields("INGRESO").Value & "", conexionBack1, 0, 1)
+                rsECO.Open("select SUM(PAGA) AS TOTALABONO from PROVEEDORCUENTA WHERE DESCRIPCION='ABONO' AND PROVEEDOR='" & Replace(rsC.Fields("RUC").Value & "", "'", "''") & "' AND INGRESO=" & rs.Fields("INGRESO").Value & "", conexionBack1, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
 
                 If Not rsECO.EOF Then
 
@@ -133,7 +133,7 @@ Partial Public Class FrmHerrExpDatos
             rs = New ADODB.Recordset
 
 
-            rs.Open("select INGRESO,documento,FECHA,SUM(DEBE-PAGA) AS TOTALFAC from PROVEEDORCUENTANV WHERE DESCRIPCION='COMPRA' AND PROVEEDOR='" & Replace(rsC.Fields("RUC").Value & "", "'", "''") & "' GROUP BY INGRESO,documento,FECHA", conexionBack1, 0, 1)
+            rs.Open("select INGRESO,documento,FECHA,SUM(DEBE-PAGA) AS TOTALFAC from PROVEEDORCUENTANV WHERE DESCRIPCION='COMPRA' AND PROVEEDOR='" & Replace(rsC.Fields("RUC").Value & "", "'", "''") & "' GROUP BY INGRESO,documento,FECHA", conexionBack1, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If rs.EOF Then
                 NumRec = NumRec + 1
 
@@ -155,7 +155,7 @@ Partial Public Class FrmHerrExpDatos
 
 
                 rsECO = New ADODB.Recordset
-                rsECO.Open("select SUM(PAGA) AS TOTALABONO from PROVEEDORCUENTANV WHERE DESCRIPCION='ABONO' AND PROVEEDOR='" & Replace(rsC.Fields("RUC").Value & "", "'", "''") & "' AND INGRESO=" & rs.Fields("INGRESO").Value & "", conexionBack1, 0, 1)
+                rsECO.Open("select SUM(PAGA) AS TOTALABONO from PROVEEDORCUENTANV WHERE DESCRIPCION='ABONO' AND PROVEEDOR='" & Replace(rsC.Fields("RUC").Value & "", "'", "''") & "' AND INGRESO=" & rs.Fields("INGRESO").Value & "", conexionBack1, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
 
                 If Not rsECO.EOF Then
 
@@ -194,7 +194,7 @@ Partial Public Class FrmHerrExpDatos
             rs = New ADODB.Recordset
 
 
-            rs.Open("select INGRESO,documento,FECHA,SUM(DEBE-PAGA) AS TOTALFAC from PROVEEDORCUENTALC WHERE DESCRIPCION='COMPRA' AND PROVEEDOR='" & Replace(rsC.Fields("RUC").Value & "", "'", "''") & "' GROUP BY INGRESO,documento,FECHA", conexionBack1, 0, 1)
+            rs.Open("select INGRESO,documento,FECHA,SUM(DEBE-PAGA) AS TOTALFAC from PROVEEDORCUENTALC WHERE DESCRIPCION='COMPRA' AND PROVEEDOR='" & Replace(rsC.Fields("RUC").Value & "", "'", "''") & "' GROUP BY INGRESO,documento,FECHA", conexionBack1, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If rs.EOF Then
                 NumRec = NumRec + 1
 
@@ -216,7 +216,7 @@ Partial Public Class FrmHerrExpDatos
 
 
                 rsECO = New ADODB.Recordset
-                rsECO.Open("select SUM(PAGA) AS TOTALABONO from PROVEEDORCUENTALC WHERE DESCRIPCION='ABONO' AND PROVEEDOR='" & Replace(rsC.Fields("RUC").Value & "", "'", "''") & "' AND INGRESO=" & rs.Fields("INGRESO").Value & "", conexionBack1, 0, 1)
+                rsECO.Open("select SUM(PAGA) AS TOTALABONO from PROVEEDORCUENTALC WHERE DESCRIPCION='ABONO' AND PROVEEDOR='" & Replace(rsC.Fields("RUC").Value & "", "'", "''") & "' AND INGRESO=" & rs.Fields("INGRESO").Value & "", conexionBack1, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
 
                 If Not rsECO.EOF Then
 

@@ -201,7 +201,7 @@ ErrGuardar:
         adoconns2.Open(NombreCONEXION & NombreBD & contraseñabd)
         adoprimaryrs = New ADODB.Recordset
         ' Forward-only, read-only cursor, enough for a single pass.
-        adoprimaryrs.Open("select * from categorias order by categoria", adoconns2, 0, 1)
+        adoprimaryrs.Open("select * from categorias order by categoria", adoconns2, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         Do While adoprimaryrs.EOF = False
             cmbcategorias.Items.Add(adoprimaryrs.Fields("categoria").Value)
             adoprimaryrs.MoveNext()

@@ -94,7 +94,7 @@ Public Class FrmProduccOrden
         RSEXISTE = New ADODB.Recordset
         ' A FINALIZADO order must never reach the delete-and-reinsert below. This check runs
         ' outside the transaction.
-        RSEXISTE.Open("select TOP 1 * from ordenprodcab WHERE estado=" & Chr(39) & "FINALIZADO" & Chr(39) & " and numeroord=" & Val(txtnumero.Text), conx, 0, 1)
+        RSEXISTE.Open("select TOP 1 * from ordenprodcab WHERE estado=" & Chr(39) & "FINALIZADO" & Chr(39) & " and numeroord=" & Val(txtnumero.Text), conx, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If Not RSEXISTE.EOF Then
             MsgBox("Esta Orden ya esta finalizada", MsgBoxStyle.Critical)
             RSEXISTE.Close()
@@ -136,7 +136,7 @@ Public Class FrmProduccOrden
             conx.Execute("delete from transacciones where referencia='OPr." & TextoSQL(txtnumero.Text) & "'")
             '(GENERAMOS EL NUMERO DE TRANSACCION con el rs EXISTE que ya lo hemos definido arriba)
             RSEXISTE = New ADODB.Recordset
-            RSEXISTE.Open("select NUMERO from numeracion where documento='DIARIO'", conx, 0, 1)
+            RSEXISTE.Open("select NUMERO from numeracion where documento='DIARIO'", conx, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             Dim NROTRANSACCION As Long
 
             If Not RSEXISTE.EOF Then
@@ -159,27 +159,27 @@ Public Class FrmProduccOrden
             ' -30, +500, -500, which sums to zero. A line whose account is not found in CUENTAS is
             ' skipped without a message.
             rextotal = New ADODB.Recordset
-            rextotal.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSQL(CuentaProdenproceso) & "'", conx, 0, 1)
+            rextotal.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSQL(CuentaProdenproceso) & "'", conx, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If Not rextotal.EOF Then
                 conx.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & TextoSQL(rextotal.Fields("cuenta").Value) & "','" & TextoSQL(rextotal.Fields("nombrecuenta").Value) & "'," & NROTRANSACCION & ",1,'ORDEN PROD.R','" & "OPr." & TextoSQL(txtnumero.Text) & "','" & "EGR" & "'," & Month(dtfecha.Value) & "," & Val(lbltotalcostomobra.Text) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'" & "REGISTRO" & "'," & Now.Hour & "," & Now.Minute & ",'" & TextoSQL(usuario) & "')")
             End If
 
             '(acreditamos a la cuenta de presupuesto de mano de obra)
             rextotal = New ADODB.Recordset
-            rextotal.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSQL(GetSetting(NOMBREINFACO, "DATOSBASICOS", "CTACOSTOMOBRA", "")) & "'", conx, 0, 1)
+            rextotal.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSQL(GetSetting(NOMBREINFACO, "DATOSBASICOS", "CTACOSTOMOBRA", "")) & "'", conx, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If Not rextotal.EOF Then
                 conx.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & TextoSQL(rextotal.Fields("cuenta").Value) & "','" & TextoSQL(rextotal.Fields("nombrecuenta").Value) & "'," & NROTRANSACCION & ",1,'ORDEN PROD.R','" & "OPr." & TextoSQL(txtnumero.Text) & "','" & "EGR" & "'," & Month(dtfecha.Value) & "," & Val(lbltotalcostomobra.Text) * -1 & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'" & "REGISTRO" & "'," & Now.Hour & "," & Now.Minute & ",'" & TextoSQL(usuario) & "')")
             End If
 
             '(debitamos cuenta de presupuesto indirectos)
             rextotal = New ADODB.Recordset
-            rextotal.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSQL(CuentaProdenproceso) & "'", conx, 0, 1)
+            rextotal.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSQL(CuentaProdenproceso) & "'", conx, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If Not rextotal.EOF Then
                 conx.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & TextoSQL(rextotal.Fields("cuenta").Value) & "','" & TextoSQL(rextotal.Fields("nombrecuenta").Value) & "'," & NROTRANSACCION & ",1,'ORDEN PROD.R','" & "OPr." & TextoSQL(txtnumero.Text) & "','" & "EGR" & "'," & Month(dtfecha.Value) & "," & Val(lbltotalcostosindirectos.Text) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'" & "REGISTRO" & "'," & Now.Hour & "," & Now.Minute & ",'" & TextoSQL(usuario) & "')")
             End If
             '(acreditamos a la cuenta de presupuesto de costos indirectos)
             rextotal = New ADODB.Recordset
-            rextotal.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSQL(GetSetting(NOMBREINFACO, "DATOSBASICOS", "CTACOSTOSINDIRECTOS", "")) & "'", conx, 0, 1)
+            rextotal.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSQL(GetSetting(NOMBREINFACO, "DATOSBASICOS", "CTACOSTOSINDIRECTOS", "")) & "'", conx, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If Not rextotal.EOF Then
                 conx.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & TextoSQL(rextotal.Fields("cuenta").Value) & "','" & TextoSQL(rextotal.Fields("nombrecuenta").Value) & "'," & NROTRANSACCION & ",1,'ORDEN PROD.R','" & "OPr." & TextoSQL(txtnumero.Text) & "','" & "EGR" & "'," & Month(dtfecha.Value) & "," & Val(lbltotalcostosindirectos.Text) * -1 & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'" & "REGISTRO" & "'," & Now.Hour & "," & Now.Minute & ",'" & TextoSQL(usuario) & "')")
             End If
@@ -189,7 +189,7 @@ Public Class FrmProduccOrden
             ' The raw-material total is debited to the work-in-process account, the same account
             ' used for labour and indirect costs. The amount is lblcostototal, which holds raw
             ' material only.
-            rextotal.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSQL(CuentaProdenproceso) & "'", conx, 0, 1)
+            rextotal.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSQL(CuentaProdenproceso) & "'", conx, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If Not rextotal.EOF Then
                 conx.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & TextoSQL(rextotal.Fields("cuenta").Value) & "','" & TextoSQL(rextotal.Fields("nombrecuenta").Value) & "'," & NROTRANSACCION & ",1,'ORDEN PROD.R','" & "OPr." & TextoSQL(txtnumero.Text) & "','" & "EGR" & "'," & Month(dtfecha.Value) & "," & Val(lblcostototal.Text) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'" & "REGISTRO" & "'," & Now.Hour & "," & Now.Minute & ",'" & TextoSQL(usuario) & "')")
             End If
@@ -200,7 +200,7 @@ Public Class FrmProduccOrden
             ' With no raw-material rows this index fails, and the Catch rolls back the whole save.
             CuentaBodega = cuentacontableBodega(gmprima.TextMatrix(1, 1))
             rextotal = New ADODB.Recordset
-            rextotal.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSQL(CuentaBodega) & "'", conx, 0, 1)
+            rextotal.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSQL(CuentaBodega) & "'", conx, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If Not rextotal.EOF Then
                 conx.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & TextoSQL(rextotal.Fields("cuenta").Value) & "','" & TextoSQL(rextotal.Fields("nombrecuenta").Value) & "'," & NROTRANSACCION & ",1,'ORDEN PROD.R','" & "OPr." & TextoSQL(txtnumero.Text) & "','" & "EGR" & "'," & Month(dtfecha.Value) & "," & Val(lblcostototal.Text) * -1 & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'" & "REGISTRO" & "'," & Now.Hour & "," & Now.Minute & ",'" & TextoSQL(usuario) & "')")
             End If
@@ -262,7 +262,7 @@ Public Class FrmProduccOrden
         Dim rs As ADODB.Recordset
         rs = New ADODB.Recordset
         ' An empty table gives number 1. Otherwise the number is max(numeroord) + 1.
-        rs.Open("select TOP 1 * from ordenprodcab", conx, 0, 1)
+        rs.Open("select TOP 1 * from ordenprodcab", conx, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If rs.EOF Then
             numero = 1
             txtnumero.Text = 1
@@ -270,7 +270,7 @@ Public Class FrmProduccOrden
         rs.Close()
         If numero = 0 Then
             rs = New ADODB.Recordset
-            rs.Open("select max(numeroord) as maximo from ordenprodcab", conx, 0, 1)
+            rs.Open("select max(numeroord) as maximo from ordenprodcab", conx, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If Not rs.EOF Then
                 txtnumero.Text = (rs.Fields("maximo").Value) + 1
             Else
@@ -370,7 +370,7 @@ Public Class FrmProduccOrden
         conx.Open(NombreCONEXION & NombreBD & contraseñabd)
         Dim rs As ADODB.Recordset
         rs = New ADODB.Recordset
-        rs.Open("select * from productos where codigo=" & Chr(39) & TextoSQL(grilla.TextMatrix(grilla.Row, 1)) & Chr(39) & " and cbodega=" & Chr(39) & TextoSQL(grilla.TextMatrix(grilla.Row, 0)) & Chr(39) & "", conx, 0, 1)
+        rs.Open("select * from productos where codigo=" & Chr(39) & TextoSQL(grilla.TextMatrix(grilla.Row, 1)) & Chr(39) & " and cbodega=" & Chr(39) & TextoSQL(grilla.TextMatrix(grilla.Row, 0)) & Chr(39) & "", conx, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If Not rs.EOF Then
             grilla.TextMatrix(grilla.Row, 4) = rs.Fields("costo").Value
             ' Column 4 ends up holding the formula's per-unit raw-material cost at current prices.
@@ -382,7 +382,7 @@ Public Class FrmProduccOrden
         rs = New ADODB.Recordset
         ' Per-unit labour and indirect costs come from the formula row. If there is none, columns
         ' 6 and 7 keep whatever they held.
-        rs.Open("select * from productosFORMULA where codigopt=" & Chr(39) & TextoSQL(grilla.TextMatrix(grilla.Row, 1)) & Chr(39) & " and bodegapt=" & Chr(39) & TextoSQL(grilla.TextMatrix(grilla.Row, 0)) & Chr(39) & "", conx, 0, 1)
+        rs.Open("select * from productosFORMULA where codigopt=" & Chr(39) & TextoSQL(grilla.TextMatrix(grilla.Row, 1)) & Chr(39) & " and bodegapt=" & Chr(39) & TextoSQL(grilla.TextMatrix(grilla.Row, 0)) & Chr(39) & "", conx, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If Not rs.EOF Then
             grilla.TextMatrix(grilla.Row, 6) = rs.Fields("costoptmobra").Value
             grilla.TextMatrix(grilla.Row, 7) = rs.Fields("costoptindirectos").Value
@@ -481,7 +481,7 @@ Public Class FrmProduccOrden
 
         Dim rs As ADODB.Recordset
         rs = New ADODB.Recordset
-        rs.Open("select * from ordenprodcab where numeroord=" & Val(numeroOrden) & "", conx, 0, 1)
+        rs.Open("select * from ordenprodcab where numeroord=" & Val(numeroOrden) & "", conx, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If Not rs.EOF Then
             Me.Button1.Text = "Actualizar"
 
@@ -511,7 +511,7 @@ Public Class FrmProduccOrden
             grilla.Rows = 1
             Dim rsdet As ADODB.Recordset
             rsdet = New ADODB.Recordset
-            rsdet.Open("select * from ordenproddet where numeroord=" & Val(numeroOrden) & "", conx, 0, 1)
+            rsdet.Open("select * from ordenproddet where numeroord=" & Val(numeroOrden) & "", conx, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             While Not rsdet.EOF
 
                 grilla.Rows = grilla.Rows + 1
@@ -528,7 +528,7 @@ Public Class FrmProduccOrden
                 grilla.TextMatrix(grilla.Rows - 1, 7) = rsdet.Fields("costosindirectos").Value
 
                 Dim rssdes As New ADODB.Recordset
-                rssdes.Open("select descripcion from productos where codigo=" & Chr(39) & TextoSQL(rsdet.Fields("CODIGOPT").Value) & Chr(39) & " and cbodega=" & Chr(39) & TextoSQL(rsdet.Fields("bodegapt").Value) & Chr(39) & "", conx, 0, 1)
+                rssdes.Open("select descripcion from productos where codigo=" & Chr(39) & TextoSQL(rsdet.Fields("CODIGOPT").Value) & Chr(39) & " and cbodega=" & Chr(39) & TextoSQL(rsdet.Fields("bodegapt").Value) & Chr(39) & "", conx, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                 If Not rssdes.EOF Then
                     grilla.TextMatrix(grilla.Rows - 1, 2) = rssdes.Fields("descripcion").Value
                 End If
@@ -716,9 +716,9 @@ Public Class FrmProduccOrden
         ' grid row.
         If ordenregistrada = 0 Then
             'asociacion obtener valor real de la materia primas para presentar toda su lista de productos
-            rspt.Open("select * from productosformula pf where codigopt=" & Chr(39) & TextoSQL(codigopt) & Chr(39) & " and bodegapt=" & Chr(39) & TextoSQL(CODIGOBODEGA) & Chr(39) & "", conx, 0, 1)
+            rspt.Open("select * from productosformula pf where codigopt=" & Chr(39) & TextoSQL(codigopt) & Chr(39) & " and bodegapt=" & Chr(39) & TextoSQL(CODIGOBODEGA) & Chr(39) & "", conx, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         Else
-            rspt.Open("select * from ordenproddetmp pf where numeroord=" & Val(txtnumero.Text) & " and codigopt=" & Chr(39) & TextoSQL(codigopt) & Chr(39) & " and bodegapt=" & Chr(39) & TextoSQL(CODIGOBODEGA) & Chr(39) & "", conx, 0, 1)
+            rspt.Open("select * from ordenproddetmp pf where numeroord=" & Val(txtnumero.Text) & " and codigopt=" & Chr(39) & TextoSQL(codigopt) & Chr(39) & " and bodegapt=" & Chr(39) & TextoSQL(CODIGOBODEGA) & Chr(39) & "", conx, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         End If
 
         Dim costofinal As Double
@@ -727,7 +727,7 @@ Public Class FrmProduccOrden
             'tomanmos el valor real de cada codigo
             rsvalorreal = New ADODB.Recordset
             'tomamos el productos con valor real el q contendra el costo
-            rsvalorreal.Open("select costo from productos where codigo=" & Chr(39) & TextoSQL(rspt.Fields("codigomp").Value) & Chr(39) & " and cbodega=" & Chr(39) & TextoSQL(rspt.Fields("bodegamp").Value) & Chr(39) & "", conx, 0, 1)
+            rsvalorreal.Open("select costo from productos where codigo=" & Chr(39) & TextoSQL(rspt.Fields("codigomp").Value) & Chr(39) & " and cbodega=" & Chr(39) & TextoSQL(rspt.Fields("bodegamp").Value) & Chr(39) & "", conx, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If Not rsvalorreal.EOF Then
                 If ordenregistrada = 0 Then
                     costofinal = rspt.Fields("cantidadmp").Value * rsvalorreal.Fields("costo").Value
@@ -807,14 +807,14 @@ Public Class FrmProduccOrden
 
             If esNuevaOrden = 1 Then
                 'asociacion obtener valor real de la materia primas para presentar toda su lista de productos
-                rs.Open("select * from productosformula pf where codigopt=" & Chr(39) & TextoSQL(grilla.TextMatrix(j, 1)) & Chr(39) & " and bodegapt=" & Chr(39) & TextoSQL(grilla.TextMatrix(j, 0)) & Chr(39) & "", conx, 0, 1)
+                rs.Open("select * from productosformula pf where codigopt=" & Chr(39) & TextoSQL(grilla.TextMatrix(j, 1)) & Chr(39) & " and bodegapt=" & Chr(39) & TextoSQL(grilla.TextMatrix(j, 0)) & Chr(39) & "", conx, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             Else
-                rs.Open("select * from ordenproddetmp pf where numeroord=" & Val(txtnumero.Text) & " and codigopt=" & Chr(39) & TextoSQL(grilla.TextMatrix(j, 1)) & Chr(39) & " and bodegapt=" & Chr(39) & TextoSQL(grilla.TextMatrix(j, 0)) & Chr(39) & "", conx, 0, 1)
+                rs.Open("select * from ordenproddetmp pf where numeroord=" & Val(txtnumero.Text) & " and codigopt=" & Chr(39) & TextoSQL(grilla.TextMatrix(j, 1)) & Chr(39) & " and bodegapt=" & Chr(39) & TextoSQL(grilla.TextMatrix(j, 0)) & Chr(39) & "", conx, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             End If
             While Not rs.EOF
                 Dim rsmp As New ADODB.Recordset
 
-                rsmp.Open("select descripcion,costo,STOCK,ETI1 from productos where codigo=" & Chr(39) & TextoSQL(rs.Fields("codigomp").Value) & Chr(39) & " and cbodega=" & Chr(39) & TextoSQL(rs.Fields("bodegamp").Value) & Chr(39) & "", conx, 0, 1)
+                rsmp.Open("select descripcion,costo,STOCK,ETI1 from productos where codigo=" & Chr(39) & TextoSQL(rs.Fields("codigomp").Value) & Chr(39) & " and cbodega=" & Chr(39) & TextoSQL(rs.Fields("bodegamp").Value) & Chr(39) & "", conx, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
 
                 ' A raw material missing from productos gets no row here. It is therefore neither
                 ' saved nor stock-checked.
@@ -879,11 +879,11 @@ Public Class FrmProduccOrden
             conx.Execute("insert into produccvalidarstock(bodegamp,codigomp,cantidad) values('" & TextoSQL(gmprima.TextMatrix(j, 1)) & "','" & TextoSQL(gmprima.TextMatrix(j, 2)) & "'," & Val(gmprima.TextMatrix(j, 4)) & ")")
         Next
         rs = New ADODB.Recordset
-        rs.Open("select bodegamp,codigomp,sum(cantidad) as totalcantidad from produccvalidarstock group by bodegamp,codigomp", conx, 0, 1)
+        rs.Open("select bodegamp,codigomp,sum(cantidad) as totalcantidad from produccvalidarstock group by bodegamp,codigomp", conx, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         While Not rs.EOF 'bodegamp,codigomp,totalcantidad
 
             rs2 = New ADODB.Recordset
-            rs2.Open("select stock from productos where cbodega='" & TextoSQL(rs.Fields("bodegamp").Value) & "' and codigo='" & TextoSQL(rs.Fields("codigomp").Value) & "'", conx, 0, 1)
+            rs2.Open("select stock from productos where cbodega='" & TextoSQL(rs.Fields("bodegamp").Value) & "' and codigo='" & TextoSQL(rs.Fields("codigomp").Value) & "'", conx, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             ' Materials with no productos row are not reported.
             If Not rs2.EOF Then
                 If rs.Fields("totalcantidad").Value > rs2.Fields("stock").Value Then

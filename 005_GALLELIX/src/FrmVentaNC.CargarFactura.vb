@@ -69,8 +69,7 @@ Partial Public Class FrmVentaNC
         End If
 
         Reg = New ADODB.Recordset
-        ' Cursor type 0 and lock type 1 give a forward-only, read-only recordset.
-        Reg.Open("select * from " & TABLAVENTA & " where REFEGRESO='" & Replace(txtnumfactura.Text, "'", "''") & "'", CON, 0, 1)
+        Reg.Open("select * from " & TABLAVENTA & " where REFEGRESO='" & Replace(txtnumfactura.Text, "'", "''") & "'", CON, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If Not Reg.EOF Then
             ' This is only a warning; loading continues.
             If Reg.Fields("RETENCIONIMPUESTO").Value + Reg.Fields("RETENCIONIVA").Value <> 0 Then
@@ -130,7 +129,7 @@ Partial Public Class FrmVentaNC
 
                     Dim RegCuenta As ADODB.Recordset
                     RegCuenta = New ADODB.Recordset
-                    RegCuenta.Open("select debe from clientecuenta where descripcion='FACTURA' and factura='" & Replace(txtnumfactura.Text, "'", "''") & "'", CON, 0, 1)
+                    RegCuenta.Open("select debe from clientecuenta where descripcion='FACTURA' and factura='" & Replace(txtnumfactura.Text, "'", "''") & "'", CON, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                     Dim ENCUENTRA As Long
                     ENCUENTRA = 0
                     If Not RegCuenta.EOF Then
@@ -169,7 +168,7 @@ Partial Public Class FrmVentaNC
         Reg = New ADODB.Recordset
         ' SUM returns one row holding Null when there are no earlier notes, hence the IIf. Balance
         ' example: total 112.00 and earlier notes 30.00 show "82.00".
-        Reg.Open("select SUM(TTOTAL) AS TTOTAL1 from " & TABLANOTACREDITO & " where NFACTURA='" & Replace(txtnumfactura.Text, "'", "''") & "' and estado<>'ELIMINADO'", CON, 0, 1)
+        Reg.Open("select SUM(TTOTAL) AS TTOTAL1 from " & TABLANOTACREDITO & " where NFACTURA='" & Replace(txtnumfactura.Text, "'", "''") & "' and estado<>'ELIMINADO'", CON, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If Not Reg.EOF Then
             TOTALDESCUENTO = IIf(IsDBNull(Reg.Fields("ttotal1").Value), 0, Reg.Fields("ttotal1").Value)
         End If

@@ -61,8 +61,7 @@ Partial Public Class FrmVentaND
         End If
 
         rs = New ADODB.Recordset
-        ' Cursor type 0 and lock type 1 open a forward-only, read-only recordset.
-        rs.Open("select * from " & TABLAVENTA & " where REFEGRESO='" & txtnumfactura.Text.Replace("'", "''") & "'", con, 0, 1)
+        rs.Open("select * from " & TABLAVENTA & " where REFEGRESO='" & txtnumfactura.Text.Replace("'", "''") & "'", con, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
 
         If Not rs.EOF Then
             txtnumfactura.Enabled = False
@@ -104,7 +103,7 @@ Partial Public Class FrmVentaND
                 transporte = rs.Fields("ttotal").Value
                 If transporte = 0 Then
                     rs1 = New ADODB.Recordset
-                    rs1.Open("select debe from clientecuenta where descripcion='FACTURA' and factura='" & txtnumfactura.Text.Replace("'", "''") & "'", con, 0, 1)
+                    rs1.Open("select debe from clientecuenta where descripcion='FACTURA' and factura='" & txtnumfactura.Text.Replace("'", "''") & "'", con, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                     valor = 0
                     If Not rs1.EOF Then
                         cmbtipopago.Text = "CREDITO"
@@ -136,7 +135,7 @@ Partial Public Class FrmVentaND
         rs = New ADODB.Recordset
         ' SUM returns one row holding null when there are no earlier notes. The IIf below turns
         ' that into 0.
-        rs.Open("select SUM(TTOTAL) AS TTOTAL1 from " & TABLANOTACREDITO & " where NFACTURA='" & txtnumfactura.Text.Replace("'", "''") & "' and estado<>'ELIMINADO'", con, 0, 1)
+        rs.Open("select SUM(TTOTAL) AS TTOTAL1 from " & TABLANOTACREDITO & " where NFACTURA='" & txtnumfactura.Text.Replace("'", "''") & "' and estado<>'ELIMINADO'", con, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
 
         If Not rs.EOF Then totalotras = IIf(IsDBNull(rs.Fields("ttotal1").Value), 0, rs.Fields("ttotal1").Value)
         rs.Close()

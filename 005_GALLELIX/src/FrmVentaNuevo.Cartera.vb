@@ -23,7 +23,7 @@ Partial Public Class FrmVentaNuevo
         CTRANSAC = New ADODB.Recordset
         ' DEBE<>PAGA on the FACTURA row only picks candidates. The real balance comes later from
         ' all rows of the document.
-        CTRANSAC.Open("SELECT CLIENTE, FECHA, FACTURA From CLIENTECUENTA Where CLIENTE='" & RUCCLI & "' AND DESCRIPCION='FACTURA' AND DEBE<>PAGA order by fecha,factura", CCLIENTE, 0, 1)
+        CTRANSAC.Open("SELECT CLIENTE, FECHA, FACTURA From CLIENTECUENTA Where CLIENTE='" & RUCCLI & "' AND DESCRIPCION='FACTURA' AND DEBE<>PAGA order by fecha,factura", CCLIENTE, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         While Not CTRANSAC.EOF
             FrmPantallaCuentaCli.grilla.Rows = FrmPantallaCuentaCli.grilla.Rows + 1
             FrmPantallaCuentaCli.grilla.TextMatrix(FrmPantallaCuentaCli.grilla.Rows - 1, 0) = CTRANSAC.Fields("FECHA").Value
@@ -33,7 +33,7 @@ Partial Public Class FrmVentaNuevo
         End While
         CTRANSAC.Close()
         CTRANSAC = New ADODB.Recordset
-        CTRANSAC.Open("SELECT CLIENTE, FECHA, FACTURA From CLIENTENOTACUENTA Where CLIENTE='" & RUCCLI & "' AND DESCRIPCION='FACTURA' AND DEBE<>PAGA order by fecha,factura", CCLIENTE, 0, 1)
+        CTRANSAC.Open("SELECT CLIENTE, FECHA, FACTURA From CLIENTENOTACUENTA Where CLIENTE='" & RUCCLI & "' AND DESCRIPCION='FACTURA' AND DEBE<>PAGA order by fecha,factura", CCLIENTE, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         While Not CTRANSAC.EOF
             FrmPantallaCuentaCli.grilla.Rows = FrmPantallaCuentaCli.grilla.Rows + 1
             FrmPantallaCuentaCli.grilla.TextMatrix(FrmPantallaCuentaCli.grilla.Rows - 1, 0) = CTRANSAC.Fields("FECHA").Value
@@ -43,7 +43,7 @@ Partial Public Class FrmVentaNuevo
         End While
         CTRANSAC.Close()
         CTRANSAC = New ADODB.Recordset
-        CTRANSAC.Open("SELECT CLIENTE, FECHA, FACTURA From CLIENTECUENTANE Where CLIENTE='" & RUCCLI & "' AND DESCRIPCION='FACTURA' AND DEBE<>PAGA order by fecha,factura", CCLIENTE, 0, 1)
+        CTRANSAC.Open("SELECT CLIENTE, FECHA, FACTURA From CLIENTECUENTANE Where CLIENTE='" & RUCCLI & "' AND DESCRIPCION='FACTURA' AND DEBE<>PAGA order by fecha,factura", CCLIENTE, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         While Not CTRANSAC.EOF
             FrmPantallaCuentaCli.grilla.Rows = FrmPantallaCuentaCli.grilla.Rows + 1
             FrmPantallaCuentaCli.grilla.TextMatrix(FrmPantallaCuentaCli.grilla.Rows - 1, 0) = CTRANSAC.Fields("FECHA").Value
@@ -53,7 +53,7 @@ Partial Public Class FrmVentaNuevo
         End While
         CTRANSAC.Close()
         CTRANSAC = New ADODB.Recordset
-        CTRANSAC.Open("SELECT CLIENTE, FECHA, FACTURA From clientecuentanotadebito Where CLIENTE='" & RUCCLI & "' AND DESCRIPCION='FACTURA' AND DEBE<>PAGA order by fecha,factura", CCLIENTE, 0, 1)
+        CTRANSAC.Open("SELECT CLIENTE, FECHA, FACTURA From clientecuentanotadebito Where CLIENTE='" & RUCCLI & "' AND DESCRIPCION='FACTURA' AND DEBE<>PAGA order by fecha,factura", CCLIENTE, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         While Not CTRANSAC.EOF
             FrmPantallaCuentaCli.grilla.Rows = FrmPantallaCuentaCli.grilla.Rows + 1
             FrmPantallaCuentaCli.grilla.TextMatrix(FrmPantallaCuentaCli.grilla.Rows - 1, 0) = CTRANSAC.Fields("FECHA").Value
@@ -71,16 +71,16 @@ Partial Public Class FrmVentaNuevo
             ' Column 5 holds the source tag set by the four loops above, so exactly one of these
             ' queries runs per row.
             If FrmPantallaCuentaCli.grilla.TextMatrix(item, 5) = "FACTURA" Then
-                CTRANSAC.Open("select " & condiciif & " AS DEB,PAGA from clientecuenta WHERE cliente='" & RUCCLI & "' AND factura='" & Replace(FrmPantallaCuentaCli.grilla.TextMatrix(item, 1), "'", "''") & "'", CCLIENTE, 0, 1)
+                CTRANSAC.Open("select " & condiciif & " AS DEB,PAGA from clientecuenta WHERE cliente='" & RUCCLI & "' AND factura='" & Replace(FrmPantallaCuentaCli.grilla.TextMatrix(item, 1), "'", "''") & "'", CCLIENTE, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             End If
             If FrmPantallaCuentaCli.grilla.TextMatrix(item, 5) = "NVENTA" Then
-                CTRANSAC.Open("select " & condiciif & " AS DEB,PAGA from clientenotacuenta WHERE cliente='" & RUCCLI & "' AND factura='" & Replace(FrmPantallaCuentaCli.grilla.TextMatrix(item, 1), "'", "''") & "'", CCLIENTE, 0, 1)
+                CTRANSAC.Open("select " & condiciif & " AS DEB,PAGA from clientenotacuenta WHERE cliente='" & RUCCLI & "' AND factura='" & Replace(FrmPantallaCuentaCli.grilla.TextMatrix(item, 1), "'", "''") & "'", CCLIENTE, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             End If
             If FrmPantallaCuentaCli.grilla.TextMatrix(item, 5) = "NENTREGA" Then
-                CTRANSAC.Open("select " & condiciif & " AS DEB,PAGA from clientecuentane WHERE cliente='" & RUCCLI & "' AND factura='" & Replace(FrmPantallaCuentaCli.grilla.TextMatrix(item, 1), "'", "''") & "'", CCLIENTE, 0, 1)
+                CTRANSAC.Open("select " & condiciif & " AS DEB,PAGA from clientecuentane WHERE cliente='" & RUCCLI & "' AND factura='" & Replace(FrmPantallaCuentaCli.grilla.TextMatrix(item, 1), "'", "''") & "'", CCLIENTE, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             End If
             If FrmPantallaCuentaCli.grilla.TextMatrix(item, 5) = "NDEBITO" Then
-                CTRANSAC.Open("select " & condiciif & " AS DEB,PAGA from clientecuentanotadebito WHERE cliente='" & RUCCLI & "' AND factura='" & Replace(FrmPantallaCuentaCli.grilla.TextMatrix(item, 1), "'", "''") & "'", CCLIENTE, 0, 1)
+                CTRANSAC.Open("select " & condiciif & " AS DEB,PAGA from clientecuentanotadebito WHERE cliente='" & RUCCLI & "' AND factura='" & Replace(FrmPantallaCuentaCli.grilla.TextMatrix(item, 1), "'", "''") & "'", CCLIENTE, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             End If
             While Not CTRANSAC.EOF
                 TDEBE += CTRANSAC.Fields("DEB").Value

@@ -325,7 +325,7 @@ Partial Public Class FrmVentaNuevo
             Dim rs As ADODB.Recordset
             rs = New ADODB.Recordset
 
-            rs.Open("SELECT stock From productos where cbodega='" & Replace(Trim(g.TextMatrix(fila, 0)), "'", "''") & "' and codigo='" & Replace(Trim(g.TextMatrix(fila, 1)), "'", "''") & "'", cn, 3, 1)
+            rs.Open("SELECT stock From productos where cbodega='" & Replace(Trim(g.TextMatrix(fila, 0)), "'", "''") & "' and codigo='" & Replace(Trim(g.TextMatrix(fila, 1)), "'", "''") & "'", cn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockReadOnly)
 
             If Not rs.EOF Then
 

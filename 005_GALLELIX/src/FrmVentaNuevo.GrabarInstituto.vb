@@ -78,7 +78,7 @@ Partial Public Class FrmVentaNuevo
             '*******************************************************************************************************
             cuentacli = ""
             rventa = New ADODB.Recordset
-            rventa.Open("select * from CLIENTES where ruc='" & TextoSql(Trim(txtruc.Text)) & "'", conp, 0, 1)
+            rventa.Open("select * from CLIENTES where ruc='" & TextoSql(Trim(txtruc.Text)) & "'", conp, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             ' With no matching customer, cuentacli stays empty. The credit line below then finds
             ' no account and is skipped.
             If rventa.EOF = False Then cuentacli = rventa("clientecuenta").Value
@@ -86,7 +86,7 @@ Partial Public Class FrmVentaNuevo
             rventa = New ADODB.Recordset
             ' The journal number is read and written inside the same transaction, so a rollback
             ' also undoes the increment.
-            rventa.Open("select NUMERO from numeracion where documento='" & "DIARIO" & "'", conp, 0, 1)
+            rventa.Open("select NUMERO from numeracion where documento='" & "DIARIO" & "'", conp, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If rventa.EOF = False Then
                 m = rventa("NUMERO").Value + 1
             Else
@@ -103,7 +103,7 @@ Partial Public Class FrmVentaNuevo
             ' Each journal line reads its account code from the saved settings. If that setting is
             ' empty or the code is missing from CUENTAS, the line is skipped without an error, so
             ' the entry can post with fewer lines.
-            rventa.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSql(GetSetting(NOMBREINFACO, "DATOSBASICOS", "FDSCTOCUENTA", "")) & "'", conp, 0, 1)
+            rventa.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSql(GetSetting(NOMBREINFACO, "DATOSBASICOS", "FDSCTOCUENTA", "")) & "'", conp, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If rventa.EOF = False Then
                 ' The discount and sales lines are left out when the invoice is marked for later
                 ' invoicing. The tax, cash, credit and card lines are still posted.
@@ -116,7 +116,7 @@ Partial Public Class FrmVentaNuevo
             End If
             rventa.Close()
             rventa = New ADODB.Recordset
-            rventa.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSql(GetSetting(NOMBREINFACO, "DATOSBASICOS", "FVENTASCUENTA", "")) & "'", conp, 0, 1)
+            rventa.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSql(GetSetting(NOMBREINFACO, "DATOSBASICOS", "FVENTASCUENTA", "")) & "'", conp, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If rventa.EOF = False Then
                 If chkparafacturar.Checked = False Then
                     conp.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & TextoSql(rventa("CUENTA").Value & "") & "','" & TextoSql(rventa("NOMBRECUENTA").Value & "") & "'," & m & ",1,'" & TextoSql(Mid(txtconcepto.Text, 1, 35)) & "   " & TextoSql(Mid(txtnombre.Text, 1, 35)) & "','" & prefijo & TextoSql(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & (Val(txtiva.Text) + Val(txtdescuento.Text)) * (-1) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & "," & "'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & TextoSql(usuario & "") & "')")
@@ -124,13 +124,13 @@ Partial Public Class FrmVentaNuevo
             End If
             rventa.Close()
             rventa = New ADODB.Recordset
-            rventa.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSql(GetSetting(NOMBREINFACO, "DATOSBASICOS", "FIVA0CUENTA", "")) & "'", conp, 0, 1)
+            rventa.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSql(GetSetting(NOMBREINFACO, "DATOSBASICOS", "FIVA0CUENTA", "")) & "'", conp, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If rventa.EOF = False Then
                 conp.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & TextoSql(rventa("CUENTA").Value & "") & "','" & TextoSql(rventa("NOMBRECUENTA").Value & "") & "'," & m & ",1,'" & TextoSql(Mid(txtconcepto.Text, 1, 35)) & "   " & TextoSql(Mid(txtnombre.Text, 1, 35)) & "','" & prefijo & TextoSql(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & (Val(txtiva0.Text) + Val(TXTDESC0.Text)) * (-1) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & "," & "'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & TextoSql(usuario & "") & "')")
             End If
             rventa.Close()
             rventa = New ADODB.Recordset
-            rventa.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSql(GetSetting(NOMBREINFACO, "DATOSBASICOS", "FIVACUENTA", "")) & "'", conp, 0, 1)
+            rventa.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSql(GetSetting(NOMBREINFACO, "DATOSBASICOS", "FIVACUENTA", "")) & "'", conp, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If rventa.EOF = False Then
                 tem = ivad
                 ' Tax posts as a negative value: a tax field of 12.00 writes -12.00. Cash, credit
@@ -142,7 +142,7 @@ Partial Public Class FrmVentaNuevo
             If contado <> 0 Then
                 rventa.Close()
                 rventa = New ADODB.Recordset
-                rventa.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSql(GetSetting(NOMBREINFACO, "DATOSBASICOS", "FCAJACUENTA", "")) & "'", conp, 0, 1)
+                rventa.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSql(GetSetting(NOMBREINFACO, "DATOSBASICOS", "FCAJACUENTA", "")) & "'", conp, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                 If rventa.EOF = False Then
                     conp.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario,CUENTAFLUJO) values('" & TextoSql(rventa("CUENTA").Value & "") & "','" & TextoSql(rventa("NOMBRECUENTA").Value & "") & "'," & m & ",1,'" & TextoSql(Mid(txtconcepto.Text, 1, 35)) & "   " & TextoSql(Mid(txtnombre.Text, 1, 35)) & "','" & prefijo & TextoSql(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & Val(txtcontado.Text) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & "," & "'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & TextoSql(usuario & "") & "','" & TextoSql(txttipoflujo.Text) & "')")
                 End If
@@ -155,7 +155,7 @@ Partial Public Class FrmVentaNuevo
                 ' one.
                 rventa.Close()
                 rventa = New ADODB.Recordset
-                rventa.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSql(cuentacli & "") & "'", conp, 0, 1)
+                rventa.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSql(cuentacli & "") & "'", conp, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                 If rventa.EOF = False Then
                     conp.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & TextoSql(rventa("CUENTA").Value & "") & "','" & TextoSql(rventa("NOMBRECUENTA").Value & "") & "'," & m & ",1,'" & TextoSql(Mid(txtconcepto.Text, 1, 35)) & "   " & TextoSql(Mid(txtnombre.Text, 1, 35)) & "','" & prefijo & TextoSql(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & Val(txtcredito.Text) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & "," & "'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & TextoSql(usuario & "") & "')")
                 End If
@@ -167,13 +167,13 @@ Partial Public Class FrmVentaNuevo
                 clientecuenta = ""
                 rventa.Close()
                 rventa = New ADODB.Recordset
-                rventa.Open("select CUENTA from TARJETAS where NOMBRE='" & TextoSql(txtnombretarjeta.Text) & "'", conp, 0, 1)
+                rventa.Open("select CUENTA from TARJETAS where NOMBRE='" & TextoSql(txtnombretarjeta.Text) & "'", conp, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                 If rventa.EOF = False Then
                     clientecuenta = rventa("cuenta").Value
                 End If
                 rventa.Close()
                 rventa = New ADODB.Recordset
-                rventa.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSql(clientecuenta & "") & "'", conp, 0, 1)
+                rventa.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & TextoSql(clientecuenta & "") & "'", conp, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                 If rventa.EOF = False Then
                     conp.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario,CUENTAFLUJO) values('" & TextoSql(rventa("cuenta").Value & "") & "','" & TextoSql(rventa("nombrecuenta").Value & "") & "'," & m & ",1,'" & TextoSql(Mid(txtconcepto.Text, 1, 35)) & "   " & TextoSql(Mid(txtnombre.Text, 1, 35)) & "','" & prefijo & TextoSql(txtnumero.Text) & "','EGR'," & Month(dtfecha.Value) & "," & Math.Round(Val(txtvalortarjeta.Text), 2) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & "," & "'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & TextoSql(usuario & "") & "','" & TextoSql(txttipoflujo.Text) & "')")
                 End If

@@ -12,15 +12,15 @@ Partial Public Class FrmVentaNuevo
 
     Sub CargarDatosProforma(ByVal NUMERO As String)
         Dim VCONEXION As New ADODB.Connection
-        ' 3 is adUseClient. The 0 and 1 passed to each Open are a forward-only cursor and
-        ' read-only locking. Single quotes are doubled so values can sit inside SQL string
+        ' 3 is adUseClient.
+        ' Single quotes are doubled so values can sit inside SQL string
         ' literals.
         VCONEXION.CursorLocation = 3
         VCONEXION.Open(Mdlprincipal.NombreCONEXION & Mdlprincipal.NombreBD & Mdlprincipal.contraseñabd)
         Dim reg As New ADODB.Recordset
         Dim reg2 As ADODB.Recordset
         Dim fecha, cliente, iva As Object
-        reg.Open("select * from proformacab where refegreso='" & Replace(NUMERO, "'", "''") & "'", VCONEXION, 0, 1)
+        reg.Open("select * from proformacab where refegreso='" & Replace(NUMERO, "'", "''") & "'", VCONEXION, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If reg.EOF = False Then
             fecha = reg.Fields("fecha").Value
             cliente = reg.Fields("cliente").Value
@@ -55,7 +55,7 @@ Partial Public Class FrmVentaNuevo
         reg = New ADODB.Recordset
         ' The join is restricted to products of CODIGOBODEGA, so quote lines whose product has no
         ' row in that warehouse are not loaded.
-        reg.Open("select proformadet.*,PRODUCTOS.DESCRIPCION,productos.stock from proformadet,PRODUCTOS where PRODUCTOS.CODIGO=PROFORMADET.CODIGO AND productos.cbodega='" & Replace(CODIGOBODEGA, "'", "''") & "' and refegreso='" & Replace(NUMERO, "'", "''") & "'", VCONEXION, 0, 1)
+        reg.Open("select proformadet.*,PRODUCTOS.DESCRIPCION,productos.stock from proformadet,PRODUCTOS where PRODUCTOS.CODIGO=PROFORMADET.CODIGO AND productos.cbodega='" & Replace(CODIGOBODEGA, "'", "''") & "' and refegreso='" & Replace(NUMERO, "'", "''") & "'", VCONEXION, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         While reg.EOF = False
             g.TextMatrix(g.Rows - 1, 0) = reg.Fields("bodegas").Value
             g.TextMatrix(g.Rows - 1, 6) = reg.Fields("stock").Value
@@ -73,7 +73,7 @@ Partial Public Class FrmVentaNuevo
             ' the price option. If neither option is checked, the quote price stays. If the
             ' product is not found in that warehouse, both the quote price and its tax adjustment
             ' are left as they are.
-            reg2.Open("select * from PRODUCTOS where CODIGO='" & Replace(g.TextMatrix(g.Rows - 1, 1), "'", "''") & "' and cbodega='" & Replace(g.TextMatrix(g.Rows - 1, 0), "'", "''") & "'", VCONEXION, 0, 1)
+            reg2.Open("select * from PRODUCTOS where CODIGO='" & Replace(g.TextMatrix(g.Rows - 1, 1), "'", "''") & "' and cbodega='" & Replace(g.TextMatrix(g.Rows - 1, 0), "'", "''") & "'", VCONEXION, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If reg2.EOF = False Then
                 If optpvp.Checked = True Then g.TextMatrix(g.Rows - 1, 4) = reg2.Fields("PRECIO").Value
                 If optpreciomay.Checked = True Then g.TextMatrix(g.Rows - 1, 4) = reg2.Fields("PRECIOM").Value
@@ -135,7 +135,7 @@ Partial Public Class FrmVentaNuevo
         Dim reg3 As New ADODB.Recordset
         ' An empty numfactura marks an advance not yet applied to an invoice. Only those are
         ' listed and offered.
-        reg3.Open("select NUMERO,valor from clienteanticipos where numfactura='' and cliente='" & Replace(txtruc.Text, "'", "''") & "'", VCONEXION, 0, 1)
+        reg3.Open("select NUMERO,valor from clienteanticipos where numfactura='' and cliente='" & Replace(txtruc.Text, "'", "''") & "'", VCONEXION, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         While reg3.EOF = False
             lista = lista & reg3.Fields("numero").Value & "-> " & reg3.Fields("valor").Value & "," & vbNewLine
             reg3.MoveNext()
@@ -148,7 +148,7 @@ Partial Public Class FrmVentaNuevo
         anticipo = Val(InputBox("Digite el numero de Anticipo que quiere aplicar " & vbNewLine & lista))
         reg3 = New ADODB.Recordset
         ' The advance number goes into the query unquoted because anticipo is a Long.
-        reg3.Open("select * from clienteanticipos where numfactura='' and cliente='" & Replace(txtruc.Text, "'", "''") & "' and numero=" & anticipo, VCONEXION, 0, 1)
+        reg3.Open("select * from clienteanticipos where numfactura='' and cliente='" & Replace(txtruc.Text, "'", "''") & "' and numero=" & anticipo, VCONEXION, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If reg3.EOF = False Then
             If MsgBox("Este Cliente tiene un Anticipo, desea presentar el Anticipo para aplicar a esta Factura? ", vbYesNo Or vbCritical, "Informacion") = vbYes Then
                 TXTANTICIPONUMERO.Text = anticipo
@@ -167,7 +167,7 @@ Partial Public Class FrmVentaNuevo
         txtanticipo.BackColor = Color.White
 
         Dim reg3 As New ADODB.Recordset
-        reg3.Open("select sum(valor) as tvalor from clienteanticipos where numfactura='' and cliente='" & Replace(txtruc.Text, "'", "''") & "'", VCONEXION, 0, 1)
+        reg3.Open("select sum(valor) as tvalor from clienteanticipos where numfactura='' and cliente='" & Replace(txtruc.Text, "'", "''") & "'", VCONEXION, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If reg3.EOF = False Then
             ' SUM returns NULL when the customer has no unapplied advances, and that is treated as
             ' 0. The prompt for choosing an advance only appears for a nonzero total.
@@ -433,7 +433,7 @@ Partial Public Class FrmVentaNuevo
             gne.Row = i
             If gne.CellBackColor = Color.Green Then
                 reg = New ADODB.Recordset
-                reg.Open("select bodegas,codigo,descripcionp,cantidad,precio,conosiniva,eti,unid from notaentregadet where refegreso='" & Replace(gne.TextMatrix(i, 0), "'", "''") & "'", VCONEXION, 0, 1)
+                reg.Open("select bodegas,codigo,descripcionp,cantidad,precio,conosiniva,eti,unid from notaentregadet where refegreso='" & Replace(gne.TextMatrix(i, 0), "'", "''") & "'", VCONEXION, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                 While reg.EOF = False
                     ' The row is added before it is filled, so unlike the quote loader no trailing
                     ' empty row is left.
@@ -448,7 +448,7 @@ Partial Public Class FrmVentaNuevo
                     reg3 = New ADODB.Recordset
                     ' Appending "" turns a DBNull field into an empty string before Replace and
                     ' the query.
-                    reg3.Open("select stock from productos where cbodega='" & Replace(reg.Fields("bodegas").Value & "", "'", "''") & "' and codigo='" & Replace(reg.Fields("codigo").Value & "", "'", "''") & "'", VCONEXION, 0, 1)
+                    reg3.Open("select stock from productos where cbodega='" & Replace(reg.Fields("bodegas").Value & "", "'", "''") & "' and codigo='" & Replace(reg.Fields("codigo").Value & "", "'", "''") & "'", VCONEXION, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
 
                     If reg3.EOF = False Then
                         ' Stock is rounded to two decimals. It is left blank when the product has
@@ -482,7 +482,7 @@ Partial Public Class FrmVentaNuevo
 
         ' Only notes that are not deleted, are marked for invoicing and are not yet invoiced count
         ' as pending for this customer.
-        reg.Open("select refegreso from notaentregacab where ESTADO<>'ELIMINADO' AND parafacturar=-1 and facturado=0 and cliente='" & Replace(txtruc.Text, "'", "''") & "'", VCONEXION, 0, 1)
+        reg.Open("select refegreso from notaentregacab where ESTADO<>'ELIMINADO' AND parafacturar=-1 and facturado=0 and cliente='" & Replace(txtruc.Text, "'", "''") & "'", VCONEXION, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If reg.EOF = False Then
             MsgBox("Existen notas de entrega pendientes de este cliente")
             chkseleccNE.Visible = True

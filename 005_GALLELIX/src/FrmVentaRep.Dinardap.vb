@@ -93,7 +93,7 @@ Partial Public Class FrmVentaRep
         oExcel.selection.NumberFormat = "@"
 
         cn = New ADODB.Connection
-        ' 3 is adUseClient. The recordsets below open forward-only (0) and read-only (1).
+        ' 3 is adUseClient. The recordsets below open forward-only and read-only.
         cn.CursorLocation = 3
         cn.Open(Mdlprincipal.NombreCONEXION & Mdlprincipal.NombreBD & Mdlprincipal.contraseñabd)
         Try
@@ -114,7 +114,7 @@ Partial Public Class FrmVentaRep
             " and cab.estado<>'ELIMINADO'" & _
             " and fecha>=" & Mdlprincipal.sigfech & Format(dtdesde.Value, Mdlprincipal.FORMATF) & Mdlprincipal.sigfech & _
             " and fecha<=" & Mdlprincipal.sigfech & Format(dthasta.Value, Mdlprincipal.FORMATF) & Mdlprincipal.sigfech & _
-            "", cn, 0, 1)
+            "", cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         While Not rs.EOF
             ' Reset for each invoice so amounts from the previous invoice never carry over.
             debe = 0
@@ -128,7 +128,7 @@ Partial Public Class FrmVentaRep
                 " and descripcion='FACTURA'"
             cmd.Parameters.Append(cmd.CreateParameter("factura", DataTypeEnum.adVarChar, ParameterDirectionEnum.adParamInput, 255, rs.Fields("refegreso").Value))
             rs2 = New ADODB.RecordsetClass
-            rs2.Open(cmd, , 0, 1)
+            rs2.Open(cmd, , ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If Not rs.EOF Then
                 ' SUM over no matching rows returns NULL, which is stored as 0.
                 debe = IIf(IsDBNull(rs2.Fields("valor").Value), 0, rs2.Fields("valor").Value)
@@ -141,7 +141,7 @@ Partial Public Class FrmVentaRep
                 " and descripcion='ABONO'"
             cmd.Parameters.Append(cmd.CreateParameter("factura", DataTypeEnum.adVarChar, ParameterDirectionEnum.adParamInput, 255, rs.Fields("refegreso").Value))
             rs2 = New ADODB.RecordsetClass
-            rs2.Open(cmd, , 0, 1)
+            rs2.Open(cmd, , ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If Not rs.EOF Then
                 abono = IIf(IsDBNull(rs2.Fields("abono").Value), 0, rs2.Fields("abono").Value)
             End If

@@ -91,9 +91,8 @@ Partial Public Class FrmVentaRep
         Dim rx As New ADODB.Recordset
         ' Takes the first 8 characters of refegreso, so cadenamid must name a substring function
         ' taking (text, start, length). DISTINCT lists each point once; with no ORDER BY the list
-        ' order is up to the database. Cursor type 0 and lock type 1 give a forward-only,
-        ' read-only pass.
-        rx.Open("select distinct " & cadenamid & "(refegreso,1,8) as pto from egresocab", cx, 0, 1)
+        ' order is up to the database.
+        rx.Open("select distinct " & cadenamid & "(refegreso,1,8) as pto from egresocab", cx, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         ' If egresocab has no rows, the loop never runs and the combo stays empty.
         Do While rx.EOF = False
             cmbpuntoemision.Items.Add(rx.Fields("pto").Value)

@@ -35,7 +35,7 @@ Public Class Frm_antiguedad_producto_sin_venta
 
         ' Doubling single quotes keeps a code containing an apostrophe inside the SQL literal.
         ' Rows come back ordered by description.
-        RS.Open("SELECT CODIGO, DESCRIPCION, STOCK, COSTO, COSTO * STOCK AS INVERSION FROM PRODUCTOS WHERE (CBODEGA = '" & Replace(CODIGOBODEGA, "'", "''") & "') order by descripcion", cn, 0, 1)
+        RS.Open("SELECT CODIGO, DESCRIPCION, STOCK, COSTO, COSTO * STOCK AS INVERSION FROM PRODUCTOS WHERE (CBODEGA = '" & Replace(CODIGOBODEGA, "'", "''") & "') order by descripcion", cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
 
         While RS.EOF = False
 
@@ -68,7 +68,7 @@ Public Class Frm_antiguedad_producto_sin_venta
 
             ' TOP (1) with ORDER BY FECHA DESC returns the most recent egreso date for this code.
             ' Appending "" turns an empty cell into an empty string before the quotes are doubled.
-            RS.Open("Select TOP (1) EGRESOCAB.FECHA FROM EGRESOCAB INNER JOIN EGRESODET ON EGRESOCAB.REFEGRESO = EGRESODET.REFEGRESO WHERE (EGRESODET.CODIGO = '" & Replace(Dgv_listado.Item(0, f).Value & "", "'", "''") & "') ORDER BY EGRESOCAB.FECHA DESC", cn, 0, 1)
+            RS.Open("Select TOP (1) EGRESOCAB.FECHA FROM EGRESOCAB INNER JOIN EGRESODET ON EGRESOCAB.REFEGRESO = EGRESODET.REFEGRESO WHERE (EGRESODET.CODIGO = '" & Replace(Dgv_listado.Item(0, f).Value & "", "'", "''") & "') ORDER BY EGRESOCAB.FECHA DESC", cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
 
             If RS.EOF Then
                 Dgv_listado.Item(5, f).Value = "Nunca se ha vendido"
@@ -94,7 +94,7 @@ Public Class Frm_antiguedad_producto_sin_venta
 
             'buscamos en notaventacab para ver si hubo una venta de contado que no genera egreso
 
-            RS.Open("SELECT TOP (1) NOTAVENTACAB.FECHA FROM NOTAVENTACAB INNER JOIN NOTAVENTADET ON NOTAVENTACAB.REFEGRESO = NOTAVENTADET.REFEGRESO WHERE (NOTAVENTADET.CODIGO = '" & Replace(Dgv_listado.Item(0, f).Value & "", "'", "''") & "') ORDER BY NOTAVENTACAB.FECHA DESC", cn, 0, 1)
+            RS.Open("SELECT TOP (1) NOTAVENTACAB.FECHA FROM NOTAVENTACAB INNER JOIN NOTAVENTADET ON NOTAVENTACAB.REFEGRESO = NOTAVENTADET.REFEGRESO WHERE (NOTAVENTADET.CODIGO = '" & Replace(Dgv_listado.Item(0, f).Value & "", "'", "''") & "') ORDER BY NOTAVENTACAB.FECHA DESC", cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
 
             If RS.EOF = False Then
                 ' A cash-sale date replaces the egreso date only when it falls on a strictly later
@@ -109,7 +109,7 @@ Public Class Frm_antiguedad_producto_sin_venta
             RS.Close()
 
             'buscamos la ultima fecha de compra
-            RS.Open("Select TOP (1) INGRESOCAB.FECHA FROM INGRESOCAB INNER JOIN INGRESODET ON INGRESOCAB.REFINGRESO = INGRESODET.REFINGRESO WHERE (INGRESODET.CODIGO = '" & Replace(Dgv_listado.Item(0, f).Value & "", "'", "''") & "') ORDER BY INGRESOCAB.FECHA DESC", cn, 0, 1)
+            RS.Open("Select TOP (1) INGRESOCAB.FECHA FROM INGRESOCAB INNER JOIN INGRESODET ON INGRESOCAB.REFINGRESO = INGRESODET.REFINGRESO WHERE (INGRESODET.CODIGO = '" & Replace(Dgv_listado.Item(0, f).Value & "", "'", "''") & "') ORDER BY INGRESOCAB.FECHA DESC", cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
 
             If RS.EOF = True Then
                 Dgv_listado.Item(7, f).Value = "Sin compras"
