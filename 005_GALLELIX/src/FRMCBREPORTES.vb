@@ -57,10 +57,10 @@ Public Class FrmCBReportes
         dtdesde.Value = Now.Date
         dthasta.Value = Now.Date
         Dim CN As New Connection
-        ' A cursor location of 3 is adUseClient. A client-side cursor is what makes RecordCount a
+        ' A client-side cursor is what makes RecordCount a
         ' real count, and the grid below is sized from it. With a server-side forward-only cursor,
         ' RecordCount can be -1, and the loop would not run.
-        CN.CursorLocation = 3
+        CN.CursorLocation = CursorLocationEnum.adUseClient
         CN.Open(NombreCONEXION & NombreBDCON & CONTRASEÑABDCON)
         rs = New ADODB.Recordset
         rs.Open("select * from bancos1 order by banco", CN, CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
@@ -84,7 +84,7 @@ Public Class FrmCBReportes
         grilla1.Rows = 1
         Dim rs As ADODB.Recordset
         Dim CN As New Connection
-        CN.CursorLocation = 3
+        CN.CursorLocation = CursorLocationEnum.adUseClient
         CN.Open(NombreCONEXION & NombreBDCON & CONTRASEÑABDCON)
         Try
 
@@ -383,7 +383,7 @@ Public Class FrmCBReportes
         grilla1.FormatString = "Banco             |# cuenta     |Tipo             |Concepto                          |#Documento   |nombre                  |Valor           |n.cheque |fecha elabora  | fechacheque |debitado    | fechacobro   |SALDO   |FECHA ORDEN   |TIPO DE DOC          |TIPO MOV             "
         Label4.Text = "$ 0.00"
         grilla1.Rows = 1
-        CN.CursorLocation = 3
+        CN.CursorLocation = CursorLocationEnum.adUseClient
         CN.Open(NombreCONEXION & NombreBDCON & CONTRASEÑABDCON)
         rs = New ADODB.Recordset
         ' The opening balance is the saldosbancarios row dated exactly one day before dtdesde.
@@ -609,7 +609,7 @@ Public Class FrmCBReportes
         Dim rs As ADODB.Recordset
         Dim i As Long
         Dim CN As New Connection
-        CN.CursorLocation = 3
+        CN.CursorLocation = CursorLocationEnum.adUseClient
         CN.Open(NombreCONEXION & NombreBDCON & CONTRASEÑABDCON)
         rs = New ADODB.Recordset
         ' The balance history for the bank that was clicked, newest first. Row 0 of GRILLASALDOS

@@ -77,8 +77,7 @@ Partial Public Class FrmCompraND
 
         Dim cn As New ADODB.Connection
         Dim rs As New ADODB.Recordset
-        ' 3 is adUseClient.
-        cn.CursorLocation = 3
+        cn.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         cn.Open(NombreCONEXION & NombreBD & contraseñabd)
 
         ' Single quotes are doubled so the RUC stays inside the SQL string literal.
@@ -151,7 +150,7 @@ Partial Public Class FrmCompraND
         ' default warehouse on its first line.
         g.TextMatrix(1, 0) = CODIGOBODEGA
         cn = New ADODB.Connection
-        cn.CursorLocation = 3
+        cn.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         cn.Open(NombreCONEXION & NombreBD & contraseñabd)
         rs = New ADODB.Recordset
         ' The numbering key is the document label chosen above. The proposed number is the highest
@@ -270,7 +269,7 @@ Partial Public Class FrmCompraND
 
         If e.keyCode = 116 Then
             cn = New ADODB.Connection
-            cn.CursorLocation = 3
+            cn.CursorLocation = ADODB.CursorLocationEnum.adUseClient
             cn.Open(NombreCONEXION & NombreBD & contraseñabd)
             rs = New ADODB.Recordset
             rs.Open("select ETI1,UNID1,COSTO from PRODUCTOS where codigo='" & Replace(g.TextMatrix(g.Row, 1), "'", "''") & "' AND CBODEGA='" & Replace(g.TextMatrix(g.Row, 0), "'", "''") & "';", cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
@@ -295,7 +294,7 @@ Partial Public Class FrmCompraND
         If e.keyCode = 117 Then
 
             cn = New ADODB.Connection
-            cn.CursorLocation = 3
+            cn.CursorLocation = ADODB.CursorLocationEnum.adUseClient
             cn.Open(NombreCONEXION & NombreBD & contraseñabd)
             rs = New ADODB.Recordset
             rs.Open("select ETI2,UNID2,COSTO from PRODUCTOS where codigo='" & Replace(g.TextMatrix(g.Row, 1), "'", "''") & "' AND CBODEGA='" & Replace(g.TextMatrix(g.Row, 0), "'", "''") & "';", cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
@@ -353,7 +352,7 @@ Partial Public Class FrmCompraND
     Public Sub PresentarProd()
         Dim cn As New ADODB.Connection
         Dim rs, rs2 As New ADODB.Recordset
-        cn.CursorLocation = 3
+        cn.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         cn.Open(NombreCONEXION & NombreBD & contraseñabd)
 
         ' Products are keyed by code and warehouse together. The same code in another warehouse is

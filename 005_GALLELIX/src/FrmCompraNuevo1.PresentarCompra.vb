@@ -46,7 +46,7 @@ Partial Public Class FrmCompraNuevo1
         End Select
         Dim Cn As New ADODB.Connection
         Dim rs, rs2, rs3, rs4 As ADODB.Recordset
-        Cn.CursorLocation = 3
+        Cn.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         Cn.Open(NombreCONEXION & NombreBD & contraseñabd)
         ' cmbtipocompra still holds the value from before this document was loaded. It is
         ' overwritten from the record further down.

@@ -14,7 +14,7 @@ Partial Public Class FrmContaCompr
         ' The DROP statements fail when the tables do not exist yet, and execution simply
         ' continues past them. Any other failure in this routine is raised to the caller.
         Dim cn3 As New ADODB.Connection
-        cn3.CursorLocation = 3
+        cn3.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         cn3.Open(NombreCONEXION & NombreBD & contraseñabd)
 
         On Error Resume Next
@@ -115,7 +115,7 @@ Partial Public Class FrmContaCompr
         Dim cn2 As New ADODB.Connection
         Dim tb2 As ADODB.Recordset
 
-        cn2.CursorLocation = 3
+        cn2.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         cn2.Open(NombreCONEXION & NombreBD & contraseñabd)
 
         ' These are the cash account numbers configured for the company; they are empty when the
@@ -146,7 +146,7 @@ Partial Public Class FrmContaCompr
         cn2.Close()
 
         cn2 = New ADODB.Connection
-        cn2.CursorLocation = 3
+        cn2.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         ' Account names come from the accounting database, while the account numbers above came
         ' from the company database. Any account that was not found leaves its name as an empty
         ' string.

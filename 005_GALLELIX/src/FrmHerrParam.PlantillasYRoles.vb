@@ -28,8 +28,7 @@ Partial Public Class FrmHerrParam
         ' runs, so the grid and fields keep their contents for another attempt.
         On Error GoTo hayerror
         Dim Connect As New ADODB.Connection
-        ' 3 is adUseClient.
-        Connect.CursorLocation = 3
+        Connect.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         Connect.Open(NombreCONEXION & NombreBDCON & CONTRASEÑABDCON)
         Connect.BeginTrans()
         ' Saving replaces the template. All rows under this name are deleted and the grid rows are
@@ -87,7 +86,7 @@ hayerror:
         End If
         On Error GoTo hayerror
         Dim Connect As New ADODB.Connection
-        Connect.CursorLocation = 3
+        Connect.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         Connect.Open(NombreCONEXION & NombreBDCON & CONTRASEÑABDCON)
         Connect.BeginTrans()
         ' This removes every row stored under the typed name. The grid is used only for the
@@ -348,7 +347,7 @@ hayerror:
     Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
         Dim f As Long
         Dim connectr As New ADODB.Connection
-        connectr.CursorLocation = 3
+        connectr.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         connectr.Open(NombreCONEXION & NombreBDROL & CONTRASEÑABDROL)
         ' Each configurarol row is updated by the concept in column 0, using the number in column
         ' 1. Val turns non-numeric text into 0, and a concept with no matching record updates

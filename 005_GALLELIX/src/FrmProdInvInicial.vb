@@ -57,7 +57,7 @@ Public Class FrmProdInvInicial
             End If
         End If
         Dim adoConnS1 As New ADODB.Connection
-        adoConnS1.CursorLocation = 3
+        adoConnS1.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         adoConnS1.Open(NombreCONEXION & NombreBD & contraseñabd)
         adoPrimaryRS = New ADODB.Recordset
         Try
@@ -85,7 +85,7 @@ Public Class FrmProdInvInicial
         Me.Left = 1
         CargarCategorias()
         Dim adoConnS1 As New ADODB.Connection
-        adoConnS1.CursorLocation = 3
+        adoConnS1.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         adoConnS1.Open(NombreCONEXION & NombreBD & contraseñabd)
         ' Pipes separate the four columns, and each header text's length sets the column width.
         grilla.FormatString = "BODEGA |CODIGO                             |DESCRIPCION                                                               |STOCK INICIAL "
@@ -113,7 +113,7 @@ Public Class FrmProdInvInicial
         On Error GoTo ErrGuardar
 
         Dim adoConnS11 As New ADODB.Connection
-        adoConnS11.CursorLocation = 3
+        adoConnS11.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         adoConnS11.Open(NombreCONEXION & NombreBD & contraseñabd)
 
         ' Row 0 is the header. Val turns an empty cell into 0 and reads only the leading number,
@@ -125,7 +125,7 @@ Public Class FrmProdInvInicial
         adoConnS11.Close()
         PasarKardexDeB1aB2()
         adoConnS11 = New ADODB.Connection
-        adoConnS11.CursorLocation = 3
+        adoConnS11.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         adoConnS11.Open(NombreCONEXION & NombreBDKAR & CONTRASEÑABDKAR)
         If TipoBase = "ACCESS" Then
             ' Access needs the multi-table UPDATE syntax, and SQL Server needs UPDATE ... FROM.
@@ -138,7 +138,7 @@ Public Class FrmProdInvInicial
         End If
         adoConnS11.Close()
         adoConnS11 = New ADODB.Connection
-        adoConnS11.CursorLocation = 3
+        adoConnS11.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         adoConnS11.Open(NombreCONEXION & NombreBDKAR & CONTRASEÑABDKAR)
         ' SELECT INTO fails if the target table already exists, so the table is dropped first.
         On Error Resume Next
@@ -155,7 +155,7 @@ Public Class FrmProdInvInicial
         End If
         adoConnS11.Close()
         adoConnS11 = New ADODB.Connection
-        adoConnS11.CursorLocation = 3
+        adoConnS11.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         adoConnS11.Open(NombreCONEXION & NombreBD & contraseñabd)
         ' productos1 is dropped for the same reason before it is rebuilt from the ledger
         ' database's productos.
@@ -164,7 +164,7 @@ Public Class FrmProdInvInicial
         On Error GoTo ErrGuardar
         adoConnS11.Close()
         adoConnS11 = New ADODB.Connection
-        adoConnS11.CursorLocation = 3
+        adoConnS11.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         adoConnS11.Open(NombreCONEXION & NombreBDKAR & CONTRASEÑABDKAR)
         If TipoBase = "ACCESS" Then
             ' On Access the [;DATABASE=...] target writes productos1 into the main database file
@@ -175,7 +175,7 @@ Public Class FrmProdInvInicial
         End If
         adoConnS11.Close()
         adoConnS11 = New ADODB.Connection
-        adoConnS11.CursorLocation = 3
+        adoConnS11.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         adoConnS11.Open(NombreCONEXION & NombreBD & contraseñabd)
         If TipoBase = "ACCESS" Then
             ' Copies the recomputed stock back into the main productos, matched on code and
@@ -197,7 +197,7 @@ ErrGuardar:
     Sub CargarCategorias()
         Dim adoprimaryrs As ADODB.Recordset
         Dim adoconns2 As New ADODB.Connection
-        adoconns2.CursorLocation = 3
+        adoconns2.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         adoconns2.Open(NombreCONEXION & NombreBD & contraseñabd)
         adoprimaryrs = New ADODB.Recordset
         ' Forward-only, read-only cursor, enough for a single pass.

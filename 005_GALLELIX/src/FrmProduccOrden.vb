@@ -85,8 +85,8 @@ Public Class FrmProduccOrden
         End If
 
         Dim conx As New ADODB.Connection
-        ' 3 is a client-side cursor. The Open calls below pass forward-only, read-only recordsets.
-        conx.CursorLocation = 3 'aqui activamos el KIT DE FILAS
+        ' The Open calls below pass forward-only, read-only recordsets.
+        conx.CursorLocation = ADODB.CursorLocationEnum.adUseClient 'aqui activamos el KIT DE FILAS
         conx.Open(NombreCONEXION & NombreBD & contraseñabd)
 
         Dim RSEXISTE As ADODB.Recordset
@@ -256,7 +256,7 @@ Public Class FrmProduccOrden
 
     Sub NumeroOrden()
         Dim conx As New ADODB.Connection
-        conx.CursorLocation = 3 'aqui activamos el KIT DE FILAS
+        conx.CursorLocation = ADODB.CursorLocationEnum.adUseClient 'aqui activamos el KIT DE FILAS
         conx.Open(NombreCONEXION & NombreBD & contraseñabd)
         Dim numero As Long = 0
         Dim rs As ADODB.Recordset
@@ -366,7 +366,7 @@ Public Class FrmProduccOrden
     End Sub
     Sub PresentarProdterm()
         Dim conx As New ADODB.Connection
-        conx.CursorLocation = 3 'aqui activamos el KIT DE FILAS
+        conx.CursorLocation = ADODB.CursorLocationEnum.adUseClient 'aqui activamos el KIT DE FILAS
         conx.Open(NombreCONEXION & NombreBD & contraseñabd)
         Dim rs As ADODB.Recordset
         rs = New ADODB.Recordset
@@ -476,7 +476,7 @@ Public Class FrmProduccOrden
     ''' </summary>
     Public Sub PresentarOrden(ByVal numeroOrden As String)
         Dim conx As New ADODB.Connection
-        conx.CursorLocation = 3 'aqui activamos el KIT DE FILAS
+        conx.CursorLocation = ADODB.CursorLocationEnum.adUseClient 'aqui activamos el KIT DE FILAS
         conx.Open(NombreCONEXION & NombreBD & contraseñabd)
 
         Dim rs As ADODB.Recordset
@@ -582,7 +582,7 @@ Public Class FrmProduccOrden
             End If
             If MsgBox("DESEA ELIMINAR AL DOCUMENTO " & Val(txtnumero.Text), MsgBoxStyle.YesNo, "Proceso") = MsgBoxResult.Yes Then
                 Dim conx As New ADODB.Connection
-                conx.CursorLocation = 3 'aqui activamos el KIT DE FILAS
+                conx.CursorLocation = ADODB.CursorLocationEnum.adUseClient 'aqui activamos el KIT DE FILAS
                 conx.Open(NombreCONEXION & NombreBD & contraseñabd)
 
                 Try
@@ -707,7 +707,7 @@ Public Class FrmProduccOrden
         'formula cero de cada codigo query que retornara registros de la formulacion de cada producto
         Dim rspt, rsvalorreal As ADODB.Recordset
         Dim totalcostoMprima As Double
-        conx.CursorLocation = 3 'aqui activamos el KIT DE FILAS
+        conx.CursorLocation = ADODB.CursorLocationEnum.adUseClient 'aqui activamos el KIT DE FILAS
         conx.Open(NombreCONEXION & NombreBD & contraseñabd)
         'producto terminado
         rspt = New ADODB.Recordset
@@ -797,7 +797,7 @@ Public Class FrmProduccOrden
         'presenta MATERIAS PRIMAS en la grilla pero asocia al producto terminado
         gmprima.Visible = False
         Dim conx As New ADODB.Connection
-        conx.CursorLocation = 3 'aqui activamos el KIT DE FILAS
+        conx.CursorLocation = ADODB.CursorLocationEnum.adUseClient 'aqui activamos el KIT DE FILAS
         conx.Open(NombreCONEXION & NombreBD & contraseñabd)
         gmprima.Rows = 1
 
@@ -870,7 +870,7 @@ Public Class FrmProduccOrden
         Dim rs As ADODB.Recordset
         Dim rs2 As ADODB.Recordset
         Dim conx As New ADODB.Connection
-        conx.CursorLocation = 3 'aqui activamos el KIT DE FILAS
+        conx.CursorLocation = ADODB.CursorLocationEnum.adUseClient 'aqui activamos el KIT DE FILAS
         conx.Open(NombreCONEXION & NombreBD & contraseñabd)
         Dim consulta As String = ""
         ' The work table is emptied before every check. This happens outside any transaction.

@@ -26,7 +26,7 @@ Partial Public Class FrmSRIunirempresas
 
         cadbase1 = "Provider=MSDataShape;DSN=" & NOMBREODBC & "99;uid=" & ODBCUID & ";pwd=" & ODBCCLAVE
         connbase2 = New ADODB.Connection
-        connbase2.CursorLocation = 3
+        connbase2.CursorLocation = CursorLocationEnum.adUseClient
 
         'abrir otra conexcion a la base de datos local secundaria
         connbase2.Open("Provider=MSDataShape;DSN=" & NOMBREODBC & EncontrarNumeroLocal(cmblocal1.Text) & ";uid=" & ODBCUID & ";pwd=" & ODBCCLAVE)
@@ -43,7 +43,7 @@ Partial Public Class FrmSRIunirempresas
             connbase2.Close()
 
             connbase2 = New ADODB.Connection
-            connbase2.CursorLocation = 3
+            connbase2.CursorLocation = CursorLocationEnum.adUseClient
 
             'abrir otra conexcion a la base de datos local secundaria
             connbase2.Open("Provider=MSDataShape;DSN=" & NOMBREODBC & EncontrarNumeroLocal(cmblocal2.Text) & ";uid=" & ODBCUID & ";pwd=" & ODBCCLAVE)
@@ -64,13 +64,13 @@ Partial Public Class FrmSRIunirempresas
             RStempcontadependiente = New ADODB.Recordset
             connbase2.Close()
             connbase2 = New ADODB.Connection
-            connbase2.CursorLocation = 3
+            connbase2.CursorLocation = CursorLocationEnum.adUseClient
             connbase2.Open("Provider=MSDataShape;DSN=" & NOMBREODBC & EncontrarNumeroLocal(cmblocal1.Text) & ";uid=" & ODBCUID & ";pwd=" & ODBCCLAVE)
             RStempcontadependiente.Open("select * from CIERRES", connbase2, CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
             While RStempcontadependiente.EOF = False
 
                 connbase1 = New ADODB.Connection
-                connbase1.CursorLocation = 3
+                connbase1.CursorLocation = CursorLocationEnum.adUseClient
 
                 'abrir otra conexcion a la base de datos local secundaria
                 connbase1.Open("Provider=MSDataShape;DSN=" & NOMBREODBC & EncontrarNumeroLocal(cmblocal2.Text) & ";uid=" & ODBCUID & ";pwd=" & ODBCCLAVE)
@@ -97,7 +97,7 @@ Partial Public Class FrmSRIunirempresas
 
         If chkcontable.Checked = True Then
             connbase1 = New ADODB.Connection
-            connbase1.CursorLocation = 3
+            connbase1.CursorLocation = CursorLocationEnum.adUseClient
 
             'abrir otra conexcion a la base de datos local secundaria
             connbase1.Open(cadbase1)
@@ -109,7 +109,7 @@ Partial Public Class FrmSRIunirempresas
 
 
             connbase2 = New ADODB.Connection
-            connbase2.CursorLocation = 3
+            connbase2.CursorLocation = CursorLocationEnum.adUseClient
             'abrir otra conexcion a la base de datos local secundaria
             connbase2.Open("Provider=MSDataShape;DSN=" & NOMBREODBC & EncontrarNumeroLocal(cmblocal1.Text) & ";uid=" & ODBCUID & ";pwd=" & ODBCCLAVE)
 
@@ -157,7 +157,7 @@ Partial Public Class FrmSRIunirempresas
             connbase2.Close()
 
             connbase2 = New ADODB.Connection
-            connbase2.CursorLocation = 3
+            connbase2.CursorLocation = CursorLocationEnum.adUseClient
             'abrir otra conexcion a la base de datos local secundaria
             connbase2.Open("Provider=MSDataShape;DSN=" & NOMBREODBC & EncontrarNumeroLocal(cmblocal2.Text) & ";uid=" & ODBCUID & ";pwd=" & ODBCCLAVE)
 
@@ -208,7 +208,7 @@ Partial Public Class FrmSRIunirempresas
         Button1.Text = "Procesando Informacion"
 
         cignorar = New ADODB.Connection
-        cignorar.CursorLocation = 3
+        cignorar.CursorLocation = CursorLocationEnum.adUseClient
 
         'abrir otra conexcion a la base de datos local secundaria
         cignorar.Open(cadbase1)
@@ -237,7 +237,7 @@ Partial Public Class FrmSRIunirempresas
         '=================================== SUCURSALES/LOCAL 1 ==============================
         '=====================================================================================
         connbase2 = New ADODB.Connection
-        connbase2.CursorLocation = 3
+        connbase2.CursorLocation = CursorLocationEnum.adUseClient
 
         'abrir otra conexcion a la base de datos local secundaria
         connbase2.Open("Provider=MSDataShape;DSN=" & NOMBREODBC & EncontrarNumeroLocal(cmblocal1.Text) & ";uid=" & ODBCUID & ";pwd=" & ODBCCLAVE)
@@ -477,7 +477,7 @@ Partial Public Class FrmSRIunirempresas
         '=================================== SUCURSALES/LOCAL 2 ==============================
         '=====================================================================================
         connbase2 = New ADODB.Connection
-        connbase2.CursorLocation = 3
+        connbase2.CursorLocation = CursorLocationEnum.adUseClient
 
         'abrir otra conexcion a la base de datos local secundaria
         connbase2.Open("Provider=MSDataShape;DSN=" & NOMBREODBC & EncontrarNumeroLocal(cmblocal2.Text) & ";uid=" & ODBCUID & ";pwd=" & ODBCCLAVE)

@@ -31,7 +31,7 @@ Partial Public Class FrmVentaNC
         BorrarTabla()
 
         CON = New ADODB.Connection
-        CON.CursorLocation = 3
+        CON.CursorLocation = ADODB.CursorLocationEnum.adUseClient
 
         CON.Open(NombreCONEXION & NombreBD & contraseñabd)
         Try
@@ -206,7 +206,7 @@ Partial Public Class FrmVentaNC
         Dim CON As ADODB.Connection
 
         CON = New ADODB.Connection
-        CON.CursorLocation = 3
+        CON.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         CON.Open(NombreCONEXION & NombreBD & contraseñabd)
         CON.Execute("drop table productosFactura")
         CON.Execute("drop table OTRASNOTASCREDITO")

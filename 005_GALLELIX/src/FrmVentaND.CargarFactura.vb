@@ -27,7 +27,7 @@ Partial Public Class FrmVentaND
         ' them and cannot run while they still exist.
         BorrarTabla()
         con = New Connection
-        con.CursorLocation = 3
+        con.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         con.Open(NombreCONEXION & NombreBD & contraseñabd)
         If TipoBase = "ACCESS" Then
             ' The comparisons on bodegac, contado, credito and descuento below expect a value, so
@@ -171,7 +171,7 @@ Partial Public Class FrmVentaND
         ' On Error Resume Next lets the drops run when the tables do not exist yet.
         On Error Resume Next
         con = New Connection
-        con.CursorLocation = 3
+        con.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         con.Open(NombreCONEXION & NombreBD & contraseñabd)
         con.Execute("drop table productosFactura")
         con.Execute("drop table OTRASNOTASCREDITO")

@@ -11,7 +11,7 @@ Partial Public Class FrmVentaNuevo
         End If
         Dim CCLIENTE As New ADODB.Connection
         Dim CTRANSAC As ADODB.Recordset
-        CCLIENTE.CursorLocation = 3
+        CCLIENTE.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         CCLIENTE.Open(NombreCONEXION + NombreBD + contraseñabd)
         ' This keeps only the header row and drops rows from any earlier run.
         FrmPantallaCuentaCli.grilla.Rows = 1

@@ -12,10 +12,9 @@ Partial Public Class FrmVentaNuevo
 
     Sub CargarDatosProforma(ByVal NUMERO As String)
         Dim VCONEXION As New ADODB.Connection
-        ' 3 is adUseClient.
         ' Single quotes are doubled so values can sit inside SQL string
         ' literals.
-        VCONEXION.CursorLocation = 3
+        VCONEXION.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         VCONEXION.Open(Mdlprincipal.NombreCONEXION & Mdlprincipal.NombreBD & Mdlprincipal.contraseñabd)
         Dim reg As New ADODB.Recordset
         Dim reg2 As ADODB.Recordset
@@ -127,7 +126,7 @@ Partial Public Class FrmVentaNuevo
         txtanticipo.Text = ""
         txtanticipo.BackColor = Color.White
         Dim VCONEXION As New ADODB.Connection
-        VCONEXION.CursorLocation = 3
+        VCONEXION.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         VCONEXION.Open(NombreCONEXION & NombreBD & contraseñabd)
         txtanticipo.BackColor = Color.White
 
@@ -162,7 +161,7 @@ Partial Public Class FrmVentaNuevo
 
     Function PresentarAnticipoCliente() As Double
         Dim VCONEXION As New ADODB.Connection
-        VCONEXION.CursorLocation = 3
+        VCONEXION.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         VCONEXION.Open(NombreCONEXION & NombreBD & contraseñabd)
         txtanticipo.BackColor = Color.White
 
@@ -424,7 +423,7 @@ Partial Public Class FrmVentaNuevo
     Sub cargarNEPendientesSeñaladas()
         Dim VCONEXION As New ADODB.Connection
 
-        VCONEXION.CursorLocation = 3
+        VCONEXION.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         VCONEXION.Open(NombreCONEXION & NombreBD & contraseñabd)
         Dim reg, reg3 As ADODB.Recordset 'Objeto de tipo ADODB.Recordset
         g.Rows = 1
@@ -475,7 +474,7 @@ Partial Public Class FrmVentaNuevo
         If cmbtipodoc.Text <> "FACTURA" Then Exit Sub
         Dim VCONEXION As New ADODB.Connection
         Dim reg As ADODB.Recordset 'Objeto de tipo ADODB.Recordset
-        VCONEXION.CursorLocation = 3
+        VCONEXION.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         VCONEXION.Open(NombreCONEXION & NombreBD & contraseñabd)
         chkseleccNE.Visible = False
         reg = New ADODB.Recordset

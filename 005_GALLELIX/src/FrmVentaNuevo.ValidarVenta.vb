@@ -234,8 +234,7 @@ Partial Public Class FrmVentaNuevo
             End If
         End If
         cn = New ADODB.Connection
-        ' 3 is adUseClient, a client-side cursor.
-        cn.CursorLocation = 3
+        cn.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         cn.Open(NombreCONEXION + NombreBD + contraseñabd)
 
         If Val(Me.txtporcrenta.Text) <> 0 Then

@@ -93,8 +93,8 @@ Partial Public Class FrmVentaRep
         oExcel.selection.NumberFormat = "@"
 
         cn = New ADODB.Connection
-        ' 3 is adUseClient. The recordsets below open forward-only and read-only.
-        cn.CursorLocation = 3
+        ' The recordsets below open forward-only and read-only.
+        cn.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         cn.Open(Mdlprincipal.NombreCONEXION & Mdlprincipal.NombreBD & Mdlprincipal.contraseñabd)
         Try
         ' Row 2 holds the headers. The counter is raised before each write, so data starts at row

@@ -79,8 +79,8 @@ Partial Public Class FrmVentaRep
         cmbmes.Items.Add("DICIEMBRE")
 
         Dim cx As New ADODB.Connection
-        ' 3 is adUseClient, so the recordset is buffered on the client.
-        cx.CursorLocation = 3
+        ' The recordset is buffered on the client.
+        cx.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         ' The connection string is the three globals joined in this order, with no separators
         ' added.
         cx.Open(NombreCONEXION & NombreBD & contraseñabd)

@@ -24,8 +24,7 @@ Public Class Frm_antiguedad_producto_sin_venta
         Dim f As Integer
         Dim fechaminima As Date
 
-        ' 3 selects a client-side cursor.
-        cn.CursorLocation = 3
+        cn.CursorLocation = ADODB.CursorLocationEnum.adUseClient
 
         If TipoBase = "ACCESS" Then
             cn.Open(NombreCONEXION & NombreBD & contraseñabd)

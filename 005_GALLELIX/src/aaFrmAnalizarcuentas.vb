@@ -8,8 +8,8 @@ Public Class aaFrmAnalizarcuentas
 
         Dim CN As New ADODB.Connection
 
-        ' 3 is adUseClient, so recordsets are buffered on the client.
-        CN.CursorLocation = 3
+        ' Recordsets are buffered on the client.
+        CN.CursorLocation = ADODB.CursorLocationEnum.adUseClient
 
         CN.Open(NombreCONEXION & NombreBDCON & CONTRASEÑABDCON)
 
@@ -122,7 +122,7 @@ Public Class aaFrmAnalizarcuentas
             If TipoBase = "SQL" Then
                 'analizar registros en enc y cv q no esten en ventas
                 CN = New ADODB.Connection
-                CN.CursorLocation = 3
+                CN.CursorLocation = ADODB.CursorLocationEnum.adUseClient
                 CN.Open(NombreCONEXION & NombreBDCON & CONTRASEÑABDCON)
 
                 rs = New ADODB.Recordset
@@ -169,7 +169,7 @@ Public Class aaFrmAnalizarcuentas
         Dim Mcuenta, mcuentapadre As Object
         Dim cn As New ADODB.Connection
         Dim mtitular As String, mresumen As String
-        cn.CursorLocation = 3
+        cn.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         cn.Open(NombreCONEXION & NombreBDCON & CONTRASEÑABDCON)
         Dim rs0 As New ADODB.Recordset
 
@@ -239,7 +239,7 @@ Public Class aaFrmAnalizarcuentas
         Dim c As New ADODB.Connection
         Dim rs, rs2 As ADODB.Recordset
         Dim canta As Long
-        c.CursorLocation = 3
+        c.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         c.Open(NombreCONEXION & NombreBDCON & CONTRASEÑABDCON)
         c.Execute("drop table tdiarios")
         ' tdiarios is rebuilt on each run. A journal is balanced when its signed valor sums to
