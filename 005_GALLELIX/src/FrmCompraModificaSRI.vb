@@ -254,7 +254,7 @@ Public Class FrmCompraModificaSRI
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Dim Cn As ADODB.Connection, i, sql
-        If MsgBox("Desea guardar los cambios", 4 + 64, "Informacion") = vbNo Then Exit Sub
+        If MsgBox("Desea guardar los cambios", vbYesNo + vbInformation, "Informacion") = vbNo Then Exit Sub
         Cn = New ADODB.Connection
         Cn.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         Cn.Open(NombreCONEXION + NombreBD + contraseñabd)
@@ -342,7 +342,7 @@ Public Class FrmCompraModificaSRI
         Next
         Cn.Close()
 
-        MsgBox("Cambios guardados con exito", 64, "Informacion")
+        MsgBox("Cambios guardados con exito", vbInformation, "Informacion")
     End Sub
     ''' <summary>
     ''' Copy buffer for F4. It is empty until a cell is double-clicked.

@@ -181,7 +181,7 @@ Partial Public Class FrmCompraNC
             Exit Sub
         End If
         If VerificarCierre(Year(DateValue(dtfecha.Value))) = 1 Then
-            MsgBox("Este año esta cerrado, IMPOSIBLE CONTINUAR", 64, "INFORMACION")
+            MsgBox("Este año esta cerrado, IMPOSIBLE CONTINUAR", vbInformation, "INFORMACION")
             Exit Sub
         End If
         ' A zero total or an empty RUC stops the save with no message; only the focus moves.

@@ -93,8 +93,7 @@ Partial Public Class FrmContaCompr
         dir_comprobantes.ShowDialog()
         If dir_comprobantes.SelectedPath = "" Then
             Dim resp As Integer = MsgBox("Desea eliminar el link a la red para los documentos relacionados JPG?", MsgBoxStyle.YesNo)
-            ' 6 is the Yes result.
-            If resp = 6 Then
+            If resp = MsgBoxResult.Yes Then
                 btn_configurar_red.BackColor = Color.Gray
                 SaveSetting(NOMBREINFACO, "PATHRED", "COMPROBANTES_FISICOS", "")
             End If

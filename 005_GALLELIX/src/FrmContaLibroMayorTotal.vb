@@ -33,9 +33,9 @@ Public Class FrmContaLibroMayorTotal
         Dim rec, rec1 As ADODB.Recordset
         Dim con As ADODB.Connection
         respuesta = MsgBox("Este proceso puede tomar algun tiempo debido a la cantidad de registros ¿desea continuar?", MsgBoxStyle.YesNo)
-        ' MsgBox returns 7 for No and 6 for Yes. Button3 is enabled again here so the list can be
+        ' Button3 is enabled again here so the list can be
         ' requested later.
-        If respuesta = 7 Then
+        If respuesta = MsgBoxResult.No Then
             Button3.Enabled = True
             Exit Sub
         End If
@@ -67,7 +67,7 @@ Public Class FrmContaLibroMayorTotal
         con.Close()
 
         respuesta = MsgBox("Existen cuentas con saldo actual cero ¿desea eliminarlas del listado?", MsgBoxStyle.YesNo)
-        If respuesta = 6 Then
+        If respuesta = MsgBoxResult.Yes Then
             ' The loop runs backwards so removing a row does not shift the rows still to be
             ' visited.
             For rg = g.Rows.Count - 1 To 0 Step -1

@@ -375,8 +375,7 @@ Public Class FrmProvNuevo
                 If Len(txtci1.Text) = 10 Or Len(txtci1.Text) = 13 Then
                     Dim resp As Integer
                     resp = MsgBox("El ruc o cedula estan incorrectos para rucs antiguos, ¿Desea continuar?", MsgBoxStyle.YesNo)
-                    ' 7 is the value MsgBox returns for No.
-                    If resp = 7 Then
+                    If resp = MsgBoxResult.No Then
                         MsgBox("RUC/CI mal ingresado...", MsgBoxStyle.Critical, "Informacion")
                         Exit Sub
                     End If

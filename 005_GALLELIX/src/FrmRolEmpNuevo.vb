@@ -71,7 +71,7 @@ Public Class FrmRolEmpNuevo
         End If
         nombre = "" : codigo = ""
         If Trim(txtnombre.Text) = "" Then
-            MsgBox("Ingrese nombre ", 16, "Error")
+            MsgBox("Ingrese nombre ", MsgBoxStyle.Critical, "Error")
             Exit Sub
         Else
             ' The options are hidden. Designer defaults leave option1 checked, so this is normally
@@ -92,7 +92,7 @@ Public Class FrmRolEmpNuevo
                     cnn.Execute("insert into Personal(Codigo,Nombre,EstadoCivil,TipoSangre,Direccion,DireccionNum,Ciudad,Provincia,Telefono,celular,tipocedopas,Cedula,Sexo,FechaNacimiento,Ahorro,Estado,Planillas,Categoria,Cargo,NumeroIess,CargoIess,FechaIngreso,FechaSalida,CodigoIESS,PrestamoHipotecario,PrestamoQuirografario,PrestamoCajaAhorros,aporta,RetencionJudicial,Gastosrepresentacion,AÑOSTRABAJADOS,FONDODERESERVASiNo,sistemasalarioneto,sueldo,inactivo,cargas,acumulafreserva,acumulaxiii,acumulaxiv,apellidos,nombres) values ('" & Comillas(txtcodigo.Text) & "','" & Comillas(txtnombre.Text) & "','" & Comillas(cmbestadocivil.Text) & "','" & Comillas(cmbsangre.Text) & "','" & Comillas(txtdireccion.Text) & " ','" & Comillas(txtnumcalle.Text) & " ','" & Comillas(txtciudad.Text) & " ','" & Comillas(txtprovincia.Text) & " ','" & Comillas(txttelefono.Text) & " ','" & Comillas(txtcelular.Text) & " '," & tipocedopas & ",'" & Comillas(txtcedula.Text) & "','" & Comillas(cmbsexo.Text) & "'," & sigfech & Format(dtfechanacimiento.Value, FORMATF) & sigfech & "," & ahorro & "," & estado & "," & planillas & ",'" & Comillas(cmbcategoria.Text) & " ','" & Comillas(txtcargo.Text) & "','" & IIf(txtnumafiliacion.Text = "", ".", Comillas(txtnumafiliacion.Text)) & "','" & Comillas(txtcargo.Text) & "'," & sigfech & Format(dtfechaingreso.Value, FORMATF) & sigfech & "," & sigfech & Format(dtfechasalida.Value, FORMATF) & sigfech & ",'" & nombre & " '," & prestamohipotecario & "," & prestamoquirografario & "," & prestamocajaahorros & "," & aporta & "," & retencionjudicial & "," & gastosrepresentacion & "," & anostrabajados & "," & fondoreserva & "," & sistemasalarioneto & "," & Val(txtsueldo.Text) & "," & Val(chkinactivo.Checked) & "," & Val(cmbcargas.Text) & "," & Val(chkacumulafr.Checked) & "," & Val(chkacumulaxiii.Checked) & "," & Val(chkacumulaxiv.Checked) & ",'" & Comillas(txtapellidos.Text) & "','" & Comillas(txtnombres.Text) & "')")
                     cnn.CommitTrans()
                     cnn.Close()
-                    MsgBox("Empleado Registrado", 64, "Informacion")
+                    MsgBox("Empleado Registrado", MsgBoxStyle.Information, "Informacion")
                     ' The audit entry is written only after the commit and close have succeeded.
                     RegistrarAuditoria(txtcodigo.Text, "REGISTRO DE EMPLEADO", "PERSONAL", usuario)
                 Else
@@ -104,7 +104,7 @@ Public Class FrmRolEmpNuevo
                     cnn.Execute("update Personal set apellidos='" & Comillas(txtapellidos.Text) & "',nombres='" & Comillas(txtnombres.Text) & "',acumulafreserva=" & Val(chkacumulafr.Checked) & ",acumulaxiii=" & Val(chkacumulaxiii.Checked) & ",acumulaxiv=" & Val(chkacumulaxiv.Checked) & ",cargas=" & Val(cmbcargas.Text) & ",inactivo=" & Val(chkinactivo.Checked) & ",Nombre='" & Comillas(txtnombre.Text) & "',EstadoCivil='" & Comillas(cmbestadocivil.Text) & "',TipoSangre='" & Comillas(cmbsangre.Text) & "',Direccion='" & Comillas(txtdireccion.Text) & "',DireccionNum='" & Comillas(txtnumcalle.Text) & "',Ciudad='" & Comillas(txtciudad.Text) & " ',Provincia='" & Comillas(txtprovincia.Text) & "',Telefono='" & Comillas(txttelefono.Text) & "',celular='" & Comillas(txtcelular.Text) & "',tipocedopas=" & tipocedopas & ",Cedula='" & Comillas(txtcedula.Text) & "',Sexo='" & Comillas(cmbsexo.Text) & "',FechaNacimiento=" & sigfech & Format(dtfechanacimiento.Value, FORMATF) & sigfech & ",Ahorro=0,Estado=0,Planillas=0,Categoria='" & Comillas(cmbcategoria.Text) & "',Cargo='" & Comillas(txtcargo.Text) & "',NumeroIess='" & Comillas(txtnumafiliacion.Text) & "',CargoIess='" & Comillas(txtcargo.Text) & "',FechaIngreso=" & sigfech & Format(dtfechaingreso.Value, FORMATF) & sigfech & ",FechaSalida=" & sigfech & Format(dtfechasalida.Value, FORMATF) & sigfech & ",CodigoIESS='1',PrestamoHipotecario=0,PrestamoQuirografario=0,PrestamoCajaAhorros=0,aporta=0,RetencionJudicial=0,Gastosrepresentacion=0,AÑOSTRABAJADOS=0,FONDODERESERVASiNo=0,sistemasalarioneto=" & sistemasalarioneto & ",sueldo=" & Val(txtsueldo.Text) & " where codigo='" & Comillas(txtcodigo.Text) & "'")
                     cnn.CommitTrans()
                     cnn.Close()
-                    MsgBox("Actualizado", 64, "Informacion")
+                    MsgBox("Actualizado", MsgBoxStyle.Information, "Informacion")
                     RegistrarAuditoria(txtcodigo.Text, "ACTUALIZACION DE EMPLEADO", "PERSONAL", usuario)
                 End If
 
@@ -264,7 +264,7 @@ Public Class FrmRolEmpNuevo
 
         ' Only ADMINISTRADOR may delete, regardless of whether the button is enabled.
         If TIPOUSUARIO <> "ADMINISTRADOR" Then
-            MsgBox("Accion a realizar no esta permitido por el usuario " & usuario, 64, "Nivel de Seguridad")
+            MsgBox("Accion a realizar no esta permitido por el usuario " & usuario, MsgBoxStyle.Information, "Nivel de Seguridad")
             Exit Sub
         End If
 

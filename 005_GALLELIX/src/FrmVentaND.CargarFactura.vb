@@ -218,23 +218,22 @@ Partial Public Class FrmVentaND
     End Sub
 
     Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
-        ' 6 is the value MsgBox returns for Yes.
-        If MsgBox("IMPRIMIR Nota Credito DE " & cmbtipodoc.Text, MsgBoxStyle.Information Or MsgBoxStyle.YesNo, "Ingreso") = 6 Then
+        If MsgBox("IMPRIMIR Nota Credito DE " & cmbtipodoc.Text, MsgBoxStyle.Information Or MsgBoxStyle.YesNo, "Ingreso") = MsgBoxResult.Yes Then
         End If
     End Sub
 
     Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
-        If MsgBox("IMPRIMIR Nota Credito DE " & cmbtipodoc.Text, MsgBoxStyle.Information Or MsgBoxStyle.YesNo, "Ingreso") = 6 Then
+        If MsgBox("IMPRIMIR Nota Credito DE " & cmbtipodoc.Text, MsgBoxStyle.Information Or MsgBoxStyle.YesNo, "Ingreso") = MsgBoxResult.Yes Then
         End If
     End Sub
 
     Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button19.Click
-        If MsgBox("IMPRIMIR Nota Credito DE " & cmbtipodoc.Text, MsgBoxStyle.Information Or MsgBoxStyle.YesNo, "Ingreso") = 6 Then
+        If MsgBox("IMPRIMIR Nota Credito DE " & cmbtipodoc.Text, MsgBoxStyle.Information Or MsgBoxStyle.YesNo, "Ingreso") = MsgBoxResult.Yes Then
         End If
     End Sub
 
     Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button21.Click
-        If MsgBox("IMPRIMIR Nota Credito DE " & cmbtipodoc.Text, MsgBoxStyle.Information Or MsgBoxStyle.YesNo, "Ingreso") = 6 Then
+        If MsgBox("IMPRIMIR Nota Credito DE " & cmbtipodoc.Text, MsgBoxStyle.Information Or MsgBoxStyle.YesNo, "Ingreso") = MsgBoxResult.Yes Then
         End If
     End Sub
 

@@ -284,12 +284,11 @@ Partial Public Class FrmVentaNuevo
         End If
 
         Dim iy As String
-        ' MsgBox returns 6 for Yes, 7 for No and 2 for Cancel.
         iy = MsgBox("Desea descontar del Total de la factura ?, si oprime no se descontara del subtotal del item seleccionado ", MsgBoxStyle.YesNoCancel, "Descuento por valor...")
 
 
-        If iy = 2 Then Exit Sub
-        If iy = 6 Then
+        If iy = MsgBoxResult.Cancel Then Exit Sub
+        If iy = MsgBoxResult.Yes Then
             Dim j2 As Double
             ' With Yes, the amount is treated as tax-inclusive. For example, a subtotal of 100
             ' with 12% IVA and an amount of 11.20 gives 11.2·100/112 = 10%.

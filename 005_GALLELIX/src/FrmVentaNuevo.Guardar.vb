@@ -146,8 +146,7 @@ Partial Public Class FrmVentaNuevo
             ' Only new saves ask about a date other than today.
             If DateValue(dtfecha.Value) <> DateValue(Date.Now) Then
                 resp = MsgBox("¿Esta seguro de guardar esta factura con fecha distinta a la actual?", MsgBoxStyle.YesNo)
-                ' 7 is the No answer of MsgBox.
-                If resp = 7 Then
+                If resp = vbNo Then
                     Exit Sub
                 End If
             End If
