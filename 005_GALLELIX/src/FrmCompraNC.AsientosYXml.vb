@@ -67,8 +67,7 @@ Partial Public Class FrmCompraNC
     End Sub
 
     Private Sub txtproveedor_KeyDown1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtproveedor.KeyDown
-        ' 112 is the F1 key code.
-        If e.KeyCode = 112 Then
+        If e.KeyCode = Keys.F1 Then
             PresentarLista("select ruc,nombre from proveedores order by nombre", "RUC                     |  NOMBRE                                                    ", NombreBD, contraseñabd)
             If CodigoSeleccionado <> "" Then
                 txtproveedor.Text = CodigoSeleccionado

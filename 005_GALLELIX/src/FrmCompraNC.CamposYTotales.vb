@@ -8,10 +8,10 @@ Partial Public Class FrmCompraNC
     Private Sub txtcodret_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtcodret.KeyDown
         Dim conE As ADODB.Connection
         Dim res As ADODB.Recordset
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             SendKeys.Send("{TAB}")
         End If
-        If e.KeyCode = 112 Then
+        If e.KeyCode = Keys.F1 Then
             ' The second column joins the percentage and the concept for display only. The
             ' selected value is the code.
             Call PresentarLista("select codigo,str(porcentaje)+'%-> ' +concepto from TablaRetencionesRenta order by codigo", "CODIGO   |  CONCEPTO                                                 ", NombreBD, contraseñabd)
@@ -37,7 +37,7 @@ Partial Public Class FrmCompraNC
     End Sub
 
     Private Sub txtcodsust_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtcodsust.KeyDown
-        If e.KeyCode = 112 Then
+        If e.KeyCode = Keys.F1 Then
             Call PresentarLista("select codigo,concepto from TablaCodigosSustento order by codigo", "CODIGO   |  CONCEPTO                                             ", NombreBD, contraseñabd)
             If CodigoSeleccionado <> "" Then
                 txtcodsust.Text = CodigoSeleccionado
@@ -46,7 +46,7 @@ Partial Public Class FrmCompraNC
     End Sub
 
     Private Sub TextBox19_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtbanco.KeyDown
-        If e.KeyCode = 112 Then
+        If e.KeyCode = Keys.F1 Then
             Call PresentarLista("select codigo,BANCO from BANCOS order by BANCO", "CODIGO   |  BANCO                            ", NombreBD, contraseñabd)
             If CodigoSeleccionado <> "" Then
                 txtbanco.Text = CodigoSeleccionado
@@ -55,7 +55,7 @@ Partial Public Class FrmCompraNC
     End Sub
 
     Private Sub txtcontado_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtcontado.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             SendKeys.Send("{TAB}")
         End If
     End Sub
@@ -455,7 +455,7 @@ Partial Public Class FrmCompraNC
 
     Private Sub txtproveedor_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         ' F1 opens the supplier lookup, keyed by RUC.
-        If e.KeyCode = 112 Then
+        If e.KeyCode = Keys.F1 Then
             Call PresentarLista("select ruc,nombre from proveedores order by nombre", "RUC                     |  NOMBRE                                                    ", NombreBD, contraseñabd)
             If CodigoSeleccionado <> "" Then
                 txtproveedor.Text = CodigoSeleccionado

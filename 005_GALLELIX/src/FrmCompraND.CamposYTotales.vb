@@ -11,7 +11,7 @@ Partial Public Class FrmCompraND
     Private Sub txtcodret_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtcodret.KeyDown
         Dim Op As ADODB.Connection
         Dim Rs As ADODB.Recordset
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Return Then
             System.Windows.Forms.SendKeys.Send("{TAB}")
         End If
         If e.KeyCode = Keys.F1 Then
@@ -57,7 +57,7 @@ Partial Public Class FrmCompraND
     End Sub
 
     Private Sub txtcontado_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtcontado.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Return Then
             System.Windows.Forms.SendKeys.Send("{TAB}")
         End If
     End Sub
@@ -254,7 +254,7 @@ Partial Public Class FrmCompraND
     End Sub
 
     Private Sub txtporcrenta_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtporcrenta.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Return Then
             System.Windows.Forms.SendKeys.Send("{TAB}")
         End If
     End Sub
@@ -267,7 +267,7 @@ Partial Public Class FrmCompraND
     End Sub
 
     Private Sub txtporciva_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtporciva.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Return Then
             System.Windows.Forms.SendKeys.Send("{TAB}")
         End If
     End Sub
@@ -286,25 +286,25 @@ Partial Public Class FrmCompraND
     End Sub
 
     Private Sub txtnum1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtnum1.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Return Then
             System.Windows.Forms.SendKeys.Send("{TAB}")
         End If
     End Sub
 
     Private Sub txtnum2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtnum2.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Return Then
             System.Windows.Forms.SendKeys.Send("{TAB}")
         End If
     End Sub
 
     Private Sub txtnum3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtnum3.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Return Then
             System.Windows.Forms.SendKeys.Send("{TAB}")
         End If
     End Sub
 
     Private Sub txtconcepto_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtconcepto.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Return Then
             System.Windows.Forms.SendKeys.Send("{TAB}")
         End If
     End Sub
@@ -314,19 +314,19 @@ Partial Public Class FrmCompraND
     End Sub
 
     Private Sub txtnombre_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtnombre.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Return Then
             System.Windows.Forms.SendKeys.Send("{TAB}")
         End If
     End Sub
 
     Private Sub txtdir_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtdir.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Return Then
             System.Windows.Forms.SendKeys.Send("{TAB}")
         End If
     End Sub
 
     Private Sub txttelf_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txttelf.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Return Then
             System.Windows.Forms.SendKeys.Send("{TAB}")
         End If
     End Sub
@@ -336,19 +336,19 @@ Partial Public Class FrmCompraND
     End Sub
 
     Private Sub txtautoriza_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtautoriza.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Return Then
             System.Windows.Forms.SendKeys.Send("{TAB}")
         End If
     End Sub
 
     Private Sub cmbplazo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbplazo.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Return Then
             System.Windows.Forms.SendKeys.Send("{TAB}")
         End If
     End Sub
 
     Private Sub txtcredito_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtcredito.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Return Then
             System.Windows.Forms.SendKeys.Send("{TAB}")
         End If
     End Sub

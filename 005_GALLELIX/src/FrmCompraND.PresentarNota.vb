@@ -163,8 +163,8 @@ Partial Public Class FrmCompraND
             End If
         End If
 
-        ' Key code 13 is Enter; only numeric text is passed on and converted to Long.
-        If e.KeyCode = 13 Then
+        ' On Enter, only numeric text is passed on and converted to Long.
+        If e.KeyCode = Keys.Enter Then
             If IsNumeric(txtnumero.Text) Then
                 PresentarND(txtnumero.Text)
             End If

@@ -334,10 +334,10 @@ Partial Public Class FrmContaCompr
     Private Sub txtbanco_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtbanco.KeyDown
         ' Enter moves to the next control, and F1 opens the bank list. The chosen code is then
         ' taken from CodigoSeleccionado.
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             SendKeys.Send("{TAB}")
         End If
-        If e.KeyCode = 112 Then
+        If e.KeyCode = Keys.F1 Then
             PresentarLista("select CODIGO,BANCO from BANCOS order by CODIGO", "CODIGO            |  BANCO                                ", NombreBD, contraseñabd)
             txtbanco.Text = CodigoSeleccionado
         End If

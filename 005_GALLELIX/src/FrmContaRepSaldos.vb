@@ -227,9 +227,9 @@ Public Class FrmContaRepSaldos
     Private Sub txtcuenta_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtcuenta.KeyDown
         Dim rs As ADODB.Recordset
         Dim miconexion As ADODB.Connection
-        ' Key code 112 is F1, the key shown next to the account box. It opens the list of main
+        ' F1 is the key shown next to the account box. It opens the list of main
         ' accounts (tipo = 'M').
-        If e.KeyCode = 112 Then
+        If e.KeyCode = Keys.F1 Then
             PresentarLista("select cuenta,nombrecuenta from cuentas where tipo='M' order by cuenta", "CUENTA                     |  NOMBRE DE CUENTA                                  ", NombreBDCON, CONTRASEÑABDCON)
             If CodigoSeleccionado <> "" Then
                 txtcuenta.Text = CodigoSeleccionado

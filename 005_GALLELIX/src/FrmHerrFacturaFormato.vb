@@ -2,12 +2,12 @@ Public Class FrmHerrFacturaFormato
 
     Private Sub FrmHerrFacturaFormato_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
 
-        ' Codes 38 and 40 are the Up and Down arrows. KeyPreview lets the form see them first, and
+        ' KeyPreview lets the form see the Up and Down arrows first, and
         ' each press moves the number box by one pixel.
-        If e.KeyCode = 38 Then
+        If e.KeyCode = Keys.Up Then
             txtnumero.Top = txtnumero.Top - 1
         End If
-        If e.KeyCode = 40 Then
+        If e.KeyCode = Keys.Down Then
             txtnumero.Top = txtnumero.Top + 1
         End If
 
