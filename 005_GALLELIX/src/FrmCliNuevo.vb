@@ -230,7 +230,7 @@ Partial Public Class FrmCliNuevo
     Private Sub txtci_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtci.KeyPress
 
         ' Only letters, digits and backspace can be typed into the ID.
-        If Char.IsLetter(e.KeyChar) = False And e.KeyChar <> Chr(8) And Char.IsNumber(e.KeyChar) = False Then
+        If Char.IsLetter(e.KeyChar) = False And e.KeyChar <> vbBack And Char.IsNumber(e.KeyChar) = False Then
             e.Handled = True
         End If
 

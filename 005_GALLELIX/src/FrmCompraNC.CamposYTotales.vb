@@ -61,11 +61,11 @@ Partial Public Class FrmCompraNC
     End Sub
 
     ''' <summary>
-    ''' Only digits, '.', '-' and Backspace get through. Setting Chr(0) discards any other key.
+    ''' Only digits, '.', '-' and Backspace get through. Setting vbNullChar discards any other key.
     ''' </summary>
     Private Sub txtcontado_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtcontado.KeyPress
-        If InStr(1, "0123456789.-" & Chr(8), e.KeyChar) = 0 Then
-            e.KeyChar = Chr(0)
+        If InStr(1, "0123456789.-" & vbBack, e.KeyChar) = 0 Then
+            e.KeyChar = vbNullChar
         End If
     End Sub
 

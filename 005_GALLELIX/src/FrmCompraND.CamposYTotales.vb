@@ -65,7 +65,7 @@ Partial Public Class FrmCompraND
     Private Sub txtcontado_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtcontado.KeyPress
         ' Only digits, ".", "-" and Backspace are accepted, one keystroke at a time. Other keys
         ' are swallowed by setting KeyChar to a null character.
-        If InStr(1, "0123456789.-" & Chr(8), e.KeyChar) = 0 Then
+        If InStr(1, "0123456789.-" & vbBack, e.KeyChar) = 0 Then
             e.KeyChar = vbNullChar
         End If
     End Sub

@@ -65,8 +65,8 @@ Partial Public Class FrmCompraNuevo1
     End Sub
 
     Private Sub txtcontado_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtcontado.KeyPress
-        If InStr(1, "0123456789.-" & Chr(8), e.KeyChar) = 0 Then
-            e.KeyChar = Chr(0)
+        If InStr(1, "0123456789.-" & vbBack, e.KeyChar) = 0 Then
+            e.KeyChar = vbNullChar
         End If
     End Sub
 

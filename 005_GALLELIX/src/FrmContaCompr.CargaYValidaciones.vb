@@ -79,12 +79,12 @@ Partial Public Class FrmContaCompr
         Dim saldo, mensaje
         Dim i
         saldo = 0
-        mensaje = "   SE CANCELARAN ABONOS DE: " & Chr(13)
+        mensaje = "   SE CANCELARAN ABONOS DE: " & vbCr
         ' Column 0 is the invoice, column 1 its balance and column 2 the amount paid. Only column
         ' 2 is summed.
         For i = 1 To GrillaCliProv.Rows - 1
             saldo = saldo + Val(GrillaCliProv.TextMatrix(i, 2))
-            mensaje = mensaje & " FACTURA ->" + GrillaCliProv.TextMatrix(i, 0) + " SALDO " + GrillaCliProv.TextMatrix(i, 1) + " ABONA-> " & GrillaCliProv.TextMatrix(i, 2) & Chr(13)
+            mensaje = mensaje & " FACTURA ->" + GrillaCliProv.TextMatrix(i, 0) + " SALDO " + GrillaCliProv.TextMatrix(i, 1) + " ABONA-> " & GrillaCliProv.TextMatrix(i, 2) & vbCr
         Next
         mensaje = mensaje & vbCrLf & vbCrLf & "         DESEA CONTINUAR"
 

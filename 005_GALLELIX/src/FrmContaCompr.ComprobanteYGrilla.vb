@@ -286,7 +286,7 @@ Partial Public Class FrmContaCompr
 
     Private Sub txtruc_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtruc.KeyPress
         ' Only letters, digits and backspace reach txtruc.
-        If Not Char.IsLetter(e.KeyChar) And Not e.KeyChar = ChrW(8) And Not Char.IsNumber(e.KeyChar) Then e.Handled = True
+        If Not Char.IsLetter(e.KeyChar) And Not e.KeyChar = vbBack And Not Char.IsNumber(e.KeyChar) Then e.Handled = True
     End Sub
 
     Private Sub txtruc_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtruc.TextChanged

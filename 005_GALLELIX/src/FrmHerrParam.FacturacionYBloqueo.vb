@@ -58,11 +58,11 @@ Partial Public Class FrmHerrParam
     End Sub
 
     ''' <summary>
-    ''' Only digits and backspace (Chr(8)) reach the box. Every other typed key is swallowed.
+    ''' Only digits and backspace reach the box. Every other typed key is swallowed.
     ''' </summary>
     Private Sub txtrucempresa_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtrucempresa.KeyPress
         If Not Char.IsNumber(e.KeyChar) Then
-            If e.KeyChar <> Chr(8) Then e.Handled = True
+            If e.KeyChar <> vbBack Then e.Handled = True
         End If
     End Sub
 
@@ -72,7 +72,7 @@ Partial Public Class FrmHerrParam
 
     Private Sub txtnombreempresa_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtnombreempresa.KeyPress
         ' Letters, digits, space and backspace are accepted. Every other key is swallowed.
-        If (Not (Char.IsLetter(e.KeyChar)) And (e.KeyChar) <> " ") And Not ((e.KeyChar = Chr(8))) And Not (Char.IsNumber(e.KeyChar)) Then
+        If (Not (Char.IsLetter(e.KeyChar)) And (e.KeyChar) <> " ") And Not ((e.KeyChar = vbBack)) And Not (Char.IsNumber(e.KeyChar)) Then
             e.Handled = True
         End If
     End Sub

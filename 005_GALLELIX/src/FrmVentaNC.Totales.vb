@@ -22,7 +22,7 @@ Partial Public Class FrmVentaNC
     Private Sub txtcontado_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtcontado.KeyPress
         ' Only digits, '.', '-' and Backspace get through. Any other key is blanked, but nothing
         ' stops a second '.' or '-'.
-        If InStr(1, "0123456789.-" & Chr(8), e.KeyChar) = 0 Then e.KeyChar = ""
+        If InStr(1, "0123456789.-" & vbBack, e.KeyChar) = 0 Then e.KeyChar = ""
     End Sub
 
     Private Sub g_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles g.KeyPressEvent

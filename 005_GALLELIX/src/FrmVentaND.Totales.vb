@@ -16,7 +16,7 @@ Partial Public Class FrmVentaND
     Private Sub txtcontado_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtcontado.KeyPress
         ' Only digits, ".", "-" and backspace are let through. Any other key is replaced by an
         ' empty character and dropped.
-        If InStr(1, "0123456789.-" & Chr(8), e.KeyChar) = 0 Then e.KeyChar = ""
+        If InStr(1, "0123456789.-" & vbBack, e.KeyChar) = 0 Then e.KeyChar = ""
     End Sub
     Private Sub g_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles g.KeyPressEvent
         ' Backspace, Enter, Escape, "|" and the apostrophe are never appended to the cell, and

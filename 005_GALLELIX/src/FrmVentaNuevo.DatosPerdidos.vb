@@ -169,7 +169,7 @@ Partial Public Class FrmVentaNuevo
         For Each Columna In DataGridView1.Columns
             oHeaderCell = Columna.HeaderCell()
             ' Header captions are joined with tab characters, each one preceded by a tab.
-            sCells = sCells + Chr(9) + oHeaderCell.FormattedValue.ToString
+            sCells = sCells + vbTab + oHeaderCell.FormattedValue.ToString
         Next
         yPos = topMargin + (count * printFont.GetHeight(e.Graphics))
         e.Graphics.DrawString(sCells, printFont, System.Drawing.Brushes.Black, 10, yPos)
@@ -183,7 +183,7 @@ Partial Public Class FrmVentaNuevo
             For Each celda As DataGridViewCell In Fila.Cells
                 ' Cells with no value are left out of the printed line.
                 If Not (celda.Value Is Nothing) Then
-                    sCells = sCells + Chr(9) + celda.Value.ToString
+                    sCells = sCells + vbTab + celda.Value.ToString
                 End If
             Next
             yPos = topMargin + (count * printFont.GetHeight(e.Graphics))

@@ -359,7 +359,7 @@ Partial Public Class FrmVentaNuevo
         mb = 0
         ' Counts the tabs in the first line plus one at its first CR.
         For m = 1 To Len(datot)
-            If Mid(datot, m, 1) = Chr(9) Then
+            If Mid(datot, m, 1) = vbTab Then
                 mb = mb + 1
             End If
             If Asc(Mid(datot, m, 1)) = 13 Then

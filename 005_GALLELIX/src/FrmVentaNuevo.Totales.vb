@@ -28,9 +28,9 @@ Partial Public Class FrmVentaNuevo
         End If
     End Sub
     Private Sub txtcontado_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtcontado.KeyPress
-        ' Accepts only digits, decimal point, minus and backspace (Chr(8)); any other key is
+        ' Accepts only digits, decimal point, minus and backspace; any other key is
         ' dropped. Each keystroke is checked alone, not the whole text.
-        If InStr(1, "0123456789.-" & Chr(8), e.KeyChar) = 0 Then
+        If InStr(1, "0123456789.-" & vbBack, e.KeyChar) = 0 Then
             e.KeyChar = ""
         End If
     End Sub
