@@ -31,7 +31,7 @@ Partial Public Class FrmCompraNuevo1
         SaveSetting(NOMBREINFACO, "EMPRESA", "DIRECTACTUAL", DIRECTORIOACTUAL)
         ' Shell returns as soon as the program is launched and does not wait for the report to
         ' close.
-        Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /REPDIARIOUNO " & Numeroconta, 1) 'la contabilidad  numeroconta
+        Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /REPDIARIOUNO " & Numeroconta, AppWinStyle.NormalFocus) 'la contabilidad  numeroconta
     End Sub
     Private Sub Button22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button22.Click
         Dim CODIGO As String
@@ -53,7 +53,7 @@ Partial Public Class FrmCompraNuevo1
         Numeroconta = VerAsientoCompraVenta(CODIGO, DataGridView1.SelectedCells.Item(0).Value.ToString)
         ActualizarLaContabilidad(Now.Year, Now.Month)
         SaveSetting(NOMBREINFACO, "EMPRESA", "DIRECTACTUAL", DIRECTORIOACTUAL)
-        Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /REPDIARIOUNO " & Numeroconta, 1) 'la contabilidad  numeroconta
+        Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /REPDIARIOUNO " & Numeroconta, AppWinStyle.NormalFocus) 'la contabilidad  numeroconta
     End Sub
     Private Sub Button24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button24.Click
         Dim CODIGO As String
@@ -75,7 +75,7 @@ Partial Public Class FrmCompraNuevo1
         Numeroconta = VerAsientoCompraVenta(CODIGO, DataGridView3.SelectedCells.Item(0).Value.ToString)
         ActualizarLaContabilidad(Now.Year, Now.Month)
         SaveSetting(NOMBREINFACO, "EMPRESA", "DIRECTACTUAL", DIRECTORIOACTUAL)
-        Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /REPDIARIOUNO " & Numeroconta, 1) 'la contabilidad  numeroconta
+        Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /REPDIARIOUNO " & Numeroconta, AppWinStyle.NormalFocus) 'la contabilidad  numeroconta
     End Sub
     Private Sub Button23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button23.Click
         Dim CODIGO As String
@@ -97,7 +97,7 @@ Partial Public Class FrmCompraNuevo1
         Numeroconta = VerAsientoCompraVenta(CODIGO, DataGridView2.SelectedCells.Item(0).Value.ToString)
         ActualizarLaContabilidad(Now.Year, Now.Month)
         SaveSetting(NOMBREINFACO, "EMPRESA", "DIRECTACTUAL", DIRECTORIOACTUAL)
-        Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /REPDIARIOUNO " & Numeroconta, 1) 'la contabilidad  numeroconta
+        Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /REPDIARIOUNO " & Numeroconta, AppWinStyle.NormalFocus) 'la contabilidad  numeroconta
     End Sub
     ''' <summary>
     ''' The header table comes from the selected document type. Any unlisted type falls back to the
@@ -319,7 +319,7 @@ Partial Public Class FrmCompraNuevo1
                 ' PDF is produced from the electronic document found by its access key.
                 If FACELETRONICA = 0 Then
                     SaveSetting(NOMBREINFACO, "EMPRESA", "DIRECTACTUAL", DIRECTORIOACTUAL)
-                    Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /IMPRRET " & VE & " " & NUMERODEDOCUMENTO, 1)
+                    Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /IMPRRET " & VE & " " & NUMERODEDOCUMENTO, AppWinStyle.NormalFocus)
                 Else
                     Shell("C:\MMfirma-E\FE\Facturacion-E.exe PDF " & CLAVEACCESO & " RETENCION" & tc & " " & numretencion & " " & VARIABLEPDFMMFIRMAE & DIRECTORIOACTUAL, vbMaximizedFocus) 'FUNCIONAMIENTO MMFIRMA-E DIRECTO
                 End If

@@ -356,19 +356,19 @@ Partial Public Class FrmContaCompr
                     ' tool is launched. The two-letter code picks the voucher type, and the first
                     ' selected cell supplies the voucher number.
                     SaveSetting(NOMBREINFACO, "EMPRESA", "DIRECTACTUAL", DIRECTORIOACTUAL)
-                    Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /REPCOMP CI " & .SelectedCells(0).Value.ToString, 1)
+                    Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /REPCOMP CI " & .SelectedCells(0).Value.ToString, AppWinStyle.NormalFocus)
 
                 Case "COMPROBANTE DE EGRESO"
                     SaveSetting(NOMBREINFACO, "EMPRESA", "DIRECTACTUAL", DIRECTORIOACTUAL)
-                    Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /REPCOMP CE " & .SelectedCells(0).Value.ToString, 1)
+                    Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /REPCOMP CE " & .SelectedCells(0).Value.ToString, AppWinStyle.NormalFocus)
 
                 Case "COMPROBANTE DE EGRESO DE CAJA"
                     SaveSetting(NOMBREINFACO, "EMPRESA", "DIRECTACTUAL", DIRECTORIOACTUAL)
-                    Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /REPCOMP CC " & .SelectedCells(0).Value.ToString, 1)
+                    Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /REPCOMP CC " & .SelectedCells(0).Value.ToString, AppWinStyle.NormalFocus)
 
                 Case "COMPROBANTE DE DIARIO"
                     SaveSetting(NOMBREINFACO, "EMPRESA", "DIRECTACTUAL", DIRECTORIOACTUAL)
-                    Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /REPCOMP DI " & .SelectedCells(0).Value.ToString, 1)
+                    Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /REPCOMP DI " & .SelectedCells(0).Value.ToString, AppWinStyle.NormalFocus)
 
             End Select
         End With

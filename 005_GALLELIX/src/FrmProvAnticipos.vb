@@ -313,7 +313,7 @@ Public Class FrmProvAnticipos
             SaveSetting(NOMBREINFACO, "CONCILIACIONB", "NUMEROCUENTA", NumeroCuentaB)
             SaveSetting(NOMBREINFACO, "CONCILIACIONB", "TIPOCUENTA", tipocuentaB)
             SaveSetting(NOMBREINFACO, "CONCILIACIONB", "LUGARYFECHA", GetSetting(NOMBREINFACO, "DATOSBASICOS", "CIUDAD", "Cuenca") & ", " & Format(dtfecha.Value, "yyyy/MM/dd"))
-            Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /CB_IMPRIMECHEQ", 1)
+            Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /CB_IMPRIMECHEQ", AppWinStyle.NormalFocus)
 
         End If
 
@@ -328,7 +328,7 @@ Public Class FrmProvAnticipos
         If Button1.Text = "Guardar" Then
             If MsgBox("IMPRIMIR Anticipo", MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Ingreso") = MsgBoxResult.Yes Then
                 SaveSetting(NOMBREINFACO, "EMPRESA", "DIRECTACTUAL", DIRECTORIOACTUAL)
-                Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /IMPRANTPROV " & Val(txtnumero.Text), 1)
+                Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /IMPRANTPROV " & Val(txtnumero.Text), AppWinStyle.NormalFocus)
 
             End If
         End If
@@ -764,7 +764,7 @@ Public Class FrmProvAnticipos
         numerodiario = VerAsientoCompraVenta(PREFIJO, DataGridView1.SelectedCells(0).Value.ToString)
         ActualizarLaContabilidad(DateAndTime.Now().Year, DateAndTime.Now().Month)
         SaveSetting(NOMBREINFACO, "EMPRESA", "DIRECTACTUAL", DIRECTORIOACTUAL)
-        Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /REPDIARIOUNO " & numerodiario, 1)
+        Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /REPDIARIOUNO " & numerodiario, AppWinStyle.NormalFocus)
 
     End Sub
 
@@ -775,7 +775,7 @@ Public Class FrmProvAnticipos
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
         If MsgBox("IMPRIMIR Anticipo", MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Ingreso") = MsgBoxResult.Yes Then
             SaveSetting(NOMBREINFACO, "EMPRESA", "DIRECTACTUAL", DIRECTORIOACTUAL)
-            Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /IMPRANTPROV " & Val(DataGridView1.SelectedCells(0).Value.ToString), 1)
+            Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /IMPRANTPROV " & Val(DataGridView1.SelectedCells(0).Value.ToString), AppWinStyle.NormalFocus)
 
         End If
 
@@ -784,7 +784,7 @@ Public Class FrmProvAnticipos
     Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
         If MsgBox("IMPRIMIR Anticipo", MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Ingreso") = MsgBoxResult.Yes Then
             SaveSetting(NOMBREINFACO, "EMPRESA", "DIRECTACTUAL", DIRECTORIOACTUAL)
-            Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /IMPRANTPROV " & Val(DataGridView2.SelectedCells(0).Value.ToString), 1)
+            Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /IMPRANTPROV " & Val(DataGridView2.SelectedCells(0).Value.ToString), AppWinStyle.NormalFocus)
 
         End If
     End Sub
@@ -796,7 +796,7 @@ Public Class FrmProvAnticipos
         numerodiario = VerAsientoCompraVenta(PREFIJO, DataGridView2.SelectedCells(0).Value.ToString)
         ActualizarLaContabilidad(DateAndTime.Now().Year, DateAndTime.Now().Month)
         SaveSetting(NOMBREINFACO, "EMPRESA", "DIRECTACTUAL", DIRECTORIOACTUAL)
-        Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /REPDIARIOUNO " & numerodiario, 1)
+        Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /REPDIARIOUNO " & numerodiario, AppWinStyle.NormalFocus)
 
     End Sub
 
@@ -912,14 +912,14 @@ Public Class FrmProvAnticipos
         numerodiario = VerAsientoCompraVenta(PREFIJO, DataGridView3.SelectedCells(0).Value.ToString)
         ActualizarLaContabilidad(DateAndTime.Now().Year, DateAndTime.Now().Month)
         SaveSetting(NOMBREINFACO, "EMPRESA", "DIRECTACTUAL", DIRECTORIOACTUAL)
-        Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /REPDIARIOUNO " & numerodiario, 1)
+        Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /REPDIARIOUNO " & numerodiario, AppWinStyle.NormalFocus)
 
     End Sub
 
     Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
         If MsgBox("IMPRIMIR Anticipo", MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Ingreso") = MsgBoxResult.Yes Then
             SaveSetting(NOMBREINFACO, "EMPRESA", "DIRECTACTUAL", DIRECTORIOACTUAL)
-            Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /IMPRANTPROV " & Val(DataGridView3.SelectedCells(0).Value.ToString), 1)
+            Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /IMPRANTPROV " & Val(DataGridView3.SelectedCells(0).Value.ToString), AppWinStyle.NormalFocus)
 
         End If
     End Sub

@@ -24,7 +24,7 @@ Partial Public Class FrmVentaNC
         num = VerAsientoCompraVenta(T, g4.get_TextMatrix(g4.Row, 0))
         ActualizarLaContabilidad(Now.Year, Now.Month)
         SaveSetting(NOMBREINFACO, "EMPRESA", "DIRECTACTUAL", DIRECTORIOACTUAL)
-        Shell("c:\" + NOMBREINFACO + "\PrParametros.exe" & " /REPDIARIOUNO " & num, 1)
+        Shell("c:\" + NOMBREINFACO + "\PrParametros.exe" & " /REPDIARIOUNO " & num, AppWinStyle.NormalFocus)
     End Sub
 
     Private Sub Button22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
