@@ -163,7 +163,7 @@ Partial Public Class FrmCompraND
                 txtnumero.Text = 1
             End If
         Finally
-            If rs.State <> 0 Then rs.Close()
+            If rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()
             cn.Close()
         End Try
         Button1.Text = "Guardar"

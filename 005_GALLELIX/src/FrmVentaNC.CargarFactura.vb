@@ -190,8 +190,8 @@ Partial Public Class FrmVentaNC
 
         CON.Close()
         Finally
-            If Reg IsNot Nothing AndAlso Reg.State <> 0 Then Reg.Close()
-            If CON.State <> 0 Then CON.Close()
+            If Reg IsNot Nothing AndAlso Reg.State <> ADODB.ObjectStateEnum.adStateClosed Then Reg.Close()
+            If CON.State <> ADODB.ObjectStateEnum.adStateClosed Then CON.Close()
         End Try
 
         PresentarCli()

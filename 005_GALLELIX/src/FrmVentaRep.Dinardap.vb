@@ -198,8 +198,8 @@ Partial Public Class FrmVentaRep
             rs.MoveNext()
         End While
         Finally
-            If Not rs2 Is Nothing AndAlso rs2.State <> 0 Then rs2.Close()
-            If Not rs Is Nothing AndAlso rs.State <> 0 Then rs.Close()
+            If Not rs2 Is Nothing AndAlso rs2.State <> ADODB.ObjectStateEnum.adStateClosed Then rs2.Close()
+            If Not rs Is Nothing AndAlso rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()
             cn.Close()
         End Try
 
