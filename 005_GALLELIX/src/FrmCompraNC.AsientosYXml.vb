@@ -115,7 +115,7 @@ Partial Public Class FrmCompraNC
         Dim autorizaxml As String = recuperarvalorcampoXML(ruta, "numeroAutorizacion")
         ' Val drops the leading zeros of secuencial, e.g. "000001234" becomes 1234, giving
         ' "001-002-1234".
-        Dim conceptoxml As String = recuperarvalorcampoXML(ruta, "estab") & "-" & recuperarvalorcampoXML(ruta, "ptoEmi") & "-" & Val(Val(recuperarvalorcampoXML(ruta, "secuencial")))
+        Dim conceptoxml As String = recuperarvalorcampoXML(ruta, "estab") & "-" & recuperarvalorcampoXML(ruta, "ptoEmi") & "-" & Val(recuperarvalorcampoXML(ruta, "secuencial"))
         ' DateValue parses with the current culture, so the fechaEmision text must match the
         ' machine's date order.
         Dim fechaxml As Date = DateValue(recuperarvalorcampoXML(ruta, "fechaEmision"))

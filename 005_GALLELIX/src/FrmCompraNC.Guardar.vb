@@ -17,7 +17,7 @@ Partial Public Class FrmCompraNC
         Dim sumaSinIva, sumaConIva As Double
         ' Appending "" turns Nothing into empty text. Doubling apostrophes lets a value sit inside
         ' a quoted SQL literal, so AB'C becomes AB''C.
-        Dim textoSql As Func(Of Object, String) = Function(valor As Object) Replace(CStr(valor & ""), "'", "''")
+        Dim textoSql As Func(Of Object, String) = Function(valor As Object) Replace(valor & "", "'", "''")
         If verificarmesaniobloqueo(Month(dtfecha.Value), Year(dtfecha.Value)) = 1 Then
             MsgBox("Este mes esta bloqueado por seguridad, imposible continuar", vbOKOnly)
             Exit Sub

@@ -178,7 +178,7 @@ Partial Public Class FrmContaCompr
         rs.Open(cadena1, cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
         If rs.EOF Then
             cont = 1
-            Me.lblnumero.Text = CStr(1)
+            Me.lblnumero.Text = "1"
         End If
 
         rs.Close()
@@ -189,7 +189,7 @@ Partial Public Class FrmContaCompr
             If rs.EOF = False Then
                 Me.lblnumero.Text = If(IsDBNull(rs.Fields("maximo").Value), 1, rs.Fields("maximo").Value + 1)
             Else
-                Me.lblnumero.Text = CStr(1)
+                Me.lblnumero.Text = "1"
             End If
             rs.Close()
         End If

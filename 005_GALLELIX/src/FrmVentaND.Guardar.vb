@@ -518,7 +518,7 @@ Partial Public Class FrmVentaND
                         rstcfg = New Recordset
                         rstcfg.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "FCVTACUENTA") & "'", oConbco, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                         If Not rstcfg.EOF Then
-                            oConbco.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & rstcfg("cuenta").Value & "','" & rstcfg("nombrecuenta").Value & "'," & diario & ",1,'" & Replace(Mid(txtconcepto.Text, 1, 35), "'", "''") & "   " & Replace(Mid(txtnombre.Text, 1, 35), "'", "''") & "','" & numeroe & TextoSql(txtnumero.Text) & "','EGR'," & Month(dtfecha.Value) & "," & Math.Round(Val(CType(valor_costo_producto, Double)), 2) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & usuario & "')")
+                            oConbco.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & rstcfg("cuenta").Value & "','" & rstcfg("nombrecuenta").Value & "'," & diario & ",1,'" & Replace(Mid(txtconcepto.Text, 1, 35), "'", "''") & "   " & Replace(Mid(txtnombre.Text, 1, 35), "'", "''") & "','" & numeroe & TextoSql(txtnumero.Text) & "','EGR'," & Month(dtfecha.Value) & "," & Math.Round(Val(valor_costo_producto), 2) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & usuario & "')")
                         End If
 
                         cuentacostoproducto = cuentacontableitem(rsproductos("codigo").Value)
@@ -539,7 +539,7 @@ Partial Public Class FrmVentaND
 
             ' The balance check runs after the cost lines, so it covers the whole entry. An
             ' unbalanced entry is only reported, and the note stays saved.
-            If VerAsientoCuadre(CType(diario, String)) <> 0 Then 'VERIFICAR EL NUMERO DE DIARIO
+            If VerAsientoCuadre(diario) <> 0 Then 'VERIFICAR EL NUMERO DE DIARIO
                 MsgBox("Diario ->" & diario & " descuadrado revise las cuentas que esten bien configuradas")
             End If
 

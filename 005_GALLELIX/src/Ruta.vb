@@ -137,14 +137,14 @@ Public Class Ruta
 
             Dim nodeIter As System.Xml.XPath.XPathNodeIterator
 
-            nodeIter = CType(xmlNav.Select(Estado), System.Xml.XPath.XPathNodeIterator)
+            nodeIter = xmlNav.Select(Estado)
             While nodeIter.MoveNext()
                 ' Only the last matching node is kept.
                 Status = nodeIter.Current.Value
             End While
 
 
-            nodeIter = CType(xmlNav.Select(Copyrights), System.Xml.XPath.XPathNodeIterator)
+            nodeIter = xmlNav.Select(Copyrights)
             While nodeIter.MoveNext()
                 Copyright = nodeIter.Current.Value
             End While
@@ -152,26 +152,26 @@ Public Class Ruta
             OrdenHitos.Clear()
             DuracionTotal.Clear()
             DistanciaTotal.Clear()
-            nodeIter = CType(xmlNav.Select(Hitosr), System.Xml.XPath.XPathNodeIterator)
+            nodeIter = xmlNav.Select(Hitosr)
             While nodeIter.MoveNext()
                 ' These lists are cleared above, so each call on the same instance starts
                 ' from empty.
                 OrdenHitos.Add(nodeIter.Current.Value)
             End While
 
-            nodeIter = CType(xmlNav.Select(resumen), System.Xml.XPath.XPathNodeIterator)
+            nodeIter = xmlNav.Select(resumen)
             While nodeIter.MoveNext()
                 IDruta = nodeIter.Current.Value
             End While
 
-            nodeIter = CType(xmlNav.Select(DuracionHaDestino), System.Xml.XPath.XPathNodeIterator)
+            nodeIter = xmlNav.Select(DuracionHaDestino)
             While nodeIter.MoveNext()
                 ' This adds one value per leg, in seconds as the Directions service sends it.
                 ' DistanciaTotal likewise gets metres per leg.
                 DuracionTotal.Add(nodeIter.Current.Value)
             End While
 
-            nodeIter = CType(xmlNav.Select(DistanciaTotalXml), System.Xml.XPath.XPathNodeIterator)
+            nodeIter = xmlNav.Select(DistanciaTotalXml)
             While nodeIter.MoveNext()
                 DistanciaTotal.Add(nodeIter.Current.Value)
             End While
@@ -180,7 +180,7 @@ Public Class Ruta
             Dim flowers As New ArrayList(busqueda)
 
             For Each selector In flowers
-                nodeIter = CType(xmlNav.Select(CType(selector, String)), System.Xml.XPath.XPathNodeIterator)
+                nodeIter = xmlNav.Select(CType(selector, String))
                 While nodeIter.MoveNext()
                     Ruta_.Add(nodeIter.Current.Value)
                 End While

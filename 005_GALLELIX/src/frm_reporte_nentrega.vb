@@ -92,7 +92,7 @@ Public Class frm_reporte_nentrega
         Dim numecorrejas As String
         Dim tamaño As Integer
         '///////////////////////////////////7 para tomar los 7 ultimos digitos del numero de notaentrega
-        numecorrejas = "000000" & CStr(lbl_nota_entrega.Text)
+        numecorrejas = "000000" & lbl_nota_entrega.Text
         tamaño = Len(numecorrejas)
         ' For example, "42" becomes "00000042" (length 8) and Mid from position 2 gives "0000042".
         ' Longer numbers keep only their last 7 characters. An empty label gives length 6 and a
@@ -347,7 +347,7 @@ Public Class frm_reporte_nentrega
         Dim numecorrejas As String
         Dim tamaño As Integer
         '///////////////////////////////////7 para tomar los 7 ultimos digitos del numero de notaentrega
-        numecorrejas = "000000" & CStr(lbl_nota_entrega.Text)
+        numecorrejas = "000000" & lbl_nota_entrega.Text
         tamaño = Len(numecorrejas)
         ' Same 7-character key as in imprimir_nota_entega_pdf.
         numecorrejas = Mid(numecorrejas, tamaño - 7 + 1, tamaño)
