@@ -866,7 +866,6 @@ Public Class FrmProduccOrden
     ''' Example: 6 + 5 = 11 against a stock of 10 is reported.
     ''' </summary>
     Function validarstocksmp() As String
-        Dim texto As String = ""
         Dim rs As ADODB.Recordset
         Dim rs2 As ADODB.Recordset
         Dim conx As New ADODB.Connection
@@ -896,8 +895,7 @@ Public Class FrmProduccOrden
 
         rs.Close()
         conx.Close()
-        texto = consulta
-        Return texto
+        Return consulta
     End Function
 
     Sub ValidarCodigoRepetidoGrilla()
