@@ -128,11 +128,11 @@ Public Class FrmCBReportes
                 rs.MoveNext()
             Next
             rs.Close()
-            ' The sort key is column 12, the yyyy/MM/dd text written in the loop. Sort 7 orders it
+            ' The sort key is column 12, the yyyy/MM/dd text written in the loop. The sort orders it
             ' as strings ascending, which is chronological for this format. The DESC order of the
             ' query is therefore not what the grid shows.
             grilla1.Col = 12
-            grilla1.Sort = 7
+            grilla1.Sort = MSFlexGridLib.SortSettings.flexSortStringAscending
             CN.Close()
             ' Val reads the cell text with a period as the decimal separator. It stops at the
             ' first character it cannot read. The total therefore depends on how the amount text
@@ -174,7 +174,7 @@ Public Class FrmCBReportes
             Next
             rs.Close()
             grilla1.Col = 12
-            grilla1.Sort = 7
+            grilla1.Sort = MSFlexGridLib.SortSettings.flexSortStringAscending
             CN.Close()
             If grilla1.Rows > 1 Then
                 For i = 1 To grilla1.Rows - 1
@@ -214,7 +214,7 @@ Public Class FrmCBReportes
             ' Column 11 holds the document date as yyyy/MM/dd text. It is sorted as a string
             ' ascending, which gives date order.
             grilla3.Col = 11
-            grilla3.Sort = 7
+            grilla3.Sort = MSFlexGridLib.SortSettings.flexSortStringAscending
             If grilla3.Rows > 1 Then
                 For i = 1 To grilla3.Rows - 1
                     ' The sign comes from column 9. The exact text "CREDITO" adds and anything
@@ -511,12 +511,12 @@ Public Class FrmCBReportes
 
 
         CN.Close()
-        ' Column 13 holds the cheque or document date as yyyy/MM/dd text. Sort 7 is a string
+        ' Column 13 holds the cheque or document date as yyyy/MM/dd text. The sort is a string
         ' ascending sort, and zero-padded year-month-day text sorts in date order. This grid order
         ' replaces the ORDER BY of the queries. Column 12 is not used here because this button
         ' puts the balance there.
         grilla1.Col = 13
-        grilla1.Sort = 7
+        grilla1.Sort = MSFlexGridLib.SortSettings.flexSortStringAscending
         Dim saldo As Double
         Dim i, j As Long
         saldo = 0

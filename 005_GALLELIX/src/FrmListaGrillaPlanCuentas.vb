@@ -173,7 +173,7 @@ Public Class FrmListaGrillaPlanCuentas
         ' Sort orders the rows by the column range selected here, the account code.
         g.ColSel = 0
         g.Col = 0
-        g.Sort = 1
+        g.Sort = MSFlexGridLib.SortSettings.flexSortGenericAscending
         g.Visible = True
 
         Exit Sub
