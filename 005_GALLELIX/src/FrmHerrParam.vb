@@ -17,7 +17,7 @@ Partial Public Class FrmHerrParam
             ' Cancel returns an empty string, which fails the match below, so nothing happens.
             clave = InputBox("digite Clave: ", "123...")
 
-            If clave = "123456" Then
+            If clave = My.Settings.ClaveConsultas Then
                 RegistrarAuditoria("", "PANTALLA CONSULTAS/ACTUALIZACION", "HERRAMIENTAS", usuario)
                 ' The current directory is written to the registry before the tool starts.
                 SaveSetting(NOMBREINFACO, "EMPRESA", "DIRECTACTUAL", DIRECTORIOACTUAL)

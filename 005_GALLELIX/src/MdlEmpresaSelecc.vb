@@ -18,7 +18,7 @@ Public Class MdlEmpresaSelecc
             clavedirectorio = InputBox("digite Clave: ", "123...")
             DIRECTORIOACTUAL = ""
             SaveSetting(NOMBREINFACO, "EMPRESA", "NUMEMPRESA", DIRECTORIOACTUAL)
-            If clavedirectorio = "CLAVE_SOPORTE_AQUI" Then
+            If clavedirectorio = My.Settings.ClaveSoporte Then
                 SaveSetting(NOMBREINFACO, "EMPRESA", "DIRECTACTUAL", DIRECTORIOACTUAL)
 
                 Shell("c:\" & NOMBREINFACO & "\PrParametros.exe /CONSULTAS", AppWinStyle.NormalFocus)

@@ -517,7 +517,17 @@ Public Class HerramientasTests
             End Using
             Llamada(antes, "PrParametros.exe|/CONSULTAS")
             Assert.Single(File.ReadAllText("programas.log").Substring(CInt(antes)).Split({vbLf & vbLf}, StringSplitOptions.None).Where(Function(b) b.TrimStart().StartsWith("PrParametros.exe|/CONSULTAS")))
+            ' the key is the installation's setting: another key set there replaces the default one
+            GALLELIX.My.MySettings.Default("ClaveConsultas") = "clave herr"
+            antes = Largo()
+            Using d As New Dialogos(Dialogos.Escribir("123456"), Dialogos.Escribir("clave herr"))
+                Tecla(f, Keys.F3)
+                Tecla(f, Keys.F3)
+            End Using
+            Llamada(antes, "PrParametros.exe|/CONSULTAS")
+            Assert.Single(File.ReadAllText("programas.log").Substring(CInt(antes)).Split({vbLf & vbLf}, StringSplitOptions.None).Where(Function(b) b.TrimStart().StartsWith("PrParametros.exe|/CONSULTAS")))
         Finally
+            GALLELIX.My.MySettings.Default.Reload()
             f.Close()
         End Try
     End Sub

@@ -104,7 +104,7 @@ Public Class LoginTests
     ' key starts the query tool.
     <Fact>
     Public Sub F3PideLaClaveDeSoporteYSoloConEllaAbreConsultas()
-        Using d As New Dialogos(Dialogos.Escribir("otra"), Dialogos.Escribir("CLAVE_SOPORTE_AQUI"))
+        Using d As New Dialogos(Dialogos.Escribir("otra"), Dialogos.Escribir("CLAVE_SOPORTE_AQUI"), Dialogos.Escribir("otra"), Dialogos.Escribir("CLAVE_SOPORTE_AQUI"), Dialogos.Escribir("clave login"))
             Dim f = AbrirLogin(d)
             Dim f3 = Sub() f.GetType().GetMethod("MdlEmpresaSelecc_KeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {f, New KeyEventArgs(Keys.F3)})
             SaveSetting("GALLELIX", "EMPRESA", "NUMEMPRESA", "001")
@@ -115,6 +115,12 @@ Public Class LoginTests
             Assert.True(Dialogos.Esperar(Function() File.Exists("programas.log") AndAlso File.ReadAllText("programas.log").Substring(largo).Contains("PrParametros.exe|/CONSULTAS")))
             Assert.Contains("  gallelix/empresa/DIRECTACTUAL=" & vbLf, File.ReadAllText("programas.log").Substring(largo))
             Assert.Equal(1, Text.RegularExpressions.Regex.Matches(File.ReadAllText("programas.log").Substring(largo), "/CONSULTAS").Count)
+            ' the key is the installation's setting: another key set there replaces the default one
+            GALLELIX.My.MySettings.Default("ClaveSoporte") = "clave login"
+            f3()
+            f3()
+            Assert.True(Dialogos.Esperar(Function() Text.RegularExpressions.Regex.Matches(File.ReadAllText("programas.log").Substring(largo), "/CONSULTAS").Count = 2))
+            GALLELIX.My.MySettings.Default.Reload()
             f.Hide()
         End Using
     End Sub

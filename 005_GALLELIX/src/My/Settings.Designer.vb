@@ -124,6 +124,24 @@ Namespace My
                 Return CType(Me("DireccionStreetView"),String)
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("123456")>  _
+        Public ReadOnly Property ClaveConsultas() As String
+            Get
+                Return CType(Me("ClaveConsultas"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("CLAVE_SOPORTE_AQUI")>  _
+        Public ReadOnly Property ClaveSoporte() As String
+            Get
+                Return CType(Me("ClaveSoporte"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
