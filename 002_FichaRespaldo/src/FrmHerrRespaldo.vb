@@ -41,7 +41,7 @@ Public Class FrmHerrRespaldo
 
 
     Public Sub otraformarespaldar()
-        Dim cn As New System.Data.SqlClient.SqlConnection("Data Source = sqlhost.example\SQL2008; Initial Catalog = " & txtbase.Text & "; User Id=SA; Password=<password>")
+        Dim cn As New System.Data.SqlClient.SqlConnection("Data Source = sqlhost.example\SQL2008; Initial Catalog = " & txtbase.Text & "; User Id=" & My.Settings.UsuarioSQL & "; Password=" & My.Settings.ClaveSQL)
 
         Dim da As System.Data.SqlClient.SqlDataAdapter
         ' Doubling "]" keeps the name inside its brackets, and doubling "'" keeps the path inside

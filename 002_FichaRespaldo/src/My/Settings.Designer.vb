@@ -42,6 +42,24 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("SA")>  _
+        Public ReadOnly Property UsuarioSQL() As String
+            Get
+                Return CType(Me("UsuarioSQL"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("<password>")>  _
+        Public ReadOnly Property ClaveSQL() As String
+            Get
+                Return CType(Me("ClaveSQL"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
