@@ -225,10 +225,12 @@ Partial Public Class FrmVentaNC
         End If
 
         '**************************************************************************************************************
+        Dim transaccionabierta As Boolean = False
         Try
             Co.BeginTrans()
             Co2.BeginTrans()
             Co4.BeginTrans()
+            transaccionabierta = True
             ' Modification first subtracts the stock added by the stored lines (cantidad*unid) and
             ' only then deletes the rows. The loop below adds every grid line back, so without
             ' this step stock would count the note twice.
@@ -515,6 +517,7 @@ Partial Public Class FrmVentaNC
             Co.CommitTrans()
             Co2.CommitTrans()
             Co4.CommitTrans()
+            transaccionabierta = False
             Co.Close()
             Co2.Close()
             Co4.Close()
@@ -585,9 +588,12 @@ Partial Public Class FrmVentaNC
             End If
             Call NuevaNC()
         Catch
-            Co.RollbackTrans()
-            Co2.RollbackTrans()
-            Co4.RollbackTrans()
+            ' After the commits the note is saved: there is nothing left to roll back.
+            If transaccionabierta Then
+                Co.RollbackTrans()
+                Co2.RollbackTrans()
+                Co4.RollbackTrans()
+            End If
             'RollbackTrans deshace los cambios hechos en el caso de que haya una excepcion
             MsgBox(Err.Description, MsgBoxStyle.Critical, "Error")
         End Try

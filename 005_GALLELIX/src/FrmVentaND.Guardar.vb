@@ -183,12 +183,14 @@ Partial Public Class FrmVentaND
 
         ' Work on the main, kardex and accounting databases runs inside the three transactions
         ' started here.
+        Dim transaccionabierta As Boolean = False
         Try
 
 
             oConbcocaja.BeginTrans()
             oConbcokar.BeginTrans()
             oConbco.BeginTrans()
+            transaccionabierta = True
             ' When modifying, every row an earlier save wrote for this number is removed first:
             ' the account movement, header, detail lines, kardex rows of type NDEBITO and the
             ' journal lines referenced as the prefix plus the number. The inserts below reuse the
@@ -487,6 +489,7 @@ Partial Public Class FrmVentaND
             oConbcocaja.CommitTrans()
             oConbcokar.CommitTrans()
             oConbco.CommitTrans()
+            transaccionabierta = False
 
             oConbcocaja.Close()
             oConbcokar.Close()
@@ -570,9 +573,12 @@ Partial Public Class FrmVentaND
 
         Catch ex As Exception
             ' On an error before the commits, all three transactions are rolled back together.
-            oConbcocaja.RollbackTrans()
-            oConbcokar.RollbackTrans()
-            oConbco.RollbackTrans()
+            ' After the commits the note is saved and only the error is shown.
+            If transaccionabierta Then
+                oConbcocaja.RollbackTrans()
+                oConbcokar.RollbackTrans()
+                oConbco.RollbackTrans()
+            End If
             MsgBox(Err.Description, MsgBoxStyle.Critical, "Error")
         End Try
 

@@ -242,10 +242,18 @@ Public Class VentasTests
         Next
         Assert.Equal({Prod, "4", "1", "1"}, {nc.g.get_TextMatrix(1, 1), nc.g.get_TextMatrix(1, 6), nc.g.get_TextMatrix(2, 0), nc.g.get_TextMatrix(3, 0)})
         Assert.Equal(33.6, Val(nc.txttotal.Text))
-        Using d As New Dialogos()
-            nc.Button1.PerformClick()
-            Assert.DoesNotContain(d.Textos, Function(t) t.Contains("descuadrado"))
-        End Using
+        ' The cash register can't be written (its table is away) after the note is committed:
+        ' the save shows that error and the note stays saved.
+        Entorno.Empresa("rename table caja to caja_fuera")
+        Try
+            Using d As New Dialogos()
+                nc.Button1.PerformClick()
+                Assert.DoesNotContain(d.Textos, Function(t) t.Contains("descuadrado"))
+                Assert.Contains(d.Textos, Function(t) t.Contains("caja"))
+            End Using
+        Finally
+            Entorno.Empresa("rename table caja_fuera to caja")
+        End Try
         Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from notacreditocab where refegreso=@p0 and nfactura=@p1", numero, factura)))
         Assert.Equal("1|2", CStr(Entorno.Empresa("select group_concat(cantidad order by cantidad separator '|') from notacreditodet where refegreso=@p0", numero)))
         Assert.Equal(99.0, Stock())
@@ -936,9 +944,17 @@ Public Class VentasTests
             Tecla(nd.g, Keys.F1)
         End Using
         Teclear(nd.g, "1")
-        Using d As New Dialogos()
-            nd.Button1.PerformClick()
-        End Using
+        ' The cash register can't be written (its table is away) after the note is committed:
+        ' the save shows that error and the note stays saved.
+        Entorno.Empresa("rename table caja to caja_fuera")
+        Try
+            Using d As New Dialogos()
+                nd.Button1.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("caja"))
+            End Using
+        Finally
+            Entorno.Empresa("rename table caja_fuera to caja")
+        End Try
         nd.dtdesde.Value = Date.Today : nd.dthasta.Value = Date.Today
         nd.Button5.PerformClick()
         nd.TabControl.SelectedTab = nd.TabPage1
