@@ -387,13 +387,13 @@ Partial Public Class FrmVentaND
                     rstcfg = New Recordset
                     ' The sales account is looked up only when the document type is FACTURA.
                     If cmbtipodoc.Text = "FACTURA" Then rstcfg.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "FVENTASCUENTA") & "'", oConbco, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
-                    If Not rstcfg.EOF Then
+                    If rstcfg.State = ObjectStateEnum.adStateOpen AndAlso Not rstcfg.EOF Then
                         oConbco.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & rstcfg("CUENTA").Value & "','" & rstcfg("NOMBRECUENTA").Value & "'," & diario & ",1,'" & Replace(Mid(txtconcepto.Text, 1, 35), "'", "''") & "   " & Replace(Mid(txtnombre.Text, 1, 35), "'", "''") & "','" & numeroe & TextoSql(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & Val(sumaventa) * -1 & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & usuario & "')")
                     End If
                     'GUARDAR TRANSACCION CONTABLES IVA 0%
                     rstcfg = New Recordset
                     If cmbtipodoc.Text = "FACTURA" Then rstcfg.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "FIVA0CUENTA") & "'", oConbco, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
-                    If Not rstcfg.EOF Then
+                    If rstcfg.State = ObjectStateEnum.adStateOpen AndAlso Not rstcfg.EOF Then
                         oConbco.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & rstcfg("CUENTA").Value & "','" & rstcfg("NOMBRECUENTA").Value & "'," & diario & ",1,'" & Replace(Mid(txtconcepto.Text, 1, 35), "'", "''") & "   " & Replace(Mid(txtnombre.Text, 1, 35), "'", "''") & "','" & numeroe & TextoSql(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & sumaiva0 * -1 & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & usuario & "')")
                     End If
                     'GUARDAR TRANSACCION CONTABLES IVA 12%
