@@ -64,9 +64,11 @@ Partial Public Class FrmVentaND
         Dim cliente As String = rs.Fields("cliente").Value & ""
         Dim factura As String = rs.Fields("nfactura").Value & ""
         rs.Close()
+        Dim transaccionabierta As Boolean = False
         Try
             cn.BeginTrans()
             cnt.BeginTrans()
+            transaccionabierta = True
             ComandoConParametros(cn, "update notacreditondcab set estado='ELIMINADO' where refegreso=?", txtnumero.Text).Execute()
             ComandoConParametros(cn, "delete from clientecuentancnd where factura=?", txtnumero.Text).Execute()
             ComandoConParametros(cnt, "delete from transacciones where referencia=?", "NDCLI-" & txtnumero.Text).Execute()
@@ -80,6 +82,7 @@ Partial Public Class FrmVentaND
             ComandoConParametros(cn, "update clientecuenta set saldo=debe-paga where cliente=? and factura=? and descripcion='FACTURA'", cliente, factura).Execute()
             cn.CommitTrans()
             cnt.CommitTrans()
+            transaccionabierta = False
             cn.Close()
             cnt.Close()
             RegistrarCaja(DIRECTORIOACTUAL, DateValue(Date.Now.Date), Str(Date.Now.Hour), txtnumero.Text, "NDEBITO", 0, 0, "ELIMINADO", 0, 0)
@@ -87,10 +90,13 @@ Partial Public Class FrmVentaND
             RegistrarAuditoria(txtnumero.Text, "ANULACION DE N.DEBITO VENTA: " & cmbtipodoc.Text, "VENTAS", usuario)
             Call NuevaND()
         Catch ex As Exception
-            cn.RollbackTrans()
-            cnt.RollbackTrans()
-            cn.Close()
-            cnt.Close()
+            ' After the commits the void is done and both connections are closed.
+            If transaccionabierta Then
+                cn.RollbackTrans()
+                cnt.RollbackTrans()
+                cn.Close()
+                cnt.Close()
+            End If
             MsgBox("Se produjo un error" & ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
     End Sub

@@ -964,6 +964,19 @@ Public Class VentasTests
         Dim antes = Largo()
         nd.Button15.PerformClick()
         Assert.StartsWith("PrParametros.exe|/REPDIARIOUNO " & diario, Llamada(antes, "PrParametros.exe|/REPDIARIOUNO"))
+        ' Voided (double-click, password, Yes) while the cash register can't be written: the void
+        ' is committed before it, so it shows that error and the note stays ELIMINADO.
+        DobleClic(nd.g1)
+        Entorno.Empresa("rename table caja to caja_fuera")
+        Try
+            Using d As New Dialogos(Clave, Dialogos.Boton(DialogResult.Yes))
+                nd.Button3.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("caja"))
+            End Using
+        Finally
+            Entorno.Empresa("rename table caja_fuera to caja")
+        End Try
+        Assert.Equal("ELIMINADO", CStr(Entorno.Empresa("select estado from notacreditondcab where refegreso=@p0", numero)))
     End Sub
 
     ' Reportes → Ventas, profit by seller: each invoice of the range goes to the clipboard with
