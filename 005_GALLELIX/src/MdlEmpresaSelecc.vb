@@ -312,9 +312,6 @@ L0:     MsgBox(Err.Description)
             rst.Close()
             db.Close()
             usuario = cmbusuarios.Text
-            ' The form is hidden, not closed, because closing it runs FormClosed, which ends the
-            ' whole process.
-            Me.Hide()
         Else
             MsgBox("Clave incorrecta", MsgBoxStyle.Critical, "INFORMACION")
             rst.Close()
@@ -417,6 +414,9 @@ L0:     MsgBox(Err.Description)
             End If
             Establecerpuntoemisionbase()
             RegistrarAuditoria("", "INGRESO AL SISTEMA", "INGRESO", cmbusuarios.Text)
+            ' The form is hidden, not closed, because closing it runs FormClosed, which ends the
+            ' whole process. It is hidden only once the company is found, so a login with no
+            ' company found leaves it on screen.
             Me.Hide()
             mdimenu.tblempresa.Text = "EMPRESA:" & EMPRESAACTUAL & " " & DIRECTORIOACTUAL
             mdimenu.Show()

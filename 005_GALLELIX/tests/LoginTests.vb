@@ -56,9 +56,14 @@ Public Class LoginTests
     Public Sub ClaveCorrectaAbreElMenuDeLaEmpresaYAudita()
         Using d As New Dialogos()
             Dim f = AbrirLogin(d)
-            f.lstempresas.SelectedItem = "NUEVA EMPRESA"
+            ' A double click on the list with no company picked and the right password leaves the
+            ' login on screen.
+            f.lstempresas.SelectedIndex = -1
             f.cmbusuarios.Text = "USUARIO"
             f.txtclave.Text = ""
+            f.GetType().GetMethod("lstempresas_DoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {f.lstempresas, EventArgs.Empty})
+            Assert.True(f.Visible)
+            f.lstempresas.SelectedItem = "NUEVA EMPRESA"
             f.Button1.PerformClick()
             Assert.False(f.Visible)
             Assert.True(GALLELIX.My.MyProject.Forms.mdimenu.Visible)
