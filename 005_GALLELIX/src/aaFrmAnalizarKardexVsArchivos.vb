@@ -86,28 +86,28 @@ Public Class aaFrmAnalizarKardexVsArchivos
         Do While RECPRODUCTOS.EOF = False
             Dim recKARDEX As New ADODB.Recordset
             ' Every ledger lookup matches type, reference, quantity, code and warehouse. A
-            ' document line whose ledger entry is missing or has another quantity adds no row at
-            ' all, so it never shows as DESCUADRE. Only the first matching entry is read, so two
-            ' identical lines of one document both match the same ledger row.
+            ' document line whose ledger entry is missing or has another quantity is listed with
+            ' empty ledger columns, so it shows as DESCUADRE. Only the first matching entry is read,
+            ' so two identical lines of one document both match the same ledger row.
             Call recKARDEX.Open("select * from KARDEX where COMPRAOVENTA='VENTA' AND REFERENCIA='" & RECPRODUCTOS("REFEGRESO").Value & "' AND EGRESO='" & RECPRODUCTOS("CANTIDAD").Value & "' AND CODIGO='" & codigoSql & "' AND BODEGA='" & CODIGOBODEGA & "'", CONECCIONKAR, adOpenForwardOnly, adLockReadOnly)
-            If recKARDEX.EOF = False Then
-                Dim recNOTAENTREGACAB As New ADODB.Recordset
-                ' An invoice is left out of the list when a NOTAENTREGACAB row has its REFEGRESO
-                ' as NUMEROFACTURA. This lookup runs on the ledger connection.
-                Call recNOTAENTREGACAB.Open("select * from NOTAENTREGACAB where NUMEROFACTURA='" & RECPRODUCTOS("REFEGRESO").Value & "'", CONECCIONKAR, adOpenForwardOnly, adLockReadOnly)
-                If recNOTAENTREGACAB.EOF = True Then
-                    grilla.Rows = grilla.Rows + 1
-                    grilla.TextMatrix(grilla.Rows - 1, 0) = "FACTURA"
-                    grilla.TextMatrix(grilla.Rows - 1, 1) = RECPRODUCTOS("REFEGRESO").Value
-                    grilla.TextMatrix(grilla.Rows - 1, 2) = RECPRODUCTOS("FECHA").Value
-                    ' Outflows are negated so that the column sums give net stock. For example,
-                    ' initial 10, a purchase of 5 and an invoice of 3 give 10 + 5 - 3 = 12.
-                    grilla.TextMatrix(grilla.Rows - 1, 3) = RECPRODUCTOS("CANTIDAD").Value * -1
+            Dim recNOTAENTREGACAB As New ADODB.Recordset
+            ' An invoice is left out of the list when a NOTAENTREGACAB row has its REFEGRESO
+            ' as NUMEROFACTURA. This lookup runs on the ledger connection.
+            Call recNOTAENTREGACAB.Open("select * from NOTAENTREGACAB where NUMEROFACTURA='" & RECPRODUCTOS("REFEGRESO").Value & "'", CONECCIONKAR, adOpenForwardOnly, adLockReadOnly)
+            If recNOTAENTREGACAB.EOF = True Then
+                grilla.Rows = grilla.Rows + 1
+                grilla.TextMatrix(grilla.Rows - 1, 0) = "FACTURA"
+                grilla.TextMatrix(grilla.Rows - 1, 1) = RECPRODUCTOS("REFEGRESO").Value
+                grilla.TextMatrix(grilla.Rows - 1, 2) = RECPRODUCTOS("FECHA").Value
+                ' Outflows are negated so that the column sums give net stock. For example,
+                ' initial 10, a purchase of 5 and an invoice of 3 give 10 + 5 - 3 = 12.
+                grilla.TextMatrix(grilla.Rows - 1, 3) = RECPRODUCTOS("CANTIDAD").Value * -1
+                If recKARDEX.EOF = False Then
                     grilla.TextMatrix(grilla.Rows - 1, 4) = recKARDEX("FECHA").Value
                     grilla.TextMatrix(grilla.Rows - 1, 5) = recKARDEX("EGRESO").Value * -1
                 End If
-                recNOTAENTREGACAB.Close()
             End If
+            recNOTAENTREGACAB.Close()
             ' One ledger query is opened and closed for each document line, so run time grows with
             ' the number of lines.
             recKARDEX.Close()
@@ -119,12 +119,12 @@ Public Class aaFrmAnalizarKardexVsArchivos
         Do While RECPRODUCTOS.EOF = False
             Dim recKARDEX As New ADODB.Recordset
             Call recKARDEX.Open("select * from KARDEX where COMPRAOVENTA='N.ENTREGA' AND REFERENCIA='" & RECPRODUCTOS("REFEGRESO").Value & "' AND EGRESO='" & RECPRODUCTOS("CANTIDAD").Value & "' AND CODIGO='" & codigoSql & "' AND BODEGA='" & CODIGOBODEGA & "'", CONECCIONKAR, adOpenForwardOnly, adLockReadOnly)
+            grilla.Rows = grilla.Rows + 1
+            grilla.TextMatrix(grilla.Rows - 1, 0) = "NENTREGA"
+            grilla.TextMatrix(grilla.Rows - 1, 1) = RECPRODUCTOS("REFEGRESO").Value
+            grilla.TextMatrix(grilla.Rows - 1, 2) = RECPRODUCTOS("FECHA").Value
+            grilla.TextMatrix(grilla.Rows - 1, 3) = RECPRODUCTOS("CANTIDAD").Value * -1
             If recKARDEX.EOF = False Then
-                grilla.Rows = grilla.Rows + 1
-                grilla.TextMatrix(grilla.Rows - 1, 0) = "NENTREGA"
-                grilla.TextMatrix(grilla.Rows - 1, 1) = RECPRODUCTOS("REFEGRESO").Value
-                grilla.TextMatrix(grilla.Rows - 1, 2) = RECPRODUCTOS("FECHA").Value
-                grilla.TextMatrix(grilla.Rows - 1, 3) = RECPRODUCTOS("CANTIDAD").Value * -1
                 grilla.TextMatrix(grilla.Rows - 1, 4) = recKARDEX("FECHA").Value
                 grilla.TextMatrix(grilla.Rows - 1, 5) = recKARDEX("EGRESO").Value * -1
             End If
@@ -137,12 +137,12 @@ Public Class aaFrmAnalizarKardexVsArchivos
         Do While RECPRODUCTOS.EOF = False
             Dim recKARDEX As New ADODB.Recordset
             Call recKARDEX.Open("select * from KARDEX where COMPRAOVENTA='N.VENTA' AND REFERENCIA='" & RECPRODUCTOS("REFEGRESO").Value & "' AND EGRESO='" & RECPRODUCTOS("CANTIDAD").Value & "' AND CODIGO='" & codigoSql & "' AND BODEGA='" & CODIGOBODEGA & "'", CONECCIONKAR, adOpenForwardOnly, adLockReadOnly)
+            grilla.Rows = grilla.Rows + 1
+            grilla.TextMatrix(grilla.Rows - 1, 0) = "NOTAVENTA"
+            grilla.TextMatrix(grilla.Rows - 1, 1) = RECPRODUCTOS("REFEGRESO").Value
+            grilla.TextMatrix(grilla.Rows - 1, 2) = RECPRODUCTOS("FECHA").Value
+            grilla.TextMatrix(grilla.Rows - 1, 3) = RECPRODUCTOS("CANTIDAD").Value * -1
             If recKARDEX.EOF = False Then
-                grilla.Rows = grilla.Rows + 1
-                grilla.TextMatrix(grilla.Rows - 1, 0) = "NOTAVENTA"
-                grilla.TextMatrix(grilla.Rows - 1, 1) = RECPRODUCTOS("REFEGRESO").Value
-                grilla.TextMatrix(grilla.Rows - 1, 2) = RECPRODUCTOS("FECHA").Value
-                grilla.TextMatrix(grilla.Rows - 1, 3) = RECPRODUCTOS("CANTIDAD").Value * -1
                 grilla.TextMatrix(grilla.Rows - 1, 4) = recKARDEX("FECHA").Value
                 grilla.TextMatrix(grilla.Rows - 1, 5) = recKARDEX("EGRESO").Value * -1
             End If
@@ -157,12 +157,12 @@ Public Class aaFrmAnalizarKardexVsArchivos
         Do While RECPRODUCTOS.EOF = False
             Dim recKARDEX As New ADODB.Recordset
             Call recKARDEX.Open("select * from KARDEX where COMPRAOVENTA='COMPRA' AND REFERENCIA='" & RECPRODUCTOS("REFINGRESO").Value & "' AND INGRESO='" & RECPRODUCTOS("CANTIDAD").Value & "' AND CODIGO='" & codigoSql & "' AND BODEGA='" & CODIGOBODEGA & "'", CONECCIONKAR, adOpenForwardOnly, adLockReadOnly)
+            grilla.Rows = grilla.Rows + 1
+            grilla.TextMatrix(grilla.Rows - 1, 0) = "COMPRAFAC"
+            grilla.TextMatrix(grilla.Rows - 1, 1) = RECPRODUCTOS("REFINGRESO").Value
+            grilla.TextMatrix(grilla.Rows - 1, 2) = RECPRODUCTOS("FECHA").Value
+            grilla.TextMatrix(grilla.Rows - 1, 3) = RECPRODUCTOS("CANTIDAD").Value
             If recKARDEX.EOF = False Then
-                grilla.Rows = grilla.Rows + 1
-                grilla.TextMatrix(grilla.Rows - 1, 0) = "COMPRAFAC"
-                grilla.TextMatrix(grilla.Rows - 1, 1) = RECPRODUCTOS("REFINGRESO").Value
-                grilla.TextMatrix(grilla.Rows - 1, 2) = RECPRODUCTOS("FECHA").Value
-                grilla.TextMatrix(grilla.Rows - 1, 3) = RECPRODUCTOS("CANTIDAD").Value
                 grilla.TextMatrix(grilla.Rows - 1, 4) = recKARDEX("FECHA").Value
                 grilla.TextMatrix(grilla.Rows - 1, 5) = recKARDEX("INGRESO").Value
             End If
@@ -175,12 +175,12 @@ Public Class aaFrmAnalizarKardexVsArchivos
         Do While RECPRODUCTOS.EOF = False
             Dim recKARDEX As New ADODB.Recordset
             Call recKARDEX.Open("select * from KARDEX where COMPRAOVENTA='COMPRANV' AND REFERENCIA='" & RECPRODUCTOS("REFINGRESO").Value & "' AND INGRESO='" & RECPRODUCTOS("CANTIDAD").Value & "' AND CODIGO='" & codigoSql & "' AND BODEGA='" & CODIGOBODEGA & "'", CONECCIONKAR, adOpenForwardOnly, adLockReadOnly)
+            grilla.Rows = grilla.Rows + 1
+            grilla.TextMatrix(grilla.Rows - 1, 0) = "COMPRANV"
+            grilla.TextMatrix(grilla.Rows - 1, 1) = RECPRODUCTOS("REFINGRESO").Value
+            grilla.TextMatrix(grilla.Rows - 1, 2) = RECPRODUCTOS("FECHA").Value
+            grilla.TextMatrix(grilla.Rows - 1, 3) = RECPRODUCTOS("CANTIDAD").Value
             If recKARDEX.EOF = False Then
-                grilla.Rows = grilla.Rows + 1
-                grilla.TextMatrix(grilla.Rows - 1, 0) = "COMPRANV"
-                grilla.TextMatrix(grilla.Rows - 1, 1) = RECPRODUCTOS("REFINGRESO").Value
-                grilla.TextMatrix(grilla.Rows - 1, 2) = RECPRODUCTOS("FECHA").Value
-                grilla.TextMatrix(grilla.Rows - 1, 3) = RECPRODUCTOS("CANTIDAD").Value
                 grilla.TextMatrix(grilla.Rows - 1, 4) = recKARDEX("FECHA").Value
                 grilla.TextMatrix(grilla.Rows - 1, 5) = recKARDEX("INGRESO").Value
             End If
@@ -193,12 +193,12 @@ Public Class aaFrmAnalizarKardexVsArchivos
         Do While RECPRODUCTOS.EOF = False
             Dim recKARDEX As New ADODB.Recordset
             Call recKARDEX.Open("select * from KARDEX where COMPRAOVENTA='COMPRANE' AND REFERENCIA='" & RECPRODUCTOS("REFINGRESO").Value & "' AND INGRESO='" & RECPRODUCTOS("CANTIDAD").Value & "' AND CODIGO='" & codigoSql & "' AND BODEGA='" & CODIGOBODEGA & "'", CONECCIONKAR, adOpenForwardOnly, adLockReadOnly)
+            grilla.Rows = grilla.Rows + 1
+            grilla.TextMatrix(grilla.Rows - 1, 0) = "COMPRANE"
+            grilla.TextMatrix(grilla.Rows - 1, 1) = RECPRODUCTOS("REFINGRESO").Value
+            grilla.TextMatrix(grilla.Rows - 1, 2) = RECPRODUCTOS("FECHA").Value
+            grilla.TextMatrix(grilla.Rows - 1, 3) = RECPRODUCTOS("CANTIDAD").Value
             If recKARDEX.EOF = False Then
-                grilla.Rows = grilla.Rows + 1
-                grilla.TextMatrix(grilla.Rows - 1, 0) = "COMPRANE"
-                grilla.TextMatrix(grilla.Rows - 1, 1) = RECPRODUCTOS("REFINGRESO").Value
-                grilla.TextMatrix(grilla.Rows - 1, 2) = RECPRODUCTOS("FECHA").Value
-                grilla.TextMatrix(grilla.Rows - 1, 3) = RECPRODUCTOS("CANTIDAD").Value
                 grilla.TextMatrix(grilla.Rows - 1, 4) = recKARDEX("FECHA").Value
                 grilla.TextMatrix(grilla.Rows - 1, 5) = recKARDEX("INGRESO").Value
             End If
@@ -211,12 +211,12 @@ Public Class aaFrmAnalizarKardexVsArchivos
         Do While RECPRODUCTOS.EOF = False
             Dim recKARDEX As New ADODB.Recordset
             Call recKARDEX.Open("select * from KARDEX where COMPRAOVENTA='COMPRALC' AND REFERENCIA='" & RECPRODUCTOS("REFINGRESO").Value & "' AND INGRESO='" & RECPRODUCTOS("CANTIDAD").Value & "' AND CODIGO='" & codigoSql & "' AND BODEGA='" & CODIGOBODEGA & "'", CONECCIONKAR, adOpenForwardOnly, adLockReadOnly)
+            grilla.Rows = grilla.Rows + 1
+            grilla.TextMatrix(grilla.Rows - 1, 0) = "COMPRALC"
+            grilla.TextMatrix(grilla.Rows - 1, 1) = RECPRODUCTOS("REFINGRESO").Value
+            grilla.TextMatrix(grilla.Rows - 1, 2) = RECPRODUCTOS("FECHA").Value
+            grilla.TextMatrix(grilla.Rows - 1, 3) = RECPRODUCTOS("CANTIDAD").Value
             If recKARDEX.EOF = False Then
-                grilla.Rows = grilla.Rows + 1
-                grilla.TextMatrix(grilla.Rows - 1, 0) = "COMPRALC"
-                grilla.TextMatrix(grilla.Rows - 1, 1) = RECPRODUCTOS("REFINGRESO").Value
-                grilla.TextMatrix(grilla.Rows - 1, 2) = RECPRODUCTOS("FECHA").Value
-                grilla.TextMatrix(grilla.Rows - 1, 3) = RECPRODUCTOS("CANTIDAD").Value
                 grilla.TextMatrix(grilla.Rows - 1, 4) = recKARDEX("FECHA").Value
                 grilla.TextMatrix(grilla.Rows - 1, 5) = recKARDEX("INGRESO").Value
             End If
@@ -229,12 +229,12 @@ Public Class aaFrmAnalizarKardexVsArchivos
         Do While RECPRODUCTOS.EOF = False
             Dim recKARDEX As New ADODB.Recordset
             Call recKARDEX.Open("select * from KARDEX where COMPRAOVENTA='NCREDITO' AND REFERENCIA='" & RECPRODUCTOS("REFEGRESO").Value & "' AND INGRESO='" & RECPRODUCTOS("CANTIDAD").Value & "' AND CODIGO='" & codigoSql & "' AND BODEGA='" & CODIGOBODEGA & "'", CONECCIONKAR, adOpenForwardOnly, adLockReadOnly)
+            grilla.Rows = grilla.Rows + 1
+            grilla.TextMatrix(grilla.Rows - 1, 0) = "NCREDITO"
+            grilla.TextMatrix(grilla.Rows - 1, 1) = RECPRODUCTOS("REFEGRESO").Value
+            grilla.TextMatrix(grilla.Rows - 1, 2) = RECPRODUCTOS("FECHA").Value
+            grilla.TextMatrix(grilla.Rows - 1, 3) = RECPRODUCTOS("CANTIDAD").Value
             If recKARDEX.EOF = False Then
-                grilla.Rows = grilla.Rows + 1
-                grilla.TextMatrix(grilla.Rows - 1, 0) = "NCREDITO"
-                grilla.TextMatrix(grilla.Rows - 1, 1) = RECPRODUCTOS("REFEGRESO").Value
-                grilla.TextMatrix(grilla.Rows - 1, 2) = RECPRODUCTOS("FECHA").Value
-                grilla.TextMatrix(grilla.Rows - 1, 3) = RECPRODUCTOS("CANTIDAD").Value
                 grilla.TextMatrix(grilla.Rows - 1, 4) = recKARDEX("FECHA").Value
                 grilla.TextMatrix(grilla.Rows - 1, 5) = recKARDEX("INGRESO").Value
             End If
@@ -247,12 +247,12 @@ Public Class aaFrmAnalizarKardexVsArchivos
         Do While RECPRODUCTOS.EOF = False
             Dim recKARDEX As New ADODB.Recordset
             Call recKARDEX.Open("select * from KARDEX where COMPRAOVENTA='N.DEBITO' AND REFERENCIA='" & RECPRODUCTOS("REFINGRESO").Value & "' AND INGRESO='" & RECPRODUCTOS("CANTIDAD").Value & "' AND CODIGO='" & codigoSql & "' AND BODEGA='" & CODIGOBODEGA & "'", CONECCIONKAR, adOpenForwardOnly, adLockReadOnly)
+            grilla.Rows = grilla.Rows + 1
+            grilla.TextMatrix(grilla.Rows - 1, 0) = "NOTACREDITOCOMPRA"
+            grilla.TextMatrix(grilla.Rows - 1, 1) = RECPRODUCTOS("REFINGRESO").Value
+            grilla.TextMatrix(grilla.Rows - 1, 2) = RECPRODUCTOS("FECHA").Value
+            grilla.TextMatrix(grilla.Rows - 1, 3) = RECPRODUCTOS("CANTIDAD").Value
             If recKARDEX.EOF = False Then
-                grilla.Rows = grilla.Rows + 1
-                grilla.TextMatrix(grilla.Rows - 1, 0) = "NOTACREDITOCOMPRA"
-                grilla.TextMatrix(grilla.Rows - 1, 1) = RECPRODUCTOS("REFINGRESO").Value
-                grilla.TextMatrix(grilla.Rows - 1, 2) = RECPRODUCTOS("FECHA").Value
-                grilla.TextMatrix(grilla.Rows - 1, 3) = RECPRODUCTOS("CANTIDAD").Value
                 grilla.TextMatrix(grilla.Rows - 1, 4) = recKARDEX("FECHA").Value
                 grilla.TextMatrix(grilla.Rows - 1, 5) = recKARDEX("INGRESO").Value
             End If
@@ -267,12 +267,12 @@ Public Class aaFrmAnalizarKardexVsArchivos
         Do While RECPRODUCTOS.EOF = False
             Dim recKARDEX As New ADODB.Recordset
             Call recKARDEX.Open("select * from KARDEX where COMPRAOVENTA='TRASPASOEG' AND REFERENCIA='" & RECPRODUCTOS("NUMERODOC").Value & "' AND EGRESO='" & RECPRODUCTOS("CANTIDAD").Value & "' AND CODIGO='" & codigoSql & "' AND BODEGA='" & CODIGOBODEGA & "'", CONECCIONKAR, adOpenForwardOnly, adLockReadOnly)
+            grilla.Rows = grilla.Rows + 1
+            grilla.TextMatrix(grilla.Rows - 1, 0) = "TRASPASOEG"
+            grilla.TextMatrix(grilla.Rows - 1, 1) = RECPRODUCTOS("NUMERODOC").Value
+            grilla.TextMatrix(grilla.Rows - 1, 2) = RECPRODUCTOS("FECHA").Value
+            grilla.TextMatrix(grilla.Rows - 1, 3) = RECPRODUCTOS("CANTIDAD").Value * -1
             If recKARDEX.EOF = False Then
-                grilla.Rows = grilla.Rows + 1
-                grilla.TextMatrix(grilla.Rows - 1, 0) = "TRASPASOEG"
-                grilla.TextMatrix(grilla.Rows - 1, 1) = RECPRODUCTOS("NUMERODOC").Value
-                grilla.TextMatrix(grilla.Rows - 1, 2) = RECPRODUCTOS("FECHA").Value
-                grilla.TextMatrix(grilla.Rows - 1, 3) = RECPRODUCTOS("CANTIDAD").Value * -1
                 grilla.TextMatrix(grilla.Rows - 1, 4) = recKARDEX("FECHA").Value
                 grilla.TextMatrix(grilla.Rows - 1, 5) = recKARDEX("EGRESO").Value * -1
             End If
@@ -285,12 +285,12 @@ Public Class aaFrmAnalizarKardexVsArchivos
         Do While RECPRODUCTOS.EOF = False
             Dim recKARDEX As New ADODB.Recordset
             Call recKARDEX.Open("select * from KARDEX where COMPRAOVENTA='TRASPASOIN' AND REFERENCIA='" & RECPRODUCTOS("NUMERODOC").Value & "' AND INGRESO='" & RECPRODUCTOS("CANTIDAD").Value & "' AND CODIGO='" & codigoSql & "' AND BODEGA='" & CODIGOBODEGA & "'", CONECCIONKAR, adOpenForwardOnly, adLockReadOnly)
+            grilla.Rows = grilla.Rows + 1
+            grilla.TextMatrix(grilla.Rows - 1, 0) = "TRASPASOIN"
+            grilla.TextMatrix(grilla.Rows - 1, 1) = RECPRODUCTOS("NUMERODOC").Value
+            grilla.TextMatrix(grilla.Rows - 1, 2) = RECPRODUCTOS("FECHA").Value
+            grilla.TextMatrix(grilla.Rows - 1, 3) = RECPRODUCTOS("CANTIDAD").Value
             If recKARDEX.EOF = False Then
-                grilla.Rows = grilla.Rows + 1
-                grilla.TextMatrix(grilla.Rows - 1, 0) = "TRASPASOIN"
-                grilla.TextMatrix(grilla.Rows - 1, 1) = RECPRODUCTOS("NUMERODOC").Value
-                grilla.TextMatrix(grilla.Rows - 1, 2) = RECPRODUCTOS("FECHA").Value
-                grilla.TextMatrix(grilla.Rows - 1, 3) = RECPRODUCTOS("CANTIDAD").Value
                 grilla.TextMatrix(grilla.Rows - 1, 4) = recKARDEX("FECHA").Value
                 grilla.TextMatrix(grilla.Rows - 1, 5) = recKARDEX("INGRESO").Value
             End If
@@ -305,12 +305,12 @@ Public Class aaFrmAnalizarKardexVsArchivos
         Do While RECPRODUCTOS.EOF = False
             Dim recKARDEX As New ADODB.Recordset
             Call recKARDEX.Open("select * from KARDEX where COMPRAOVENTA='AJUSTEEGRESO' AND REFERENCIA='" & RECPRODUCTOS("REFERENCIA").Value & "' AND EGRESO='" & RECPRODUCTOS("CANTIDAD").Value & "' AND CODIGO='" & codigoSql & "' AND BODEGA='" & CODIGOBODEGA & "'", CONECCIONKAR, adOpenForwardOnly, adLockReadOnly)
+            grilla.Rows = grilla.Rows + 1
+            grilla.TextMatrix(grilla.Rows - 1, 0) = "AJUSTEEGRESO"
+            grilla.TextMatrix(grilla.Rows - 1, 1) = RECPRODUCTOS("REFERENCIA").Value
+            grilla.TextMatrix(grilla.Rows - 1, 2) = RECPRODUCTOS("FECHA").Value
+            grilla.TextMatrix(grilla.Rows - 1, 3) = RECPRODUCTOS("CANTIDAD").Value * -1
             If recKARDEX.EOF = False Then
-                grilla.Rows = grilla.Rows + 1
-                grilla.TextMatrix(grilla.Rows - 1, 0) = "AJUSTEEGRESO"
-                grilla.TextMatrix(grilla.Rows - 1, 1) = RECPRODUCTOS("REFERENCIA").Value
-                grilla.TextMatrix(grilla.Rows - 1, 2) = RECPRODUCTOS("FECHA").Value
-                grilla.TextMatrix(grilla.Rows - 1, 3) = RECPRODUCTOS("CANTIDAD").Value * -1
                 grilla.TextMatrix(grilla.Rows - 1, 4) = recKARDEX("FECHA").Value
                 grilla.TextMatrix(grilla.Rows - 1, 5) = recKARDEX("EGRESO").Value * -1
             End If
@@ -323,12 +323,12 @@ Public Class aaFrmAnalizarKardexVsArchivos
         Do While RECPRODUCTOS.EOF = False
             Dim recKARDEX As New ADODB.Recordset
             Call recKARDEX.Open("select * from KARDEX where COMPRAOVENTA='AJUSTEINGRESO' AND REFERENCIA='" & RECPRODUCTOS("REFERENCIA").Value & "' AND INGRESO='" & RECPRODUCTOS("CANTIDAD").Value & "' AND CODIGO='" & codigoSql & "' AND BODEGA='" & CODIGOBODEGA & "'", CONECCIONKAR, adOpenForwardOnly, adLockReadOnly)
+            grilla.Rows = grilla.Rows + 1
+            grilla.TextMatrix(grilla.Rows - 1, 0) = "AJUSTEINGRESO"
+            grilla.TextMatrix(grilla.Rows - 1, 1) = RECPRODUCTOS("REFERENCIA").Value
+            grilla.TextMatrix(grilla.Rows - 1, 2) = RECPRODUCTOS("FECHA").Value
+            grilla.TextMatrix(grilla.Rows - 1, 3) = RECPRODUCTOS("CANTIDAD").Value
             If recKARDEX.EOF = False Then
-                grilla.Rows = grilla.Rows + 1
-                grilla.TextMatrix(grilla.Rows - 1, 0) = "AJUSTEINGRESO"
-                grilla.TextMatrix(grilla.Rows - 1, 1) = RECPRODUCTOS("REFERENCIA").Value
-                grilla.TextMatrix(grilla.Rows - 1, 2) = RECPRODUCTOS("FECHA").Value
-                grilla.TextMatrix(grilla.Rows - 1, 3) = RECPRODUCTOS("CANTIDAD").Value
                 grilla.TextMatrix(grilla.Rows - 1, 4) = recKARDEX("FECHA").Value
                 grilla.TextMatrix(grilla.Rows - 1, 5) = recKARDEX("INGRESO").Value
             End If
@@ -338,8 +338,8 @@ Public Class aaFrmAnalizarKardexVsArchivos
         RECPRODUCTOS.Close()
         RECPRODUCTOS = New ADODB.Recordset
         ' Selected by code only, with no warehouse filter; the ledger lookup then keeps only
-        ' entries for the current warehouse. The quantity is compared unquoted here, unlike in the
-        ' other sections.
+        ' entries for the current warehouse, so here a line is listed only when its entry is found.
+        ' The quantity is compared unquoted here, unlike in the other sections.
         Call RECPRODUCTOS.Open("select * from transferencialocal where CODIGO='" + codigoSql + "' ORDER BY FECHA,NUMERO", CONECCION, adOpenForwardOnly, adLockReadOnly)
         Do While RECPRODUCTOS.EOF = False
             Dim recKARDEX As New ADODB.Recordset

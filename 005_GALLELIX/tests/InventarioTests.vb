@@ -402,7 +402,7 @@ Public Class InventarioTests
     <Fact>
     Public Sub Buscador_de_productos_elige_y_el_analisis_rehace_el_historial()
         Entorno.Menu()
-        Movimientos()
+        Dim factura = Movimientos()
         Dim f As New aaFrmAnalizarKardexVsArchivos
         f.Show()
         Dim filas As Integer
@@ -420,6 +420,11 @@ Public Class InventarioTests
         f.Button1.PerformClick()
         Assert.Equal({"INICIAL", "FACTURA", "COMPRAFAC", "TRANSFERENCIA"}, Enumerable.Range(1, f.grilla.Rows - 1).Select(Function(r) f.grilla.get_TextMatrix(r, 0)).ToArray())
         Assert.Equal({"11", "11", "11"}, {f.TXTSTOCK.Text, f.TXTSTOCKARCHIVO.Text, f.TXTSTOCKKARDEX.Text})
+        ' An invoice line whose ledger entry carries another quantity is listed, counted and marked.
+        Entorno.Empresa("update kardex set egreso='2' where compraoventa='VENTA' and referencia=@p0 and codigo='INVKA1'", factura)
+        f.Button1.PerformClick()
+        Assert.Equal({"FACTURA", "-3", "", "DESCUADRE"}, {0, 3, 5, 6}.Select(Function(c) f.grilla.get_TextMatrix(2, c)).ToArray())
+        Assert.Equal({"11", "14"}, {f.TXTSTOCKARCHIVO.Text, f.TXTSTOCKKARDEX.Text})
         f.Close()
     End Sub
 
