@@ -103,9 +103,8 @@ Public Class FrmCBResumenConciliacion
         grilla1.set_TextMatrix(5, 1, Math.Round(Val(grilla1.get_TextMatrix(4, 1)) + Val(grilla1.get_TextMatrix(7, 1)) - Val(grilla1.get_TextMatrix(6, 1)), 2))
         grilla1.set_TextMatrix(8, 1, Math.Round(Val(grilla1.get_TextMatrix(4, 1)), 2))
 
-        grilla1.set_TextMatrix(4, 1, Val(grilla1.get_TextMatrix(1, 1)) - Val(grilla1.get_TextMatrix(2, 1)) + Val(grilla1.get_TextMatrix(3, 1)))
-        ' Row 8 reverses row 5's adjustments: 1070 + 80 - 200 = 950, so it equals row 4 apart from
-        ' rounding.
+        grilla1.set_TextMatrix(4, 1, Math.Round(Val(grilla1.get_TextMatrix(1, 1)) - Val(grilla1.get_TextMatrix(2, 1)) + Val(grilla1.get_TextMatrix(3, 1)), 2))
+        ' Row 8 reverses row 5's adjustments: 1070 + 80 - 200 = 950, so it equals row 4.
         grilla1.set_TextMatrix(8, 1, Format(Val(grilla1.get_TextMatrix(5, 1)) + Val(grilla1.get_TextMatrix(6, 1)) - Val(grilla1.get_TextMatrix(7, 1)), "0.00"))
         If Val(grilla1.get_TextMatrix(4, 1)) = Val(grilla1.get_TextMatrix(8, 1)) Then
             Button3.Enabled = True

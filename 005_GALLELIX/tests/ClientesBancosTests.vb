@@ -753,6 +753,15 @@ Public Class ClientesBancosTests
             Assert.Equal("1000", f.grilla1.TextMatrix(1, 1))
             Assert.Equal("15", f.grilla1.TextMatrix(6, 1))
             Assert.Equal("280", f.grilla1.TextMatrix(7, 1))
+            ' A difference that is not exact in binary still matches: 1000 - 999.9.
+            f.grilla1.Row = 2 : f.grilla1.Col = 1
+            For Each c In "999.9"
+                Manejar(f, "grilla_KeyPressEvent", f.grilla1, New AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent(AscW(c)))
+            Next
+            Using d As New Dialogos()
+                f.Button2.PerformClick()
+                Assert.Contains(d.Textos, Function(t) t.Contains("Se conciliaron"))
+            End Using
             ' Delete clears the cell and typed keys go into it.
             f.grilla1.Row = 2 : f.grilla1.Col = 1
             Manejar(f, "grilla_KeyDownEvent", f.grilla1, New AxMSFlexGridLib.DMSFlexGridEvents_KeyDownEvent(46, 0))
