@@ -178,7 +178,7 @@ Public Class FrmProdTraspasoentrelocal
                     Dim numdiario As New ADODB.Recordset
                     numdiario.Open("select NUMERO from numeracion where documento='DIARIO'", conexion4, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                     If numdiario.EOF = False Then
-                        aux = IIf(IsDBNull(numdiario.Fields("NUMERO").Value), 1, numdiario.Fields("NUMERO").Value + 1)
+                        aux = If(IsDBNull(numdiario.Fields("NUMERO").Value), 1, numdiario.Fields("NUMERO").Value + 1)
                     Else
                         aux = 1
                     End If
@@ -195,7 +195,7 @@ Public Class FrmProdTraspasoentrelocal
                     numdiario = New ADODB.Recordset
                     numdiario.Open("select NUMERO from numeracion where documento='DIARIO'", conexion3, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                     If numdiario.EOF = False Then
-                        aux = IIf(IsDBNull(numdiario.Fields("NUMERO").Value), 1, numdiario.Fields("NUMERO").Value + 1)
+                        aux = If(IsDBNull(numdiario.Fields("NUMERO").Value), 1, numdiario.Fields("NUMERO").Value + 1)
                     Else
                         aux = 1
                     End If

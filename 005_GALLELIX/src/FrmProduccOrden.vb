@@ -143,7 +143,7 @@ Public Class FrmProduccOrden
                 ' The next journal number is the stored counter plus one, or 1 if it is null or
                 ' missing. The counter is written back inside the same transaction, so a rollback
                 ' also undoes the increment.
-                NROTRANSACCION = IIf(IsDBNull(RSEXISTE.Fields("NUMERO").Value), 1, RSEXISTE.Fields("NUMERO").Value + 1)
+                NROTRANSACCION = If(IsDBNull(RSEXISTE.Fields("NUMERO").Value), 1, RSEXISTE.Fields("NUMERO").Value + 1)
             Else
                 NROTRANSACCION = 1
             End If

@@ -180,10 +180,16 @@ Public Class InventarioTests
             Teclear(f.GRILLA, "5")
             Dim numero = f.lblnumero.Text
             File.Delete("programas.log")
+            ' Journal counters left empty start again at 1.
+            Dim contador = Entorno.Empresa("select numero from numeracion where documento='DIARIO'")
+            Entorno.Empresa("update numeracion set numero=null where documento='DIARIO'")
+            Entorno.Sql(baseSucursal, "update numeracion set numero=null where documento='DIARIO'")
             Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes), Dialogos.Boton(DialogResult.OK), Dialogos.Boton(DialogResult.Yes), Dialogos.Boton(DialogResult.No))
                 f.Button2.PerformClick()
+                Entorno.Empresa("update numeracion set numero=@p0 where documento='DIARIO'", contador)
                 Assert.Contains(d.Textos, Function(t) t.Contains("Procesada transferencia"))
             End Using
+            Assert.Equal("1 1", Entorno.Empresa("select min(diario) from transacciones where referencia=@p0", "TRASPL-" & numero) & " " & Entorno.Sql(baseSucursal, "select min(diario) from transacciones where referencia=@p0", "TRASPL-" & numero))
             Llamada("PrParametros.exe|/IMPTRANSF " & numero)
             Assert.Equal(15.0, CDbl(Entorno.Empresa("select stock from productos where codigo='INVTR1'")))
             Assert.Equal(5.0, CDbl(Entorno.Sql(baseSucursal, "select stock from productos where codigo='INVTR1' and cbodega=@p0", CODIGOBODEGA)))
@@ -497,10 +503,15 @@ Public Class InventarioTests
         Assert.Equal({"INVPT1", "3", "INVMP1", "20", "3", "60", "100"}, {0, 1, 2, 4, 5, 6, 7}.Select(Function(c) f.gmprima.get_TextMatrix(1, c)).ToArray())
         f.txtresponsable.Text = "JEFE PLANTA"
         File.Delete("programas.log")
+        ' A journal counter left empty starts again at 1.
+        Dim contador = Entorno.Empresa("select numero from numeracion where documento='DIARIO'")
+        Entorno.Empresa("update numeracion set numero=null where documento='DIARIO'")
         Using d As New Dialogos(Dialogos.Boton(DialogResult.OK), Dialogos.Boton(DialogResult.Yes))
             f.Button1.PerformClick()
+            Entorno.Empresa("update numeracion set numero=@p0 where documento='DIARIO'", contador)
             Assert.Contains(d.Textos, Function(t) t.Contains("Registro Guardado"))
         End Using
+        Assert.Equal("1", CStr(Entorno.Empresa("select max(diario) from transacciones where referencia=@p0", "OPr." & numero)))
         Llamada("PrParametros.exe|/IMPORDE " & numero)
         Assert.Equal("REGISTRO JEFE PLANTA", Entorno.Empresa("select concat(estado,' ',responsable) from ordenprodcab where numeroord=@p0", numero))
         Assert.Equal("10 1.5 0.5", Entorno.Empresa("select concat(cantidadpt,' ',costosmobra,' ',costosindirectos) from ordenproddet where numeroord=@p0 and codigopt='INVPT1'", numero))
