@@ -93,7 +93,7 @@ Public Class FrmContaRepIF
                 rs3 = New ADODB.Recordset()
                 rs3.Open("select " & campos & " as tot from rindices where nombrecuenta='" & Replace(rs2.Fields(CInt(i)).Name, "'", "''") & "'", conn)
                 If Not rs3.EOF Then
-                    conn.Execute("update " & rs.Fields("tabla").Value & " set [" & rs2.Fields(CInt(i)).Name & "]=" & rs3.Fields("tot").Value)
+                    EjecutarMdl(conn, "update " & rs.Fields("tabla").Value & " set [" & rs2.Fields(CInt(i)).Name & "]=?", rs3.Fields("tot").Value)
                 End If
                 rs3.Close()
             Next
@@ -101,7 +101,7 @@ Public Class FrmContaRepIF
             rs4 = New ADODB.Recordset()
             rs4.Open("select " & rs2.Fields("FORMULA").Value & " AS TFORMULA from " & rs.Fields("tabla").Value, conn)
             If Not rs4.EOF Then
-                conn.Execute("UPDATE " & rs.Fields("tabla").Value & " SET total=" & rs4.Fields("TFORMULA").Value)
+                EjecutarMdl(conn, "UPDATE " & rs.Fields("tabla").Value & " SET total=?", rs4.Fields("TFORMULA").Value)
 
             End If
             rs4.Close()
@@ -122,7 +122,7 @@ Public Class FrmContaRepIF
             rs2 = New ADODB.Recordset
             rs2.Open("select * from " & rs.Fields("tabla").Value, conn)
             If Not rs2.EOF Then
-                conn.Execute("insert into repindices(nombre,concepto,formula,total)values('" & Replace(rs.Fields("nombre").Value & "", "'", "''") & "','" & Replace(rs.Fields("concepto").Value & "", "'", "''") & "','" & Replace(rs.Fields("formula").Value & "", "'", "''") & "'," & rs2.Fields("total").Value & ")")
+                EjecutarMdl(conn, "insert into repindices(nombre,concepto,formula,total)values(?,?,?,?)", rs.Fields("nombre").Value & "", rs.Fields("concepto").Value & "", rs.Fields("formula").Value & "", rs2.Fields("total").Value)
 
             End If
             rs.MoveNext()

@@ -807,6 +807,15 @@ Public Class ContabilidadTests
         f.Button1.PerformClick()
         Assert.True(EnLog(desde, "/REPCONTAIF RENTABILIDAD"))
         Assert.Equal("ENDEUDAMIENTO=0.25,LIQUIDEZ=4,RENTABILIDAD=0.75", CStr(Entorno.Empresa("select group_concat(nombre,'=',total order by nombre) from repindices")))
+        ' The same under a comma decimal separator.
+        Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+        Try
+            f.Button1.PerformClick()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+        Assert.Equal("ENDEUDAMIENTO=0.25,LIQUIDEZ=4,RENTABILIDAD=0.75", CStr(Entorno.Empresa("select group_concat(nombre,'=',total order by nombre) from repindices")))
         f.Close()
         Borrar(referencia)
     End Sub
