@@ -58,8 +58,9 @@ Public Class FrmCuentaactualizacodigo
         For I As Long = 1 To g.Rows - 1
             If Trim(g.TextMatrix(I, 3)) <> "" Then
                 ' Doubling single quotes keeps a quote in a code from ending the SQL string
-                ' literal.
-                Dim nuevo As String = Replace(g.TextMatrix(I, 3), "'", "''")
+                ' literal. A new code may be the current code of a row renumbered later, so this
+                ' pass gives the account "~" and its new code, and the next pass drops the "~".
+                Dim nuevo As String = "~" & Replace(g.TextMatrix(I, 3), "'", "''")
                 Dim anterior As String = Replace(g.TextMatrix(I, 0), "'", "''")
                 ' The same old-to-new pair renumbers accounts, transactions and the four voucher
                 ' detail tables.
@@ -69,6 +70,16 @@ Public Class FrmCuentaactualizacodigo
                 oconsulta.Execute("update COMPROBANTEEGRD set codigo='" & nuevo & "' where codigo='" & anterior & "'")
                 oconsulta.Execute("update COMPROBANTEINGD set codigo='" & nuevo & "' where codigo='" & anterior & "'")
                 oconsulta.Execute("update COMPROBANTEDIARIOD set codigo='" & nuevo & "' where codigo='" & anterior & "'")
+            End If
+        Next I
+        For I As Long = 1 To g.Rows - 1
+            If Trim(g.TextMatrix(I, 3)) <> "" Then
+                EjecutarMdl(oconsulta, "update cuentas set cuenta=? where cuenta=?", g.TextMatrix(I, 3), "~" & g.TextMatrix(I, 3))
+                EjecutarMdl(oconsulta, "update transacciones set cuenta=? where cuenta=?", g.TextMatrix(I, 3), "~" & g.TextMatrix(I, 3))
+                EjecutarMdl(oconsulta, "update COMPROBANTECAJAD set codigo=? where codigo=?", g.TextMatrix(I, 3), "~" & g.TextMatrix(I, 3))
+                EjecutarMdl(oconsulta, "update COMPROBANTEEGRD set codigo=? where codigo=?", g.TextMatrix(I, 3), "~" & g.TextMatrix(I, 3))
+                EjecutarMdl(oconsulta, "update COMPROBANTEINGD set codigo=? where codigo=?", g.TextMatrix(I, 3), "~" & g.TextMatrix(I, 3))
+                EjecutarMdl(oconsulta, "update COMPROBANTEDIARIOD set codigo=? where codigo=?", g.TextMatrix(I, 3), "~" & g.TextMatrix(I, 3))
                 ' Column 0 now holds the new code and column 3 is blank, so pressing the button
                 ' again skips this row.
                 g.TextMatrix(I, 0) = g.TextMatrix(I, 3)

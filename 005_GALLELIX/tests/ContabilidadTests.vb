@@ -833,17 +833,26 @@ Public Class ContabilidadTests
                 Manejar(f, "g_DblClick", f.g, EventArgs.Empty)
             End Using
             Assert.Equal("4.02.09", f.g.get_TextMatrix(f.g.Row, 3))
+            ' An earlier row takes the code the later row gives up.
+            Dim sobrante = f.g.Row
+            f.g.Row = Enumerable.Range(1, f.g.Rows - 1).First(Function(i) f.g.get_TextMatrix(i, 0) = "4.01.05")
+            Using d As New Dialogos(Dialogos.Escribir("4.02.01"))
+                Manejar(f, "g_DblClick", f.g, EventArgs.Empty)
+            End Using
+            f.g.Row = sobrante
             Using d As New Dialogos(Dialogos.Boton(DialogResult.OK), Dialogos.Boton(DialogResult.Yes))
                 f.Button2.PerformClick()
                 Assert.Contains(d.Textos, Function(t) t.Contains("Listo"))
             End Using
             Assert.Equal("4.02.09|", f.g.get_TextMatrix(f.g.Row, 0) & "|" & f.g.get_TextMatrix(f.g.Row, 3))
-            Assert.Equal("SOBRANTE DE INVENTARIO", CStr(Entorno.Empresa("select nombrecuenta from cuentas where cuenta='4.02.09'")))
+            Assert.Equal("SOBRANTE DE INVENTARIO", CStr(Entorno.Empresa("select group_concat(nombrecuenta) from cuentas where cuenta='4.02.09'")))
+            Assert.Equal("TRANSPORTE EN VENTAS", CStr(Entorno.Empresa("select group_concat(nombrecuenta) from cuentas where cuenta='4.02.01'")))
             Assert.Equal("4.02.09", CStr(Entorno.Empresa("select cuenta from transacciones where referencia=@p0 and valor>0", referencia)))
             Assert.Equal("4.02.09", CStr(Entorno.Empresa("select codigo from comprobantediariod where documento=@p0 and debe>0", referencia.Substring(7))))
             f.Close()
         Finally
-            Entorno.Empresa("update cuentas set cuenta='4.02.01' where cuenta='4.02.09'")
+            Entorno.Empresa("update cuentas set cuenta='4.02.01' where nombrecuenta='SOBRANTE DE INVENTARIO'")
+            Entorno.Empresa("update cuentas set cuenta='4.01.05' where nombrecuenta='TRANSPORTE EN VENTAS'")
             Borrar(referencia)
         End Try
     End Sub
