@@ -214,12 +214,11 @@ Partial Public Class FrmVentaNuevo
         ' 10.80.
         txtvaloriva.Text = Format(Val(txtiva.Text) * Val(txtivaporc.Text) / 100, "0.00")
 
-        ' The total uses the tip already in txtpropina. The tip is recomputed only after this
-        ' line, so a changed tip percent reaches the total on the next call.
-        txttotal.Text = Format(Val(txtiva.Text) + Val(txtpropina.Text) + Val(txtiva0.Text) + Val(txtvaloriva.Text) + Val(txttransporte.Text), "0.00")
         Dim propin As Double
         propin = (Val(txtiva.Text) + Val(txtiva0.Text)) * (Val(txtpropinaporcentaje.Text) / 100)
         txtpropina.Text = Math.Round(propin, 2)
+        ' The total includes the tip just recomputed above.
+        txttotal.Text = Format(Val(txtiva.Text) + Val(txtpropina.Text) + Val(txtiva0.Text) + Val(txtvaloriva.Text) + Val(txttransporte.Text), "0.00")
         g.Visible = True
 
         ' Income-tax withholding is taken on both net bases, VAT withholding on the VAT amount.

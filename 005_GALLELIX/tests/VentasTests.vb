@@ -156,6 +156,10 @@ Public Class VentasTests
         Assert.Equal(3, v.g.Col)
         Teclear(v.g, "2")
         Assert.Equal(22.4, Val(v.txttotal.Text))
+        ' A 10% tip on the 20.00 net is in the total at once.
+        v.txtpropinaporcentaje.Text = "10"
+        Assert.Equal(2.0, Val(v.txtpropina.Text))
+        Assert.Equal(24.4, Val(v.txttotal.Text))
         v.Button4.PerformClick()
         Dim numero = Vender(v, "2")
         Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from egresocab where refegreso=@p0 and cliente=@p1 and ttotal=22.4", numero, Ruc)))
