@@ -108,13 +108,13 @@ Partial Public Class FrmVentaNuevo
         End If
         ' Warns when quantity times column 9 exceeds the stock in column 6. Proformas are exempt,
         ' and the check runs only while the CONTROLSTOCK setting is 1, which is the default. The
-        ' quantity is then clamped to column 6. For example, quantity 5, factor 1 and stock 3 set
-        ' the quantity to 3.
+        ' quantity is then clamped to column 6 divided by the factor. For example, quantity 5,
+        ' factor 1 and stock 3 set the quantity to 3; factor 12 and stock 24 set it to 2.
         If g.Col = 3 And Val(g.get_TextMatrix(g.Row, 3)) * Val(g.get_TextMatrix(g.Row, 9)) > Val(g.get_TextMatrix(g.Row, 6)) Then
             If cmbtipodoc.Text <> "PROFORMA" Then
                 If Val(GetSetting(NOMBREINFACO, "PARAMETROS", "CONTROLSTOCK", "1")) = 1 Then
                     MsgBox("Stock no disponible, MAXIMO ->" & Val(g.get_TextMatrix(g.Row, 6)), MsgBoxStyle.Information, Me.Text)
-                    g.set_TextMatrix(g.Row, 3, Val(g.get_TextMatrix(g.Row, 6)))
+                    g.set_TextMatrix(g.Row, 3, Val(g.get_TextMatrix(g.Row, 6)) / Val(g.get_TextMatrix(g.Row, 9)))
                     Totales()
                     g.Focus()
                 End If
