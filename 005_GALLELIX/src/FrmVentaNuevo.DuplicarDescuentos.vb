@@ -14,7 +14,7 @@ Partial Public Class FrmVentaNuevo
 
     ''' <summary>
     ''' Balances a sale's accounting entries when they sum to 0.01, 0.02 or 0.03 away from zero. It
-    ''' moves that amount onto a single account so the total becomes exactly zero. Any larger
+    ''' moves that amount onto a single entry so the total becomes exactly zero. Any larger
     ''' difference is left untouched.
     ''' </summary>
     Sub verificardescuadre1centavoarreglarventa(ByVal tipodoc As String, ByVal numdoc As String)
@@ -74,7 +74,7 @@ Partial Public Class FrmVentaNuevo
 
         cmd = New ADODB.Command
         cmd.ActiveConnection = cn
-        ' TOP 1 picks one account to absorb the whole difference.
+        ' TOP 1 picks one row to absorb the whole difference.
         cmd.CommandText = "select TOP 1 * from transacciones where referencia=?" & dere
         cmd.Parameters.Append(cmd.CreateParameter("referencia", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, prefijo & numdoc))
         d = New ADODB.Recordset
@@ -83,26 +83,26 @@ Partial Public Class FrmVentaNuevo
             If prectoriginal = -0.01 Then
                 cmd = New ADODB.Command
                 cmd.ActiveConnection = cn
-                ' The update matches on account and reference. Every row of that account under
-                ' this sale changes, not only the row that was read.
-                cmd.CommandText = "UPDATE TRANSACCIONES SET VALOR=VALOR+0.01 WHERE CUENTA=? AND REFERENCIA=?"
-                cmd.Parameters.Append(cmd.CreateParameter("cuenta", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, d.Fields("CUENTA").Value))
+                ' The update matches the row that was read by its NUMERACION, so only that row
+                ' changes, even when its account has other rows under this sale.
+                cmd.CommandText = "UPDATE TRANSACCIONES SET VALOR=VALOR+0.01 WHERE NUMERACION=? AND REFERENCIA=?"
+                cmd.Parameters.Append(cmd.CreateParameter("numeracion", ADODB.DataTypeEnum.adDouble, ADODB.ParameterDirectionEnum.adParamInput, , d.Fields("NUMERACION").Value))
                 cmd.Parameters.Append(cmd.CreateParameter("referencia", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, prefijo & numdoc))
                 cmd.Execute()
             End If
             If prectoriginal = -0.02 Then
                 cmd = New ADODB.Command
                 cmd.ActiveConnection = cn
-                cmd.CommandText = "UPDATE TRANSACCIONES SET VALOR=VALOR+0.02 WHERE CUENTA=? AND REFERENCIA=?"
-                cmd.Parameters.Append(cmd.CreateParameter("cuenta", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, d.Fields("CUENTA").Value))
+                cmd.CommandText = "UPDATE TRANSACCIONES SET VALOR=VALOR+0.02 WHERE NUMERACION=? AND REFERENCIA=?"
+                cmd.Parameters.Append(cmd.CreateParameter("numeracion", ADODB.DataTypeEnum.adDouble, ADODB.ParameterDirectionEnum.adParamInput, , d.Fields("NUMERACION").Value))
                 cmd.Parameters.Append(cmd.CreateParameter("referencia", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, prefijo & numdoc))
                 cmd.Execute()
             End If
             If prectoriginal = -0.03 Then
                 cmd = New ADODB.Command
                 cmd.ActiveConnection = cn
-                cmd.CommandText = "UPDATE TRANSACCIONES SET VALOR=VALOR+0.03 WHERE CUENTA=? AND REFERENCIA=?"
-                cmd.Parameters.Append(cmd.CreateParameter("cuenta", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, d.Fields("CUENTA").Value))
+                cmd.CommandText = "UPDATE TRANSACCIONES SET VALOR=VALOR+0.03 WHERE NUMERACION=? AND REFERENCIA=?"
+                cmd.Parameters.Append(cmd.CreateParameter("numeracion", ADODB.DataTypeEnum.adDouble, ADODB.ParameterDirectionEnum.adParamInput, , d.Fields("NUMERACION").Value))
                 cmd.Parameters.Append(cmd.CreateParameter("referencia", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, prefijo & numdoc))
                 cmd.Execute()
             End If
@@ -111,24 +111,24 @@ Partial Public Class FrmVentaNuevo
                 cmd.ActiveConnection = cn
                 ' With a sum of 0.02, a chosen row of -0.50 becomes -0.52, and the entries then
                 ' sum to 0.
-                cmd.CommandText = "UPDATE TRANSACCIONES SET VALOR=VALOR-0.01 WHERE CUENTA=? AND REFERENCIA=?"
-                cmd.Parameters.Append(cmd.CreateParameter("cuenta", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, d.Fields("CUENTA").Value))
+                cmd.CommandText = "UPDATE TRANSACCIONES SET VALOR=VALOR-0.01 WHERE NUMERACION=? AND REFERENCIA=?"
+                cmd.Parameters.Append(cmd.CreateParameter("numeracion", ADODB.DataTypeEnum.adDouble, ADODB.ParameterDirectionEnum.adParamInput, , d.Fields("NUMERACION").Value))
                 cmd.Parameters.Append(cmd.CreateParameter("referencia", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, prefijo & numdoc))
                 cmd.Execute()
             End If
             If prectoriginal = 0.02 Then
                 cmd = New ADODB.Command
                 cmd.ActiveConnection = cn
-                cmd.CommandText = "UPDATE TRANSACCIONES SET VALOR=VALOR-0.02 WHERE CUENTA=? AND REFERENCIA=?"
-                cmd.Parameters.Append(cmd.CreateParameter("cuenta", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, d.Fields("CUENTA").Value))
+                cmd.CommandText = "UPDATE TRANSACCIONES SET VALOR=VALOR-0.02 WHERE NUMERACION=? AND REFERENCIA=?"
+                cmd.Parameters.Append(cmd.CreateParameter("numeracion", ADODB.DataTypeEnum.adDouble, ADODB.ParameterDirectionEnum.adParamInput, , d.Fields("NUMERACION").Value))
                 cmd.Parameters.Append(cmd.CreateParameter("referencia", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, prefijo & numdoc))
                 cmd.Execute()
             End If
             If prectoriginal = 0.03 Then
                 cmd = New ADODB.Command
                 cmd.ActiveConnection = cn
-                cmd.CommandText = "UPDATE TRANSACCIONES SET VALOR=VALOR-0.03 WHERE CUENTA=? AND REFERENCIA=?"
-                cmd.Parameters.Append(cmd.CreateParameter("cuenta", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, d.Fields("CUENTA").Value))
+                cmd.CommandText = "UPDATE TRANSACCIONES SET VALOR=VALOR-0.03 WHERE NUMERACION=? AND REFERENCIA=?"
+                cmd.Parameters.Append(cmd.CreateParameter("numeracion", ADODB.DataTypeEnum.adDouble, ADODB.ParameterDirectionEnum.adParamInput, , d.Fields("NUMERACION").Value))
                 cmd.Parameters.Append(cmd.CreateParameter("referencia", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, prefijo & numdoc))
                 cmd.Execute()
             End If
