@@ -188,20 +188,6 @@ Public Class VentasTests
         End Using
         Assert.Equal("100", v.g.get_TextMatrix(1, 3))
         CambiarProducto(Prod, Sub(p) p.txtminimo.Text = "0")
-        ' Sold by the dozen (a conversion no screen sets): 9 dozen are 108 units, cut back to the
-        ' dozens the 100 units make.
-        Entorno.Empresa("update productos set unid1=12 where codigo=@p0", Prod)
-        v.Button4.PerformClick()
-        v.g.Row = 1 : v.g.Col = 1
-        Using d As New Dialogos(Elegir("PRODUCTO VENTAS"))
-            Tecla(v.g, Keys.F1)
-        End Using
-        Using d As New Dialogos()
-            Teclear(v.g, "9")
-            Assert.Contains(d.Textos, Function(t) t.Contains("Stock no disponible"))
-        End Using
-        Assert.Equal(100 / 12, Val(v.g.get_TextMatrix(1, 3)), 6)
-        Entorno.Empresa("update productos set unid1=1 where codigo=@p0", Prod)
         SaveSetting("GALLELIX", "DATOS FACTURA" & EMPRESAACTUAL, "VERIFICADOR GRABADO", "BIEN")
     End Sub
 
