@@ -340,7 +340,8 @@ Public Class FrmProvAnticipos
     End Sub
     ''' <summary>
     ''' This resets the screen to a new standalone advance. It clears the fields, hides the document
-    ''' controls, sets the dates to today, fetches the next number and enables save with delete off.
+    ''' controls, sets the dates to today, fetches the next number and enables save, when the advance
+    ''' account is set, with delete off.
     ''' </summary>
     Public Sub nuevoAnticipo()
         Limpiar_Textos(Me)
@@ -360,7 +361,7 @@ Public Class FrmProvAnticipos
         lbleliminado.Visible = False
         numeroAnticipo()
         Button1.Text = "Guardar"
-        Button1.Enabled = True
+        Button1.Enabled = GetSetting(NOMBREINFACO, "DATOSBASICOS", "FANTICIPOPROVCUENTA", "") <> ""
         Button3.Enabled = False
         TabControl.Visible = False
         DataGridView1.DataSource = Nothing

@@ -1110,6 +1110,11 @@ Public Class ComprasTests
         Assert.Equal(CLng(Entorno.Empresa("select max(numero) from proveedoranticipos")) + 1, CLng(Val(f.txtnumero.Text)))
         Assert.Equal("SOLO ANTICIPO", f.cmbtipo.Text)
         Assert.Equal("Guardar", f.Button1.Text)
+        ' without the advance account (Parámetros) «Nuevo» leaves Guardar off
+        SaveSetting(NOMBREINFACO, "DATOSBASICOS", "FANTICIPOPROVCUENTA", "")
+        f.Button4.PerformClick()
+        SaveSetting(NOMBREINFACO, "DATOSBASICOS", "FANTICIPOPROVCUENTA", "1.01.04.01")
+        Assert.False(f.Button1.Enabled)
         Dim diagnostico = GetType(FrmProvAnticipos).GetMethod("Button13_Click", BindingFlags.Instance Or BindingFlags.NonPublic)
         For vez = 1 To 2
             Using d As New Dialogos(Responder("registras"))
