@@ -129,9 +129,9 @@ Partial Public Class FrmCompraNC
         txtiva.Text = 0
         txtiva0.Text = 0
         txtdescuento.Text = 0
-        ' The discount amount is taken on the taxed subtotal only. With taxed 100, untaxed 50 and
-        ' 10%, this shows 10.00.
-        txtdescuento.Text = Format(Val(txtdescuentoporc.Text) * sumaconiva / 100, "0.00")
+        ' The discount amount is taken on both subtotals. With taxed 100, untaxed 50 and 10%, this
+        ' shows 15.00.
+        txtdescuento.Text = Format(Val(txtdescuentoporc.Text) * (sumaconiva + sumasiniva) / 100, "0.00")
         If sumaconiva <> 0 Then
             ' The discount reduces both bases. Continuing the example, the taxed base is 90.00 and
             ' the untaxed base is 45.00.

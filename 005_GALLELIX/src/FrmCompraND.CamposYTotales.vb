@@ -133,9 +133,9 @@ Partial Public Class FrmCompraND
 
         Me.txtdescuento.Text = 0
 
-        ' The discount shown is taken from the taxed subtotal only. For example, 10% on a taxed
-        ' 100.00 gives 10.00, even when zero-rate rows exist.
-        Me.txtdescuento.Text = Format(Val(txtdescuentoporc.Text) * xsuma2 / 100, "0.00")
+        ' The discount shown is taken from both subtotals. For example, 10% on a taxed 100.00 and
+        ' a zero-rate 50.00 gives 15.00.
+        Me.txtdescuento.Text = Format(Val(txtdescuentoporc.Text) * (xsuma2 + v) / 100, "0.00")
         ' Both subtotals are reduced by the same discount percentage. A subtotal that is zero
         ' keeps the 0 set above rather than showing "0.00". For example, taxed 100.00 at 10% gives
         ' 90.00.

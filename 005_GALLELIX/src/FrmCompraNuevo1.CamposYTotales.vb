@@ -141,10 +141,10 @@ Partial Public Class FrmCompraNuevo1
         txtiva.Text = 0
         txtiva0.Text = 0
         txtdescuento.Text = 0
-        ' The discount amount is taken from the taxed base only, although the same percentage is
-        ' taken off both bases below. For example, taxed 100, zero-rate 50 and 10% give discount
-        ' 10.00, txtiva 90.00 and txtiva0 45.00.
-        txtdescuento.Text = Format(Val(txtdescuentoporc.Text) * vvacum / 100, "0.00")
+        ' The discount amount is taken from both bases, as the same percentage is taken off both
+        ' bases below. For example, taxed 100, zero-rate 50 and 10% give discount 15.00, txtiva
+        ' 90.00 and txtiva0 45.00.
+        txtdescuento.Text = Format(Val(txtdescuentoporc.Text) * (vvacum + vvacumiva0) / 100, "0.00")
         If vvacum <> 0 Then
             txtiva.Text = Format(Val(vvacum) - Val(txtdescuentoporc.Text) * Val(vvacum) / 100, "0.00")
         End If

@@ -1446,6 +1446,10 @@ Public Class ComprasTests
         f.txtdescuentoporc.Text = "10"
         f.TXTICE.Text = "5"
         Assert.Equal({"50.00", "5.00", "45.00", "6.00", "56.00"}, {f.txtsubtotal.Text, f.txtdescuento.Text, f.txtiva.Text, f.txtvaloriva.Text, f.txttotal.Text})
+        ' the line untaxed, the discount still shows 5.00
+        f.g.set_TextMatrix(1, 7, "") : f.Totales()
+        Assert.Equal("5.00", f.txtdescuento.Text)
+        f.g.set_TextMatrix(1, 7, "*")
         Using d As New Dialogos(Dialogos.Escribir("10"))
             f.Button30.PerformClick()
         End Using
@@ -1592,6 +1596,12 @@ Public Class ComprasTests
         f.txtivaporc.Text = "12"
         f.TXTICE.Text = "5"
         Assert.Equal({"10.00", "1.80", "16.80"}, {f.txtiva.Text, f.txtvaloriva.Text, f.txttotal.Text})
+        ' 10% off a taxed and an untaxed line of 10.00 each shows 2.00
+        f.g.Rows = 3
+        For c = 0 To 7 : f.g.set_TextMatrix(2, c, {"1", "CP1", "PRODUCTO COMPRAS", "1", "10", "", "2", ""}(c)) : Next
+        f.txtdescuentoporc.Text = "10"
+        Assert.Equal("2.00", f.txtdescuento.Text)
+        f.g.Rows = 2 : f.txtdescuentoporc.Text = "0"
         f.cmbtipopago.SelectedItem = "CREDITO"
         Assert.Equal(16.8, Val(f.txtcredito.Text))
         f.g.Col = 10
@@ -1670,6 +1680,10 @@ Public Class ComprasTests
         f.cmbtipopago.SelectedItem = "CONTADO"
         f.cmbtipopago.SelectedItem = "CREDITO"
         Assert.Equal(11.2, Val(f.txtcredito.Text))
+        ' 10% off the line, untaxed, shows 1.00
+        f.g.set_TextMatrix(1, 7, "") : f.txtdescuentoporc.Text = "10"
+        Assert.Equal("1.00", f.txtdescuento.Text)
+        f.g.set_TextMatrix(1, 7, "*") : f.txtdescuentoporc.Text = "0"
         Using d As New Dialogos(Elegir("BC16"))
             Tecla(f.txtbanco, Keys.F1)
         End Using
