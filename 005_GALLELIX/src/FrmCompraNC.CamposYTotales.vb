@@ -148,9 +148,6 @@ Partial Public Class FrmCompraNC
         g.Visible = True
         txtvalorretrenta.Text = Math.Round(((Val(txtiva.Text) + Val(txtiva0.Text)) * (Val(txtporcrenta.Text) / 100)), 2)
         txtvalorretiva.Text = Math.Round(Val(txtvaloriva.Text) * (Val(txtporciva.Text) / 100), 2)
-        ' Both withholding fields end at 0 here, overwriting the values computed just above.
-        txtvalorretrenta.Text = 0
-        txtvalorretiva.Text = 0
         ' Other payment types leave the cash, credit and cheque fields as they are.
         If cmbtipopago.Text = "CONTADO" Then
             cmbplazo.Text = 0
@@ -158,7 +155,7 @@ Partial Public Class FrmCompraNC
             txtcheque.Text = 0
             txtnumcheque.Text = ""
             txtbanco.Text = ""
-            ' With both withholdings at 0, the cash amount equals the total.
+            ' The cash amount is the total less both withholdings.
             txtcontado.Text = Val(txttotal.Text) - (Val(txtvalorretrenta.Text) + Val(txtvalorretiva.Text))
         End If
         If cmbtipopago.Text = "CREDITO" Then

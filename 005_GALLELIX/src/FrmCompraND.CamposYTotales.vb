@@ -153,8 +153,6 @@ Partial Public Class FrmCompraND
         Me.txtvalorretrenta.Text = Math.Round((Val(Me.txtiva.Text) + Val(Me.txtiva0.Text)) * (Val(Me.txtporcrenta.Text) / 100), 2)
 
         Me.txtvalorretiva.Text = Math.Round(Val(Me.txtvaloriva.Text) * (Val(Me.txtporciva.Text) / 100), 2)
-        txtvalorretrenta.Text = 0
-        txtvalorretiva.Text = 0
 
         If cmbtipopago.Text = "CONTADO" Then
             cmbplazo.Text = 0

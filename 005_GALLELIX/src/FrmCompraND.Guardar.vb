@@ -478,11 +478,19 @@ Partial Public Class FrmCompraND
                 'RETENCION IVA POR PAGAR
                 per = New Recordset
                 per.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "CRETCUENTA", "") & "'", bkar)
+                ' The withholdings are posted negative, as the payments are, which make up the total
+                ' less them: income withholding to CRETCUENTA, VAT withholding to CCNECUENTA.
+                If per.EOF = False Then
+                    bkar.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & per.Fields("CUENTA").Value & "','" & per.Fields("NOMBRECUENTA").Value & "'," & diario & ",1,'" & EscaparSQL(Mid(txtconcepto.Text, 1, 35)) & "   " & EscaparSQL(Mid(txtnombre.Text, 1, 35)) & "','" & re & Val(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & Val(txtvalorretrenta.Text) * -1 & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'REGISTRO'," & Date.Now.Hour & "," & Date.Now.Minute & ",'" & usuario & "')")
+                End If
                 per.Close()
 
                 'consultamos la cuenta por pagar en la empresa
                 per = New Recordset
                 per.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "CCNECUENTA", "") & "'", bkar)
+                If per.EOF = False Then
+                    bkar.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & per.Fields("CUENTA").Value & "','" & per.Fields("NOMBRECUENTA").Value & "'," & diario & ",1,'" & EscaparSQL(Mid(txtconcepto.Text, 1, 35)) & "   " & EscaparSQL(Mid(txtnombre.Text, 1, 35)) & "','" & re & Val(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & Val(txtvalorretiva.Text) * -1 & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'REGISTRO'," & Date.Now.Hour & "," & Date.Now.Minute & ",'" & usuario & "')")
+                End If
                 ''''''CAJA'''''CAJA'''''CAJA
                 If w <> 0 Then
                     'PARA QUE REALICE EL ASIENTO CUANDO DE ALGUN VALOR EN CONTADO E IGUAL EN CREDITO PARA QUE NO HAGA ASIENTO

@@ -1200,9 +1200,14 @@ Public Class ComprasTests
         CompraProcesada("000782")
         Dim f = NotaDeDebito("000706")
         Dim numero = CStr(Val(f.txtnumero.Text))
+        ' 1% income and 30% VAT withheld: the credit is the rest, and the entry still balances
+        f.cmbtipopago.SelectedItem = "CREDITO"
+        f.txtporcrenta.Text = "1" : f.txtporciva.Text = "30"
+        Assert.Equal(10.74, Val(f.txtcredito.Text), 2)
         Using d As New Dialogos(Responder("@", "Imprimir"))
             f.Button1.PerformClick()
         End Using
+        Assert.Equal(0.0, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0", "CND1-" & numero)), 2)
         Dim diario = CLng(Entorno.Empresa("select max(diario) from transacciones where referencia=@p0", "CND1-" & numero))
         f.Button5.PerformClick()
         f.txtproveedor.Text = RucProveedor
@@ -1621,6 +1626,8 @@ Public Class ComprasTests
             End Using
             Assert.Equal(c.Split("|"c)(1), f.txtcodret.Text)
         Next
+        ' the 2% income withholding (of 10.00) comes off the credit
+        Assert.Equal({0.2, 16.6}, {Val(f.txtvalorretrenta.Text), Math.Round(Val(f.txtcredito.Text), 2)})
         Dim filas = f.g.Rows
         f.g.Row = 1 : f.g.Col = 3
         Tecla(f.g, Keys.Enter)
