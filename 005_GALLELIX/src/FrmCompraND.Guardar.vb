@@ -481,7 +481,7 @@ Partial Public Class FrmCompraND
                 ' The withholdings are posted negative, as the payments are, which make up the total
                 ' less them: income withholding to CRETCUENTA, VAT withholding to CCNECUENTA.
                 If per.EOF = False Then
-                    bkar.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & per.Fields("CUENTA").Value & "','" & per.Fields("NOMBRECUENTA").Value & "'," & diario & ",1,'" & EscaparSQL(Mid(txtconcepto.Text, 1, 35)) & "   " & EscaparSQL(Mid(txtnombre.Text, 1, 35)) & "','" & re & Val(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & Val(txtvalorretrenta.Text) * -1 & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'REGISTRO'," & Date.Now.Hour & "," & Date.Now.Minute & ",'" & usuario & "')")
+                    EjecutarMdl(bkar, "insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values(?,?,?,1,?,?,'ING',?,?,?,'REGISTRO',?,?,?)", per.Fields("CUENTA").Value & "", per.Fields("NOMBRECUENTA").Value & "", diario, Mid(txtconcepto.Text, 1, 35) & "   " & Mid(txtnombre.Text, 1, 35), re & Val(txtnumero.Text), Month(dtfecha.Value), Val(txtvalorretrenta.Text) * -1, DateValue(dtfecha.Value), Date.Now.Hour, Date.Now.Minute, usuario)
                 End If
                 per.Close()
 
@@ -489,7 +489,7 @@ Partial Public Class FrmCompraND
                 per = New Recordset
                 per.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "CCNECUENTA", "") & "'", bkar)
                 If per.EOF = False Then
-                    bkar.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & per.Fields("CUENTA").Value & "','" & per.Fields("NOMBRECUENTA").Value & "'," & diario & ",1,'" & EscaparSQL(Mid(txtconcepto.Text, 1, 35)) & "   " & EscaparSQL(Mid(txtnombre.Text, 1, 35)) & "','" & re & Val(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & Val(txtvalorretiva.Text) * -1 & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'REGISTRO'," & Date.Now.Hour & "," & Date.Now.Minute & ",'" & usuario & "')")
+                    EjecutarMdl(bkar, "insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values(?,?,?,1,?,?,'ING',?,?,?,'REGISTRO',?,?,?)", per.Fields("CUENTA").Value & "", per.Fields("NOMBRECUENTA").Value & "", diario, Mid(txtconcepto.Text, 1, 35) & "   " & Mid(txtnombre.Text, 1, 35), re & Val(txtnumero.Text), Month(dtfecha.Value), Val(txtvalorretiva.Text) * -1, DateValue(dtfecha.Value), Date.Now.Hour, Date.Now.Minute, usuario)
                 End If
                 ''''''CAJA'''''CAJA'''''CAJA
                 If w <> 0 Then
