@@ -435,10 +435,18 @@ Partial Public Class FrmVentaNC
                         ' oviva.
                         EjecutarSQL(Co4, "insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values(?,?," & numdiario & ",1,?,?,'ING'," & Month(dtfecha.Value) & "," & Val(txtvaloriva.Text) & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'REGISTRO'," & Now.Hour & "," & Now.Minute & ",?)", recordasiento.Fields("CUENTA").Value, recordasiento.Fields("NOMBRECUENTA").Value, Mid(txtconcepto.Text, 1, 35) & "   " & Mid(txtnombre.Text, 1, 35), tabla1 & txtnumero.Text, usuario)
                     End If
+                    ' The withholdings go in negative, as the payments do, which make up the total less
+                    ' them: income withholding to FRETCUENTA, VAT withholding to FCECUENTA.
                     recordasiento = New ADODB.Recordset
                     recordasiento.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "FRETCUENTA") & "'", Co4, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockOptimistic)
+                    If recordasiento.EOF = False Then
+                        EjecutarMdl(Co4, "insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values(?,?,?,1,?,?,'ING',?,?,?,'REGISTRO',?,?,?)", recordasiento.Fields("CUENTA").Value & "", recordasiento.Fields("NOMBRECUENTA").Value & "", numdiario, Mid(txtconcepto.Text, 1, 35) & "   " & Mid(txtnombre.Text, 1, 35), tabla1 & txtnumero.Text, Month(dtfecha.Value), Val(txtvalorretrenta.Text) * -1, DateValue(dtfecha.Value), Now.Hour, Now.Minute, usuario)
+                    End If
                     recordasiento = New ADODB.Recordset
                     recordasiento.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "FCECUENTA") & "'", Co4, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockOptimistic)
+                    If recordasiento.EOF = False Then
+                        EjecutarMdl(Co4, "insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values(?,?,?,1,?,?,'ING',?,?,?,'REGISTRO',?,?,?)", recordasiento.Fields("CUENTA").Value & "", recordasiento.Fields("NOMBRECUENTA").Value & "", numdiario, Mid(txtconcepto.Text, 1, 35) & "   " & Mid(txtnombre.Text, 1, 35), tabla1 & txtnumero.Text, Month(dtfecha.Value), Val(txtvalorretiva.Text) * -1, DateValue(dtfecha.Value), Now.Hour, Now.Minute, usuario)
+                    End If
                     If k6 <> 0 Then
                         recordasiento = New ADODB.Recordset
                         recordasiento.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "FCAJACUENTA") & "'", Co4, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockOptimistic)

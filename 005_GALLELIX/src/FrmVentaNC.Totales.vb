@@ -107,11 +107,9 @@ Partial Public Class FrmVentaNC
         g.Visible = True
         txtvalorretrenta.Text = Math.Round(((Val(txtiva.Text) + Val(txtiva0.Text)) * (Val(txtporcrenta.Text) / 100)), 2)
         txtvalorretiva.Text = Math.Round(Val(txtvaloriva.Text) * (Val(txtporciva.Text) / 100), 2)
-        txtvalorretrenta.Text = 0
-        txtvalorretiva.Text = 0
-        ' Both retention fields are 0 here, so the cash or credit amount equals txttotal. CONTADO
-        ' puts it all in cash and CREDITO puts it all in credit. Any other payment type leaves the
-        ' split fields untouched.
+        ' The cash or credit amount is txttotal less both withholdings. CONTADO puts it all in cash
+        ' and CREDITO puts it all in credit. Any other payment type leaves the split fields
+        ' untouched.
         If cmbtipopago.Text = "CONTADO" Then
             cmbplazo.Text = 0
             txtcredito.Text = 0

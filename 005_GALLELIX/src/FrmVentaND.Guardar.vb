@@ -377,8 +377,8 @@ Partial Public Class FrmVentaND
                     descuento = Val(txtdescuento.Text)
                     rstcfg = New Recordset
                     rstcfg.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "FDSCTOCUENTA") & "'", oConbco, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
-                    ' Discount, cash, credit and cheque lines carry positive values. Sales, 0%
-                    ' sales, VAT and transport lines carry negative values.
+                    ' Discount, cash, credit, cheque and withholding lines carry positive values.
+                    ' Sales, 0% sales, VAT and transport lines carry negative values.
                     If Not rstcfg.EOF Then
                         'GUARDAR TRANSACCION CONTABLES DESCUENTO
                         oConbco.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & rstcfg("CUENTA").Value & "','" & rstcfg("NOMBRECUENTA").Value & "'," & diario & ",1,'" & Replace(Mid(txtconcepto.Text, 1, 35), "'", "''") & "   " & Replace(Mid(txtnombre.Text, 1, 35), "'", "''") & "','" & numeroe & TextoSql(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & descuento & "," & sigfech & Format(DateValue(dtfecha.Value), FORMATF) & sigfech & ",'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & usuario & "')")
@@ -405,16 +405,18 @@ Partial Public Class FrmVentaND
                         ivaventa = VALORIVA
                         oConbco.Execute("insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values('" & rstcfg("CUENTA").Value & "','" & rstcfg("NOMBRECUENTA").Value & "'," & diario & ",1,'" & Replace(Mid(txtconcepto.Text, 1, 35), "'", "''") & "   " & Replace(Mid(txtnombre.Text, 1, 35), "'", "''") & "','" & numeroe & TextoSql(txtnumero.Text) & "','ING'," & Month(dtfecha.Value) & "," & Val(txtvaloriva.Text) * -1 & "," & sigfech & Format(DateValue(Me.dtfecha.Value), FORMATF) & sigfech & ",'REGISTRO'," & Now.Hour & "," & Now.Minute & ",'" & usuario & "')")
                     End If
-                    'GUARDAR TRANSACCION CONTABLES FLETE
+                    'GUARDAR TRANSACCION CONTABLES RETENCION RENTA
                     rstcfg = New Recordset
                     rstcfg.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "FRETCUENTA") & "'", oConbco, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                     If Not rstcfg.EOF Then
+                        EjecutarMdl(oConbco, "insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values(?,?,?,1,?,?,'ING',?,?,?,'REGISTRO',?,?,?)", rstcfg("CUENTA").Value & "", rstcfg("NOMBRECUENTA").Value & "", diario, Mid(txtconcepto.Text, 1, 35) & "   " & Mid(txtnombre.Text, 1, 35), numeroe & txtnumero.Text, Month(dtfecha.Value), Val(txtvalorretrenta.Text), DateValue(dtfecha.Value), Now.Hour, Now.Minute, usuario)
                     End If
 
-                    'GUARDAR TRANSACCION CONTABLES SERVICIO EMPAQUE
+                    'GUARDAR TRANSACCION CONTABLES RETENCION IVA
                     rstcfg = New Recordset
                     rstcfg.Open("select cuenta,nombrecuenta from CUENTAS where CUENTA='" & GetSetting(NOMBREINFACO, "DATOSBASICOS", "FCECUENTA") & "'", oConbco, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                     If Not rstcfg.EOF Then
+                        EjecutarMdl(oConbco, "insert into transacciones(cuenta,nombrecuenta,diario,orden,descripcion,referencia,origen,periodo,valor,fechareferencia,estado,hora,minuto,usuario) values(?,?,?,1,?,?,'ING',?,?,?,'REGISTRO',?,?,?)", rstcfg("CUENTA").Value & "", rstcfg("NOMBRECUENTA").Value & "", diario, Mid(txtconcepto.Text, 1, 35) & "   " & Mid(txtnombre.Text, 1, 35), numeroe & txtnumero.Text, Month(dtfecha.Value), Val(txtvalorretiva.Text), DateValue(dtfecha.Value), Now.Hour, Now.Minute, usuario)
                     End If
 
                     'GUARDAR TRANSACCION CONTABLES CAJA

@@ -89,8 +89,6 @@ Partial Public Class FrmVentaND
         g.Visible = True
         txtvalorretrenta.Text = System.Math.Round((Val(txtiva.Text) + Val(txtiva0.Text)) * (Val(txtporcrenta.Text) / 100), 2)
         txtvalorretiva.Text = System.Math.Round(Val(txtvaloriva.Text) * (Val(txtporciva.Text) / 100), 2)
-        txtvalorretrenta.Text = 0
-        txtvalorretiva.Text = 0
         ' Under CONTADO or CREDITO the whole total, less the withholding fields, goes to that one
         ' field and the other payment fields are cleared. Any other payment type leaves them as
         ' they are.

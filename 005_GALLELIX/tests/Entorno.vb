@@ -186,11 +186,13 @@ Public Module Entorno
                End Sub
     End Function
     ' Herramientas › Parámetros, Ventas tab: VAT 12% and the sales accounts of the shipped chart
-    ' (cash, sales, VAT, 0% sales, discount, transport, returns, customer advances), Actualizar.
+    ' (cash, sales, VAT, 0% sales, discount, transport, returns, customer advances, the income and
+    ' VAT withholdings received), Actualizar.
     Public Sub CuentasDeVentas()
         Dim p = Parametros()
         p.txtivav.Text = "12" : p.txtctacontadov.Text = "1.01.01.01" : p.txtctaventas12.Text = "4.01.01" : p.txtctavaloriva.Text = "2.01.07.01.01"
         p.txtctaventas0.Text = "4.01.02" : p.txtctadescuentov.Text = "4.01.10" : p.txttransportevtas.Text = "4.01.05" : p.txtctadevventa.Text = "4.01.11" : p.txtanticipo.Text = "2.01.10.01"
+        p.txtctaretrtav.Text = "1.01.05.02" : p.txtctaretivav.Text = "1.01.05.04"
         Using d As New Dialogos()
             Pulsar(p.Button3)
         End Using

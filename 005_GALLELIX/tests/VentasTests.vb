@@ -236,6 +236,8 @@ Public Class VentasTests
         End Using
         Assert.Equal(factura, nc.txtnumfactura.Text)
         Assert.Equal(Ruc, nc.txtruc.Text)
+        ' 1% income and 30% VAT withheld: the cash returned is the total less them
+        nc.txtporcrenta.Text = "1" : nc.txtporciva.Text = "30"
         nc.g.Row = 1 : nc.g.Col = 1
         For Each cantidad In {"1", "2"}
             Using d As New Dialogos(Elegir("PRODUCTO VENTAS"))
@@ -246,6 +248,7 @@ Public Class VentasTests
         Next
         Assert.Equal({Prod, "4", "1", "1"}, {nc.g.get_TextMatrix(1, 1), nc.g.get_TextMatrix(1, 6), nc.g.get_TextMatrix(2, 0), nc.g.get_TextMatrix(3, 0)})
         Assert.Equal(33.6, Val(nc.txttotal.Text))
+        Assert.Equal({0.3, 1.08, 32.22}, {Val(nc.txtvalorretrenta.Text), Val(nc.txtvalorretiva.Text), Math.Round(Val(nc.txtcontado.Text), 2)})
         ' The cash register can't be written (its table is away) after the note is committed:
         ' the save shows that error and the note stays saved.
         Entorno.Empresa("rename table caja to caja_fuera")
@@ -259,6 +262,7 @@ Public Class VentasTests
             Entorno.Empresa("rename table caja_fuera to caja")
         End Try
         Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from notacreditocab where refegreso=@p0 and nfactura=@p1", numero, factura)))
+        Assert.Equal(-1.38, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0 and cuenta in ('1.01.05.02','1.01.05.04')", "NC-" & numero)), 2)
         Assert.Equal("1|2", CStr(Entorno.Empresa("select group_concat(cantidad order by cantidad separator '|') from notacreditodet where refegreso=@p0", numero)))
         Assert.Equal(99.0, Stock())
     End Sub
@@ -947,18 +951,23 @@ Public Class VentasTests
         Using d As New Dialogos(Elegir("PRODUCTO VENTAS"))
             Tecla(nd.g, Keys.F1)
         End Using
+        ' 1% income and 30% VAT withheld: the cash collected is the total less them
+        nd.txtporcrenta.Text = "1" : nd.txtporciva.Text = "30"
         Teclear(nd.g, "1")
+        Assert.Equal({0.1, 0.36, 10.74}, {Val(nd.txtvalorretrenta.Text), Val(nd.txtvalorretiva.Text), Math.Round(Val(nd.txtcontado.Text), 2)})
         ' The cash register can't be written (its table is away) after the note is committed:
         ' the save shows that error and the note stays saved.
         Entorno.Empresa("rename table caja to caja_fuera")
         Try
             Using d As New Dialogos()
                 nd.Button1.PerformClick()
+                Assert.DoesNotContain(d.Textos, Function(t) t.Contains("descuadrado"))
                 Assert.Contains(d.Textos, Function(t) t.Contains("caja"))
             End Using
         Finally
             Entorno.Empresa("rename table caja_fuera to caja")
         End Try
+        Assert.Equal(0.46, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0 and cuenta in ('1.01.05.02','1.01.05.04')", "NDCLI-" & numero)), 2)
         nd.dtdesde.Value = Date.Today : nd.dthasta.Value = Date.Today
         nd.Button5.PerformClick()
         nd.TabControl.SelectedTab = nd.TabPage1
