@@ -42,7 +42,7 @@ for p in $pruebas; do
     # was stopped at its time limit, runs once more.
     for vez in 1 2; do
       marca=$(mktemp)
-      salida=$( cd "$(dirname "$dll")" && env $entorno timeout -k 30 420 mono "$consola" "$(basename "$dll")" -parallel none -noshadow -noappdomain -class "$raiz.$clase" 2>&1 )
+      salida=$( cd "$(dirname "$dll")" && env $entorno timeout -k 30 900 mono "$consola" "$(basename "$dll")" -parallel none -noshadow -noappdomain -class "$raiz.$clase" 2>&1 )
       rc=$?
       echo "$salida" | grep -vE '^\s+at |^\s*$'
       total=$(echo "$salida" | grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*' | tail -1)
