@@ -126,6 +126,17 @@ Public Class VentasTests
         End Using
     End Sub
 
+    ' The step run while the cash register's table is away, so writing to it fails; the table
+    ' comes back afterwards.
+    Private Shared Sub SinCaja(paso As Action)
+        Entorno.Empresa("rename table caja to caja_fuera")
+        Try
+            paso()
+        Finally
+            Entorno.Empresa("rename table caja_fuera to caja")
+        End Try
+    End Sub
+
     ' Ventas → Vendedores: a new seller takes the next code; Guardar. Returns the code.
     Private Shared Function NuevoVendedor(nombre As String) As String
         Entorno.Menu().VendedoresToolStripMenuItem.PerformClick()
@@ -251,16 +262,13 @@ Public Class VentasTests
         Assert.Equal({0.3, 1.08, 32.22}, {Val(nc.txtvalorretrenta.Text), Val(nc.txtvalorretiva.Text), Math.Round(Val(nc.txtcontado.Text), 2)})
         ' The cash register can't be written (its table is away) after the note is committed:
         ' the save shows that error and the note stays saved.
-        Entorno.Empresa("rename table caja to caja_fuera")
-        Try
-            Using d As New Dialogos()
-                nc.Button1.PerformClick()
-                Assert.DoesNotContain(d.Textos, Function(t) t.Contains("descuadrado"))
-                Assert.Contains(d.Textos, Function(t) t.Contains("caja"))
-            End Using
-        Finally
-            Entorno.Empresa("rename table caja_fuera to caja")
-        End Try
+        SinCaja(Sub()
+                    Using d As New Dialogos()
+                        nc.Button1.PerformClick()
+                        Assert.DoesNotContain(d.Textos, Function(t) t.Contains("descuadrado"))
+                        Assert.Contains(d.Textos, Function(t) t.Contains("caja"))
+                    End Using
+                End Sub)
         Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from notacreditocab where refegreso=@p0 and nfactura=@p1", numero, factura)))
         Assert.Equal(-1.38, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0 and cuenta in ('1.01.05.02','1.01.05.04')", "NC-" & numero)), 2)
         Assert.Equal("1|2", CStr(Entorno.Empresa("select group_concat(cantidad order by cantidad separator '|') from notacreditodet where refegreso=@p0", numero)))
@@ -957,16 +965,13 @@ Public Class VentasTests
         Assert.Equal({0.1, 0.36, 10.74}, {Val(nd.txtvalorretrenta.Text), Val(nd.txtvalorretiva.Text), Math.Round(Val(nd.txtcontado.Text), 2)})
         ' The cash register can't be written (its table is away) after the note is committed:
         ' the save shows that error and the note stays saved.
-        Entorno.Empresa("rename table caja to caja_fuera")
-        Try
-            Using d As New Dialogos()
-                nd.Button1.PerformClick()
-                Assert.DoesNotContain(d.Textos, Function(t) t.Contains("descuadrado"))
-                Assert.Contains(d.Textos, Function(t) t.Contains("caja"))
-            End Using
-        Finally
-            Entorno.Empresa("rename table caja_fuera to caja")
-        End Try
+        SinCaja(Sub()
+                    Using d As New Dialogos()
+                        nd.Button1.PerformClick()
+                        Assert.DoesNotContain(d.Textos, Function(t) t.Contains("descuadrado"))
+                        Assert.Contains(d.Textos, Function(t) t.Contains("caja"))
+                    End Using
+                End Sub)
         Assert.Equal(0.46, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0 and cuenta in ('1.01.05.02','1.01.05.04')", "NDCLI-" & numero)), 2)
         nd.dtdesde.Value = Date.Today : nd.dthasta.Value = Date.Today
         nd.Button5.PerformClick()
@@ -980,15 +985,12 @@ Public Class VentasTests
         ' Voided (double-click, password, Yes) while the cash register can't be written: the void
         ' is committed before it, so it shows that error and the note stays ELIMINADO.
         DobleClic(nd.g1)
-        Entorno.Empresa("rename table caja to caja_fuera")
-        Try
-            Using d As New Dialogos(Clave, Dialogos.Boton(DialogResult.Yes))
-                nd.Button3.PerformClick()
-                Assert.Contains(d.Textos, Function(t) t.Contains("caja"))
-            End Using
-        Finally
-            Entorno.Empresa("rename table caja_fuera to caja")
-        End Try
+        SinCaja(Sub()
+                    Using d As New Dialogos(Clave, Dialogos.Boton(DialogResult.Yes))
+                        nd.Button3.PerformClick()
+                        Assert.Contains(d.Textos, Function(t) t.Contains("caja"))
+                    End Using
+                End Sub)
         Assert.Equal("ELIMINADO", CStr(Entorno.Empresa("select estado from notacreditondcab where refegreso=@p0", numero)))
     End Sub
 
