@@ -85,6 +85,10 @@ namespace AxDDActiveReportsViewer2.Tests
             proveedor.KeyDown -= tecla;
             Assert.Equal(new[] { 1 }, punto.Retirados);
             Assert.Equal(new[] { 2 }, punto.Sumideros.Keys);
+
+            ((IDisposable)proveedor).Dispose();
+            Assert.Equal(new[] { 1, 2 }, punto.Retirados);
+            Assert.Empty(punto.Sumideros);
         }
     }
 }
