@@ -147,11 +147,11 @@ Partial Public Class FrmCompraNC
                         RSD = New ADODB.Recordset
                         RSD.Open("select * from " & TABLA1 & " WHERE REFINGRESO=" & Val(txtnumero.Text) & ";", cnt1, ADODB.CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
                         If RSD.EOF = False Then
-                            ' The amount is the last nonzero of CONTADO, credito and cheque, in
-                            ' that order. For example, credito 50 and cheque 20 gives 20.
-                            If RSD.Fields("CONTADO").Value <> 0 Then sumatotal = RSD.Fields("CONTADO").Value
-                            If RSD.Fields("credito").Value <> 0 Then sumatotal = RSD.Fields("credito").Value
-                            If RSD.Fields("cheque").Value <> 0 Then sumatotal = RSD.Fields("cheque").Value
+                            ' The amount is the sum of CONTADO, credito and cheque, as the save
+                            ' took it off the purchase. For example, credito 50 and cheque 20 gives 70.
+                            If RSD.Fields("CONTADO").Value <> 0 Then sumatotal += RSD.Fields("CONTADO").Value
+                            If RSD.Fields("credito").Value <> 0 Then sumatotal += RSD.Fields("credito").Value
+                            If RSD.Fields("cheque").Value <> 0 Then sumatotal += RSD.Fields("cheque").Value
                             ' nfactura links to the purchase's INGRESO in the supplier ledger.
                             kingreso = RSD.Fields("nfactura").Value : ruckardex = RSD.Fields("PROVEEDOR").Value
                         End If
@@ -162,9 +162,9 @@ Partial Public Class FrmCompraNC
                         ' with PAGA = 0.
                         RSD.Open("select * from " & TABLAPK & " WHERE PROVEEDOR='" & rucprov & "' AND INGRESO=" & kingreso & " AND DESCRIPCION='COMPRA' AND DEBE<>0 AND PAGA<>0", cnt1, ADODB.CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
                         If RSD.EOF = False Then
-                            cnt1.Execute("UPDATE " & TABLAPK & " SET DEBE=DEBE+" & sumatotal & ",PAGA=PAGA+" & sumatotal & " WHERE PROVEEDOR='" & rucprov & "' AND INGRESO=" & kingreso & " AND DESCRIPCION='COMPRA' AND DEBE<>0 AND PAGA<>0")
+                            EjecutarMdl(cnt1, "UPDATE " & TABLAPK & " SET DEBE=DEBE+?,PAGA=PAGA+? WHERE PROVEEDOR='" & rucprov & "' AND INGRESO=" & kingreso & " AND DESCRIPCION='COMPRA' AND DEBE<>0 AND PAGA<>0", sumatotal, sumatotal)
                         Else
-                            cnt1.Execute("UPDATE " & TABLAPK & " SET DEBE=DEBE+" & sumatotal & " WHERE PROVEEDOR='" & rucprov & "' AND INGRESO=" & kingreso & " AND DESCRIPCION='COMPRA' AND PAGA=0")
+                            EjecutarMdl(cnt1, "UPDATE " & TABLAPK & " SET DEBE=DEBE+? WHERE PROVEEDOR='" & rucprov & "' AND INGRESO=" & kingreso & " AND DESCRIPCION='COMPRA' AND PAGA=0", sumatotal)
                         End If
                         RSD.Close()
                         cnt1.Execute("UPDATE " & TABLAPK & " SET SALDO=DEBE WHERE PROVEEDOR='" & rucprov & "' AND INGRESO=" & kingreso & " AND DESCRIPCION='COMPRA'")
@@ -179,7 +179,7 @@ Partial Public Class FrmCompraNC
                         Else
                             cnt1.Execute("UPDATE " & TABLAPK & " SET VALORNC=0 WHERE VALORNC IS NULL")
                         End If
-                        cnt1.Execute("UPDATE " & TABLAPK & " SET VALORNC=VALORNC-" & sumatotal & " WHERE PROVEEDOR='" & rucprov & "' AND INGRESO=" & kingreso & " AND DESCRIPCION='COMPRA'")
+                        EjecutarMdl(cnt1, "UPDATE " & TABLAPK & " SET VALORNC=VALORNC-? WHERE PROVEEDOR='" & rucprov & "' AND INGRESO=" & kingreso & " AND DESCRIPCION='COMPRA'", sumatotal)
                         ' This recomputes SALDO and overrides the two SALDO updates above.
                         cnt1.Execute("UPDATE " & TABLAPK & " SET SALDO=DEBE-PAGA WHERE PROVEEDOR='" & rucprov & "' AND INGRESO=" & kingreso & " AND DESCRIPCION='COMPRA'")
                         ' Cash purchases always end fully paid with a zero balance.

@@ -247,15 +247,27 @@ Partial Public Class FrmCompraNC
             contempkar.BeginTrans()
             contempconta2.BeginTrans()
             conexcon.BeginTrans()
-            ' When editing (tipo 1), the supplier-account row, header, detail lines and journal
-            ' lines stored under this number are deleted first. The inserts below then recreate
-            ' them instead of adding a second copy.
+            ' When editing (tipo 1), the stock the stored lines took out is put back first, and
+            ' the purchase gets back the amount the stored note took off it (as the void does);
+            ' then the supplier-account row, header, detail lines, their kardex rows and journal
+            ' lines stored under this number are deleted. The inserts and updates below then
+            ' recreate them and take the stock and amount off once, not a second time.
             If tipo = 1 Then
+                rskar = AbrirMdl(contempkar, "select codigo,bodegas,cantidad*unid as unidades from " & tabladet & " where refingreso=?", Val(txtnumero.Text))
+                While Not rskar.EOF
+                    EjecutarMdl(contempkar, "UPDATE PRODUCTOS SET STOCK=STOCK+? WHERE CODIGO=? AND CBODEGA=?", rskar.Fields("unidades").Value, rskar.Fields("codigo").Value & "", rskar.Fields("bodegas").Value & "")
+                    rskar.MoveNext()
+                End While
+                rskar.Close()
+                rskar = AbrirMdl(contempkar, "select contado+credito+cheque as valor,proveedor,nfactura from " & tablacab & " where refingreso=?", Val(txtnumero.Text))
+                If Not rskar.EOF Then EjecutarMdl(contempkar, "UPDATE " & tablafactura & " SET DEBE=DEBE+?,PAGA=PAGA+(CASE WHEN PAGA<>0 THEN ? ELSE 0 END),VALORNC=VALORNC-? WHERE PROVEEDOR=? AND INGRESO=? AND DESCRIPCION='COMPRA'", rskar.Fields("valor").Value, rskar.Fields("valor").Value, rskar.Fields("valor").Value, rskar.Fields("proveedor").Value & "", Val(rskar.Fields("nfactura").Value & ""))
+                rskar.Close()
                 contempkar.Execute("delete from " & tabladetcuentas & " where ingreso=" & Val(txtnumero.Text))
                 contempkar.Execute("delete from " & tablacab & " where refingreso=" & Val(txtnumero.Text))
                 contempkar.Execute("delete from " & tabladet & " where refingreso=" & Val(txtnumero.Text))
                 If cmbtipodoc.Text = "FACTURA" Then
                 End If
+                EjecutarMdl(contempconta2, "delete from kardex where referencia=? and compraoventa=?", CStr(Val(txtnumero.Text)), procedencia2)
                 conexcon.Execute("delete from transacciones where referencia='" & procedencia & Val(txtnumero.Text) & "'")
             End If
 

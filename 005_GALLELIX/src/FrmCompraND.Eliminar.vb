@@ -146,17 +146,17 @@ Partial Public Class FrmCompraND
                         grecord.Open("select * from " & ncaja & " WHERE REFINGRESO=" & Val(txtnumero.Text) & ";", conexion1, CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
 
                         If grecord.EOF = False Then
-                            ' The amount is the last nonzero of CONTADO, credito and cheque, so
-                            ' cheque wins. E.g. credito 50 and cheque 20 give 20. If all are zero
-                            ' it stays 0, and the balance updates subtract nothing.
+                            ' The amount is the sum of CONTADO, credito and cheque, as the save
+                            ' added it to the purchase. E.g. credito 50 and cheque 20 give 70. If
+                            ' all are zero it stays 0, and the balance updates subtract nothing.
                             If grecord.Fields("CONTADO").Value <> 0 Then
-                                ValortotalCaja = grecord.Fields("CONTADO").Value
+                                ValortotalCaja += grecord.Fields("CONTADO").Value
                             End If
                             If grecord.Fields("credito").Value <> 0 Then
-                                ValortotalCaja = grecord.Fields("credito").Value
+                                ValortotalCaja += grecord.Fields("credito").Value
                             End If
                             If grecord.Fields("cheque").Value <> 0 Then
-                                ValortotalCaja = grecord.Fields("cheque").Value
+                                ValortotalCaja += grecord.Fields("cheque").Value
                             End If
                             ' nfactura links the note to the purchase row in the supplier account,
                             ' where it is stored as INGRESO.
@@ -172,9 +172,9 @@ Partial Public Class FrmCompraND
                         ' A purchase with payments recorded has the amount taken off both DEBE and
                         ' PAGA. Otherwise it is taken off DEBE only, on rows with PAGA=0.
                         If grecord.EOF = False Then
-                            conexion1.Execute("UPDATE " & NOMBRECUENTA & " SET DEBE=DEBE-" & ValortotalCaja & ",PAGA=PAGA-" & ValortotalCaja & " WHERE PROVEEDOR='" & Replace(txtruc.Text, "'", "''") & "' AND INGRESO=" & REFCODKARDEX & " AND DESCRIPCION='COMPRA' AND DEBE<>0 AND PAGA<>0")
+                            EjecutarMdl(conexion1, "UPDATE " & NOMBRECUENTA & " SET DEBE=DEBE-?,PAGA=PAGA-? WHERE PROVEEDOR='" & Replace(txtruc.Text, "'", "''") & "' AND INGRESO=" & REFCODKARDEX & " AND DESCRIPCION='COMPRA' AND DEBE<>0 AND PAGA<>0", ValortotalCaja, ValortotalCaja)
                         Else
-                            conexion1.Execute("UPDATE " & NOMBRECUENTA & " SET DEBE=DEBE-" & ValortotalCaja & " WHERE PROVEEDOR='" & Replace(txtruc.Text, "'", "''") & "' AND INGRESO=" & REFCODKARDEX & " AND DESCRIPCION='COMPRA' AND PAGA=0")
+                            EjecutarMdl(conexion1, "UPDATE " & NOMBRECUENTA & " SET DEBE=DEBE-? WHERE PROVEEDOR='" & Replace(txtruc.Text, "'", "''") & "' AND INGRESO=" & REFCODKARDEX & " AND DESCRIPCION='COMPRA' AND PAGA=0", ValortotalCaja)
                         End If
                         grecord.Close()
                         conexion1.Execute("UPDATE " & NOMBRECUENTA & " SET SALDO=DEBE WHERE PROVEEDOR='" & Replace(txtruc.Text, "'", "''") & "' AND INGRESO=" & REFCODKARDEX & " AND DESCRIPCION='COMPRA'")

@@ -274,8 +274,9 @@ Partial Public Class FrmCompraNuevo1
             If CodigoSeleccionado <> "" Then txtnumero.Text = CodigoSeleccionado
         End If
         If e.KeyCode = Keys.Enter Then
-            ' The text is converted to Long for the call, so it must hold a number.
-            PresentarCompra(txtnumero.Text)
+            ' Text that is empty or not a whole number is ignored.
+            Dim numero As Long
+            If Long.TryParse(txtnumero.Text, numero) Then PresentarCompra(numero)
         End If
     End Sub
 

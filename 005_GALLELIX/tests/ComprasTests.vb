@@ -142,6 +142,17 @@ Public Class ComprasTests
         f.txtcredito.Text = CStr(Val(f.txttotal.Text) - Val(f.txtvalorretrenta.Text) - Val(f.txtvalorretiva.Text))
     End Sub
 
+    ' Runs the job under a decimal comma (es-ES), then goes back to the program's culture.
+    Private Shared Sub ConComa(trabajo As Action)
+        Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+        Try
+            trabajo()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+    End Sub
+
     ' Sustento and income-tax codes of the purchase picked with F1.
     Private Shared Sub CodigosSRI(f As FrmCompraNuevo1)
         For Each codigo In {Tuple.Create("01", f.txtcodsust), Tuple.Create("312", f.txtcodret)}
@@ -245,9 +256,9 @@ Public Class ComprasTests
 
     ' Compras → Notas de crédito: F1 in the purchase number lists the processed purchase
     ' (CompraProcesada, 22.40) and loads its supplier and returnable lines; one unit goes back on
-    ' credit, or in cash when contado (the purchase then paid in cash) (Guardar). Returns the form and
-    ' the note's number.
-    Friend Shared Function NotaDeCredito(ByRef numero As Long, Optional contado As Boolean = False) As FrmCompraNC
+    ' credit, or in cash when contado (the purchase then paid in cash), or 5 in cash and 6.20 on
+    ' credit when combinado (Guardar). Returns the form and the note's number.
+    Friend Shared Function NotaDeCredito(ByRef numero As Long, Optional contado As Boolean = False, Optional combinado As Boolean = False) As FrmCompraNC
         Dim compra = CompraProcesada("000701", plazo:=If(contado, 0, 30))
         Datos().NotasDeCreditoAFacturasToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmCompraNC
@@ -261,6 +272,7 @@ Public Class ComprasTests
         f.Totales()
         Assert.Equal(11.2, Val(f.txttotal.Text))
         f.txtcontado.Text = If(contado, "11.2", "0") : f.txtcredito.Text = If(contado, "0", "11.2")
+        If combinado Then f.cmbtipopago.Text = "COMBINADO" : f.txtcontado.Text = "5" : f.txtcredito.Text = "6.2"
         numero = CLng(Val(f.txtnumero.Text))
         Using d As New Dialogos(Responder("@", "Imprimir"))
             f.Button1.PerformClick()
@@ -307,16 +319,32 @@ Public Class ComprasTests
         Assert.Equal(0.0, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0", "CND-" & numero)), 2)
         ' its kardex row takes the unit out of the stock it had: closing = opening - 1
         Assert.Equal(1.0, CDbl(Entorno.Empresa("select saldoanterior-saldo from kardex where referencia=@p0 and compraoventa='N.DEBITO' and codigo='CP1'", CStr(numero))))
+        ' Loaded and saved again over its number (GuardarND(1), which no button reaches), the
+        ' stock, kardex and the purchase's credited amount still count the note once.
+        Dim stock = CDbl(Entorno.Empresa("select stock from productos where codigo='CP1'"))
+        f.txtnumero.Text = CStr(numero)
+        Tecla(f.txtnumero, Keys.Enter)
+        f.g.set_TextMatrix(1, 10, "1.01.01.01")
+        Using d As New Dialogos(Responder("@", "Imprimir"))
+            f.GuardarND(1)
+            Assert.Contains(d.Textos, Function(t) t.Contains("Registro Actualizado"))
+        End Using
+        Assert.Equal(stock, CDbl(Entorno.Empresa("select stock from productos where codigo='CP1'")))
+        Assert.Equal(1L, CLng(Entorno.Empresa("select count(*) from kardex where referencia=@p0 and compraoventa='N.DEBITO'", CStr(numero))))
+        Assert.Equal(11.2, CDbl(Entorno.Empresa("select valornc from proveedorcuenta where descripcion='COMPRA' and ingreso=(select nfactura from notadebitocab where refingreso=@p0)", numero)), 2)
         f.Close()
     End Sub
 
-    ' The note is opened by number + Enter and voided (password, confirmation):
-    ' marked ELIMINADO and its journal entry removed.
+    ' The note, 5 in cash and 6.20 on credit, is opened by number + Enter and voided under a
+    ' decimal comma (password, confirmation): marked ELIMINADO, its journal entry removed and the
+    ' purchase's debt back up by the whole note.
     <Fact>
     Public Sub NotaDeCreditoDeCompraSeAbreYSeAnula()
         Dim numero As Long
         CompraProcesada("000781")
-        Dim f = NotaDeCredito(numero)
+        Dim f = NotaDeCredito(numero, combinado:=True)
+        Dim deuda = "select saldo from proveedorcuenta where descripcion='COMPRA' and ingreso=(select nfactura from notadebitocab where refingreso=@p0)"
+        Dim antes = CDbl(Entorno.Empresa(deuda, numero))
         ' F1 in the note's number lists the notes (their numbers), and the picked one is loaded
         Dim claves As New List(Of String)
         Using d As New Dialogos(Sub(p)
@@ -331,11 +359,12 @@ Public Class ComprasTests
         Assert.Equal(RucProveedor, f.txtruc.Text)
         Assert.Equal(11.2, Val(f.txttotal.Text), 2)
         Using d As New Dialogos(Clave(""), Dialogos.Boton(DialogResult.Yes))
-            Pulsar(f.Button3)
+            ConComa(Sub() Pulsar(f.Button3))
             Assert.Contains(d.Textos, Function(t) t.Contains("Documento " & numero & " eliminado"))
         End Using
         Assert.Equal("ELIMINADO", CStr(Entorno.Empresa("select estado from notadebitocab where refingreso=@p0", numero)))
         Assert.Equal(0L, CLng(Entorno.Empresa("select count(*) from transacciones where referencia=@p0", "CND-" & numero)))
+        Assert.Equal(antes + 11.2, CDbl(Entorno.Empresa(deuda, numero)), 2)
         f.Close()
     End Sub
 
@@ -763,11 +792,16 @@ Public Class ComprasTests
     End Sub
 
     ' «Eliminar»: a REGISTRO purchase loaded by number is voided (password, confirmation): ELIMINADO,
-    ' its journal entry CC- and its payable gone.
+    ' its journal entry CC- and its payable gone. Enter on an empty or non-numeric number loads nothing.
     <Fact>
     Public Sub CompraEnRegistroSeAnula()
         Dim numero = CompraGuardada("000731", Now.Date, 30)
         Dim f = AbrirCompra(False)
+        For Each t In {"", "A1"}
+            f.txtnumero.Text = t
+            Tecla(f.txtnumero, Keys.Enter)
+        Next
+        Assert.Equal("Guardar", f.Button1.Text)
         f.txtnumero.Text = CStr(numero)
         Using d As New Dialogos(Clave(""), Dialogos.Boton(DialogResult.Yes))
             Tecla(f.txtnumero, Keys.Enter)
@@ -1538,12 +1572,13 @@ Public Class ComprasTests
         Entorno.Empresa("delete from ingresocab where refingreso=@p0", numero)
         f.Close()
     End Sub
-    ' A debit note saved (PROCESADO) is voided (password, confirmation): its payable and
-    ' journal entry go, the purchase's debt drops by the note's credit, state ELIMINADO; opened
-    ' again it can't be voided.
+    ' A debit note paid 5 in cash and 6.20 on credit, saved (PROCESADO), is voided under a decimal
+    ' comma (password, confirmation): its payable and journal entry go, the purchase's debt drops
+    ' by the whole note, state ELIMINADO; opened again it can't be voided.
     <Fact>
     Public Sub NotaDeDebitoDeCompraSeAnula()
         Dim f = NotaDeDebito("000716")
+        f.cmbtipopago.Text = "COMBINADO" : f.txtcontado.Text = "5" : f.txtcredito.Text = "6.2"
         Dim numero = CStr(Val(f.txtnumero.Text))
         Using d As New Dialogos(Responder("@", "Imprimir"))
             f.Button1.PerformClick()
@@ -1554,7 +1589,7 @@ Public Class ComprasTests
         Tecla(f.txtnumero, Keys.Enter)
         Assert.Equal(RucProveedor, f.txtruc.Text)
         Using d As New Dialogos(Clave(""), Dialogos.Boton(DialogResult.Yes))
-            Pulsar(f.Button3)
+            ConComa(Sub() Pulsar(f.Button3))
             Assert.Contains(d.Textos, Function(t) t.Contains("Documento " & numero & " eliminado"))
         End Using
         Assert.Equal("ELIMINADO", CStr(Entorno.Empresa("select estado from notadebitondcab where refingreso=@p0", numero)))
