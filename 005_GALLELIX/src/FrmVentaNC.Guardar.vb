@@ -243,6 +243,16 @@ Partial Public Class FrmVentaNC
                     recordasiento.MoveNext()
                 End While
                 recordasiento.Close()
+                ' The stored note's amount goes back onto the invoice row it was saved against:
+                ' the save below takes it off DEBE (and PAGA, on a paid row) and adds it to VALORNC
+                ' again, so without this step the invoice would lose the note twice.
+                recordasiento = New ADODB.Recordset
+                AbrirSQL(recordasiento, Co, "select * from " & tabla2 & " where refegreso=?", txtnumero.Text)
+                If recordasiento.EOF = False Then
+                    Dim valornota As Double = Val(recordasiento.Fields("contado").Value & "") + Val(recordasiento.Fields("credito").Value & "") + Val(recordasiento.Fields("cheque").Value & "")
+                    EjecutarMdl(Co, "UPDATE " & tabla0 & " SET DEBE=DEBE+?,PAGA=PAGA+CASE WHEN PAGA<>0 THEN ? ELSE 0 END,VALORNC=VALORNC-? WHERE CLIENTE=? AND FACTURA=? AND DESCRIPCION='FACTURA'", valornota, valornota, valornota, recordasiento.Fields("cliente").Value & "", recordasiento.Fields("nfactura").Value & "")
+                End If
+                recordasiento.Close()
                 EjecutarSQL(Co, "delete from " & VARIABLEETIQUETA & " where factura=?", txtnumero.Text)
                 EjecutarSQL(Co, "delete from " & tabla2 & " where refegreso=?", txtnumero.Text)
                 EjecutarSQL(Co, "delete from " & tabla3 & " where refegreso=?", txtnumero.Text)

@@ -205,6 +205,15 @@ Partial Public Class FrmVentaND
                 End While
 
                 rstkarnd.Close()
+                ' The stored note's amount comes off the invoice row it was saved against again:
+                ' the save below adds it to DEBE (and PAGA, on a paid row), so without this step
+                ' the invoice would carry the note twice.
+                rstkarnd = AbrirMdl(oConbcocaja, "select * from " & gasto & " where refegreso=?", txtnumero.Text)
+                If Not rstkarnd.EOF Then
+                    Dim valornota As Double = Val(rstkarnd("contado").Value & "") + Val(rstkarnd("credito").Value & "") + Val(rstkarnd("cheque").Value & "")
+                    EjecutarMdl(oConbcocaja, "UPDATE " & clientecuenta & " SET DEBE=DEBE-?,PAGA=PAGA-CASE WHEN PAGA<>0 THEN ? ELSE 0 END WHERE CLIENTE=? AND FACTURA=? AND DESCRIPCION='FACTURA'", valornota, valornota, rstkarnd("cliente").Value & "", rstkarnd("nfactura").Value & "")
+                End If
+                rstkarnd.Close()
                 oConbcocaja.Execute("delete from " & clientecuentanc & " where factura='" & TextoSql(txtnumero.Text) & "'")
                 oConbcocaja.Execute("delete from " & gasto & " where refegreso='" & TextoSql(txtnumero.Text) & "'")
                 oConbcocaja.Execute("delete from " & gastoc & " where refegreso='" & TextoSql(txtnumero.Text) & "'")
