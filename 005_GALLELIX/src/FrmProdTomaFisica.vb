@@ -83,8 +83,8 @@ Public Class FrmProdTomaFisica
     Sub AgregarProducto()
         Dim i As Object
 
-        ' Recomputes the selected row first, so a count typed into column 6 takes effect on the
-        ' next scan. Columns 3 and 4 are refreshed only here and in Button4, and saving does not
+        ' Recomputes the selected row first, as typing a count into column 6 does. Columns 3 and 4
+        ' are refreshed only here, in Button4 and as column 6 is typed, and saving does not
         ' refresh them.
         If g.Rows > 1 Then
             If Val(g.TextMatrix(g.Row, 5)) > 0 Then
@@ -352,7 +352,8 @@ Public Class FrmProdTomaFisica
 
     ''' <summary>
     ''' Backspace, Enter and Escape are ignored. In columns 0, 2, 3 and 6 typed characters are
-    ''' appended to the cell, and the other columns cannot be edited.
+    ''' appended to the cell, and the other columns cannot be edited. A count typed into column 6
+    ''' refreshes columns 3 and 4 from it and the stock, so saving takes the new count.
     ''' </summary>
     Private Sub g_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_KeyPressEvent) Handles g.KeyPressEvent
 
@@ -363,6 +364,16 @@ Public Class FrmProdTomaFisica
         If g.Col = 0 Or g.Col = 2 Or g.Col = 3 Or g.Col = 6 Then
             g.Text = g.Text & Chr(e.keyAscii)
             PresentarProducto()
+            If g.Col = 6 Then
+                If Val(g.TextMatrix(g.Row, 6)) - Val(g.TextMatrix(g.Row, 5)) > 0 Then
+                    g.TextMatrix(g.Row, 4) = "Añadir"
+                    g.TextMatrix(g.Row, 3) = Val(g.TextMatrix(g.Row, 6)) - Val(g.TextMatrix(g.Row, 5))
+                Else
+                    g.TextMatrix(g.Row, 4) = "Eliminar"
+                    g.TextMatrix(g.Row, 3) = Val(g.TextMatrix(g.Row, 5)) - Val(g.TextMatrix(g.Row, 6))
+                End If
+                totales()
+            End If
         End If
 
     End Sub

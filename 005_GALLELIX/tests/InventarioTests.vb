@@ -84,15 +84,18 @@ Public Class InventarioTests
             f.Button1.PerformClick()
         Next
         Assert.Equal({"INVTF1", "Eliminar", "7", "3", "8.75"}, {f.g.get_TextMatrix(1, 0), f.g.get_TextMatrix(1, 4), f.g.get_TextMatrix(1, 3), f.g.get_TextMatrix(1, 6), f.g.get_TextMatrix(1, 8)})
+        ' a count typed over the scanned one is what the adjustment and the stock take
+        f.g.Row = 1 : f.g.Col = 6 : f.g.Text = ""
+        Teclear(f.g, "4")
         File.Delete("programas.log")
         Using d As New Dialogos(Dialogos.Boton(DialogResult.Yes))
             f.Button2.PerformClick()
             Assert.Contains(d.Textos, Function(t) t.Contains("Registrado Toma Fisica"))
         End Using
         Llamada("PrParametros.exe|/PRODAJINV " & Format(Val(numero), "00000") & " " & CODIGOBODEGA)
-        Assert.Equal(3.0, CDbl(Entorno.Empresa("select stock from productos where codigo='INVTF1'")))
+        Assert.Equal(4.0, CDbl(Entorno.Empresa("select stock from productos where codigo='INVTF1'")))
         Assert.Equal("Eliminar", Entorno.Empresa("select accion from ajusteinventario where codigo='INVTF1' and numero=@p0", Val(numero)))
-        Assert.Equal("AJUSTEEGRESO 7 3", Entorno.Empresa("select concat(compraoventa,' ',egreso,' ',saldo) from kardex where codigo='INVTF1' and compraoventa='AJUSTEEGRESO'"))
+        Assert.Equal("AJUSTEEGRESO 6 4", Entorno.Empresa("select concat(compraoventa,' ',egreso,' ',saldo) from kardex where codigo='INVTF1' and compraoventa='AJUSTEEGRESO'"))
         f.Close()
     End Sub
 
