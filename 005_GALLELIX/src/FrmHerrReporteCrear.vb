@@ -30,12 +30,15 @@ Public Class FrmHerrReporteCrear
                     .Columns(5).Width = 100
 
 
+      ' These labels name the default query's columns; any other query keeps its own names.
+      If UCase(Join(dt.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName).ToArray, ",")) = "REFEGRESO,FECHA,ESTADO,CLIENTE,NOMBRE,TTOTAL" Then
       .Columns(0).HeaderText = "REF"
       .Columns(1).HeaderText = "FECHA"
       .Columns(2).HeaderText = "ESTADO"
       .Columns(3).HeaderText = "RUC"
       .Columns(4).HeaderText = "NOMBRE"
       .Columns(5).HeaderText = "TOTAL"
+      End If
                     .Columns(5).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
       End If
       .VirtualMode = True

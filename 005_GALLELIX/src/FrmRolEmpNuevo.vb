@@ -172,8 +172,9 @@ Public Class FrmRolEmpNuevo
 
 
     ''' <summary>
-    ''' This returns the form to insert mode: "Guardar" caption, delete disabled, code editable. It
-    ''' then reloads categories and proposes the next code.
+    ''' This returns the form to insert mode: "Guardar" caption and enabled (PresentarEmp disables
+    ''' it for a non-administrator), delete disabled, code editable. It then reloads categories
+    ''' and proposes the next code.
     ''' </summary>
     Sub ActivarNuevo()
         chkacumulafr.Checked = False
@@ -184,6 +185,7 @@ Public Class FrmRolEmpNuevo
         Limpiar_Textos(Me)
         Button3.Enabled = False
         Button1.Text = "Guardar"
+        Button1.Enabled = True
         txtcodigo.Enabled = True
         txtnombre.Text = ""
         txtapellidos.Text = ""
@@ -435,8 +437,10 @@ Error1:
 
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
 
-        ' The code is read from the first selected cell. In the listing, CODIGO is column 0.
-        txtcodigo.Text = DataGridView1.SelectedCells(0).Value.ToString
+        ' The code is read from the double-clicked row's column 0 (CODIGO). A header double-click
+        ' (row -1) opens nothing.
+        If e.RowIndex < 0 Then Exit Sub
+        txtcodigo.Text = DataGridView1.Rows(e.RowIndex).Cells(0).Value.ToString
         PresentarEmp()
         TabControl1.SelectedIndex = 0
 

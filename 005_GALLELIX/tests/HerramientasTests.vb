@@ -56,6 +56,7 @@ Public Class HerramientasTests
         TIPOUSUARIO = "ADMINISTRADOR"
         Entorno.Empresa("delete from personal where codigo in ('901','902')")
         Entorno.Empresa("delete from rol where codigo in ('901','902')")
+        Entorno.Sql("GALLELIX", "delete from usuarios where usuario='EMPUSR'")
         Categoria("CATEG H", "512.5")
         m.MantenimientoDeEmpleadosToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmRolEmpNuevo
@@ -80,6 +81,17 @@ Public Class HerramientasTests
                 Tecla(f.txtcodigo, Keys.F1)
             End Using
             Assert.Equal({"901", "PEREZ LOPEZ JUAN PABLO"}, {f.txtcodigo.Text, f.txtnombre.Text})
+            ' a double-click on a row's name in the listing opens that row's employee; on the
+            ' header, with no row selected, nothing
+            f.Button4.PerformClick()
+            f.TabControl1.SelectedIndex = 1
+            Dim g = f.DataGridView1
+            Dim fila = g.Rows.Cast(Of DataGridViewRow)().First(Function(x) CStr(x.Cells(0).Value) = "901").Index
+            g.CurrentCell = g.Rows(fila).Cells(2)
+            Manejar(f, "DataGridView1_CellDoubleClick", g, New DataGridViewCellEventArgs(2, fila))
+            Assert.Equal({"901", "Actualizar"}, {f.txtcodigo.Text, f.Button1.Text})
+            g.ClearSelection()
+            Manejar(f, "DataGridView1_CellDoubleClick", g, New DataGridViewCellEventArgs(2, -1))
             f.txtcodigo.Text = "901"
             Tecla(f.txtcodigo, Keys.Enter)
             Assert.Equal("Actualizar", f.Button1.Text)
@@ -92,6 +104,19 @@ Public Class HerramientasTests
             Assert.Equal(700.0, Entorno.Empresa("select sueldo from personal where codigo='901'"))
             ' an unchanged ID type stays a cedula
             Assert.Equal("2", Entorno.Empresa("select tipocedopas from personal where codigo='901'"))
+            ' a plain user (made in Gestión de usuarios) views 901 without Guardar; Nuevo gives it back
+            m.GestionToolStripMenuItem.PerformClick()
+            Dim u = GALLELIX.My.MyProject.Forms.FrmHerrUsrNuevo
+            u.OptUsr.Checked = True
+            NuevoUsuario(u, "EMPUSR")
+            u.Close()
+            TIPOUSUARIO = CStr(Entorno.Sql("GALLELIX", "select tipo from usuarios where usuario='EMPUSR'"))
+            f.txtcodigo.Text = "901"
+            Tecla(f.txtcodigo, Keys.Enter)
+            Assert.False(f.Button1.Enabled)
+            f.Button4.PerformClick()
+            Assert.True(f.Button1.Enabled)
+            TIPOUSUARIO = "ADMINISTRADOR"
             ' delete: refused while payroll rows exist, until the month's payroll is deleted
             Rol(#1/1/2030#)
             f.txtcodigo.Text = "901"
@@ -109,6 +134,7 @@ Public Class HerramientasTests
             f.Button4.PerformClick()
             Assert.Equal("Guardar", f.Button1.Text)
         Finally
+            TIPOUSUARIO = "ADMINISTRADOR"
             f.Close()
         End Try
     End Sub
@@ -885,10 +911,14 @@ Public Class HerramientasTests
         Dim f As New FrmHerrReporteCrear()
         f.Show()
         Try
+            ' the default query shows its columns under the form's labels
+            f.Button1.PerformClick()
+            Assert.Equal({"REF", "RUC", "NOMBRE"}, {f.MyDataGridView.Columns(0).HeaderText, f.MyDataGridView.Columns(3).HeaderText, f.MyDataGridView.Columns(4).HeaderText})
             f.txtselect.Text = "select refegreso,fecha,estado,cliente,descripcion,ttotal from egresocab where refegreso in ('" & primera & "','" & segunda & "') order by refegreso"
             f.Button1.PerformClick()
             Assert.Equal(segunda, CStr(f.MyDataGridView.Rows(1).Cells(0).Value))
-            Assert.Equal("TOTAL", f.MyDataGridView.Columns(5).HeaderText)
+            ' the fixed labels name the default query's columns only: this one keeps its own
+            Assert.Equal({"refegreso", "cliente", "descripcion"}, {f.MyDataGridView.Columns(0).HeaderText, f.MyDataGridView.Columns(3).HeaderText, f.MyDataGridView.Columns(4).HeaderText})
             ' preview and print need an installed printer (Mono asks CUPS): none on this machine
         Finally
             f.Close()
