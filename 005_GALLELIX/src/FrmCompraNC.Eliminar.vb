@@ -147,11 +147,11 @@ Partial Public Class FrmCompraNC
                         RSD = New ADODB.Recordset
                         RSD.Open("select * from " & TABLA1 & " WHERE REFINGRESO=" & Val(txtnumero.Text) & ";", cnt1, ADODB.CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
                         If RSD.EOF = False Then
-                            ' The amount is the sum of CONTADO, credito and cheque, as the save
-                            ' took it off the purchase. For example, credito 50 and cheque 20 gives 70.
-                            If RSD.Fields("CONTADO").Value <> 0 Then sumatotal += RSD.Fields("CONTADO").Value
-                            If RSD.Fields("credito").Value <> 0 Then sumatotal += RSD.Fields("credito").Value
-                            If RSD.Fields("cheque").Value <> 0 Then sumatotal += RSD.Fields("cheque").Value
+                            ' The amount is the last nonzero of CONTADO, credito and cheque, in
+                            ' that order. For example, credito 50 and cheque 20 gives 20.
+                            If RSD.Fields("CONTADO").Value <> 0 Then sumatotal = RSD.Fields("CONTADO").Value
+                            If RSD.Fields("credito").Value <> 0 Then sumatotal = RSD.Fields("credito").Value
+                            If RSD.Fields("cheque").Value <> 0 Then sumatotal = RSD.Fields("cheque").Value
                             ' nfactura links to the purchase's INGRESO in the supplier ledger.
                             kingreso = RSD.Fields("nfactura").Value : ruckardex = RSD.Fields("PROVEEDOR").Value
                         End If

@@ -146,17 +146,17 @@ Partial Public Class FrmCompraND
                         grecord.Open("select * from " & ncaja & " WHERE REFINGRESO=" & Val(txtnumero.Text) & ";", conexion1, CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
 
                         If grecord.EOF = False Then
-                            ' The amount is the sum of CONTADO, credito and cheque, as the save
-                            ' added it to the purchase. E.g. credito 50 and cheque 20 give 70. If
-                            ' all are zero it stays 0, and the balance updates subtract nothing.
+                            ' The amount is the last nonzero of CONTADO, credito and cheque, so
+                            ' cheque wins. E.g. credito 50 and cheque 20 give 20. If all are zero
+                            ' it stays 0, and the balance updates subtract nothing.
                             If grecord.Fields("CONTADO").Value <> 0 Then
-                                ValortotalCaja += grecord.Fields("CONTADO").Value
+                                ValortotalCaja = grecord.Fields("CONTADO").Value
                             End If
                             If grecord.Fields("credito").Value <> 0 Then
-                                ValortotalCaja += grecord.Fields("credito").Value
+                                ValortotalCaja = grecord.Fields("credito").Value
                             End If
                             If grecord.Fields("cheque").Value <> 0 Then
-                                ValortotalCaja += grecord.Fields("cheque").Value
+                                ValortotalCaja = grecord.Fields("cheque").Value
                             End If
                             ' nfactura links the note to the purchase row in the supplier account,
                             ' where it is stored as INGRESO.

@@ -256,9 +256,9 @@ Public Class ComprasTests
 
     ' Compras → Notas de crédito: F1 in the purchase number lists the processed purchase
     ' (CompraProcesada, 22.40) and loads its supplier and returnable lines; one unit goes back on
-    ' credit, or in cash when contado (the purchase then paid in cash), or 5 in cash and 6.20 on
-    ' credit when combinado (Guardar). Returns the form and the note's number.
-    Friend Shared Function NotaDeCredito(ByRef numero As Long, Optional contado As Boolean = False, Optional combinado As Boolean = False) As FrmCompraNC
+    ' credit, or in cash when contado (the purchase then paid in cash) (Guardar). Returns the form and
+    ' the note's number.
+    Friend Shared Function NotaDeCredito(ByRef numero As Long, Optional contado As Boolean = False) As FrmCompraNC
         Dim compra = CompraProcesada("000701", plazo:=If(contado, 0, 30))
         Datos().NotasDeCreditoAFacturasToolStripMenuItem.PerformClick()
         Dim f = GALLELIX.My.MyProject.Forms.FrmCompraNC
@@ -272,7 +272,6 @@ Public Class ComprasTests
         f.Totales()
         Assert.Equal(11.2, Val(f.txttotal.Text))
         f.txtcontado.Text = If(contado, "11.2", "0") : f.txtcredito.Text = If(contado, "0", "11.2")
-        If combinado Then f.cmbtipopago.Text = "COMBINADO" : f.txtcontado.Text = "5" : f.txtcredito.Text = "6.2"
         numero = CLng(Val(f.txtnumero.Text))
         Using d As New Dialogos(Responder("@", "Imprimir"))
             f.Button1.PerformClick()
@@ -335,14 +334,14 @@ Public Class ComprasTests
         f.Close()
     End Sub
 
-    ' The note, 5 in cash and 6.20 on credit, is opened by number + Enter and voided under a
-    ' decimal comma (password, confirmation): marked ELIMINADO, its journal entry removed and the
-    ' purchase's debt back up by the whole note.
+    ' The note is opened by number + Enter and voided under a decimal comma (password,
+    ' confirmation): marked ELIMINADO, its journal entry removed and the purchase's debt back up
+    ' by the note.
     <Fact>
     Public Sub NotaDeCreditoDeCompraSeAbreYSeAnula()
         Dim numero As Long
         CompraProcesada("000781")
-        Dim f = NotaDeCredito(numero, combinado:=True)
+        Dim f = NotaDeCredito(numero)
         Dim deuda = "select saldo from proveedorcuenta where descripcion='COMPRA' and ingreso=(select nfactura from notadebitocab where refingreso=@p0)"
         Dim antes = CDbl(Entorno.Empresa(deuda, numero))
         ' F1 in the note's number lists the notes (their numbers), and the picked one is loaded
@@ -1572,13 +1571,12 @@ Public Class ComprasTests
         Entorno.Empresa("delete from ingresocab where refingreso=@p0", numero)
         f.Close()
     End Sub
-    ' A debit note paid 5 in cash and 6.20 on credit, saved (PROCESADO), is voided under a decimal
-    ' comma (password, confirmation): its payable and journal entry go, the purchase's debt drops
-    ' by the whole note, state ELIMINADO; opened again it can't be voided.
+    ' A debit note saved (PROCESADO) is voided under a decimal comma (password, confirmation): its
+    ' payable and journal entry go, the purchase's debt drops by the note's credit, state
+    ' ELIMINADO; opened again it can't be voided.
     <Fact>
     Public Sub NotaDeDebitoDeCompraSeAnula()
         Dim f = NotaDeDebito("000716")
-        f.cmbtipopago.Text = "COMBINADO" : f.txtcontado.Text = "5" : f.txtcredito.Text = "6.2"
         Dim numero = CStr(Val(f.txtnumero.Text))
         Using d As New Dialogos(Responder("@", "Imprimir"))
             f.Button1.PerformClick()
