@@ -251,10 +251,15 @@ Partial Public Class FrmCompraND
             b.BeginTrans()
             bd.BeginTrans()
             bkar.BeginTrans()
-            ' When modifying, the previous payment, header, detail and journal rows for this
-            ' number are deleted first so the re-insert below does not duplicate them. Journal
-            ' rows are found by the prefix plus the number, for example CND1-25.
+            ' When modifying, the stored note's amount first comes off the purchase it was saved
+            ' against (the update below adds it to DEBE, and PAGA on a paid row, again), then the
+            ' previous payment, header, detail and journal rows for this number are deleted so
+            ' the re-insert below does not duplicate them. Journal rows are found by the prefix
+            ' plus the number, for example CND1-25.
             If tipo = 1 Then
+                p = AbrirMdl(b, "select contado+credito+cheque as valor,proveedor,nfactura from " & ncop & " where refingreso=?", Val(txtnumero.Text))
+                If Not p.EOF Then EjecutarMdl(b, "UPDATE " & abono & " SET DEBE=DEBE-?,PAGA=PAGA-(CASE WHEN PAGA<>0 THEN ? ELSE 0 END) WHERE PROVEEDOR=? AND INGRESO=? AND DESCRIPCION='COMPRA'", p.Fields("valor").Value, p.Fields("valor").Value, p.Fields("proveedor").Value & "", Val(p.Fields("nfactura").Value & ""))
+                p.Close()
                 b.Execute("delete from " & v20 & " where ingreso=" & Val(txtnumero.Text))
                 '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
                 'actualizamos los datos en N.debito es para la contabilidad

@@ -905,6 +905,18 @@ Public Class ComprasTests
         Assert.Equal(11.2, CDbl(Entorno.Empresa("select ttotal from notadebitondcab where refingreso=@p0", numero)), 2)
         Assert.Equal(-11.2, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0 and cuenta='2.01.03.01'", "CND1-" & numero)), 2)
         Assert.Equal(0.0, CDbl(Entorno.Empresa("select sum(valor) from transacciones where referencia=@p0", "CND1-" & numero)), 2)
+        ' Loaded and saved again over its number (GuardarND(1), which no button reaches), the
+        ' purchase's debt still counts the note once.
+        Dim deuda = "select debe from proveedorcuenta where descripcion='COMPRA' and ingreso=(select nfactura from notadebitondcab where refingreso=@p0)"
+        Dim antes = CDbl(Entorno.Empresa(deuda, numero))
+        f.txtnumero.Text = CStr(numero)
+        Tecla(f.txtnumero, Keys.Enter)
+        f.g.set_TextMatrix(1, 10, "1.01.01.01")
+        Using d As New Dialogos(Responder("@", "Imprimir"))
+            f.GuardarND(1)
+            Assert.Contains(d.Textos, Function(t) t.Contains("Registro Actualizado"))
+        End Using
+        Assert.Equal(antes, CDbl(Entorno.Empresa(deuda, numero)), 2)
         f.Close()
     End Sub
 
