@@ -344,6 +344,17 @@ Public Class VentasTests
         Assert.Equal(11.2, CDbl(Entorno.Empresa("select ttotal from notacreditondcab where refegreso=@p0 and nfactura=@p1", numero, factura)))
         ' the cash it collects is the cash row's ingreso, as the entry's cash line is a debit
         Assert.Equal(11.2, CDbl(Entorno.Empresa("select sum(ingreso) - sum(egreso) from caja where referencia=@p0 and tipo='NDEBITO' and estado<>'ELIMINADO'", numero)), 2)
+        ' Loaded and saved again over its number (GuardarND(1), which no button reaches), the
+        ' invoice's debt and balance still count the note once.
+        Dim fila = "select concat(round(debe,2),' ',round(saldo,2)) from clientecuenta where factura=@p0 and descripcion='FACTURA'"
+        Dim antes = CStr(Entorno.Empresa(fila, factura))
+        nd.txtnumero.Text = numero
+        Tecla(nd.txtnumero, Keys.Enter)
+        Using d As New Dialogos()
+            nd.GuardarND(1)
+            Assert.Contains(d.Textos, Function(t) t.Contains("Registro Actualizado"))
+        End Using
+        Assert.Equal(antes, CStr(Entorno.Empresa(fila, factura)))
     End Sub
 
     Private Shared Function Numeros(g As DataGridView) As List(Of String)
@@ -919,6 +930,17 @@ Public Class VentasTests
         nc.Button5.PerformClick()
         nc.TabControl.SelectedTab = nc.TabPage1
         nc.Button10.PerformClick()
+        nc.g1.Row = Enumerable.Range(1, nc.g1.Rows - 1).First(Function(i) nc.g1.get_TextMatrix(i, 0) = numero)
+        DobleClic(nc.g1)
+        ' Loaded and saved again over its number (GuardarNC(1), which no button reaches), the sales
+        ' note's balance and credited amount still count the note once; then listed again to void.
+        Using d As New Dialogos()
+            nc.GuardarNC(1)
+            Assert.Contains(d.Textos, Function(t) t.Contains("Registro Actualizado"))
+        End Using
+        Assert.Equal(33.6, saldo(), 2)
+        Assert.Equal(11.2, CDbl(Entorno.Empresa("select valornc from clientenotacuenta where factura=@p0 and descripcion='FACTURA'", venta)), 2)
+        nc.Button5.PerformClick() : nc.Button10.PerformClick()
         nc.g1.Row = Enumerable.Range(1, nc.g1.Rows - 1).First(Function(i) nc.g1.get_TextMatrix(i, 0) = numero)
         DobleClic(nc.g1)
         Using d As New Dialogos(Clave, Dialogos.Boton(DialogResult.Yes))
